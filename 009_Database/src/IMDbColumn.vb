@@ -1,0 +1,41 @@
+Imports System.Runtime.Serialization
+
+<Serializable>
+Public Class IMDbColumn
+    Implements ISerializable
+
+    Public Sub New()
+
+    End Sub
+
+    Public Sub New(ColumnName As String, Value As Object, ShortName As String)
+        Me.ColumnName = ColumnName
+        Me.Value = Value
+        Me.ShortName = ShortName
+    End Sub
+
+    ''' <summary>
+    ''' The keys must match those written by GetObjectData.
+    ''' </summary>
+    Public Sub New(info As SerializationInfo, context As StreamingContext)
+        ColumnName = info.GetValue("ColumnName", GetType(String))
+        Value = info.GetValue("Value", GetType(Object))
+        ShortName = info.GetValue("ShortName", GetType(String))
+    End Sub
+
+    Public Overrides Function ToString() As String
+        Return $"{ColumnName} = {Value}"
+    End Function
+
+    Public Overloads Sub GetObjectData(info As SerializationInfo, context As StreamingContext) Implements ISerializable.GetObjectData
+        info.AddValue("ColumnName", ColumnName, GetType(String))
+        ' The value is stored as Object, so its runtime type travels with it.
+        info.AddValue("Value", Value, GetType(Object))
+        info.AddValue("ShortName", ShortName, GetType(String))
+    End Sub
+
+    Public Property ColumnName As String
+    Public Property Value As Object
+    Public Property ShortName As String
+
+End Class

@@ -1,0 +1,26 @@
+Public Class LookupRecord
+
+    Public Property ID As Object
+    Public Property Description As String
+
+    Public Sub New(RDR As Common.DbDataReader, LookupDefinition As LookupFieldDefinition)
+
+        ID = RDR(LookupDefinition.ColumnName)
+        ' Square brackets are stripped so a quoted name such as [Desc] matches the reader's column
+        ' name.
+        Description = CStr(RDR(LookupDefinition.DescriptionColumn.Replace("[", "").Replace("]", "")))
+
+    End Sub
+
+    Public Sub New(ID As Object, Description As String)
+
+        Me.ID = ID
+        Me.Description = Description
+
+    End Sub
+
+    Public Sub New()
+
+    End Sub
+
+End Class

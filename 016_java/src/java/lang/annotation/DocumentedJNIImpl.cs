@@ -1,0 +1,64 @@
+using System;
+using Caffeine.Jni;
+using Class = java.lang.Class;
+using Object = java.lang.Object;
+using String = java.lang.String;
+
+namespace java.lang.annotation {
+
+        /// <summary>
+        /// Wraps an object that implements the Documented annotation interface; it can only wrap
+        /// existing references, since an interface has no constructor.
+        /// </summary>
+        public sealed class DocumentedJNIImpl : Object, Documented, Annotation
+        {
+                private static readonly JClass clazz;
+                private static readonly JMethod equals_mid0;
+                private static readonly JMethod toString_mid1;
+                private static readonly JMethod hashCode_mid2;
+                private static readonly JMethod annotationType_mid3;
+
+                static DocumentedJNIImpl()
+                {
+                        // Methods are looked up on the interface, so calls dispatch to whatever
+                        // class the wrapped object really is.
+                        clazz = JClass.ForName("java/lang/annotation/Documented");
+                        equals_mid0 = clazz.GetMethod("equals", "(Ljava/lang/Object;)Z");
+                        toString_mid1 = clazz.GetMethod("toString", "()Ljava/lang/String;");
+                        hashCode_mid2 = clazz.GetMethod("hashCode", "()I");
+                        annotationType_mid3 = clazz.GetMethod("annotationType", "()Ljava/lang/Class;");
+                }
+
+                public DocumentedJNIImpl(JObject other) : base(other) { }
+
+                public static new JClass JClass
+                {
+                        get { return clazz; }
+                }
+
+                public bool equals(Object arg0)
+                {
+                        var _m0 = equals_mid0;
+                        return _m0.CallBoolean(this, arg0);
+                }
+                public String toString()
+                {
+                        var _m0 = toString_mid1;
+                        return new String(_m0.CallObject(this));
+                }
+                public int hashCode()
+                {
+                        var _m0 = hashCode_mid2;
+                        return _m0.CallInt(this);
+                }
+                /// <summary>
+                /// Returns the annotation's interface type, not the class of the implementing
+                /// object.
+                /// </summary>
+                public Class annotationType()
+                {
+                        var _m0 = annotationType_mid3;
+                        return new Class(_m0.CallObject(this));
+                }
+        }
+}

@@ -1,0 +1,4 @@
+using Caffeine.Jni;
+using Caffeine.Extension;
+namespace java.nio {
+}

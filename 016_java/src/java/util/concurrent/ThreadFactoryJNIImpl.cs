@@ -1,0 +1,22 @@
+namespace java.util.concurrent {
+ using System;
+ using System.CodeDom.Compiler;
+ using Caffeine.Jni;
+ 
+ /// <summary>
+ /// Wraps any Java ThreadFactory; the thread that comes back is wrapped but not started.
+ /// </summary>
+ public sealed class ThreadFactoryJNIImpl : java.lang.Object, ThreadFactory {
+  private static readonly JClass clazz = JClass.ForName("java/util/concurrent/ThreadFactory");
+  private static readonly JMethod newThread_mid0 = clazz.GetMethod("newThread", "(Ljava/lang/Runnable;)Ljava/lang/Thread;");
+  
+  public ThreadFactoryJNIImpl(JObject other): base(other) {}
+  public static JClass JClass { get { return clazz; } }
+ 
+  public java.lang.Thread newThread(java.lang.Runnable arg0) {
+   // The Java result is wrapped directly, so a null thread from the factory becomes a wrapper
+   // around a null reference.
+   return new java.lang.Thread(newThread_mid0.CallObject(this, arg0));
+  }
+ }
+}

@@ -1,0 +1,4 @@
+Partial Class FormMain
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class
