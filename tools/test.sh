@@ -1,0 +1,29 @@
+#!/usr/bin/env bash
+# Builds every part of MXBusiness and runs all tests, on a clean checkout.
+# Installs what it needs (Debian's mono-complete, xvfb, a JDK) when missing and starts Xvfb.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+need=()
+command -v mono >/dev/null || need+=(mono-complete)
+command -v Xvfb >/dev/null || need+=(xvfb)
+command -v javac >/dev/null || need+=(default-jdk-headless)
+if [ ${#need[@]} -gt 0 ]; then
+  apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
+fi
+export MONO_IOMAP=all
+if [ -z "${DISPLAY:-}" ]; then
+  Xvfb :99 -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+  export DISPLAY=:99
+  sleep 1
+fi
+dotnet build MXBusiness.sln -nologo -v:q
+log=$(mktemp)
+set +e
+dotnet test MXBusiness.sln --no-build -nologo 2>&1 | tee "$log"
+rc=${PIPESTATUS[0]}
+set -e
+passed=$(grep -oE 'Passed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')
+failed=$(grep -oE 'Failed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')
+echo "$passed passed, $failed failed"
+exit $rc
