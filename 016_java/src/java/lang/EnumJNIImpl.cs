@@ -1,6 +1,6 @@
 namespace java.lang
 {
-	using System ;
+	using global::System;
 
 	using Caffeine.Jni ;
 

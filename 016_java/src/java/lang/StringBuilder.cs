@@ -174,7 +174,7 @@ namespace java.lang
             StringBuilder __ret = new StringBuilder(append_mid18.CallObject(this, arg0, arg1, arg2));
             return __ret;
         }
-        public override AbstractStringBuilder append(Boolean arg0)
+        public override AbstractStringBuilder append(bool arg0)
         {
             StringBuilder __ret = new StringBuilder(append_mid19.CallObject(this, arg0));
             return __ret;
@@ -217,7 +217,7 @@ namespace java.lang
             StringBuilder __ret = new StringBuilder(append_mid25.CallObject(this, arg0));
             return __ret;
         }
-        public override AbstractStringBuilder append(Double arg0)
+        public override AbstractStringBuilder append(double arg0)
         {
             StringBuilder __ret = new StringBuilder(append_mid26.CallObject(this, arg0));
             return __ret;
@@ -453,12 +453,12 @@ namespace java.lang
             StringBuilder __ret = new StringBuilder(insert_mid64.CallObject(this, arg0, arg1, arg2, arg3));
             return __ret;
         }
-        public override AbstractStringBuilder insert(Int32 arg0, Boolean arg1)
+        public override AbstractStringBuilder insert(Int32 arg0, bool arg1)
         {
             StringBuilder __ret = new StringBuilder(insert_mid65.CallObject(this, arg0, arg1));
             return __ret;
         }
-        public override AbstractStringBuilder insert(Int32 arg0, Double arg1)
+        public override AbstractStringBuilder insert(Int32 arg0, double arg1)
         {
             StringBuilder __ret = new StringBuilder(insert_mid75.CallObject(this, arg0, arg1));
             return __ret;

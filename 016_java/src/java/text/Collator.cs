@@ -73,7 +73,7 @@ namespace java.text
             get { return clazz; }
         }
 
-		public virtual System.Boolean equals(java.lang.String arg0, java.lang.String arg1)
+		public virtual global::System.Boolean equals(java.lang.String arg0, java.lang.String arg1)
         {
 			return equals_mid0.CallBoolean(this, arg0, arg1);
         }
@@ -135,7 +135,7 @@ namespace java.text
 			setStrength_mid11.CallVoid(this, arg0);
         }
 
-		public override System.Boolean equals(java.lang.Object arg0)
+		public override global::System.Boolean equals(java.lang.Object arg0)
         {
 			return equals_mid12.CallBoolean(this, arg0);
         }

@@ -1,5 +1,5 @@
 namespace java.lang.annotation {
-    using System;
+    using global::System;
     
     
     /// <summary>

@@ -105,7 +105,7 @@ namespace java.lang.reflect {
 			var arr = new JObjectArray(getParameterAnnotations_mid11.CallObject(this));
 			// Parameter annotations arrive as a Java array of arrays, one inner array per
 			// parameter, so the result is cast to a jagged array.
-			return (java.lang.annotation.AnnotationJNIImpl[][])arr.Elements; //@generate end
+			return (java.lang.annotation.AnnotationJNIImpl[][])(object)arr.Elements; //@generate end
 		}
 		
 		private static readonly JMethod isVarArgs_mid12;

@@ -175,7 +175,7 @@ namespace java.lang.reflect
 			var arr = new JObjectArray(getParameterAnnotations_mid14.CallObject(this));
 			// The cast assumes Elements yields a jagged array of the implementation type for this
 			// two-level array.
-			return (java.lang.annotation.AnnotationJNIImpl[][])arr.Elements;
+			return (java.lang.annotation.AnnotationJNIImpl[][])(object)arr.Elements;
 		}
 		public bool isBridge ()
 		{

@@ -1,6 +1,6 @@
 namespace java.lang.reflect
 {
-	using System ;
+	using global::System;
 
 	using Caffeine.Jni ;
 

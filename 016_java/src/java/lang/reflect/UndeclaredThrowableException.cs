@@ -1,5 +1,5 @@
 namespace java.lang.reflect {
-    using System;
+    using global::System;
     
     
     /// <summary>

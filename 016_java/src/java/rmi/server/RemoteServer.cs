@@ -31,11 +31,11 @@ namespace java.rmi.server {
 		/// Gives the host of the client whose remote call is running on the current Java thread.
 		/// </summary>
 		public static java.lang.String getClientHost() {
-				java.lang.String rval = new java.lang.String(getClientHost_mid0.CallObject());
+				java.lang.String rval = new java.lang.String(getClientHost_mid0.CallObject(null));
 				return rval;
 		}
 		public static java.io.PrintStream getLog() {
-				java.io.PrintStream rval = new java.io.PrintStream(getLog_mid1.CallObject());
+				java.io.PrintStream rval = new java.io.PrintStream(getLog_mid1.CallObject(null));
 				return rval;
 		}
 		/// <summary>

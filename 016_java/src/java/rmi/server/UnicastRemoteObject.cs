@@ -39,14 +39,14 @@ namespace java.rmi.server {
 		/// The bool is the Java force flag. The result reports whether the object was unexported.
 		/// </summary>
 		public static bool unexportObject(Remote arg0, bool arg1) {
-			bool rval = unexportObject_mid1.CallBoolean(arg0, arg1);
+			bool rval = unexportObject_mid1.CallBoolean(null, arg0, arg1);
 			return rval;
 		}
 		/// <summary>
 		/// The int is the port to listen on; in Java, 0 lets the system choose one.
 		/// </summary>
 		public static Remote exportObject(Remote arg0, int arg1) {
-				var rval1 = exportObject_mid2.CallObject(arg0, arg1);
+				var rval1 = exportObject_mid2.CallObject(null, arg0, arg1);
 				var rval = new RemoteJNIImpl(rval1);
 				return rval;
 		}
@@ -54,7 +54,7 @@ namespace java.rmi.server {
 		/// The socket factories decide how the client and server ends open their connections.
 		/// </summary>
 		public static Remote exportObject(Remote arg0, int arg1, RMIClientSocketFactory arg2, RMIServerSocketFactory arg3) {
-				var rval1 = exportObject_mid3.CallObject(arg0, arg1, arg2, arg3);
+				var rval1 = exportObject_mid3.CallObject(null, arg0, arg1, arg2, arg3);
 				var rval = new RemoteJNIImpl(rval1);
 				return rval;
 		}
@@ -62,7 +62,7 @@ namespace java.rmi.server {
 		/// Wrapped as RemoteStubJNIImpl to match the declared return type.
 		/// </summary>
 		public static RemoteStub exportObject(Remote arg0) {
-				var rval1 = exportObject_mid4.CallObject(arg0);
+				var rval1 = exportObject_mid4.CallObject(null, arg0);
 				var rval = new RemoteStubJNIImpl(rval1);
 				return rval;
 		}

@@ -1,0 +1,10 @@
+using System;
+using Caffeine.Jni;
+
+namespace java.lang.reflect {
+  /// <summary>
+  /// Java interface java.lang.reflect.Member; MemberJNIImpl wraps objects that implement it.
+  /// </summary>
+  public interface Member {
+  }
+}

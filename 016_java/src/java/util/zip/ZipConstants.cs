@@ -1,0 +1,9 @@
+using System;
+
+namespace java.util.zip {
+  /// <summary>
+  /// Java interface java.util.zip.ZipConstants; ZipConstantsJNIImpl wraps objects that implement it.
+  /// </summary>
+  public interface ZipConstants {
+  }
+}

@@ -1,0 +1,21 @@
+namespace javax.tools {
+  using global::System;
+  /// <summary>
+  /// Java interface javax.tools.JavaFileManager; JavaFileManagerJNIImpl wraps objects that implement it.
+  /// </summary>
+  public interface JavaFileManager : global::java.io.Closeable, global::java.io.Flushable, global::javax.tools.OptionChecker {
+    global::java.lang.ClassLoader getClassLoader( global::javax.tools.JavaFileManager_Location arg0);
+    global::java.lang.Iterable list( global::javax.tools.JavaFileManager_Location arg0, global::java.lang.String arg1, global::java.util.Set arg2, bool arg3);
+    void close();
+    void flush();
+    bool isSameFile( global::javax.tools.FileObject arg0, global::javax.tools.FileObject arg1);
+    global::javax.tools.FileObject getFileForInput( global::javax.tools.JavaFileManager_Location arg0, global::java.lang.String arg1, global::java.lang.String arg2);
+    global::javax.tools.FileObject getFileForOutput( global::javax.tools.JavaFileManager_Location arg0, global::java.lang.String arg1, global::java.lang.String arg2, global::javax.tools.FileObject arg3);
+    global::javax.tools.JavaFileObject getJavaFileForInput( global::javax.tools.JavaFileManager_Location arg0, global::java.lang.String arg1, global::javax.tools.JavaFileObject_Kind arg2);
+    global::javax.tools.JavaFileObject getJavaFileForOutput( global::javax.tools.JavaFileManager_Location arg0, global::java.lang.String arg1, global::javax.tools.JavaFileObject_Kind arg2, global::javax.tools.FileObject arg3);
+    bool handleOption( global::java.lang.String arg0, global::java.util.Iterator arg1);
+    bool hasLocation( global::javax.tools.JavaFileManager_Location arg0);
+    global::java.lang.String inferBinaryName( global::javax.tools.JavaFileManager_Location arg0, global::javax.tools.JavaFileObject arg1);
+    int isSupportedOption(global::java.lang.String arg0);
+  }
+}

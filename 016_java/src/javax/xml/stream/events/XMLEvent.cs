@@ -1,0 +1,25 @@
+using Caffeine.Jni;
+
+namespace javax.xml.stream.events {
+  /// <summary>
+  /// Java interface javax.xml.stream.events.XMLEvent; XMLEventJNIImpl wraps objects that implement it.
+  /// </summary>
+  public interface XMLEvent : global::javax.xml.stream.XMLStreamConstants {
+    javax.xml.stream.Location getLocation();
+    int getEventType();
+    bool isStartElement();
+    bool isCharacters();
+    bool isEndElement();
+    bool isAttribute();
+    Characters asCharacters();
+    EndElement asEndElement();
+    StartElement asStartElement();
+    javax.xml.nameSpace.QName getSchemaType();
+    bool isEndDocument();
+    bool isEntityReference();
+    bool isProcessingInstruction();
+    bool isStartDocument();
+    void writeAsEncodedUnicode(java.io.Writer arg0);
+    bool isNamespace();
+  }
+}

@@ -1,0 +1,97 @@
+using System;
+using Caffeine.Jni;
+
+namespace org.w3c.dom.html {
+  /// <summary>
+  /// Java interface org.w3c.dom.html.HTMLDocument; HTMLDocumentJNIImpl wraps objects that implement it.
+  /// </summary>
+  public interface HTMLDocument : global::org.w3c.dom.Document {
+    java.lang.String getURL();
+    void write(java.lang.String arg0);
+    void close();
+    void open();
+    java.lang.String getTitle();
+    void setTitle(java.lang.String arg0);
+    java.lang.String getCookie();
+    java.lang.String getDomain();
+    HTMLElement getBody();
+    void writeln(java.lang.String arg0);
+    void setCookie(java.lang.String arg0);
+    HTMLCollection getApplets();
+    HTMLCollection getAnchors();
+    NodeList getElementsByName(java.lang.String arg0);
+    HTMLCollection getForms();
+    HTMLCollection getImages();
+    HTMLCollection getLinks();
+    java.lang.String getReferrer();
+    void setBody(HTMLElement arg0);
+    Node adoptNode(Node arg0);
+    Attr createAttribute(java.lang.String arg0);
+    Attr createAttributeNS(java.lang.String arg0, java.lang.String arg1);
+    CDATASection createCDATASection(java.lang.String arg0);
+    Comment createComment(java.lang.String arg0);
+    DocumentFragment createDocumentFragment();
+    Element createElement(java.lang.String arg0);
+    Element createElementNS(java.lang.String arg0, java.lang.String arg1);
+    EntityReference createEntityReference(java.lang.String arg0);
+    ProcessingInstruction createProcessingInstruction(java.lang.String arg0, java.lang.String arg1);
+    Text createTextNode(java.lang.String arg0);
+    DocumentType getDoctype();
+    Element getDocumentElement();
+    java.lang.String getDocumentURI();
+    DOMConfiguration getDomConfig();
+    Element getElementById(java.lang.String arg0);
+    DOMImplementation getImplementation();
+    java.lang.String getInputEncoding();
+    bool getStrictErrorChecking();
+    java.lang.String getXmlEncoding();
+    bool getXmlStandalone();
+    java.lang.String getXmlVersion();
+    Node importNode(Node arg0, bool arg1);
+    void normalizeDocument();
+    Node renameNode(Node arg0, java.lang.String arg1, java.lang.String arg2);
+    void setDocumentURI(java.lang.String arg0);
+    void setStrictErrorChecking(bool arg0);
+    void setXmlStandalone(bool arg0);
+    void setXmlVersion(java.lang.String arg0);
+    NodeList getElementsByTagName(java.lang.String arg0);
+    NodeList getElementsByTagNameNS(java.lang.String arg0, java.lang.String arg1);
+    void normalize();
+    bool isSupported(java.lang.String arg0, java.lang.String arg1);
+    NamedNodeMap getAttributes();
+    Node removeChild(Node arg0);
+    java.lang.String getLocalName();
+    Node appendChild(Node arg0);
+    void setNodeValue(java.lang.String arg0);
+    Node cloneNode(bool arg0);
+    short compareDocumentPosition(Node arg0);
+    java.lang.String getBaseURI();
+    NodeList getChildNodes();
+    java.lang.Object getFeature(java.lang.String arg0, java.lang.String arg1);
+    Node getFirstChild();
+    Node getLastChild();
+    java.lang.String getNamespaceURI();
+    Node getNextSibling();
+    java.lang.String getNodeName();
+    short getNodeType();
+    java.lang.String getNodeValue();
+    Document getOwnerDocument();
+    Node getParentNode();
+    java.lang.String getPrefix();
+    Node getPreviousSibling();
+    java.lang.String getTextContent();
+    java.lang.Object getUserData(java.lang.String arg0);
+    bool hasAttributes();
+    bool hasChildNodes();
+    Node insertBefore(Node arg0, Node arg1);
+    bool isDefaultNamespace(java.lang.String arg0);
+    bool isEqualNode(Node arg0);
+    bool isSameNode(Node arg0);
+    java.lang.String lookupNamespaceURI(java.lang.String arg0);
+    java.lang.String lookupPrefix(java.lang.String arg0);
+    Node replaceChild(Node arg0, Node arg1);
+    void setPrefix(java.lang.String arg0);
+    void setTextContent(java.lang.String arg0);
+    java.lang.Object setUserData(java.lang.String arg0, java.lang.Object arg1, UserDataHandler arg2);
+  }
+}
