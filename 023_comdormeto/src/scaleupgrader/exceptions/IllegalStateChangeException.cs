@@ -1,5 +1,4 @@
 using Caffeine.Jni;
-using com.dormeto.scaleupgrader.tasks;
 
 namespace com.dormeto.scaleupgrader.exceptions {
     public class IllegalStateChangeException : java.lang.IllegalArgumentException {
