@@ -5,7 +5,7 @@ using System.IO;
 using System.Reflection;
 using System.Windows.Forms;
 
-namespace DalsaRia
+namespace DalsaRia_RCDriver
 {
     public sealed class DriverActions : IDisposable
     {
