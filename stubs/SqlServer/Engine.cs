@@ -1,0 +1,530 @@
+// Stand-in: runs the T-SQL that the program sends on SQLite files, one file per catalog, by
+// translating only the constructs the program's own SQL, its schema scripts and EF4's SqlClient
+// provider use.
+using System;
+using System.Collections.Generic;
+using System.Globalization;
+using System.IO;
+using System.Linq;
+using Mono.Data.Sqlite;
+
+namespace SqlServerStandIn
+{
+    internal static class Catalogs
+    {
+        public static string DataFolder;
+        public static readonly object Lock = new object();
+
+        public static string PathOf(string name)
+        {
+            return Path.Combine(DataFolder, name.ToUpperInvariant() + ".sqlite");
+        }
+
+        public static bool Exists(string name)
+        {
+            return name.Equals("master", StringComparison.OrdinalIgnoreCase) || File.Exists(PathOf(name));
+        }
+    }
+
+    internal sealed class SqlError : Exception
+    {
+        public readonly int Number;
+        public SqlError(int number, string message) : base(message) { Number = number; }
+    }
+
+    internal sealed class Engine : IDisposable
+    {
+        private static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
+        public const string DateFormat = "yyyy-MM-dd HH:mm:ss.fff";
+
+        private readonly Dictionary<string, SqliteConnection> m_Connections = new Dictionary<string, SqliteConnection>(StringComparer.OrdinalIgnoreCase);
+        private readonly HashSet<SqliteConnection> m_InTransaction = new HashSet<SqliteConnection>();
+        private bool m_Transaction;
+        private long m_RowCount;
+        private object m_Identity = DBNull.Value;
+
+        public string CurrentCatalog { get; private set; } = "master";
+
+        static Engine()
+        {
+            SqliteFunction.RegisterFunction(typeof(CharIndexFunction));
+        }
+
+        public void Dispose()
+        {
+            foreach (SqliteConnection c in m_Connections.Values) c.Dispose();
+            m_Connections.Clear();
+        }
+
+        /// <summary>Switches the session's catalog; returns an error text when it does not exist.</summary>
+        public string Use(string catalog)
+        {
+            if (!Catalogs.Exists(catalog)) return "Database '" + catalog + "' does not exist.";
+            CurrentCatalog = catalog.Equals("master", StringComparison.OrdinalIgnoreCase) ? "master" : catalog.ToUpperInvariant();
+            return null;
+        }
+
+        private SqliteConnection Connection()
+        {
+            SqliteConnection c;
+            if (!m_Connections.TryGetValue(CurrentCatalog, out c))
+            {
+                bool master = CurrentCatalog == "master";
+                c = new SqliteConnection("Data Source=" + (master ? ":memory:" : Catalogs.PathOf(CurrentCatalog)) + ";Version=3;");
+                c.Open();
+                Run(c, (master ? "" : "PRAGMA journal_mode=WAL;") + "PRAGMA busy_timeout=30000;" +
+                    "CREATE TABLE IF NOT EXISTS __columns (tbl TEXT, col TEXT, typ TEXT, ident INTEGER, ord INTEGER);" +
+                    "CREATE TABLE IF NOT EXISTS __identity (tbl TEXT PRIMARY KEY, last INTEGER);" +
+                    "CREATE TEMP VIEW sysobjects AS SELECT name AS name, 'U' AS xtype, name AS id FROM main.sqlite_master WHERE type = 'table' AND name NOT LIKE '\\_\\_%' ESCAPE '\\' AND name NOT LIKE 'sqlite%';" +
+                    "CREATE TEMP VIEW INFORMATION_SCHEMA_COLUMNS AS SELECT '" + CurrentCatalog + "' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, tbl AS TABLE_NAME, col AS COLUMN_NAME, ord AS ORDINAL_POSITION, typ AS DATA_TYPE FROM main.__columns;" +
+                    "CREATE TEMP VIEW INFORMATION_SCHEMA_TABLES AS SELECT '" + CurrentCatalog + "' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME, 'BASE TABLE' AS TABLE_TYPE FROM sysobjects;");
+                m_Connections[CurrentCatalog] = c;
+            }
+            if (m_Transaction && m_InTransaction.Add(c)) Run(c, "BEGIN IMMEDIATE");
+            return c;
+        }
+
+        private static void Run(SqliteConnection c, string sql, params object[] args)
+        {
+            using (var cmd = new SqliteCommand(sql, c))
+            {
+                for (int i = 0; i < args.Length; i++) cmd.Parameters.Add(new SqliteParameter("@a" + i, args[i]));
+                cmd.ExecuteNonQuery();
+            }
+        }
+
+        private static object Scalar(SqliteConnection c, string sql, params object[] args)
+        {
+            using (var cmd = new SqliteCommand(sql, c))
+            {
+                for (int i = 0; i < args.Length; i++) cmd.Parameters.Add(new SqliteParameter("@a" + i, args[i]));
+                return cmd.ExecuteScalar();
+            }
+        }
+
+        public void BeginTransaction()
+        {
+            m_Transaction = true;
+        }
+
+        public void Commit() { EndTransaction("COMMIT"); }
+        public void Rollback() { EndTransaction("ROLLBACK"); }
+
+        private void EndTransaction(string command)
+        {
+            foreach (SqliteConnection c in m_InTransaction) Run(c, command);
+            m_InTransaction.Clear();
+            m_Transaction = false;
+        }
+
+        /// <summary>Runs a batch; writes one result or count per statement, then the final DONE.</summary>
+        public void ExecuteBatch(string sql, Dictionary<string, object> parameters, TdsWriter w, bool rpc)
+        {
+            byte inner = rpc ? TdsWriter.TokenDoneInProc : TdsWriter.TokenDone;
+            List<List<Token>> statements;
+            try
+            {
+                statements = Sql.Split(Sql.Tokenize(sql));
+            }
+            catch (Exception ex)
+            {
+                Fail(w, rpc, ex);
+                return;
+            }
+
+            for (int i = 0; i < statements.Count; i++)
+            {
+                try
+                {
+                    Execute(statements[i], parameters, w, inner, rpc || i < statements.Count - 1);
+                }
+                catch (Exception ex)
+                {
+                    Fail(w, rpc, ex);
+                    return;
+                }
+            }
+
+            if (rpc)
+            {
+                w.Byte(0x79); w.Int(0);
+                w.Done(TdsWriter.TokenDoneProc, 0, 0, 0);
+            }
+            else if (statements.Count == 0)
+            {
+                w.Done(TdsWriter.TokenDone, 0, 0, 0);
+            }
+        }
+
+        private static void Fail(TdsWriter w, bool rpc, Exception ex)
+        {
+            Console.Error.WriteLine("error: " + ex.Message);
+            var known = ex as SqlError;
+            int number = known != null ? known.Number : ex.Message.Contains("UNIQUE constraint") ? 2627 : 50000;
+            w.Error(number, 16, ex.Message);
+            w.Done(rpc ? TdsWriter.TokenDoneProc : TdsWriter.TokenDone, 0x02, 0, 0);
+        }
+
+        private void Execute(List<Token> s, Dictionary<string, object> parameters, TdsWriter w, byte done, bool more)
+        {
+            ushort moreFlag = (ushort)(more ? 0x01 : 0);
+            string first = s[0].Upper, second = s.Count > 1 ? s[1].Upper : "";
+
+            switch (first)
+            {
+                case "USE":
+                    {
+                        string error = Use(s[1].Text);
+                        if (error != null) throw new SqlError(911, error);
+                        w.EnvChange(1, CurrentCatalog, "master");
+                        w.Done(done, moreFlag, 0, 0);
+                        return;
+                    }
+                case "SET": case "PRINT": case "DECLARE":
+                    w.Done(done, moreFlag, 0, 0);
+                    return;
+                case "BEGIN": case "COMMIT": case "ROLLBACK":
+                    if (first == "BEGIN") BeginTransaction(); else if (first == "COMMIT") Commit(); else Rollback();
+                    w.Done(done, moreFlag, 0, 0);
+                    return;
+                case "DBCC":
+                    if (second == "CHECKIDENT")
+                    {
+                        string table = s[3].Text;
+                        long seed = s.Count > 7 && s[7].Kind == TokenKind.Number ? long.Parse(s[7].Text, Inv) : 0;
+                        Run(Connection(), "INSERT OR REPLACE INTO __identity (tbl, last) VALUES (@a0, @a1)", table, seed);
+                        Run(Connection(), "UPDATE __identity SET last = NULL WHERE tbl = @a0 AND last = 0", table);
+                    }
+                    w.Done(done, moreFlag, 0, 0);
+                    return;
+                case "BULK":
+                    throw new SqlError(4860, "BULK INSERT is not supported by the SQL Server stand-in.");
+                case "ALTER":
+                    if (s.Any(t => t.Upper == "CONSTRAINT") && s.Any(t => t.Upper == "CHECK"))
+                    {
+                        w.Done(done, moreFlag, 0, 0);
+                        return;
+                    }
+                    break;
+                case "CREATE": case "DROP":
+                    if (second == "DATABASE")
+                    {
+                        CreateOrDropDatabase(first == "CREATE", s[2].Text);
+                        w.Done(done, moreFlag, 0, 0);
+                        return;
+                    }
+                    if (first == "CREATE" && second == "TABLE")
+                    {
+                        CreateTable(s);
+                        w.Done(done, moreFlag, 0, 0);
+                        return;
+                    }
+                    break;
+            }
+
+            SqliteConnection c = Connection();
+            object identity = null;
+            if (first == "INSERT") identity = PrepareInsert(c, ref s);
+            if (first == "DELETE") s = Sql.RewriteDelete(s);
+            if (first == "SELECT") s = Sql.RewriteSelectInto(s);
+
+            var used = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+            string text = Sql.Translate(s, this, used);
+            if (Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") != null) Console.Error.WriteLine(CurrentCatalog + "> " + text);
+            using (var cmd = new SqliteCommand(text, c))
+            {
+                foreach (KeyValuePair<string, object> p in parameters)
+                {
+                    if (used.Contains(p.Key.TrimStart('@'))) cmd.Parameters.Add(new SqliteParameter("@" + p.Key.TrimStart('@').ToLowerInvariant(), ToStored(p.Value)));
+                }
+                foreach (string name in used)
+                {
+                    if (!parameters.Keys.Any(k => k.TrimStart('@').Equals(name, StringComparison.OrdinalIgnoreCase)))
+                        throw new SqlError(137, "Must declare the scalar variable \"@" + name + "\".");
+                }
+
+                using (SqliteDataReader reader = cmd.ExecuteReader())
+                {
+                    if (reader.FieldCount > 0)
+                    {
+                        long rows = WriteRows(reader, w);
+                        m_RowCount = rows;
+                        w.Done(done, (ushort)(moreFlag | 0x10), 0xC1, rows);
+                    }
+                    else
+                    {
+                        int affected = reader.RecordsAffected;
+                        bool counted = first == "INSERT" || first == "UPDATE" || first == "DELETE";
+                        m_RowCount = counted ? Math.Max(0, affected) : 0;
+                        if (identity != null && affected > 0) m_Identity = identity;
+                        w.Done(done, (ushort)(moreFlag | (counted ? 0x10 : 0)), 0, m_RowCount);
+                    }
+                }
+            }
+        }
+
+        public string RowCountLiteral { get { return m_RowCount.ToString(Inv); } }
+        public string IdentityLiteral { get { return m_Identity is DBNull ? "NULL" : System.Convert.ToString(m_Identity, Inv); } }
+
+        private void CreateOrDropDatabase(bool create, string name)
+        {
+            lock (Catalogs.Lock)
+            {
+                string path = Catalogs.PathOf(name);
+                if (create)
+                {
+                    if (File.Exists(path)) throw new SqlError(1801, "Database '" + name + "' already exists. Choose a different database name.");
+                    using (var c = new SqliteConnection("Data Source=" + path + ";Version=3;")) c.Open();
+                }
+                else
+                {
+                    if (!File.Exists(path)) throw new SqlError(3701, "Cannot drop the database '" + name + "', because it does not exist.");
+                    SqliteConnection c;
+                    if (m_Connections.TryGetValue(name, out c)) { c.Dispose(); m_Connections.Remove(name); }
+                    SqliteConnection.ClearAllPools();
+                    foreach (string f in new[] { path, path + "-wal", path + "-shm" }) if (File.Exists(f)) File.Delete(f);
+                }
+            }
+        }
+
+        /// <summary>CREATE TABLE: keeps the T-SQL type names (SQLite returns them as declared types) and records them with the identity column.</summary>
+        private void CreateTable(List<Token> s)
+        {
+            int open = s.FindIndex(t => t.Text == "(");
+            string table = Sql.Name(s, 2, open);
+            bool temp = table.StartsWith("#");
+            table = table.TrimStart('#');
+            int close = Sql.Match(s, open);
+            var defs = new List<string>();
+            var columns = new List<Tuple<string, string, bool>>();
+            foreach (List<Token> def in Sql.SplitArgs(s, open, close))
+            {
+                string head = def[0].Upper;
+                if (def[0].Kind == TokenKind.Word && (head == "CONSTRAINT" || head == "PRIMARY" || head == "FOREIGN" || head == "UNIQUE" || head == "CHECK"))
+                {
+                    defs.Add(Sql.Translate(def.Where(t => t.Upper != "CLUSTERED" && t.Upper != "NONCLUSTERED").ToList(), this, null));
+                    continue;
+                }
+                string column = def[0].Text;
+                string type = def[1].Text.ToLowerInvariant();
+                int i = 2;
+                string args = "";
+                if (i < def.Count && def[i].Text == "(")
+                {
+                    int end = Sql.Match(def, i);
+                    args = "(" + string.Join("", def.Skip(i + 1).Take(end - i - 1).Select(t => t.Text.ToLowerInvariant())) + ")";
+                    i = end + 1;
+                }
+                bool identity = false;
+                var rest = new List<Token>();
+                for (; i < def.Count; i++)
+                {
+                    if (def[i].Upper == "IDENTITY")
+                    {
+                        identity = true;
+                        if (i + 1 < def.Count && def[i + 1].Text == "(") i = Sql.Match(def, i + 1);
+                    }
+                    else if (def[i].Upper != "CLUSTERED" && def[i].Upper != "NONCLUSTERED") rest.Add(def[i]);
+                }
+                columns.Add(Tuple.Create(column, type, identity));
+                defs.Add("\"" + column + "\" " + type + (args == "(max)" ? "" : args) + " " + Sql.Translate(rest, this, null));
+            }
+
+            SqliteConnection c = Connection();
+            Run(c, "CREATE " + (temp ? "TEMP " : "") + "TABLE \"" + table + "\" (" + string.Join(", ", defs) + ")");
+            if (temp) return;
+            for (int n = 0; n < columns.Count; n++)
+                Run(c, "INSERT INTO __columns (tbl, col, typ, ident, ord) VALUES (@a0, @a1, @a2, @a3, @a4)", table, columns[n].Item1, columns[n].Item2, columns[n].Item3 ? 1 : 0, n + 1);
+        }
+
+        /// <summary>INSERT into a table with an identity column that the statement leaves out: fills in the next value.</summary>
+        private object PrepareInsert(SqliteConnection c, ref List<Token> s)
+        {
+            if (s[1].Upper != "INTO")
+            {
+                s = new List<Token>(s);
+                s.Insert(1, new Token(TokenKind.Word, "INTO"));
+            }
+            int i = 2;
+            while (i + 1 < s.Count && s[i + 1].Text == ".") i += 2;
+            string table = s[i].Text.TrimStart('#');
+
+            string identityColumn = Scalar(c, "SELECT col FROM __columns WHERE tbl = @a0 AND ident = 1", table) as string;
+            if (identityColumn == null) return null;
+
+            int listOpen = i + 1 < s.Count && s[i + 1].Text == "(" ? i + 1 : -1;
+            int listClose = listOpen < 0 ? -1 : Sql.Match(s, listOpen);
+            int values = s.FindIndex(listClose < 0 ? i + 1 : listClose + 1, t => t.Upper == "VALUES");
+            if (values < 0) return null;
+            var named = listOpen < 0 ? new List<string>() : Sql.SplitArgs(s, listOpen, listClose).Select(a => a[0].Text).ToList();
+            if (named.Any(n => n.Equals(identityColumn, StringComparison.OrdinalIgnoreCase))) return null;
+
+            long next = System.Convert.ToInt64(Scalar(c, "SELECT MAX(IFNULL((SELECT last FROM __identity WHERE tbl = @a0), 0), IFNULL((SELECT MAX(\"" + identityColumn + "\") FROM \"" + table + "\"), 0)) + 1", table));
+            Run(c, "INSERT OR REPLACE INTO __identity (tbl, last) VALUES (@a0, @a1)", table, next);
+
+            var rebuilt = new List<Token>(s.Take(i + 1));
+            rebuilt.Add(new Token(TokenKind.Symbol, "("));
+            rebuilt.Add(new Token(TokenKind.Quoted, identityColumn));
+            if (listOpen < 0)
+            {
+                using (var cmd = new SqliteCommand("SELECT col FROM __columns WHERE tbl = @a0 AND ident = 0 ORDER BY ord", c))
+                {
+                    cmd.Parameters.Add(new SqliteParameter("@a0", table));
+                    using (SqliteDataReader r = cmd.ExecuteReader())
+                        while (r.Read()) { rebuilt.Add(new Token(TokenKind.Symbol, ",")); rebuilt.Add(new Token(TokenKind.Quoted, r.GetString(0))); }
+                }
+                rebuilt.Add(new Token(TokenKind.Symbol, ")"));
+            }
+            else
+            {
+                rebuilt.Add(new Token(TokenKind.Symbol, ","));
+                rebuilt.AddRange(s.Skip(listOpen + 1).Take(listClose - listOpen));
+            }
+            int valuesOpen = values + 1;
+            rebuilt.AddRange(s.Skip(listClose < 0 ? i + 1 : listClose + 1).Take(valuesOpen - (listClose < 0 ? i + 1 : listClose + 1) + 1));
+            rebuilt.Add(new Token(TokenKind.Number, next.ToString(Inv)));
+            rebuilt.Add(new Token(TokenKind.Symbol, ","));
+            rebuilt.AddRange(s.Skip(valuesOpen + 1));
+            s = rebuilt;
+            return next;
+        }
+
+        private static object ToStored(object v)
+        {
+            if (v is DateTime) return ((DateTime)v).ToString(DateFormat, Inv);
+            if (v is TimeSpan) return ((TimeSpan)v).ToString("hh\\:mm\\:ss\\.fffffff", Inv);
+            if (v is bool) return (bool)v ? 1L : 0L;
+            if (v is decimal) return (double)(decimal)v;
+            if (v is Guid) return v.ToString();
+            return v;
+        }
+
+        private static long WriteRows(SqliteDataReader reader, TdsWriter w)
+        {
+            int n = reader.FieldCount;
+            var columns = new List<ResultColumn>();
+            var declared = new bool[n];
+            for (int i = 0; i < n; i++)
+            {
+                var c = new ResultColumn { Name = reader.GetName(i) };
+                declared[i] = Declared(reader.GetDataTypeName(i), c);
+                columns.Add(c);
+            }
+
+            var rows = new List<object[]>();
+            while (reader.Read())
+            {
+                var row = new object[n];
+                for (int i = 0; i < n; i++) row[i] = Raw(reader, i);
+                rows.Add(row);
+            }
+
+            for (int i = 0; i < n; i++)
+            {
+                if (!declared[i]) Infer(columns[i], rows.Select(r => r[i]));
+                foreach (object[] row in rows) row[i] = ToColumnValue(columns[i], row[i]);
+                if (columns[i].Kind == ColumnKind.NVarChar) columns[i].Long = rows.Any(r => r[i] is string && ((string)r[i]).Length > 4000);
+                if (columns[i].Kind == ColumnKind.VarBinary) columns[i].Long = rows.Any(r => r[i] is byte[] && ((byte[])r[i]).Length > 8000);
+            }
+
+            w.ColumnMetadata(columns);
+            foreach (object[] row in rows) w.Row(columns, row);
+            return rows.Count;
+        }
+
+        private static object Raw(SqliteDataReader reader, int i)
+        {
+            if (reader.IsDBNull(i)) return null;
+            try { return reader.GetValue(i); }
+            catch (Exception)
+            {
+                try { return reader.GetString(i); }
+                catch (Exception) { return null; }
+            }
+        }
+
+        private static bool Declared(string declared, ResultColumn c)
+        {
+            if (string.IsNullOrEmpty(declared)) return false;
+            string d = declared.ToLowerInvariant();
+            int paren = d.IndexOf('(');
+            string type = (paren < 0 ? d : d.Substring(0, paren)).Trim();
+            if (paren > 0)
+            {
+                string[] parts = d.Substring(paren + 1).TrimEnd(')').Split(',');
+                byte p;
+                if (byte.TryParse(parts[0].Trim(), out p)) c.Precision = p;
+                if (parts.Length > 1 && byte.TryParse(parts[1].Trim(), out p)) c.Scale = p;
+            }
+            switch (type)
+            {
+                case "tinyint": c.Kind = ColumnKind.TinyInt; return true;
+                case "smallint": c.Kind = ColumnKind.SmallInt; return true;
+                case "int": c.Kind = ColumnKind.Int; return true;
+                case "bigint": c.Kind = ColumnKind.BigInt; return true;
+                case "bit": c.Kind = ColumnKind.Bit; return true;
+                case "float": case "real": c.Kind = ColumnKind.Float; return true;
+                case "decimal": case "numeric": c.Kind = ColumnKind.Decimal; return true;
+                case "money": case "smallmoney": c.Kind = ColumnKind.Decimal; c.Precision = 19; c.Scale = 4; return true;
+                case "datetime": case "smalldatetime": case "datetime2": c.Kind = ColumnKind.DateTime; return true;
+                case "date": c.Kind = ColumnKind.Date; return true;
+                case "time": c.Kind = ColumnKind.Time; return true;
+                case "nvarchar": case "varchar": case "nchar": case "char": case "ntext": case "text": case "xml": case "sysname": c.Kind = ColumnKind.NVarChar; return true;
+                case "varbinary": case "binary": case "image": c.Kind = ColumnKind.VarBinary; return true;
+                case "uniqueidentifier": c.Kind = ColumnKind.Guid; return true;
+                default: return false;
+            }
+        }
+
+        private static void Infer(ResultColumn c, IEnumerable<object> values)
+        {
+            List<object> present = values.Where(v => v != null).ToList();
+            if (present.Count == 0) c.Kind = ColumnKind.Int;
+            else if (present.All(v => v is long || v is int || v is short || v is byte || v is bool))
+                c.Kind = present.All(v => System.Convert.ToInt64(v) >= int.MinValue && System.Convert.ToInt64(v) <= int.MaxValue) ? ColumnKind.Int : ColumnKind.BigInt;
+            else if (present.All(v => v is double || v is float || v is long || v is int)) c.Kind = ColumnKind.Float;
+            else if (present.All(v => v is decimal)) c.Kind = ColumnKind.Decimal;
+            else if (present.All(v => v is DateTime)) c.Kind = ColumnKind.DateTime;
+            else if (present.All(v => v is byte[])) c.Kind = ColumnKind.VarBinary;
+            else c.Kind = ColumnKind.NVarChar;
+        }
+
+        private static object ToColumnValue(ResultColumn c, object v)
+        {
+            if (v == null) return null;
+            switch (c.Kind)
+            {
+                case ColumnKind.TinyInt: case ColumnKind.SmallInt: case ColumnKind.Int: case ColumnKind.BigInt:
+                    return v is string ? (object)long.Parse((string)v, Inv) : System.Convert.ToInt64(v, Inv);
+                case ColumnKind.Bit: return v is string ? ((string)v == "1" || ((string)v).Equals("true", StringComparison.OrdinalIgnoreCase)) : System.Convert.ToBoolean(v, Inv);
+                case ColumnKind.Float: return System.Convert.ToDouble(v, Inv);
+                case ColumnKind.Decimal: return System.Convert.ToDecimal(v, Inv);
+                case ColumnKind.DateTime: case ColumnKind.Date:
+                    return v is DateTime ? v : DateTime.Parse(System.Convert.ToString(v, Inv), Inv);
+                case ColumnKind.Time:
+                    if (v is TimeSpan) return v;
+                    if (v is DateTime) return ((DateTime)v).TimeOfDay;
+                    return TimeSpan.Parse(System.Convert.ToString(v, Inv), Inv);
+                case ColumnKind.Guid: return v is Guid ? v : new Guid(System.Convert.ToString(v, Inv));
+                case ColumnKind.VarBinary: return v is byte[] ? v : System.Text.Encoding.UTF8.GetBytes(System.Convert.ToString(v, Inv));
+                default:
+                    if (v is DateTime) return ((DateTime)v).ToString(DateFormat, Inv);
+                    if (v is byte[]) return System.Text.Encoding.UTF8.GetString((byte[])v);
+                    return System.Convert.ToString(v, Inv);
+            }
+        }
+    }
+
+    /// <summary>T-SQL CHARINDEX(search, text[, start]) over SQLite's instr.</summary>
+    [SqliteFunction(Name = "CHARINDEX", Arguments = -1, FuncType = FunctionType.Scalar)]
+    internal sealed class CharIndexFunction : SqliteFunction
+    {
+        public override object Invoke(object[] args)
+        {
+            if (args[0] is DBNull || args[1] is DBNull) return DBNull.Value;
+            string search = System.Convert.ToString(args[0]), text = System.Convert.ToString(args[1]);
+            int start = args.Length > 2 ? Math.Max(0, System.Convert.ToInt32(args[2]) - 1) : 0;
+            return start > text.Length ? 0L : (long)(text.IndexOf(search, start, StringComparison.OrdinalIgnoreCase) + 1);
+        }
+    }
+}
