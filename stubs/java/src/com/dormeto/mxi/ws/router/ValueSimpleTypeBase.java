@@ -1,0 +1,5 @@
+// Stand-in: the vendor's scale router value classes are not available; this plain version holds what the C# proxies call.
+package com.dormeto.mxi.ws.router;
+
+public abstract class ValueSimpleTypeBase extends Value {
+}
