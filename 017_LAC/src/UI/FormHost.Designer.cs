@@ -166,7 +166,7 @@ namespace LAC.UI
       // lineControl1
       // 
       this.lineControl1.Dock = System.Windows.Forms.DockStyle.Bottom;
-      this.lineControl1.LineStyle = DormeTo.Utilities.Controls.LineStyle.Horizontal;
+      this.lineControl1.LineStyle = DormeTo.Utilities.Controls.LineStyle.Inset;
       this.lineControl1.Location = new System.Drawing.Point(0, 417);
       this.lineControl1.Name = "lineControl1";
       this.lineControl1.Size = new System.Drawing.Size(594, 2);

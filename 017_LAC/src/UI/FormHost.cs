@@ -5,7 +5,6 @@ using System.IO;
 using System.Windows.Forms;
 using DormeTo.Utilities.Controls;
 using DormeTo.Utilities.Language;
-using LAC.Framework;
 using LAC.Properties;
 #endregion
 
@@ -235,7 +234,7 @@ namespace LAC.UI
       // message is a translation key; messageToAppend is added untranslated. The caption is the
       // form title.
       var text = m_langManager.GetScreenText(message) + messageToAppend;
-      CustomMessageBox.ShowMessageBox(this, text, Text, CustomMessageBoxButton.OK, CustomMessageBoxIcon.Information, CustomMessageBoxResult.OK, m_langManager);
+      CustomMessageBox.ShowMessageBox(this, text, Text, CustomMessageBoxButton.OkOnly, CustomMessageBoxIcon.Information, CustomMessageBoxResult.Ok, m_langManager);
     }
 
     public void StartWait(string message)

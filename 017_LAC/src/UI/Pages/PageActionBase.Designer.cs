@@ -68,7 +68,7 @@ namespace LAC.UI.Pages
             // lineControl1
             // 
             this.lineControl1.Dock = DockStyle.Top;
-            this.lineControl1.LineStyle = LineStyle.Horizontal;
+            this.lineControl1.LineStyle = LineStyle.Inset;
             this.lineControl1.Location = new Point(0, 65);
             this.lineControl1.Name = "lineControl1";
             this.lineControl1.Size = new Size(574, 2);

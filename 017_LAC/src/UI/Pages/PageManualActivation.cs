@@ -6,8 +6,6 @@ using System.Threading;
 using System.Windows.Forms;
 using DormeTo.Utilities;
 using DormeTo.Utilities.Language;
-using DormeTo.Wizard;
-using LAC.UI.Machine;
 
 // ReSharper disable once CheckNamespace
 namespace LAC.UI.Pages

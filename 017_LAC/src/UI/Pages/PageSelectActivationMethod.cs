@@ -1,8 +1,6 @@
 using System;
 using System.Windows.Forms;
 using DormeTo.Utilities.Language;
-using DormeTo.Wizard;
-using LAC.UI.Machine;
 
 // ReSharper disable once CheckNamespace
 namespace LAC.UI.Pages
