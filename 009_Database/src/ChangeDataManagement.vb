@@ -87,7 +87,7 @@ Public Class ChangeDataManagement
                                             ' supplied, so a missing table name is sent as an
                                             ' empty string.
                                             CM.Parameters.AddWithValue("@TABLE_NAME", If(ChangeRow.TableName, String.Empty))
-                                            Dim ClobData As Byte() = Common.SerializeObject(ChangeRow)
+                                            Dim ClobData As Byte() = GalleNix.Common.SerializeObject(ChangeRow)
                                             ' The parameter size is set to the exact byte length
                                             ' of the serialized row.
                                             CM.Parameters.Add("@CLOB", SqlDbType.VarBinary, ClobData.Length).Value = ClobData
@@ -180,7 +180,7 @@ Public Class ChangeDataManagement
                 Using RDR As DbDataReader = CM.ExecuteReader()
                     Do While RDR.Read()
                         Dim ID = CLng(RDR("ID"))
-                        Dim ChangeRow As ChangeDataRow = Common.DeserializeObject(CType(RDR("CLOB"), Byte()))
+                        Dim ChangeRow As ChangeDataRow = GalleNix.Common.DeserializeObject(CType(RDR("CLOB"), Byte()))
                         Rtn.Add(ID, ChangeRow)
                     Loop
                 End Using

@@ -68,7 +68,7 @@ Public MustInherit Class DataProcessorBase
         If Table.Columns.Contains("NETID") Then
             ColNet = Table.Columns("NETID")
         Else
-            ColNet = MXColumn.Create("NETID", MXColumn.DrifaceTypeEnum.Int32, True, False, "", True)
+            ColNet = MXColumn.Create("NETID", MXColumn.DrifaceTypeEnum.Numeric, True, False, "", True)
             Table.Columns.Add(ColNet)
         End If
 
@@ -120,11 +120,11 @@ Public MustInherit Class DataProcessorBase
     Public Function GetArchive(ByVal StartDate As Date,
                                ByVal EndDate As Date,
                                ByRef IMDb As MXDatabase,
-                               ByVal Conn As SqlClient.SqlConnection,
+                               ByVal Conn As System.Data.SqlClient.SqlConnection,
                                ByVal ExportType As ExportTypeEnum,
                                ByVal g As System.Drawing.Graphics,
                                ByVal XML As Xml.XmlWriter,
-                               ByVal Trans As SqlClient.SqlTransaction) As String
+                               ByVal Trans As System.Data.SqlClient.SqlTransaction) As String
 
         'Create a temp filename and clean it up if no data rows
         Dim Filename As String = GalleNix.Common.GetTempFileName()
@@ -182,12 +182,12 @@ Public MustInherit Class DataProcessorBase
     End Function
 
 
-    Private Function WriteArchiveToFile(ByRef Filename As String, ByVal SQL As String, ByVal Conn As SqlClient.SqlConnection, ByVal Trans As SqlClient.SqlTransaction) As Integer
+    Private Function WriteArchiveToFile(ByRef Filename As String, ByVal SQL As String, ByVal Conn As System.Data.SqlClient.SqlConnection, ByVal Trans As System.Data.SqlClient.SqlTransaction) As Integer
 
         m_Logger.Debug("Command = " & SQL)
         Dim records As Integer = 0
         'Get the data
-        Using cmd1 As New SqlClient.SqlCommand(SQL, Conn, Trans)
+        Using cmd1 As New System.Data.SqlClient.SqlCommand(SQL, Conn, Trans)
             Using TotalsTable As New DataTable()
                 m_Logger.Debug("Loading data into table")
                 TotalsTable.Locale = Globalization.CultureInfo.InvariantCulture
@@ -326,11 +326,11 @@ Public MustInherit Class DataProcessorBase
     ''' <param name="Conn">Database connection used to load records</param>
     ''' <param name="Trans"> DB Transaction</param>
     ''' <remarks></remarks>
-    Private Sub WriteToCSVFile(ByRef Filename As String, ByVal SQL As String, ByVal Conn As SqlClient.SqlConnection, ByVal Trans As SqlClient.SqlTransaction)
+    Private Sub WriteToCSVFile(ByRef Filename As String, ByVal SQL As String, ByVal Conn As System.Data.SqlClient.SqlConnection, ByVal Trans As System.Data.SqlClient.SqlTransaction)
         m_Logger.Debug("Command = " & SQL)
 
         'Get the data
-        Using cmd1 As New SqlClient.SqlCommand(SQL, Conn, Trans)
+        Using cmd1 As New System.Data.SqlClient.SqlCommand(SQL, Conn, Trans)
             Using TotalsTable As New TotalsTable(Me.TableName, "2")
                 m_Logger.Debug("Loading data into table")
                 TotalsTable.Locale = Globalization.CultureInfo.InvariantCulture
@@ -408,14 +408,14 @@ Public MustInherit Class DataProcessorBase
     ''' <param name="XML">XML writer to write the export to</param>
     ''' <returns>The total number of records written</returns>
     ''' <remarks></remarks>
-    Private Function WriteToExcelFile(ByRef Filename As String, ByVal SQL As String, ByVal Conn As SqlClient.SqlConnection, ByVal g As System.Drawing.Graphics, ByVal XML As Xml.XmlWriter, ByVal Trans As SqlClient.SqlTransaction) As Integer
+    Private Function WriteToExcelFile(ByRef Filename As String, ByVal SQL As String, ByVal Conn As System.Data.SqlClient.SqlConnection, ByVal g As System.Drawing.Graphics, ByVal XML As Xml.XmlWriter, ByVal Trans As System.Data.SqlClient.SqlTransaction) As Integer
 
         Dim rowCount As Integer
 
         m_Logger.Debug("Command = " & SQL)
 
         'Get the data
-        Using cmd1 As New SqlClient.SqlCommand(SQL, Conn, Trans)
+        Using cmd1 As New System.Data.SqlClient.SqlCommand(SQL, Conn, Trans)
             Using TotalsTable As New TotalsTable(Me.TableName, "2")
                 TotalsTable.TableNameTranslated = Me.TableDescription
                 m_Logger.Debug("Loading data into table")
@@ -450,7 +450,7 @@ Public MustInherit Class DataProcessorBase
     ''' <param name="Trans">DB Transaction</param>
     ''' <returns>True if successful False if not</returns>
     ''' <remarks></remarks>
-    Public Function RestoreArchive(ByVal Filename As String, ByVal Conn As SqlClient.SqlConnection, ByVal Trans As SqlClient.SqlTransaction) As Boolean
+    Public Function RestoreArchive(ByVal Filename As String, ByVal Conn As System.Data.SqlClient.SqlConnection, ByVal Trans As System.Data.SqlClient.SqlTransaction) As Boolean
 
         m_Logger.DebugFormat("Restoring totals table {0} from {1}", TableName, Filename)
 
@@ -465,12 +465,12 @@ Public MustInherit Class DataProcessorBase
             For Each r As DataRow In t.Rows
 
                 Dim SQLText = "INSERT INTO DEPT([DID],[DESC]) VALUES (@DID,@DESC)"
-                Using cmd As New SqlClient.SqlCommand(SQLText, Conn, Trans)
+                Using cmd As New System.Data.SqlClient.SqlCommand(SQLText, Conn, Trans)
                     cmd.Parameters.AddWithValue("@DID", CStr(r(t.GetColumnLongName("DID"))))
                     cmd.Parameters.AddWithValue("@DESC", CStr(r(t.GetColumnLongName("DESC"))))
                     Try
                         cmd.ExecuteNonQuery()
-                    Catch ex As SqlClient.SqlException
+                    Catch ex As System.Data.SqlClient.SqlException
                         ' ignore record already exists error
                         If ex.Number <> 2627 Then
                             Throw
@@ -489,24 +489,24 @@ Public MustInherit Class DataProcessorBase
                 ' SCALES are able to enter totals with zero MIDs, so a real MID is assigned during this process
                 ' therefore setting Identity on and must be used after running this script and turned off after running this script
                 If SQL.StartsWith("INSERT INTO SCALE") And Not IDOn Then
-                    Using cmd As New SqlClient.SqlCommand("SET IDENTITY_INSERT [SCALE] ON;", Conn, Trans)
+                    Using cmd As New System.Data.SqlClient.SqlCommand("SET IDENTITY_INSERT [SCALE] ON;", Conn, Trans)
                         cmd.ExecuteNonQuery()
                         IDOn = True
                     End Using
                 End If
                 If Not SQL.StartsWith("INSERT INTO SCALE") And IDOn Then
-                    Using cmd As New SqlClient.SqlCommand("SET IDENTITY_INSERT [SCALE] OFF;", Conn, Trans)
+                    Using cmd As New System.Data.SqlClient.SqlCommand("SET IDENTITY_INSERT [SCALE] OFF;", Conn, Trans)
                         cmd.ExecuteNonQuery()
                         IDOn = False
                     End Using
                 End If
 
                 FixSQLStatement(SQL)
-                Using cmd As New SqlClient.SqlCommand(SQL, Conn, Trans)
+                Using cmd As New System.Data.SqlClient.SqlCommand(SQL, Conn, Trans)
                     m_Logger.Debug(SQL)
                     Try
                         cmd.ExecuteNonQuery()
-                    Catch ex As SqlClient.SqlException
+                    Catch ex As System.Data.SqlClient.SqlException
                         ' ignore record already exists error
                         If ex.Number <> 2627 Then
                             Throw
@@ -569,7 +569,7 @@ Public MustInherit Class DataProcessorBase
     ''' <param name="Trans">DB Transaction</param>
     ''' <returns>Return True if successful, False if not</returns>
     ''' <remarks></remarks>
-    Public Function DeleteTotals(ByVal StartDate As Date, ByVal EndDate As Date, ByVal Conn As SqlClient.SqlConnection, ByVal Trans As SqlClient.SqlTransaction) As Boolean
+    Public Function DeleteTotals(ByVal StartDate As Date, ByVal EndDate As Date, ByVal Conn As System.Data.SqlClient.SqlConnection, ByVal Trans As System.Data.SqlClient.SqlTransaction) As Boolean
         m_Logger.DebugFormat("Deleting totals from table {0}", TableName)
         Dim RecordsAffected As Integer
 
@@ -588,7 +588,7 @@ Public MustInherit Class DataProcessorBase
             Conn.Open()
         End If
 
-        Using cmd1 As New SqlClient.SqlCommand(DeleteSQL, Conn, Trans)
+        Using cmd1 As New System.Data.SqlClient.SqlCommand(DeleteSQL, Conn, Trans)
 
             RecordsAffected = cmd1.ExecuteNonQuery
 
@@ -618,7 +618,7 @@ Public MustInherit Class DataProcessorBase
     ''' <remarks></remarks>
     Friend Function GetRowCount(ByVal StartDate As Date,
                                ByVal EndDate As Date,
-                               ByVal Conn As SqlClient.SqlConnection, ByVal Trans As SqlClient.SqlTransaction) As Integer
+                               ByVal Conn As System.Data.SqlClient.SqlConnection, ByVal Trans As System.Data.SqlClient.SqlTransaction) As Integer
         m_Logger.DebugFormat("Getting row count for {0} between {1} and {2}", TableName, StartDate.ToString(STR_DATE_FORMAT_TOTALS), EndDate.ToString(STR_DATE_FORMAT_TOTALS))
 
         Dim rowcount As Integer
@@ -636,8 +636,8 @@ Public MustInherit Class DataProcessorBase
             Conn.Open()
         End If
 
-        Using cmd1 As New SqlClient.SqlCommand(CountSQL, Conn, Trans)
-            Using reader As SqlClient.SqlDataReader = cmd1.ExecuteReader()
+        Using cmd1 As New System.Data.SqlClient.SqlCommand(CountSQL, Conn, Trans)
+            Using reader As System.Data.SqlClient.SqlDataReader = cmd1.ExecuteReader()
 
                 reader.Read()
 
@@ -655,7 +655,7 @@ Public MustInherit Class DataProcessorBase
     ''' <param name="Conn">Database connection used to select oldest and newest totals dates</param>
     ''' <returns>List of min and max collect dates</returns>
     ''' <remarks></remarks>
-    Friend Function GetMinMaxDates(ByVal Conn As SqlClient.SqlConnection) As List(Of DateTime)
+    Friend Function GetMinMaxDates(ByVal Conn As System.Data.SqlClient.SqlConnection) As List(Of DateTime)
         m_Logger.DebugFormat("Getting date range for table {0}", TableName)
 
         'Build commands
@@ -672,8 +672,8 @@ Public MustInherit Class DataProcessorBase
         End If
 
 
-        Using cmd1 As New SqlClient.SqlCommand(CountSQL, Conn)
-            Using reader As SqlClient.SqlDataReader = cmd1.ExecuteReader()
+        Using cmd1 As New System.Data.SqlClient.SqlCommand(CountSQL, Conn)
+            Using reader As System.Data.SqlClient.SqlDataReader = cmd1.ExecuteReader()
 
                 reader.Read()
                 If reader(0) IsNot DBNull.Value Then

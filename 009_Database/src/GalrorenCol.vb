@@ -494,6 +494,20 @@ Public Module GalrorenCol
         XMUserFunctions = 64
         XMOperators = 65
     End Enum
+    ''' <summary>
+    ''' Keyboard Type (KTY) values that MXColumnWithLookup filters the keyboard designs by, for the
+    ''' keyboard id columns (KDIDx) of XM/XT and XS series scales.
+    ''' </summary>
+    Public Enum KBType
+        SelectKeyboard = KeyboardTypeEnum.XSSeries58Key
+        TenkeyKeyboard = KeyboardTypeEnum.XSSeriesTK
+        DepartmentKeyboard = KeyboardTypeEnum.XMMain
+        Parked = KeyboardTypeEnum.XMMoreBar
+        FunctionKeyboard = KeyboardTypeEnum.XMFixed
+        Payment = KeyboardTypeEnum.XMPayment
+        UserDefinedFunction = KeyboardTypeEnum.XMUserFunctions
+        [Option] = KeyboardTypeEnum.XMOperators
+    End Enum
     Public ReadOnly XEL_KID As XElement = <column name="Keyboard ID" short_name=<%= STR_KEYBOARD_ID_SHORTNAME %> r76="false" datamainrownumber="999999" validation_type="range" driface_type="numeric" unused="false" range="0-999999" max_length="6" default="0" editable="true" custom="false" configuration="false" table_data="false" display_field="false">
                   <actions>
                       <action data_code="608011" data_direction="Send">WRITE</action>

@@ -21,6 +21,7 @@ Public Class IMDbColumn
         ColumnName = info.GetValue("ColumnName", GetType(String))
         Value = info.GetValue("Value", GetType(Object))
         ShortName = info.GetValue("ShortName", GetType(String))
+        IsWritable = info.GetBoolean("IsWritable")
     End Sub
 
     Public Overrides Function ToString() As String
@@ -32,10 +33,29 @@ Public Class IMDbColumn
         ' The value is stored as Object, so its runtime type travels with it.
         info.AddValue("Value", Value, GetType(Object))
         info.AddValue("ShortName", ShortName, GetType(String))
+        info.AddValue("IsWritable", IsWritable)
     End Sub
 
     Public Property ColumnName As String
     Public Property Value As Object
     Public Property ShortName As String
+    ''' <summary>
+    ''' True when the scale lets this field be written (its column has a Write action).
+    ''' </summary>
+    Public Property IsWritable As Boolean
+
+    Public Enum ColumnTypeEnum
+        [String]
+        Other
+    End Enum
+
+    ''' <summary>
+    ''' String for a column holding text, Other for any other value.
+    ''' </summary>
+    Public ReadOnly Property ColumnType As ColumnTypeEnum
+        Get
+            Return If(TypeOf Value Is String, ColumnTypeEnum.String, ColumnTypeEnum.Other)
+        End Get
+    End Property
 
 End Class

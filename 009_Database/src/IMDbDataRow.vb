@@ -16,7 +16,7 @@ Public Class IMDbDataRow
         TableName = Table.TableName
         If Row IsNot Nothing Then
             For Each Col As MXColumn In Table.Columns
-                Columns.Add(New IMDbColumn(Col.ColumnName, Row(Col.ColumnName), Col.ShortName))
+                Columns.Add(New IMDbColumn(Col.ColumnName, Row(Col.ColumnName), Col.ShortName) With {.IsWritable = Col.IsWritable})
             Next
         End If
     End Sub

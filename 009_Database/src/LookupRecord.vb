@@ -3,7 +3,7 @@ Public Class LookupRecord
     Public Property ID As Object
     Public Property Description As String
 
-    Public Sub New(RDR As Common.DbDataReader, LookupDefinition As LookupFieldDefinition)
+    Public Sub New(RDR As System.Data.Common.DbDataReader, LookupDefinition As LookupFieldDefinition)
 
         ID = RDR(LookupDefinition.ColumnName)
         ' Square brackets are stripped so a quoted name such as [Desc] matches the reader's column

@@ -4,6 +4,13 @@ Public Class MXAlert
         ApplicationError
         CommunicationsError
         LicenseError
+        ' The names the callers in other parts use.
+        Communications = CommunicationsError
+        License = LicenseError
+        InvalidLicense = LicenseError
+        Exception = ApplicationError
+        General = ApplicationError
+        [Error] = ApplicationError
     End Enum
     ''' <summary>
     ''' Newest alerts first. These column names must match those read by the reader constructor.
@@ -48,7 +55,7 @@ Public Class MXAlert
     ''' <summary>
     ''' Loads a row read with SQL or SQL_UNACKNOWLEDGED and marks the alert Committed.
     ''' </summary>
-    Public Sub New(RDR As Common.DbDataReader)
+    Public Sub New(RDR As System.Data.Common.DbDataReader)
 
         ID = RDR("ID")
         ' DATE is parsed using the current culture.

@@ -775,6 +775,53 @@ Public MustInherit Class MXColumn
 			Return Me.Caption
 		End Get
 	End Property
+	''' <summary>
+	''' "T" for a column holding text, "N" for any other.
+	''' </summary>
+	Public ReadOnly Property ColumnType As String
+		Get
+			Return If(DataType Is GetType(String), "T", "N")
+		End Get
+	End Property
+	''' <summary>
+	''' True for a column that is part of its table's index (the record key).
+	''' </summary>
+	Public ReadOnly Property IsIdentity As Boolean
+		Get
+			Dim Owner As MXTable = TryCast(Table, MXTable)
+			Return Owner IsNot Nothing AndAlso Owner.Index.Contains(ColumnName)
+		End Get
+	End Property
+	''' <summary>
+	''' Position of a link column among the columns of its table; the link columns of a child table
+	''' and the matching columns of its parent are paired in this order.
+	''' </summary>
+	Public ReadOnly Property ChildIndex As Integer
+		Get
+			Return Ordinal
+		End Get
+	End Property
+	Public ReadOnly Property CHIL As Integer
+		Get
+			Return Ordinal
+		End Get
+	End Property
+	''' <summary>
+	''' A display field describes its record: alone when it is its table's only display field.
+	''' </summary>
+	Public ReadOnly Property DescriptionColumn As TableDescriptionColumns
+		Get
+			If Not DisplayField Then Return TableDescriptionColumns.None
+			If Table IsNot Nothing AndAlso Table.Columns.OfType(Of MXColumn).Count(Function(c) c.DisplayField) > 1 Then Return TableDescriptionColumns.MultiColumn
+			Return TableDescriptionColumns.SingleColumn
+		End Get
+	End Property
+	Public ReadOnly Property MessageType As Messages.FieldTypes
+		Get
+			If ShortName = GalrorenCol.STR_MESSAGE_CATEGORY_ID_SHORTNAME Then Return Messages.FieldTypes.ICATID
+			Return Messages.FieldTypes.None
+		End Get
+	End Property
 	Public ReadOnly Property DeweyCode() As Boolean
 		Get
 			Return m_DeweyCode

@@ -32,7 +32,7 @@ Partial Public Class MXDatabase
                     ' Only the first column whose long name starts with "Format A" is converted.
                     ' If there is no such column, nothing changes, but the changed flag is still
                     ' set.
-                    Dim sFormat As String = currentTable.Columns.Cast(Of MXColumn).Where(Function(c) c.LongName.StartsWith("Format A")).Select(Function(c) c.LongName).FirstOrDefault
+                    Dim sFormat As String = currentTable.Columns.Cast(Of MXColumn).Where(Function(c) c.ColumnName.StartsWith("Format A")).Select(Function(c) c.ColumnName).FirstOrDefault
                     If sFormat <> "" Then
                         For Each row As DataRow In currentTable.Rows
                             Dim original As String = row.Item(sFormat)
@@ -82,7 +82,7 @@ Partial Public Class MXDatabase
                         Catch ex As Exception
                             m_Logger.ErrorFormat("Error when loading media usage wiith value of {0}. It will be defaulted to training media", InputValue)
                             m_Logger.Error(ex)
-                            Result = CInt(GalrorenCol.MediaUsageEnum.Training).ToString
+                            Result = CInt(GalrorenCol.MediaUsageEnum.TrainingMedia).ToString
                         End Try
 
                     End If

@@ -40,7 +40,7 @@ Partial Public Class MXDatabase : Inherits DataSet
 
         ' The table must have a column whose message type is ICATID. Otherwise the query below
         ' dereferences Nothing.
-        Dim MsgIcatCol As MXColumn = (From Col As MXColumn In Table.Columns Where Col.MessageType = Messages.FieldTypes.ICATID Select Col).FirstOrDefault
+        Dim MsgIcatCol As MXColumn = (From Col As MXColumn In Table.Columns.Cast(Of MXColumn)() Where Col.MessageType = Messages.FieldTypes.ICATID Select Col).FirstOrDefault
         Dim MsgTextCol As String = Table.GetColumnLongName("STTID")
 
         ' One table element named "msg_" plus the category id is written for every category, even
@@ -366,7 +366,7 @@ Partial Public Class MXDatabase : Inherits DataSet
                         End If
                     Else
                         'Retrieving first non-empty column
-                        Dim Col As MXColumn = (From DbCol As MXColumn In MaTable.Columns Where Not AreEqual(Dr(DbCol.ColumnName), "") Select DbCol).FirstOrDefault
+                        Dim Col As MXColumn = (From DbCol As MXColumn In MaTable.Columns.Cast(Of MXColumn)() Where Not AreEqual(Dr(DbCol.ColumnName), "") Select DbCol).FirstOrDefault
 
                         If Not Col Is Nothing Then
                             _XMLString = Col.setValueToXmlFile(Dr(Col))
@@ -406,7 +406,7 @@ Partial Public Class MXDatabase : Inherits DataSet
         If ScaleType = STR_XM_SERIES Then
             DeweyListElement =
           New XElement(DeweyList, From DBTable As MXTable In Tables.Cast(Of MXTable)
-                                  Where HasDeweyColumns(DBTable)
+                                  Where TableContainsDeweyCodes(DBTable)
                                   Order By DBTable.TableName
                                   Select CreateScheme(SectionIDName, SectionValueName, SectionDescName, IDName, DBTable))
         Else
@@ -415,7 +415,7 @@ Partial Public Class MXDatabase : Inherits DataSet
              New XElement(DeweyList, From DBTable As MXTable In Tables.Cast(Of MXTable)
                                      Where ShortnameStartWith(DBTable, STR_MESS)
                                      Order By DBTable.TableName
-                                     Where HasDeweyColumns(DBTable)
+                                     Where TableContainsDeweyCodes(DBTable)
                                      Select CreateScheme(SectionIDName, SectionValueName, SectionDescName, IDName, DBTable))
         End If
         ' The file is written beside the database file and replaces any earlier
@@ -427,7 +427,7 @@ Partial Public Class MXDatabase : Inherits DataSet
     ''' Returns False by default when no column is flagged.
     ''' </summary>
     Private Shared Function TableContainsDeweyCodes(Table As MXTable) As Boolean
-        Dim TimeDateCol = From Col As MXColumn In Table.Columns Where Col.DeweyField Select Col
+        Dim TimeDateCol = From Col As MXColumn In Table.Columns.Cast(Of MXColumn)() Where Col.DeweyCode Select Col
 
         If TimeDateCol.Count > 0 Then
             Return True

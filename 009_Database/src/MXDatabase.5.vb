@@ -24,11 +24,6 @@ Partial Public Class MXDatabase
    ''' Enumerates the different types of designs stored externally (to the database)
    ''' </summary>
    ''' <remarks></remarks>
-   Public Enum ExternalDesignTypeEnum As Integer
-      Keyboard = 1
-      Label = 2
-   End Enum
-
 
 #End Region
 #Region "Private Variables"
@@ -258,7 +253,7 @@ Partial Public Class MXDatabase
       ' This returns the first table with a matching short name, or Nothing when there is none.
       ' Every table in the set must be an MXTable, because the typed range variable casts each
       ' one and a different table type throws.
-      Return (From tbls As MXTable In Tables
+      Return (From tbls As MXTable In Tables.Cast(Of MXTable)()
               Where tbls.ShortName = ShortName
               Select tbls).FirstOrDefault
 
@@ -266,15 +261,15 @@ Partial Public Class MXDatabase
 
    Public Function GetTableLongName(ShortName As String) As String
 
-      Return (From tbls As MXTable In Tables
+      Return (From tbls As MXTable In Tables.Cast(Of MXTable)()
               Where tbls.ShortName = ShortName
               Select tbls.TableName).FirstOrDefault
    End Function
 
    Public Function GetTableLongNameTranslated(ShortName As String) As String
-      Return (From tbls As MXTable In Tables
+      Return (From tbls As MXTable In Tables.Cast(Of MXTable)()
               Where tbls.ShortName = ShortName
-              Select tbls.TranslatedTableName).FirstOrDefault
+              Select tbls.TableNameTranslated).FirstOrDefault
    End Function
 
    Public Function GetTableShortNameFromTranslatedName(TranslatedName As String) As String
@@ -284,8 +279,8 @@ Partial Public Class MXDatabase
    End Function
    Public Shared Function GetTableShortNameFromTranslatedName(dataset As DataSet, TranslatedName As String) As String
       ' If several tables share a translated name, only the first one's short name is returned.
-      Return (From tbls As MXTable In dataset.Tables
-              Where tbls.TranslatedTableName = TranslatedName
+      Return (From tbls As MXTable In dataset.Tables.Cast(Of MXTable)()
+              Where tbls.TableNameTranslated = TranslatedName
               Select tbls.ShortName).FirstOrDefault
    End Function
 

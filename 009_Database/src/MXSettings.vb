@@ -149,7 +149,7 @@ Public Class MXSettings
             Throw
         Finally
             ' Tell the scheduler we've made a change
-            MXSchedulerServiceFunctions.SendCustomCommand(MXSchedulerServiceFunctions.CustomCommandEnum.SAVE_CHANGES, False)
+            MXSchedulerServiceFunctions.SendCustomCommand(MXSchedulerServiceFunctions.CustomCommandEnum.RefreshSettings, False)
         End Try
 
     End Sub

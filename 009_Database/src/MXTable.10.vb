@@ -277,7 +277,7 @@ Partial Public Class MXTable
                               ' reused for every later media row.
                               If mediaTypeColumnSearched = False Then
                                  mediaTypeColumnSearched = True
-                                 mediaTypeColumn = DirectCast(childTable.Columns.Cast(Of MXColumn).Where(Function(x) x.ShortName = DMS_PLUICONSChildRow.STR_MediaIDColumnShortName).FirstOrDefault, MXColumn)
+                                 mediaTypeColumn = DirectCast(childTable.Columns.Cast(Of MXColumn).Where(Function(x) x.ShortName = GalrorenCol.STR_MEDIA_LINK_USAGE_SHORTNAME).FirstOrDefault, MXColumn)
                               End If
 
                               If mediaTypeColumn IsNot Nothing Then

@@ -219,22 +219,12 @@ Partial Public Class MXTable
 #Region " Properties "
     Public Property Editable As Boolean
     Public Property Custom As Boolean
-    Public Property SingleRecord As Boolean
     Public Property Type As String
-    Public Property TableActions As BindingList(Of MXAction)
-    Public Property TableHeaders As BindingList(Of MXColumn)
-    Public Property Index As List(Of String)
-    Public Property IndexShortNames As List(Of String)
-    ''' <summary>
-    ''' Short name of table, derived from the table filename in the .par file
-    ''' </summary>
-    Public Property ShortName() As String
     ''' <summary>
     ''' Long name of the table, as defined in the .par file
     ''' ***** NOTE THAT THIS IS NOT TRANSLATED *****
     ''' </summary>
     Public Property Description As String
-    Public Property TableNameTranslated As String
     Public ReadOnly Property TableNameTranslatedTruncated As String
         Get
             ' The batch report table shows shorter translated text in place of its full

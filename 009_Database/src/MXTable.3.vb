@@ -201,7 +201,7 @@ Partial Public Class MXTable
         ' RowChanged fires again from AcceptChanges and from the child row edits below;
         ' m_processingRowChange stops that re-entry. The band pricing flag is Shared, so it
         ' suspends this handler on every table at once.
-        If IsLoading() Or m_processingRowChange Or m_processingBandPricees Then Exit Sub
+        If IsLoading Or m_processingRowChange Or m_processingBandPricees Then Exit Sub
         Dim OnlyRetailPriceChanged As Boolean
         Try
             m_processingRowChange = True

@@ -127,7 +127,7 @@ Partial Public Class MXTable
                             ' Only the first non-error row of type 102 is used. It is that
                             ' existing row's FNID that changes to the incoming FNID; the incoming
                             ' record is left as it is.
-                            AlternateLoginRow = (From R As DataRow In Rows
+                            AlternateLoginRow = (From R As DataRow In Rows.Cast(Of DataRow)()
                                         Where Not R.HasErrors AndAlso
                                         CInt(R(nameOfFCTRowInSourceDataBase)) = 102
                                         Select R).FirstOrDefault
@@ -164,7 +164,7 @@ Partial Public Class MXTable
                             Dim FunctionType = CInt(NameValuePairs.Item("FNID"))
 
                             Dim AlternateLoginRow As DataRow
-                            AlternateLoginRow = (From R As DataRow In FNCT.Rows
+                            AlternateLoginRow = (From R As DataRow In FNCT.Rows.Cast(Of DataRow)()
                                         Where Not R.HasErrors AndAlso
                                         CInt(R(nameOfFNIDRowInSourceDataBase)) = FunctionType
                                         Select R).FirstOrDefault
@@ -190,10 +190,10 @@ Partial Public Class MXTable
                     If NameValuePairs.ContainsKey("ACP") And NameValuePairs.ContainsKey("DESC") = False Then
 
                         ' maxLength is 0 when the table has no text-type DESC column.
-                        Dim maxLength = (From Col As MXColumn In Me.Columns
+                        Dim maxLength = (From Col As MXColumn In Me.Columns.Cast(Of MXColumn)()
                                  Where Col.ShortName = "DESC" AndAlso
                                      Col.ColumnType = "T"
-                                 Select Col.Length).FirstOrDefault
+                                 Select CInt(Col.MaxLength2)).FirstOrDefault
 
                         Dim acpText = NameValuePairs("ACP").ToString
                         Dim descText As String = Globals.SafeSubstring(acpText, 0, maxLength)
@@ -300,10 +300,10 @@ Partial Public Class MXTable
                 If Index.Count > 0 Then
                     ' A match on the long name is preferred, with the short name as fallback.
                     ' Identity columns are never used.
-                    Dim DescriptionColumnName As String = (From Col As MXColumn In Me.Columns).Where(Function(C) Not C.IsIdentity AndAlso
-                                                                                     {"Description", "Desc"}.Contains(C.LongName)).
+                    Dim DescriptionColumnName As String = (From Col As MXColumn In Me.Columns.Cast(Of MXColumn)()).Where(Function(C) Not C.IsIdentity AndAlso
+                                                                                     {"Description", "Desc"}.Contains(C.ColumnName)).
                                                                                      Select(Function(C) C.ColumnName).FirstOrDefault
-                    If DescriptionColumnName Is Nothing Then DescriptionColumnName = (From Col As MXColumn In Me.Columns).Where(Function(C) Not C.IsIdentity AndAlso
+                    If DescriptionColumnName Is Nothing Then DescriptionColumnName = (From Col As MXColumn In Me.Columns.Cast(Of MXColumn)()).Where(Function(C) Not C.IsIdentity AndAlso
                                                                                  {"Description", "Desc"}.Contains(C.ShortName)).
                                                                                  Select(Function(C) C.ColumnName).FirstOrDefault
 
@@ -354,9 +354,9 @@ Partial Public Class MXTable
                                 ' 5,2".
                                 Dim sDescriptionWithoutTruncation As String = $"{TableNameTranslatedTruncated} {String.Join(",", KeyShortNames.ToArray)}"
 
-                                Dim DescriptionLength As Integer = (From C As MXColumn In Columns
+                                Dim DescriptionLength As Integer = (From C As MXColumn In Columns.Cast(Of MXColumn)()
                                                                    Where C.ColumnName = DescriptionColumnName
-                                                                   Select C.Length).FirstOrDefault
+                                                                   Select CInt(C.MaxLength2)).FirstOrDefault
 
                                 Dim tableNameTranslatedTruncatedLength = TableNameTranslatedTruncated.Length
 

@@ -9,49 +9,6 @@ Partial Public Class MXTable
     Inherits DataTable
     Implements INotifyPropertyChanged
 
-#Region " Constants "
-
-    ''' <summary>
-    ''' Short names are compared with ShortName to pick the per-table handling in AugmentTableFields
-    ''' and RoutedClone, so a change here changes which tables get extra columns.
-    ''' </summary>
-    Public Const STR_MACH_SHORTNAME = "MACH"
-    Public Const STR_MACH_DEFAULTS_SHORTNAME = "MACHDEFAULTS"
-    Public Const STR_MEDIA_SHORTNAME = "MEDIA"
-    Public Const STR_LOCALPRINTER_SHORTNAME = "LPC"
-    Public Const STR_PLU_SHORTNAME = "PLU"
-    Public Const STR_ADVERT_SHORTNAME = "ADV"
-    Public Const STR_NETWORKPARAMETERS_SHORTNAME = "SYS"
-    Public Const STR_LABEL_FORMAT_SHORTNAME = "LFMT"
-    Public Const STR_KEYBOARD_SHORTNAME = "DKYB"
-    Public Const STR_BEST_SELLER_SHORTNAME = "PLUDATES"
-    Public Const STR_SCALE_SETTINGS_SHORTNAME = "SS"
-    Public Const STR_OFFERS_SHORTNAME = "MM"
-
-#End Region
-
-#Region "Attributes"
-
-    Private Shared ReadOnly m_Logger As ILog
-    ''' <summary>
-    ''' Keys are lower-cased file extensions and values are media type names, filled by
-    ''' LoadExtensions.
-    ''' </summary>
-    Private ReadOnly m_Extensions As Dictionary(Of String, String)
-    ''' <summary>
-    ''' These two long names are captured only when AugmentTableFields adds the Type column, so they
-    ''' stay Nothing if the table already had one.
-    ''' </summary>
-    Private m_MSFNAMELongName As String
-    Private m_MFELongName As String
-    ''' <summary>
-    ''' Holds column elements with an order attribute for the index; AugmentTableFields appends to
-    ''' it before calling BuildIndex.
-    ''' </summary>
-    Private m_TableIndexXML As List(Of XElement)
-
-#End Region
-
 #Region "Properties"
 
     ''' <summary>
@@ -123,11 +80,11 @@ Partial Public Class MXTable
     End Function
     Public Function GetColumnLongName(ByVal ShortName As String) As String
         Return (From Column As MXColumn In Columns
-            Where Column.ShortName = ShortName Select Column.LongName).FirstOrDefault
+            Where Column.ShortName = ShortName Select Column.ColumnName).FirstOrDefault
     End Function
     Public Function GetColumnLongNameTranslated(ByVal ShortName As String) As String
         Return (From Column As MXColumn In Columns
-        Where Column.ShortName = ShortName Select Column.LongNameTranslated).FirstOrDefault
+        Where Column.ShortName = ShortName Select Column.ColumnNameTranslated).FirstOrDefault
     End Function
     ''' <summary>
     ''' Create a table structure based on this table that is mid based when this table is not
@@ -368,12 +325,12 @@ Partial Public Class MXTable
                     ' A project that already has a Type column keeps these names Nothing, and
                     ' SetMediaTypesForPre28Projects then does nothing.
                     m_MFELongName = (From Column As MXColumn In Columns
-                        Where Column.ShortName = GalrorenCol.XEL_MEDIA_FILE_NAME
-                        Select Column.LongName).FirstOrDefault
+                        Where Column.ShortName = GalrorenCol.STR_MFE_SHORTNAME
+                        Select Column.ColumnName).FirstOrDefault
 
                     m_MSFNAMELongName = (From Column As MXColumn In Columns
-                        Where Column.ShortName = GalrorenCol.XEL_MEDIA_SECONDARY_FILE_NAME
-                        Select Column.LongName).FirstOrDefault
+                        Where Column.ShortName = GalrorenCol.STR_MSFNAME_SHORTNAME
+                        Select Column.ColumnName).FirstOrDefault
                 End If
             Case STR_KEYBOARD_SHORTNAME
                 ' For MX1 DKYB Capability table does not contain the KID field which is the primary key and the object ref field

@@ -211,7 +211,7 @@ Partial Public Class MXTable
 #Region "Accept Changes"
 
 
-    Public Shadows Sub AcceptChanges(Resetting As Boolean)
+    Public Overloads Sub AcceptChanges(Resetting As Boolean)
         Try
             IsLoading = True
 

@@ -40,7 +40,7 @@ Partial Public Class SQLCEDatabaseFunctions
                         ' This must run before the serialization on the next line. It changes
                         ' the parameters row in place, and only the serialized copy is stored.
                         EnableTotalising(NS.NetworkParameters, NS.NetworkType)
-                        ExistingNetwork.NETWORK_PARAMETERS = Common.SerializeObject(NS.NetworkParameters)
+                        ExistingNetwork.NETWORK_PARAMETERS = GalleNix.Common.SerializeObject(NS.NetworkParameters)
                     End If
 
                     If NS.Enabled = True Then
@@ -93,10 +93,10 @@ Partial Public Class SQLCEDatabaseFunctions
                 'New scale
                 ExistingScale = SCALE.CreateSCALE(0, NS.NetworkID, NS.ScaleDescription, NS.ScaleAddress, NS.ScaleUsage, NS.Platform, NS.ScaleVersion, 0)
                 If NS.MachineRecord IsNot Nothing Then
-                    ExistingScale.MACHINE_RECORD = Common.SerializeObject(NS.MachineRecord)
+                    ExistingScale.MACHINE_RECORD = GalleNix.Common.SerializeObject(NS.MachineRecord)
                 End If
                 If NS.ScaleSettingsRecord IsNot Nothing Then
-                    ExistingScale.SCALE_SETTINGS_RECORD = Common.SerializeObject(NS.ScaleSettingsRecord)
+                    ExistingScale.SCALE_SETTINGS_RECORD = GalleNix.Common.SerializeObject(NS.ScaleSettingsRecord)
                 End If
                 ExistingScale.PORT = NS.ScalePort
 
@@ -112,20 +112,20 @@ Partial Public Class SQLCEDatabaseFunctions
                 ' is null. Once a serial is set, the stored records are kept and only stamped
                 ' below.
                 If ExistingScale.SERIAL_NUMBER Is Nothing Then
-                    ExistingScale.MACHINE_RECORD = Common.SerializeObject(NS.MachineRecord)
+                    ExistingScale.MACHINE_RECORD = GalleNix.Common.SerializeObject(NS.MachineRecord)
                     If NS.ScaleSettingsRecord IsNot Nothing Then
-                        ExistingScale.SCALE_SETTINGS_RECORD = Common.SerializeObject(NS.ScaleSettingsRecord)
+                        ExistingScale.SCALE_SETTINGS_RECORD = GalleNix.Common.SerializeObject(NS.ScaleSettingsRecord)
                     End If
                 End If
                 'Configuration row
-                Dim ConfigRow As IMDbDataRow = DirectCast(Common.DeserializeObject(ExistingScale.MACHINE_RECORD), IMDbDataRow)
+                Dim ConfigRow As IMDbDataRow = DirectCast(GalleNix.Common.DeserializeObject(ExistingScale.MACHINE_RECORD), IMDbDataRow)
                 ' The identity columns inside the serialized record are kept equal to the
                 ' PHYSICAL_MID, SERIAL_NUMBER and MAC_ADDRESS columns set further down.
                 If ConfigRow IsNot Nothing Then
                     ConfigRow.SetColumnValue("MIDS", NS.PhysicalMachineID)
                     ConfigRow.SetColumnValue("SN", NS.SerialNumber)
                     ConfigRow.SetColumnValue("MAC", NS.MACAddress)
-                    ExistingScale.MACHINE_RECORD = Common.SerializeObject(ConfigRow)
+                    ExistingScale.MACHINE_RECORD = GalleNix.Common.SerializeObject(ConfigRow)
                 End If
 
 

@@ -178,7 +178,7 @@ Partial Public Class SQLCEDatabaseFunctions
             Return DefaultRecord
         Else
             ' Stored records can be corrected and written back before being returned.
-            DefaultRecord = DirectCast(Common.DeserializeObject(ImdbDefaults.RECORD), IMDbDataRow)
+            DefaultRecord = DirectCast(GalleNix.Common.DeserializeObject(ImdbDefaults.RECORD), IMDbDataRow)
             CorrectDefaultRecord(DefaultRecord, IMDBTable)
             Return DefaultRecord
         End If
@@ -191,7 +191,7 @@ Partial Public Class SQLCEDatabaseFunctions
             ' the column default.
             If Column.ShortName = "XM.GENERAL.CORPORATELOGO" Then
                 Dim columnToCorrect As IMDbColumn = (From c As IMDbColumn In ImdbDefaultRow.Columns
-                                                 Where c.TableColumn Is Column).FirstOrDefault()
+                                                 Where c.ShortName = Column.ShortName).FirstOrDefault()
                 If columnToCorrect IsNot Nothing Then
                     If Column.DataType Is GetType(Long) And (columnToCorrect.Value.GetType() Is GetType(String)) Then
                         m_Logger.Debug(String.Format("Column {0} has an invalid value. It has been set to the default for the column - {1}", Column.ShortName, Column.DefaultValue))
@@ -217,10 +217,10 @@ Partial Public Class SQLCEDatabaseFunctions
         Dim ImdbDefaults As IMDB_DEFAULTS = (From w In DB1Context.IMDB_DEFAULTS
                                              Where w.TABLENAME = TableShortName).FirstOrDefault()
         If ImdbDefaults Is Nothing Then
-            ImdbDefaults = IMDB_DEFAULTS.CreateIMDB_DEFAULTS(TableShortName, Common.SerializeObject(Record))
+            ImdbDefaults = IMDB_DEFAULTS.CreateIMDB_DEFAULTS(TableShortName, GalleNix.Common.SerializeObject(Record))
             DB1Context.AddToIMDB_DEFAULTS(ImdbDefaults)
         Else
-            ImdbDefaults.RECORD = Common.SerializeObject(Record)
+            ImdbDefaults.RECORD = GalleNix.Common.SerializeObject(Record)
         End If
         DB1Context.SaveChanges()
         Return True

@@ -42,8 +42,8 @@ Partial Class SQLCEDatabaseFunctions
                 For Each Column As MXColumn In DefaultsTable.Columns
                     If Column.InternalUseOnly = False Then
                         Dim Column1 = Column
-                        Dim ScaleColumn = NetParamsRecord.Columns.Where(Function(x) x.TableColumnName = Column1.ShortName).FirstOrDefault
-                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.TableColumnName = Column1.ShortName).FirstOrDefault
+                        Dim ScaleColumn = NetParamsRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
+                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
                         ' Only if both exist
                         If ScaleColumn Is Nothing = False And DefaultColumn Is Nothing = False Then
                             ' Set the value
@@ -64,8 +64,8 @@ Partial Class SQLCEDatabaseFunctions
                 For Each Column As MXColumn In DefaultsTable.Columns
                     If Column.InternalUseOnly = False Then
                         Dim Column1 = Column
-                        Dim ScaleColumn = MachRecord.Columns.Where(Function(x) x.TableColumnName = Column1.ShortName).FirstOrDefault
-                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.TableColumnName = Column1.ShortName).FirstOrDefault
+                        Dim ScaleColumn = MachRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
+                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
                         ' Only if both exist
                         If ScaleColumn Is Nothing = False And DefaultColumn Is Nothing = False Then
                             ' Set the value
@@ -85,8 +85,8 @@ Partial Class SQLCEDatabaseFunctions
                 For Each Column As MXColumn In DefaultsTable.Columns
                     If Column.InternalUseOnly = False Then
                         Dim Column1 = Column
-                        Dim ScaleColumn = ScaleRecord.Columns.Where(Function(x) x.TableColumnName = Column1.ShortName).FirstOrDefault
-                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.TableColumnName = Column1.ShortName).FirstOrDefault
+                        Dim ScaleColumn = ScaleRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
+                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
                         ' Only if both exist
                         If ScaleColumn Is Nothing = False And DefaultColumn Is Nothing = False Then
                             ' Set the value

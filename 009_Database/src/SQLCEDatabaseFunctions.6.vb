@@ -376,7 +376,7 @@ Partial Public Class SQLCEDatabaseFunctions
                             Dim MPT As Integer = CType(row(dbIMDB_MPT), Integer)
                             ' MPT is shown by the name of the MPT column flag with the same value.
                             ' With no match it falls back to the translated "Undefined".
-                            Dim MPT_DESC As String = (From FLG As MXFlag In dbMPTColumn.Flags Where FLG.Value = MPT Select FLG.Name).FirstOrDefault
+                            Dim MPT_DESC As String = (From FLG As MXFlag In dbMPTColumn.Flags Where FLG.ID = MPT Select FLG.Name).FirstOrDefault
 
                             Dim TPID As Integer = CType(row(dbIMDB_TPID), Integer)
                             ' The offers table's TPID long name is also used on the time period

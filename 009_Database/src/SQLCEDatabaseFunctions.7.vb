@@ -95,9 +95,9 @@ Partial Public Class SQLCEDatabaseFunctions
 
         Using conn As New SqlConnection(ConnectionStringDataDB)
             conn.Open()
-            Using comm As New SqlClient.SqlCommand(sSQL, conn)
+            Using comm As New System.Data.SqlClient.SqlCommand(sSQL, conn)
                 comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
-                Using rdr As SqlClient.SqlDataReader = comm.ExecuteReader()
+                Using rdr As System.Data.SqlClient.SqlDataReader = comm.ExecuteReader()
                     Do While rdr.Read
                         Ret.Add(New StoreObject(rdr))
                     Loop
@@ -118,12 +118,12 @@ Partial Public Class SQLCEDatabaseFunctions
 
         Using conn As New SqlConnection(ConnectionStringDataDB)
             conn.Open()
-            Using comm As New SqlClient.SqlCommand(sSQL, conn)
+            Using comm As New System.Data.SqlClient.SqlCommand(sSQL, conn)
                 comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
                 ' A Nothing name is sent as an empty string. A parameter whose value is Nothing
                 ' would not be sent at all, and the command would fail.
                 comm.Parameters.AddWithValue("@StoreName", If(StoreName, String.Empty))
-                Using rdr As SqlClient.SqlDataReader = comm.ExecuteReader()
+                Using rdr As System.Data.SqlClient.SqlDataReader = comm.ExecuteReader()
                     Do While rdr.Read
                         Ret.Add(New StoreObject(rdr))
                     Loop
@@ -143,9 +143,9 @@ Partial Public Class SQLCEDatabaseFunctions
 
         Using conn As New SqlConnection(ConnectionStringDataDB)
             conn.Open()
-            Using comm As New SqlClient.SqlCommand(sSQL, conn)
+            Using comm As New System.Data.SqlClient.SqlCommand(sSQL, conn)
                 comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
-                Using rdr As SqlClient.SqlDataReader = comm.ExecuteReader()
+                Using rdr As System.Data.SqlClient.SqlDataReader = comm.ExecuteReader()
                     Do While rdr.Read
                         Ret.Add(New StoreObject(rdr))
                     Loop
@@ -183,12 +183,12 @@ Partial Public Class SQLCEDatabaseFunctions
         Dim SQL As String
 
         SQL = "SELECT * FROM ALLERGEN WHERE [NAME] = @AllergenName"
-        Using conn As New SqlClient.SqlConnection(ConnectionStringDataDB)
+        Using conn As New System.Data.SqlClient.SqlConnection(ConnectionStringDataDB)
             conn.Open()
-            Using comm As New SqlClient.SqlCommand(SQL, conn)
+            Using comm As New System.Data.SqlClient.SqlCommand(SQL, conn)
                 comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
                 comm.Parameters.AddWithValue("@AllergenName", If(AllergenName, String.Empty))
-                Using rdr As SqlClient.SqlDataReader = comm.ExecuteReader()
+                Using rdr As System.Data.SqlClient.SqlDataReader = comm.ExecuteReader()
                     ' If several rows share the name, the last row read is returned. If none
                     ' match, the result is Nothing.
                     Do While rdr.Read
@@ -207,9 +207,9 @@ Partial Public Class SQLCEDatabaseFunctions
 
         Using conn As New SqlConnection(ConnectionStringDataDB)
             conn.Open()
-            Using comm As New SqlClient.SqlCommand("SELECT * FROM ALLERGEN", conn)
+            Using comm As New System.Data.SqlClient.SqlCommand("SELECT * FROM ALLERGEN", conn)
                 comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
-                Using rdr As SqlClient.SqlDataReader = comm.ExecuteReader()
+                Using rdr As System.Data.SqlClient.SqlDataReader = comm.ExecuteReader()
                     Do While rdr.Read
                         Ret.Add(New Allergens.AllergenItem(rdr))
                     Loop
@@ -282,11 +282,11 @@ Partial Public Class SQLCEDatabaseFunctions
     Public Shared Function GetLookupRecords(ByVal SQL As String, ByVal LookupDefinition As LookupFieldDefinition) As List(Of LookupRecord)
         Dim Ret As New List(Of LookupRecord)
 
-        Using conn As New SqlClient.SqlConnection(ConnectionStringDataDB)
+        Using conn As New System.Data.SqlClient.SqlConnection(ConnectionStringDataDB)
             conn.Open()
-            Using comm As New SqlClient.SqlCommand(SQL, conn)
+            Using comm As New System.Data.SqlClient.SqlCommand(SQL, conn)
                 comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
-                Using rdr As SqlClient.SqlDataReader = comm.ExecuteReader()
+                Using rdr As System.Data.SqlClient.SqlDataReader = comm.ExecuteReader()
                     Do While rdr.Read
                         Ret.Add(New LookupRecord(rdr, LookupDefinition))
                     Loop
@@ -305,7 +305,7 @@ Partial Public Class SQLCEDatabaseFunctions
         ' process unless something clears it.
         If m_AllColumnsSchemaData.Count = 0 Then
             m_AllColumnsSchemaData.Clear()
-            Using Conn As New SqlClient.SqlConnection(ConnectionStringDataDB)
+            Using Conn As New System.Data.SqlClient.SqlConnection(ConnectionStringDataDB)
                 Conn.Open()
 
                 m_AllColumnsSchemaData.Clear()
@@ -320,11 +320,11 @@ Partial Public Class SQLCEDatabaseFunctions
         End If
     End Sub
 
-    Private Shared Sub GetColumnDataResults(ByVal SQL As String, ByVal Conn As SqlClient.SqlConnection)
+    Private Shared Sub GetColumnDataResults(ByVal SQL As String, ByVal Conn As System.Data.SqlClient.SqlConnection)
 
-        Using Comm As New SqlClient.SqlCommand(SQL, Conn)
+        Using Comm As New System.Data.SqlClient.SqlCommand(SQL, Conn)
             Comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
-            Using Rdr As SqlClient.SqlDataReader = Comm.ExecuteReader()
+            Using Rdr As System.Data.SqlClient.SqlDataReader = Comm.ExecuteReader()
                 Do While Rdr.Read
                     Dim ColumnName As String = CStr(Rdr("COLUMN_NAME"))
                     Dim DataTypeName As String = CStr(Rdr("DATA_TYPE"))
@@ -381,15 +381,15 @@ Partial Public Class SQLCEDatabaseFunctions
 
         'Parameters are used with the @ symbol. Not the smartest method, but it does find what we want.
         'Split the SQL string into individual parameters based on the @ symbol.
-        Using Conn As New SqlClient.SqlConnection(ConnectionStringDataDB)
+        Using Conn As New System.Data.SqlClient.SqlConnection(ConnectionStringDataDB)
             Conn.Open()
 
             ' SET NOEXEC is a session setting, so the ON command, the query and the OFF command
             ' must all run on this one connection. With it on, SQL Server compiles the statement
             ' and checks names and types without running it.
-            Using commNoExec As New SqlClient.SqlCommand("SET NOEXEC ON", Conn)
+            Using commNoExec As New System.Data.SqlClient.SqlCommand("SET NOEXEC ON", Conn)
                 commNoExec.CommandTimeout = MXSettings.App_SQLCommandTimeout
-                Using Comm As New SqlClient.SqlCommand(SQL, Conn)
+                Using Comm As New System.Data.SqlClient.SqlCommand(SQL, Conn)
                     Comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
 
                     If SQL.Contains("@") Then
@@ -422,7 +422,7 @@ Partial Public Class SQLCEDatabaseFunctions
                                     ' gets no parameter. Every other name gets one, typed from its
                                     ' column or, failing that, from its own name.
                                     If ColumnDetails.ColumnName IsNot Nothing Then
-                                        Dim SqlParam As New SqlClient.SqlParameter(ParamName, GetColumnDataType(ColumnDetails.ColumnName, ParamName))
+                                        Dim SqlParam As New System.Data.SqlClient.SqlParameter(ParamName, GetColumnDataType(ColumnDetails.ColumnName, ParamName))
                                         ' These placeholder values only need to match the type,
                                         ' because the query is never executed. Dates get today's
                                         ' date and everything else gets 0.
@@ -545,7 +545,7 @@ Partial Public Class SQLCEDatabaseFunctions
 
                 m_Logger.Debug("Clearing SQL = " & sSQL.ToString)
 
-                Using comm As New SqlClient.SqlCommand(sSQL.ToString, conn, tran)
+                Using comm As New System.Data.SqlClient.SqlCommand(sSQL.ToString, conn, tran)
                     comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
                     comm.ExecuteNonQuery()
                 End Using

@@ -42,6 +42,35 @@ Public Class TotalsTable : Inherits MXTable
 
    End Sub
 
+   ''' <summary>
+   ''' Create a totals table from a table element of a totals file, &lt;table name period&gt; holding
+   ''' &lt;record&gt; elements of &lt;field column_name&gt;value&lt;/field&gt;. The columns are those of the
+   ''' first record, indexed by the total's field order in the configuration.
+   ''' </summary>
+   Public Sub New(ByVal TableElement As XElement)
+      MyBase.New($"{TableElement.@name}-P{TableElement.@period}", False)
+      m_TotalName = TableElement.@name
+      m_Period = TableElement.@period
+      ShortName = TableName
+      TableNameTranslated = $"{m_TotalName} - {PeriodString}"
+
+      Dim totalsNS As XNamespace = XNamespace.Get("urn:dormeto:totalconfig")
+      Dim FieldSequence As XElement = m_TotalTableDefinitions.Elements(totalsNS.GetName("totals_config")).Elements(totalsNS.GetName("totals_field_order")).Elements(totalsNS.GetName("total")).
+                                      Where(Function(t) CStr(t.Attribute("name")) = m_TotalName).FirstOrDefault
+      Dim Records As List(Of XElement) = TableElement.Elements("record").ToList
+      If Records.Count = 0 Then Return
+      addColumnDefinitions(Me, FieldSequence, Records(0))
+
+      For Each Record As XElement In Records
+         Dim Row As DataRow = NewRow()
+         For Each Field As XElement In Record.Elements("field")
+            Dim Col As MXColumn = TryCast(Columns(CStr(Field.Attribute("column_name"))), MXColumn)
+            If Col IsNot Nothing Then Row(Col) = Col.getValueFromXmlFile(Field.Value)
+         Next
+         Rows.Add(Row)
+      Next
+   End Sub
+
    ''' <summary>Create the table</summary>
    Private Function create(ByVal TotalName As String, ByVal PeriodName As String) As XElement
 
