@@ -2,6 +2,7 @@
 // whose class lost members in newer JDKs still loads; arguments are converted by the descriptor.
 using System;
 using System.Collections.Generic;
+using System.Reflection;
 using System.Runtime.InteropServices;
 
 namespace Caffeine.Jni {
@@ -71,6 +72,8 @@ namespace Caffeine.Jni {
     /// <summary>The arguments as a jvalue array, converted by this method's parameter types.</summary>
     internal Arguments Marshal(object[] args) {
       args = args ?? new object[0];
+      // A typed array (e.g. String[]) passed as the params array is the one array argument itself.
+      if (args.GetType() != typeof(object[]) && parameters.Length == 1 && parameters[0][0] == '[') args = new object[] { args };
       // A Java array passed as (object[])array arrives spread over several arguments: pack the tail again.
       if (args.Length != parameters.Length && parameters.Length > 0 && parameters[parameters.Length - 1][0] == '[') {
         int fixedCount = parameters.Length - 1;
@@ -141,7 +144,8 @@ namespace Caffeine.Jni {
             // Element class from the descriptor ("[Ljava/lang/String;" holds java/lang/String, "[[..." holds arrays).
             var element = type[0] == '[' ? type.Substring(1) : "Ljava/lang/Object;";
             var elementClass = element[0] == 'L' ? element.Substring(1, element.Length - 2) : element;
-            var cls = JClass.ForName(elementClass);
+            // A proxy array keeps its own element class (String[] for an Object[] parameter stays String[]).
+            var cls = a.GetType().GetElementType().GetProperty("JClass", BindingFlags.Public | BindingFlags.Static)?.GetValue(null) as JClass ?? JClass.ForName(elementClass);
             var array = Keep(Native.Fn<FnNewObjectArray>(172)(Native.Env, a.Length, cls.Handle, IntPtr.Zero));
             for (int i = 0; i < a.Length; i++)
               Native.Fn<FnSetObjectArrayElement>(174)(Native.Env, array, i, ToReference(element, a[i]));

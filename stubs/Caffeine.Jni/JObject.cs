@@ -59,7 +59,7 @@ namespace Caffeine.Jni {
     public static JClass ForName(string internalName) {
       // The proxy whose type initializer asks for a class is the managed type for that class's objects.
       var caller = new StackFrame(1, false).GetMethod();
-      if (caller != null && caller.IsConstructor && caller.IsStatic) Remember(internalName, caller.DeclaringType);
+      if (caller != null && caller.Name == ".cctor") Remember(internalName, caller.DeclaringType);
       var local = Native.Fn<FnPtrS>(6)(Native.Env, internalName);
       if (local == IntPtr.Zero) Native.ThrowPending();
       var cls = new JClass(local, internalName);
@@ -69,7 +69,10 @@ namespace Caffeine.Jni {
 
     static void Remember(string name, Type type) {
       if (type.IsAbstract || type.IsInterface || type.GetConstructor(new[] { typeof(JObject) }) == null) return;
-      proxies.TryAdd(name, type);
+      // Only a proxy named after the class (Outer$Inner as Outer_Inner or a nested Inner), not one that merely uses it.
+      var simple = name.Substring(name.LastIndexOf('/') + 1);
+      var typeName = type.Name.EndsWith("JNIImpl") ? type.Name.Substring(0, type.Name.Length - 7) : type.Name;
+      if (typeName == simple.Replace('$', '_') || typeName == simple.Substring(simple.LastIndexOf('$') + 1)) proxies.TryAdd(name, type);
     }
 
     /// <summary>The proxy type for objects of a Java class (by internal name), or JObject when none is known.</summary>
@@ -85,7 +88,7 @@ namespace Caffeine.Jni {
             if (proxies.TryGetValue(name, out type)) return type;
           }
         }
-      return typeof(JObject);
+      return name == "java/lang/Object" ? typeof(JObject) : ProxyFor("java/lang/Object");
     }
 
     public JMethod GetMethod(string name, string descriptor) => new JMethod(this, name, descriptor, false);
