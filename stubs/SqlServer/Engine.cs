@@ -72,12 +72,19 @@ namespace SqlServerStandIn
                 bool master = CurrentCatalog == "master";
                 c = new SqliteConnection("Data Source=" + (master ? ":memory:" : Catalogs.PathOf(CurrentCatalog)) + ";Version=3;");
                 c.Open();
-                Run(c, (master ? "" : "PRAGMA journal_mode=WAL;") + "PRAGMA busy_timeout=30000;" +
-                    "CREATE TABLE IF NOT EXISTS __columns (tbl TEXT, col TEXT, typ TEXT, ident INTEGER, ord INTEGER);" +
-                    "CREATE TABLE IF NOT EXISTS __identity (tbl TEXT PRIMARY KEY, last INTEGER);" +
-                    "CREATE TEMP VIEW sysobjects AS SELECT name AS name, 'U' AS xtype, name AS id FROM main.sqlite_master WHERE type = 'table' AND name NOT LIKE '\\_\\_%' ESCAPE '\\' AND name NOT LIKE 'sqlite%';" +
-                    "CREATE TEMP VIEW INFORMATION_SCHEMA_COLUMNS AS SELECT '" + CurrentCatalog + "' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, tbl AS TABLE_NAME, col AS COLUMN_NAME, ord AS ORDINAL_POSITION, typ AS DATA_TYPE FROM main.__columns;" +
-                    "CREATE TEMP VIEW INFORMATION_SCHEMA_TABLES AS SELECT '" + CurrentCatalog + "' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME, 'BASE TABLE' AS TABLE_TYPE FROM sysobjects;");
+                // A PRAGMA returns a row; Scalar reads and releases it so that no statement keeps a lock.
+                Scalar(c, "PRAGMA busy_timeout=30000");
+                foreach (string statement in new[]
+                {
+                    "CREATE TABLE IF NOT EXISTS __columns (tbl TEXT, col TEXT, typ TEXT, ident INTEGER, ord INTEGER)",
+                    "CREATE TABLE IF NOT EXISTS __identity (tbl TEXT PRIMARY KEY, last INTEGER)",
+                    "CREATE TEMP VIEW sysobjects AS SELECT name AS name, 'U' AS xtype, name AS id FROM main.sqlite_master WHERE type = 'table' AND name NOT LIKE '\\_\\_%' ESCAPE '\\' AND name NOT LIKE 'sqlite%'",
+                    "CREATE TEMP VIEW INFORMATION_SCHEMA_COLUMNS AS SELECT '" + CurrentCatalog + "' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, tbl AS TABLE_NAME, col AS COLUMN_NAME, ord AS ORDINAL_POSITION, typ AS DATA_TYPE FROM main.__columns",
+                    "CREATE TEMP VIEW INFORMATION_SCHEMA_TABLES AS SELECT '" + CurrentCatalog + "' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME, 'BASE TABLE' AS TABLE_TYPE FROM sysobjects",
+                })
+                {
+                    Run(c, statement);
+                }
                 m_Connections[CurrentCatalog] = c;
             }
             if (m_Transaction && m_InTransaction.Add(c)) Run(c, "BEGIN IMMEDIATE");
@@ -274,7 +281,11 @@ namespace SqlServerStandIn
                 if (create)
                 {
                     if (File.Exists(path)) throw new SqlError(1801, "Database '" + name + "' already exists. Choose a different database name.");
-                    using (var c = new SqliteConnection("Data Source=" + path + ";Version=3;")) c.Open();
+                    using (var c = new SqliteConnection("Data Source=" + path + ";Version=3;"))
+                    {
+                        c.Open();
+                        Scalar(c, "PRAGMA journal_mode=WAL");
+                    }
                 }
                 else
                 {

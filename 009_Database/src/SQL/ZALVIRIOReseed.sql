@@ -1,0 +1,6 @@
+-- Restarts the identity counters of the emptied tables (run after a reset).
+DBCC CHECKIDENT ('ALERT', RESEED, 0)
+DBCC CHECKIDENT ('ALLERGEN', RESEED, 0)
+DBCC CHECKIDENT ('PAYMENT_TYPE_SALES', RESEED, 0)
+DBCC CHECKIDENT ('SCALE', RESEED, 0)
+DBCC CHECKIDENT ('STORE', RESEED, 0)
