@@ -78,7 +78,13 @@ Public Class FormMain
     Private Function GetFontsFolder() As Boolean
         Dim result As Int32 = NativeMethods.S_FALSE
         Log("Getting the Windows Fonts folder")
-        result = NativeMethods.SHGetFolderPath(IntPtr.Zero, NativeMethods.FONTS_FOLDER, IntPtr.Zero, 0, m_FontPath)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            ' Mono has no shell32: its Fonts folder is the user's font folder (~/.fonts).
+            m_FontPath.Clear().Append(Environment.GetFolderPath(Environment.SpecialFolder.Fonts))
+            result = NativeMethods.S_OK
+        Else
+            result = NativeMethods.SHGetFolderPath(IntPtr.Zero, NativeMethods.FONTS_FOLDER, IntPtr.Zero, 0, m_FontPath)
+        End If
         ' Throwing here lands in the handler's Catch, so no removal step runs and Start is
         ' re-enabled.
         If result = NativeMethods.S_FALSE Then
@@ -97,7 +103,12 @@ Public Class FormMain
             Log("  Font is installed, attempting to remove")
             ' A zero result is only logged. The file delete below still runs and throws if the
             ' file is still in use, which fails the whole run.
-            Dim Result As Int32 = NativeMethods.RemoveFontResourceA(fileName)
+            Dim Result As Int32 = 0
+            Try
+                Result = NativeMethods.RemoveFontResourceA(fileName)
+            Catch ex As EntryPointNotFoundException
+                ' Mono maps gdi32 to libgdiplus, which has no RemoveFontResource; the file delete below does the work.
+            End Try
             Log("  Result = " & Result)
             If Result = 0 Then
                 Log("  Failed to remove the font using standard Windows API.")
@@ -129,6 +140,9 @@ Public Class FormMain
             ' The key is opened writable. DeleteValue with throwOnMissing True raises
             ' ArgumentException when the value is absent.
             Using RegKey_Fonts As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Fonts", True)
+                If RegKey_Fonts Is Nothing Then
+                    Throw New ArgumentException("Key does not exist")
+                End If
                 RegKey_Fonts.DeleteValue("DejaVu Sans (TrueType)", True)
             End Using
             Log("  Removed")

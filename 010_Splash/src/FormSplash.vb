@@ -57,8 +57,11 @@ Public Class FormSplash
 
             Using procMX As Process = Process.Start(New ProcessStartInfo(strMXApp))
 
-                ' Wait for MX to show its main window
-                While procMX.MainWindowHandle = ptrHandle
+                ' Wait for MX to show its main window. Mono never reports a window handle (always 0), so there
+                ' the wait ends after 30 seconds, or as when the user closed MX once MX has exited.
+                Dim waitEnd As Date = Date.Now.AddSeconds(30)
+                While procMX.MainWindowHandle = ptrHandle AndAlso Date.Now < waitEnd
+                    If procMX.HasExited Then Exit Sub
                     Thread.Sleep(1000)
                     ' Process caches MainWindowHandle; without Refresh the loop would keep reading
                     ' the first, zero value and never end.
