@@ -23,9 +23,9 @@ public class ConfigBase {
 
     public static boolean getPropertyBool(String name) { return Boolean.parseBoolean(getProperty(name)); }
 
-    /** Every setting as "name=value", sorted by name. */
+    /** The names of every setting, sorted. */
     public static String[] getPropertyList() {
-        return properties.stringPropertyNames().stream().sorted().map(n -> n + "=" + properties.getProperty(n)).toArray(String[]::new);
+        return properties.stringPropertyNames().stream().sorted().toArray(String[]::new);
     }
 
     public static void loadFromBundle(String bundle) {

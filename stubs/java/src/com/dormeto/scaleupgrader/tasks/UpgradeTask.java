@@ -68,7 +68,8 @@ class UpgradeTask implements ITask {
             startTime = new Date();
         }
         if (!validate()) { fail("INVALID_TASK", "no package or no scales"); return; }
-        File pkg = new File(packageName);
+        // Paths come from Windows-minded callers: backslashes are separators.
+        File pkg = new File(packageName.replace('\\', '/'));
         if (!pkg.isFile()) { fail("PACKAGE_NOT_FOUND", "package " + packageName + " not found"); return; }
         String target = ConfigBase.getProperty("tftp.write.path");
         int pause = ConfigBase.getPropertyInt("xt.command.exit.code.sleep.time.ms", 0);
@@ -76,7 +77,7 @@ class UpgradeTask implements ITask {
             if (cancelRequested) { state = TASK_STATE.Cancelled; note("cancelled"); return; }
             String address = machines[i].length > 1 ? machines[i][1] : machines[i][0];
             try {
-                File dir = new File(target == null ? System.getProperty("java.io.tmpdir") : target, address);
+                File dir = new File(target == null ? System.getProperty("java.io.tmpdir") : target.replace('\\', '/'), address);
                 dir.mkdirs();
                 Files.copy(pkg.toPath(), new File(dir, pkg.getName()).toPath(), StandardCopyOption.REPLACE_EXISTING);
                 note(address + ": " + pkg.getName() + " placed in " + dir);
