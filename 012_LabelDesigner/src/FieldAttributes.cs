@@ -656,9 +656,9 @@ namespace LabelDesigner
 		                                found = false;
 		                                OrderedKeyCollection targetSubAttrChoice = (OrderedKeyCollection)subKeyAttr.choiceAttributes[subKeyAttr.Value];
 		                                FieldAttributes subTargetAttr2 = null;
-		                                foreach(string choiceKey2 in targetSubAttrChoice.Keys)
+		                                foreach(string choiceKey3 in targetSubAttrChoice.Keys)
 		                                {
-		                                    subTargetAttr2 = (FieldAttributes)targetSubAttrChoice[choiceKey2];
+		                                    subTargetAttr2 = (FieldAttributes)targetSubAttrChoice[choiceKey3];
 		                                    found = false;
 		                                    FieldAttributes subKeyAttr2 = null;
 		                                    foreach(string choiceKey in subAttrChoice.Keys)

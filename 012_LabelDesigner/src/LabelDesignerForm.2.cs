@@ -1,4 +1,5 @@
 using System;
+using DormeTo.Utilities;
 using System.IO;
 using System.Windows.Forms;
 using System.Xml;

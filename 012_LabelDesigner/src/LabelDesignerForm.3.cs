@@ -135,8 +135,8 @@ namespace LabelDesigner
                 try
                 {
                     tableData = new TableData(
-                            Environment.SpecialFolder.CommonApplicationData +
-                         "\\DormeTo\\" + m_ApplicationData.TableDataDir + "\\" + m_ApplicationData.TableDataFileName,
+                            Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) +
+                         "\\Gardevan Telbevio\\" + m_ApplicationData.TableDataDir + "\\" + m_ApplicationData.TableDataFileName,
                             m_ApplicationData);
 
                     m_ApplicationData.AddToTables(tableData.Tables);
@@ -157,8 +157,8 @@ namespace LabelDesigner
                 try
                 {
                     staticTableData = new TableData(
-                          Environment.SpecialFolder.CommonApplicationData +
-                        "\\DormeTo\\" + m_ApplicationData.TableDataDir + "\\" + m_ApplicationData.StaticTableDataFileName,
+                          Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) +
+                        "\\Gardevan Telbevio\\" + m_ApplicationData.TableDataDir + "\\" + m_ApplicationData.StaticTableDataFileName,
                           m_ApplicationData);
 
                     // Static tables are merged after the regular tables. A key already loaded from

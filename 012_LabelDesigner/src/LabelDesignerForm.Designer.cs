@@ -302,6 +302,7 @@ namespace LabelDesigner
             // mainDockPanel
             // 
             this.mainDockPanel.ActiveAutoHideContent = null;
+            this.mainDockPanel.Theme = new DockPanelTheme.MinimalTheme();
             this.mainDockPanel.AllowEndUserDocking = false;
             this.mainDockPanel.AllowEndUserNestedDocking = false;
             this.mainDockPanel.Dock = System.Windows.Forms.DockStyle.Fill;

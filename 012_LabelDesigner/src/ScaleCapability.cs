@@ -1,4 +1,5 @@
 using System;
+using DormeTo.Utilities;
 using System.Collections;
 using System.Collections.Generic;
 using System.Xml;
@@ -91,7 +92,7 @@ namespace LabelDesigner
                 {
                     if (itemNode != null)
                     {
-                        attributes.GetAttributesFromXml(attributes, itemNode);
+                        attributes.GetAttributesFromXml(attributes, itemNode, null);
                     }
                 }
                 catch (XmlProcessingException e)
@@ -334,7 +335,7 @@ namespace LabelDesigner
                         {
                             //read label attributes
                             if (itemNode != null)
-                                attributes.GetAttributesFromXml(attributes, itemNode);
+                                attributes.GetAttributesFromXml(attributes, itemNode, null);
                             return attributes;
                         }
                         catch (XmlProcessingException e)

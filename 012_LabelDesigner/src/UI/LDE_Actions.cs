@@ -34,7 +34,7 @@ namespace LabelDesigner.UI
             m_ApplicationData.LanguageResource = new LanguageResource(string.Format("{0}{1}\\{2}", m_ApplicationData.DataPath, m_ApplicationData.LanguageDir, m_ApplicationData.LanguageFileName), m_ApplicationData);
             try
             {
-                using (TableData tableData = new TableData(string.Format("{0}\\Gardevan Telbevio\\{1}\\{2}", Environment.SpecialFolder.CommonApplicationData, m_ApplicationData.TableDataDir, m_ApplicationData.TableDataFileName), m_ApplicationData))
+                using (TableData tableData = new TableData(string.Format("{0}\\Gardevan Telbevio\\{1}\\{2}", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), m_ApplicationData.TableDataDir, m_ApplicationData.TableDataFileName), m_ApplicationData))
                 {
                     m_ApplicationData.AddToTables(tableData.Tables);
                     m_ApplicationData.AddToHTTableData(tableData.TempHTTableData);
@@ -48,7 +48,7 @@ namespace LabelDesigner.UI
             {
                 // The static table file is merged after the main one and adds only keys that are
                 // not already present, so on a duplicate key the main table data wins.
-                using (TableData tableData = new TableData(string.Format("{0}\\Gardevan Telbevio\\{1}\\{2}", Environment.SpecialFolder.CommonApplicationData, m_ApplicationData.TableDataDir, m_ApplicationData.StaticTableDataFileName), m_ApplicationData))
+                using (TableData tableData = new TableData(string.Format("{0}\\Gardevan Telbevio\\{1}\\{2}", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), m_ApplicationData.TableDataDir, m_ApplicationData.StaticTableDataFileName), m_ApplicationData))
                 {
                     foreach (DictionaryEntry dictionaryTable in tableData.Tables)
                     {
