@@ -181,10 +181,10 @@ namespace KeyboardDesigner
             // saved keyboard must be the current one.
             ClearUndo(GetCurrentUndoRedoID());
             // add new recent file item
-            if (FileNameUpdatedEvent != null)
+            if (DesignSaved != null)
             {
                 // Listeners receive the final file name, including any ".kbd" added above.
-                FileNameUpdatedEvent(this, new EventArgsFilename(keyboard.FileName));
+                DesignSaved(this, new EventArgsFilename(keyboard.FileName));
             }
         }
         
@@ -287,7 +287,7 @@ namespace KeyboardDesigner
                     {
                         // Monitor.Wait releases newSyncLockObj and blocks until another thread
                         // pulses it, which is expected to happen once the handle exists.
-                        Monitor.Wait(this.newSyncLockObj);
+                        Monitor.Wait(newSyncLockObj);
                     }
 
                     try
@@ -637,7 +637,7 @@ namespace KeyboardDesigner
                 }
             }
 
-            _toolStripManager = new KeyboardDesigner.UI.Forms.ToolStripManager(_toolBars);
+            _toolStripManager = new KeyboardDesigner.UI.Controls.ToolStripManager(_toolBars);
             // The toolbar layout is applied after the tool strip manager is built from _toolBars.
             _currentConfiguration.LayoutToolBars(this._toolStripManager);
 

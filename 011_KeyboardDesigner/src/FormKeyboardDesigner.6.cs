@@ -662,7 +662,7 @@ namespace KeyboardDesigner
         {
             foreach (KeyboardDesigner.UI.KeyboardUI.KeyboardTabPage page in this.tabKeyboard.Pages)
             {
-                KeyboardDesigner.UI.KeyboardUI.IKeyboard kb = this.GetKeyboardFromTabPage(page);
+                KeyboardDesigner.UI.KeyboardUI.IKeyboard kb = GetKeyboardFromTabPage(page);
                 if (kb != null)
                 {
                     // A new design is brought to the front before SaveDesign handles it.
@@ -722,7 +722,7 @@ namespace KeyboardDesigner
                     // disposed and the existing tab is brought to the front.
                     foreach (KeyboardDesigner.UI.KeyboardUI.KeyboardTabPage page in this.tabKeyboard.Pages)
                     {
-                        KeyboardDesigner.UI.KeyboardUI.IKeyboard dwd = this.GetKeyboardFromTabPage(page);
+                        KeyboardDesigner.UI.KeyboardUI.IKeyboard dwd = GetKeyboardFromTabPage(page);
                         if (dwd != null && dwd.FileName == kb.FileName)
                         {
                             kb.Dispose();//dispose the repeat keyboard before continuing

@@ -234,7 +234,7 @@ namespace KeyboardDesigner
         {
             foreach (KeyboardTabPage tabPg in tabKeyboard.Pages)
             {
-                KeyboardDocument kbDoc = GetKeyboardFromTabPage(tabPg);
+                IKeyboard kbDoc = GetKeyboardFromTabPage(tabPg);
 
                 foreach (KeyboardDocument doc in kbDoc.Designs)
                 {

@@ -8,7 +8,6 @@ using System.Windows.Forms;
 using KeyboardDesigner.BL.KB;
 using KeyboardDesigner.BL.KDUtilities;
 using KeyboardDesigner.BL.Language;
-using KeyboardDesigner.BL.Security;
 using KeyboardDesigner.UI.Controls;
 using KeyboardDesigner.UI.KeyboardUI;
 using WeifenLuo.WinFormsUI.Docking;

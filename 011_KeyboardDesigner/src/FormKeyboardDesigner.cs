@@ -32,12 +32,14 @@ namespace KeyboardDesigner
         private readonly Dictionary<KeyboardDocument, EditData> copyPasteData = new Dictionary<KeyboardDocument, EditData>();
         private EventHandler<ObjectPropertyChangedEventArgs> propChangeHandler;
         private EventHandler<ObjectPropertyChangedEventArgs> afterPropChangeHandler;
-        private UI.Forms.ToolStripManager _toolStripManager;
+        private UI.Controls.ToolStripManager _toolStripManager;
         private DockAssignmentPane dockAssignment = new DockAssignmentPane();
         private DockTreeView treeMenu = new DockTreeView();
         private List<string> autoFitProperties;
         private KeyboardKey _toolSelectedKey;
         private KDConfiguration _currentConfiguration;
+        private static readonly object newSyncLockObj = new object();
+        private readonly CustomPreviewDialog openDialog = new CustomPreviewDialog();
         private bool m_zoomFitFlag;
         private static bool m_createOpenKeyboard;
         private bool handlerAttached;
@@ -566,7 +568,7 @@ namespace KeyboardDesigner
         /// capability file fails to validate, the form is left with no keyboard and only a message
         /// is shown.
         /// </summary>
-        public FormKeyboardDesigner(string capabilityFileName, string designFile, string languageName, string featureCode, int id, string dynamicKeyboardType) : this(languageName, null, featureCode)
+        public FormKeyboardDesigner(string capabilityFileName, string designFile, string languageName, string featureCode, int id, string dynamicKeyboardType) : this(languageName, (KDConfiguration)null, featureCode)
         {
             CreateNew(capabilityFileName, designFile, languageName, id, dynamicKeyboardType);
         }
@@ -611,7 +613,7 @@ namespace KeyboardDesigner
             }
         }
 
-        public FormKeyboardDesigner(string designFile, string languageName, string featureCode) : this(languageName, null, featureCode)
+        public FormKeyboardDesigner(string designFile, string languageName, string featureCode) : this(languageName, (KDConfiguration)null, featureCode)
         {
             KDLogger.WriteEntry("Design File :" + designFile);
             EditExitingKeyboard(designFile, languageName);

@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using KeyboardDesigner.BL.KDUtilities;
+using KeyboardDesigner.BL.Language;
 using KeyboardDesigner.BL.KB;
 using KeyboardDesigner.UI.DockWindows;
 using KeyboardDesigner.UI.KeyboardUI;

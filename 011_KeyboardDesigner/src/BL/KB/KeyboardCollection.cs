@@ -175,6 +175,8 @@ namespace KeyboardDesigner.BL.KB
 		}
 
 		public event EventHandler NameChanged;
+        public IList<KeyboardKey> SelectedItems { get { return _currentDesign == null ? new List<KeyboardKey>() : _currentDesign.SelectedKeys; } }
+
         public KeyboardDocument GetKeyboardToRender()
         {
             return _currentDesign;

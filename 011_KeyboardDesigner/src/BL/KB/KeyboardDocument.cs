@@ -215,6 +215,8 @@ namespace KeyboardDesigner.BL.KB
         /// The selected keys.
         /// </value>
         [Browsable(false)]
+        public IList<KeyboardKey> SelectedItems { get { return SelectedKeys; } }
+
         public IList<KeyboardKey> SelectedKeys
         {
             // Built on each call from the keys' own Selected flags, independent of the list kept

@@ -1,3 +1,4 @@
+using DormeTo.Utilities.Controls.Renderer;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -1197,7 +1198,7 @@ namespace KeyboardDesigner.BL.KB
 		/// </summary>
         /// <param name="target">This key to be copied to this target key.</param>
         /// <param name="copyOperation">Whether to copy operation also.</param>
-		public void CopyToNormalKey(KeyboardKey target, bool copyOperation)
+		public void CopyToNormalKey(KeyboardKey target, bool copyOperation = true)
 		{
 			if (target == null)
 				return;

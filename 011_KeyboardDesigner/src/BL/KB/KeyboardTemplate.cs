@@ -187,7 +187,7 @@ namespace KeyboardDesigner.BL.KB
 							if (propName.Length < 1)
 								continue;
 							//property define
-							KDPropertyDescriptor propDef = template.Properties.AddProperty(propName, pTypeName, XMLUtils.GetAttributeValue(prop, "default", string.Empty));
+							Property propDef = template.Properties.AddProperty(propName, pTypeName, XMLUtils.GetAttributeValue(prop, "default", string.Empty));
 							propDef.Visible = XMLUtils.GetAttributeValue(prop, "visible", "false").Equals("true", StringComparison.OrdinalIgnoreCase);
 						}
 					}

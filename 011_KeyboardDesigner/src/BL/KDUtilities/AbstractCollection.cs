@@ -71,6 +71,8 @@ namespace KeyboardDesigner.BL.KDUtilities
         /// 	<para>Case in-sensitive compare - StringComparison.OrdinalIgnoreCase;</para>
         /// </param>
         /// <returns>T</returns>
+        public T LookUp(string objName) { return LookUp(objName, StringComparison.CurrentCulture); }
+
         public virtual T LookUp(string objName, StringComparison comparisonType)
         {
             // CurrentCulture, InvariantCulture and Ordinal all go through List.Contains, which

@@ -87,6 +87,8 @@ namespace KeyboardDesigner.BL.KDUtilities
 		/// </summary>
 		/// <param name="messageToTranslate">The message to translate.</param>
 		/// <param name="messageToAppend">The message to append.</param>
+		public static void RaiseError(string messageToTranslate) { RaiseError(messageToTranslate, string.Empty); }
+
 		public static void RaiseError(string messageToTranslate, string messageToAppend)
 		{
 			RaiseError(messageToTranslate, messageToAppend, null, null);

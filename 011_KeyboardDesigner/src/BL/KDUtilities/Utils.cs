@@ -1,3 +1,4 @@
+using NativeMethods = DormeTo.Utilities.NativeMethods;
 using System;
 using System.Collections.Generic;
 using System.Drawing;

@@ -45,6 +45,7 @@ return defaultValue;
 /// Attribute name as declared in the xsd schema
 /// Default value if none is found
 /// The value of the attribute node found
+public static string GetAttributeValue(XmlNode node, string attributeName) { return GetAttributeValue(node, attributeName, string.Empty); }
 public static string GetAttributeValue(XmlNode node, string attributeName, string defaultValue)
 {
 string value = defaultValue;
@@ -64,6 +65,7 @@ return value;
 /// The XmlNode to extract the attribute name from
 /// Default value if none is found
 /// The value of the node found
+public static string GetNodeValue(XmlNode node) { return GetNodeValue(node, string.Empty); }
 public static string GetNodeValue(XmlNode node, string defaultValue)
 {
 string value = defaultValue;

@@ -1,3 +1,4 @@
+using DormeTo.Utilities.Controls.Ribbon;
 using KeyboardDesigner.BL.Language;
 using KeyboardDesigner.Properties;
 using KeyboardDesigner.UI.Ribbon;

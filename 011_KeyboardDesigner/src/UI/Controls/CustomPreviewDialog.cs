@@ -1,3 +1,6 @@
+using SetWindowPosFlags = DormeTo.Utilities.SetWindowPosFlags;
+using NativeMethods = DormeTo.Utilities.NativeMethods;
+using DormeTo.Utilities.Controls.Renderer;
 using KeyboardDesigner.BL.KB;
 using KeyboardDesigner.BL.KDUtilities;
 using KeyboardDesigner.BL.Language;

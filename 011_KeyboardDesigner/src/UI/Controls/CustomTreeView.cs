@@ -1,3 +1,4 @@
+using DormeTo.Utilities.Controls.Renderer;
 using System;
 using System.ComponentModel;
 using System.Drawing;

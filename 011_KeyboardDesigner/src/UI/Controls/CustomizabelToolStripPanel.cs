@@ -1,5 +1,6 @@
 #region
 
+using NativeMethods = DormeTo.Utilities.NativeMethods;
 using System;
 using System.Drawing;
 using System.Drawing.Drawing2D;

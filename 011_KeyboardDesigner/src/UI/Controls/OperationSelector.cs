@@ -1,3 +1,4 @@
+using NativeMethods = DormeTo.Utilities.NativeMethods;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -54,6 +55,8 @@ namespace KeyboardDesigner.UI.Controls
 				m_OperationType = type;
 				m_oprationId = operationId;
             }
+
+			public static readonly LastOperationClass NoOperation = new LastOperationClass(LastOperationType.Operation, 0);
 
 			public static implicit operator LastOperationClass(int value)
 			{

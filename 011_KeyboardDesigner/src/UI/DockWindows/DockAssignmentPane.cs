@@ -1,3 +1,4 @@
+using NativeMethods = DormeTo.Utilities.NativeMethods;
 using KeyboardDesigner.BL;
 using KeyboardDesigner.BL.KB;
 using KeyboardDesigner.BL.KDUtilities;
@@ -27,6 +28,10 @@ namespace KeyboardDesigner.UI.DockWindows
         /// Sort items by their descriptions
         /// </summary>
         ByName,
+        /// <summary>
+        /// Sort items by their operation id
+        /// </summary>
+        ByOperationID,
     }
 
     /// <summary>

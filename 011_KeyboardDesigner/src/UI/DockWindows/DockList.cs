@@ -6,7 +6,6 @@ using KeyboardDesigner.UI.Forms;
 using KeyboardDesigner.BL;
 using KeyboardDesigner.BL.Language;
 using System.ComponentModel;
-using KeyboardDesigner.Resource;
 using System.Threading;
 namespace KeyboardDesigner.UI.DockWindows
 {
@@ -14,7 +13,7 @@ namespace KeyboardDesigner.UI.DockWindows
     /// Docked panel listing submenus of the current menu that sit on no key. Each node's Tag holds
     /// its KeyboardDocument.
     /// </summary>
-    partial internal class DockList : DockContent
+    internal partial class DockList : DockContent
     {
         bool dragAbort = false;
         [Localizable(true)]

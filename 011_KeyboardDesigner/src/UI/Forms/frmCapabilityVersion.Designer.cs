@@ -1,3 +1,4 @@
+using DormeTo.Utilities.Controls.Ribbon;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -49,7 +50,7 @@ namespace KeyboardDesigner.UI.Forms
 		{
             this.tableLayoutPanel1 = new System.Windows.Forms.TableLayoutPanel();
             this.btnclose = new KeyboardDesigner.UI.Ribbon.RibbonButton();
-            this.dgscalecapability = new KeyboardDesigner.UI.Ribbon.RibbonGrid();
+            this.dgscalecapability = new DormeTo.Utilities.Controls.Ribbon.RibbonGrid();
             this.scale = new System.Windows.Forms.DataGridViewTextBoxColumn();
             this.version = new System.Windows.Forms.DataGridViewTextBoxColumn();
             this.fversion = new System.Windows.Forms.DataGridViewTextBoxColumn();

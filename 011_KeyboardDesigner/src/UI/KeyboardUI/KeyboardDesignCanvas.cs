@@ -1,3 +1,4 @@
+using DormeTo.Utilities.Controls.Renderer;
 using KeyboardDesigner.BL;
 using KeyboardDesigner.BL.KB;
 using KeyboardDesigner.BL.KDUtilities;

@@ -1,3 +1,4 @@
+using DormeTo.Utilities.Controls.Renderer;
 using System;
 using System.Drawing;
 using System.Drawing.Drawing2D;

@@ -1,3 +1,4 @@
+using NativeMethods = DormeTo.Utilities.NativeMethods;
 using System;
 using System.Windows.Forms;
 using System.Drawing;
@@ -134,7 +135,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
             page.Show(dockPanelMain, DockState.Document);
             // Pane is only available once the page has been shown in the DockPanel. So this
             // subscription must come after Show.
-            page.Pane.BeforeMouseDown += new EventHandler(Pane_BeforeMouseDown);
+            page.Pane.TabStripControl.MouseDown += new MouseEventHandler(Pane_BeforeMouseDown);
             return page;
         }
 
@@ -193,7 +194,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
             // Removing a newly built delegate unsubscribes Pane_BeforeMouseDown, because delegates
             // to the same method on the same instance compare equal. This must run before
             // page.Dispose(), while page.Pane is still reachable.
-            page.Pane.BeforeMouseDown -= new EventHandler(Pane_BeforeMouseDown);
+            page.Pane.TabStripControl.MouseDown -= new MouseEventHandler(Pane_BeforeMouseDown);
             //Remove the page first and get the current id
             int curId = this._pages.IndexOf(page);
             // The index is taken before removal, so after removal it points at the page that

@@ -1,3 +1,4 @@
+using DormeTo.Utilities.Controls.Ribbon;
 using System;
 using System.Drawing;
 using System.Drawing.Imaging;

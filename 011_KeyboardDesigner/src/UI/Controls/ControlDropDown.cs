@@ -1,0 +1,164 @@
+using System;
+using System.Drawing;
+using System.Windows.Forms;
+using KeyboardDesigner.UI.KeyboardUI;
+
+namespace KeyboardDesigner.UI.Controls
+{
+    /// <summary>A drop-down that shows a hosted control and closes when the control is done.</summary>
+    internal interface IControlDropDownHost
+    {
+        void CloseDropDown();
+    }
+
+    /// <summary>A control shown in a drop-down (colour, alignment, operation pickers).</summary>
+    internal interface IControlDropDownButton
+    {
+        Control GetUIControl(IControlDropDownHost host);
+        void ResizeUIControl();
+        void ResizeUIControl(int suggestedWidth);
+    }
+
+    /// <summary>A tool strip drop-down button whose drop-down holds the UIControl.</summary>
+    internal class ToolStripControlDropDownButton : ToolStripDropDownButton, IControlDropDownHost
+    {
+        private IControlDropDownButton _uiControl;
+        private readonly ToolStripDropDown _dropDown = new ToolStripDropDown();
+
+        public ToolStripControlDropDownButton()
+        {
+            DropDown = _dropDown;
+        }
+
+        public IControlDropDownButton UIControl
+        {
+            get { return _uiControl; }
+            set
+            {
+                _uiControl = value;
+                _dropDown.Items.Clear();
+                if (value != null)
+                {
+                    Control child = value.GetUIControl(this);
+                    if (child != null)
+                        _dropDown.Items.Add(new ToolStripControlHost(child) { AutoSize = true, Margin = Padding.Empty, Padding = Padding.Empty });
+                }
+            }
+        }
+
+        public void CloseDropDown()
+        {
+            _dropDown.Close();
+        }
+    }
+
+    internal class ValueChangedEventArgs : EventArgs
+    {
+        public ValueChangedEventArgs(int value) { Value = value; }
+        public int Value { get; private set; }
+    }
+
+    internal class ZoomChangedEventArgs : EventArgs
+    {
+        public ZoomChangedEventArgs(ZoomAction action, float zoomValue) { Action = action; ZoomValue = zoomValue; }
+        public ZoomAction Action { get; private set; }
+        public float ZoomValue { get; private set; }
+    }
+
+    /// <summary>
+    /// A labelled number box (font size, border width, padding, corner radius). With ConvertUnit the
+    /// shown number is in the user's display unit and Value stays in the capability's unit.
+    /// </summary>
+    internal class ToolStripNumericCombo : ToolStripComboBox
+    {
+        private int? _value;
+        private bool _setting;
+
+        public event EventHandler<ValueChangedEventArgs> ValueChanged;
+
+        public ToolStripNumericCombo()
+        {
+            ComboBox.DropDownStyle = ComboBoxStyle.DropDown;
+            ComboBox.SelectedIndexChanged += (s, e) => Commit();
+            ComboBox.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) Commit(); };
+            ComboBox.Leave += (s, e) => Commit();
+        }
+
+        public bool ConvertUnit { get; set; }
+
+        public FormKeyboardDesigner MainForm { get; set; }
+
+        /// <summary>The number shown; null shows an empty box (several keys with different values).</summary>
+        public int? Value
+        {
+            get { return _value; }
+            set
+            {
+                _value = value;
+                _setting = true;
+                ComboBox.Text = value.HasValue ? value.Value.ToString(BL.KDUtilities.KDGlobal.FormatProvider) : string.Empty;
+                _setting = false;
+            }
+        }
+
+        /// <summary>Fills the drop-down with the given choices.</summary>
+        public void LoadComboItems(int[] values)
+        {
+            ComboBox.Items.Clear();
+            foreach (int i in values)
+                ComboBox.Items.Add(i.ToString(BL.KDUtilities.KDGlobal.FormatProvider));
+        }
+
+        private void Commit()
+        {
+            int parsed;
+            if (_setting || !int.TryParse(ComboBox.Text, out parsed) || (_value.HasValue && _value.Value == parsed))
+                return;
+            _value = parsed;
+            if (ValueChanged != null)
+                ValueChanged(this, new ValueChangedEventArgs(parsed));
+        }
+    }
+
+    /// <summary>The zoom box: a percentage or one of the fit choices.</summary>
+    internal class ToolStripZoomSelector : ToolStripComboBox
+    {
+        private static readonly string[] Fits = { "FIT WIDTH", "FIT HEIGHT", "FIT PAGE" };
+        private bool _setting;
+
+        public event EventHandler<ZoomChangedEventArgs> ZoomChanged;
+
+        public ToolStripZoomSelector()
+        {
+            ComboBox.DropDownStyle = ComboBoxStyle.DropDown;
+            foreach (string z in new[] { "10%", "25%", "50%", "75%", "100%", "150%", "200%", "500%" })
+                ComboBox.Items.Add(z);
+            ComboBox.Items.AddRange(Fits);
+            ComboBox.SelectedIndexChanged += (s, e) => Commit();
+            ComboBox.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) Commit(); };
+        }
+
+        /// <summary>Shows a zoom percentage without raising ZoomChanged.</summary>
+        public void SetValue(float percent)
+        {
+            _setting = true;
+            ComboBox.Text = ((int)Math.Round(percent)).ToString(BL.KDUtilities.KDGlobal.FormatProvider) + "%";
+            _setting = false;
+        }
+
+        private void Commit()
+        {
+            if (_setting || ZoomChanged == null)
+                return;
+            int fit = Array.IndexOf(Fits, ComboBox.Text);
+            if (fit >= 0)
+            {
+                ZoomChanged(this, new ZoomChangedEventArgs(fit == 0 ? ZoomAction.FITWIDTH : fit == 1 ? ZoomAction.FITHEIGHT : ZoomAction.FITPAGE, 0));
+                return;
+            }
+            float percent;
+            if (float.TryParse(ComboBox.Text.Trim().TrimEnd('%'), System.Globalization.NumberStyles.Float, BL.KDUtilities.KDGlobal.FormatProvider, out percent) && percent > 0)
+                ZoomChanged(this, new ZoomChangedEventArgs(ZoomAction.EXACT, percent));
+        }
+    }
+}
