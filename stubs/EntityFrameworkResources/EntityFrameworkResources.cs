@@ -35,7 +35,9 @@ namespace EntityFrameworkResources
             {
                 if (m_EntityFramework == null)
                 {
-                    string path = Path.Combine(Path.GetDirectoryName(own.Location), "EntityFramework.dll");
+                    // The original folder, not a shadow copy's, holds the package's EntityFramework.dll.
+                    string path = Path.Combine(Path.GetDirectoryName(new Uri(own.CodeBase).LocalPath), "EntityFramework.dll");
+                    if (!File.Exists(path)) path = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EntityFramework.dll");
                     if (!File.Exists(path)) return null;
                     m_EntityFramework = Assembly.LoadFrom(path);
                 }

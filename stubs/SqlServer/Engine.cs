@@ -207,7 +207,7 @@ namespace SqlServerStandIn
                 case "BULK":
                     throw new SqlError(4860, "BULK INSERT is not supported by the SQL Server stand-in.");
                 case "ALTER":
-                    if (s.Any(t => t.Upper == "CONSTRAINT") && s.Any(t => t.Upper == "CHECK"))
+                    if (s.Any(t => t.Upper == "CONSTRAINT") && s.Any(t => t.Upper == "CHECK" || t.Upper == "NOCHECK"))
                     {
                         w.Done(done, moreFlag, 0, 0);
                         return;
@@ -417,7 +417,9 @@ namespace SqlServerStandIn
             var declared = new bool[n];
             for (int i = 0; i < n; i++)
             {
-                var c = new ResultColumn { Name = reader.GetName(i) };
+                // An unnamed expression has no column name in SQL Server.
+                string name = reader.GetName(i);
+                var c = new ResultColumn { Name = name.IndexOfAny(new[] { '(', ' ' }) >= 0 ? "" : name };
                 declared[i] = Declared(reader.GetDataTypeName(i), c);
                 columns.Add(c);
             }
@@ -495,9 +497,15 @@ namespace SqlServerStandIn
                 c.Kind = present.All(v => System.Convert.ToInt64(v) >= int.MinValue && System.Convert.ToInt64(v) <= int.MaxValue) ? ColumnKind.Int : ColumnKind.BigInt;
             else if (present.All(v => v is double || v is float || v is long || v is int)) c.Kind = ColumnKind.Float;
             else if (present.All(v => v is decimal)) c.Kind = ColumnKind.Decimal;
-            else if (present.All(v => v is DateTime)) c.Kind = ColumnKind.DateTime;
+            else if (present.All(v => v is DateTime || (v is string && IsDate((string)v)))) c.Kind = ColumnKind.DateTime;
             else if (present.All(v => v is byte[])) c.Kind = ColumnKind.VarBinary;
             else c.Kind = ColumnKind.NVarChar;
+        }
+
+        private static bool IsDate(string v)
+        {
+            DateTime parsed;
+            return v.Length >= 19 && v[4] == '-' && v[10] == ' ' && DateTime.TryParseExact(v, new[] { "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm:ss.fff" }, Inv, DateTimeStyles.None, out parsed);
         }
 
         private static object ToColumnValue(ResultColumn c, object v)
