@@ -1,0 +1,38 @@
+using System.IO;
+using System.Windows.Forms;
+using DormeTo.Utilities.Language;
+using Xunit;
+
+public class LanguageCollectionTests
+{
+    private static string WriteFile(string xml)
+    {
+        string file = Path.GetTempFileName();
+        File.WriteAllText(file, xml);
+        return file;
+    }
+
+    [Fact]
+    public void LoadLanguageFile_ThenTranslate_ChangesTheFormsTexts()
+    {
+        var manager = LanguageManagerCollection.GetCreateLanguageManager("Tests.Translate");
+        string file = WriteFile("<languages><language name='Deutsch'><translations type='screen_texts'><text value='NEXT' translation='WEITER'/></translations></language></languages>");
+        Assert.True(manager.LoadLanguageFile(file).Success);
+        using (var form = new Form())
+        {
+            var button = new Button { Text = "&Next..." };
+            form.Controls.Add(button);
+            manager.Translate(form);
+            Assert.Equal("&WEITER...", button.Text);
+        }
+    }
+
+    [Fact]
+    public void LoadLanguageFile_OutsideTheSchema_Fails()
+    {
+        var manager = LanguageManagerCollection.GetCreateLanguageManager("Tests.Schema");
+        var result = manager.LoadLanguageFile(WriteFile("<languages><language name='Deutsch'><text value='NEXT'/></language></languages>"));
+        Assert.False(result.Success);
+        Assert.Equal("FAILED SCHEMA VALIDATION.", result.Message);
+    }
+}
