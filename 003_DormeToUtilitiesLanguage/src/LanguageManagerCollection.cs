@@ -43,6 +43,7 @@ namespace DormeTo.Utilities.Language
                 if (!m_factory.ContainsMember(uniqueId, StringComparison.OrdinalIgnoreCase))
                 {
                     LanguageCollection mgr = new LanguageCollection(uniqueId);
+                    mgr.LanguageChangedForFactory += mgr_LanguageChangedForFactory;
                     m_factory.Add(mgr);
                 }
                 // Indexed by the id just checked or added, so the lookup always finds a manager.

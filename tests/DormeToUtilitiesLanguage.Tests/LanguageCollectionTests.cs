@@ -35,4 +35,16 @@ public class LanguageCollectionTests
         Assert.False(result.Success);
         Assert.Equal("FAILED SCHEMA VALIDATION.", result.Message);
     }
+
+    [Fact]
+    public void SetLanguage_IsFollowedByTheOtherManagers()
+    {
+        string file = WriteFile("<languages><language name='English'/><language name='Deutsch'/></languages>");
+        var first = LanguageManagerCollection.GetCreateLanguageManager("Tests.First");
+        var second = LanguageManagerCollection.GetCreateLanguageManager("Tests.Second");
+        first.LoadLanguageFile(file);
+        second.LoadLanguageFile(file);
+        first.SetLanguage("Deutsch");
+        Assert.Equal("Deutsch", second.CurrentLanguage.Name);
+    }
 }
