@@ -19,7 +19,7 @@ namespace KeyboardDesigner.BL
         /// Resolved once at type load; the watcher handler compares event paths against these full
         /// paths without regard to case.
         /// </summary>
-        private static String dynamicFileName = Utils.GetFile(PathDir.TABLES, "Dynamic_Tables.xml");
+        private static String dynamicFileName = Utils.GetFile(PathDir.TABLES, "dynamic_tables.xml");
         private static String staticFileName = Utils.GetFile(PathDir.TABLES, "Static_Tables.xml");
         /// <summary>
         /// Holds the last hex hash of the dynamic file. It is reset to empty when the file is
@@ -108,7 +108,7 @@ namespace KeyboardDesigner.BL
                 _loadedTables.ClearAll(true);
 
                 // Load dynamic tables from Dynamic_Tables.xml
-                dynamicKBD = LoadTablesFile("Dynamic_Tables.xml");
+                dynamicKBD = LoadTablesFile("dynamic_tables.xml");
 
                 // If dynamic tables could not be loaded then load tables from Static_Tables.xml
                 if (!dynamicKBD.Success)

@@ -349,7 +349,7 @@ namespace KeyboardDesigner.BL.KDUtilities
         {
             // Only the bare file name is kept, so any folder in fileName is dropped and the file
             // is always looked for in the chosen directory.
-            return GetPath(dir) + "\\" + FilterFileName(fileName);
+            return Path.Combine(GetPath(dir), FilterFileName(fileName));
         }
         public static String GetPath(PathDir dir)
         {
@@ -358,7 +358,7 @@ namespace KeyboardDesigner.BL.KDUtilities
             string path = Assembly.GetExecutingAssembly().Location;
             if (path != null)
             {
-                path = path.Substring(0, path.LastIndexOf("\\", StringComparison.CurrentCultureIgnoreCase));
+                path = Path.GetDirectoryName(path);
             }
 
             switch (dir)
@@ -392,6 +392,7 @@ namespace KeyboardDesigner.BL.KDUtilities
 
             // Every call creates the folder if it is missing, so a plain path lookup can have the
             // side effect of making directories.
+            path = path.Replace('\\', Path.DirectorySeparatorChar);
             CreateDirectory(path);
 
             return path;

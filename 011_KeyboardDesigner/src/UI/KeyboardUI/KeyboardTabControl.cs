@@ -690,6 +690,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
             this.dockPanelMain.ActiveAutoHideContent = null;
             this.dockPanelMain.Dock = System.Windows.Forms.DockStyle.Fill;
             this.dockPanelMain.DocumentStyle = WeifenLuo.WinFormsUI.Docking.DocumentStyle.DockingWindow;
+            this.dockPanelMain.Theme = new DockPanelTheme.MinimalTheme();
             this.dockPanelMain.Location = new System.Drawing.Point(0, 34);
             this.dockPanelMain.Margin = new System.Windows.Forms.Padding(0);
             this.dockPanelMain.Name = "dockPanelMain";
