@@ -18,6 +18,7 @@ namespace DevExpress.XtraEditors
     public enum HotTrackSelectMode { SelectItemOnHotTrack, SelectItemOnHotTrackEx, SelectItemOnClick }
     public enum LabelAutoSizeMode { Default, None, Horizontal, Vertical }
     public enum LabelLineOrientation { Default, Horizontal, Vertical }
+    public enum ExportMode { Default, Value, DisplayText }
     public enum ButtonStyle { Default, Simple, Flat, HotFlat, UltraFlat, Style3D, Office2003 }
 
     /// <summary>A shared source of appearance for editors (plain state in the stand-in).</summary>
@@ -183,7 +184,8 @@ namespace DevExpress.XtraEditors
     {
         public IStyleController StyleController { get; set; }
         private RepositoryItem properties;
-        private object editValue;
+        protected object fEditValue;
+        protected object fOldEditValue;
         private bool updating;
         private ToolTip toolTip;
 
@@ -216,7 +218,7 @@ namespace DevExpress.XtraEditors
         private string toolTipText;
         public ToolTipIconType ToolTipIconType { get; set; }
         public string ToolTipTitle { get; set; }
-        public object OldEditValue { get; private set; }
+        public object OldEditValue { get { return fOldEditValue; } }
         public bool IsEditorActive { get { return ContainsFocus; } }
         public virtual bool IsNeededKey(KeyEventArgs e) { return properties.IsNeededKeyInternal(e.KeyData); }
         public virtual bool DoValidate() { var e = new CancelEventArgs(); OnValidating(e); if (!e.Cancel) OnValidated(EventArgs.Empty); return !e.Cancel; }
@@ -232,19 +234,19 @@ namespace DevExpress.XtraEditors
         [Bindable(true)]
         public virtual object EditValue
         {
-            get { return editValue; }
+            get { return fEditValue; }
             set { SetEditValue(value, false); }
         }
-        public virtual string DisplayText { get { return properties.GetDisplayText(this, editValue); } }
+        public virtual string DisplayText { get { return properties.DisplayTextFor(this, fEditValue); } }
         internal bool SetEditValue(object value, bool fromUser)
         {
-            if (value is DBNull && editValue is DBNull) return true;
-            if (Equals(value, editValue)) { if (!fromUser) UpdateDisplay(); return true; }
-            var changing = new ChangingEventArgs(editValue, value);
+            if (value is DBNull && fEditValue is DBNull) return true;
+            if (Equals(value, fEditValue)) { if (!fromUser) UpdateDisplay(); return true; }
+            var changing = new ChangingEventArgs(fEditValue, value);
             properties.RaiseEditValueChanging(this, changing);
             if (changing.Cancel) { UpdateDisplay(); return false; }
-            OldEditValue = editValue;
-            editValue = changing.NewValue;
+            fOldEditValue = fEditValue;
+            fEditValue = changing.NewValue;
             if (fromUser) IsModified = true;
             if (!fromUser || !Equals(changing.NewValue, value)) UpdateDisplay();
             OnEditValueChanged();
@@ -299,10 +301,10 @@ namespace DevExpress.XtraEditors
         {
             if (updating) return;
             updating = true;
-            try { ShowValue(editValue); }
+            try { ShowValue(EditValue); }
             finally { updating = false; }
         }
-        protected virtual void ShowValue(object value) { if (Inner != null) Inner.Text = properties.GetDisplayText(this, value); }
+        protected virtual void ShowValue(object value) { if (Inner != null) Inner.Text = properties.DisplayTextFor(this, value); }
         /// <summary>Called by the hosted control when the user changes it.</summary>
         protected void UserChanged(object value)
         {
@@ -327,10 +329,36 @@ namespace DevExpress.XtraEditors
             var box = new TextBox();
             box.TextChanged += (s, e) => { if (!Updating && TextAccepted(box.Text)) UserChanged(box.Text); };
             box.KeyPress += (s, e) => { if (!char.IsControl(e.KeyChar) && !Properties.Mask.AcceptsPartial(box.Text.Remove(box.SelectionStart, box.SelectionLength).Insert(box.SelectionStart, e.KeyChar.ToString()))) e.Handled = true; };
-            box.Validating += (s, e) => { if (!Properties.Mask.Accepts(box.Text)) e.Cancel = true; };
+            box.Validating += (s, e) => { if (MaskManager == null && !Properties.Mask.Accepts(box.Text)) e.Cancel = true; };
             return box;
         }
-        private bool TextAccepted(string text) { return Properties.Mask.AcceptsPartial(text); }
+        private bool TextAccepted(string text) { return maskManager == null && Properties.Mask.AcceptsPartial(text); }
+        private DevExpress.Data.Mask.MaskManager maskManager;
+        /// <summary>The mask manager of date-time masks; text is then read when editing ends (Enter or leaving).</summary>
+        protected virtual DevExpress.Data.Mask.MaskManager CreateMaskManager(DevExpress.XtraEditors.Mask.MaskProperties mask)
+        {
+            if (mask.MaskType != DevExpress.XtraEditors.Mask.MaskType.DateTime && mask.MaskType != DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret) return null;
+            return new DevExpress.Data.Mask.DateTimeMaskManagerCore(mask.EditMask, false, mask.Culture ?? System.Globalization.CultureInfo.CurrentCulture, true);
+        }
+        private DevExpress.Data.Mask.MaskManager MaskManager { get { return maskManager ?? (maskManager = CreateMaskManager(Properties.Mask)); } }
+        protected override void ShowValue(object value)
+        {
+            var m = value == null || value == DBNull.Value || (Properties.HasCustomDisplayText) ? null : MaskManager;
+            if (m != null && MaskBox != null && (value is DateTime || value is TimeSpan)) { m.SetInitialEditValue(value); MaskBox.Text = m.DisplayText; }
+            else base.ShowValue(value);
+        }
+        private void CommitMaskedText()
+        {
+            var m = MaskManager;
+            if (m == null || MaskBox == null || Updating || Properties.ReadOnly) return;
+            m.SetInitialEditValue(EditValue);
+            m.SetInitialEditText(MaskBox.Text);
+            var v = m.GetCurrentEditValue();
+            if (v != null) UserChanged(v);
+            UpdateDisplay();
+        }
+        protected override void OnLeave(EventArgs e) { CommitMaskedText(); base.OnLeave(e); }
+        protected override void OnKeyDown(KeyEventArgs e) { if (e.KeyCode == Keys.Enter) CommitMaskedText(); base.OnKeyDown(e); }
         protected TextBox MaskBox { get { return Inner as TextBox; } }
         protected override void OnPropertiesChanged()
         {
@@ -483,7 +511,7 @@ namespace DevExpress.XtraEditors
             if (combo == null) return;
             int index = IndexOfValue(value);
             if (index >= 0 && index < combo.Items.Count) combo.SelectedIndex = index;
-            else { combo.SelectedIndex = -1; if (combo.DropDownStyle == ComboBoxStyle.DropDown) combo.Text = Properties.GetDisplayText(this, value); }
+            else { combo.SelectedIndex = -1; if (combo.DropDownStyle == ComboBoxStyle.DropDown) combo.Text = Properties.DisplayTextFor(this, value); }
         }
         protected override void OnPropertiesChanged()
         {
@@ -608,26 +636,13 @@ namespace DevExpress.XtraEditors
         protected override void OnPropertiesChanged() { base.OnPropertiesChanged(); if (Picker != null) Picker.Enabled = Enabled && !Properties.ReadOnly; }
     }
 
+    /// <summary>A time shown and typed through the item's date-time mask (EditValue is a DateTime).</summary>
     public class TimeEdit : ButtonEdit
     {
         protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemTimeEdit(); }
         public new RepositoryItemTimeEdit Properties { get { return (RepositoryItemTimeEdit)base.Properties; } }
-        public TimeEdit() { foreach (Control c in Controls) if (c is FlowLayoutPanel) { Controls.Remove(c); break; } base.EditValue = DateTime.Today; }
-        protected override Control CreateInnerControl()
-        {
-            var picker = new DateTimePicker { Format = DateTimePickerFormat.Time, ShowUpDown = true };
-            picker.ValueChanged += (s, e) => { if (!Updating) UserChanged(picker.Value); };
-            return picker;
-        }
-        private DateTimePicker Picker { get { return Inner as DateTimePicker; } }
+        public TimeEdit() { foreach (Control c in Controls) if (c is FlowLayoutPanel) { Controls.Remove(c); break; } fEditValue = DateTime.Today; UpdateDisplay(); }
         public DateTime Time { get { return EditValue is DateTime d ? d : DateTime.MinValue; } set { EditValue = value; } }
-        protected override void ShowValue(object value)
-        {
-            if (Picker == null) return;
-            if (value is DateTime d && d >= Picker.MinDate && d <= Picker.MaxDate) Picker.Value = d;
-            else if (value is TimeSpan t) Picker.Value = DateTime.Today + t;
-        }
-        protected override void OnPropertiesChanged() { base.OnPropertiesChanged(); if (Picker != null) Picker.Enabled = Enabled && !Properties.ReadOnly; }
     }
 
     /// <summary>Shows the colour; its button opens a ColorDialog.</summary>
@@ -778,6 +793,42 @@ namespace DevExpress.XtraEditors
         protected override void ShowValue(object value) { foreach (RadioButton rb in panel.Controls) rb.Checked = Equals(((RadioGroupItem)rb.Tag).Value, value); }
         public int SelectedIndex { get { return Properties.Items.GetItemIndexByValue(EditValue); } set { EditValue = value >= 0 && value < Properties.Items.Count ? Properties.Items[value].Value : null; } }
         public event EventHandler SelectedIndexChanged { add { Properties.SelectedIndexChanged += value; } remove { Properties.SelectedIndexChanged -= value; } }
+    }
+
+    /// <summary>A slider over the item's Minimum..Maximum; EditValue is the position.</summary>
+    public class TrackBarControl : BaseEdit
+    {
+        protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemTrackBar(); }
+        public new RepositoryItemTrackBar Properties { get { return (RepositoryItemTrackBar)base.Properties; } }
+        private TrackBar Bar { get { return Inner as TrackBar; } }
+        public TrackBarControl()
+        {
+            var bar = new TrackBar { TickStyle = TickStyle.BottomRight };
+            bar.ValueChanged += (s, e) => { if (!Updating) UserChanged(bar.Value); };
+            fEditValue = 0;
+            SetInner(bar);
+        }
+        protected override Size DefaultEditSize { get { return new Size(104, 45); } }
+        public int Value { get { try { return Convert.ToInt32(EditValue ?? 0); } catch { return 0; } } set { EditValue = value; } }
+        protected override void ShowValue(object value)
+        {
+            var b = Bar;
+            if (b == null) return;
+            int v; try { v = Convert.ToInt32(value ?? 0); } catch { v = 0; }
+            b.Value = Math.Max(b.Minimum, Math.Min(b.Maximum, v));
+        }
+        protected override void OnPropertiesChanged()
+        {
+            base.OnPropertiesChanged();
+            var b = Bar;
+            if (b == null) return;
+            b.Minimum = Math.Min(Properties.Minimum, Properties.Maximum);
+            b.Maximum = Math.Max(Properties.Minimum, Properties.Maximum);
+            b.TickFrequency = Math.Max(1, Properties.TickFrequency);
+            b.Enabled = Enabled && !Properties.ReadOnly;
+            if (Properties.ShowValueToolTip) ToolTip = Convert.ToString(Value);
+            UpdateDisplay();
+        }
     }
 
     public class ListBoxControl : ListBox

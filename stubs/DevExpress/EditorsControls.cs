@@ -122,6 +122,15 @@ namespace DevExpress.XtraEditors.Controls
     }
     public delegate void ConvertEditValueEventHandler(object sender, ConvertEditValueEventArgs e);
 
+    public class GetNotInListValueEventArgs : EventArgs
+    {
+        public GetNotInListValueEventArgs(string fieldName, int recordIndex) { FieldName = fieldName; RecordIndex = recordIndex; }
+        public string FieldName { get; }
+        public int RecordIndex { get; }
+        public object Value { get; set; }
+    }
+    public delegate void GetNotInListValueEventHandler(object sender, GetNotInListValueEventArgs e);
+
     public class ListBoxItem
     {
         public ListBoxItem() { }
@@ -187,11 +196,13 @@ namespace DevExpress.XtraEditors.Controls
         public string FormatString { get; set; }
         public HorzAlignment Alignment { get; set; }
         public DevExpress.Data.ColumnSortOrder SortOrder { get; set; }
+        public DefaultBoolean AllowSort { get; set; }
     }
     public class LookUpColumnInfoCollection : Collection<LookUpColumnInfo>
     {
         public void AddRange(LookUpColumnInfo[] columns) { foreach (var c in columns) Add(c); }
         public LookUpColumnInfo this[string fieldName] { get { foreach (var c in this) if (c.FieldName == fieldName) return c; return null; } }
+        public int VisibleIndexOf(LookUpColumnInfo column) { int i = 0; foreach (var c in this) { if (c == column) return c.Visible ? i : -1; if (c.Visible) i++; } return -1; }
     }
 
     /// <summary>Items list shared by combo editors; Changed lets the owning editor refill itself.</summary>
@@ -279,6 +290,13 @@ namespace DevExpress.XtraEditors.Mask
         public bool SaveLiteral { get; set; } = true;
         public AutoCompleteType AutoComplete { get; set; }
         public System.Globalization.CultureInfo Culture { get; set; }
+        public void Assign(MaskProperties source)
+        {
+            if (source == null) return;
+            MaskType = source.MaskType; EditMask = source.EditMask; UseMaskAsDisplayFormat = source.UseMaskAsDisplayFormat; BeepOnError = source.BeepOnError;
+            PlaceHolder = source.PlaceHolder; ShowPlaceHolders = source.ShowPlaceHolders; IgnoreMaskBlank = source.IgnoreMaskBlank; SaveLiteral = source.SaveLiteral;
+            AutoComplete = source.AutoComplete; Culture = source.Culture;
+        }
 
         /// <summary>Whether the text is accepted by the mask (enough to accept the values the code gives).</summary>
         internal bool Accepts(string text)
@@ -304,6 +322,14 @@ namespace DevExpress.XtraEditors.Mask
             }
             return true;
         }
+    }
+}
+
+namespace DevExpress.XtraEditors.Mask
+{
+    public class TimeEditMaskProperties : MaskProperties
+    {
+        public TimeEditMaskProperties() { MaskType = MaskType.DateTime; EditMask = "T"; }
     }
 }
 

@@ -197,6 +197,8 @@ namespace DevExpress.XtraGrid.Columns
         public UnboundColumnType UnboundType { get; set; }
         public string UnboundExpression { get; set; }
         public FixedStyle Fixed { get; set; }
+        public int ImageIndex { get; set; } = -1;
+        public ShowButtonModeEnum ShowButtonMode { get; set; }
         public object Tag { get; set; }
         public Image Image { get; set; }
         public Type ColumnType { get; internal set; } = typeof(object);

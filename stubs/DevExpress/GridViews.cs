@@ -376,9 +376,10 @@ namespace DevExpress.XtraGrid.Views.Base
             var c = Grid.Columns[e.ColumnIndex].Tag as GridColumn;
             if (c == null) return;
             object value = GetRowCellValue(e.RowIndex, c);
-            if (!(c.ColumnEdit is RepositoryItemCheckEdit) && !(c.ColumnEdit is RepositoryItemPictureEdit))
+            var item = EditorItem(e.RowIndex, c, false);
+            if (!(item is RepositoryItemCheckEdit) && !(item is RepositoryItemPictureEdit))
             {
-                string text = c.ColumnEdit != null ? c.ColumnEdit.GetDisplayText(value) : (value == null || value == DBNull.Value ? "" : c.DisplayFormat.GetDisplayText(value));
+                string text = item != null ? item.GetDisplayText(value) : (value == null || value == DBNull.Value ? "" : c.DisplayFormat.GetDisplayText(value));
                 if (CustomColumnDisplayText != null)
                 {
                     var args = new CustomColumnDisplayTextEventArgs(c, value, text, e.RowIndex, GetDataSourceRowIndex(e.RowIndex));
@@ -388,12 +389,12 @@ namespace DevExpress.XtraGrid.Views.Base
                 e.Value = text;
                 e.FormattingApplied = true;
             }
-            else if (c.ColumnEdit is RepositoryItemCheckEdit ce)
+            else if (item is RepositoryItemCheckEdit ce)
             {
                 e.Value = ce.ValuesChecked(value);
                 e.FormattingApplied = true;
             }
-            else if (c.ColumnEdit is RepositoryItemPictureEdit)
+            else if (item is RepositoryItemPictureEdit)
             {
                 if (value is byte[] bytes && bytes.Length > 0) { try { e.Value = Image.FromStream(new System.IO.MemoryStream(bytes)); } catch (ArgumentException) { e.Value = null; } }
                 e.FormattingApplied = true;
@@ -411,6 +412,7 @@ namespace DevExpress.XtraGrid.Views.Base
             if (a.TextOptions.WordWrap == WordWrap.Wrap) style.WrapMode = DataGridViewTriState.True;
         }
         protected virtual void OnGridPaint(object sender, PaintEventArgs e) { }
+        internal virtual RepositoryItem EditorItem(int rowHandle, GridColumn column, bool forEditing) { return column.ColumnEdit; }
 
         private void OnCurrentCellChanged(object sender, EventArgs e)
         {
@@ -438,7 +440,7 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             CloseEditor();
             var g = Grid;
-            var edit = c.ColumnEdit.CreateEditor();
+            var edit = (EditorItem(row, c, true) ?? c.ColumnEdit).CreateEditor();
             edit.InplaceType = DevExpress.XtraEditors.Controls.InplaceType.Grid;
             edit.EditValue = GetRowCellValue(row, c);
             edit.IsModified = false;
@@ -732,6 +734,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event RowObjectCustomDrawEventHandler CustomDrawGroupRow;
         public event CalcPreviewTextEventHandler CalcPreviewText;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
+        public event CustomRowCellEditEventHandler CustomRowCellEditForEditing;
         public event PopupMenuShowingEventHandler PopupMenuShowing;
         public GridHitInfo CalcHitInfo(Point pt)
         {
@@ -779,12 +782,12 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (a.HasFont) style.Font = a.Font;
         }
         protected override void OnGridPaint(object sender, PaintEventArgs e) { }
-        internal RepositoryItem CustomEdit(int rowHandle, GridColumn column)
+        internal override RepositoryItem EditorItem(int rowHandle, GridColumn column, bool forEditing)
         {
-            if (CustomRowCellEdit == null) return column.ColumnEdit;
-            var a = new CustomRowCellEditEventArgs(rowHandle, column, column.ColumnEdit);
-            CustomRowCellEdit(this, a);
-            return a.RepositoryItem;
+            var item = column.ColumnEdit;
+            if (CustomRowCellEdit != null) { var a = new CustomRowCellEditEventArgs(rowHandle, column, item); CustomRowCellEdit(this, a); item = a.RepositoryItem; }
+            if (forEditing && CustomRowCellEditForEditing != null) { var a = new CustomRowCellEditEventArgs(rowHandle, column, item); CustomRowCellEditForEditing(this, a); item = a.RepositoryItem; }
+            return item;
         }
     }
     public delegate void RowCellCustomDrawEventHandler(object sender, RowCellCustomDrawEventArgs e);

@@ -46,7 +46,7 @@ namespace DevExpress.XtraEditors.Repository
         public string NullText { get; set; } = "";
         public EditValueChangedFiringMode EditValueChangedFiringMode { get; set; }
         public int EditValueChangedDelay { get; set; }
-        public bool ExportMode { get; set; }
+        public ExportMode ExportMode { get; set; }
         public virtual string EditorTypeName { get { return GetType().Name.Replace("RepositoryItem", ""); } }
         public BaseEdit OwnerEdit { get; internal set; }
         public bool IsLoading { get { return loading > 0; } }
@@ -82,13 +82,28 @@ namespace DevExpress.XtraEditors.Repository
         internal object RaiseFormatEditValue(object sender, object value) { if (FormatEditValue == null) return value; var e = new ConvertEditValueEventArgs(value); FormatEditValue(sender, e); return e.Value; }
 
         /// <summary>Display text of a value under this item's settings (used by editors and grid cells).</summary>
-        public virtual string GetDisplayText(object editValue) { return GetDisplayText(null, editValue); }
-        internal string GetDisplayText(object sender, object editValue)
+        public string GetDisplayText(object editValue) { return GetDisplayText((FormatInfo)null, editValue); }
+        /// <summary>Display text of a value under the given format (null: DisplayFormat), after CustomDisplayText.</summary>
+        public virtual string GetDisplayText(FormatInfo format, object editValue)
         {
-            string text = editValue == null || editValue == DBNull.Value ? NullText : DisplayFormat.GetDisplayText(editValue);
-            if (CustomDisplayText != null) { var e = new CustomDisplayTextEventArgs(editValue, text); CustomDisplayText(sender ?? OwnerEdit ?? (object)this, e); text = e.DisplayText; }
+            string text = editValue == null || editValue == DBNull.Value ? NullText : (format ?? DisplayFormat).GetDisplayText(editValue);
+            return RaiseCustomDisplayText(null, editValue, text);
+        }
+        private object displaySender;
+        /// <summary>GetDisplayText with the editor asking for it as CustomDisplayText's sender.</summary>
+        internal string DisplayTextFor(object sender, object editValue)
+        {
+            var was = displaySender;
+            displaySender = sender;
+            try { return GetDisplayText((FormatInfo)null, editValue); }
+            finally { displaySender = was; }
+        }
+        internal string RaiseCustomDisplayText(object sender, object editValue, string text)
+        {
+            if (CustomDisplayText != null) { var e = new CustomDisplayTextEventArgs(editValue, text); CustomDisplayText(sender ?? displaySender ?? OwnerEdit ?? (object)this, e); text = e.DisplayText; }
             return text;
         }
+        internal bool HasCustomDisplayText { get { return CustomDisplayText != null; } }
 
         protected virtual bool NeededKeysContains(Keys key) { return false; }
         public virtual bool IsNeededKey(Keys keyData) { return NeededKeysContains(keyData & Keys.KeyCode); }
@@ -110,6 +125,14 @@ namespace DevExpress.XtraEditors.Repository
             return e2;
         }
         internal virtual BaseEdit CreateDefaultEditor() { return new TextEdit(); }
+
+        /// <summary>A new item of the same kind with the same settings.</summary>
+        public virtual object Clone()
+        {
+            var copy = (RepositoryItem)Activator.CreateInstance(GetType());
+            copy.Assign(this);
+            return copy;
+        }
 
         /// <summary>Copies the settings of another item of the same kind (shallow: collections are shared).</summary>
         public virtual void Assign(RepositoryItem item)
@@ -218,10 +241,10 @@ namespace DevExpress.XtraEditors.Repository
         public object SmallImages { get; set; }
         public object LargeImages { get; set; }
         public HorzAlignment GlyphAlignment { get; set; }
-        public override string GetDisplayText(object editValue)
+        public override string GetDisplayText(FormatInfo format, object editValue)
         {
             var item = Items.GetItem(editValue);
-            return item != null ? GetDisplayText(null, item.Description) : base.GetDisplayText(editValue);
+            return item != null ? RaiseCustomDisplayText(null, editValue, item.Description) : base.GetDisplayText(format, editValue);
         }
         internal override BaseEdit CreateDefaultEditor() { return new ImageComboBoxEdit(); }
         public override void Assign(RepositoryItem item)
@@ -242,6 +265,7 @@ namespace DevExpress.XtraEditors.Repository
         public bool ShowFooter { get; set; } = true;
         public bool ShowLines { get; set; } = true;
         public SearchMode SearchMode { get; set; }
+        public HighlightStyle HighlightedItemStyle { get; set; }
         public BestFitMode BestFitMode { get; set; }
         public bool AutoSearchColumnIndex { get; set; }
         public int PopupWidth { get; set; }
@@ -254,13 +278,21 @@ namespace DevExpress.XtraEditors.Repository
             if (src is IListSource ls) src = ls.GetList();
             return src as IList;
         }
+        /// <summary>A field of a row; a field the rows lack is asked for through GetNotInListValue.</summary>
         internal object GetMemberValue(object row, string member)
         {
             if (row == null) return null;
             if (string.IsNullOrEmpty(member)) return row;
             var prop = TypeDescriptor.GetProperties(row).Find(member, true);
-            return prop?.GetValue(row);
+            if (prop != null) return prop.GetValue(row);
+            if (GetNotInListValue == null) return null;
+            var rows = GetRows();
+            var e = new GetNotInListValueEventArgs(member, rows == null ? -1 : rows.IndexOf(row));
+            GetNotInListValue(OwnerEdit ?? (object)this, e);
+            return e.Value;
         }
+        public event GetNotInListValueEventHandler GetNotInListValue;
+        public int SortColumnIndex { get; set; }
         public object GetDataSourceRowByKeyValue(object keyValue)
         {
             var rows = GetRows();
@@ -283,15 +315,15 @@ namespace DevExpress.XtraEditors.Repository
             if (a.Equals(b)) return true;
             try { return Convert.ToString(a) == Convert.ToString(b); } catch { return false; }
         }
-        public override string GetDisplayText(object editValue)
+        public override string GetDisplayText(FormatInfo format, object editValue)
         {
             var row = GetDataSourceRowByKeyValue(editValue);
-            return row != null ? GetDisplayText(null, Convert.ToString(GetMemberValue(row, DisplayMember))) : base.GetDisplayText(editValue);
+            return row != null ? RaiseCustomDisplayText(null, editValue, Convert.ToString(GetMemberValue(row, DisplayMember))) : base.GetDisplayText(format, editValue);
         }
         public override void Assign(RepositoryItem item)
         {
             base.Assign(item);
-            if (item is RepositoryItemLookUpEditBase l) { dataSource = l.dataSource; DisplayMember = l.DisplayMember; ValueMember = l.ValueMember; }
+            if (item is RepositoryItemLookUpEditBase l) { dataSource = l.dataSource; DisplayMember = l.DisplayMember; ValueMember = l.ValueMember; GetNotInListValue += l.GetNotInListValue; }
         }
     }
 
@@ -320,7 +352,7 @@ namespace DevExpress.XtraEditors.Repository
 
     public class RepositoryItemTimeEdit : RepositoryItemButtonEdit
     {
-        public RepositoryItemTimeEdit() { Buttons[0].Kind = ButtonPredefines.SpinUp; }
+        public RepositoryItemTimeEdit() { Buttons[0].Kind = ButtonPredefines.SpinUp; Mask.MaskType = MaskType.DateTime; Mask.EditMask = "T"; }
         public DateTime MinValue { get; set; } = DateTime.MinValue;
         public DateTime MaxValue { get; set; } = DateTime.MinValue;
         internal override BaseEdit CreateDefaultEditor() { return new TimeEdit(); }
@@ -362,7 +394,7 @@ namespace DevExpress.XtraEditors.Repository
         public event EventHandler CheckedChanged;
         public event EventHandler CheckStateChanged;
         internal void RaiseCheckedChanged(object sender) { CheckedChanged?.Invoke(sender, EventArgs.Empty); CheckStateChanged?.Invoke(sender, EventArgs.Empty); }
-        public override string GetDisplayText(object editValue) { return GetDisplayText(null, ValuesChecked(editValue) ? "Checked" : "Unchecked"); }
+        public override string GetDisplayText(FormatInfo format, object editValue) { return RaiseCustomDisplayText(null, editValue, ValuesChecked(editValue) ? "Checked" : "Unchecked"); }
         internal bool ValuesChecked(object value) { return value != null && value != DBNull.Value && (Equals(value, ValueChecked) || (value is bool b && b) || Convert.ToString(value) == Convert.ToString(ValueChecked)); }
         internal override BaseEdit CreateDefaultEditor() { return new CheckEdit(); }
         public override void Assign(RepositoryItem item)
@@ -380,7 +412,7 @@ namespace DevExpress.XtraEditors.Repository
         public bool ShowZoomSubMenu { get; set; }
         public DefaultBoolean ShowZoomSubMenuDefault { get; set; }
         public int PictureStoreMode { get; set; }
-        public override string GetDisplayText(object editValue) { return ""; }
+        public override string GetDisplayText(FormatInfo format, object editValue) { return ""; }
         internal override BaseEdit CreateDefaultEditor() { return new PictureEdit(); }
     }
 
@@ -394,7 +426,7 @@ namespace DevExpress.XtraEditors.Repository
         public ProgressViewStyle ProgressViewStyle { get; set; }
         public Color StartColor { get; set; }
         public Color EndColor { get; set; }
-        public override string GetDisplayText(object editValue)
+        public override string GetDisplayText(FormatInfo format, object editValue)
         {
             if (!ShowTitle) return "";
             try { int v = Convert.ToInt32(editValue); return PercentView && Maximum > Minimum ? (100 * (v - Minimum) / (Maximum - Minimum)) + "%" : v.ToString(); } catch { return ""; }
@@ -409,7 +441,7 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.Utils.Drawing.ProgressAnimationMode ProgressAnimationMode { get; set; }
         public ProgressViewStyle ProgressViewStyle { get; set; }
         public bool Stopped { get; set; }
-        public override string GetDisplayText(object editValue) { return ShowTitle ? Convert.ToString(editValue) : ""; }
+        public override string GetDisplayText(FormatInfo format, object editValue) { return ShowTitle ? Convert.ToString(editValue) : ""; }
         internal override BaseEdit CreateDefaultEditor() { return new MarqueeProgressBarControl(); }
     }
 
@@ -420,6 +452,38 @@ namespace DevExpress.XtraEditors.Repository
         public event EventHandler SelectedIndexChanged;
         internal void RaiseSelectedIndexChanged(object sender) { SelectedIndexChanged?.Invoke(sender, EventArgs.Empty); }
         internal override BaseEdit CreateDefaultEditor() { return new RadioGroup(); }
+    }
+
+    public class TrackBarLabel
+    {
+        public TrackBarLabel() { }
+        public TrackBarLabel(string label, int value) { Label = label; Value = value; }
+        public string Label { get; set; }
+        public int Value { get; set; }
+        public bool Visible { get; set; } = true;
+    }
+    public class TrackBarLabelCollection : System.Collections.ObjectModel.Collection<TrackBarLabel>
+    {
+        public void AddRange(TrackBarLabel[] labels) { foreach (var l in labels) Add(l); }
+    }
+    public class RepositoryItemTrackBar : RepositoryItem
+    {
+        private int minimum, maximum = 10;
+        public int Minimum { get { return minimum; } set { minimum = value; OnPropertiesChanged(); } }
+        public int Maximum { get { return maximum; } set { maximum = value; OnPropertiesChanged(); } }
+        public int TickFrequency { get; set; } = 1;
+        public int SmallChange { get; set; } = 1;
+        public int LargeChange { get; set; } = 5;
+        public bool ShowLabels { get; set; }
+        public bool ShowValueToolTip { get; set; }
+        public TrackBarLabelCollection Labels { get; } = new TrackBarLabelCollection();
+        public Orientation Orientation { get; set; }
+        internal override BaseEdit CreateDefaultEditor() { return new TrackBarControl(); }
+        public override void Assign(RepositoryItem item)
+        {
+            base.Assign(item);
+            if (item is RepositoryItemTrackBar t) { minimum = t.minimum; maximum = t.maximum; TickFrequency = t.TickFrequency; ShowLabels = t.ShowLabels; ShowValueToolTip = t.ShowValueToolTip; }
+        }
     }
 
     public class RepositoryItemHyperLinkEdit : RepositoryItemButtonEdit { }
