@@ -254,7 +254,7 @@ namespace SqlServerStandIn
                 {
                     if (reader.FieldCount > 0)
                     {
-                        long rows = WriteRows(reader, w);
+                        long rows = WriteRows(reader, w, name => ExpressionType(c, Sql.Tokenize(text), name, 0));
                         m_RowCount = rows;
                         w.Done(done, (ushort)(moreFlag | 0x10), 0xC1, rows);
                     }
@@ -410,7 +410,74 @@ namespace SqlServerStandIn
             return v;
         }
 
-        private static long WriteRows(SqliteDataReader reader, TdsWriter w)
+        private static string ColumnType(SqliteConnection c, string table, string column)
+        {
+            return Scalar(c, "SELECT typ FROM __columns WHERE tbl = @a0 COLLATE NOCASE AND col = @a1 COLLATE NOCASE", table, column) as string;
+        }
+
+        /// <summary>
+        /// The SQL Server type of a result column that SQLite gives no declared type (aggregates, columns
+        /// of derived tables): follows "expression AS name" back to a table column.
+        /// </summary>
+        private static string ExpressionType(SqliteConnection c, List<Token> t, string name, int depth)
+        {
+            if (depth > 8) return null;
+            for (int i = 1; i + 1 < t.Count; i++)
+            {
+                if (t[i].Upper != "AS" || !t[i + 1].Text.Equals(name, StringComparison.OrdinalIgnoreCase)) continue;
+                int start = i - 1, level = 0;
+                while (start > 0)
+                {
+                    if (t[start].Text == ")") level++;
+                    if (t[start].Text == "(") { if (level == 0) break; level--; }
+                    if (level == 0 && (t[start - 1].Text == "," || t[start - 1].Upper == "SELECT" || t[start - 1].Upper == "DISTINCT" || t[start - 1].Text == "(")) break;
+                    start--;
+                }
+                string found = ItemType(c, t, t.Skip(start).Take(i - start).ToList(), depth);
+                if (found != null) return found;
+            }
+            return null;
+        }
+
+        private static string ItemType(SqliteConnection c, List<Token> all, List<Token> e, int depth)
+        {
+            if (e.Count == 0) return null;
+            string head = e[0].Upper;
+            if (head == "COUNT") return "int";
+            if (head == "CAST" || head == "CASE")
+            {
+                int level = 0;
+                for (int i = 1; i < e.Count; i++)
+                {
+                    if (e[i].Text == "(") level++;
+                    if (e[i].Text == ")") level--;
+                    if (head == "CAST" && level == 1 && e[i].Upper == "AS") return string.Concat(e.Skip(i + 1).Take(e.Count - i - 2).Select(x => x.Text));
+                    if (head == "CASE" && level == 0 && e[i].Upper == "THEN")
+                    {
+                        int end = i + 1;
+                        while (end < e.Count && !(e[end].Upper == "WHEN" || e[end].Upper == "ELSE" || e[end].Upper == "END")) end++;
+                        return ItemType(c, all, e.Skip(i + 1).Take(end - i - 1).ToList(), depth);
+                    }
+                }
+                return null;
+            }
+            if ((head == "MAX" || head == "MIN" || head == "SUM" || head == "ABS") && e.Count > 3) return ItemType(c, all, e.Skip(2).Take(e.Count - 3).ToList(), depth);
+            string alias = e.Count == 3 && e[1].Text == "." ? e[0].Text : null;
+            string column = e.Count == 3 && e[1].Text == "." ? e[2].Text : e.Count == 1 && e[0].Kind != TokenKind.Number && e[0].Kind != TokenKind.String ? e[0].Text : null;
+            if (column == null) return null;
+            for (int i = 1; i + 1 < all.Count; i++)
+            {
+                bool named = alias == null ? all[i - 1].Upper == "FROM" || all[i - 1].Upper == "JOIN" : all[i].Upper == "AS" && all[i + 1].Text.Equals(alias, StringComparison.OrdinalIgnoreCase);
+                if (!named) continue;
+                int tableIndex = alias == null ? i : i - 1;
+                if (all[tableIndex].Text == ")") return ExpressionType(c, all, column, depth + 1);
+                string type = ColumnType(c, all[tableIndex].Text, column);
+                if (type != null) return type;
+            }
+            return null;
+        }
+
+        private static long WriteRows(SqliteDataReader reader, TdsWriter w, Func<string, string> expressionType)
         {
             int n = reader.FieldCount;
             var columns = new List<ResultColumn>();
@@ -420,7 +487,7 @@ namespace SqlServerStandIn
                 // An unnamed expression has no column name in SQL Server.
                 string name = reader.GetName(i);
                 var c = new ResultColumn { Name = name.IndexOfAny(new[] { '(', ' ' }) >= 0 ? "" : name };
-                declared[i] = Declared(reader.GetDataTypeName(i), c);
+                declared[i] = Declared(reader.GetDataTypeName(i), c) || (name != "" && Declared(expressionType(name), c));
                 columns.Add(c);
             }
 

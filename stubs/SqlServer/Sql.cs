@@ -352,14 +352,16 @@ namespace SqlServerStandIn
             return i >= 0 && i < s.Count && s[i].Kind == TokenKind.String;
         }
 
+        /// <summary>Numeric T-SQL types keep their name (SQLite gives them numeric affinity and the result its type); others become TEXT or BLOB.</summary>
         private static string CastType(List<Token> type)
         {
             string name = type[0].Text.ToLowerInvariant();
             switch (name)
             {
-                case "int": case "bigint": case "smallint": case "tinyint": case "bit": return "INTEGER";
-                case "float": case "real": return "REAL";
-                case "decimal": case "numeric": case "money": return "NUMERIC";
+                case "int": case "bigint": case "smallint": case "tinyint": case "bit": case "float": case "real": case "money":
+                    return name;
+                case "decimal": case "numeric":
+                    return string.Concat(type.Select(t => t.Text)).ToLowerInvariant();
                 case "varbinary": case "binary": case "image": return "BLOB";
                 default: return "TEXT";
             }
