@@ -85,7 +85,7 @@ Partial Public Class MXDatabase
         Me.Filename = Filename
         ' Filename must contain "\Data\Database"; otherwise IndexOf returns -1 and Substring
         ' throws.
-        Me.ProjectFolder = Filename.Substring(0, Filename.IndexOf("\Data\Database"))
+        Me.ProjectFolder = Filename.Substring(0, Filename.Replace("/"c, "\"c).IndexOf("\Data\Database"))
         Me.m_Temp = temp
 
         Me.m_BarcodeConvertedFile = Path.GetDirectoryName(Me.Filename) & "\ExpressionsConverted"
@@ -114,7 +114,7 @@ Partial Public Class MXDatabase
 
         Common.CurrentDatabase = Me
         Me.Filename = Filename
-        Me.ProjectFolder = Filename.Substring(0, Filename.IndexOf("\Data\Database"))
+        Me.ProjectFolder = Filename.Substring(0, Filename.Replace("/"c, "\"c).IndexOf("\Data\Database"))
         Me.m_Temp = temp
 
         Me.m_BarcodeConvertedFile = Path.GetDirectoryName(Me.Filename) & "\ExpressionsConverted"

@@ -108,7 +108,7 @@ Partial Public Class MXTable
             Dim ClonedTable As New MXTable(TableDefinitionXML)
 
             Dim MIDColumn = (From Column As MXColumn In ClonedTable.Columns
-                    Where Column.ShortName = GalrorenCol.XEL_MID
+                    Where Column.ShortName = GalrorenCol.XEL_MID.@short_name
                     Select Column).FirstOrDefault
 
             If MIDColumn Is Nothing Then
@@ -237,7 +237,7 @@ Partial Public Class MXTable
                 ' Add the MIDS field
                 If ShortName = STR_MACH_SHORTNAME Then
                     Dim KDIDS = (From Column As MXColumn In Columns
-                         Where Column.ShortName = GalrorenCol.XEL_MIDS
+                         Where Column.ShortName = GalrorenCol.XEL_MIDS.@short_name
                          Select Column).FirstOrDefault
                     If KDIDS Is Nothing Then
                         KDIDS = MXColumn.Create(GalrorenCol.XEL_MIDS, False, True, ShortName, "")
@@ -249,26 +249,26 @@ Partial Public Class MXTable
 
                 End If
                 Dim KDIDD = (From Column As MXColumn In Columns
-                    Where Column.ShortName = GalrorenCol.XEL_KDIDD
+                    Where Column.ShortName = GalrorenCol.XEL_KDIDD.@short_name
                     Select Column).FirstOrDefault
                 If KDIDD Is Nothing Then
                     Columns.Add(MXColumn.Create(GalrorenCol.XEL_KDIDD, False, False, ShortName, ""))
                 End If
                 Dim KDIDU = (From Column As MXColumn In Columns
-                    Where Column.ShortName = GalrorenCol.XEL_KDIDU
+                    Where Column.ShortName = GalrorenCol.XEL_KDIDU.@short_name
                     Select Column).FirstOrDefault
                 If KDIDU Is Nothing Then
                     Columns.Add(MXColumn.Create(GalrorenCol.XEL_KDIDU, False, False, ShortName, ""))
                 End If
                 Dim KDIDTK = (From Column As MXColumn In Columns
-                    Where Column.ShortName = GalrorenCol.XEL_KDIDTK
+                    Where Column.ShortName = GalrorenCol.XEL_KDIDTK.@short_name
                     Select Column).FirstOrDefault
                 If KDIDTK Is Nothing Then
                     Columns.Add(MXColumn.Create(GalrorenCol.XEL_KDIDTK, False, False, ShortName, ""))
                 End If
                 If ShortName = STR_MACH_SHORTNAME Then
                     Dim MIDColumn = (From Column As MXColumn In Columns
-                        Where Column.ShortName = GalrorenCol.XEL_MID
+                        Where Column.ShortName = GalrorenCol.XEL_MID.@short_name
                         Select Column).FirstOrDefault
                     If MIDColumn Is Nothing Then
                         Columns.Add(MXColumn.Create(GalrorenCol.XEL_SN, False, True, ShortName, ""))
@@ -307,7 +307,7 @@ Partial Public Class MXTable
                     Columns.Add(MXColumn.Create(GalrorenCol.XEL_NETID_FIELD, False, True, ShortName, "MX Specific"))
                 End If
                 Dim SN = (From Column As MXColumn In Columns
-                 Where Column.ShortName = GalrorenCol.XEL_SN
+                 Where Column.ShortName = GalrorenCol.XEL_SN.@short_name
                  Select Column).FirstOrDefault
                 If SN Is Nothing Then
                     Columns.Add(MXColumn.Create(GalrorenCol.XEL_SN, False, True, ShortName, ""))
@@ -335,7 +335,7 @@ Partial Public Class MXTable
             Case STR_KEYBOARD_SHORTNAME
                 ' For MX1 DKYB Capability table does not contain the KID field which is the primary key and the object ref field
                 Dim KID = (From Column As MXColumn In Columns
-                        Where Column.ShortName = GalrorenCol.XEL_KID
+                        Where Column.ShortName = GalrorenCol.XEL_KID.@short_name
                         Select Column).FirstOrDefault
                 If KID Is Nothing Then
                     ' KID becomes a key column here, and GetRecordID reads Index and
@@ -347,14 +347,14 @@ Partial Public Class MXTable
                 End If
 
                 Dim DESC = (From Column As MXColumn In Columns
-                       Where Column.ShortName = GalrorenCol.XEL_DESC
+                       Where Column.ShortName = GalrorenCol.XEL_DESC.@short_name
                        Select Column).FirstOrDefault
                 If DESC Is Nothing Then
                     Columns.Add(MXColumn.Create(GalrorenCol.XEL_DESC, False, True, ShortName, ""))
                 End If
 
                 Dim KTY = (From Column As MXColumn In Columns
-                       Where Column.ShortName = GalrorenCol.XEL_KTY
+                       Where Column.ShortName = GalrorenCol.XEL_KTY.@short_name
                        Select Column).FirstOrDefault
                 If KTY Is Nothing Then
                     Columns.Add(MXColumn.Create(GalrorenCol.XEL_KTY, False, True, ShortName, ""))
@@ -363,7 +363,7 @@ Partial Public Class MXTable
             Case STR_LABEL_FORMAT_SHORTNAME
                 ' In MX1 the format is label, In MX1 there is no label so in that case add a desc field
                 Dim Desc = (From Column As MXColumn In Columns
-                        Where Column.ShortName = GalrorenCol.XEL_DESC
+                        Where Column.ShortName = GalrorenCol.XEL_DESC.@short_name
                         Select Column).FirstOrDefault
                 If Desc Is Nothing Then
                     Columns.Add(MXColumn.Create(GalrorenCol.XEL_DESC, False, True, ShortName, ""))
@@ -373,7 +373,7 @@ Partial Public Class MXTable
                 ' Some projects contain the ADV capability file but no Description 
                 ' field. Add it in if not there
                 Dim Desc = (From Column As MXColumn In Columns
-                        Where Column.ShortName = GalrorenCol.XEL_DESC
+                        Where Column.ShortName = GalrorenCol.XEL_DESC.@short_name
                         Select Column).FirstOrDefault
                 If Desc Is Nothing Then
                     Desc = MXColumn.Create(GalrorenCol.XEL_DESC, False, False, ShortName, "")
@@ -384,7 +384,7 @@ Partial Public Class MXTable
                 ' Some projects contain the PLU capability file but no DBT
                 ' field. Add it in if not there
                 Dim DBT = (From Column As MXColumn In Columns
-                        Where Column.ShortName = GalrorenCol.XEL_DBT
+                        Where Column.ShortName = GalrorenCol.XEL_DBT.@short_name
                         Select Column).FirstOrDefault
                 If DBT Is Nothing Then
                     DBT = MXColumn.Create(GalrorenCol.XEL_DBT, False, False, ShortName, "")
@@ -428,7 +428,7 @@ Partial Public Class MXTable
 
             Case STR_OFFERS_SHORTNAME
                 Dim BANDID = (From Column As MXColumn In Columns
-                        Where Column.ShortName = GalrorenCol.XEL_BANDID
+                        Where Column.ShortName = GalrorenCol.XEL_BANDID.@short_name
                         Select Column).FirstOrDefault
                 If BANDID Is Nothing Then
                     Columns.Add(MXColumn.Create(GalrorenCol.XEL_BANDID, False, True, ShortName, ""))
