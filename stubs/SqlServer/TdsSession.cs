@@ -205,6 +205,9 @@ namespace SqlServerStandIn
                     descriptor = BitConverter.GetBytes(++m_TransactionId);
                     w.Byte(0xE3); w.UShort(11); w.Byte(8); w.Byte(8); w.Bytes(descriptor); w.Byte(0);
                     break;
+                case 1: // propagate: without a descriptor it leaves a distributed transaction
+                    if (r.UShort() == 0) break;
+                    goto default;
                 case 7: // commit
                 case 8: // rollback
                     if (request == 7) m_Engine.Commit(); else m_Engine.Rollback();
