@@ -41,9 +41,12 @@ namespace LabelDesigner
             }
         }
 
+        /// <summary>
+        /// Value at the position; null when there is none (callers check for null).
+        /// </summary>
         public object this[int index]
         {
-            get { return table[keys[index]]; }
+            get { return index >= 0 && index < keys.Count ? table[keys[index]] : null; }
             set { table[keys[index]] = value; }
         }
 

@@ -25,7 +25,13 @@ namespace DotNetScrollbarSetting
 		private int tempsmcaptionwidth;
 
 		[DllImport("user32.dll", EntryPoint = "SystemParametersInfo", CharSet = CharSet.Auto)]
-		public static extern bool SystemParametersInfo(int nAction, int nParam, [In, Out] NONCLIENTMETRICS metrics, int nUpdate);
+		private static extern bool SystemParametersInfoNative(int nAction, int nParam, [In, Out] NONCLIENTMETRICS metrics, int nUpdate);
+
+		// Outside Windows (Mono on Linux) there is no user32: the system metrics stay as they are.
+		public static bool SystemParametersInfo(int nAction, int nParam, NONCLIENTMETRICS metrics, int nUpdate)
+		{
+			return System.Environment.OSVersion.Platform == System.PlatformID.Win32NT && SystemParametersInfoNative(nAction, nParam, metrics, nUpdate);
+		}
 
 		public ScrollbarSetting()
 		{

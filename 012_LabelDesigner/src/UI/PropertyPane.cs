@@ -313,6 +313,10 @@ namespace LabelDesigner.UI
 			this.dataGrid1.SelectionForeColor = System.Drawing.Color.White;
 			this.dataGrid1.Size = new System.Drawing.Size(361, 329);
 			this.dataGrid1.TabIndex = 0;
+			// Mono refuses two table styles with the same (still empty) mapping name, so the names
+			// are given before the styles are added.
+			this.propertyTableStyle.MappingName = "Property";
+			this.valueTableStyle.MappingName = "Value";
 			this.dataGrid1.TableStyles.AddRange(new System.Windows.Forms.DataGridTableStyle[] {
             this.propertyTableStyle,
             this.valueTableStyle});
@@ -378,7 +382,8 @@ namespace LabelDesigner.UI
 
 	        // Reads the grid's private first-visible-row field by reflection. Rebuilding the rows
 	        // resets the scroll position, and this value is needed to restore it.
-	        FieldInfo fi = typeof(DataGrid).GetField("firstVisibleRow", BindingFlags.NonPublic | BindingFlags.Instance);
+	        FieldInfo fi = typeof(DataGrid).GetField("firstVisibleRow", BindingFlags.NonPublic | BindingFlags.Instance)
+	            ?? typeof(DataGrid).GetField("first_visible_row", BindingFlags.NonPublic | BindingFlags.Instance); // Mono's name
 	        int firstVisibleRow = Convert.ToInt32(fi.GetValue(this.dataGrid1), CultureInfo.InvariantCulture);
 
 	        // Picks the row to scroll back to after the rebuild: two rows above the bottom of the
@@ -588,7 +593,8 @@ namespace LabelDesigner.UI
                 if (this.dataGrid1.DataSource != null)
                 {
                     CurrencyManager currencyManager = ((CurrencyManager)this.BindingContext[this.dataGrid1.DataSource]);
-                    if (i >= 0)
+                    // Mono refuses to move the current cell of a grid not yet shown (no handle).
+                    if (i >= 0 && this.dataGrid1.IsHandleCreated)
                     {
                         this.CallCellSelectionChange = false;
                         currencyManager.Position = i;
