@@ -204,6 +204,25 @@ namespace SqlServerStandIn
                     }
                     w.Done(done, moreFlag, 0, 0);
                     return;
+                case "IF":
+                    {
+                        bool negate = second == "NOT";
+                        int open = s.FindIndex(t => t.Text == "(");
+                        int close = Sql.Match(s, open);
+                        if (s[open - 1].Upper != "EXISTS" || close + 1 >= s.Count) throw new SqlError(102, "Only IF [NOT] EXISTS (...) statement is supported by the SQL Server stand-in.");
+                        var conditionUsed = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+                        string query = "SELECT EXISTS (" + Sql.Translate(s.Skip(open + 1).Take(close - open - 1).ToList(), this, conditionUsed) + ")";
+                        bool exists;
+                        using (var cmd = new SqliteCommand(query, Connection()))
+                        {
+                            foreach (KeyValuePair<string, object> p in parameters)
+                                if (conditionUsed.Contains(p.Key.TrimStart('@'))) cmd.Parameters.Add(new SqliteParameter("@" + p.Key.TrimStart('@').ToLowerInvariant(), ToStored(p.Value)));
+                            exists = System.Convert.ToInt64(cmd.ExecuteScalar()) != 0;
+                        }
+                        if (exists != negate) Execute(s.Skip(close + 1).ToList(), parameters, w, done, more);
+                        else w.Done(done, moreFlag, 0, 0);
+                        return;
+                    }
                 case "BULK":
                     throw new SqlError(4860, "BULK INSERT is not supported by the SQL Server stand-in.");
                 case "ALTER":

@@ -24,7 +24,7 @@ namespace SqlServerStandIn
         private static readonly HashSet<string> StatementWords = new HashSet<string>
         {
             "SELECT", "INSERT", "UPDATE", "DELETE", "CREATE", "ALTER", "DROP", "USE", "SET", "DECLARE",
-            "BEGIN", "COMMIT", "ROLLBACK", "DBCC", "BULK", "EXEC", "EXECUTE", "PRINT", "TRUNCATE",
+            "BEGIN", "COMMIT", "ROLLBACK", "DBCC", "BULK", "EXEC", "EXECUTE", "PRINT", "TRUNCATE", "IF",
         };
 
         public static List<Token> Tokenize(string sql)
@@ -133,6 +133,8 @@ namespace SqlServerStandIn
             if (previous.Text == "." || previous.Text == "(") return false;
             if (previous.Upper == "UNION" || previous.Upper == "ALL" || previous.Upper == "EXCEPT" || previous.Upper == "INTERSECT") return false;
             if (first == "BEGIN" || first == "COMMIT" || first == "ROLLBACK") return current.Count > 1 || (word != "TRAN" && word != "TRANSACTION");
+            // IF [NOT] EXISTS (...) takes the statement that follows it.
+            if (first == "IF" && previous.Text == ")" && Match(current, current.FindIndex(x => x.Text == "(")) == current.Count - 1) return false;
             switch (word)
             {
                 case "SELECT": return !(first == "INSERT" && !current.Any(x => x.Upper == "VALUES")) && first != "CREATE" && first != "DECLARE";
