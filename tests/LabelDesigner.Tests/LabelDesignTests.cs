@@ -1,0 +1,151 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Xml;
+using LabelDesigner;
+using LabelDesigner.UI;
+using Xunit;
+
+namespace LabelDesigner.Tests
+{
+    /// <summary>
+    /// Label designs built, saved, read back and converted through the designer's own classes, on
+    /// the sample scale, printer and stationery shipped with the part.
+    /// </summary>
+    public class LabelDesignTests : IDisposable
+    {
+        private static readonly string Bin = AppDomain.CurrentDomain.BaseDirectory.TrimEnd('/', '\\') + "/";
+        private readonly string dir = Path.Combine(Path.GetTempPath(), "ldtests" + Guid.NewGuid().ToString("N"));
+        private readonly ApplicationData data = new ApplicationData();
+
+        public LabelDesignTests()
+        {
+            Directory.CreateDirectory(dir);
+            data.LanguageName = "English";
+            data.LanguageResource = new LanguageResource(data.DataPath + "language\\LDE_Language.xml", data);
+            foreach (string[] map in new[] { new[] { "Label Format ID", "labelId" }, new[] { "Orientation", "orientationFixed" },
+                     new[] { "X1 Coordinate", "positionX1" }, new[] { "Y1 Coordinate", "positionY1" },
+                     new[] { "X2 Coordinate", "positionX2" }, new[] { "Y2 Coordinate", "positionY2" } })
+                data.MappingValues.Add(map[0], map[1]);
+        }
+
+        public void Dispose()
+        {
+            Directory.Delete(dir, true);
+        }
+
+        /// <summary>
+        /// A new design on the sample scale, as the designer's create path builds it.
+        /// </summary>
+        private LabelDesign NewDesign(string scaleFile)
+        {
+            ScaleCapability scale = new ScaleCapability(scaleFile, data);
+            data.ScaleCapability = scale;
+            scale.ReadFile();
+            data.LabelStationery = new LabelStationery(Bin + "stationery/stationery.xml", data);
+            Assert.True(data.LabelStationery.GetLabel("58 x 40"));
+            LabelDesign design = new LabelDesign("7", scale, new PrinterCapability(Bin + "printers/Sample.xml", data), data.LabelStationery, data);
+            design.LabelName = "Test";
+            return design;
+        }
+
+        private LabelField AddField(LabelDesign design, string type, float x, float y)
+        {
+            LabelField field = design.GetFieldByType(type);
+            design.AddLabelDesignField(field);
+            design.UpdateFieldAttribute(field.UniqueKey, "X1 Coordinate", x.ToString(System.Globalization.CultureInfo.InvariantCulture), "");
+            design.UpdateFieldAttribute(field.UniqueKey, "Y1 Coordinate", y.ToString(System.Globalization.CultureInfo.InvariantCulture), "");
+            design.UpdateFieldAttribute(field.UniqueKey, "X2 Coordinate", (x + 15).ToString(System.Globalization.CultureInfo.InvariantCulture), "");
+            design.UpdateFieldAttribute(field.UniqueKey, "Y2 Coordinate", (y + 5).ToString(System.Globalization.CultureInfo.InvariantCulture), "");
+            return field;
+        }
+
+        private static string Describe(LabelDesign design)
+        {
+            return string.Join(";", design.Fields.Cast<LabelField>().OrderBy(f => f.UniqueKey).Select(f =>
+                f.UniqueKey + "@" + f.PositionX + "," + f.PositionY + "," + f.PositionX2 + "," + f.PositionY2 + ":" +
+                string.Join(",", f.Attributes.Items.Values.Cast<FieldAttributes>().Select(a => a.FileName + "=" + Number(a.Value)))));
+        }
+
+        private static string Number(string value)
+        {
+            double number;
+            return double.TryParse(value, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, out number)
+                ? number.ToString(System.Globalization.CultureInfo.InvariantCulture) : value;
+        }
+
+        [Fact]
+        public void DesignWithFieldsIsSavedAndReadBackEqual()
+        {
+            LabelDesign design = NewDesign(Bin + "scales/Sample.xml");
+            AddField(design, "101", 5, 10);
+            LabelField text = AddField(design, "251", 12.5f, 20);
+            design.UpdateFieldAttribute(text.UniqueKey, "Text", "Fresh", "");
+            Assert.Equal(new[] { 12.5f, 20f, 27.5f, 25f }, new[] { text.PositionX, text.PositionY, text.PositionX2, text.PositionY2 });
+
+            string file = Path.Combine(dir, "label.awx");
+            design.SaveLabelDesign(file, null);
+            LabelDesign read = LabelDesign.ReadLabelDesign(file, data, false);
+
+            Assert.Equal(Describe(design), Describe(read));
+            Assert.Equal("58 x 40", read.StationeryLabelName);
+            Assert.Contains("Fresh", Describe(read));
+        }
+
+        [Fact]
+        public void ConvertDesignKeepsTheFieldsTheTargetScaleKnows()
+        {
+            LabelDesign design = NewDesign(Bin + "scales/Sample.xml");
+            AddField(design, "101", 5, 10);
+            AddField(design, "102", 5, 20);
+            string source = Path.Combine(dir, "source.awx");
+            design.SaveLabelDesign(source, null);
+
+            XmlDocument target = new XmlDocument();
+            target.Load(Bin + "scales/Sample.xml");
+            XmlNode description = target.SelectSingleNode("/SCALE/FIELD_TYPES_ALLOWED/FIELD_TYPE[@field_type='102']");
+            description.ParentNode.RemoveChild(description);
+            string targetScale = Path.Combine(dir, "Target.xml");
+            target.Save(targetScale);
+
+            string output = Path.Combine(dir, "converted.awx");
+            LDE_Actions.ConvertDesign(source, output, targetScale, Bin + "printers/Sample.xml", "", Path.GetDirectoryName(Bin + "stationery/stationery.xml"));
+
+            XmlDocument converted = new XmlDocument();
+            converted.Load(output);
+            Assert.Equal(targetScale, converted.DocumentElement.GetAttribute("scale_cap_file"));
+            Assert.Equal(new[] { "101" }, converted.SelectNodes("/SCALE_LABEL/FIELDS/FIELD").Cast<XmlElement>().Select(e => e.GetAttribute("field_type")));
+            Assert.Equal("50", ((XmlElement)converted.SelectSingleNode("/SCALE_LABEL/FIELDS/FIELD/X1")).GetAttribute("value"));
+        }
+
+        [Fact]
+        public void TooManyCopiesOfAFieldMakeTheDesignInvalidAndAreReportedToTheForm()
+        {
+            LabelDesign design = NewDesign(Bin + "scales/Sample.xml");
+            AddField(design, "101", 0, 0);
+            AddField(design, "101", 0, 10);
+            design.UpdateFieldsStatus();
+            Assert.True(design.IsValidLabel);
+
+            AddField(design, "101", 0, 20);
+            design.UpdateFieldsStatus();
+            Assert.False(design.IsValidLabel);
+            // The form tests the design status under this name (LabelDesignerForm.UpdateStatusBar).
+            Assert.NotEqual(0, (int)(FieldStatus.FieldCopyCountError & design.Status));
+        }
+
+        [Fact]
+        public void ReadingADesignWithUnknownStationeryFailsAndFlagsTheStationery()
+        {
+            LabelDesign design = NewDesign(Bin + "scales/Sample.xml");
+            string file = Path.Combine(dir, "label.awx");
+            design.SaveLabelDesign(file, null);
+            string text = File.ReadAllText(file).Replace("\"58 x 40\"", "\"Unknown\"");
+            File.WriteAllText(file, text);
+
+            Assert.Throws<XmlProcessingException>(() => LabelDesign.ReadLabelDesign(file, data, false));
+            Assert.True(data.StationeryError);
+        }
+    }
+}
