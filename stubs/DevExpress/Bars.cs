@@ -137,6 +137,8 @@ namespace DevExpress.XtraBars
         public void Focus() { Shown?.Select(); }
         internal ToolStripItem Shown;
         internal ToolStripItem Separator;
+        /// <summary>Where the link is drawn within its bar (read by reflection by the program).</summary>
+        private DevExpress.XtraBars.ViewInfo.BarLinkViewInfo LinkViewInfo { get { return Shown == null ? null : new DevExpress.XtraBars.ViewInfo.BarLinkViewInfo(this, Shown.Bounds); } }
         private void Changed() { (LinkedObject as ILinksOwner)?.LinksChanged(); }
     }
     public class BarBaseButtonItemLink : BarItemLink { internal BarBaseButtonItemLink(BarItem item, object owner) : base(item, owner) { } }
@@ -145,6 +147,7 @@ namespace DevExpress.XtraBars
     {
         internal BarSubItemLink(BarItem item, object owner) : base(item, owner) { }
         public void OpenMenu() { (Shown as ToolStripDropDownItem)?.ShowDropDown(); }
+        public void CloseMenu() { (Shown as ToolStripDropDownItem)?.HideDropDown(); }
     }
 
     public class BarItemLinkCollection : CollectionBase, IEnumerable<BarItemLink>
@@ -661,6 +664,7 @@ namespace DevExpress.XtraBars
         public PopupMenu() { ItemLinks = new BarItemLinkCollection(this); LinksPersistInfo = new LinksInfo(this); strip.Closed += (s, e) => CloseUp?.Invoke(this, EventArgs.Empty); }
         public PopupMenu(IContainer container) : this() { container?.Add(this); }
         public PopupMenu(BarManager manager) : this() { Manager = manager; }
+        public string Name { get; set; } = "";
         public BarManager Manager { get { return manager; } set { manager = value; } }
         public BarItemLinkCollection ItemLinks { get; }
         public LinksInfo LinksPersistInfo { get; }
@@ -694,6 +698,8 @@ namespace DevExpress.XtraBars
     {
         private ToolStripDropDown dropDown;
         public PopupControlContainer() { Visible = false; }
+        public PopupControlContainer(IContainer container) : this() { container?.Add(this); }
+        public bool FireScrollEventOnMouseWheel { get; set; }
         public BarManager Manager { get; set; }
         public bool CloseOnOuterMouseClick { get; set; } = true;
         public bool CloseOnLostFocus { get; set; } = true;
@@ -719,5 +725,15 @@ namespace DevExpress.XtraBars
         }
         public void ShowPopup(BarManager manager, Point screenPoint) { if (manager != null) Manager = manager; ShowPopup(screenPoint); }
         public void HidePopup() { dropDown?.Close(); }
+    }
+}
+
+namespace DevExpress.XtraBars.ViewInfo
+{
+    public class BarLinkViewInfo
+    {
+        internal BarLinkViewInfo(BarItemLink link, System.Drawing.Rectangle bounds) { Link = link; Bounds = bounds; }
+        public BarItemLink Link { get; }
+        public System.Drawing.Rectangle Bounds { get; }
     }
 }

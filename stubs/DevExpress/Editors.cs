@@ -68,6 +68,7 @@ namespace DevExpress.XtraEditors
     public class LabelControl : Label
     {
         public IStyleController StyleController { get; set; }
+        public object MenuManager { get; set; }
         public LabelControl() { Appearance.Changed += (s, e) => { Appearance.ApplyTo(this); ApplyTextOptions(); }; base.AutoSize = true; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
@@ -108,6 +109,7 @@ namespace DevExpress.XtraEditors
     public class SimpleButton : Button
     {
         public IStyleController StyleController { get; set; }
+        public object MenuManager { get; set; }
         public SimpleButton() { Appearance.Changed += (s, e) => Appearance.ApplyTo(this); }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
@@ -183,6 +185,7 @@ namespace DevExpress.XtraEditors
     public class BaseEdit : Control
     {
         public IStyleController StyleController { get; set; }
+        public object MenuManager { get; set; }
         private RepositoryItem properties;
         protected object fEditValue;
         protected object fOldEditValue;
@@ -833,6 +836,9 @@ namespace DevExpress.XtraEditors
 
     public class ListBoxControl : ListBox
     {
+        public IStyleController StyleController { get; set; }
+        private SortOrder sortOrder;
+        public SortOrder SortOrder { get { return sortOrder; } set { sortOrder = value; Sorted = value != SortOrder.None; } }
         public ListBoxControl() { Appearance.Changed += (s, e) => Appearance.ApplyTo(this); }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
@@ -852,6 +858,7 @@ namespace DevExpress.XtraEditors
     /// <summary>A CheckedListBox whose Items are CheckedListBoxItems (value, description, state); ItemCheck uses the editors' event args.</summary>
     public class CheckedListBoxControl : CheckedListBox
     {
+        public IStyleController StyleController { get; set; }
         private readonly CheckedListBoxItemCollection items;
         public CheckedListBoxControl()
         {
@@ -902,6 +909,7 @@ namespace DevExpress.XtraEditors
         public new bool GetItemChecked(int index) { return items[index].CheckState == CheckState.Checked; }
         public new CheckState GetItemCheckState(int index) { return items[index].CheckState; }
         public object GetItemValue(int index) { return items[index].Value; }
+        public int CheckedItemsCount { get { int n = 0; foreach (var i in items) if (i.CheckState == CheckState.Checked) n++; return n; } }
         public void CheckAll() { for (int i = 0; i < items.Count; i++) SetItemChecked(i, true); }
         public void UnCheckAll() { for (int i = 0; i < items.Count; i++) SetItemChecked(i, false); }
     }
@@ -911,8 +919,9 @@ namespace DevExpress.XtraEditors
         private readonly CheckedListBoxControl owner;
         internal CheckedListBoxItemCollection(CheckedListBoxControl owner) { this.owner = owner; }
         public void AddRange(CheckedListBoxItem[] items) { foreach (var i in items) Add(i); }
-        public CheckedListBoxItem Add(object value, bool isChecked) { var i = new CheckedListBoxItem(value, isChecked); Add(i); return i; }
-        public CheckedListBoxItem Add(object value, string description) { var i = new CheckedListBoxItem(value, description); Add(i); return i; }
+        public int Add(object value, bool isChecked) { Add(new CheckedListBoxItem(value, isChecked)); return Count - 1; }
+        public int Add(object value, string description) { Add(new CheckedListBoxItem(value, description)); return Count - 1; }
+        public int Add(object value, string description, CheckState checkState, bool enabled) { Add(new CheckedListBoxItem(value, description, checkState, enabled)); return Count - 1; }
         public void BeginUpdate() { owner.BeginUpdate(); }
         public void EndUpdate() { owner.EndUpdate(); }
         protected override void InsertItem(int index, CheckedListBoxItem item) { base.InsertItem(index, item); owner.BaseItems.Insert(index, item); owner.SyncState(index); }

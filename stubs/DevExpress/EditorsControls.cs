@@ -154,6 +154,19 @@ namespace DevExpress.XtraEditors.Controls
         public override string ToString() { return Description ?? base.ToString(); }
     }
 
+    public class ImageListBoxItem : ListBoxItem
+    {
+        public ImageListBoxItem() { }
+        public ImageListBoxItem(object value) : base(value) { }
+        public ImageListBoxItem(object value, int imageIndex) : base(value) { ImageIndex = imageIndex; }
+        public ImageListBoxItem(object value, string description, int imageIndex) : this(value, imageIndex) { Description = string.IsNullOrEmpty(description) ? null : description; }
+        public ImageListBoxItem(object value, string description, int imageIndex, object tag) : this(value, description, imageIndex) { Tag = tag; }
+        public int ImageIndex { get; set; } = -1;
+        public string Description { get; set; }
+        public object Tag { get; set; }
+        public override string ToString() { return Description ?? base.ToString(); }
+    }
+
     public class ImageComboBoxItem
     {
         public ImageComboBoxItem() { }

@@ -226,7 +226,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public object Images { get; set; }
         public BaseEdit ActiveEditor { get { return activeEditor; } }
         public object EditingValue { get { return activeEditor?.EditValue; } set { if (activeEditor != null) activeEditor.EditValue = value; } }
-        public int GroupCount { get { return GroupCountInternal; } }
+        public int GroupCount { get { return GroupCountInternal; } set { GroupCountInternal = value; } }
         public object DataSource { get { return GridControl?.DataSource; } }
 
         public event FocusedRowChangedEventHandler FocusedRowChanged;

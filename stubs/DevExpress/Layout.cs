@@ -152,6 +152,7 @@ namespace DevExpress.XtraLayout
         public LayoutControlGroup() { Items = new LayoutGroupItemCollection(this); }
         public LayoutGroupItemCollection Items { get; }
         public bool GroupBordersVisible { get; set; } = true;
+        public OptionsItemText OptionsItemText { get; } = new OptionsItemText();
         public bool EnableIndentsWithoutBorders { get; set; }
         public bool ExpandButtonVisible { get; set; }
         public bool Expanded { get; set; } = true;
@@ -161,6 +162,17 @@ namespace DevExpress.XtraLayout
         internal LayoutControl RootOwner;
         public new LayoutControl Owner { get { return RootOwner ?? Parent?.Owner; } }
         public int Count { get { return Items.Count; } }
+        private bool enabled = true;
+        /// <summary>Enables or disables the controls of every item in the group.</summary>
+        public bool Enabled { get { return enabled; } set { enabled = value; SetEnabled(this, value); } }
+        private static void SetEnabled(LayoutControlGroup g, bool value)
+        {
+            foreach (var i in g.Items)
+            {
+                if (i is LayoutControlGroup sub) SetEnabled(sub, value);
+                else if (i is LayoutControlItem lci && lci.Control != null) lci.Control.Enabled = value;
+            }
+        }
         public LayoutControlItem AddItem() { var i = new LayoutControlItem(); Items.Add(i); return i; }
         public LayoutControlItem AddItem(string text) { var i = new LayoutControlItem { Text = text }; Items.Add(i); return i; }
         public LayoutControlItem AddItem(string text, Control control)

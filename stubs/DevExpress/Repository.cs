@@ -390,6 +390,10 @@ namespace DevExpress.XtraEditors.Repository
         public object ValueGrayed { get; set; }
         public bool AllowGrayed { get; set; }
         public int RadioGroupIndex { get; set; } = -1;
+        public int ImageIndexChecked { get; set; } = -1;
+        public int ImageIndexUnchecked { get; set; } = -1;
+        public int ImageIndexGrayed { get; set; } = -1;
+        public object Images { get; set; }
         public bool FullFocusRect { get; set; }
         public event EventHandler CheckedChanged;
         public event EventHandler CheckStateChanged;
@@ -448,6 +452,7 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemRadioGroup : RepositoryItem
     {
         public RadioGroupItemCollection Items { get; } = new RadioGroupItemCollection();
+        public HorzAlignment GlyphAlignment { get; set; }
         public int Columns { get; set; }
         public event EventHandler SelectedIndexChanged;
         internal void RaiseSelectedIndexChanged(object sender) { SelectedIndexChanged?.Invoke(sender, EventArgs.Empty); }
