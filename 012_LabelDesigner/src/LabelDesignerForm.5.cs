@@ -50,10 +50,18 @@ namespace LabelDesigner
             set { menuHidden = value; }
         }
 
+        /// <summary>
+        /// Whether the design has unsaved changes; Save is offered only then.
+        /// </summary>
         public bool LabelChanged
         {
             get { return m_ApplicationData.LabelChanged; }
-            set { m_ApplicationData.LabelChanged = value; }
+            set
+            {
+                m_ApplicationData.LabelChanged = value;
+                saveToolStripButton.Enabled = value;
+                saveToolStripMenuItem.Enabled = value;
+            }
         }
 
         public string NewDesignFileName
@@ -108,7 +116,7 @@ namespace LabelDesigner
                 design.LabelName = designName;
                 design.DesignFileName = labelDesignName;
                 ht.ShowDesign(design);
-                data.LabelChanged = true;
+                ht.LabelChanged = true;
             }
         }
 
@@ -119,7 +127,7 @@ namespace LabelDesigner
         {
             LabelDesign design = LabelDesign.ReadLabelDesign(designFileName, m_ApplicationData, false);
             ShowDesign(design);
-            m_ApplicationData.LabelChanged = false;
+            LabelChanged = false;
         }
 
         /// <summary>
@@ -130,6 +138,7 @@ namespace LabelDesigner
             m_ApplicationData.LabelDesign = design;
             design.DesignFieldChanged += Design_DesignFieldChanged;
             labelDesignArea.LabelDesign = design;
+            design.UpdateFieldsStatus();
             labelDesignArea.FeedDirection = design.LabelOrientation;
             labelDesignArea.UpdateLabelRotation(design.LabelOrientation);
 
@@ -219,7 +228,7 @@ namespace LabelDesigner
             {
                 HistoryManager.RetrieveManager().FieldMoveResize(fields);
             }
-            m_ApplicationData.LabelChanged = true;
+            LabelChanged = true;
             undoToolStripMenuItem.Enabled = HistoryManager.RetrieveManager().HasUndo();
             undoToolStripButton.Enabled = undoToolStripMenuItem.Enabled;
         }
@@ -255,7 +264,7 @@ namespace LabelDesigner
             }
             labelDesignArea.LabelDesign = null;
             m_ApplicationData.LabelDesign = null;
-            m_ApplicationData.LabelChanged = false;
+            LabelChanged = false;
             fieldList.Clear();
             labelFieldList.ClearFieldList();
             labelPropertyGrid.SelectedAttributes = null;
@@ -496,11 +505,12 @@ namespace LabelDesigner
                 attributesTabControl.SelectedIndex = 0;
             UpdateMenuToolbar(selected.Count);
             UpdateStatusBar();
+            LabelChanged = m_ApplicationData.LabelChanged;
         }
 
         private void labelDesignArea_FieldDragDrop(object sender, EventArgs e)
         {
-            m_ApplicationData.LabelChanged = true;
+            LabelChanged = true;
             UpdateStatusBar();
         }
 
@@ -621,7 +631,10 @@ namespace LabelDesigner
         private void AfterEdit()
         {
             if (m_ApplicationData.LabelDesign != null)
+            {
                 m_ApplicationData.LabelDesign.UpdateFieldsStatus();
+                LabelChanged = m_ApplicationData.LabelChanged;
+            }
             UpdateStatusBar();
         }
 

@@ -164,11 +164,35 @@ namespace LabelDesigner
 
         private void AttributeChanged(object sender, AttributeChangedEventArgs e)
         {
-            string fileName = e.Attribute.FileName;
-            if (fileName == "X1" || fileName == "Y1" || fileName == "X2" || fileName == "Y2")
+            // Each coordinate moves only its own edge of the field.
+            float value = Coordinate(e.Attribute.FileName, float.NaN);
+            if (float.IsNaN(value))
             {
-                ReadLocation();
+                return;
             }
+
+            float x2 = PositionX2;
+            float y2 = PositionY2;
+            switch (e.Attribute.FileName)
+            {
+                case "X1":
+                    PositionX = value;
+                    PositionX2 = x2;
+                    break;
+                case "Y1":
+                    PositionY = value;
+                    PositionY2 = y2;
+                    break;
+                case "X2":
+                    PositionX2 = value;
+                    break;
+                case "Y2":
+                    PositionY2 = value;
+                    break;
+                default:
+                    return;
+            }
+            SetLocation(FindLocation());
         }
 
         /// <summary>

@@ -188,8 +188,13 @@ namespace LabelDesigner.UI
             {
                 return;
             }
-            m_ApplicationData.DPWidth = Width;
-            m_ApplicationData.DPHeight = Height;
+            // Field positions are kept relative to the label's top left corner, so the label
+            // starts at (0, 0) of the drawing and the drawing is as big as the label.
+            SizeF size = LabelSize;
+            m_ApplicationData.DPWidth = m_ApplicationData.UnitsToPixelXF(size.Width);
+            m_ApplicationData.DPHeight = m_ApplicationData.UnitsToPixelYF(size.Height);
+            m_ApplicationData.TempX = 0;
+            m_ApplicationData.TempY = 0;
             m_ApplicationData.XX1 = LabelMargin;
             m_ApplicationData.YY1 = LabelMargin;
         }

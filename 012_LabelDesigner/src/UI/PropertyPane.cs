@@ -587,21 +587,6 @@ namespace LabelDesigner.UI
                         }
                     }
                 }
-                // Moving to i first scrolls that row into view, then the position is set to the
-                // row recorded on the last click. CallCellSelectionChange is off so these moves do
-                // not open an editor through CurrentCellChanged.
-                if (this.dataGrid1.DataSource != null)
-                {
-                    CurrencyManager currencyManager = ((CurrencyManager)this.BindingContext[this.dataGrid1.DataSource]);
-                    // Mono refuses to move the current cell of a grid not yet shown (no handle).
-                    if (i >= 0 && this.dataGrid1.IsHandleCreated)
-                    {
-                        this.CallCellSelectionChange = false;
-                        currencyManager.Position = i;
-                        currencyManager.Position = m_ApplicationData.CurrentRow;
-                        this.CallCellSelectionChange = true;
-                    }
-                }
             }
             catch(DuplicateKeyException de)
             {
@@ -615,6 +600,22 @@ namespace LabelDesigner.UI
                 dataTable1.EndLoadData();
                 dataTable1.AcceptChanges();
                 externalUpdate = false;
+            }
+            // Run after EndLoadData: Mono's grid sees the rebuilt rows only once loading has ended.
+            // Moving to i first scrolls that row into view, then the position is set to the
+            // row recorded on the last click. CallCellSelectionChange is off so these moves do
+            // not open an editor through CurrentCellChanged.
+            if (this.dataGrid1.DataSource != null)
+            {
+                CurrencyManager currencyManager = ((CurrencyManager)this.BindingContext[this.dataGrid1.DataSource]);
+                // Mono refuses to move the current cell of a grid not yet shown (no handle).
+                if (i >= 0 && this.dataGrid1.IsHandleCreated)
+                {
+                    this.CallCellSelectionChange = false;
+                    currencyManager.Position = i;
+                    currencyManager.Position = m_ApplicationData.CurrentRow;
+                    this.CallCellSelectionChange = true;
+                }
             }
         }
 
