@@ -37,6 +37,13 @@ namespace SqlServerStandIn
         private static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
         public const string DateFormat = "yyyy-MM-dd HH:mm:ss.fff";
 
+        private static readonly Dictionary<int, Engine> Sessions = new Dictionary<int, Engine>();
+        private static int m_LastSpid = 50;
+
+        /// <summary>The session id (@@SPID); Kill ends the session's connection (set by the TDS session).</summary>
+        public readonly int Spid;
+        public Action Kill;
+
         private readonly Dictionary<string, SqliteConnection> m_Connections = new Dictionary<string, SqliteConnection>(StringComparer.OrdinalIgnoreCase);
         private readonly HashSet<SqliteConnection> m_InTransaction = new HashSet<SqliteConnection>();
         private bool m_Transaction;
@@ -50,8 +57,18 @@ namespace SqlServerStandIn
             SqliteFunction.RegisterFunction(typeof(CharIndexFunction));
         }
 
+        public Engine()
+        {
+            lock (Sessions)
+            {
+                Spid = ++m_LastSpid;
+                Sessions[Spid] = this;
+            }
+        }
+
         public void Dispose()
         {
+            lock (Sessions) Sessions.Remove(Spid);
             foreach (SqliteConnection c in m_Connections.Values) c.Dispose();
             m_Connections.Clear();
         }
@@ -187,6 +204,15 @@ namespace SqlServerStandIn
                         w.Done(done, moreFlag, 0, 0);
                         return;
                     }
+                case "KILL":
+                    {
+                        Engine victim;
+                        lock (Sessions) Sessions.TryGetValue(int.Parse(s[1].Text, Inv), out victim);
+                        if (victim == null) throw new SqlError(6106, "Process ID " + s[1].Text + " is not an active process ID.");
+                        if (victim.Kill != null) victim.Kill();
+                        w.Done(done, moreFlag, 0, 0);
+                        return;
+                    }
                 case "SET": case "PRINT": case "DECLARE":
                     w.Done(done, moreFlag, 0, 0);
                     return;
@@ -287,6 +313,41 @@ namespace SqlServerStandIn
                     }
                 }
             }
+        }
+
+        /// <summary>sys.databases, sys.dm_exec_sessions and [db].sys.database_files as derived tables.</summary>
+        public string SystemView(string view, string catalog)
+        {
+            var rows = new List<string>();
+            switch (view.ToLowerInvariant())
+            {
+                case "databases":
+                    foreach (KeyValuePair<string, int> d in DatabaseIds()) rows.Add("SELECT '" + d.Key + "' AS name, " + d.Value + " AS database_id");
+                    break;
+                case "dm_exec_sessions":
+                    Dictionary<string, int> ids = DatabaseIds();
+                    lock (Sessions)
+                        foreach (Engine e in Sessions.Values)
+                            rows.Add("SELECT " + e.Spid + " AS session_id, " + (ids.ContainsKey(e.CurrentCatalog) ? ids[e.CurrentCatalog] : 1) + " AS database_id");
+                    break;
+                case "database_files":
+                    string path = Catalogs.PathOf(catalog ?? CurrentCatalog);
+                    foreach (string file in new[] { path, path + "-wal" })
+                        rows.Add("SELECT '" + Path.GetFileName(file) + "' AS name, " + (file == path ? 0 : 1) + " AS type, " + (File.Exists(file) ? new FileInfo(file).Length / 8192 : 0) + " AS size");
+                    break;
+                default:
+                    throw new SqlError(208, "Invalid object name 'sys." + view + "'.");
+            }
+            return "(" + string.Join(" UNION ALL ", rows) + ")";
+        }
+
+        private static Dictionary<string, int> DatabaseIds()
+        {
+            var ids = new Dictionary<string, int>(StringComparer.OrdinalIgnoreCase) { { "master", 1 } };
+            int next = 5;
+            foreach (string file in Directory.GetFiles(Catalogs.DataFolder, "*.sqlite").OrderBy(f => f, StringComparer.Ordinal))
+                ids[Path.GetFileNameWithoutExtension(file)] = next++;
+            return ids;
         }
 
         public string RowCountLiteral { get { return m_RowCount.ToString(Inv); } }

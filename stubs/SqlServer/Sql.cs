@@ -24,7 +24,7 @@ namespace SqlServerStandIn
         private static readonly HashSet<string> StatementWords = new HashSet<string>
         {
             "SELECT", "INSERT", "UPDATE", "DELETE", "CREATE", "ALTER", "DROP", "USE", "SET", "DECLARE",
-            "BEGIN", "COMMIT", "ROLLBACK", "DBCC", "BULK", "EXEC", "EXECUTE", "PRINT", "TRUNCATE", "IF",
+            "BEGIN", "COMMIT", "ROLLBACK", "DBCC", "BULK", "EXEC", "EXECUTE", "PRINT", "TRUNCATE", "IF", "KILL",
         };
 
         public static List<Token> Tokenize(string sql)
@@ -235,6 +235,7 @@ namespace SqlServerStandIn
         {
             var o = new StringBuilder();
             var limits = new Stack<KeyValuePair<int, string>>();
+            string sysCatalog = null;
             int depth = 0;
             for (int i = 0; i < s.Count; i++)
             {
@@ -248,6 +249,8 @@ namespace SqlServerStandIn
                 {
                     string after = s[i + 2].Kind == TokenKind.Word || s[i + 2].Kind == TokenKind.Quoted ? s[i + 2].Text.ToUpperInvariant() : s[i + 2].Text;
                     if (t.Text.Equals("dbo", StringComparison.OrdinalIgnoreCase)) { i++; continue; }
+                    if (after == "SYS" && up != "SYS") { sysCatalog = t.Text; i++; continue; }
+                    if (t.Text.Equals("sys", StringComparison.OrdinalIgnoreCase)) { o.Append(' ').Append(engine.SystemView(s[i + 2].Text, sysCatalog)); i += 2; continue; }
                     if (after == "DBO" || after == "." || after == "INFORMATION_SCHEMA") { i++; continue; }
                     if (up == "INFORMATION_SCHEMA") { o.Append(" INFORMATION_SCHEMA_" + s[i + 2].Text.ToUpperInvariant()); i += 2; continue; }
                 }
@@ -261,7 +264,7 @@ namespace SqlServerStandIn
                         if (t.Text.StartsWith("@@"))
                         {
                             string v = t.Text.ToUpperInvariant();
-                            o.Append(' ').Append(v == "@@ROWCOUNT" ? engine.RowCountLiteral : v == "@@IDENTITY" ? engine.IdentityLiteral : v == "@@TRANCOUNT" ? "0" : "NULL");
+                            o.Append(' ').Append(v == "@@ROWCOUNT" ? engine.RowCountLiteral : v == "@@IDENTITY" ? engine.IdentityLiteral : v == "@@SPID" ? engine.Spid.ToString(CultureInfo.InvariantCulture) : v == "@@TRANCOUNT" ? "0" : "NULL");
                             continue;
                         }
                         if (used != null) used.Add(t.Text.Substring(1));
@@ -290,6 +293,13 @@ namespace SqlServerStandIn
                 }
                 if (up == "CURRENT_TIMESTAMP") { o.Append(" '").Append(DateTime.Now.ToString(Engine.DateFormat, CultureInfo.InvariantCulture)).Append('\''); continue; }
                 if (up == "ISNULL" && call) { o.Append(" IFNULL"); continue; }
+                if (up == "DB_ID" && call)
+                {
+                    int close = Match(s, i + 1);
+                    o.Append(" (SELECT database_id FROM " + engine.SystemView("databases", null) + " WHERE name = " + Translate(s.Skip(i + 2).Take(close - i - 2).ToList(), engine, used) + " COLLATE NOCASE)");
+                    i = close;
+                    continue;
+                }
                 if (up == "LEN" && call) { o.Append(" LENGTH"); continue; }
                 if (up == "COUNT_BIG" && call) { o.Append(" COUNT"); continue; }
                 if ((up == "CONVERT" || up == "OBJECTPROPERTY") && call)

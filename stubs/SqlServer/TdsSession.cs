@@ -22,6 +22,7 @@ namespace SqlServerStandIn
         {
             m_Client = client;
             m_Stream = client.GetStream();
+            m_Engine.Kill = () => m_Client.Close();
         }
 
         public void Run()
