@@ -512,9 +512,6 @@ namespace LabelDesigner.UI {
                         // cast.
                         decimal labelHeight = Math.Round(labelY1 - labelY2, 2);
                         decimal labelWidth = Math.Round(labelX2 - labelX1, 2);
-#if NO_DATABASE009
-                        string text = selectedAttribute.Value;
-#else
                         string text = Database.EditorManager.LaunchTextEditor("",
                                                                          selectedAttribute.Value,
                                                                          true,
@@ -522,7 +519,6 @@ namespace LabelDesigner.UI {
                                                                          (int) labelHeight,
                                                                          (int) labelWidth,
                                                                          isSingleLineFixedString);
-#endif
                         
                         // Passed to validation, which sets error for FixedString, so the attribute
                         // keeps its old value.
