@@ -437,8 +437,8 @@ namespace DevExpress.XtraEditors
             {
                 if (!b.Visible) continue;
                 var eb = b;
-                var btn = new Button { Text = b.DisplayText, Image = b.Image, Enabled = b.Enabled, Margin = new Padding(0), FlatStyle = FlatStyle.System, TabStop = false, Tag = b };
-                btn.Width = b.Width > 0 ? b.Width : Math.Max(20, TextRenderer.MeasureText(btn.Text ?? "", btn.Font).Width + 10);
+                var btn = new EditButton { Caption = b.DisplayText, Image = b.Image, Enabled = b.Enabled, Margin = new Padding(0), Padding = new Padding(0), TabStop = false, Tag = b };
+                btn.Width = b.Width > 0 ? b.Width : Math.Max(20, TextRenderer.MeasureText(btn.Caption ?? "", btn.Font).Width + 10);
                 btn.Height = Math.Max(18, Height - 2);
                 btn.Click += (s, e) => OnButtonClick(eb);
                 if (!string.IsNullOrEmpty(b.ToolTip)) new ToolTip().SetToolTip(btn, b.ToolTip);
@@ -446,6 +446,17 @@ namespace DevExpress.XtraEditors
             }
         }
         protected override void OnSizeChanged(EventArgs e) { base.OnSizeChanged(e); if (buttonPanel != null) foreach (Control c in buttonPanel.Controls) c.Height = Math.Max(18, Height - 2); }
+        /// <summary>A button drawing its caption itself, so the caption shows even at a text box's height.</summary>
+        private sealed class EditButton : Button
+        {
+            public string Caption { get; set; }
+            protected override void OnPaint(PaintEventArgs e)
+            {
+                base.OnPaint(e);
+                if (Image == null && !string.IsNullOrEmpty(Caption))
+                    TextRenderer.DrawText(e.Graphics, Caption, Font, ClientRectangle, Enabled ? ForeColor : SystemColors.GrayText, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.NoPadding);
+            }
+        }
         protected override void OnPropertiesChanged()
         {
             base.OnPropertiesChanged();

@@ -295,7 +295,7 @@ namespace DevExpress.XtraLayout
                     caption.Visible = shown && hasText;
                     c.Bounds = inner;
                 }
-                if (item is SimpleLabelItem)
+                else if (item is SimpleLabelItem)
                 {
                     caption.Bounds = r;
                     caption.Visible = shown && item.TextVisible;
