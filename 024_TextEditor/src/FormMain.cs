@@ -137,7 +137,7 @@ namespace TextEditor
                 }
 
                 this.Text = string.Format("{0} {1}", Translate.GetScreenText("Gardevan Telbevio Editor"), m_Printer);
-                deweyCode = new DeweyCodeFile(Path.Combine(Constants.APPLICATION_LOCATION, @"Resources\deweylist.xml"));
+                deweyCode = new DeweyCodeFile(Path.Combine(Constants.APPLICATION_LOCATION, "Resources", "deweylist.xml"));
                 deweyCode.load();
                 // deweyCode is given to the scale before any ABML-to-RTF conversion.
                 scale.deweyCode = deweyCode;
@@ -532,7 +532,7 @@ namespace TextEditor
                 // the selection.
                 toolStripComboFontSize.Enabled = false;
                 DisableComboEvents();
-                toolStripComboFontSize.ComboBox.SelectedItem = Scale.getNearestPointSize(af.font.Size);
+                toolStripComboFontSize.ComboBox.SelectedItem = Objects.Scale.getNearestPointSize(af.font.Size);
                 EnableComboEvents();
             }
             else
@@ -581,7 +581,7 @@ namespace TextEditor
                         fontStyle = FontStyle.Regular;
                     }
 
-                    Font fontNew = Scale.NewFontAndStyleMerge(af, fontSize, fontStyle);
+                    Font fontNew = Objects.Scale.NewFontAndStyleMerge(af, fontSize, fontStyle);
                     //Need to set Font style based on gardevan Font properties and the original font
 
                     selRTB.SelectionFont = fontNew;
@@ -689,7 +689,7 @@ namespace TextEditor
                 }
             }
 
-            toolStripComboFontSize.SelectedItem = Scale.getNearestPointSize(gardevanCustomRTF.SelectionFont.Size);
+            toolStripComboFontSize.SelectedItem = Objects.Scale.getNearestPointSize(gardevanCustomRTF.SelectionFont.Size);
 
             EnableComboEvents();
         }
@@ -708,7 +708,7 @@ namespace TextEditor
                     gardevanCustomRTF.EndUpdate();
                     break;
                 case Keys.Enter:
-                    if (Scale.isInSubstitutionCodeArea(gardevanCustomRTF.SelectionColor, gardevanCustomRTF.SelectionBackColor,
+                    if (Objects.Scale.isInSubstitutionCodeArea(gardevanCustomRTF.SelectionColor, gardevanCustomRTF.SelectionBackColor,
                         gardevanCustomRTF.Text, gardevanCustomRTF.SelectionStart, gardevanCustomRTF.SelectionLength))
                     {
                         // Enter is swallowed inside a substitution code so that a line break
@@ -758,7 +758,7 @@ namespace TextEditor
         {
             try
             {
-                if (Scale.isInSubstitutionCodeArea(gardevanCustomRTF.SelectionColor, gardevanCustomRTF.SelectionBackColor,
+                if (Objects.Scale.isInSubstitutionCodeArea(gardevanCustomRTF.SelectionColor, gardevanCustomRTF.SelectionBackColor,
                     gardevanCustomRTF.Text, gardevanCustomRTF.SelectionStart, gardevanCustomRTF.SelectionLength))
                 {
                     // Typed characters inside a substitution code are rejected, so a code can only
@@ -997,7 +997,7 @@ namespace TextEditor
                     int selectionStop = gardevanCustomRTF.SelectionStart;
 
                     //do not insert the (new) string within a substitution code (move to after code)
-                    while (Scale.isInSubstitutionCodeArea(gardevanCustomRTF.SelectionColor, gardevanCustomRTF.SelectionBackColor,
+                    while (Objects.Scale.isInSubstitutionCodeArea(gardevanCustomRTF.SelectionColor, gardevanCustomRTF.SelectionBackColor,
                         gardevanCustomRTF.Text, gardevanCustomRTF.SelectionStart, gardevanCustomRTF.SelectionLength))
 
                     {
@@ -1064,7 +1064,7 @@ namespace TextEditor
             for (int i = selectionStart; i <= selectionStart + selectionDelete; i++)
             {
                 gardevanCustomRTF.Select(i, 1);
-                if (Scale.isInSubstitutionCodeArea(gardevanCustomRTF.SelectionColor, gardevanCustomRTF.SelectionBackColor,
+                if (Objects.Scale.isInSubstitutionCodeArea(gardevanCustomRTF.SelectionColor, gardevanCustomRTF.SelectionBackColor,
                         gardevanCustomRTF.Text, gardevanCustomRTF.SelectionStart, gardevanCustomRTF.SelectionLength))
                 {
                     int subCodePosStart = getSubstitutionCodeStart(gardevanCustomRTF,i);
@@ -1277,13 +1277,18 @@ namespace TextEditor
             {
 
                 selRTB.Rtf = gardevanCustomRTF.SelectedRtf;
+                // Mono's SelectedRtf leaves out a selected line end, so the copy can be shorter or empty.
+                if (selRTB.TextLength == 0)
+                {
+                    return false;
+                }
                 // Every character is compared with the first. A different family or size, or on
                 // M-series fonts a different bold state, counts as mixed.
                 selRTB.Select(0, 1);
                 Font fontCurrent = selRTB.SelectionFont;
 
                 // process each character
-                for (int charIndex = 0; charIndex < selectionLength; charIndex++)
+                for (int charIndex = 0; charIndex < selectionLength && charIndex < selRTB.TextLength; charIndex++)
                 {
                     selRTB.Select(charIndex, 1);
 

@@ -4,6 +4,7 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
 using System.Runtime.InteropServices;
+using System.Text;
 using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using log4net;
@@ -103,7 +104,7 @@ namespace TextEditor.Objects
         public void InitialiseHighlighting()
         {
             // initialise as default highlight set up
-            if (Settings.AllergenStyle == AbCommon.HighlightAllergensStyle.Text)
+            if (Settings.AllergenStyle == HighlightSettings.AllergenStyleEnum.Text)
             {
                 // set the forecolor as red - additional logic ensures background is white
                 Settings.AllergenForeColor = Color.Red;
@@ -255,7 +256,7 @@ namespace TextEditor.Objects
                     case ProcessTypeEnum.AllergenType:
 
                         // always set the selection color as allergen fore color
-                        if (Settings.AllergenStyle == AbCommon.HighlightAllergensStyle.Text)
+                        if (Settings.AllergenStyle == HighlightSettings.AllergenStyleEnum.Text)
                         {
                             // set the selection color as settings forecolor
                             SelectionColor = Settings.AllergenForeColor;
@@ -404,7 +405,7 @@ namespace TextEditor.Objects
             // Throws if the clipboard has no text, because the cast result is passed straight to
             // stripABMLFormats.
             string s = (string)Clipboard.GetData(DataFormats.Text);
-            string extraTrimmedText = Scale.stripABMLFormats(s);
+            string extraTrimmedText = Objects.Scale.stripABMLFormats(s);
 
             // trim out any substitution tags that wont convert - ie: corresponding close tags
             extraTrimmedText = ScaleObject.ParseOutSubCodesFromPastedString(extraTrimmedText);
@@ -570,13 +571,103 @@ namespace TextEditor.Objects
 
         public void BeginUpdate()
         {
-            SendMessage(Handle, WM_SETREDRAW, new IntPtr(0), IntPtr.Zero);
+            if (!m_IsMono) // no user32 under Mono
+                SendMessage(Handle, WM_SETREDRAW, new IntPtr(0), IntPtr.Zero);
         }
 
         public void EndUpdate()
         {
-            SendMessage(Handle, WM_SETREDRAW, new IntPtr(1), IntPtr.Zero);
+            if (!m_IsMono)
+                SendMessage(Handle, WM_SETREDRAW, new IntPtr(1), IntPtr.Zero);
             Invalidate();
+        }
+
+        // Mono's RichTextBox gives colours back as plain ARGB values where Windows gives the named colour the code
+        // compares with, and it neither writes nor reads background colours and alignment in RTF. Under Mono these
+        // members name the colours and carry the background colours and alignment in an RTF group that readers skip,
+        // so that copies of the text (ABML conversions, undo) keep substitution-code, inverse and alignment.
+        private static readonly bool m_IsMono = Type.GetType("Mono.Runtime") != null;
+        private const string BACKCOLOURS_GROUP = @"{\*\gardevanbackcolours";
+
+        public new Color SelectionColor
+        {
+            get { return KnownColour(base.SelectionColor); }
+            set { base.SelectionColor = value; }
+        }
+
+        public new Color SelectionBackColor
+        {
+            get { return KnownColour(base.SelectionBackColor); }
+            set { base.SelectionBackColor = value; }
+        }
+
+        public new string Rtf
+        {
+            get
+            {
+                string rtf = base.Rtf;
+                if (!m_IsMono || TextLength == 0)
+                    return rtf;
+
+                int selectionStart = SelectionStart, selectionLength = SelectionLength;
+                bool isUndo = IsUndo;
+                IsUndo = true;
+                StringBuilder runs = new StringBuilder(BACKCOLOURS_GROUP);
+                int runStart = 0;
+                for (int i = 1; i <= TextLength; i++)
+                {
+                    base.Select(i - 1, 1);
+                    string run = base.SelectionBackColor.ToArgb() + ":" + (int)base.SelectionAlignment;
+                    if (i < TextLength)
+                    {
+                        base.Select(i, 1);
+                        if (base.SelectionBackColor.ToArgb() + ":" + (int)base.SelectionAlignment == run)
+                            continue;
+                    }
+                    runs.AppendFormat(" {0}:{1}", i - runStart, run);
+                    runStart = i;
+                }
+                base.Select(selectionStart, selectionLength);
+                IsUndo = isUndo;
+                // Mono leaves a brace unescaped when it ends a line
+                rtf = Regex.Replace(rtf, @"(?<!\\)([{}])(?=(?:\\[a-z]+\d* ?)*\s*\\par\b)", @"\$1");
+                return rtf.Substring(0, rtf.LastIndexOf('}')) + runs + "}}";
+            }
+            set
+            {
+                base.Rtf = value;
+                int group = value.IndexOf(BACKCOLOURS_GROUP);
+                if (!m_IsMono || group < 0)
+                    return;
+
+                bool isUndo = IsUndo;
+                IsUndo = true;
+                int start = group + BACKCOLOURS_GROUP.Length;
+                int position = 0;
+                foreach (string run in value.Substring(start, value.IndexOf('}', start) - start).Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries))
+                {
+                    string[] parts = run.Split(':');
+                    base.Select(position, int.Parse(parts[0]));
+                    base.SelectionBackColor = Color.FromArgb(int.Parse(parts[1]));
+                    base.SelectionAlignment = (HorizontalAlignment)int.Parse(parts[2]);
+                    position += int.Parse(parts[0]);
+                }
+                base.Select(0, 0);
+                IsUndo = isUndo;
+            }
+        }
+
+        private static Color KnownColour(Color colour)
+        {
+            if (!m_IsMono || colour.IsKnownColor)
+                return colour;
+            foreach (KnownColor known in Enum.GetValues(typeof(KnownColor)))
+            {
+                Color named = Color.FromKnownColor(known);
+                if (!named.IsSystemColor && named.ToArgb() == colour.ToArgb())
+                    return named;
+            }
+            return colour;
         }
 
         protected override void WndProc(ref Message m)

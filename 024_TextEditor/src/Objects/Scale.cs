@@ -61,7 +61,7 @@ namespace TextEditor.Objects
 
         public HorizontalAlignment DefaultAlignment { get; set; }
 
-        public RichTextBox RTFText { get; set; }
+        public GardevanCustomRTFControl RTFText { get; set; }
 
         public String ABMLString { get; set; }
 
@@ -114,7 +114,7 @@ namespace TextEditor.Objects
         public Scale(string text, List<String> additonalFonts)
         {
             regex = new Regex(Constants.ABML_CODE_REGEX_TAG_STRIP);
-            RTFText = new RichTextBox();
+            RTFText = new GardevanCustomRTFControl { IsLoading = true };
             ABMLString = text;
             ABMLStringOriginal = text; // make a copy of the abml text
             m_AdditonalFonts = additonalFonts;
