@@ -199,6 +199,17 @@ namespace DockPanelTheme
         {
             public AutoHideStrip(DockPanel panel) : base(panel) { }
 
+            /// <summary>
+            /// The strip spans the whole panel and relies on a window region to show only its
+            /// edges; where regions of child windows are not kept (Mono), it stays behind the
+            /// docked windows instead.
+            /// </summary>
+            protected override void OnLayout(LayoutEventArgs levent)
+            {
+                base.OnLayout(levent);
+                SendToBack();
+            }
+
             protected override int MeasureHeight() { return Font.Height + 6; }
 
             protected override void OnRefreshChanges() { Invalidate(); }
