@@ -22,6 +22,7 @@ Public Class Common
         [Debug]
         [Trace]
         [Verbose]
+        [Error]
     End Enum
 
     Public Shared ReadOnly m_Logger As log4net.ILog = log4net.LogManager.GetLogger(GetType(Common))
@@ -465,6 +466,8 @@ Public Class Common
                     NewLevel = log4net.Core.Level.Trace
                 Case Log4NetLoggingLevelEnum.Verbose
                     NewLevel = log4net.Core.Level.Verbose
+                Case Log4NetLoggingLevelEnum.Error
+                    NewLevel = log4net.Core.Level.Error
                 Case Else
                     NewLevel = log4net.Core.Level.Verbose
             End Select
@@ -543,7 +546,8 @@ Public Class Common
         Dim IsLocked As Boolean = False
 
         mSec.AddAccessRule(mra)
-        mux.SetAccessControl(mSec)
+        ' Mutex access rules exist on Windows only (Mono throws PlatformNotSupportedException).
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then mux.SetAccessControl(mSec)
 
         Try
 

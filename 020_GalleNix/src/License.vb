@@ -14,6 +14,9 @@ Public Class License
 	Public Const STR_FEATURE_CODE_XS_ONLY As String = "46"
 	Public Const STR_FEATURE_CODE_PRO As String = "47"
 
+	''' <summary>Product version given by components that check a licence for any version.</summary>
+	Public Const COMPONENT_GENERIC_STR As String = ""
+
 	'Placeholder values: the response table (112 entries) is issued with the licensing SDK
 	Private Shared ReadOnly SOFTWARE_KEY() As Integer = New Integer(111) {}
 
@@ -23,7 +26,7 @@ Public Class License
 		Dim Response As Integer '//response code
 		Dim liCapacityCount As Integer '//capacity
 		Dim liLicType As Integer 'lic_type
-		Dim lic_type As LicenseTypeEnum
+		Dim lic_type As LicenseTypeEnum = LicenseTypeEnum.None
 		Dim lTimeLeft As Long  'time_left
 		Dim m_LockCode, m_ErrorString As String
 		Dim userId As String = AppDomain.CurrentDomain.GetData("userId")

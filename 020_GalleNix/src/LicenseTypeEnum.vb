@@ -5,4 +5,10 @@ Public Enum LicenseTypeEnum
     Full
     Demo
     None
+    Expired
+    ''' <summary>Further names the callers use for the values above.</summary>
+    Unlicensed = None
+    Serialised = Full
+    Trial = Demo
+    Evaluation = Demo
 End Enum
