@@ -18,6 +18,7 @@ namespace LabelDesigner
     public partial class LabelDesignerForm : DockContent
     {
         private bool labelError;
+        private bool undoing;
 
         #region Properties used by the host
         /// <summary>
@@ -208,7 +209,7 @@ namespace LabelDesigner
                 {
                     labelFieldList.AddField(ListName(field));
                 }
-                if (m_ApplicationData.AddToUndo)
+                if (!undoing)
                 {
                     HistoryManager.RetrieveManager().FieldAdded(fields);
                 }
@@ -219,12 +220,12 @@ namespace LabelDesigner
                 {
                     labelFieldList.DeleteField(ListName(field));
                 }
-                if (m_ApplicationData.AddToUndo)
+                if (!undoing)
                 {
                     HistoryManager.RetrieveManager().FieldDeleted(fields);
                 }
             }
-            else if (e.FieldAction == ActionHistory.FieldMoveResize && m_ApplicationData.AddToUndo)
+            else if (e.FieldAction == ActionHistory.FieldMoveResize && !undoing)
             {
                 HistoryManager.RetrieveManager().FieldMoveResize(fields);
             }
@@ -347,8 +348,7 @@ namespace LabelDesigner
             if (design == null)
                 return;
             HistoryData data = HistoryManager.RetrieveManager().Undo();
-            bool addToUndo = m_ApplicationData.AddToUndo;
-            m_ApplicationData.AddToUndo = false;
+            undoing = true;
             try
             {
                 labelDesignArea.DeselectFields();
@@ -376,7 +376,7 @@ namespace LabelDesigner
             }
             finally
             {
-                m_ApplicationData.AddToUndo = addToUndo;
+                undoing = false;
             }
             undoToolStripMenuItem.Enabled = HistoryManager.RetrieveManager().HasUndo();
             undoToolStripButton.Enabled = undoToolStripMenuItem.Enabled;

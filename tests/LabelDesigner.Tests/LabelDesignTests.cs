@@ -147,5 +147,26 @@ namespace LabelDesigner.Tests
             Assert.Throws<XmlProcessingException>(() => LabelDesign.ReadLabelDesign(file, data, false));
             Assert.True(data.StationeryError);
         }
-    }
+    
+
+        [Fact]
+        public void MovingFieldsOnTheCanvasCanBeUndone()
+        {
+            LabelDesign design = NewDesign(Bin + "scales/Sample.xml");
+            LabelField field = AddField(design, "101", 5, 10);
+            LabelArea area = new LabelArea();
+            area.SetApplicationData(data);
+            area.LabelDesign = design;
+            data.GridWidth = 1;
+            IList<LabelField> history = null;
+            design.DesignFieldChanged += (sender, e) => history = e.Fields;
+
+            area.SelectAllFields();
+            area.FieldMovementRight();
+            Assert.Equal("6", field.Attributes.GetAttributeByFileName("X1").Value);
+
+            design.UndoFieldMoveResize(history[0]);
+            Assert.Equal(new[] { 5f, 10f, 20f, 15f }, new[] { field.PositionX, field.PositionY, field.PositionX2, field.PositionY2 });
+        }
+}
 }

@@ -35,6 +35,7 @@ namespace LabelDesigner.UI
         private float angle;
         private PointF lastPoint;
         private Image tracingImage;
+        private LabelField[] movedFrom;
 
         public LabelArea()
         {
@@ -396,6 +397,7 @@ namespace LabelDesigner.UI
 
             resizing = hit != null && hit.Selected && hit.WithinResize(point.X, point.Y) && m_ApplicationData.SelectedFields.Count == 1;
             fieldMoving = false;
+            movedFrom = Snapshot();
             if (PointerDown != null)
             {
                 PointerDown(this, EventArgs.Empty);
@@ -446,7 +448,7 @@ namespace LabelDesigner.UI
             if (fieldMoving)
             {
                 fieldMoving = false;
-                FieldsChanged(true);
+                FieldsChanged(movedFrom);
             }
             resizing = false;
         }
@@ -615,10 +617,30 @@ namespace LabelDesigner.UI
 
         #region Editing commands
         /// <summary>
-        /// Writes the new positions of the selected fields into their X1/Y1/X2/Y2 attributes and
-        /// reports the move to the design (undo history).
+        /// Copies of the selected fields holding their present keys and positions; handed to the
+        /// design's undo history, which moves the fields back to them (UndoFieldMoveResize).
         /// </summary>
-        private void FieldsChanged(bool notify)
+        private LabelField[] Snapshot()
+        {
+            List<LabelField> copies = new List<LabelField>();
+            foreach (LabelField field in RetrieveSelectedFields())
+            {
+                LabelField copy = labelDesign.GetFieldByType(field.FieldType);
+                copy.UniqueKey = field.UniqueKey;
+                copy.PositionX = field.PositionX;
+                copy.PositionY = field.PositionY;
+                copy.PositionX2 = field.PositionX2;
+                copy.PositionY2 = field.PositionY2;
+                copies.Add(copy);
+            }
+            return copies.ToArray();
+        }
+
+        /// <summary>
+        /// Writes the new positions of the selected fields into their X1/Y1/X2/Y2 attributes and
+        /// reports the move, with the positions before it, to the design (undo history).
+        /// </summary>
+        private void FieldsChanged(LabelField[] before)
         {
             ArrayList selected = RetrieveSelectedFields();
             if (selected.Count == 0 || labelDesign == null)
@@ -629,18 +651,16 @@ namespace LabelDesigner.UI
             {
                 labelDesign.UndoFieldMoveResize(field);
             }
-            labelDesign.FieldsMovedResized((LabelField[])selected.ToArray(typeof(LabelField)));
+            labelDesign.FieldsMovedResized(before);
             labelDesign.UpdateFieldsStatus();
             m_ApplicationData.LabelChanged = true;
-            if (notify)
-            {
-                OnFieldChanged();
-            }
+            OnFieldChanged();
             Invalidate();
         }
 
         private void MoveSelected(float dx, float dy, bool notify)
         {
+            LabelField[] before = notify && labelDesign != null ? Snapshot() : null;
             foreach (LabelField field in RetrieveSelectedFields())
             {
                 float width = field.PositionX2 - field.PositionX;
@@ -653,7 +673,7 @@ namespace LabelDesigner.UI
             }
             if (notify)
             {
-                FieldsChanged(true);
+                FieldsChanged(before);
             }
         }
 
@@ -756,6 +776,7 @@ namespace LabelDesigner.UI
             {
                 return;
             }
+            LabelField[] before = Snapshot();
             foreach (LabelField field in RetrieveSelectedFields())
             {
                 if (field != first)
@@ -764,7 +785,7 @@ namespace LabelDesigner.UI
                     field.SetLocation(field.FindLocation());
                 }
             }
-            FieldsChanged(true);
+            FieldsChanged(before);
         }
 
         public void AlignFields(FieldAlignment align)
@@ -817,6 +838,11 @@ namespace LabelDesigner.UI
         /// </summary>
         public void HorizontalMiddle()
         {
+            if (labelDesign == null)
+            {
+                return;
+            }
+            LabelField[] before = Snapshot();
             foreach (LabelField field in RetrieveSelectedFields())
             {
                 float width = field.PositionX2 - field.PositionX;
@@ -824,7 +850,7 @@ namespace LabelDesigner.UI
                 field.PositionX2 = field.PositionX + width;
                 field.SetLocation(field.FindLocation());
             }
-            FieldsChanged(true);
+            FieldsChanged(before);
         }
 
         /// <summary>
@@ -832,6 +858,11 @@ namespace LabelDesigner.UI
         /// </summary>
         public void VerticalMiddle()
         {
+            if (labelDesign == null)
+            {
+                return;
+            }
+            LabelField[] before = Snapshot();
             foreach (LabelField field in RetrieveSelectedFields())
             {
                 float height = field.PositionY2 - field.PositionY;
@@ -839,7 +870,7 @@ namespace LabelDesigner.UI
                 field.PositionY2 = field.PositionY + height;
                 field.SetLocation(field.FindLocation());
             }
-            FieldsChanged(true);
+            FieldsChanged(before);
         }
 
         /// <summary>
@@ -857,6 +888,7 @@ namespace LabelDesigner.UI
             {
                 return;
             }
+            LabelField[] before = Snapshot();
             fields.Sort(delegate(LabelField a, LabelField b) { return horizontal ? a.PositionX.CompareTo(b.PositionX) : a.PositionY.CompareTo(b.PositionY); });
 
             float total = 0;
@@ -886,7 +918,7 @@ namespace LabelDesigner.UI
                 }
                 field.SetLocation(field.FindLocation());
             }
-            FieldsChanged(true);
+            FieldsChanged(before);
         }
 
         public void EqualHorizontalSpacing() { Space(true, delegate(float g) { return g; }); }
