@@ -280,7 +280,8 @@ namespace KeyboardDesigner
 
             // Invoke marshals the rest to the form's UI thread, because the reload event can be
             // raised from another thread. It blocks until done and will throw if the form handle
-            // does not exist yet.
+            // does not exist yet, so it is made here when a design is loaded before the form is shown.
+            if (!IsHandleCreated) { CreateHandle(); }
             Invoke(new MethodInvoker(() =>
             {
                 Cursor = Cursors.WaitCursor;

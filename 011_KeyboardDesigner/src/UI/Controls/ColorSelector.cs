@@ -90,7 +90,9 @@ namespace KeyboardDesigner.UI.Controls
                 // Relies on the runtime palette type having a non-public instance field named
                 // "edSvc". GetField returns null if it does not.
                 FieldInfo fieldEdSrv = type.GetField("edSvc", BindingFlags.NonPublic | BindingFlags.Instance);
-                fieldEdSrv.SetValue(uiControl, edService);
+                // Mono's palette has no such field: its editor reports the pick through the service.
+                if (fieldEdSrv != null)
+                    fieldEdSrv.SetValue(uiControl, edService);
             }
         }
 
@@ -136,9 +138,12 @@ namespace KeyboardDesigner.UI.Controls
                 // the cast throws otherwise.
                 Type type = uiControl.GetType();
                 FieldInfo fieldEdSrv = type.GetField("edSvc", BindingFlags.NonPublic | BindingFlags.Instance);
-                fieldEdSrv.SetValue(uiControl, edService);
                 PropertyInfo prop = type.GetProperty("Value");
-                Color = (Color) prop.GetValue(uiControl, null);
+                if (fieldEdSrv != null)
+                    fieldEdSrv.SetValue(uiControl, edService);
+                // Mono's palette has no Value: the pick is held by the editor itself.
+                Color = prop != null ? (Color) prop.GetValue(uiControl, null)
+                    : (Color) typeof(ColorEditor).GetField("selected_color", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(editor);
                 if (ColorChanged != null)
                 {
                     ColorChanged(this, new ColorEventArgs(Color));

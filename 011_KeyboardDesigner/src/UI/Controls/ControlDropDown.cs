@@ -84,6 +84,13 @@ namespace KeyboardDesigner.UI.Controls
             ComboBox.Leave += (s, e) => Commit();
         }
 
+        /// <summary>A transparent colour (the strip showing through) keeps the box's own colour.</summary>
+        public new Color BackColor
+        {
+            get { return base.BackColor; }
+            set { if (value.A == 255) base.BackColor = value; }
+        }
+
         public bool ConvertUnit { get; set; }
 
         public FormKeyboardDesigner MainForm { get; set; }

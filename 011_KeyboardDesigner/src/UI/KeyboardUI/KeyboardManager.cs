@@ -15,15 +15,16 @@ namespace KeyboardDesigner.UI.KeyboardUI
     {
         /// <summary>
         /// Places the keys of a configurable or self-service layout on the grid, row by row in
-        /// position order (key layout sizes and gaps, after the template margin and outline), and
-        /// makes the overlay outline enclose the grid. Fixed layouts keep the points of the
-        /// capability.
+        /// position order, with the key layout's sizes and gaps (capability units, drawn as
+        /// pixels from the inside of the template margin and outline), and makes the overlay
+        /// outline enclose the grid. Fixed layouts keep the points of the capability.
         /// </summary>
         public static void ArrangeKeyboard(KeyboardDocument keyboard)
         {
             if (keyboard == null)
                 return;
             KeyLayout layout = keyboard.KeyboardKeyLayout;
+            KeyboardOverlayUnit unit = keyboard.OverlayUnit;
             if (keyboard.AutoLayout != KeyboardLayoutType.Fixed && layout.Width > 0 && layout.Height > 0)
             {
                 int columns = layout.Columns, rows = layout.Rows;
@@ -33,31 +34,25 @@ namespace KeyboardDesigner.UI.KeyboardUI
                     rows = rc.Row;
                     columns = rc.Col;
                 }
-                float left = keyboard.Template.Margin.Left + keyboard.Template.OutlineThickness;
-                float top = keyboard.Template.Margin.Top + keyboard.Template.OutlineThickness;
-                List<KeyboardKey> keys = new List<KeyboardKey>(keyboard);
-                keys.Sort((a, b) => a.Position.CompareTo(b.Position));
-                foreach (KeyboardKey key in keys)
+                float width = Geometry.UnitToPixels(layout.Width, unit), height = Geometry.UnitToPixels(layout.Height, unit);
+                float stepX = width + Geometry.UnitToPixels(layout.HorizontalGap, unit), stepY = height + Geometry.UnitToPixels(layout.VerticalGap, unit);
+                foreach (KeyboardKey key in keyboard)
                 {
-                    int index = key.Position - 1;
-                    if (index < 0)
-                        index = 0;
-                    float x = left + (index % columns) * (layout.Width + layout.HorizontalGap);
-                    float y = top + (index / columns) * (layout.Height + layout.VerticalGap);
+                    int index = Math.Max(0, key.Position - 1);
+                    float x = (index % Math.Max(1, columns)) * stepX, y = (index / Math.Max(1, columns)) * stepY;
                     key.Points.Clear();
                     key.Points.AddPoint("1", x, y);
-                    key.Points.AddPoint("2", x + layout.Width, y);
-                    key.Points.AddPoint("3", x + layout.Width, y + layout.Height);
-                    key.Points.AddPoint("4", x, y + layout.Height);
+                    key.Points.AddPoint("2", x + width, y);
+                    key.Points.AddPoint("3", x + width, y + height);
+                    key.Points.AddPoint("4", x, y + height);
                     key.Invalidate();
                 }
-                float width = left + columns * layout.Width + Math.Max(0, columns - 1) * layout.HorizontalGap + keyboard.Template.OutlineThickness + keyboard.Template.Margin.Right;
-                float height = top + rows * layout.Height + Math.Max(0, rows - 1) * layout.VerticalGap + keyboard.Template.OutlineThickness + keyboard.Template.Margin.Bottom;
+                float right = columns * stepX - (columns > 0 ? stepX - width : 0), bottom = rows * stepY - (rows > 0 ? stepY - height : 0);
                 keyboard.OverlayOutlinePoints.Clear();
                 keyboard.OverlayOutlinePoints.AddPoint("1", 0, 0);
-                keyboard.OverlayOutlinePoints.AddPoint("2", width, 0);
-                keyboard.OverlayOutlinePoints.AddPoint("3", width, height);
-                keyboard.OverlayOutlinePoints.AddPoint("4", 0, height);
+                keyboard.OverlayOutlinePoints.AddPoint("2", right, 0);
+                keyboard.OverlayOutlinePoints.AddPoint("3", right, bottom);
+                keyboard.OverlayOutlinePoints.AddPoint("4", 0, bottom);
             }
             keyboard.Invalidate();
         }
@@ -71,7 +66,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
             return new RowCol((count + columns - 1) / columns, columns);
         }
 
-        /// <summary>The unzoomed size of the design in pixels: its outline, or the bounds of its keys.</summary>
+        /// <summary>The unzoomed size of the design in pixels: its outline (or the bounds of its keys) within the template margin and outline.</summary>
         private static SizeF GetKeyboardSize(KeyboardDocument keyboard)
         {
             RectangleF bounds = RectangleF.Empty;
@@ -85,9 +80,11 @@ namespace KeyboardDesigner.UI.KeyboardUI
                 foreach (KeyboardKey key in keyboard)
                     bounds = bounds.IsEmpty ? key.GetKeyPath().GetBounds() : RectangleF.Union(bounds, key.GetKeyPath().GetBounds());
             }
-            float outline = Geometry.UnitToPixels(keyboard.Template.OutlineThickness * 2, keyboard.OverlayUnit);
-            return new SizeF(Geometry.UnitToPixels(bounds.Right, keyboard.OverlayUnit) + outline,
-                Geometry.UnitToPixels(bounds.Bottom, keyboard.OverlayUnit) + outline);
+            KeyboardOverlayUnit unit = keyboard.OverlayUnit;
+            float outline = keyboard.Template == null ? 0 : Geometry.UnitToPixels(keyboard.Template.OutlineThickness * 2, unit);
+            float marginX = keyboard.Template == null ? 0 : Geometry.UnitToPixels(keyboard.Template.Margin.Left + keyboard.Template.Margin.Right, unit);
+            float marginY = keyboard.Template == null ? 0 : Geometry.UnitToPixels(keyboard.Template.Margin.Top + keyboard.Template.Margin.Bottom, unit);
+            return new SizeF(bounds.Right + outline + marginX, bounds.Bottom + outline + marginY);
         }
 
         public static Size GetKeyboardZoomedSize(KeyboardDocument keyboard)
@@ -127,8 +124,8 @@ namespace KeyboardDesigner.UI.KeyboardUI
             KeyboardOverlayUnit unit = key.ParentKeyboard == null ? KeyboardOverlayUnit.PIXELS : key.ParentKeyboard.OverlayUnit;
             RectangleF bounds = key.GetKeyPath().GetBounds();
             RectangleF rect = new RectangleF(0, 0,
-                Geometry.UnitToPixels(bounds.Width, unit) - Geometry.UnitToPixels(key.Padding.Left + key.Padding.Right + 2 * key.BorderWidth, unit),
-                Geometry.UnitToPixels(bounds.Height, unit) - Geometry.UnitToPixels(key.Padding.Top + key.Padding.Bottom + 2 * key.BorderWidth, unit));
+                bounds.Width - Geometry.UnitToPixels(key.Padding.Left + key.Padding.Right + 2 * key.BorderWidth, unit),
+                bounds.Height - Geometry.UnitToPixels(key.Padding.Top + key.Padding.Bottom + 2 * key.BorderWidth, unit));
             return AutoFitFontSize(g, key.Font, rect, key.Text, true) ?? key.Font;
         }
 
