@@ -189,12 +189,15 @@ namespace DevExpress.XtraEditors
         private RepositoryItem properties;
         protected object fEditValue;
         protected object fOldEditValue;
-        private bool updating;
+        private bool updating, userChanging;
         private ToolTip toolTip;
 
         public BaseEdit()
         {
-            properties = CreateRepositoryItem();
+            // An editor registered under its EditorTypeName gets the registered repository item type.
+            var info = DevExpress.XtraEditors.Registrator.EditorRegistrationInfo.Default.Editors[EditorTypeName];
+            properties = info?.PropertiesType != null && typeof(RepositoryItem).IsAssignableFrom(info.PropertiesType) && !info.PropertiesType.IsAbstract
+                ? (RepositoryItem)Activator.CreateInstance(info.PropertiesType) : CreateRepositoryItem();
             properties.OwnerEdit = this;
             properties.PropertiesChanged += (s, e) => OnPropertiesChanged();
             Properties.Appearance.Changed += (s, e) => ApplyAppearance();
@@ -206,7 +209,7 @@ namespace DevExpress.XtraEditors
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RepositoryItem Properties { get { return properties; } }
         public UserLookAndFeel LookAndFeel { get { return properties.LookAndFeel; } }
-        public virtual string EditorTypeName { get { return properties.EditorTypeName; } }
+        public virtual string EditorTypeName { get { return GetType().Name; } }
         public BorderStyles BorderStyle { get { return properties.BorderStyle; } set { properties.BorderStyle = value; } }
         public bool ReadOnly { get { return properties.ReadOnly; } set { properties.ReadOnly = value; } }
         public string ErrorText { get { return errorText; } set { errorText = value ?? ""; ErrorIcon(); } }
@@ -238,7 +241,7 @@ namespace DevExpress.XtraEditors
         public virtual object EditValue
         {
             get { return fEditValue; }
-            set { SetEditValue(value, false); }
+            set { SetEditValue(value, userChanging); }
         }
         public virtual string DisplayText { get { return properties.DisplayTextFor(this, fEditValue); } }
         internal bool SetEditValue(object value, bool fromUser)
@@ -313,8 +316,9 @@ namespace DevExpress.XtraEditors
         {
             if (updating) return;
             updating = true;
-            try { value = properties.RaiseParseEditValue(this, value); SetEditValue(value, true); }
-            finally { updating = false; }
+            // The value goes through the (overridable) EditValue setter, as any value set on the editor.
+            try { value = properties.RaiseParseEditValue(this, value); userChanging = true; EditValue = value; }
+            finally { updating = false; userChanging = false; }
             Modified?.Invoke(this, EventArgs.Empty);
         }
         protected bool Updating { get { return updating; } }
