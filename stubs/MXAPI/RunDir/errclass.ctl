@@ -1,0 +1,1 @@
+; Stand-in: errclass.ctl of the mx-api stand-in (stubs/MXAPI), which reads nothing from it.

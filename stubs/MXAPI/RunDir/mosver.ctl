@@ -1,0 +1,1 @@
+; Stand-in: mosver.ctl of the mx-api stand-in (stubs/MXAPI), which reads nothing from it.

@@ -1,0 +1,1 @@
+; Stand-in: registry.ctl of the mx-api stand-in (stubs/MXAPI), which reads nothing from it.
