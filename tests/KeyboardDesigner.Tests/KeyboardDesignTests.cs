@@ -1,5 +1,8 @@
 using System.Drawing;
 using System.IO;
+using System.Reflection;
+using System.Windows.Forms;
+using WeifenLuo.WinFormsUI.Docking;
 using KeyboardDesigner;
 using KeyboardDesigner.BL.KB;
 using KeyboardDesigner.BL.KDUtilities;
@@ -47,6 +50,31 @@ public class KeyboardDesignTests
         Assert.Equal(300, key.Operation.OperationID);
         Assert.Equal(12, key.Operation.Reference1.ID);
         Assert.Equal("", design.LookUp("4").Text);
+    }
+
+    [Fact]
+    public void KeyEditSavedInTheHostedDesignerRaisesDesignSaved()
+    {
+        string file = TempFile("hosted.kbd");
+        File.Delete(file);
+        using (var host = new Form { IsMdiContainer = true, Size = new Size(1000, 700) })
+        {
+            // Hosted as 019's EditorManager hosts it: a document of the main window's DockPanel.
+            var dock = new DockPanel { Dock = DockStyle.Fill, DocumentStyle = DocumentStyle.DockingWindow, Theme = new DockPanelTheme.MinimalTheme() };
+            host.Controls.Add(dock);
+            host.Show();
+            var designer = new FormKeyboardDesigner(Capability, file, "English", "", 9, "group");
+            string saved = null;
+            designer.DesignSaved += (s, e) => saved = ((EventArgsFilename)e).m_FileName;
+            designer.Show(dock, DockState.Document);
+            designer.GetCurrentKeyboard().LookUp("1").Text = "PEAR";
+            // The designer's Save button.
+            ((ToolStripItem)typeof(FormKeyboardDesigner).GetField("toolMainSave", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(designer)).PerformClick();
+
+            Assert.Equal(file, saved);
+            Assert.Equal("PEAR", KeyboardLoader.LoadKeyoard(file).ReturnObject.GetKeyboardToRender().LookUp("1").Text);
+            designer.Close();
+        }
     }
 
     [Fact]
