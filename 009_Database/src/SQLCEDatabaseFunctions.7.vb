@@ -594,6 +594,9 @@ Partial Public Class SQLCEDatabaseFunctions
     Public Shared ReadOnly Property DB1Context As ZALVIRIOEntities
         Get
             ' Returns m_Context, or the result of ReCreateContext() while m_Context is Nothing.
+            ' Under Mono the open connection stays bound to the transaction of a finished
+            ' TransactionScope until it is unenlisted.
+            If m_Context IsNot Nothing AndAlso Transaction.Current Is Nothing AndAlso m_Context.Connection.State = ConnectionState.Open Then m_Context.Connection.EnlistTransaction(Nothing)
             Return If(m_Context, ReCreateContext())
         End Get
     End Property

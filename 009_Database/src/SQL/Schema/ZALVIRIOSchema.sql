@@ -4,7 +4,7 @@ GO
 USE [ZALVIRIO]
 GO
 CREATE TABLE [dbo].[ACTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [NETID] int NOT NULL,
     [ACID] nvarchar(100) NOT NULL,
     [ACN] nvarchar(255) NULL,
@@ -15,7 +15,7 @@ CREATE TABLE [dbo].[ACTOT] (
 GO
 CREATE TABLE [dbo].[ALERT] (
     [ID] bigint IDENTITY(1,1) NOT NULL,
-    [DATE] datetime NOT NULL,
+    [DATE] datetime2(7) NOT NULL,
     [SOURCE] nvarchar(255) NOT NULL,
     [TYPE] int NOT NULL,
     [MESSAGE] nvarchar(max) NOT NULL,
@@ -34,7 +34,7 @@ CREATE TABLE [dbo].[ALLERGEN] (
 )
 GO
 CREATE TABLE [dbo].[CNTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [NETID] int NOT NULL,
     [CNID] nvarchar(100) NOT NULL,
     [ACID] nvarchar(255) NULL,
@@ -84,7 +84,7 @@ CREATE TABLE [dbo].[DTOT] (
     [SAG] decimal(18, 4) NULL,
     [SWIG] decimal(18, 4) NULL,
     [TCG] int NULL,
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [NETID] int NOT NULL,
     [CIG] int NULL,
     [CWG] decimal(18, 4) NULL,
@@ -102,12 +102,12 @@ CREATE TABLE [dbo].[ELR] (
     [EID] int NOT NULL,
     [OPID] int NOT NULL,
     [ET] int NOT NULL,
-    [DT] datetime NOT NULL,
+    [DT] datetime2(7) NOT NULL,
     CONSTRAINT [PK_ELR] PRIMARY KEY ([NETID], [MID], [EID])
 )
 GO
 CREATE TABLE [dbo].[GTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [MRDA] decimal(18, 4) NULL,
     [MRDC] int NULL,
     [NSC] int NULL,
@@ -143,7 +143,7 @@ CREATE TABLE [dbo].[GTOT] (
 )
 GO
 CREATE TABLE [dbo].[HTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [PRID] int NOT NULL,
     [RC] int NULL,
     [CAG] decimal(18, 4) NULL,
@@ -208,7 +208,7 @@ CREATE TABLE [dbo].[IMDB_RECORDS] (
 )
 GO
 CREATE TABLE [dbo].[LGTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [LGID] int NOT NULL,
     [CAG] decimal(18, 4) NULL,
     [CWIG] decimal(18, 4) NULL,
@@ -233,7 +233,7 @@ CREATE TABLE [dbo].[LGTOT] (
 )
 GO
 CREATE TABLE [dbo].[MCTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [MID] int NOT NULL,
     [CAG] decimal(18, 4) NULL,
     [FLA] decimal(18, 4) NULL,
@@ -321,7 +321,7 @@ CREATE TABLE [dbo].[NETWORK] (
     [NETWORK_PARAMETERS] varbinary(max) NULL,
     [COLLECT_TOTALS] int NOT NULL,
     [ENABLED] int NOT NULL,
-    [TIMESTAMP] datetime NULL,
+    [TIMESTAMP] datetime2(7) NULL,
     [DISABLED_BY_DETECT] int NOT NULL,
     [STORE_ID] bigint NULL,
     CONSTRAINT [PK_NETWORK] PRIMARY KEY ([NETID])
@@ -332,7 +332,7 @@ CREATE TABLE [dbo].[OFTOT] (
     [COST] decimal(18, 4) NULL,
     [CNT] int NULL,
     [VAL] decimal(18, 4) NULL,
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [NETID] int NOT NULL,
     [MM_MMID] bigint NULL,
     CONSTRAINT [PK_OFTOT] PRIMARY KEY ([OFID], [COLLECT_DATE], [NETID])
@@ -403,7 +403,7 @@ CREATE TABLE [dbo].[OTOT] (
     [TCG] int NULL,
     [VA] decimal(18, 4) NULL,
     [VC] int NULL,
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [NETID] int NOT NULL,
     [PAYMENT_TYPE_SALES_ID] bigint NULL,
     CONSTRAINT [PK_OTOT] PRIMARY KEY ([OPID], [COLLECT_DATE], [NETID])
@@ -442,7 +442,7 @@ CREATE TABLE [dbo].[OTOTSALES] (
     [SAPM13] decimal(18, 4) NULL,
     [SAPM14] decimal(18, 4) NULL,
     [SAPM15] decimal(18, 4) NULL,
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [NETID] int NOT NULL,
     [PAYMENT_TYPE_SALES_ID] bigint NULL,
     CONSTRAINT [PK_OTOTSALES] PRIMARY KEY ([OPID], [COLLECT_DATE], [NETID])
@@ -459,7 +459,7 @@ GO
 CREATE TABLE [dbo].[PAYMENT_TYPE_SALES] (
     [ID] bigint IDENTITY(1,1) NOT NULL,
     [TOTAL_NAME] nvarchar(255) NOT NULL,
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [NETID] int NULL,
     [MID] int NULL,
     [OPID] int NULL,
@@ -532,14 +532,14 @@ CREATE TABLE [dbo].[PLUTOT] (
     [FAX] decimal(18, 4) NULL,
     [TCGX] int NULL,
     [UOM] int NOT NULL,
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [NETID] int NOT NULL,
     [RAX] decimal(18, 4) NULL,
     CONSTRAINT [PK_PLUTOT] PRIMARY KEY ([DID], [PLU], [QU], [UOM], [COLLECT_DATE], [NETID])
 )
 GO
 CREATE TABLE [dbo].[PRTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [PKID] int NOT NULL,
     [ACIDC] nvarchar(100) NOT NULL,
     [PKCL1] int NULL,
@@ -555,7 +555,7 @@ CREATE TABLE [dbo].[PRTOT] (
 )
 GO
 CREATE TABLE [dbo].[PTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [DID] int NOT NULL,
     [PLU] bigint NOT NULL,
     [TPID] int NOT NULL,
@@ -598,7 +598,7 @@ CREATE TABLE [dbo].[SCALE] (
     [PORT_FORWARDED] int NOT NULL,
     [VERSION] nvarchar(255) NOT NULL,
     [ONLINE] int NOT NULL,
-    [PING_TIMESTAMP] datetime NULL,
+    [PING_TIMESTAMP] datetime2(7) NULL,
     CONSTRAINT [PK_SCALE] PRIMARY KEY ([MID], [NETID])
 )
 GO
@@ -606,18 +606,18 @@ CREATE TABLE [dbo].[SCHEDULED_TASKS] (
     [ID] bigint IDENTITY(1,1) NOT NULL,
     [TYPE] int NOT NULL,
     [INTERVAL] int NOT NULL,
-    [LAST_OCCURRED] datetime NULL,
+    [LAST_OCCURRED] datetime2(7) NULL,
     [LAST_RESULT] int NOT NULL,
     [ENABLED] int NOT NULL,
     [JOB_ID] bigint NULL,
     [EXECUTION_TIME] time(7) NOT NULL,
-    [NEXT_EXECUTION_DATE] datetime NOT NULL,
+    [NEXT_EXECUTION_DATE] datetime2(7) NOT NULL,
     [NEXT_EXECUTION_TIME] time(7) NOT NULL,
     CONSTRAINT [PK_SCHEDULED_TASKS] PRIMARY KEY ([ID])
 )
 GO
 CREATE TABLE [dbo].[SCTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [ADWPM1] decimal(18, 4) NULL,
     [ADWPM2] decimal(18, 4) NULL,
     [ADWPM3] decimal(18, 4) NULL,
@@ -721,7 +721,7 @@ CREATE TABLE [dbo].[TAX] (
 )
 GO
 CREATE TABLE [dbo].[TAXTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [TXID] int NOT NULL,
     [TR] decimal(18, 4) NULL,
     [SA] decimal(18, 4) NULL,
@@ -731,19 +731,19 @@ CREATE TABLE [dbo].[TAXTOT] (
 )
 GO
 CREATE TABLE [dbo].[TRCTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [DID] int NOT NULL,
     [PLU] bigint NOT NULL,
     [GTIN] bigint NOT NULL,
     [TRID] nvarchar(100) NOT NULL,
     [TSID] int NOT NULL,
     [CWT] decimal(18, 4) NULL,
-    [DTC] datetime NULL,
-    [DTFP] datetime NULL,
-    [DTLP] datetime NULL,
-    [DTE] datetime NULL,
-    [DTSL] datetime NULL,
-    [DTS] datetime NULL,
+    [DTC] datetime2(7) NULL,
+    [DTFP] datetime2(7) NULL,
+    [DTLP] datetime2(7) NULL,
+    [DTE] datetime2(7) NULL,
+    [DTSL] datetime2(7) NULL,
+    [DTS] datetime2(7) NULL,
     [PTL] decimal(18, 4) NULL,
     [PPW] decimal(18, 4) NULL,
     [PMRW] decimal(18, 4) NULL,
@@ -771,13 +771,13 @@ CREATE TABLE [dbo].[USER] (
     [ID] nvarchar(100) NOT NULL,
     [PASSWORD] nvarchar(255) NOT NULL,
     [NAME] nvarchar(255) NOT NULL,
-    [LASTLOGIN] datetime NULL,
+    [LASTLOGIN] datetime2(7) NULL,
     [FEATURECODE] int NOT NULL,
     CONSTRAINT [PK_USER] PRIMARY KEY ([ID])
 )
 GO
 CREATE TABLE [dbo].[VTOT] (
-    [COLLECT_DATE] datetime NOT NULL,
+    [COLLECT_DATE] datetime2(7) NOT NULL,
     [PVID] int NOT NULL,
     [VICNT] int NOT NULL,
     [VRCNT] int NOT NULL,
