@@ -579,6 +579,7 @@ namespace LAC
 
             m_logAppender = new LacXmlAppender(this.LogFile, this.ApplicationName);
             m_logger = log4net.LogManager.GetLogger("LAC");
+            ((log4net.Repository.Hierarchy.Logger)m_logger.Logger).AddAppender(m_logAppender);
 
             licenseDetails = new LicenseStructure(featureCode);
             
@@ -1138,6 +1139,7 @@ namespace LAC
             if (!this.m_Activated.IsDisposed || this.m_Activated.Disposing) this.m_Activated.Dispose();
             if (!this.m_SelectActMethod.IsDisposed || this.m_SelectActMethod.Disposing) this.m_SelectActMethod.Dispose();
             if (!this.m_ServerList.IsDisposed || this.m_ServerList.Disposing) this.m_ServerList.Dispose();
+            if (m_logger != null) ((log4net.Repository.Hierarchy.Logger)m_logger.Logger).RemoveAppender(m_logAppender);
             GC.SuppressFinalize(this);
         }
         #endregion
