@@ -561,6 +561,10 @@ namespace LabelDesigner
         private void LabelDesignerForm_Load(object sender, EventArgs e)
         {
             UpdateMenuToolbar(0);
+            // The label attributes were given to their grid before it was shown; Mono's grid
+            // shows rows only when they are given to it once it is on screen.
+            if (m_ApplicationData.LabelDesign != null)
+                labelPropertyGrid.SelectedAttributes = m_ApplicationData.LabelDesign.LabelAttributes;
         }
 
         private void LabelDesignerForm_Closing(object sender, CancelEventArgs e)
