@@ -626,7 +626,8 @@ namespace SqlServerStandIn
                 case "float": case "real": c.Kind = ColumnKind.Float; return true;
                 case "decimal": case "numeric": c.Kind = ColumnKind.Decimal; return true;
                 case "money": case "smallmoney": c.Kind = ColumnKind.Decimal; c.Precision = 19; c.Scale = 4; return true;
-                case "datetime": case "smalldatetime": case "datetime2": c.Kind = ColumnKind.DateTime; return true;
+                case "datetime": case "smalldatetime": c.Kind = ColumnKind.DateTime; return true;
+                case "datetime2": c.Kind = ColumnKind.DateTime2; return true;
                 case "date": c.Kind = ColumnKind.Date; return true;
                 case "time": c.Kind = ColumnKind.Time; return true;
                 case "nvarchar": case "varchar": case "nchar": case "char": case "ntext": case "text": case "xml": case "sysname": c.Kind = ColumnKind.NVarChar; return true;
@@ -644,7 +645,7 @@ namespace SqlServerStandIn
                 c.Kind = present.All(v => System.Convert.ToInt64(v) >= int.MinValue && System.Convert.ToInt64(v) <= int.MaxValue) ? ColumnKind.Int : ColumnKind.BigInt;
             else if (present.All(v => v is double || v is float || v is long || v is int)) c.Kind = ColumnKind.Float;
             else if (present.All(v => v is decimal)) c.Kind = ColumnKind.Decimal;
-            else if (present.All(v => v is DateTime || (v is string && IsDate((string)v)))) c.Kind = ColumnKind.DateTime;
+            else if (present.All(v => v is DateTime || (v is string && IsDate((string)v)))) c.Kind = ColumnKind.DateTime2;
             else if (present.All(v => v is byte[])) c.Kind = ColumnKind.VarBinary;
             else c.Kind = ColumnKind.NVarChar;
         }
@@ -665,7 +666,7 @@ namespace SqlServerStandIn
                 case ColumnKind.Bit: return v is string ? ((string)v == "1" || ((string)v).Equals("true", StringComparison.OrdinalIgnoreCase)) : System.Convert.ToBoolean(v, Inv);
                 case ColumnKind.Float: return System.Convert.ToDouble(v, Inv);
                 case ColumnKind.Decimal: return System.Convert.ToDecimal(v, Inv);
-                case ColumnKind.DateTime: case ColumnKind.Date:
+                case ColumnKind.DateTime: case ColumnKind.DateTime2: case ColumnKind.Date:
                     return v is DateTime ? v : DateTime.Parse(System.Convert.ToString(v, Inv), Inv);
                 case ColumnKind.Time:
                     if (v is TimeSpan) return v;

@@ -7,7 +7,7 @@ using System.Text;
 namespace SqlServerStandIn
 {
     /// <summary>The SQL Server type a result column is sent as.</summary>
-    internal enum ColumnKind { TinyInt, SmallInt, Int, BigInt, Bit, Float, Decimal, DateTime, Date, Time, NVarChar, VarBinary, Guid }
+    internal enum ColumnKind { TinyInt, SmallInt, Int, BigInt, Bit, Float, Decimal, DateTime, DateTime2, Date, Time, NVarChar, VarBinary, Guid }
 
     internal sealed class ResultColumn
     {
@@ -87,6 +87,7 @@ namespace SqlServerStandIn
                     case ColumnKind.Float: Byte(0x6D); Byte(8); break;
                     case ColumnKind.Decimal: Byte(0x6A); Byte(17); Byte(c.Precision); Byte(c.Scale); break;
                     case ColumnKind.DateTime: Byte(0x6F); Byte(8); break;
+                    case ColumnKind.DateTime2: Byte(0x2A); Byte(7); break;
                     case ColumnKind.Date: Byte(0x28); break;
                     case ColumnKind.Time: Byte(0x29); Byte(7); break;
                     case ColumnKind.Guid: Byte(0x24); Byte(16); break;
@@ -143,6 +144,15 @@ namespace SqlServerStandIn
                         int days = (int)Math.Floor((t - origin).TotalDays);
                         uint ticks = (uint)Math.Min(25919999, Math.Round((t - origin.AddDays(days)).TotalMilliseconds * 0.3));
                         Byte(8); Int(days); Bytes(BitConverter.GetBytes(ticks));
+                        return;
+                    }
+                case ColumnKind.DateTime2:
+                    {
+                        if (isNull) { Byte(0); return; }
+                        DateTime t = (DateTime)v;
+                        byte[] time = BitConverter.GetBytes(t.TimeOfDay.Ticks);
+                        int days = (int)(t.Date - DateTime.MinValue).TotalDays;
+                        Byte(8); m_Out.Write(time, 0, 5); Byte((byte)days); Byte((byte)(days >> 8)); Byte((byte)(days >> 16));
                         return;
                     }
                 case ColumnKind.Date:
