@@ -21,7 +21,6 @@ namespace DevExpress.XtraBars
     public enum BarItemLinkAlignment { Default, Left, Right }
     public enum BarItemBorderStyle { None, Single, Lowered, Raised }
     public enum BarLinkUserDefines { None = 0, Caption = 1, Glyph = 2, PaintStyle = 4, Width = 8, KeyTip = 16 }
-    public enum PopupBorderStyles { Default, NoBorder, Simple, Flat, Style3D }
 
     public class ItemClickEventArgs : EventArgs
     {
@@ -70,8 +69,6 @@ namespace DevExpress.XtraBars
         public bool DrawSizeGrip { get; set; }
         public bool MultiLine { get; set; }
         public bool UseWholeRow { get; set; }
-        public bool AllowCollapse { get; set; }
-        public bool RotateWhenVertical { get; set; } = true;
     }
 
     /// <summary>A link of an item on a bar or menu, as the designer persists it.</summary>
@@ -146,7 +143,6 @@ namespace DevExpress.XtraBars
     public class BarSubItemLink : BarItemLink
     {
         internal BarSubItemLink(BarItem item, object owner) : base(item, owner) { }
-        public void OpenMenu() { (Shown as ToolStripDropDownItem)?.ShowDropDown(); }
         public void CloseMenu() { (Shown as ToolStripDropDownItem)?.HideDropDown(); }
     }
 
@@ -215,18 +211,14 @@ namespace DevExpress.XtraBars
         }
         internal void SetManager(BarManager m) { manager = m; }
         public event ItemClickEventHandler ItemClick;
-        public event ItemClickEventHandler ItemPress;
-        public event ItemClickEventHandler ItemDoubleClick;
         public void PerformClick() { PerformClick(Links.Count > 0 ? Links[0] : null); }
         internal virtual void PerformClick(BarItemLink link)
         {
             var e = new ItemClickEventArgs(this, link);
-            ItemPress?.Invoke(this, e);
             ItemClick?.Invoke(this, e);
             manager?.RaiseItemClick(e);
         }
         internal virtual BarItemLink CreateLink(object owner) { return new BarItemLink(this, owner); }
-        public void ResetSuperTip() { SuperTip = null; }
 
         /// <summary>Makes the ToolStripItem showing one link (on a toolbar or in a menu).</summary>
         internal virtual ToolStripItem CreateToolStripItem(BarItemLink link, bool inMenu)
@@ -262,11 +254,10 @@ namespace DevExpress.XtraBars
     public class BarBaseButtonItem : BarItem
     {
         private bool down;
-        public bool Down { get { return down; } set { if (down == value) return; down = value; Refresh(); DownChanged?.Invoke(this, new ItemClickEventArgs(this, null)); } }
+        public bool Down { get { return down; } set { if (down == value) return; down = value; Refresh(); } }
         public bool AllowAllUp { get; set; }
         public int GroupIndex { get; set; }
-        public event ItemClickEventHandler DownChanged;
-        internal bool IsCheckStyle { get { return this is BarCheckItem || (this is BarButtonItem b && (b.ButtonStyle == BarButtonStyle.Check || b.ButtonStyle == BarButtonStyle.CheckDropDown)); } }
+        internal bool IsCheckStyle { get { return this is BarButtonItem b && (b.ButtonStyle == BarButtonStyle.Check || b.ButtonStyle == BarButtonStyle.CheckDropDown); } }
         internal override void PerformClick(BarItemLink link)
         {
             if (IsCheckStyle) Down = !down || (GroupIndex != 0 && !AllowAllUp);
@@ -289,7 +280,6 @@ namespace DevExpress.XtraBars
         public BarButtonStyle ButtonStyle { get; set; }
         public object DropDownControl { get; set; }
         public bool ActAsDropDown { get; set; }
-        public bool DropDownEnabled { get; set; } = true;
         /// <summary>A drop-down button opens its DropDownControl (a popup menu or popup container) under the link.</summary>
         internal override void PerformClick(BarItemLink link)
         {
@@ -316,21 +306,11 @@ namespace DevExpress.XtraBars
 
     public class BarLargeButtonItem : BarButtonItem { }
 
-    public class BarCheckItem : BarBaseButtonItem
-    {
-        public BarCheckItem() { DownChanged += (s, e) => CheckedChanged?.Invoke(this, e); }
-        public BarCheckItem(BarManager manager, bool isChecked) : this() { Manager = manager; Checked = isChecked; }
-        public bool Checked { get { return Down; } set { Down = value; } }
-        public CheckState CheckState { get { return Checked ? CheckState.Checked : CheckState.Unchecked; } set { Checked = value == CheckState.Checked; } }
-        public event ItemClickEventHandler CheckedChanged;
-    }
-
     public class BarStaticItem : BarItem
     {
         public StringAlignment TextAlignment { get; set; } = StringAlignment.Near;
         public BarStaticItemSize AutoSize { get; set; } = BarStaticItemSize.Content;
         public int LeftIndent { get; set; }
-        public int RightIndent { get; set; }
         internal override ToolStripItem CreateToolStripItem(BarItemLink link, bool inMenu)
         {
             var t = inMenu ? (ToolStripItem)new ToolStripMenuItem() : new ToolStripLabel();
@@ -346,39 +326,6 @@ namespace DevExpress.XtraBars
         }
     }
     public enum BarStaticItemSize { None, Content, Spring }
-
-    public class BarHeaderItem : BarStaticItem { }
-
-    /// <summary>An item that shows an editor (from its repository item) on the bar.</summary>
-    public class BarEditItem : BarItem
-    {
-        private object editValue;
-        public RepositoryItem Edit { get; set; }
-        public object EditValue { get { return editValue; } set { if (Equals(editValue, value)) return; editValue = value; foreach (var l in Links) if (l.Shown is ToolStripControlHost h && h.Control is DevExpress.XtraEditors.BaseEdit be) be.EditValue = value; EditValueChanged?.Invoke(this, EventArgs.Empty); } }
-        public int EditHeight { get; set; } = -1;
-        public event EventHandler EditValueChanged;
-        public event EventHandler ShownEditor;
-        public event EventHandler HiddenEditor;
-        internal override ToolStripItem CreateToolStripItem(BarItemLink link, bool inMenu)
-        {
-            var edit = (Edit ?? new RepositoryItemTextEdit()).CreateEditor();
-            edit.InplaceType = DevExpress.XtraEditors.Controls.InplaceType.Bars;
-            edit.EditValue = editValue;
-            edit.Width = Width > 0 ? Width : 100;
-            edit.EditValueChanged += (s, e) => EditValue = edit.EditValue;
-            var host = new ToolStripControlHost(edit) { AutoSize = false, Width = edit.Width };
-            return host;
-        }
-        internal override void UpdateToolStripItem(BarItemLink link, ToolStripItem t, bool inMenu)
-        {
-            t.Enabled = Enabled;
-            t.Available = link.CanVisible;
-            t.ToolTipText = Hint;
-            t.Alignment = Alignment == BarItemLinkAlignment.Right ? ToolStripItemAlignment.Right : ToolStripItemAlignment.Left;
-            if (Width > 0) t.Width = Width;
-            t.Height = Math.Max(t.Height, 20);
-        }
-    }
 
     public class BarLinkContainerItem : BarItem, ILinksOwner
     {
@@ -437,7 +384,6 @@ namespace DevExpress.XtraBars
         public void AddRange(BarItem[] items) { foreach (var i in items) Add(i); }
         public void Remove(BarItem item) { List.Remove(item); }
         public bool Contains(BarItem item) { return List.Contains(item); }
-        public BarItem FindById(int id) { foreach (BarItem i in List) if (i.Id == id) return i; return null; }
         protected override void OnInsertComplete(int index, object value) { var item = (BarItem)value; item.SetManager(manager); if (item.Id < 0) item.Id = manager.GetNewItemId(); }
         IEnumerator<BarItem> IEnumerable<BarItem>.GetEnumerator() { foreach (BarItem i in List) yield return i; }
     }
@@ -477,7 +423,6 @@ namespace DevExpress.XtraBars
     public class StandaloneBarDockControl : BarDockControl
     {
         public StandaloneBarDockControl() { AutoSize = false; }
-        public bool IsVertical { get; set; }
         public new bool AutoSize { get; set; }
     }
 
@@ -507,8 +452,6 @@ namespace DevExpress.XtraBars
         public LinksInfo LinksPersistInfo { get; }
         public BarManager Manager { get { return manager; } }
         public bool Visible { get { return visible; } set { visible = value; if (Strip != null) Strip.Visible = value; } }
-        public bool IsMainMenu { get { return manager != null && manager.MainMenu == this; } }
-        public bool IsStatusBar { get { return manager != null && manager.StatusBar == this; } }
         internal ToolStrip Strip;
         internal void SetManager(BarManager m) { manager = m; }
         public BarItemLink AddItem(BarItem item) { return ItemLinks.Add(item); }
@@ -540,21 +483,15 @@ namespace DevExpress.XtraBars
         public bool AllowMoveBarOnToolbar { get; set; } = true;
         public bool AllowQuickCustomization { get; set; } = true;
         public bool AllowShowToolbarsPopup { get; set; } = true;
-        public bool ShowScreenTipsInToolbars { get; set; } = true;
-        public bool ShowFullMenus { get; set; }
-        public bool CloseButtonAffectAllTabs { get; set; }
         public ToolTipController ToolTipController { get; set; }
-        public object Controller { get; set; }
         public int MaxItemId { get { return maxItemId; } set { maxItemId = value; } }
         internal int GetNewItemId() { return maxItemId++; }
         public Control Form { get { return form; } set { form = value; BuildLater(); } }
         public Bar MainMenu { get { return mainMenu; } set { mainMenu = value; BuildLater(); } }
         public Bar StatusBar { get { return statusBar; } set { statusBar = value; BuildLater(); } }
         public event ItemClickEventHandler ItemClick;
-        public event ItemClickEventHandler ItemPress;
         public event HighlightedLinkChangedEventHandler HighlightedLinkChanged;
-        public event EventHandler CloseButtonClick;
-        internal void RaiseItemClick(ItemClickEventArgs e) { ItemPress?.Invoke(this, e); ItemClick?.Invoke(this, e); }
+        internal void RaiseItemClick(ItemClickEventArgs e) { ItemClick?.Invoke(this, e); }
         internal void RaiseHighlighted(BarItemLink link) { if (link == highlighted) return; var prev = highlighted; highlighted = link; HighlightedLinkChanged?.Invoke(this, new HighlightedLinkChangedEventArgs(link, prev)); }
         public void BeginInit() { initCount++; }
         public void EndInit() { if (initCount > 0) initCount--; BuildLater(); }
@@ -563,7 +500,6 @@ namespace DevExpress.XtraBars
         public void ForceInitialize() { Build(); }
         public void ForceLinkCreate() { Build(); }
         public void CloseMenus() { foreach (Bar b in Bars) if (b.Strip != null) foreach (ToolStripItem i in b.Strip.Items) (i as ToolStripDropDownItem)?.HideDropDown(); }
-        public PopupMenu GetPopupContextMenu(Control control) { PopupMenu m; return contextMenus.TryGetValue(control, out m) ? m : null; }
         public void SetPopupContextMenu(Control control, PopupMenu menu)
         {
             contextMenus[control] = menu;
@@ -657,8 +593,10 @@ namespace DevExpress.XtraBars
     }
 
     /// <summary>A context menu of bar items, shown as a ContextMenuStrip.</summary>
-    public class PopupMenu : Component, ILinksOwner
+    public class PopupMenu : Component, ILinksOwner, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         private readonly ContextMenuStrip strip = new ContextMenuStrip();
         private BarManager manager;
         public PopupMenu() { ItemLinks = new BarItemLinkCollection(this); LinksPersistInfo = new LinksInfo(this); strip.Closed += (s, e) => CloseUp?.Invoke(this, EventArgs.Empty); }
@@ -668,7 +606,6 @@ namespace DevExpress.XtraBars
         public BarManager Manager { get { return manager; } set { manager = value; } }
         public BarItemLinkCollection ItemLinks { get; }
         public LinksInfo LinksPersistInfo { get; }
-        public string MenuCaption { get; set; }
         public bool ShowCaption { get; set; }
         public bool Visible { get { return strip.Visible; } }
         public object Tag { get; set; }
@@ -694,17 +631,17 @@ namespace DevExpress.XtraBars
     }
 
     /// <summary>A panel of controls that drops down under a bar button (hidden until ShowPopup).</summary>
-    public class PopupControlContainer : Panel
+    public class PopupControlContainer : Panel, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         private ToolStripDropDown dropDown;
         public PopupControlContainer() { Visible = false; }
         public PopupControlContainer(IContainer container) : this() { container?.Add(this); }
         public bool FireScrollEventOnMouseWheel { get; set; }
         public BarManager Manager { get; set; }
         public bool CloseOnOuterMouseClick { get; set; } = true;
-        public bool CloseOnLostFocus { get; set; } = true;
         public bool ShowCloseButton { get; set; }
-        public bool ShowSizeGrip { get; set; }
         public new DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public object Activator { get; set; }
         public event EventHandler Popup;

@@ -17,7 +17,6 @@ namespace DevExpress.XtraEditors
     public enum HighlightStyle { Default, Standard, Skinned }
     public enum HotTrackSelectMode { SelectItemOnHotTrack, SelectItemOnHotTrackEx, SelectItemOnClick }
     public enum LabelAutoSizeMode { Default, None, Horizontal, Vertical }
-    public enum LabelLineOrientation { Default, Horizontal, Vertical }
     public enum ExportMode { Default, Value, DisplayText }
     public enum ButtonStyle { Default, Simple, Flat, HotFlat, UltraFlat, Style3D, Office2003 }
 
@@ -35,34 +34,6 @@ namespace DevExpress.XtraEditors
     {
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public bool AllowFormSkin { get; set; } = true;
-    }
-
-    public class XtraUserControl : UserControl
-    {
-        public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-    }
-
-    public class XtraScrollableControl : ScrollableControl
-    {
-        public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-    }
-
-    public static class XtraMessageBox
-    {
-        public static bool AllowCustomLookAndFeel { get; set; }
-        public static DialogResult Show(string text) { return MessageBox.Show(text); }
-        public static DialogResult Show(string text, string caption) { return MessageBox.Show(text, caption); }
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons) { return MessageBox.Show(text, caption, buttons); }
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) { return MessageBox.Show(text, caption, buttons, icon); }
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) { return MessageBox.Show(text, caption, buttons, icon, defaultButton); }
-        public static DialogResult Show(IWin32Window owner, string text) { return MessageBox.Show(owner, text); }
-        public static DialogResult Show(IWin32Window owner, string text, string caption) { return MessageBox.Show(owner, text, caption); }
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons) { return MessageBox.Show(owner, text, caption, buttons); }
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) { return MessageBox.Show(owner, text, caption, buttons, icon); }
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) { return MessageBox.Show(owner, text, caption, buttons, icon, defaultButton); }
     }
 
     public class LabelControl : Label
@@ -72,8 +43,6 @@ namespace DevExpress.XtraEditors
         public LabelControl() { Appearance.Changed += (s, e) => { Appearance.ApplyTo(this); ApplyTextOptions(); }; base.AutoSize = true; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceHovered { get; } = new AppearanceObject();
-        public AppearanceObject AppearancePressed { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         private LabelAutoSizeMode autoSizeMode = LabelAutoSizeMode.Default;
         /// <summary>None keeps the size given; Vertical wraps the text to the width and grows in height.</summary>
@@ -83,11 +52,10 @@ namespace DevExpress.XtraEditors
             set { autoSizeMode = value; base.AutoSize = value == LabelAutoSizeMode.Default || value == LabelAutoSizeMode.Horizontal; if (value == LabelAutoSizeMode.Vertical) FitHeight(); }
         }
         public bool AllowHtmlString { get; set; }
-        public bool LineVisible { get; set; }
-        public LabelLineOrientation LineOrientation { get; set; }
         public new BorderStyles BorderStyle { get; set; }
         public ToolTipController ToolTipController { get; set; }
-        public string ToolTip { get; set; }
+        private readonly ToolTip toolTip = new ToolTip();
+        public string ToolTip { get { return toolTip.GetToolTip(this); } set { toolTip.SetToolTip(this, value); } }
         private void ApplyTextOptions()
         {
             int h = Appearance.TextOptions.HAlignment == HorzAlignment.Center ? 1 : Appearance.TextOptions.HAlignment == HorzAlignment.Far ? 2 : 0;
@@ -131,15 +99,17 @@ namespace DevExpress.XtraEditors
         }
         public BorderStyles ButtonStyle { get; set; }
         public bool AllowFocus { get { return GetStyle(ControlStyles.Selectable); } set { SetStyle(ControlStyles.Selectable, value); } }
-        public bool AllowHtmlDraw { get; set; }
-        public bool AutoWidthInLayoutControl { get; set; }
         public ToolTipController ToolTipController { get; set; }
-        public string ToolTip { get; set; }
-        public SuperToolTip SuperTip { get; set; }
+        private readonly ToolTip toolTip = new ToolTip();
+        public string ToolTip { get { return toolTip.GetToolTip(this); } set { toolTip.SetToolTip(this, value); } }
+        public SuperToolTip SuperTip { get { return superTip; } set { superTip = value; if (value != null) ToolTip = value.ToString(); } }
+        private SuperToolTip superTip;
     }
 
-    public class PanelControl : Panel
+    public class PanelControl : Panel, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         public PanelControl() { Appearance.Changed += (s, e) => Appearance.ApplyTo(this); }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
@@ -149,8 +119,6 @@ namespace DevExpress.XtraEditors
             get { return borderStyle; }
             set { borderStyle = value; base.BorderStyle = value == BorderStyles.NoBorder ? System.Windows.Forms.BorderStyle.None : System.Windows.Forms.BorderStyle.FixedSingle; }
         }
-        public bool ContentImageAlignment { get; set; }
-        public Image ContentImage { get; set; }
     }
 
     /// <summary>A panel with a caption bar drawn at its top.</summary>
@@ -160,9 +128,6 @@ namespace DevExpress.XtraEditors
         public AppearanceObject AppearanceCaption { get; } = new AppearanceObject();
         public bool ShowCaption { get { return showCaption; } set { showCaption = value; Padding = new Padding(2, value ? CaptionHeight : 2, 2, 2); Invalidate(); } }
         private bool showCaption = true;
-        public Locations CaptionLocation { get; set; }
-        public HorzAlignment CaptionImageLocation { get; set; }
-        public Image CaptionImage { get; set; }
         private int CaptionHeight { get { return Font.Height + 6; } }
         [Browsable(true), EditorBrowsable(EditorBrowsableState.Always)]
         public override string Text { get { return base.Text; } set { base.Text = value; Invalidate(); } }
@@ -214,24 +179,16 @@ namespace DevExpress.XtraEditors
         public bool ReadOnly { get { return properties.ReadOnly; } set { properties.ReadOnly = value; } }
         public string ErrorText { get { return errorText; } set { errorText = value ?? ""; ErrorIcon(); } }
         private string errorText = "";
-        public ErrorIconAlignment ErrorIconAlignment { get; set; }
         public bool IsModified { get; set; }
-        public bool EnterMoveNextControl { get; set; }
         public InplaceType InplaceType { get; set; }
         public ToolTipController ToolTipController { get; set; }
-        public SuperToolTip SuperTip { get; set; }
-        public string ToolTip { get { return toolTipText; } set { toolTipText = value; (toolTip ?? (toolTip = new ToolTip())).SetToolTip(this, value); } }
+        public SuperToolTip SuperTip { get { return superTip; } set { superTip = value; ToolTip = value?.ToString(); } }
+        private SuperToolTip superTip;
+        public string ToolTip { get { return toolTipText; } set { toolTipText = value; var t = toolTip ?? (toolTip = new ToolTip()); t.SetToolTip(this, value); if (Inner != null) t.SetToolTip(Inner, value); } }
         private string toolTipText;
-        public ToolTipIconType ToolTipIconType { get; set; }
-        public string ToolTipTitle { get; set; }
-        public object OldEditValue { get { return fOldEditValue; } }
-        public bool IsEditorActive { get { return ContainsFocus; } }
         public virtual bool IsNeededKey(KeyEventArgs e) { return properties.IsNeededKeyInternal(e.KeyData); }
-        public virtual bool DoValidate() { var e = new CancelEventArgs(); OnValidating(e); if (!e.Cancel) OnValidated(EventArgs.Empty); return !e.Cancel; }
-        public void SendKey(object message, KeyEventArgs e) { }
         public virtual void SelectAll() { }
         public virtual void Reset() { EditValue = null; }
-        public void ShowToolTip() { }
         public void AssignProperties(RepositoryItem item) { properties.Assign(item); OnPropertiesChanged(); }
         private void ErrorIcon() { if (errorProvider == null && errorText.Length == 0) return; (errorProvider ?? (errorProvider = new ErrorProvider())).SetError(this, errorText); }
         private ErrorProvider errorProvider;
@@ -267,8 +224,6 @@ namespace DevExpress.XtraEditors
         public event EventHandler EditValueChanged { add { properties.EditValueChanged += value; } remove { properties.EditValueChanged -= value; } }
         public event ChangingEventHandler EditValueChanging { add { properties.EditValueChanging += value; } remove { properties.EditValueChanging -= value; } }
         public event CustomDisplayTextEventHandler CustomDisplayText { add { properties.CustomDisplayText += value; UpdateDisplay(); } remove { properties.CustomDisplayText -= value; } }
-        public event ConvertEditValueEventHandler ParseEditValue { add { properties.ParseEditValue += value; } remove { properties.ParseEditValue -= value; } }
-        public event ConvertEditValueEventHandler FormatEditValue { add { properties.FormatEditValue += value; } remove { properties.FormatEditValue -= value; } }
         public event EventHandler Modified;
 
         [Browsable(true), EditorBrowsable(EditorBrowsableState.Always)]
@@ -317,7 +272,7 @@ namespace DevExpress.XtraEditors
             if (updating) return;
             updating = true;
             // The value goes through the (overridable) EditValue setter, as any value set on the editor.
-            try { value = properties.RaiseParseEditValue(this, value); userChanging = true; EditValue = value; }
+            try { userChanging = true; EditValue = value; }
             finally { updating = false; userChanging = false; }
             Modified?.Invoke(this, EventArgs.Empty);
         }
@@ -384,14 +339,12 @@ namespace DevExpress.XtraEditors
         public int SelectionLength { get { return MaskBox?.SelectionLength ?? 0; } set { if (MaskBox != null) MaskBox.SelectionLength = value; } }
         public string SelectedText { get { return MaskBox?.SelectedText ?? ""; } set { if (MaskBox != null) MaskBox.SelectedText = value; } }
         public void Select(int start, int length) { MaskBox?.Select(start, length); }
-        public void DeselectAll() { if (MaskBox != null) MaskBox.SelectionLength = 0; }
         public void Copy() { MaskBox?.Copy(); }
         public void Cut() { MaskBox?.Cut(); }
         public void Paste() { MaskBox?.Paste(); }
         public void Undo() { MaskBox?.Undo(); }
         public bool CanUndo { get { return MaskBox?.CanUndo ?? false; } }
         public void ScrollToCaret() { MaskBox?.ScrollToCaret(); }
-        public event EventHandler Spin;
     }
 
     public class MemoEdit : TextEdit
@@ -483,10 +436,7 @@ namespace DevExpress.XtraEditors
         public bool IsPopupOpen { get; protected set; }
         public virtual void ShowPopup() { }
         public virtual void ClosePopup() { }
-        public void CancelPopup() { ClosePopup(); }
         public event EventHandler Popup { add { Properties.Popup += value; } remove { Properties.Popup -= value; } }
-        public event CloseUpEventHandler CloseUp { add { Properties.CloseUp += value; } remove { Properties.CloseUp -= value; } }
-        public event EventHandler Closed { add { Properties.Closed += value; } remove { Properties.Closed -= value; } }
         public event CancelEventHandler QueryPopUp { add { Properties.QueryPopUp += value; } remove { Properties.QueryPopUp -= value; } }
     }
 
@@ -499,8 +449,14 @@ namespace DevExpress.XtraEditors
             var combo = new ComboBox { DropDownStyle = ComboBoxStyle.DropDownList, FormattingEnabled = false };
             combo.SelectedIndexChanged += (s, e) => { if (!Updating) { UserChanged(ValueOfIndex(combo.SelectedIndex)); OnSelectedIndexChanged(); } };
             combo.TextUpdate += (s, e) => { if (!Updating && combo.DropDownStyle == ComboBoxStyle.DropDown && combo.SelectedIndex < 0) UserChanged(combo.Text); };
-            combo.DropDown += (s, e) => { IsPopupOpen = true; Properties.RaisePopup(this); };
-            combo.DropDownClosed += (s, e) => { IsPopupOpen = false; Properties.RaiseCloseUp(this, new CloseUpEventArgs(true) { Value = EditValue }); };
+            combo.DropDown += (s, e) =>
+            {
+                // QueryPopUp may refuse the list (or change the data source before it shows).
+                if (!Properties.RaiseQueryPopUp(this)) { combo.BeginInvoke((Action)(() => combo.DroppedDown = false)); return; }
+                IsPopupOpen = true;
+                Properties.RaisePopup(this);
+            };
+            combo.DropDownClosed += (s, e) => { IsPopupOpen = false; };
             return combo;
         }
         public ComboEditBase() { Controls.Remove(ButtonPanel()); }
@@ -599,7 +555,6 @@ namespace DevExpress.XtraEditors
         public object GetColumnValue(string fieldName) { return Properties.GetMemberValue(GetSelectedDataRow(), fieldName); }
         public object GetColumnValue(LookUpColumnInfo column) { return GetColumnValue(column.FieldName); }
         public int ItemIndex { get { return IndexOfValue(EditValue); } set { EditValue = ValueOfIndex(value); } }
-        public void RefreshEditValue() { OnPropertiesChanged(); }
     }
 
     public class SpinEdit : TextEdit
@@ -705,7 +660,6 @@ namespace DevExpress.XtraEditors
             set { EditValue = value == CheckState.Checked ? Properties.ValueChecked : value == CheckState.Indeterminate ? Properties.ValueGrayed : Properties.ValueUnchecked; }
         }
         public event EventHandler CheckedChanged { add { Properties.CheckedChanged += value; } remove { Properties.CheckedChanged -= value; } }
-        public event EventHandler CheckStateChanged { add { Properties.CheckStateChanged += value; } remove { Properties.CheckStateChanged -= value; } }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); Properties.RaiseCheckedChanged(this); }
         protected override void ShowValue(object value)
         {
@@ -724,7 +678,6 @@ namespace DevExpress.XtraEditors
             Box.AutoCheck = !Properties.ReadOnly;
             Box.ThreeState = Properties.AllowGrayed;
         }
-        public void Toggle() { Checked = !Checked; }
     }
 
     public class PictureEdit : BaseEdit
@@ -764,7 +717,6 @@ namespace DevExpress.XtraEditors
         public ProgressBarControl() { base.EditValue = 0; SetInner(new ProgressBar()); SetStyle(ControlStyles.Selectable, false); }
         protected override Size DefaultEditSize { get { return new Size(100, 18); } }
         public int Position { get { try { return Convert.ToInt32(EditValue ?? 0); } catch { return 0; } } set { EditValue = Math.Max(Properties.Minimum, Math.Min(Properties.Maximum, value)); } }
-        public void PerformStep() { Position += Properties.Step; }
         public void Increment(int value) { Position += value; }
         protected override void ShowValue(object value)
         {
@@ -774,19 +726,6 @@ namespace DevExpress.XtraEditors
             Bar.Value = Math.Max(Bar.Minimum, Math.Min(Bar.Maximum, v));
         }
         protected override void OnPropertiesChanged() { base.OnPropertiesChanged(); UpdateDisplay(); }
-    }
-
-    public class MarqueeProgressBarControl : BaseEdit
-    {
-        protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemMarqueeProgressBar(); }
-        public new RepositoryItemMarqueeProgressBar Properties { get { return (RepositoryItemMarqueeProgressBar)base.Properties; } }
-        public MarqueeProgressBarControl() { SetInner(new ProgressBar { Style = ProgressBarStyle.Marquee, MarqueeAnimationSpeed = 100 }); SetStyle(ControlStyles.Selectable, false); }
-        protected override void ShowValue(object value) { }
-        protected override void OnPropertiesChanged()
-        {
-            base.OnPropertiesChanged();
-            if (Inner is ProgressBar bar) { bar.MarqueeAnimationSpeed = Properties.Stopped ? 0 : Math.Max(1, Properties.MarqueeAnimationSpeed); bar.Style = Properties.Stopped ? ProgressBarStyle.Blocks : ProgressBarStyle.Marquee; }
-        }
     }
 
     /// <summary>Radio buttons for the item's Items; EditValue is the chosen item's Value.</summary>
@@ -849,8 +788,10 @@ namespace DevExpress.XtraEditors
         }
     }
 
-    public class ListBoxControl : ListBox
+    public class ListBoxControl : ListBox, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         public IStyleController StyleController { get; set; }
         private SortOrder sortOrder;
         public SortOrder SortOrder { get { return sortOrder; } set { sortOrder = value; Sorted = value != SortOrder.None; } }
@@ -871,8 +812,10 @@ namespace DevExpress.XtraEditors
     }
 
     /// <summary>A CheckedListBox whose Items are CheckedListBoxItems (value, description, state); ItemCheck uses the editors' event args.</summary>
-    public class CheckedListBoxControl : CheckedListBox
+    public class CheckedListBoxControl : CheckedListBox, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         public IStyleController StyleController { get; set; }
         private readonly CheckedListBoxItemCollection items;
         public CheckedListBoxControl()
@@ -890,7 +833,6 @@ namespace DevExpress.XtraEditors
         public new CheckedListBoxItemCollection Items { get { return items; } }
         public ObjectCollection BaseItems { get { return base.Items; } }
         public new event Controls.ItemCheckEventHandler ItemCheck;
-        public event ItemCheckingEventHandler ItemChecking;
         private bool syncing;
         protected override void OnItemCheck(System.Windows.Forms.ItemCheckEventArgs ice)
         {
@@ -898,9 +840,6 @@ namespace DevExpress.XtraEditors
             if (syncing || ice.Index < 0 || ice.Index >= items.Count) return;
             var item = items[ice.Index];
             if (!item.Enabled) { ice.NewValue = ice.CurrentValue; return; }
-            var checking = new ItemCheckingEventArgs(ice.Index, ice.NewValue, ice.CurrentValue);
-            ItemChecking?.Invoke(this, checking);
-            if (checking.Cancel) { ice.NewValue = ice.CurrentValue; return; }
             item.CheckState = ice.NewValue;
             int index = ice.Index; var state = ice.NewValue;
             // WinForms applies the new state after this call; the editors' event is raised once it stands.
@@ -921,12 +860,8 @@ namespace DevExpress.XtraEditors
             try { base.SetItemCheckState(index, value); } finally { syncing = was; }
             if (!was) ItemCheck?.Invoke(this, new Controls.ItemCheckEventArgs(index, value));
         }
-        public new bool GetItemChecked(int index) { return items[index].CheckState == CheckState.Checked; }
-        public new CheckState GetItemCheckState(int index) { return items[index].CheckState; }
         public object GetItemValue(int index) { return items[index].Value; }
         public int CheckedItemsCount { get { int n = 0; foreach (var i in items) if (i.CheckState == CheckState.Checked) n++; return n; } }
-        public void CheckAll() { for (int i = 0; i < items.Count; i++) SetItemChecked(i, true); }
-        public void UnCheckAll() { for (int i = 0; i < items.Count; i++) SetItemChecked(i, false); }
     }
 
     public class CheckedListBoxItemCollection : System.Collections.ObjectModel.Collection<CheckedListBoxItem>

@@ -20,7 +20,6 @@ namespace DevExpress.XtraEditors.Controls
     public enum SearchMode { OnlyInPopup, AutoComplete, AutoFilter }
     public enum InplaceType { Standalone, Grid, Bars, Layout }
     public enum BestFitMode { None, BestFit, BestFitResizePopup }
-    public enum ShowDropDown { SingleClick, DoubleClick, Never }
 
     /// <summary>A button of a ButtonEdit; the edit shows it as a real button.</summary>
     public class EditorButton
@@ -50,7 +49,6 @@ namespace DevExpress.XtraEditors.Controls
         public string ToolTip { get; set; }
         public object Tag { get; set; }
         public SuperToolTip SuperTip { get; set; }
-        public bool IsDefaultButton { get; set; }
         public SerializableAppearanceObject Appearance { get; } = new SerializableAppearanceObject();
         public int Index { get { return Collection == null ? -1 : Collection.IndexOf(this); } }
         internal EditorButtonCollection Collection;
@@ -84,7 +82,6 @@ namespace DevExpress.XtraEditors.Controls
         internal event EventHandler Changed;
         internal void RaiseChanged() { Changed?.Invoke(this, EventArgs.Empty); }
         public void AddRange(EditorButton[] buttons) { foreach (var b in buttons) Add(b); }
-        public int VisibleCount { get { int n = 0; foreach (var b in this) if (b.Visible) n++; return n; } }
         protected override void InsertItem(int index, EditorButton item) { item.Collection = this; base.InsertItem(index, item); RaiseChanged(); }
         protected override void RemoveItem(int index) { this[index].Collection = null; base.RemoveItem(index); RaiseChanged(); }
         protected override void ClearItems() { foreach (var b in this) b.Collection = null; base.ClearItems(); RaiseChanged(); }
@@ -113,14 +110,6 @@ namespace DevExpress.XtraEditors.Controls
         public string DisplayText { get; set; }
     }
     public delegate void CustomDisplayTextEventHandler(object sender, CustomDisplayTextEventArgs e);
-
-    public class ConvertEditValueEventArgs : EventArgs
-    {
-        public ConvertEditValueEventArgs(object value) { Value = value; }
-        public object Value { get; set; }
-        public bool Handled { get; set; }
-    }
-    public delegate void ConvertEditValueEventHandler(object sender, ConvertEditValueEventArgs e);
 
     public class GetNotInListValueEventArgs : EventArgs
     {
@@ -267,23 +256,6 @@ namespace DevExpress.XtraEditors.Controls
         public CheckState State { get; }
     }
     public delegate void ItemCheckEventHandler(object sender, ItemCheckEventArgs e);
-
-    public class ItemCheckingEventArgs : CancelEventArgs
-    {
-        public ItemCheckingEventArgs(int index, CheckState newValue, CheckState oldValue) { Index = index; NewValue = newValue; OldValue = oldValue; }
-        public int Index { get; }
-        public CheckState NewValue { get; set; }
-        public CheckState OldValue { get; }
-    }
-    public delegate void ItemCheckingEventHandler(object sender, ItemCheckingEventArgs e);
-
-    public class CloseUpEventArgs : EventArgs
-    {
-        public CloseUpEventArgs(bool accept) { AcceptValue = accept; }
-        public bool AcceptValue { get; set; }
-        public object Value { get; set; }
-    }
-    public delegate void CloseUpEventHandler(object sender, CloseUpEventArgs e);
 }
 
 namespace DevExpress.XtraEditors.Mask
@@ -366,13 +338,11 @@ namespace DevExpress.XtraEditors.ViewInfo
         public Rectangle ContentRect { get; protected set; }
         public BorderPainter BorderPainter { get { return Item != null && Item.BorderStyle == DevExpress.XtraEditors.Controls.BorderStyles.NoBorder ? new EmptyBorderPainter() : new BorderPainter(); } }
         protected virtual void CalcContentRect(Rectangle bounds) { ContentRect = bounds; }
-        public virtual void CalcViewInfo(Rectangle bounds) { Bounds = bounds; CalcContentRect(bounds); }
     }
     public class TextEditViewInfo : BaseEditViewInfo
     {
         public TextEditViewInfo(RepositoryItem item) : base(item) { }
         protected Rectangle fMaskBoxRect;
-        public Rectangle MaskBoxRect { get { return fMaskBoxRect; } }
         protected override void CalcContentRect(Rectangle bounds) { base.CalcContentRect(bounds); fMaskBoxRect = ContentRect; }
     }
     public class ButtonEditViewInfo : TextEditViewInfo

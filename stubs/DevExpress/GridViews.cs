@@ -37,7 +37,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public string DisplayText { get; set; }
         public int RowHandle { get; }
         public int ListSourceRowIndex { get; }
-        public bool IsForGroupRow { get { return false; } }
     }
     public delegate void CustomColumnDisplayTextEventHandler(object sender, CustomColumnDisplayTextEventArgs e);
 
@@ -61,9 +60,8 @@ namespace DevExpress.XtraGrid.Views.Base
 
     public class RowObjectCustomDrawEventArgs : EventArgs
     {
-        public RowObjectCustomDrawEventArgs(Graphics graphics, Rectangle bounds, int rowHandle, AppearanceObject appearance) { Graphics = graphics; Bounds = bounds; RowHandle = rowHandle; Appearance = appearance; Cache = new DevExpress.Utils.Drawing.GraphicsCache(graphics); }
+        public RowObjectCustomDrawEventArgs(Graphics graphics, Rectangle bounds, int rowHandle, AppearanceObject appearance) { Graphics = graphics; Bounds = bounds; RowHandle = rowHandle; Appearance = appearance; }
         public Graphics Graphics { get; }
-        public DevExpress.Utils.Drawing.GraphicsCache Cache { get; }
         public Rectangle Bounds { get; }
         public int RowHandle { get; }
         public AppearanceObject Appearance { get; }
@@ -71,16 +69,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool Handled { get; set; }
     }
     public delegate void RowObjectCustomDrawEventHandler(object sender, RowObjectCustomDrawEventArgs e);
-
-    public class ValidateRowEventArgs : EventArgs
-    {
-        public ValidateRowEventArgs(int rowHandle, object row) { RowHandle = rowHandle; Row = row; }
-        public int RowHandle { get; }
-        public object Row { get; }
-        public bool Valid { get; set; } = true;
-        public string ErrorText { get; set; }
-    }
-    public delegate void ValidateRowEventHandler(object sender, ValidateRowEventArgs e);
 
     public class ColumnViewOptionsBehavior
     {
@@ -92,12 +80,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public DefaultBoolean AllowDeleteRows { get; set; }
         public bool AutoExpandAllGroups { get; set; }
         public bool AutoPopulateColumns { get; set; } = true;
-        public bool ImmediateUpdateRowPosition { get; set; } = true;
-        public bool AutoSelectAllInEditor { get; set; } = true;
-        public EditorShowMode EditorShowMode { get; set; }
-        public bool CopyToClipboardWithColumnHeaders { get; set; } = true;
     }
-    public enum EditorShowMode { Default, MouseDown, MouseUp, Click, MouseDownFocused }
     public class ColumnViewOptionsView
     {
         public bool ShowGroupPanel { get; set; } = true;
@@ -120,16 +103,13 @@ namespace DevExpress.XtraGrid.Views.Base
         public NewItemRowPosition NewItemRowPosition { get; set; }
         public GroupFooterShowMode GroupFooterShowMode { get; set; }
         public DrawFocusRectStyle FocusRectStyle { get; set; }
-        public bool RowAutoHeight { get; set; }
     }
     public class ColumnViewOptionsSelection
     {
         public bool MultiSelect { get; set; }
         public bool EnableAppearanceFocusedCell { get; set; } = true;
         public bool EnableAppearanceFocusedRow { get; set; } = true;
-        public bool EnableAppearanceHideSelection { get; set; } = true;
         public bool UseIndicatorForSelection { get; set; } = true;
-        public bool InvertSelection { get; set; }
     }
     public class ColumnViewOptionsCustomization
     {
@@ -139,7 +119,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool AllowGroup { get; set; } = true;
         public bool AllowSort { get; set; } = true;
         public bool AllowQuickHideColumns { get; set; } = true;
-        public bool AllowRowSizing { get; set; }
     }
     public class ColumnViewOptionsMenu
     {
@@ -151,26 +130,18 @@ namespace DevExpress.XtraGrid.Views.Base
     public class ColumnViewOptionsFilter
     {
         public bool AllowColumnMRUFilterList { get; set; } = true;
-        public bool AllowFilterEditor { get; set; } = true;
-        public bool AllowMRUFilterList { get; set; } = true;
     }
     public class ColumnViewOptionsNavigation
     {
         public bool UseTabKey { get; set; } = true;
         public bool AutoFocusNewRow { get; set; }
-        public bool AutoMoveRowFocus { get; set; } = true;
-        public bool EnterMoveNextColumn { get; set; }
     }
     public class ColumnViewOptionsDetail
     {
         public bool EnableMasterViewMode { get; set; } = true;
-        public bool ShowDetailTabs { get; set; } = true;
-        public bool AllowExpandEmptyDetails { get; set; }
     }
     public class OptionsLayoutGrid
     {
-        public bool StoreAllOptions { get; set; }
-        public bool StoreAppearance { get; set; }
     }
 
     public abstract class BaseView : Component, ISupportInitialize
@@ -184,21 +155,14 @@ namespace DevExpress.XtraGrid.Views.Base
         internal abstract void Attach(GridControl grid);
         internal abstract void Detach();
         public void Focus() { GridControl?.Focus(); }
-        public bool IsFocusedView { get { return GridControl != null && GridControl.ContainsFocus; } }
         public virtual void RefreshData() { GridControl?.RefreshDataSource(); }
         public void Invalidate() { GridControl?.Grid.Invalidate(); }
-        public void LayoutChanged() { Invalidate(); }
         public void BeginDataUpdate() { GridControl?.Grid.SuspendLayout(); }
         public void EndDataUpdate() { if (GridControl != null) { GridControl.Grid.ResumeLayout(); RefreshData(); } }
         public void BeginUpdate() { BeginDataUpdate(); }
         public void EndUpdate() { EndDataUpdate(); }
         public void BeginSort() { }
         public void EndSort() { (this as ColumnView)?.ApplySort(); }
-        public virtual void SaveLayoutToXml(string path) { }
-        public virtual void RestoreLayoutFromXml(string path) { }
-        public OptionsLayoutGrid OptionsLayout { get; } = new OptionsLayoutGrid();
-        public event EventHandler DataSourceChanged;
-        internal void RaiseDataSourceChanged() { DataSourceChanged?.Invoke(this, EventArgs.Empty); }
     }
 
     /// <summary>The view's rows and columns as the DataGridView shows them (handle = displayed row index).</summary>
@@ -222,22 +186,15 @@ namespace DevExpress.XtraGrid.Views.Base
         public ColumnViewOptionsNavigation OptionsNavigation { get; } = new ColumnViewOptionsNavigation();
         public ColumnViewOptionsDetail OptionsDetail { get; } = new ColumnViewOptionsDetail();
         public string ActiveFilterString { get; set; } = "";
-        public bool ActiveFilterEnabled { get; set; } = true;
         public object Images { get; set; }
-        public BaseEdit ActiveEditor { get { return activeEditor; } }
-        public object EditingValue { get { return activeEditor?.EditValue; } set { if (activeEditor != null) activeEditor.EditValue = value; } }
         public int GroupCount { get { return GroupCountInternal; } set { GroupCountInternal = value; } }
         public object DataSource { get { return GridControl?.DataSource; } }
 
         public event FocusedRowChangedEventHandler FocusedRowChanged;
         public event CustomColumnDisplayTextEventHandler CustomColumnDisplayText;
         public event CellValueChangedEventHandler CellValueChanged;
-        public event CellValueChangedEventHandler CellValueChanging;
         public event CancelEventHandler ShowingEditor;
-        public event EventHandler ShownEditor;
-        public event EventHandler HiddenEditor;
         public event BaseContainerValidateEditorEventHandler ValidatingEditor;
-        public event ValidateRowEventHandler ValidateRow;
         public event RowDeletedEventHandler RowDeleted;
         public event EventHandler RowCountChanged;
         public event EventHandler DoubleClick;
@@ -345,7 +302,6 @@ namespace DevExpress.XtraGrid.Views.Base
             int prev = focusedHandle;
             focusedHandle = RowCount > 0 && Grid.CurrentCell != null ? Grid.CurrentCell.RowIndex : (RowCount > 0 ? 0 : GridControl.InvalidRowHandle);
             if (prev != focusedHandle) FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(prev, focusedHandle));
-            RaiseDataSourceChanged();
         }
         internal void ApplySort()
         {
@@ -432,7 +388,7 @@ namespace DevExpress.XtraGrid.Views.Base
             var showing = new CancelEventArgs();
             ShowingEditor?.Invoke(this, showing);
             if (showing.Cancel) { e.Cancel = true; return; }
-            if (c?.ColumnEdit == null || c.ColumnEdit is RepositoryItemCheckEdit) { ShownEditor?.Invoke(this, EventArgs.Empty); return; }
+            if (c?.ColumnEdit == null || c.ColumnEdit is RepositoryItemCheckEdit) return;
             e.Cancel = true;
             OpenEditor(e.RowIndex, c);
         }
@@ -452,7 +408,6 @@ namespace DevExpress.XtraGrid.Views.Base
             edit.Focus();
             edit.KeyDown += (s, k) => { if (k.KeyCode == Keys.Enter && !c.ColumnEdit.IsNeededKey(k.KeyData)) { PostEditor(); CloseEditor(); g.Focus(); } else if (k.KeyCode == Keys.Escape) { HideEditor(); g.Focus(); } };
             edit.Leave += (s, a) => { if (activeEditor == edit) { PostEditor(); CloseEditor(); } };
-            ShownEditor?.Invoke(this, EventArgs.Empty);
         }
         public void ShowEditor()
         {
@@ -480,10 +435,8 @@ namespace DevExpress.XtraGrid.Views.Base
             activeEditor = null;
             e.Parent?.Controls.Remove(e);
             e.Dispose();
-            HiddenEditor?.Invoke(this, EventArgs.Empty);
         }
         public void HideEditor() { if (activeEditor != null) { activeEditor.IsModified = false; CloseEditor(); } else Grid?.CancelEdit(); }
-        public bool UpdateCurrentRow() { PostEditor(); Grid?.EndEdit(); GridControl?.CurrencyManager?.EndCurrentEdit(); return true; }
         private void OnGridCellValueChanged(object sender, DataGridViewCellEventArgs e)
         {
             if (e.RowIndex < 0 || e.ColumnIndex < 0) return;
@@ -504,7 +457,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool IsDataRow(int rowHandle) { return IsValidRowHandle(rowHandle); }
         public bool IsGroupRow(int rowHandle) { return false; }
         public bool IsFilterRow(int rowHandle) { return rowHandle == GridControl.AutoFilterRowHandle; }
-        public bool IsNewItemRow(int rowHandle) { return rowHandle == GridControl.NewItemRowHandle; }
         public int GetRowHandle(int dataSourceIndex)
         {
             var list = GridControl?.CurrencyManager?.List;
@@ -540,7 +492,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public object GetRow(int rowHandle) { return IsValidRowHandle(rowHandle) ? Grid.Rows[rowHandle].DataBoundItem : null; }
         public object GetFocusedRow() { return GetRow(focusedHandle); }
         public DataRow GetDataRow(int rowHandle) { return (GetRow(rowHandle) as DataRowView)?.Row; }
-        public DataRow GetFocusedDataRow() { return GetDataRow(focusedHandle); }
         public object GetRowCellValue(int rowHandle, GridColumn column) { return column == null ? null : GetRowCellValue(rowHandle, column.FieldName); }
         public object GetRowCellValue(int rowHandle, string fieldName)
         {
@@ -566,7 +517,6 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             object row = GetRow(rowHandle);
             if (row == null) return;
-            if (column != null) CellValueChanging?.Invoke(this, new CellValueChangedEventArgs(rowHandle, column, value));
             if (row is DataRowView drv) drv[fieldName] = value ?? DBNull.Value;
             else { var p = TypeDescriptor.GetProperties(row).Find(fieldName, true); if (p != null && !p.IsReadOnly) p.SetValue(row, value == DBNull.Value ? null : value); }
             Grid.InvalidateRow(rowHandle);
@@ -584,7 +534,6 @@ namespace DevExpress.XtraGrid.Views.Base
             if (!g.MultiSelect) FocusedRowHandle = rowHandle;
             g.Rows[rowHandle].Selected = true;
         }
-        public void UnselectRow(int rowHandle) { if (IsValidRowHandle(rowHandle)) Grid.Rows[rowHandle].Selected = false; }
         public void ClearSelection() { Grid?.ClearSelection(); }
         public void SelectAll() { Grid?.SelectAll(); }
         public int SelectedRowsCount { get { return Grid?.SelectedRows.Count ?? 0; } }
@@ -598,7 +547,6 @@ namespace DevExpress.XtraGrid.Views.Base
             l.Sort();
             return l.ToArray();
         }
-        public bool IsRowSelected(int rowHandle) { return IsValidRowHandle(rowHandle) && Grid.Rows[rowHandle].Selected; }
         public void DeleteRow(int rowHandle)
         {
             object row = GetRow(rowHandle);
@@ -619,19 +567,12 @@ namespace DevExpress.XtraGrid.Views.Base
             GridControl.RefreshDataSource();
             FocusedRowHandle = RowCount - 1;
         }
-        public void MoveFirst() { FocusedRowHandle = 0; }
-        public void MoveLast() { FocusedRowHandle = RowCount - 1; }
         public void MoveNext() { FocusedRowHandle = focusedHandle + 1; }
-        public void MovePrev() { FocusedRowHandle = focusedHandle - 1; }
         public void MakeRowVisible(int rowHandle) { if (IsValidRowHandle(rowHandle)) { try { Grid.FirstDisplayedScrollingRowIndex = rowHandle; } catch (InvalidOperationException) { } } }
         public void MakeRowVisible(int rowHandle, bool invalidate) { MakeRowVisible(rowHandle); }
-        public void ClearSorting() { foreach (GridColumn c in Columns) c.SortOrder = ColumnSortOrder.None; SortInfo.Clear(); }
-        public void ClearColumnsFilter() { ActiveFilterString = ""; }
         public void BestFitColumns() { var g = Grid; if (g != null && !OptionsView.ColumnAutoWidth) g.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells); }
         public void RefreshRow(int rowHandle) { if (IsValidRowHandle(rowHandle)) Grid.InvalidateRow(rowHandle); }
         public void InvalidateRow(int rowHandle) { RefreshRow(rowHandle); }
-        public GridColumn GetVisibleColumn(int visibleIndex) { foreach (GridColumn c in Columns) if (c.VisibleIndex == visibleIndex) return c; return null; }
-        public List<GridColumn> VisibleColumns { get { var l = new List<GridColumn>(); foreach (GridColumn c in Columns) if (c.Visible) l.Add(c); l.Sort((a, b) => a.VisibleIndex.CompareTo(b.VisibleIndex)); return l; } }
         public virtual void SaveViewInfo() { }
         public virtual void LoadViewInfo() { }
     }
@@ -673,30 +614,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public AppearanceObject VertLine { get; } = new AppearanceObject();
     }
 
-    public class RowCellCustomDrawEventArgs : RowObjectCustomDrawEventArgs
-    {
-        public RowCellCustomDrawEventArgs(Graphics g, Rectangle r, int rowHandle, AppearanceObject a, GridColumn column, object value, string text) : base(g, r, rowHandle, a) { Column = column; CellValue = value; DisplayText = text; }
-        public GridColumn Column { get; }
-        public object CellValue { get; }
-        public string DisplayText { get; set; }
-    }
-    public class RowCellStyleEventArgs : EventArgs
-    {
-        public RowCellStyleEventArgs(int rowHandle, GridColumn column, AppearanceObject appearance) { RowHandle = rowHandle; Column = column; Appearance = appearance; }
-        public int RowHandle { get; }
-        public GridColumn Column { get; }
-        public AppearanceObject Appearance { get; }
-        public object CellValue { get; internal set; }
-    }
-    public delegate void RowCellStyleEventHandler(object sender, RowCellStyleEventArgs e);
-    public class RowStyleEventArgs : EventArgs
-    {
-        public RowStyleEventArgs(int rowHandle, AppearanceObject appearance) { RowHandle = rowHandle; Appearance = appearance; }
-        public int RowHandle { get; }
-        public AppearanceObject Appearance { get; }
-        public bool HighPriority { get; set; }
-    }
-    public delegate void RowStyleEventHandler(object sender, RowStyleEventArgs e);
     public class CalcPreviewTextEventArgs : EventArgs
     {
         public CalcPreviewTextEventArgs(int dataSourceIndex, int rowHandle, object row) { DataSourceRowIndex = dataSourceIndex; RowHandle = rowHandle; Row = row; }
@@ -720,22 +637,15 @@ namespace DevExpress.XtraGrid.Views.Grid
         public GridView() { }
         public GridView(GridControl grid) { grid.MainView = this; }
         public GridViewAppearances Appearance { get; } = new GridViewAppearances();
-        public GridViewAppearances AppearancePrint { get; } = new GridViewAppearances();
         public string PreviewFieldName { get; set; } = "";
         public int PreviewIndent { get; set; } = -1;
-        public int PreviewLineCount { get; set; } = -1;
         public int GroupRowHeight { get; set; } = -1;
-        public int RowHeight { get { return Grid?.RowTemplate.Height ?? -1; } set { if (Grid != null && value > 0) Grid.RowTemplate.Height = value; } }
         public string GroupFormat { get; set; } = "{0}: [#image]{1} {2}";
         public DrawFocusRectStyle FocusRectStyle { get; set; }
-        public event RowCellStyleEventHandler RowCellStyle;
-        public event RowStyleEventHandler RowStyle;
-        public event RowCellCustomDrawEventHandler CustomDrawCell;
         public event RowObjectCustomDrawEventHandler CustomDrawGroupRow;
         public event CalcPreviewTextEventHandler CalcPreviewText;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
         public event CustomRowCellEditEventHandler CustomRowCellEditForEditing;
-        public event PopupMenuShowingEventHandler PopupMenuShowing;
         public GridHitInfo CalcHitInfo(Point pt)
         {
             var hi = new GridHitInfo();
@@ -751,7 +661,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         }
         public GridHitInfo CalcHitInfo(int x, int y) { return CalcHitInfo(new Point(x, y)); }
         public void ExpandAllGroups() { }
-        public void CollapseAllGroups() { }
         public void ExpandGroupRow(int rowHandle) { }
         public void SetRowExpanded(int rowHandle, bool expanded) { }
         public void SetRowExpanded(int rowHandle, bool expanded, bool recursive) { }
@@ -772,8 +681,6 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (!Appearance.FocusedRow.BackColor.IsEmpty) style.SelectionBackColor = Appearance.FocusedRow.BackColor;
             if (!Appearance.FocusedRow.ForeColor.IsEmpty) style.SelectionForeColor = Appearance.FocusedRow.ForeColor;
             if (!Appearance.SelectedRow.BackColor.IsEmpty && Appearance.FocusedRow.BackColor.IsEmpty) style.SelectionBackColor = Appearance.SelectedRow.BackColor;
-            if (RowStyle != null) { var a = new AppearanceObject(); RowStyle(this, new RowStyleEventArgs(rowHandle, a)); Apply(a, style); }
-            if (RowCellStyle != null) { var a = new AppearanceObject(); var e = new RowCellStyleEventArgs(rowHandle, column, a) { CellValue = GetRowCellValue(rowHandle, column) }; RowCellStyle(this, e); Apply(a, style); }
         }
         private static void Apply(AppearanceObject a, DataGridViewCellStyle style)
         {
@@ -790,15 +697,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             return item;
         }
     }
-    public delegate void RowCellCustomDrawEventHandler(object sender, RowCellCustomDrawEventArgs e);
 
-    public class PopupMenuShowingEventArgs : EventArgs
-    {
-        public GridHitInfo HitInfo { get; set; }
-        public bool Allow { get; set; } = true;
-        public Point Point { get; set; }
-    }
-    public delegate void PopupMenuShowingEventHandler(object sender, PopupMenuShowingEventArgs e);
 }
 
 namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
@@ -811,11 +710,6 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public GridHitTest HitTest { get; internal set; }
         public Point HitPoint { get; internal set; }
         public bool InRow { get { return HitTest == GridHitTest.RowCell || HitTest == GridHitTest.RowIndicator || HitTest == GridHitTest.Row || HitTest == GridHitTest.RowPreview; } }
-        public bool InRowCell { get { return HitTest == GridHitTest.RowCell; } }
-        public bool InDataRow { get { return InRow && RowHandle >= 0; } }
-        public bool InGroupRow { get { return false; } }
-        public bool InColumn { get { return HitTest == GridHitTest.Column; } }
-        public bool InColumnPanel { get { return HitTest == GridHitTest.Column || HitTest == GridHitTest.ColumnPanel; } }
         public bool IsValid { get { return HitTest != GridHitTest.None; } }
     }
     public class GridGroupRowInfo
@@ -824,8 +718,6 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public string GroupText { get; set; }
         public int Level { get; set; }
         public Rectangle Bounds { get; set; }
-        public Rectangle ButtonBounds { get; set; }
-        public bool GroupExpanded { get; set; } = true;
         public object EditValue { get; set; }
         public DevExpress.XtraGrid.Columns.GridColumn Column { get; set; }
     }

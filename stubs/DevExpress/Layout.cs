@@ -13,7 +13,6 @@ using DevExpress.XtraLayout.Utils;
 namespace DevExpress.XtraLayout.Utils
 {
     public enum LayoutVisibility { Always, Never, OnlyInCustomization, OnlyInRuntime }
-    public enum LayoutType { Horizontal, Vertical }
 
     /// <summary>Item padding; note the argument order left, right, top, bottom.</summary>
     public struct Padding
@@ -43,16 +42,10 @@ namespace DevExpress.XtraLayout
     {
         public bool HighlightFocusedItem { get; set; }
         public bool AllowHotTrack { get; set; }
-        public bool UseDefaultDragAndDropRendering { get; set; } = true;
-        public bool ShareLookAndFeelWithChildren { get; set; } = true;
-        public bool DrawItemBorders { get; set; }
-        public bool EnableIndentsInGroupsWithoutBorders { get; set; }
     }
     public class OptionsCustomizationForm
     {
         public Rectangle DesignTimeCustomizationFormPositionAndSize { get; set; }
-        public bool ShowPropertyGrid { get; set; }
-        public bool AllowHandleDeleteKey { get; set; }
     }
     public class OptionsItemText
     {
@@ -67,10 +60,6 @@ namespace DevExpress.XtraLayout
     public class LayoutAppearanceCollection
     {
         public AppearanceObject Control { get; } = new AppearanceObject();
-        public AppearanceObject ControlDisabled { get; } = new AppearanceObject();
-        public AppearanceObject ControlFocused { get; } = new AppearanceObject();
-        public AppearanceObject ControlReadOnly { get; } = new AppearanceObject();
-        public AppearanceObject DisabledLayoutGroupCaption { get; } = new AppearanceObject();
         public AppearanceObject DisabledLayoutItem { get; } = new AppearanceObject();
     }
 
@@ -101,22 +90,18 @@ namespace DevExpress.XtraLayout
         public int TextToControlDistance { get; set; } = 5;
         public AppearanceObject AppearanceItemCaption { get; } = new AppearanceObject();
         public LayoutVisibility Visibility { get { return visibility; } set { visibility = value; Changed(); } }
-        public bool IsHidden { get { return visibility == LayoutVisibility.Never; } }
         public Size MinSize { get; set; }
         public Size MaxSize { get; set; }
         public SizeConstraintsType SizeConstraintsType { get; set; }
         public ContentAlignment ControlAlignment { get; set; }
         public bool AllowHotTrack { get; set; }
-        public bool AllowHide { get; set; } = true;
         public bool ShowInCustomizationForm { get; set; } = true;
-        public BaseLayoutItemOptionsToolTip OptionsToolTip { get; } = new BaseLayoutItemOptionsToolTip();
         public object Tag { get; set; }
         public Image Image { get; set; }
         public LayoutControlGroup Parent { get; internal set; }
         public LayoutControl Owner { get { return Parent?.Owner; } }
         public virtual void BeginInit() { }
         public virtual void EndInit() { Changed(); }
-        public void RestoreFromCustomization() { Visibility = LayoutVisibility.Always; }
         public void HideToCustomization() { Visibility = LayoutVisibility.Never; }
         protected void Changed() { Owner?.RequestLayout(); }
     }
@@ -127,8 +112,6 @@ namespace DevExpress.XtraLayout
         public LayoutControlItem() { }
         public LayoutControlItem(LayoutControl layoutControl, Control control) { Control = control; layoutControl?.Root?.AddItem(this); }
         public Control Control { get { return control; } set { control = value; Changed(); } }
-        public bool TrimClientAreaToControl { get; set; }
-        public bool FillControlToClientArea { get; set; } = true;
     }
 
     public class EmptySpaceItem : BaseLayoutItem { public EmptySpaceItem() { TextVisible = false; } }
@@ -141,7 +124,6 @@ namespace DevExpress.XtraLayout
         private readonly LayoutControlGroup owner;
         internal LayoutGroupItemCollection(LayoutControlGroup owner) { this.owner = owner; }
         public void AddRange(BaseLayoutItem[] items) { foreach (var i in items) Add(i); }
-        public BaseLayoutItem FindByName(string name) { foreach (var i in this) if (i.Name == name) return i; return null; }
         protected override void InsertItem(int index, BaseLayoutItem item) { item.Parent = owner; base.InsertItem(index, item); owner.Owner?.RequestLayout(); }
         protected override void RemoveItem(int index) { this[index].Parent = null; base.RemoveItem(index); owner.Owner?.RequestLayout(); }
         protected override void ClearItems() { foreach (var i in this) i.Parent = null; base.ClearItems(); owner.Owner?.RequestLayout(); }
@@ -154,10 +136,7 @@ namespace DevExpress.XtraLayout
         public bool GroupBordersVisible { get; set; } = true;
         public OptionsItemText OptionsItemText { get; } = new OptionsItemText();
         public bool EnableIndentsWithoutBorders { get; set; }
-        public bool ExpandButtonVisible { get; set; }
         public bool Expanded { get; set; } = true;
-        public LayoutType DefaultLayoutType { get; set; }
-        public AppearanceObject AppearanceGroup { get; } = new AppearanceObject();
         public new TextAlignModeGroup TextAlignMode { get; set; }
         internal LayoutControl RootOwner;
         public new LayoutControl Owner { get { return RootOwner ?? Parent?.Owner; } }
@@ -219,17 +198,13 @@ namespace DevExpress.XtraLayout
         public LayoutAppearanceCollection Appearance { get; } = new LayoutAppearanceCollection();
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
         public bool AllowCustomization { get; set; } = true;
-        public bool AllowCustomizationMenu { get; set; } = true;
         public IEnumerable<BaseLayoutItem> Items { get { var l = new List<BaseLayoutItem>(); Collect(root, l); return l; } }
         private static void Collect(LayoutControlGroup g, List<BaseLayoutItem> l) { if (g == null) return; foreach (var i in g.Items) { l.Add(i); if (i is LayoutControlGroup sub) Collect(sub, l); } }
-        public LayoutControlItem GetItemByControl(Control control) { foreach (var i in Items) if (i is LayoutControlItem lci && lci.Control == control) return lci; return null; }
         public void BeginInit() { initCount++; }
         public void EndInit() { if (initCount > 0) initCount--; RequestLayout(); }
         public void BeginUpdate() { initCount++; }
         public void EndUpdate() { if (initCount > 0) initCount--; RequestLayout(); }
         public void BestFit() { RequestLayout(); }
-        public void HideCustomizationForm() { }
-        public void ShowCustomizationForm() { }
         internal void RequestLayout() { if (initCount == 0 && !layingOut) { PerformLayout(); Invalidate(); } }
 
         protected override void OnLayout(LayoutEventArgs e)

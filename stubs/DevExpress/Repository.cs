@@ -25,13 +25,11 @@ namespace DevExpress.XtraEditors.Repository
         }
     }
 
-    public class RepositoryItem : Component
+    public class RepositoryItem : Component, ISupportInitialize
     {
         public RepositoryItem() { }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceFocused { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceReadOnly { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public FormatInfo DisplayFormat { get; } = new FormatInfo();
         public FormatInfo EditFormat { get; } = new FormatInfo();
@@ -45,7 +43,6 @@ namespace DevExpress.XtraEditors.Repository
         public bool AllowFocused { get; set; } = true;
         public string NullText { get; set; } = "";
         public EditValueChangedFiringMode EditValueChangedFiringMode { get; set; }
-        public int EditValueChangedDelay { get; set; }
         public ExportMode ExportMode { get; set; }
         public virtual string EditorTypeName { get { return GetType().Name.Replace("RepositoryItem", ""); } }
         public BaseEdit OwnerEdit { get; internal set; }
@@ -65,8 +62,6 @@ namespace DevExpress.XtraEditors.Repository
         public event EventHandler DoubleClick;
         public event EventHandler Enter;
         public event EventHandler Leave;
-        public event ConvertEditValueEventHandler ParseEditValue;
-        public event ConvertEditValueEventHandler FormatEditValue;
         internal event EventHandler PropertiesChanged;
         protected internal void OnPropertiesChanged() { PropertiesChanged?.Invoke(this, EventArgs.Empty); }
 
@@ -78,8 +73,6 @@ namespace DevExpress.XtraEditors.Repository
         internal void RaiseDoubleClick(object sender, EventArgs e) { DoubleClick?.Invoke(sender, e); }
         internal void RaiseEnter(object sender, EventArgs e) { Enter?.Invoke(sender, e); }
         internal void RaiseLeave(object sender, EventArgs e) { Leave?.Invoke(sender, e); }
-        internal object RaiseParseEditValue(object sender, object value) { if (ParseEditValue == null) return value; var e = new ConvertEditValueEventArgs(value); ParseEditValue(sender, e); return e.Value; }
-        internal object RaiseFormatEditValue(object sender, object value) { if (FormatEditValue == null) return value; var e = new ConvertEditValueEventArgs(value); FormatEditValue(sender, e); return e.Value; }
 
         /// <summary>Display text of a value under this item's settings (used by editors and grid cells).</summary>
         public string GetDisplayText(object editValue) { return GetDisplayText((FormatInfo)null, editValue); }
@@ -144,7 +137,7 @@ namespace DevExpress.XtraEditors.Repository
             EditFormat.FormatType = item.EditFormat.FormatType; EditFormat.FormatString = item.EditFormat.FormatString;
             EditValueChanged += item.EditValueChanged; EditValueChanging += item.EditValueChanging; CustomDisplayText += item.CustomDisplayText;
             KeyDown += item.KeyDown; KeyPress += item.KeyPress; Click += item.Click; DoubleClick += item.DoubleClick;
-            Enter += item.Enter; Leave += item.Leave; ParseEditValue += item.ParseEditValue; FormatEditValue += item.FormatEditValue;
+            Enter += item.Enter; Leave += item.Leave;
         }
     }
 
@@ -156,7 +149,6 @@ namespace DevExpress.XtraEditors.Repository
         public bool UseSystemPasswordChar { get; set; }
         public CharacterCasing CharacterCasing { get; set; }
         public bool HideSelection { get; set; } = true;
-        public event EventHandler Spin;
         internal override BaseEdit CreateDefaultEditor() { return new TextEdit(); }
         public override void Assign(RepositoryItem item)
         {
@@ -171,7 +163,6 @@ namespace DevExpress.XtraEditors.Repository
         public ScrollBars ScrollBars { get; set; } = ScrollBars.Vertical;
         public bool AcceptsReturn { get; set; } = true;
         public bool AcceptsTab { get; set; }
-        public int LinesCount { get; set; }
         internal override BaseEdit CreateDefaultEditor() { return new MemoEdit(); }
         public override void Assign(RepositoryItem item)
         {
@@ -186,7 +177,6 @@ namespace DevExpress.XtraEditors.Repository
         public EditorButtonCollection Buttons { get; private set; } = new EditorButtonCollection();
         private TextEditStyles textEditStyle;
         public TextEditStyles TextEditStyle { get { return textEditStyle; } set { textEditStyle = value; OnPropertiesChanged(); } }
-        public BorderStyles ButtonsStyle { get; set; }
         public event ButtonPressedEventHandler ButtonClick;
         public event ButtonPressedEventHandler ButtonPressed;
         internal void RaiseButtonClick(object sender, ButtonPressedEventArgs e) { ButtonClick?.Invoke(sender, e); }
@@ -202,16 +192,9 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemPopupBase : RepositoryItemButtonEdit
     {
         public RepositoryItemPopupBase() { Buttons[0].Kind = ButtonPredefines.Combo; }
-        public ShowDropDown ShowDropDown { get; set; }
-        public bool ShowPopupShadow { get; set; }
-        public Size PopupFormSize { get; set; }
-        public Size PopupFormMinSize { get; set; }
         public event EventHandler Popup;
-        public event CloseUpEventHandler CloseUp;
-        public event EventHandler Closed;
         public event CancelEventHandler QueryPopUp;
         internal void RaisePopup(object sender) { Popup?.Invoke(sender, EventArgs.Empty); }
-        internal void RaiseCloseUp(object sender, CloseUpEventArgs e) { CloseUp?.Invoke(sender, e); Closed?.Invoke(sender, EventArgs.Empty); }
         internal bool RaiseQueryPopUp(object sender) { var e = new CancelEventArgs(); QueryPopUp?.Invoke(sender, e); return !e.Cancel; }
     }
 
@@ -222,7 +205,6 @@ namespace DevExpress.XtraEditors.Repository
         public HighlightStyle HighlightedItemStyle { get; set; }
         public HotTrackSelectMode HotTrackSelectMode { get; set; }
         public int DropDownRows { get; set; } = 7;
-        public bool CaseSensitiveSearch { get; set; }
         public bool AutoComplete { get; set; } = true;
         public event EventHandler SelectedIndexChanged;
         public event EventHandler SelectedValueChanged;
@@ -261,15 +243,12 @@ namespace DevExpress.XtraEditors.Repository
         public string DisplayMember { get; set; } = "";
         public string ValueMember { get; set; } = "";
         public int DropDownRows { get; set; } = 7;
-        public bool ShowHeader { get; set; } = true;
         public bool ShowFooter { get; set; } = true;
         public bool ShowLines { get; set; } = true;
         public SearchMode SearchMode { get; set; }
         public HighlightStyle HighlightedItemStyle { get; set; }
         public BestFitMode BestFitMode { get; set; }
         public bool AutoSearchColumnIndex { get; set; }
-        public int PopupWidth { get; set; }
-        public TextEditStyles TextEditStyleLookUp { get; set; }
 
         /// <summary>The rows of the data source as a list (DataTable/DataView/IList/IListSource).</summary>
         internal IList GetRows()
@@ -300,7 +279,6 @@ namespace DevExpress.XtraEditors.Repository
             foreach (var row in rows) if (ValuesEqual(GetMemberValue(row, ValueMember), keyValue)) return row;
             return null;
         }
-        public object GetDisplayValueByKeyValue(object keyValue) { return GetMemberValue(GetDataSourceRowByKeyValue(keyValue), DisplayMember); }
         public object GetKeyValueByDisplayText(string displayText)
         {
             var rows = GetRows();
@@ -330,7 +308,6 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemLookUpEdit : RepositoryItemLookUpEditBase
     {
         public LookUpColumnInfoCollection Columns { get; private set; } = new LookUpColumnInfoCollection();
-        public bool HeaderClickMode { get; set; }
         internal override BaseEdit CreateDefaultEditor() { return new LookUpEdit(); }
         public override void Assign(RepositoryItem item)
         {
@@ -344,9 +321,6 @@ namespace DevExpress.XtraEditors.Repository
         public DateTime MinValue { get; set; } = DateTime.MinValue;
         public DateTime MaxValue { get; set; } = DateTime.MinValue;
         public RepositoryItemTimeEdit CalendarTimeProperties { get; } = new RepositoryItemTimeEdit();
-        public DefaultBoolean CalendarTimeEditing { get; set; }
-        public bool ShowClear { get; set; } = true;
-        public bool ShowToday { get; set; } = true;
         internal override BaseEdit CreateDefaultEditor() { return new DateEdit(); }
     }
 
@@ -365,15 +339,12 @@ namespace DevExpress.XtraEditors.Repository
         public decimal MaxValue { get; set; }
         public decimal Increment { get; set; } = 1;
         public bool IsFloatValue { get; set; } = true;
-        public bool AllowNullInput { get; set; }
         internal override BaseEdit CreateDefaultEditor() { return new SpinEdit(); }
     }
 
     public class RepositoryItemColorEdit : RepositoryItemPopupBase
     {
         public bool StoreColorAsInteger { get; set; }
-        public bool ShowSystemColors { get; set; } = true;
-        public bool ShowWebColors { get; set; } = true;
         internal override BaseEdit CreateDefaultEditor() { return new ColorEdit(); }
     }
 
@@ -392,12 +363,9 @@ namespace DevExpress.XtraEditors.Repository
         public int RadioGroupIndex { get; set; } = -1;
         public int ImageIndexChecked { get; set; } = -1;
         public int ImageIndexUnchecked { get; set; } = -1;
-        public int ImageIndexGrayed { get; set; } = -1;
         public object Images { get; set; }
-        public bool FullFocusRect { get; set; }
         public event EventHandler CheckedChanged;
-        public event EventHandler CheckStateChanged;
-        internal void RaiseCheckedChanged(object sender) { CheckedChanged?.Invoke(sender, EventArgs.Empty); CheckStateChanged?.Invoke(sender, EventArgs.Empty); }
+        internal void RaiseCheckedChanged(object sender) { CheckedChanged?.Invoke(sender, EventArgs.Empty); }
         public override string GetDisplayText(FormatInfo format, object editValue) { return RaiseCustomDisplayText(null, editValue, ValuesChecked(editValue) ? "Checked" : "Unchecked"); }
         internal bool ValuesChecked(object value) { return value != null && value != DBNull.Value && (Equals(value, ValueChecked) || (value is bool b && b) || Convert.ToString(value) == Convert.ToString(ValueChecked)); }
         internal override BaseEdit CreateDefaultEditor() { return new CheckEdit(); }
@@ -414,8 +382,6 @@ namespace DevExpress.XtraEditors.Repository
         public ContentAlignment PictureAlignment { get; set; } = ContentAlignment.MiddleCenter;
         public bool ShowMenu { get; set; } = true;
         public bool ShowZoomSubMenu { get; set; }
-        public DefaultBoolean ShowZoomSubMenuDefault { get; set; }
-        public int PictureStoreMode { get; set; }
         public override string GetDisplayText(FormatInfo format, object editValue) { return ""; }
         internal override BaseEdit CreateDefaultEditor() { return new PictureEdit(); }
     }
@@ -428,8 +394,6 @@ namespace DevExpress.XtraEditors.Repository
         public bool PercentView { get; set; } = true;
         public bool ShowTitle { get; set; }
         public ProgressViewStyle ProgressViewStyle { get; set; }
-        public Color StartColor { get; set; }
-        public Color EndColor { get; set; }
         public override string GetDisplayText(FormatInfo format, object editValue)
         {
             if (!ShowTitle) return "";
@@ -446,8 +410,7 @@ namespace DevExpress.XtraEditors.Repository
         public ProgressViewStyle ProgressViewStyle { get; set; }
         public bool Stopped { get; set; }
         public override string GetDisplayText(FormatInfo format, object editValue) { return ShowTitle ? Convert.ToString(editValue) : ""; }
-        internal override BaseEdit CreateDefaultEditor() { return new MarqueeProgressBarControl(); }
-    }
+            }
 
     public class RepositoryItemRadioGroup : RepositoryItem
     {
@@ -477,8 +440,6 @@ namespace DevExpress.XtraEditors.Repository
         public int Minimum { get { return minimum; } set { minimum = value; OnPropertiesChanged(); } }
         public int Maximum { get { return maximum; } set { maximum = value; OnPropertiesChanged(); } }
         public int TickFrequency { get; set; } = 1;
-        public int SmallChange { get; set; } = 1;
-        public int LargeChange { get; set; } = 5;
         public bool ShowLabels { get; set; }
         public bool ShowValueToolTip { get; set; }
         public TrackBarLabelCollection Labels { get; } = new TrackBarLabelCollection();
@@ -491,8 +452,6 @@ namespace DevExpress.XtraEditors.Repository
         }
     }
 
-    public class RepositoryItemHyperLinkEdit : RepositoryItemButtonEdit { }
-
     /// <summary>Repository of items shared by editors in a grid.</summary>
     public class RepositoryItemCollection : CollectionBase
     {
@@ -503,10 +462,4 @@ namespace DevExpress.XtraEditors.Repository
         public void Remove(RepositoryItem item) { List.Remove(item); }
     }
 
-    public class PersistentRepository : Component
-    {
-        public PersistentRepository() { }
-        public PersistentRepository(IContainer container) { container?.Add(this); }
-        public RepositoryItemCollection Items { get; } = new RepositoryItemCollection();
-    }
 }

@@ -71,7 +71,6 @@ namespace DevExpress.XtraRichEdit.API.Native
             get { return box.Font.Name; }
             set { try { box.Font = new System.Drawing.Font(value, box.Font.Size, box.Font.Style); } catch (ArgumentException) { } }
         }
-        public float? FontSize { get { return box.Font.Size; } set { if (value.HasValue) box.Font = new System.Drawing.Font(box.Font.FontFamily, value.Value, box.Font.Style); } }
     }
     public class Document
     {

@@ -24,15 +24,12 @@ namespace DevExpress.XtraTab
     }
     public delegate void TabPageChangingEventHandler(object sender, TabPageChangingEventArgs e);
 
-    public enum TabHeaderLocation { Top, Bottom, Left, Right }
-
     public class XtraTabPage : TabPage
     {
         public XtraTabPage() { }
         public XtraTabPage(string text) : base(text) { }
         public bool PageVisible { get { return pageVisible; } set { pageVisible = value; (Parent as XtraTabControl)?.ShowPages(); owner?.ShowPages(); } }
         private bool pageVisible = true;
-        public bool PageEnabled { get { return Enabled; } set { Enabled = value; } }
         public Image Image { get; set; }
         public string Tooltip { get { return ToolTipText; } set { ToolTipText = value; } }
         internal XtraTabControl owner;
@@ -66,13 +63,10 @@ namespace DevExpress.XtraTab
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
         public DefaultBoolean HeaderAutoFill { get; set; }
-        public DevExpress.XtraTab.TabHeaderLocation HeaderLocation { get { return (TabHeaderLocation)(int)Alignment; } set { Alignment = (TabAlignment)(int)value; } }
-        public DefaultBoolean ShowTabHeader { get { return showTabHeader; } set { showTabHeader = value; } }
         private DefaultBoolean showTabHeader;
         public event TabPageChangedEventHandler SelectedPageChanged;
         public event TabPageChangingEventHandler SelectedPageChanging;
         public XtraTabPage SelectedTabPage { get { return SelectedTab as XtraTabPage; } set { if (value != null && base.TabPages.Contains(value)) SelectedTab = value; } }
-        public int SelectedTabPageIndex { get { return SelectedTabPage == null ? -1 : TabPages.IndexOf(SelectedTabPage); } set { if (value >= 0 && value < TabPages.Count) SelectedTabPage = TabPages[value]; } }
         public void BeginInit() { }
         public void EndInit() { ShowPages(); }
         internal void ShowPages()
@@ -109,55 +103,28 @@ namespace DevExpress.XtraTab
 
 namespace DevExpress.XtraEditors.DXErrorProvider
 {
-    public enum ErrorType { None, Default, Information, Warning, Critical, User1, User2, User3, User4, User5, User6, User7, User8, User9 }
     public enum ValidationMode { Default, Auto, Manual }
     public enum ConditionOperator { None, Equals, NotEquals, Between, NotBetween, Less, Greater, GreaterOrEqual, LessOrEqual, BeginsWith, EndsWith, Contains, NotContains, Like, NotLike, IsBlank, IsNotBlank, AnyOf, NotAnyOf }
-
-    public class DXErrorProvider : Component
-    {
-        private readonly ErrorProvider provider = new ErrorProvider { BlinkStyle = ErrorBlinkStyle.NeverBlink };
-        private readonly Dictionary<Control, string> errors = new Dictionary<Control, string>();
-        public DXErrorProvider() { }
-        public DXErrorProvider(IContainer container) { container?.Add(this); }
-        public ContainerControl ContainerControl { get { return provider.ContainerControl; } set { provider.ContainerControl = value; } }
-        public void SetError(Control control, string errorText) { SetError(control, errorText, ErrorType.Default); }
-        public void SetError(Control control, string errorText, ErrorType errorType)
-        {
-            if (string.IsNullOrEmpty(errorText)) errors.Remove(control); else errors[control] = errorText;
-            provider.SetError(control, errorText ?? "");
-        }
-        public string GetError(Control control) { string s; return errors.TryGetValue(control, out s) ? s : ""; }
-        public bool HasErrors { get { return errors.Count > 0; } }
-        public void ClearErrors() { foreach (var c in new List<Control>(errors.Keys)) provider.SetError(c, ""); errors.Clear(); }
-        public void SetIconAlignment(Control control, ErrorIconAlignment alignment) { provider.SetIconAlignment(control, alignment); }
-        protected override void Dispose(bool disposing) { if (disposing) provider.Dispose(); base.Dispose(disposing); }
-    }
 
     public abstract class ValidationRuleBase
     {
         public string ErrorText { get; set; } = "";
-        public ErrorType ErrorType { get; set; } = ErrorType.Default;
         public abstract bool Validate(Control control, object value);
     }
     public class ValidationRule : ValidationRuleBase
     {
         public ConditionOperator ConditionOperator { get; set; }
-        public bool CaseSensitive { get; set; }
         public object Value1 { get; set; }
         public object Value2 { get; set; }
-        public override bool Validate(Control control, object value) { return ConditionValidationRule.Check(ConditionOperator, value, Value1, Value2, CaseSensitive); }
+        public override bool Validate(Control control, object value) { return ConditionValidationRule.Check(ConditionOperator, value, Value1, Value2); }
     }
     public class ConditionValidationRule : ValidationRule
     {
-        public ConditionValidationRule() { }
-        public ConditionValidationRule(string name, ConditionOperator op) { ConditionOperator = op; }
-        public ConditionValidationRule(string name, ConditionOperator op, object value1) : this(name, op) { Value1 = value1; }
-        public ConditionValidationRule(string name, ConditionOperator op, object value1, object value2) : this(name, op, value1) { Value2 = value2; }
-        internal static bool Check(ConditionOperator op, object value, object v1, object v2, bool caseSensitive)
+        internal static bool Check(ConditionOperator op, object value, object v1, object v2)
         {
             string s = value == null || value == DBNull.Value ? "" : Convert.ToString(value);
             string a = Convert.ToString(v1) ?? "";
-            var cmp = caseSensitive ? StringComparison.Ordinal : StringComparison.OrdinalIgnoreCase;
+            var cmp = StringComparison.OrdinalIgnoreCase;
             switch (op)
             {
                 case ConditionOperator.IsBlank: return s.Trim().Length == 0;
@@ -183,37 +150,23 @@ namespace DevExpress.XtraEditors.DXErrorProvider
         }
     }
 
-    public class ValidationFailedEventArgs : EventArgs
-    {
-        public ValidationFailedEventArgs(Control control, string errorText) { InvalidControl = control; ErrorText = errorText; }
-        public Control InvalidControl { get; }
-        public string ErrorText { get; set; }
-    }
-    public delegate void ValidationFailedEventHandler(object sender, ValidationFailedEventArgs e);
-    public class ValidationSucceededEventArgs : EventArgs
-    {
-        public ValidationSucceededEventArgs(Control control) { ValidControl = control; }
-        public Control ValidControl { get; }
-    }
-    public delegate void ValidationSucceededEventHandler(object sender, ValidationSucceededEventArgs e);
-
     /// <summary>Checks each control's value against its rule and marks the invalid ones with an error icon.</summary>
-    public class DXValidationProvider : Component
+    public class DXValidationProvider : Component, ISupportInitialize
     {
         private readonly Dictionary<Control, ValidationRuleBase> rules = new Dictionary<Control, ValidationRuleBase>();
-        private readonly List<Control> invalid = new List<Control>();
         private readonly ErrorProvider provider = new ErrorProvider { BlinkStyle = ErrorBlinkStyle.NeverBlink };
         public DXValidationProvider() { }
         public DXValidationProvider(IContainer container) { container?.Add(this); }
+        public void BeginInit() { }
+        public void EndInit() { }
         public ValidationMode ValidationMode { get; set; }
-        public event ValidationFailedEventHandler ValidationFailed;
-        public event ValidationSucceededEventHandler ValidationSucceeded;
         public void SetValidationRule(Control control, ValidationRuleBase rule)
         {
-            if (rule == null) rules.Remove(control); else rules[control] = rule;
-            if (ValidationMode == ValidationMode.Auto && rule != null) control.Validating += (s, e) => Validate(control);
+            if (rule == null) { rules.Remove(control); provider.SetError(control, ""); return; }
+            bool known = rules.ContainsKey(control);
+            rules[control] = rule;
+            if (ValidationMode == ValidationMode.Auto && !known) control.Validating += (s, e) => Validate(control);
         }
-        public ValidationRuleBase GetValidationRule(Control control) { ValidationRuleBase r; return rules.TryGetValue(control, out r) ? r : null; }
         public bool Validate()
         {
             bool ok = true;
@@ -225,20 +178,10 @@ namespace DevExpress.XtraEditors.DXErrorProvider
             ValidationRuleBase rule;
             if (!rules.TryGetValue(control, out rule)) return true;
             object value = control is BaseEdit be ? be.EditValue : control.Text;
-            if (rule.Validate(control, value))
-            {
-                invalid.Remove(control); provider.SetError(control, "");
-                ValidationSucceeded?.Invoke(this, new ValidationSucceededEventArgs(control));
-                return true;
-            }
-            if (!invalid.Contains(control)) invalid.Add(control);
-            var e = new ValidationFailedEventArgs(control, rule.ErrorText);
-            ValidationFailed?.Invoke(this, e);
-            provider.SetError(control, string.IsNullOrEmpty(e.ErrorText) ? "Invalid value" : e.ErrorText);
-            return false;
+            bool valid = rule.Validate(control, value);
+            provider.SetError(control, valid ? "" : (string.IsNullOrEmpty(rule.ErrorText) ? "Invalid value" : rule.ErrorText));
+            return valid;
         }
-        public IList<Control> GetInvalidControls() { return invalid.AsReadOnly(); }
-        public void RemoveControlError(Control control) { invalid.Remove(control); provider.SetError(control, ""); }
         protected override void Dispose(bool disposing) { if (disposing) provider.Dispose(); base.Dispose(disposing); }
     }
 }

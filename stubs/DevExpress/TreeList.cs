@@ -39,10 +39,6 @@ namespace DevExpress.XtraTreeList
     }
     public delegate void CompareNodeValuesEventHandler(object sender, CompareNodeValuesEventArgs e);
 
-    public class NodeEventArgs : EventArgs { public NodeEventArgs(TreeListNode node) { Node = node; } public TreeListNode Node { get; } }
-    public delegate void NodeEventHandler(object sender, NodeEventArgs e);
-    public class FocusedNodeChangedEventArgs : NodeEventArgs { public FocusedNodeChangedEventArgs(TreeListNode old, TreeListNode node) : base(node) { OldNode = old; } public TreeListNode OldNode { get; } }
-    public delegate void FocusedNodeChangedEventHandler(object sender, FocusedNodeChangedEventArgs e);
 
     public class TreeListOptionsBehavior { public bool Editable { get; set; } = true; public DefaultBoolean AllowPixelScrolling { get; set; } public bool AllowExpandOnDblClick { get; set; } = true; }
     public class TreeListOptionsView
@@ -51,11 +47,6 @@ namespace DevExpress.XtraTreeList
         public bool ShowIndentAsRowStyle { get; set; }
         public bool ShowIndicator { get; set; } = true;
         public bool ShowColumns { get; set; } = true;
-        public bool ShowHorzLines { get; set; } = true;
-        public bool ShowVertLines { get; set; } = true;
-        public bool ShowCheckBoxes { get; set; }
-        public bool ShowRoot { get; set; } = true;
-        public bool AutoWidth { get; set; } = true;
     }
     public class TreeListOptionsSelection { public bool EnableAppearanceFocusedCell { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true; public bool MultiSelect { get; set; } }
     public class TreeListOptionsCustomization { public bool AllowQuickHideColumns { get; set; } = true; public bool AllowColumnMoving { get; set; } = true; public bool AllowSort { get; set; } = true; }
@@ -81,7 +72,7 @@ namespace DevExpress.XtraTreeList
             grid.CellValueNeeded += (s, e) => { if (e.RowIndex < shown.Count) e.Value = CellText(shown[e.RowIndex], e.ColumnIndex); };
             grid.CellFormatting += OnCellFormatting;
             grid.CellClick += (s, e) => { if (e.RowIndex >= 0 && e.ColumnIndex == 0 && shown[e.RowIndex].HasChildren) { var n = shown[e.RowIndex]; n.Expanded = !n.Expanded; } };
-            grid.CurrentCellChanged += (s, e) => { var old = focused; focused = grid.CurrentCell != null && grid.CurrentCell.RowIndex < shown.Count ? shown[grid.CurrentCell.RowIndex] : null; if (old != focused) FocusedNodeChanged?.Invoke(this, new FocusedNodeChangedEventArgs(old, focused)); };
+            grid.CurrentCellChanged += (s, e) => { focused = grid.CurrentCell != null && grid.CurrentCell.RowIndex < shown.Count ? shown[grid.CurrentCell.RowIndex] : null; };
             grid.DoubleClick += (s, e) => OnDoubleClick(e);
             grid.Click += (s, e) => OnClick(e);
             grid.MouseDown += (s, e) => OnMouseDown(e);
@@ -103,13 +94,8 @@ namespace DevExpress.XtraTreeList
         public LineStyle TreeLineStyle { get; set; }
         public new DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public object DataSource { get; set; }
-        public string KeyFieldName { get; set; } = "ID";
-        public string ParentFieldName { get; set; } = "ParentID";
         public event GetCustomNodeCellStyleEventHandler NodeCellStyle;
         public event CompareNodeValuesEventHandler CompareNodeValues;
-        public event FocusedNodeChangedEventHandler FocusedNodeChanged;
-        public event NodeEventHandler AfterExpand;
-        public event NodeEventHandler AfterCollapse;
 
         public TreeListNode FocusedNode
         {
@@ -122,9 +108,7 @@ namespace DevExpress.XtraTreeList
         public void EndUnboundLoad() { if (loadCount > 0) loadCount--; Rebuild(); }
         public void BeginUpdate() { loadCount++; }
         public void EndUpdate() { EndUnboundLoad(); }
-        public void ClearNodes() { Nodes.Clear(); }
         public void ExpandAll() { foreach (TreeListNode n in Nodes) n.ExpandAllInternal(true); Rebuild(); }
-        public void CollapseAll() { foreach (TreeListNode n in Nodes) n.ExpandAllInternal(false); Rebuild(); }
         public void BestFitColumns() { grid.AutoResizeColumns(); }
         public void RefreshDataSource() { Rebuild(); }
         public void PopulateColumns() { }
@@ -228,7 +212,6 @@ namespace DevExpress.XtraTreeList
             if (!a.BackColor.IsEmpty) e.CellStyle.BackColor = a.BackColor;
             if (!a.ForeColor.IsEmpty) e.CellStyle.ForeColor = a.ForeColor;
         }
-        internal void RaiseExpanded(TreeListNode node, bool expanded) { if (expanded) AfterExpand?.Invoke(this, new NodeEventArgs(node)); else AfterCollapse?.Invoke(this, new NodeEventArgs(node)); }
         internal bool Loading { get { return loadCount > 0; } }
     }
 }
@@ -251,7 +234,7 @@ namespace DevExpress.XtraTreeList.Nodes
         public bool HasChildren { get { return Nodes.Count > 0; } }
         public int Level { get { return ParentNode == null ? 0 : ParentNode.Level + 1; } }
         internal object[] Values = new object[0];
-        public bool Expanded { get { return expanded; } set { if (expanded == value) return; expanded = value; TreeList.RaiseExpanded(this, value); TreeList.Rebuild(); } }
+        public bool Expanded { get { return expanded; } set { if (expanded == value) return; expanded = value; TreeList.Rebuild(); } }
         public void Expand() { Expanded = true; }
         public void Collapse() { Expanded = false; }
         public void ExpandAll() { ExpandAllInternal(true); TreeList.Rebuild(); }
@@ -289,7 +272,6 @@ namespace DevExpress.XtraTreeList.Nodes
         public TreeListNode this[int index] { get { return list[index]; } }
         public TreeListNode ParentNode { get { return parent; } }
         public TreeListNode FirstNode { get { return list.Count > 0 ? list[0] : null; } }
-        public TreeListNode LastNode { get { return list.Count > 0 ? list[list.Count - 1] : null; } }
         public TreeListNode Add(object[] nodeData) { return owner.AppendNode(nodeData, parent); }
         internal void AddNode(TreeListNode node) { node.ParentNode = parent; list.Add(node); owner.Rebuild(); }
         public void Remove(TreeListNode node) { if (list.Remove(node)) owner.Rebuild(); }

@@ -23,9 +23,7 @@ namespace DevExpress.Utils
         public VertAlignment VAlignment { get; set; }
         public WordWrap WordWrap { get; set; }
         public Trimming Trimming { get; set; }
-        public HKeyPrefix HotkeyPrefix { get; set; }
     }
-    public enum HKeyPrefix { Default, None, Show, Hide }
 
     public class AppearanceOptions
     {
@@ -34,7 +32,6 @@ namespace DevExpress.Utils
         public bool UseBackColor { get; set; }
         public bool UseBorderColor { get; set; }
         public bool UseTextOptions { get; set; }
-        public bool UseImage { get; set; }
     }
 
     /// <summary>Colours, font and text options of one element; Changed tells the owner to repaint.</summary>
@@ -50,7 +47,6 @@ namespace DevExpress.Utils
         public Color ForeColor { get { return foreColor; } set { foreColor = value; Options.UseForeColor = !value.IsEmpty; OnChanged(); } }
         public Color BackColor2 { get; set; }
         public Color BorderColor { get; set; }
-        public System.Drawing.Drawing2D.LinearGradientMode GradientMode { get; set; }
         public Image Image { get; set; }
         public void Assign(AppearanceObject source)
         {
@@ -72,10 +68,11 @@ namespace DevExpress.Utils
         }
     }
     public class SerializableAppearanceObject : AppearanceObject { }
-    public class AppearanceObjectEx : AppearanceObject { }
 
-    public class ImageCollection : Component
+    public class ImageCollection : Component, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         public ImageCollection() { }
         public ImageCollection(IContainer container) { container?.Add(this); }
         public ImageCollectionStreamer ImageStream { get; set; }
@@ -106,123 +103,49 @@ namespace DevExpress.Utils
         public bool LeftIndent { get; set; }
     }
     public class ToolTipTitleItem : ToolTipItem { }
-    public class ToolTipSeparatorItem : ToolTipItem { }
 
     public class SuperToolTip
     {
         public List<ToolTipItem> Items { get; } = new List<ToolTipItem>();
-        public void Setup(SuperToolTipSetupArgs args) { Items.Clear(); Items.Add(new ToolTipTitleItem { Text = args.Title.Text }); Items.Add(new ToolTipItem { Text = args.Contents.Text }); }
         public override string ToString() { var parts = new List<string>(); foreach (var i in Items) if (!string.IsNullOrEmpty(i.Text)) parts.Add(i.Text); return string.Join(Environment.NewLine, parts); }
     }
-    public class SuperToolTipSetupArgs
-    {
-        public ToolTipItem Title { get; } = new ToolTipItem();
-        public ToolTipItem Contents { get; } = new ToolTipItem();
-    }
-
-    public enum ToolTipType { Default, Standard, SuperTip }
-    public enum ToolTipLocation { Default, BottomLeft, BottomCenter, BottomRight, TopLeft, TopCenter, TopRight, LeftTop, LeftCenter, LeftBottom, RightTop, RightCenter, RightBottom }
-    public enum ToolTipIconType { None, Application, Asterisk, Error, Exclamation, Hand, Information, Question, Warning, WindLogo }
 
     public class ToolTipControlInfo
     {
-        public ToolTipControlInfo() { }
-        public ToolTipControlInfo(object obj, string text) { Object = obj; Text = text; }
-        public ToolTipControlInfo(object obj, string text, string title) : this(obj, text) { Title = title; }
         public object Object { get; set; }
         public string Text { get; set; }
         public string Title { get; set; }
         public SuperToolTip SuperTip { get; set; }
-        public ToolTipIconType IconType { get; set; }
-        public ToolTipType ToolTipType { get; set; }
-        public bool ImmediateToolTip { get; set; }
-        public ToolTipLocation ToolTipLocation { get; set; }
-        public Point ToolTipPosition { get; set; }
     }
-
-    public class ToolTipControllerGetActiveObjectInfoEventArgs : EventArgs
-    {
-        public ToolTipControllerGetActiveObjectInfoEventArgs(Control control, Point point) { SelectedControl = control; ControlMousePosition = point; }
-        public Control SelectedControl { get; }
-        public Point ControlMousePosition { get; }
-        public ToolTipControlInfo Info { get; set; }
-    }
-    public delegate void ToolTipControllerGetActiveObjectInfoEventHandler(object sender, ToolTipControllerGetActiveObjectInfoEventArgs e);
 
     public class ToolTipControllerShowEventArgs : EventArgs
     {
         public string ToolTip { get; set; }
         public string Title { get; set; }
         public SuperToolTip SuperTip { get; set; }
-        public ToolTipIconType IconType { get; set; }
-        public ToolTipType ToolTipType { get; set; }
-        public ToolTipLocation ToolTipLocation { get; set; }
-        public bool ShowBeak { get; set; }
-        public bool Rounded { get; set; }
-        public object SelectedObject { get; set; }
-        public Control SelectedControl { get; set; }
     }
 
-    /// <summary>Tool-tip controller built on a WinForms ToolTip: ShowHint shows text at a point or on a control.</summary>
+    /// <summary>Tool-tip controller built on a WinForms ToolTip: ShowHint shows the text (or super tip) at the mouse on the active form.</summary>
     public class ToolTipController : Component
     {
         private readonly ToolTip tip = new ToolTip();
         private Control lastControl;
         public ToolTipController() { }
         public ToolTipController(IContainer container) { container?.Add(this); }
-        public static ToolTipController DefaultController { get; } = new ToolTipController();
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceTitle { get; } = new AppearanceObject();
-        public bool Rounded { get; set; }
-        public bool ShowBeak { get; set; }
-        public bool AllowHtmlText { get; set; }
-        public bool Active { get { return tip.Active; } set { tip.Active = value; } }
-        public int InitialDelay { get { return tip.InitialDelay; } set { tip.InitialDelay = value; } }
-        public int AutoPopDelay { get { return tip.AutoPopDelay; } set { tip.AutoPopDelay = value; } }
-        public int ReshowDelay { get { return tip.ReshowDelay; } set { tip.ReshowDelay = value; } }
-        public bool KeepWhileHovered { get; set; }
-        public ToolTipType ToolTipType { get; set; }
-        public ToolTipIconType IconType { get; set; }
-        public ToolTipLocation ToolTipLocation { get; set; }
-        public event ToolTipControllerGetActiveObjectInfoEventHandler GetActiveObjectInfo;
-        public void SetToolTip(Control control, string text) { tip.SetToolTip(control, text); }
-        public string GetToolTip(Control control) { return tip.GetToolTip(control); }
-        public void SetTitle(Control control, string title) { tip.ToolTipTitle = title; }
-        public void SetSuperTip(Control control, SuperToolTip superTip) { tip.SetToolTip(control, superTip?.ToString()); }
-        public void ShowHint(ToolTipControlInfo info) { ShowHint(info?.Text, info?.Title, Control.MousePosition); }
-        public void ShowHint(string text, Point screenPoint) { ShowHint(text, null, screenPoint); }
-        public void ShowHint(string text, string title, Point screenPoint)
+        public void ShowHint(ToolTipControlInfo info) { ShowHint(!string.IsNullOrEmpty(info?.Text) ? info.Text : info?.SuperTip?.ToString(), info?.Title, Control.MousePosition); }
+        public void ShowHint(ToolTipControllerShowEventArgs args, Point screenPoint)
+        {
+            ShowHint(!string.IsNullOrEmpty(args?.ToolTip) ? args.ToolTip : args?.SuperTip?.ToString(), args?.Title, screenPoint);
+        }
+        private void ShowHint(string text, string title, Point screenPoint)
         {
             Form form = Form.ActiveForm;
             if (form == null || string.IsNullOrEmpty(text)) return;
             lastControl = form;
             tip.ToolTipTitle = title ?? "";
-            tip.Show(text, form, form.PointToClient(screenPoint), tip.AutoPopDelay > 0 ? tip.AutoPopDelay : 5000);
+            tip.Show(text, form, form.PointToClient(new Point(screenPoint.X + 12, screenPoint.Y + 16)), 5000);
         }
-        public void ShowHint(string text, Control control, ToolTipLocation location)
-        {
-            if (control == null || string.IsNullOrEmpty(text)) return;
-            lastControl = control;
-            tip.Show(text, control, 0, control.Height, 5000);
-        }
-        public void ShowHint(ToolTipControllerShowEventArgs args, Point screenPoint)
-        {
-            string text = !string.IsNullOrEmpty(args?.ToolTip) ? args.ToolTip : args?.SuperTip?.ToString();
-            ShowHint(text, args?.Title, screenPoint);
-        }
-        public void ShowHint(ToolTipControllerShowEventArgs args)
-        {
-            if (args.SelectedControl != null) ShowHint(args.ToolTip, args.SelectedControl, args.ToolTipLocation);
-            else ShowHint(args.ToolTip, args.Title, Control.MousePosition);
-        }
-        public ToolTipControllerShowEventArgs CreateShowArgs() { return new ToolTipControllerShowEventArgs(); }
         public void HideHint() { if (lastControl != null) tip.Hide(lastControl); }
-        internal ToolTipControlInfo QueryInfo(Control control, Point point)
-        {
-            var e = new ToolTipControllerGetActiveObjectInfoEventArgs(control, point);
-            GetActiveObjectInfo?.Invoke(this, e);
-            return e.Info;
-        }
         protected override void Dispose(bool disposing) { if (disposing) tip.Dispose(); base.Dispose(disposing); }
     }
 }
@@ -233,24 +156,12 @@ namespace DevExpress.Utils.Drawing
     public class BorderPainter : ObjectPainter { }
     public class EmptyBorderPainter : BorderPainter { }
     public enum ProgressAnimationMode { Default, Cycle, PingPong }
-    public enum ObjectState { Normal = 0, Hot = 1, Pressed = 2, Disabled = 4, Selected = 8 }
 
-    public class GraphicsCache : IDisposable
-    {
-        public GraphicsCache(Graphics g) { Graphics = g; }
-        public GraphicsCache(PaintEventArgs e) { Graphics = e.Graphics; }
-        public Graphics Graphics { get; }
-        public Brush GetSolidBrush(Color color) { return new SolidBrush(color); }
-        public void FillRectangle(Brush brush, Rectangle r) { Graphics.FillRectangle(brush, r); }
-        public void FillRectangle(Color color, Rectangle r) { using (var b = new SolidBrush(color)) Graphics.FillRectangle(b, r); }
-        public void Dispose() { }
-    }
 }
 
 namespace DevExpress.LookAndFeel
 {
     public enum LookAndFeelStyle { Flat, UltraFlat, Style3D, Office2003, Skin }
-    public enum ActiveLookAndFeelStyle { Flat, UltraFlat, Style3D, Office2003, WindowsXP, Skin }
 
     /// <summary>Look and feel settings: plain state (the stand-in draws with the WinForms look).</summary>
     public class UserLookAndFeel
@@ -260,10 +171,6 @@ namespace DevExpress.LookAndFeel
         public string SkinName { get; set; } = "";
         public bool UseDefaultLookAndFeel { get; set; } = true;
         public bool UseWindowsXPTheme { get; set; }
-        public ActiveLookAndFeelStyle ActiveStyle { get { return (ActiveLookAndFeelStyle)(int)Style; } }
-        public string ActiveSkinName { get { return UseDefaultLookAndFeel && this != Default ? Default.SkinName : SkinName; } }
-        public void SetSkinStyle(string skinName) { SkinName = skinName; Style = LookAndFeelStyle.Skin; UseDefaultLookAndFeel = false; }
-        public void SetDefaultStyle() { UseDefaultLookAndFeel = true; }
         public event EventHandler StyleChanged;
         internal void RaiseStyleChanged() { StyleChanged?.Invoke(this, EventArgs.Empty); }
     }
@@ -283,15 +190,12 @@ namespace DevExpress.Skins
         public static bool AllowFormSkins { get; private set; }
         public static void EnableFormSkins() { AllowFormSkins = true; }
         public static void DisableFormSkins() { AllowFormSkins = false; }
-        public static void EnableMdiFormSkins() { }
     }
 }
 
 namespace DevExpress.Data
 {
     public enum ColumnSortOrder { None, Ascending, Descending }
-    public enum UnboundColumnType { Bound, Integer, Decimal, DateTime, String, Boolean, Object }
-    public enum SummaryItemType { Sum, Min, Max, Count, Average, Custom, None }
 
     public class RowDeletedEventArgs : EventArgs
     {
@@ -302,17 +206,3 @@ namespace DevExpress.Data
     public delegate void RowDeletedEventHandler(object sender, RowDeletedEventArgs e);
 }
 
-namespace DevExpress.Data.Filtering
-{
-    public abstract class CriteriaOperator
-    {
-        public static CriteriaOperator Parse(string criteria, params object[] parameters) { return new StringCriteria(criteria); }
-        public static string ToString(CriteriaOperator criteria) { return criteria?.ToString(); }
-    }
-    internal sealed class StringCriteria : CriteriaOperator
-    {
-        private readonly string text;
-        public StringCriteria(string text) { this.text = text; }
-        public override string ToString() { return text; }
-    }
-}

@@ -1,6 +1,6 @@
 // Stand-in: DevExpress.XtraWizard (wizard control and pages), built on WinForms panels and buttons.
 // Back/Next/Finish/Cancel step through the pages, raising SelectedPageChanging (cancellable), SelectedPageChanged,
-// NextClick/PrevClick (Handled stops the step), FinishClick and CancelClick (Cancel keeps the form open).
+// Finish closes the form (OK) and CancelClick may keep it open (Cancel).
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -29,13 +29,6 @@ namespace DevExpress.XtraWizard
         private BaseWizardPage page;
     }
     public delegate void WizardPageChangingEventHandler(object sender, WizardPageChangingEventArgs e);
-    public class WizardCommandButtonClickEventArgs : EventArgs
-    {
-        public WizardCommandButtonClickEventArgs(BaseWizardPage page) { Page = page; }
-        public BaseWizardPage Page { get; }
-        public bool Handled { get; set; }
-    }
-    public delegate void WizardCommandButtonClickEventHandler(object sender, WizardCommandButtonClickEventArgs e);
 
     /// <summary>A page of the wizard: its controls, title and the buttons it allows.</summary>
     public class BaseWizardPage : Panel
@@ -122,29 +115,22 @@ namespace DevExpress.XtraWizard
         public WizardStyle WizardStyle { get; set; }
         public Image Image { get; set; }
         public int ImageWidth { get; set; }
-        public Image HeaderImage { get; set; }
         public Image TitleImage { get; set; }
         public bool AllowTransitionAnimation { get; set; }
         public void BeginUpdate() { initCount++; SuspendLayout(); }
         public void EndUpdate() { ResumeLayout(); EndInit(); }
         /// <summary>Moves to the page after the selected one (SelectedPageChanging may cancel).</summary>
         public void SetNextPage() { int i = SelectedPageIndex; if (i >= 0 && i + 1 < Pages.Count) ChangePage(Pages[i + 1], Direction.Forward); }
-        public void SetPreviousPage() { int i = SelectedPageIndex; if (i > 0) ChangePage(Pages[i - 1], Direction.Backward); }
         public bool UseCancelButton { get { return useCancel; } set { useCancel = value; UpdateChrome(); } }
         private bool useCancel = true;
         public bool UseAcceptButton { get; set; } = true;
         public string NextText { get { return nextText; } set { nextText = value ?? ""; UpdateChrome(); } }
         public string FinishText { get { return finishText; } set { finishText = value ?? ""; UpdateChrome(); } }
-        public string PreviousText { get { return previousText; } set { previousText = value ?? ""; UpdateChrome(); } }
         public string CancelText { get { return cancelText; } set { cancelText = value ?? ""; UpdateChrome(); } }
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
         public event WizardPageChangingEventHandler SelectedPageChanging;
         public event WizardPageChangedEventHandler SelectedPageChanged;
-        public event WizardCommandButtonClickEventHandler NextClick;
-        public event WizardCommandButtonClickEventHandler PrevClick;
-        public event CancelEventHandler FinishClick;
         public event CancelEventHandler CancelClick;
-        public event EventHandler HelpClick;
 
         public void BeginInit() { initCount++; }
         public void EndInit() { if (initCount > 0) initCount--; if (selected == null && Pages.Count > 0) ShowPage(Pages[0]); UpdateChrome(); }
@@ -187,23 +173,15 @@ namespace DevExpress.XtraWizard
             if (selected == null) return;
             if (IsLast)
             {
-                var e = new CancelEventArgs();
-                FinishClick?.Invoke(this, e);
-                if (!e.Cancel) CloseForm(DialogResult.OK);
+                CloseForm(DialogResult.OK);
                 return;
             }
-            var click = new WizardCommandButtonClickEventArgs(selected);
-            NextClick?.Invoke(this, click);
-            if (click.Handled) return;
             int i = Pages.IndexOf(selected);
             if (i + 1 < Pages.Count) ChangePage(Pages[i + 1], Direction.Forward);
         }
         private void Back()
         {
             if (selected == null) return;
-            var click = new WizardCommandButtonClickEventArgs(selected);
-            PrevClick?.Invoke(this, click);
-            if (click.Handled) return;
             int i = Pages.IndexOf(selected);
             if (i > 0) ChangePage(Pages[i - 1], Direction.Backward);
         }
