@@ -8,7 +8,7 @@ using System.Text;
 
 namespace SqlServerStandIn
 {
-    internal enum TokenKind { Word, Quoted, String, Number, Parameter, Symbol }
+    internal enum TokenKind { Word, Quoted, String, Number, Binary, Parameter, Symbol }
 
     internal sealed class Token
     {
@@ -61,6 +61,14 @@ namespace SqlServerStandIn
                     int end = sql.IndexOf(close, i + 1);
                     tokens.Add(new Token(TokenKind.Quoted, sql.Substring(i + 1, end - i - 1)));
                     i = end + 1;
+                    continue;
+                }
+                if (ch == '0' && i + 1 < sql.Length && (sql[i + 1] == 'x' || sql[i + 1] == 'X'))
+                {
+                    int start = i + 2;
+                    i = start;
+                    while (i < sql.Length && Uri.IsHexDigit(sql[i])) i++;
+                    tokens.Add(new Token(TokenKind.Binary, sql.Substring(start, i - start)));
                     continue;
                 }
                 if (char.IsDigit(ch) || (ch == '.' && i + 1 < sql.Length && char.IsDigit(sql[i + 1])))
@@ -258,7 +266,8 @@ namespace SqlServerStandIn
                 switch (t.Kind)
                 {
                     case TokenKind.Quoted: o.Append(' ').Append(Quote(t.Text)); continue;
-                    case TokenKind.String: o.Append(" '").Append(t.Text.Replace("'", "''")).Append('\''); continue;
+                    case TokenKind.String: o.Append(" '").Append(DateLiteral(t.Text).Replace("'", "''")).Append('\''); continue;
+                    case TokenKind.Binary: o.Append(" X'").Append(t.Text.Length % 2 == 0 ? t.Text : "0" + t.Text).Append('\''); continue;
                     case TokenKind.Number: o.Append(' ').Append(t.Text); continue;
                     case TokenKind.Parameter:
                         if (t.Text.StartsWith("@@"))
@@ -357,6 +366,17 @@ namespace SqlServerStandIn
             }
             while (limits.Count > 0) o.Append(" LIMIT ").Append(limits.Pop().Value);
             return o.ToString().Trim();
+        }
+
+        private static readonly System.Text.RegularExpressions.Regex DatePattern =
+            new System.Text.RegularExpressions.Regex(@"^\d{4}[-/]\d{1,2}[-/]\d{1,2}( \d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?$");
+
+        /// <summary>A date literal ('2024/01/31', '2024-01-31 10:00') in the form dates are stored in, as SQL Server would convert it.</summary>
+        private static string DateLiteral(string text)
+        {
+            DateTime date;
+            if (!DatePattern.IsMatch(text) || !DateTime.TryParse(text.Replace('/', '-'), CultureInfo.InvariantCulture, DateTimeStyles.None, out date)) return text;
+            return date.ToString(Engine.DateFormat, CultureInfo.InvariantCulture);
         }
 
         private static bool IsText(List<Token> s, int i)
