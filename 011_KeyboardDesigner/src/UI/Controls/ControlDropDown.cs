@@ -1,6 +1,8 @@
 using System;
 using System.Drawing;
+using System.Globalization;
 using System.Windows.Forms;
+using KeyboardDesigner.BL.KDUtilities;
 using KeyboardDesigner.UI.KeyboardUI;
 
 namespace KeyboardDesigner.UI.Controls
@@ -66,8 +68,9 @@ namespace KeyboardDesigner.UI.Controls
     }
 
     /// <summary>
-    /// A labelled number box (font size, border width, padding, corner radius). With ConvertUnit the
-    /// shown number is in the user's display unit and Value stays in the capability's unit.
+    /// A number box of the tool bars (font size, border width, padding, corner radius). Value is
+    /// in the capability's unit; with ConvertUnit the box shows it in the user's display unit
+    /// (KDGlobal.UserDisplayUnit), for the design open in MainForm.
     /// </summary>
     internal class ToolStripNumericCombo : ToolStripComboBox
     {
@@ -103,23 +106,41 @@ namespace KeyboardDesigner.UI.Controls
             {
                 _value = value;
                 _setting = true;
-                ComboBox.Text = value.HasValue ? value.Value.ToString(BL.KDUtilities.KDGlobal.FormatProvider) : string.Empty;
+                ComboBox.Text = value.HasValue ? ToText(value.Value) : string.Empty;
                 _setting = false;
             }
         }
 
-        /// <summary>Fills the drop-down with the given choices.</summary>
+        /// <summary>Fills the drop-down with the given choices (capability units).</summary>
         public void LoadComboItems(int[] values)
         {
             ComboBox.Items.Clear();
             foreach (int i in values)
-                ComboBox.Items.Add(i.ToString(BL.KDUtilities.KDGlobal.FormatProvider));
+                ComboBox.Items.Add(ToText(i));
+        }
+
+        private KeyboardOverlayUnit Unit
+        {
+            get
+            {
+                BL.KB.KeyboardDocument design = MainForm == null ? null : MainForm.GetCurrentKeyboard();
+                return design == null ? KeyboardOverlayUnit.MM100 : design.OverlayUnit;
+            }
+        }
+
+        private string ToText(int value)
+        {
+            return ConvertUnit ? KDGlobal.ConvertToDisplayUnit(value, Unit, KDGlobal.UserDisplayUnit).ToString(KDGlobal.FormatProvider)
+                : value.ToString(KDGlobal.FormatProvider);
         }
 
         private void Commit()
         {
-            int parsed;
-            if (_setting || !int.TryParse(ComboBox.Text, out parsed) || (_value.HasValue && _value.Value == parsed))
+            float shown;
+            if (_setting || !float.TryParse(ComboBox.Text, NumberStyles.Float, KDGlobal.FormatProvider, out shown))
+                return;
+            int parsed = (int)Math.Round(ConvertUnit ? KDGlobal.ConvertFromDisplayUnit(shown, KDGlobal.UserDisplayUnit, Unit) : shown);
+            if (_value.HasValue && _value.Value == parsed)
                 return;
             _value = parsed;
             if (ValueChanged != null)
@@ -149,7 +170,7 @@ namespace KeyboardDesigner.UI.Controls
         public void SetValue(float percent)
         {
             _setting = true;
-            ComboBox.Text = ((int)Math.Round(percent)).ToString(BL.KDUtilities.KDGlobal.FormatProvider) + "%";
+            ComboBox.Text = ((int)Math.Round(percent)).ToString(KDGlobal.FormatProvider) + "%";
             _setting = false;
         }
 
@@ -164,7 +185,7 @@ namespace KeyboardDesigner.UI.Controls
                 return;
             }
             float percent;
-            if (float.TryParse(ComboBox.Text.Trim().TrimEnd('%'), System.Globalization.NumberStyles.Float, BL.KDUtilities.KDGlobal.FormatProvider, out percent) && percent > 0)
+            if (float.TryParse(ComboBox.Text.Trim().TrimEnd('%'), System.Globalization.NumberStyles.Float, KDGlobal.FormatProvider, out percent) && percent > 0)
                 ZoomChanged(this, new ZoomChangedEventArgs(ZoomAction.EXACT, percent));
         }
     }
