@@ -53,7 +53,7 @@ namespace KeyboardDesigner.BL.KB
 
     internal enum KeyBorderStyle { NONE, SOLID, DASH, DASHDOT, DASHDOTDOT }
 
-    internal enum KeyGradientStyle { NONE, CENTRAL, HORIZONTAL, VERTICAL, FORWARDDIAGONAL, BACKWARDDIAGONAL }
+    internal enum KeyGradientStyle { NONE, HORIZONTAL, VERTICAL, FORWARDDIAGONAL, BACKWARDDIAGONAL, CENTRAL }
 
     internal enum KeyBackImageLayout { NONE, CENTRE, STRETCH, TILE, ZOOM, Stretch = STRETCH }
 }
