@@ -418,7 +418,9 @@ namespace SqlServerStandIn
                     else if (def[i].Upper != "CLUSTERED" && def[i].Upper != "NONCLUSTERED") rest.Add(def[i]);
                 }
                 columns.Add(Tuple.Create(column, type, identity));
-                defs.Add("\"" + column + "\" " + type + (args == "(max)" ? "" : args) + " " + Sql.Translate(rest, this, null));
+                // SQL Server's default collation ignores case; so do text columns here (ASCII letters).
+                bool text = type.EndsWith("char") || type.EndsWith("text") || type == "sysname";
+                defs.Add("\"" + column + "\" " + type + (args == "(max)" ? "" : args) + (text ? " COLLATE NOCASE " : " ") + Sql.Translate(rest, this, null));
             }
 
             SqliteConnection c = Connection();
