@@ -1,6 +1,6 @@
 // Stand-in: a minimal DockPanelSuite 3.1.1 theme. DockPanelSuite shows nothing until DockPanel.Theme is
 // set and no theme package is served, so this draws plain tabs, captions and splitters with system
-// colours. Docking by drag shows an outline only (no indicator diamonds).
+// colours, with plain squares as drop targets while dragging.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -99,8 +99,8 @@ namespace DockPanelTheme
             public SplitterBase CreateSplitterControl(ISplitterHost host) { return new WindowSplitter(host); }
             public DockOutlineBase CreateDockOutline() { return new Outline(); }
             public DockPanel.DockDragHandler.DockIndicator CreateDockIndicator(DockPanel.DockDragHandler handler) { return new DockPanel.DockDragHandler.DockIndicator(handler); }
-            public DockPanel.IPaneIndicator CreatePaneIndicator(ThemeBase theme) { return null; }
-            public DockPanel.IPanelIndicator CreatePanelIndicator(DockStyle style, ThemeBase theme) { return null; }
+            public DockPanel.IPaneIndicator CreatePaneIndicator(ThemeBase theme) { return new PaneIndicator(); }
+            public DockPanel.IPanelIndicator CreatePanelIndicator(DockStyle style, ThemeBase theme) { return new PanelIndicator(style); }
         }
 
         /// <summary>Tabs of a pane: documents on top, tool windows at the bottom, each tab as wide as its text.</summary>
@@ -285,6 +285,111 @@ namespace DockPanelTheme
             protected override int SplitterSize { get { return host.DockPanel.Theme.Measures.SplitterSize; } }
 
             protected override void StartDrag() { host.DockPanel.BeginDrag(host, host.DragControl.RectangleToScreen(Bounds)); }
+        }
+
+        private const int Cell = 24;
+
+        /// <summary>A drop target square: its dock side, lit while the mouse is over it.</summary>
+        private static void PaintCell(Graphics g, Rectangle r, DockStyle side, bool lit)
+        {
+            g.FillRectangle(lit ? SystemBrushes.Highlight : SystemBrushes.Window, r);
+            g.DrawRectangle(SystemPens.ControlDark, r.X, r.Y, r.Width - 1, r.Height - 1);
+            Rectangle inner = Rectangle.Inflate(r, -6, -6);
+            switch (side)
+            {
+                case DockStyle.Left: inner.Width /= 2; break;
+                case DockStyle.Right: inner.X += inner.Width / 2; inner.Width -= inner.Width / 2; break;
+                case DockStyle.Top: inner.Height /= 2; break;
+                case DockStyle.Bottom: inner.Y += inner.Height / 2; inner.Height -= inner.Height / 2; break;
+            }
+            g.FillRectangle(lit ? SystemBrushes.HighlightText : SystemBrushes.ControlDark, inner);
+        }
+
+        /// <summary>The five drop targets (left, top, right, bottom, fill) shown over a pane while dragging.</summary>
+        private class PaneIndicator : Control, DockPanel.IPaneIndicator
+        {
+            private static readonly KeyValuePair<DockStyle, Rectangle>[] Cells =
+            {
+                new KeyValuePair<DockStyle, Rectangle>(DockStyle.Top, new Rectangle(Cell, 0, Cell, Cell)),
+                new KeyValuePair<DockStyle, Rectangle>(DockStyle.Left, new Rectangle(0, Cell, Cell, Cell)),
+                new KeyValuePair<DockStyle, Rectangle>(DockStyle.Fill, new Rectangle(Cell, Cell, Cell, Cell)),
+                new KeyValuePair<DockStyle, Rectangle>(DockStyle.Right, new Rectangle(2 * Cell, Cell, Cell, Cell)),
+                new KeyValuePair<DockStyle, Rectangle>(DockStyle.Bottom, new Rectangle(Cell, 2 * Cell, Cell, Cell)),
+            };
+            private DockStyle _status = DockStyle.None;
+
+            public PaneIndicator()
+            {
+                SetStyle(ControlStyles.UserPaint | ControlStyles.AllPaintingInWmPaint | ControlStyles.OptimizedDoubleBuffer, true);
+                Size = new Size(3 * Cell, 3 * Cell);
+                Region = new Region(DisplayingGraphicsPath);
+            }
+
+            public GraphicsPath DisplayingGraphicsPath
+            {
+                get
+                {
+                    var path = new GraphicsPath();
+                    foreach (var cell in Cells)
+                        path.AddRectangle(cell.Value);
+                    return path;
+                }
+            }
+
+            public DockStyle Status
+            {
+                get { return _status; }
+                set { _status = value; Invalidate(); }
+            }
+
+            public DockStyle HitTest(Point pt)
+            {
+                if (!Visible)
+                    return DockStyle.None;
+                Point client = PointToClient(pt);
+                foreach (var cell in Cells)
+                    if (cell.Value.Contains(client))
+                        return cell.Key;
+                return DockStyle.None;
+            }
+
+            protected override void OnPaint(PaintEventArgs e)
+            {
+                foreach (var cell in Cells)
+                    PaintCell(e.Graphics, cell.Value, cell.Key, cell.Key == _status);
+            }
+        }
+
+        /// <summary>The drop target at one edge of the panel, docking to that edge.</summary>
+        private class PanelIndicator : Control, DockPanel.IPanelIndicator
+        {
+            private readonly DockStyle _side;
+            private bool _lit;
+
+            public PanelIndicator(DockStyle side)
+            {
+                SetStyle(ControlStyles.UserPaint | ControlStyles.AllPaintingInWmPaint | ControlStyles.OptimizedDoubleBuffer, true);
+                _side = side;
+                Size = new Size(Cell, Cell);
+            }
+
+            public DockStyle DockStyle { get { return _side; } }
+
+            public DockStyle Status
+            {
+                get { return _lit ? _side : DockStyle.None; }
+                set { _lit = value == _side; Invalidate(); }
+            }
+
+            public DockStyle HitTest(Point pt)
+            {
+                return Visible && ClientRectangle.Contains(PointToClient(pt)) ? _side : DockStyle.None;
+            }
+
+            protected override void OnPaint(PaintEventArgs e)
+            {
+                PaintCell(e.Graphics, ClientRectangle, _side, _lit);
+            }
         }
 
         /// <summary>Drag outline: a translucent form over the place the content would dock.</summary>
