@@ -1225,6 +1225,10 @@ Public MustInherit Class DataProcessorBase
         Archive
         ExportCSV
         ExportExcel
+        ' The names the callers in 019 use.
+        CSV = ExportCSV
+        Text = ExportCSV
+        Excel = ExportExcel
     End Enum
 
 #Region "Properties"

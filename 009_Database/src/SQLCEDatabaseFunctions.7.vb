@@ -591,12 +591,19 @@ Partial Public Class SQLCEDatabaseFunctions
         End Set
     End Property
 
+    Private Shared m_UsedInScope As Boolean
+
     Public Shared ReadOnly Property DB1Context As ZALVIRIOEntities
         Get
             ' Returns m_Context, or the result of ReCreateContext() while m_Context is Nothing.
             ' Under Mono the open connection stays bound to the transaction of a finished
             ' TransactionScope until it is unenlisted.
-            If m_Context IsNot Nothing AndAlso Transaction.Current Is Nothing AndAlso m_Context.Connection.State = ConnectionState.Open Then m_Context.Connection.EnlistTransaction(Nothing)
+            If Transaction.Current IsNot Nothing Then
+                m_UsedInScope = True
+            ElseIf m_UsedInScope AndAlso m_Context IsNot Nothing AndAlso m_Context.Connection.State = ConnectionState.Open Then
+                m_Context.Connection.EnlistTransaction(Nothing)
+                m_UsedInScope = False
+            End If
             Return If(m_Context, ReCreateContext())
         End Get
     End Property
