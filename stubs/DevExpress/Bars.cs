@@ -19,7 +19,6 @@ namespace DevExpress.XtraBars
     public enum BarItemPaintStyle { Standard, Caption, CaptionInMenu, CaptionGlyph }
     public enum BarButtonStyle { Default, Check, DropDown, CheckDropDown }
     public enum BarItemLinkAlignment { Default, Left, Right }
-    public enum BarItemBorderStyle { None, Single, Lowered, Raised }
     public enum BarLinkUserDefines { None = 0, Caption = 1, Glyph = 2, PaintStyle = 4, Width = 8, KeyTip = 16 }
 
     public class ItemClickEventArgs : EventArgs
@@ -197,7 +196,7 @@ namespace DevExpress.XtraBars
         public BarShortcut ItemShortcut { get; set; } = BarShortcut.Empty;
         public BarItemPaintStyle PaintStyle { get { return paintStyle; } set { paintStyle = value; Refresh(); } }
         private BarItemPaintStyle paintStyle;
-        public BarItemBorderStyle Border { get; set; }
+        public DevExpress.XtraEditors.Controls.BorderStyles Border { get; set; }
         public BarItemLinkAlignment Alignment { get; set; }
         public SuperToolTip SuperTip { get; set; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();

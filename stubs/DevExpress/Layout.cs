@@ -36,7 +36,6 @@ namespace DevExpress.XtraLayout
     public enum TextAlignMode { UseParentOptions, AlignInGroups, AlignInLayoutControl, AlignInGroupsRecursive, CustomSize, AutoSize }
     public enum TextAlignModeGroup { UseParentOptions, AlignLocal, AlignWithChildren, AutoSize, CustomSize }
     public enum TextAlignModeItem { UseParentOptions, AutoSize, CustomSize }
-    public enum TextLocation { Default, Top, Left, Bottom, Right }
 
     public class OptionsView
     {
@@ -52,10 +51,9 @@ namespace DevExpress.XtraLayout
         public TextAlignMode TextAlignMode { get; set; }
         public int TextToControlDistance { get; set; } = 5;
     }
-    public class BaseLayoutItemOptionsToolTip
+    public class OptionsItemTextGroup
     {
-        public string ToolTip { get; set; }
-        public string ToolTipTitle { get; set; }
+        public TextAlignModeGroup TextAlignMode { get; set; }
     }
     public class LayoutAppearanceCollection
     {
@@ -85,7 +83,7 @@ namespace DevExpress.XtraLayout
         public DevExpress.XtraLayout.Utils.Padding Spacing { get; set; }
         public bool TextVisible { get { return textVisible; } set { textVisible = value; Changed(); } }
         public Size TextSize { get; set; }
-        public TextLocation TextLocation { get; set; }
+        public Locations TextLocation { get; set; }
         public TextAlignModeItem TextAlignMode { get; set; }
         public int TextToControlDistance { get; set; } = 5;
         public AppearanceObject AppearanceItemCaption { get; } = new AppearanceObject();
@@ -134,8 +132,8 @@ namespace DevExpress.XtraLayout
         public LayoutControlGroup() { Items = new LayoutGroupItemCollection(this); }
         public LayoutGroupItemCollection Items { get; }
         public bool GroupBordersVisible { get; set; } = true;
-        public OptionsItemText OptionsItemText { get; } = new OptionsItemText();
-        public bool EnableIndentsWithoutBorders { get; set; }
+        public OptionsItemTextGroup OptionsItemText { get; } = new OptionsItemTextGroup();
+        public DefaultBoolean EnableIndentsWithoutBorders { get; set; }
         public bool Expanded { get; set; } = true;
         public new TextAlignModeGroup TextAlignMode { get; set; }
         internal LayoutControl RootOwner;
@@ -254,7 +252,7 @@ namespace DevExpress.XtraLayout
                     if (hasText)
                     {
                         int tw = item.TextSize.Width > 0 ? item.TextSize.Width : TextRenderer.MeasureText(item.Text, caption.Font).Width;
-                        if (item.TextLocation == TextLocation.Top)
+                        if (item.TextLocation == Locations.Top)
                         {
                             int th = Math.Max(caption.Font.Height, item.TextSize.Height);
                             caption.Bounds = new Rectangle(inner.X, inner.Y, inner.Width, th);

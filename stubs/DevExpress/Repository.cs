@@ -48,7 +48,7 @@ namespace DevExpress.XtraEditors.Repository
         public BaseEdit OwnerEdit { get; internal set; }
         public bool IsLoading { get { return loading > 0; } }
         private int loading;
-        public void BeginInit() { loading++; }
+        public virtual void BeginInit() { loading++; }
         public void EndInit() { if (loading > 0) loading--; }
         public void BeginUpdate() { }
         public void EndUpdate() { OnPropertiesChanged(); }
@@ -173,7 +173,14 @@ namespace DevExpress.XtraEditors.Repository
 
     public class RepositoryItemButtonEdit : RepositoryItemTextEdit
     {
-        public RepositoryItemButtonEdit() { Buttons.Add(new EditorButton()); }
+        private readonly EditorButton defaultButton = new EditorButton();
+        public RepositoryItemButtonEdit() { Buttons.Add(defaultButton); }
+        /// <summary>Designer code adds the whole button list inside BeginInit/EndInit, so the default button gives way to it.</summary>
+        public override void BeginInit()
+        {
+            if (!IsLoading && Buttons.Count == 1 && Buttons[0] == defaultButton) Buttons.Clear();
+            base.BeginInit();
+        }
         public EditorButtonCollection Buttons { get; private set; } = new EditorButtonCollection();
         private TextEditStyles textEditStyle;
         public TextEditStyles TextEditStyle { get { return textEditStyle; } set { textEditStyle = value; OnPropertiesChanged(); } }
@@ -248,7 +255,7 @@ namespace DevExpress.XtraEditors.Repository
         public SearchMode SearchMode { get; set; }
         public HighlightStyle HighlightedItemStyle { get; set; }
         public BestFitMode BestFitMode { get; set; }
-        public bool AutoSearchColumnIndex { get; set; }
+        public int AutoSearchColumnIndex { get; set; }
 
         /// <summary>The rows of the data source as a list (DataTable/DataView/IList/IListSource).</summary>
         internal IList GetRows()
@@ -381,7 +388,7 @@ namespace DevExpress.XtraEditors.Repository
         public PictureSizeMode SizeMode { get; set; }
         public ContentAlignment PictureAlignment { get; set; } = ContentAlignment.MiddleCenter;
         public bool ShowMenu { get; set; } = true;
-        public bool ShowZoomSubMenu { get; set; }
+        public DefaultBoolean ShowZoomSubMenu { get; set; }
         public override string GetDisplayText(FormatInfo format, object editValue) { return ""; }
         internal override BaseEdit CreateDefaultEditor() { return new PictureEdit(); }
     }

@@ -63,7 +63,8 @@ namespace DevExpress.Utils
         {
             if (c == null) return;
             if (font != null) c.Font = font;
-            if (!backColor.IsEmpty) c.BackColor = backColor;
+            // Controls that refuse a see-through colour keep their own.
+            if (!backColor.IsEmpty) { try { c.BackColor = backColor; } catch (ArgumentException) { } }
             if (!foreColor.IsEmpty) c.ForeColor = foreColor;
         }
     }
