@@ -232,7 +232,6 @@ namespace DevExpress.XtraBars
             Image image = glyph ?? largeGlyph;
             t.Text = link.Caption;
             t.Image = image;
-            t.ToolTipText = string.IsNullOrEmpty(hint) ? link.Caption : hint;
             t.Enabled = enabled;
             t.Available = link.CanVisible;
             t.Alignment = Alignment == BarItemLinkAlignment.Right || link.Alignment == BarItemLinkAlignment.Right ? ToolStripItemAlignment.Right : ToolStripItemAlignment.Left;
@@ -240,6 +239,8 @@ namespace DevExpress.XtraBars
             if (inMenu) t.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText;
             else if (image == null || ps == BarItemPaintStyle.Caption || ps == BarItemPaintStyle.CaptionGlyph) t.DisplayStyle = image == null || ps == BarItemPaintStyle.Caption ? ToolStripItemDisplayStyle.Text : ToolStripItemDisplayStyle.ImageAndText;
             else t.DisplayStyle = ToolStripItemDisplayStyle.Image;
+            // The hint shows as the tool tip; an image-only button shows its caption instead.
+            t.ToolTipText = !string.IsNullOrEmpty(hint) ? hint : t.DisplayStyle == ToolStripItemDisplayStyle.Image ? link.Caption : "";
             if (t is ToolStripMenuItem mi && ItemShortcut != null && ItemShortcut.IsExist) { try { mi.ShortcutKeys = ItemShortcut.Key; } catch (InvalidEnumArgumentException) { } }
         }
         public void Refresh()
