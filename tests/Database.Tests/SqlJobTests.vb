@@ -1,0 +1,77 @@
+Imports Database
+Imports Xunit
+
+Public Class SqlJobTests
+    Implements IClassFixture(Of SqlServerFixture)
+
+    <Fact>
+    Public Sub SettingsRolesAndRights()
+        MXSettings.Email_Address = "shop@example.org"
+        MXSettings.SaveSettings()
+        MXSettings.Email_Address = ""
+        MXSettings.RefreshSettings()
+        Assert.Equal("shop@example.org", MXSettings.Email_Address)
+
+        SQLCEDatabaseFunctions.AddRole("SUPERVISOR", {LoggedInUserRights.SecuredFunctionsEnum.TotalsExport})
+        Assert.Throws(Of DuplicateIDException)(Sub() SQLCEDatabaseFunctions.AddRole("SUPERVISOR", {}))
+        Dim Admin As USER = SQLCEDatabaseFunctions.DB1Context.USERs.Single(Function(u) u.ID = "admin")
+        LoggedInUserRights.Init(Admin)
+        Assert.True(LoggedInUserRights.IsUserAssignedRole("ADMINISTRATOR"))
+        Assert.False(LoggedInUserRights.IsUserAssignedRole("SUPERVISOR"))
+        Assert.True(LoggedInUserRights.IsSecuredFunctionAllowed(LoggedInUserRights.SecuredFunctionsEnum.TotalsExport))
+    End Sub
+
+    <Fact>
+    Public Sub StoresAndAllergens()
+        Dim Store As StoreObject = SQLCEDatabaseFunctions.AddUpdateStore(New StoreObject("High Street", "1 High St", "", "", "", "AB1 2CD", "", "", "", 0, "Ann"))
+        Assert.True(Store.ID > 0)
+        Assert.Equal("AB1 2CD", SQLCEDatabaseFunctions.GetStoreByName("High Street").PostCode)
+        Store.PostCode = "AB1 9ZZ"
+        SQLCEDatabaseFunctions.AddUpdateStore(Store)
+        Assert.Equal("AB1 9ZZ", SQLCEDatabaseFunctions.GetStores(Store.ID).Single().PostCode)
+
+        SQLCEDatabaseFunctions.AddAllergen(New Allergens.AllergenItem("Celery", False, "Celery"))
+        SQLCEDatabaseFunctions.AddAllergen(New Allergens.AllergenItem("Celery", False, "Celery"))
+        Assert.Equal(1, SQLCEDatabaseFunctions.GetAllergens().Where(Function(a) a.Name = "Celery").Count())
+        SQLCEDatabaseFunctions.DeleteAllergen(New Allergens.AllergenItem("Celery", False, "Celery"))
+        Assert.Null(SQLCEDatabaseFunctions.GetAllergen("Celery"))
+    End Sub
+
+    <Fact>
+    Public Sub ScalesAndNetworks()
+        Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Nothing)
+        Dim Store As StoreObject = SQLCEDatabaseFunctions.AddUpdateStore(New StoreObject("Market", "", "", "", "", "", "", "", "", 0, ""))
+        Dim Scale As New NetworkScale With {.NetworkID = 7, .StoreID = Store.ID, .NetworkDescripion = "Deli", .NetworkType = "XM SERIES", .NetworkVersion = "9.1",
+            .InternalMachineID = 1, .PhysicalMachineID = 1, .ScaleDescription = "Deli 1", .ScaleAddress = "127.0.0.1", .ScalePort = 3001,
+            .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .CollectTotals = True, .Platform = "XM", .ScaleVersion = "9.1", .SerialNumber = "24150001", .PingTimeStamp = Now}
+        Assert.Equal(SQLCEDatabaseFunctions.AddOrUpdateEnum.Added, SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(Scale, False, Db))
+        Scale.ScaleDescription = "Deli counter"
+        Assert.Equal(SQLCEDatabaseFunctions.AddOrUpdateEnum.Updated, SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(Scale, False, Db))
+        Dim Listed As NetworkScale = SQLCEDatabaseFunctions.GetNetworkScalesForStore(Store.ID).Single()
+        Assert.Equal("Deli counter", Listed.ScaleDescription)
+        Assert.Equal(1, SQLCEDatabaseFunctions.GetScaleCount())
+        Assert.True(SQLCEDatabaseFunctions.DeleteNetworkScale(Listed, Db))
+        Assert.Empty(SQLCEDatabaseFunctions.GetNetworkScales(False, False))
+    End Sub
+
+    <Fact>
+    Public Sub TotalsProcessExportAndDelete()
+        Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Nothing)
+        Dim Day As Date = New Date(2025, 3, 4)
+        Dim TotalsFile As String = IO.Path.GetTempFileName()
+        Call <totals timestamp=<%= Day.ToString("s") %>>
+                 <table name="DTOT" period="2">
+                     <record><field column_name="DID">3</field><field column_name="CAG">12.5</field></record>
+                 </table>
+             </totals>.Save(TotalsFile)
+        Dim TotalName As String = Nothing
+        Assert.True(TotalsDataProcessor.ProcessTotals(TotalsFile, Db, 5, TotalName))
+        Assert.Equal({Day, Now.Date}, TotalsDataProcessor.GetMinMaxTotalsDates(Db))
+
+        Dim Excel As String = TotalsDataProcessor.ArchiveTotals(Day, Day, Db, DataProcessorBase.ExportTypeEnum.ExportExcel, Drawing.Graphics.FromImage(New Drawing.Bitmap(1, 1)))("ALLTOT")
+        Assert.Contains("12.5", IO.File.ReadAllText(Excel))
+        Assert.True(TotalsDataProcessor.DeleteTotals(Day, Day, Db))
+        Assert.Equal(0, SQLCEDatabaseFunctions.DB1Context.DTOTs.Count())
+    End Sub
+
+End Class
