@@ -60,7 +60,7 @@ namespace Import
         var directort = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
         Translate.Initialise(Path.Combine(directort, "Language"), "English");
 
-        Common.Init();
+        Database.Common.Init();
         MXSettings.RefreshSettings();
 
         Dictionary<string, string> instanceList = setupPeerList();
@@ -243,7 +243,7 @@ namespace Import
     {
       Console.Out.WriteLine("Opening database");
 
-      db = new MXDatabase(Path.Combine(projectFolder, "Data\\Database\\Database.xml"), false, projectFolder);
+      db = new MXDatabase(Path.Combine(projectFolder, "Data", "Database", "Database.xml"), false, projectFolder);
       db.ImportMode = true;
     }
 
@@ -416,7 +416,7 @@ namespace Import
               switch (column.DrifaceType)
               {
                 // MIXED NUMBER
-                case MXColumn.DrifaceTypeEnum.MXNUMBER:
+                case MXColumn.DrifaceTypeEnum.Value:
                   // Round-trips through decimal in the current culture so a malformed number
                   // throws FormatException, which is reported as a field validation failure.
                   value = Convert.ToDecimal(value).ToString();
@@ -438,7 +438,7 @@ namespace Import
                   break;
 
                 // ABML
-                case MXColumn.DrifaceTypeEnum.STRING_ARRAY:
+                case MXColumn.DrifaceTypeEnum.Text:
                   // Escape-prefixed tags such as ESC<b> are rewritten through ConvertABML before
                   // validation; the non-greedy match stops at the first closing bracket.
                   var r = new Regex("\u001B<(.+?)>");
@@ -793,7 +793,7 @@ namespace Import
 
       using (SqlCommand command = new SqlCommand(sql, connection, trans))
       {
-        byte[] rtbData = Common.SerializeObject(CDR);
+        byte[] rtbData = GalleNix.Common.SerializeObject(CDR);
 
         command.Parameters.AddWithValue("@INSTANCE", (object) currentPeerShortName ?? DBNull.Value);
         command.Parameters.AddWithValue("@TABLE_NAME", (object) shortTableName ?? DBNull.Value);
@@ -929,16 +929,9 @@ namespace Import
     {
       switch (column.DrifaceType)
       {
-        case MXColumn.DrifaceTypeEnum.MXENUM:
-        case MXColumn.DrifaceTypeEnum.MXNUMBER:
-        case MXColumn.DrifaceTypeEnum.INTEGER64:
-        case MXColumn.DrifaceTypeEnum.INTEGER32:
-        case MXColumn.DrifaceTypeEnum.INTEGER16:
-        case MXColumn.DrifaceTypeEnum.INTEGER8:
-        case MXColumn.DrifaceTypeEnum.UNSIGNED64:
-        case MXColumn.DrifaceTypeEnum.UNSIGNED32:
-        case MXColumn.DrifaceTypeEnum.UNSIGNED16:
-        case MXColumn.DrifaceTypeEnum.UNSIGNED8:
+        case MXColumn.DrifaceTypeEnum.Flag:
+        case MXColumn.DrifaceTypeEnum.Value:
+        case MXColumn.DrifaceTypeEnum.Numeric:
           return true;
 
         default:
