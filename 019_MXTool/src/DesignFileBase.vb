@@ -131,7 +131,7 @@ Public MustInherit Class DesignFileBase
 
   Public MustOverride Sub UpdateCapabilityLocations()
 
-  Public Overridable Sub Delete()
+  Public Overridable Sub Delete() Implements ICapabilityFile.Delete
     ' A missing file is not an error.
     If IO.File.Exists(Me.Filename) Then
       IO.File.Delete(Me.Filename)
@@ -141,7 +141,7 @@ Public MustInherit Class DesignFileBase
   Public Overridable Sub GetDetails()
   End Sub
 
-  Public Overridable Sub ChangeID(ByVal NewID As Integer) Implements ICapabilityFile.ChangeID
+  Public Overridable Sub ChangeID(ByVal NewID As Integer)
     Me.ID = NewID
 
     ' Save runs before GetDetails, so details are re-read after the new ID is saved.

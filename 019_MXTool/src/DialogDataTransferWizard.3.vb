@@ -65,12 +65,6 @@ Partial Public Class DialogDataTransferWizard
         End If
     End Sub
 
-    Private m_NetworkScalesNoSerial As New List(Of NetworkScale)
-
-    Private m_ProcessingState As ProcessingStateEnum = ProcessingStateEnum.BatchGenerationPending
-
-    Private m_JobState As JobProcessor.JobStateEnum = 0
-
 #End Region
 
 #Region " Dialog Closing "

@@ -17,7 +17,7 @@ Partial Public Class DialogPreferences
     ''' before GetSettings fills the editors or the user changes anything.
     ''' </summary>
     Private m_PreviousLanguage As String = Database.MXSettings.Int_Language_UI
-    Private m_PreviousLoggingLevel As Database.MXSettings.LoggingLevel = Database.MXSettings.App_LoggingLevel
+    Private m_PreviousLoggingLevel As Integer = Database.MXSettings.App_LoggingLevel
     ''' <summary>
     ''' Starts empty on every new dialog; nothing in the constructor fills it.
     ''' </summary>
@@ -25,7 +25,7 @@ Partial Public Class DialogPreferences
     ''' <summary>
     ''' Starts empty on every new dialog, so it only holds allergen items from this instance.
     ''' </summary>
-    Private m_DeletedAllergens As New List(Of AllergenItem)
+    Private m_DeletedAllergens As New List(Of Allergens.AllergenItem)
     ''' <summary>
     ''' Read once when the dialog is created, like the other previous-value fields, so later changes
     ''' to My.Settings do not update it.

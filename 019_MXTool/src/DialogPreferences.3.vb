@@ -289,7 +289,7 @@ Partial Public Class DialogPreferences
   Private Sub BarButtonItem_DeleteAllergen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem_DeleteAllergen.ItemClick
 
     Try
-      Dim current = CType(GridView_Allergens.GetFocusedRow(), AllergenItem)
+      Dim current = CType(GridView_Allergens.GetFocusedRow(), Allergens.AllergenItem)
 
       ' Pre-defined (read-only) allergens can never be deleted. The confirmation defaults to No.
       If current IsNot Nothing AndAlso Not current.ReadOnly Then
@@ -320,7 +320,7 @@ Partial Public Class DialogPreferences
 
   Private Sub GridView_Allergens_ShowingEditor(ByVal sender As Object, ByVal e As CancelEventArgs) Handles GridView_Allergens.ShowingEditor
 
-    Dim current = CType(GridView_Allergens.GetFocusedRow(), AllergenItem)
+    Dim current = CType(GridView_Allergens.GetFocusedRow(), Allergens.AllergenItem)
 
     If current IsNot Nothing Then
       If current.ReadOnly Then
@@ -337,7 +337,7 @@ Partial Public Class DialogPreferences
     ' Group rows and empty focus disable it.
     If GridView_Allergens.IsDataRow(e.FocusedRowHandle) Then
 
-      Dim current = CType(GridView_Allergens.GetFocusedRow(), AllergenItem)
+      Dim current = CType(GridView_Allergens.GetFocusedRow(), Allergens.AllergenItem)
 
       If current IsNot Nothing Then
 
@@ -377,7 +377,7 @@ Partial Public Class DialogPreferences
 
   Private Sub GridView_Allergens_RowDeleted(sender As Object, e As DevExpress.Data.RowDeletedEventArgs) Handles GridView_Allergens.RowDeleted
     ' Deleted items are kept here because the grid no longer shows them after deletion.
-    m_DeletedAllergens.Add(CType(e.Row, AllergenItem))
+    m_DeletedAllergens.Add(CType(e.Row, Allergens.AllergenItem))
   End Sub
 
   Private Sub GridView_Allergens_CustomDrawGroupRow(sender As Object, e As RowObjectCustomDrawEventArgs) Handles GridView_Allergens.CustomDrawGroupRow

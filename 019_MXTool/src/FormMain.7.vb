@@ -25,7 +25,6 @@ Partial Public Class FormMain
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region " Constants "
-    Private Const STR_JETBLUE As String = "ARCHIVE_PASSWORD_PLACEHOLDER"
 #End Region 'Constants
 
 #Region " Member Variables "

@@ -13,7 +13,6 @@ Imports GalleNix
 Partial Public Class FormMain
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Const STR_JETBLUE As String = "<ZIP_PASSWORD>"
 
 #Region "Totals"
 

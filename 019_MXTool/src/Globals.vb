@@ -37,7 +37,7 @@ Module Globals
     Friend LogsLocation As String = ApplicationDataLocation & "\Logs"
     Friend ImportLocation As String = ApplicationDataLocation & "\Import"
     Friend DefaultDataLocation As String = ApplicationLocation & "\Resources\Default Data"
-    Friend Form_Splash As FormSplash
+    Friend Form_Splash As GalleNix.DialogPleaseWait
     Friend WithEvents CurrentProject As Project
     Friend ScaleProjects As New Projects
     Friend MRUProjectManager As MRUItemManager
@@ -51,7 +51,7 @@ Module Globals
 
             'Load all the Translations
             m_Logger.Info("Initialising UI language translations")
-            Localisation.Translate.Initialise(String.Format("{0}\Language", ApplicationLocation), Database.MXSettings.Int_Language_UI)
+            Localisation.Translate.Initialise(IO.Path.Combine(ApplicationLocation, "Language"), Database.MXSettings.Int_Language_UI)
 
             'If ctrl is held down then fix language files
             Dim NormaliseFiles As Boolean = False

@@ -165,7 +165,7 @@ Public Class Project
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function Open() As Boolean
+    Public Function Open() As Boolean Implements IProject.Open
 
         Return Open(False)
 
@@ -462,7 +462,7 @@ Public Class Project
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function Close(Optional ByVal Deleting As Boolean = False) As Boolean
+    Public Function Close(Optional ByVal Deleting As Boolean = False) As Boolean Implements IProject.Close
         ' Deleting or running for an external process closes the database without asking to save.
         Dim PromptToSaveDesign As Boolean
         If m_ExternalProcess Or Deleting Then
@@ -1342,7 +1342,7 @@ Public Class Project
     ''' Refresh any Child Nodes
     ''' </summary>
     ''' <remarks></remarks>
-    Public Sub RefreshChildNodes() Implements IProject.RefreshChildNodes
+    Public Sub RefreshChildNodes()
         Nodes.Clear()
         Nodes.Add(New TreeNode(Me.Scale & " " & Me.Version, 2, 2))
     End Sub
@@ -1363,7 +1363,7 @@ Public Class Project
 
     End Sub
 
-    Public Function GetUnprocessedTotalsFiles() As List(Of String)
+    Public Function GetUnprocessedTotalsFiles() As List(Of String) Implements IProject.GetUnprocessedTotalsFiles
         Dim totalSfiles As List(Of String)
         Dim totalsDirectory As String = String.Format("{0}\{1}", Location, "\Data\Totals")
 
@@ -1405,7 +1405,7 @@ Public Class Project
     End Function
 
     Public Function ReplaceDesign(fileName As String, type As ICapabilityFile.CapabilityType, ByRef DesignType As Integer,
-                                  Optional ByRef ImportedDesignID As Integer = 0) As Boolean
+                                  Optional ByRef ImportedDesignID As Integer = 0) As Boolean Implements IProject.ReplaceDesign
         Dim DesignToReplace As Boolean = False
         Dim ImportedLabel As LabelDesignFile
         Dim ExistingLabel As LabelDesignFile
@@ -1536,7 +1536,7 @@ Public Class Project
     End Property
     Public Property MXICategory As String Implements IProject.MXICategory
     Public Property Customer As String Implements IProject.Customer
-    Public Property ProjectName As String Implements IProject.Name
+    Public Property ProjectName As String Implements IProject.ProjectName
         Get
             ProjectName = Me.Text
         End Get
@@ -1679,7 +1679,7 @@ Public Class Project
         End Get
     End Property
 
-    Public ReadOnly Property ContainsData As Boolean
+    Public ReadOnly Property ContainsData As Boolean Implements IProject.ContainsData
         Get
             ' Returns False when all three lists are empty.
             If m_DatabaseDesigns.Count > 0 Or m_KeyboardDesigns.Count > 0 Or m_LabelDesigns.Count > 0 Then
@@ -1706,7 +1706,7 @@ Public Class Project
         End Get
     End Property
 
-    Public Property ConversionReport As String
+    Public Property ConversionReport As String Implements IProject.ConversionReport
 
 #Region " Browsable(False) for Treenode standard properties "
 
