@@ -74,4 +74,21 @@ Public Class SqlJobTests
         Assert.Equal(0, SQLCEDatabaseFunctions.DB1Context.DTOTs.Count())
     End Sub
 
+    <Fact(Skip:="The SQL Server stand-in does not yet resolve catalog.dbo.table names, which the backup query uses")>
+    Public Sub BackupWritesDataAndFormatFilesPerTable()
+        ' The backup runs bcp.exe from the SQL Server client tools folder under ProgramW6432.
+        Dim ProgramFiles As String = IO.Path.Combine(IO.Path.GetTempPath(), "programs-" & Guid.NewGuid().ToString("N"))
+        Dim Tools As String = IO.Path.Combine(ProgramFiles, "Microsoft SQL Server", "Client SDK", "ODBC", "170", "Tools", "Binn")
+        IO.Directory.CreateDirectory(Tools)
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bcp.exe"), IO.Path.Combine(Tools, "bcp.exe"))
+        Environment.SetEnvironmentVariable("ProgramW6432", ProgramFiles)
+        SQLCEDatabaseFunctions.AddUpdateStore(New StoreObject("Backup Store", "", "", "", "", "", "", "", "", 0, ""))
+
+        Dim Location As String = IO.Path.Combine(IO.Path.GetTempPath(), "backup-" & Guid.NewGuid().ToString("N"))
+        SQLCEDatabaseFunctions.BackupDatabaseBCP(Location, SQLCEDatabaseFunctions.DatabaseNamesEnum.ZALVIRIO)
+        Assert.Contains("Backup Store", IO.File.ReadAllText(IO.Path.Combine(Location, "STORE.dat"), Text.Encoding.Unicode))
+        Assert.Contains("NAME", IO.File.ReadAllText(IO.Path.Combine(Location, "STORE.xml")))
+        Assert.False(IO.File.Exists(IO.Path.Combine(Location, "IMDB_MM.dat")))
+    End Sub
+
 End Class

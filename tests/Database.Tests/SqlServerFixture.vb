@@ -34,7 +34,7 @@ Public NotInheritable Class SqlServerFixture
         SQLCEDatabaseFunctions.ServerName = "127.0.0.1," & Port
         SQLCEDatabaseFunctions.SQLServerAuthentication = True
         SQLCEDatabaseFunctions.SQLUsername = "MXBusiness"
-        SQLCEDatabaseFunctions.SQLPassword = ""
+        SQLCEDatabaseFunctions.SQLPassword = "StandIn1"
         SQLCEDatabaseFunctions.Init(False)
     End Sub
 
