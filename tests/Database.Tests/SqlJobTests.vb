@@ -74,6 +74,39 @@ Public Class SqlJobTests
         Assert.Equal(0, SQLCEDatabaseFunctions.DB1Context.DTOTs.Count())
     End Sub
 
+    <Fact(Skip:="The SQL Server stand-in does not yet name a KeyInfo result after its base table (TDS TABNAME/COLINFO), which the archive writer reads")>
+    Public Sub TotalsArchiveAndRestore()
+        Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Nothing)
+        Dim Day As Date = New Date(2025, 4, 5)
+        Dim TotalsFile As String = IO.Path.GetTempFileName()
+        Call <totals timestamp=<%= Day.ToString("s") %>>
+                 <table name="DTOT" period="2">
+                     <record><field column_name="DID">4</field><field column_name="CAG">7.25</field></record>
+                 </table>
+             </totals>.Save(TotalsFile)
+        TotalsDataProcessor.ProcessTotals(TotalsFile, Db, 6, Nothing)
+        Dim Archive As Dictionary(Of String, String) = TotalsDataProcessor.ArchiveTotals(Day, Day, Db, DataProcessorBase.ExportTypeEnum.Archive, Nothing)
+        TotalsDataProcessor.DeleteTotals(Day, Day, Db)
+        ' 019 keys the archive files by the table name after the restore order.
+        Assert.True(TotalsDataProcessor.RestoreTotals(Archive.ToDictionary(Function(f) f.Key.Split(" "c)(1), Function(f) f.Value), Db, Day, Day, New List(Of TotalsExistException)))
+        Assert.Equal(7.25D, SQLCEDatabaseFunctions.DB1Context.DTOTs.Single(Function(t) t.DID = 4).CAG)
+    End Sub
+
+    <Fact>
+    Public Sub AlertsAddDisplayAndDelete()
+        Dim Data As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(Data, "job log")
+        Dim Alert As New MXAlert("Scheduler", MXAlert.AlertTypeEnum.General, "Totals collection failed", GalleNix.ScheduledTask.Type.CollectTotals, Nothing)
+        SQLCEDatabaseFunctions.AddAlert(Alert, Data)
+        Dim Listed As MXAlert = SQLCEDatabaseFunctions.GetAlerts(True).Single(Function(a) a.ID = Alert.ID)
+        Assert.False(Listed.Displayed)
+        Assert.Equal("job log", IO.File.ReadAllText(SQLCEDatabaseFunctions.GetAlertBLOB(Alert.ID)))
+        Assert.True(SQLCEDatabaseFunctions.MarkAlertAsDisplayed(Alert.ID))
+        Assert.True(SQLCEDatabaseFunctions.GetAlerts(False).Single(Function(a) a.ID = Alert.ID).Displayed)
+        SQLCEDatabaseFunctions.DeleteAlert(Alert.ID)
+        Assert.Empty(SQLCEDatabaseFunctions.GetAlerts(False))
+    End Sub
+
     <Fact(Skip:="The SQL Server stand-in does not yet resolve catalog.dbo.table names, which the backup query uses")>
     Public Sub BackupWritesDataAndFormatFilesPerTable()
         ' The backup runs bcp.exe from the SQL Server client tools folder under ProgramW6432.
