@@ -23,8 +23,8 @@ namespace Import
 
         public MXBusinessProxy(string longName)
         {
-            var serviceURI = String.Format("net.tcp://localhost:8732/MXBusiness/{0}", longName);
-            var tcpBinding = new NetTcpBinding(SecurityMode.None);
+            var serviceURI = String.Format("http://localhost:8732/MXBusiness/{0}", longName);
+            var tcpBinding = new BasicHttpBinding();
             // Eight-hour send and receive timeouts allow long saves to finish before WCF aborts
             // the call.
             tcpBinding.SendTimeout = new TimeSpan(8, 0, 0);

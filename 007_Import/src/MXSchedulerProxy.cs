@@ -19,8 +19,8 @@ namespace Import
 
         public MXSchedulerProxy(string longName)
         {
-            var serviceURI = String.Format("net.tcp://localhost:8731/MXScheduler/{0}", longName);
-            var tcpBinding = new NetTcpBinding(SecurityMode.None);
+            var serviceURI = String.Format("http://localhost:8731/MXScheduler/{0}", longName);
+            var tcpBinding = new BasicHttpBinding();
             tcpBinding.SendTimeout = new TimeSpan(8, 0, 0);
             tcpBinding.ReceiveTimeout = new TimeSpan(8, 0, 0);
             var ep = new EndpointAddress(serviceURI);

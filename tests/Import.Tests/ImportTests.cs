@@ -1,0 +1,104 @@
+using System;
+using System.Collections.Generic;
+using System.Diagnostics;
+using System.IO;
+using System.Net;
+using System.Net.Sockets;
+using System.Reflection;
+using System.ServiceModel;
+using Database;
+using GalleNix;
+using Xunit;
+
+public class ImportTests : IDisposable
+{
+  private readonly Process sqlServer;
+  private readonly string sqlData = Path.Combine(Path.GetTempPath(), "sqlstandin-" + Guid.NewGuid().ToString("N"));
+  private readonly string projectFolder = Path.Combine(IniFile.GetAppDataFolderWithoutInstanceName(), IniFile.GetLongInstanceName(), "Project", "MXBusiness - Import");
+  private readonly string files = Path.Combine(Path.GetTempPath(), "import-" + Guid.NewGuid().ToString("N"));
+
+  public ImportTests()
+  {
+    var probe = new TcpListener(IPAddress.Loopback, 0);
+    probe.Start();
+    int port = ((IPEndPoint) probe.LocalEndpoint).Port;
+    probe.Stop();
+    sqlServer = Process.Start(new ProcessStartInfo("mono", string.Format("\"{0}\" {1} \"{2}\"", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe"), port, sqlData)) { UseShellExecute = false });
+    for (int i = 0; i < 100; i++)
+    {
+      try { using (new TcpClient("127.0.0.1", port)) break; }
+      catch (SocketException) { System.Threading.Thread.Sleep(100); }
+    }
+
+    EntityFrameworkResources.ResourceResolver.Register();
+    SQLCEDatabaseFunctions.ServerName = "127.0.0.1," + port;
+    SQLCEDatabaseFunctions.SQLServerAuthentication = true;
+    SQLCEDatabaseFunctions.SQLUsername = "MXBusiness";
+    SQLCEDatabaseFunctions.SQLPassword = "";
+    SQLCEDatabaseFunctions.SaveConnectionConfiguration();
+    SQLCEDatabaseFunctions.Init(false);
+
+    Directory.CreateDirectory(Path.Combine(projectFolder, "Data", "Database"));
+    Directory.CreateDirectory(files);
+    new MXDatabase(Path.Combine(projectFolder, "Data", "Database", "Database.xml"), false, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Scales", "Capabilities", "Database", "XM SERIES.xml"), false).Save(false);
+  }
+
+  public void Dispose()
+  {
+    SQLCEDatabaseFunctions.Destroy();
+    sqlServer.Kill();
+    sqlServer.WaitForExit();
+    Directory.Delete(sqlData, true);
+    Directory.Delete(projectFolder, true);
+    Directory.Delete(files, true);
+  }
+
+  [ServiceBehavior(InstanceContextMode = InstanceContextMode.Single)]
+  private class Scheduler : IMXSchedulerIPC
+  {
+    public readonly List<string> Calls = new List<string>();
+    public IsBusy IsBusy() { return new IsBusy(); }
+    public void StartTask(int taskId) { }
+    public bool? SendChanges() { Calls.Add("SendChanges"); return true; }
+    public void AcceptChangesAndSave() { Calls.Add("AcceptChangesAndSave"); }
+  }
+
+  private static int Import(params string[] args)
+  {
+    return (int) typeof(Import.Program).GetMethod("Main", BindingFlags.NonPublic | BindingFlags.Static).Invoke(null, new object[] { args });
+  }
+
+  private string File(string name, string text)
+  {
+    var path = Path.Combine(files, name);
+    System.IO.File.WriteAllText(path, text);
+    return path;
+  }
+
+  private System.Data.DataRow Product()
+  {
+    var table = new MXDatabase(Path.Combine(projectFolder, "Data", "Database", "Database.xml"), false, projectFolder).GetProductTable();
+    return table.FindRow(new Dictionary<string, string> { { "Department ID", "1" }, { "PLU Number", "10" } });
+  }
+
+  [Fact]
+  public void ImportsUpdateThenDeleteFileNotifyingTheSchedulerAndReportsAMissingFile()
+  {
+    var scheduler = new Scheduler();
+    using (var host = new ServiceHost(scheduler))
+    {
+      // The address and binding the scheduler service opens (021 InitialiseIPCServer).
+      host.AddServiceEndpoint(typeof(IMXSchedulerIPC), new BasicHttpBinding(), "http://localhost:8731/MXScheduler/" + IniFile.GetLongInstanceName());
+      host.Open();
+
+      Assert.Equal(0, Import("-f", File("plu.1", "DID,PLU,DESC,P1\n1,10,Apples,125\n")));
+      Assert.Equal(new[] { "SendChanges", "AcceptChangesAndSave" }, scheduler.Calls);
+    }
+    Assert.Equal("Apples", Product()["Description"]);
+
+    Assert.Equal(0, Import("-d", "-f", File("plu.4", "DID,PLU\n1,10\n")));
+    Assert.Equal(2L, Convert.ToInt64(Product()["_CF"]));
+
+    Assert.Equal(5, Import("-d", "-f", Path.Combine(files, "missing.1")));
+  }
+}
