@@ -1,7 +1,7 @@
 using System;
 namespace java.util
 {
-	public interface Iterator
+	public interface Iterator : IDisposable
 	{
 		/// <summary>
 		/// Removes the element last returned by next, and at most once per next call.
