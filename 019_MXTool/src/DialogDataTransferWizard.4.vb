@@ -126,7 +126,7 @@ Partial Public Class DialogDataTransferWizard
             Finally
                 ' The first database design is saved whether ProcessJob returns, throws or is
                 ' cancelled.
-                CurrentProject.DatabaseDesigns(0).Database.Save()
+                CurrentProject.DatabaseDesigns(0).Database.Save(False)
             End Try
 
         Else

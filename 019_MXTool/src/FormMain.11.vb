@@ -224,7 +224,7 @@ Partial Public Class FormMain
 
     Private Sub BarButtonItem9_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem9.ItemClick
         Try
-            AutoSaveXMLDatabase()
+            AutoSaveXMLDatabase(Nothing)
         Catch ex As Exception
             m_Logger.Error(ex)
             Dialog_Exception.ShowDialog(ex)

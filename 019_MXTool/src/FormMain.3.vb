@@ -149,7 +149,7 @@ Partial Public Class FormMain
 			ScaleProjects.GetProjects()
 			' FirstOrDefault gives Nothing when there are no projects, which sends startup into
 			' the first-run wizard below.
-			CurrentProject = ScaleProjects.ky.FirstOrDefault
+			CurrentProject = ScaleProjects.ProjectList.FirstOrDefault
 		Catch ex As IncompatibleProjectException
 			' {1}{1} puts a blank line between the exception message and the exit notice.
 			ABMessageBox.ShowNoTranslate(String.Format("{0}{1}{1}{2}", ex.Message, vbNewLine, Translate.GetScreenText("The application will now exit.")), Translate.GetScreenText("Incompatible"), MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -113,7 +113,7 @@ Partial Public Class FormMain
         Try
             ' With no project open the click does nothing.
             If Not IsNothing(CurrentProject) Then
-                DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.Send_Data))
+                DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.Send))
             End If
         Catch ex As Exception
             m_Logger.Error(ex)
@@ -125,7 +125,7 @@ Partial Public Class FormMain
         m_Logger.Info("Clicked Send Changes")
         Try
             If Not IsNothing(CurrentProject) Then
-                DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.Send_Changes))
+                DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.SendChanges))
             End If
         Catch ex As Exception
             m_Logger.Error(ex)
@@ -143,7 +143,7 @@ Partial Public Class FormMain
 
                 If l_dialog_ConfirmAdminAction.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     EditorManager.CloseOpenEditors()
-                    DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.Get_Data))
+                    DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.Recieve))
                 End If
             End Using
         Catch ex As DatabaseFailedToSaveException
@@ -166,7 +166,7 @@ Partial Public Class FormMain
                 ' Merging proceeds only if every editor closed, and the database is saved before
                 ' the wizard reads it.
                 If EditorManager.CloseOpenEditors() Then
-                    CurrentProject.Database.Save()
+                    CurrentProject.Database.Save(False)
 
                     Using dialog_ImportProjectWizard As New DialogImportProjectWizard
                         dialog_ImportProjectWizard.ShowDialog(Me)
@@ -187,7 +187,7 @@ Partial Public Class FormMain
         m_Logger.Info("Clicked Collect Totals")
         Try
             If Not IsNothing(CurrentProject) Then
-                DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.Get_Totals))
+                DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.CollectTotals))
             End If
         Catch ex As Exception
             m_Logger.Error(ex)
@@ -394,7 +394,7 @@ Partial Public Class FormMain
         m_Logger.Info("Clicked Import Failed Totals")
         Try
             If Not IsNothing(CurrentProject) Then
-                DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.ImportFailedTotals))
+                DoCommunications(Me, New CommunicationsEventArgs(CommunicationsEventArgs.CommunicationTypeEnum.ReprocessTotals))
             End If
         Catch ex As Exception
             m_Logger.Error(ex)
@@ -477,7 +477,7 @@ Partial Public Class FormMain
 
                 If m_MXiExportOk Then
                     ' The backup runs only after a successful export.
-                    DoBackup(True, True, True)
+                    DoBackup(True, True, True, False, True)
                 End If
 
             Else
@@ -515,7 +515,7 @@ Partial Public Class FormMain
                 DoSave(True)
             ElseIf e.Item Is BarButtonItem_Save Then
                 m_Logger.Info("Clicked Save")
-                DoSave()
+                DoSave(False)
             End If
         Catch ex As Exception
             m_Logger.Error(ex)
@@ -556,7 +556,7 @@ Partial Public Class FormMain
                                 End If
 
                                 Dim l_BackupStateObject As New BackupProjectThreadStateObject(CurrentProject, Me, dialog_Wait, sBackupFileName, _
-                                    dialog_Email.IncludeMedia, False, True)
+                                    dialog_Email.IncludeMedia, False, True, False, False)
 
                                 dialog_Wait.Caption = Translate.GetScreenText("Generating attachment...")
                                 Threading.ThreadPool.QueueUserWorkItem(AddressOf BackupProject, l_BackupStateObject)

@@ -480,7 +480,7 @@ Partial Public Class FormMain
                     names = name.Split(New [Char]() {"_"c})
                     name = Linq.Enumerable.Last(Of [String])(names)
 
-                    ThumbnailPreviewer.Add(CapabilityFile.Thumbnail, name, Translate.GetScreenText("Click to create design"), name, "", Thumbnail.TypeEnum.Dia, CapabilityFile.Filename)
+                    ThumbnailPreviewer.Add(CapabilityFile.Thumbnail, name, Translate.GetScreenText("Click to create design"), name, "", Thumbnail.TypeEnum.Dia, CapabilityFile.Filename, Thumbnail.DesignStateEnum.Unchanged)
                 Next
                 m_ThumbnailType = ThumbnailTypeEnum.NewKeyboard
 
@@ -517,7 +517,7 @@ Partial Public Class FormMain
                     ' The match ignores case, so "xm series" and "XT SERIES" both show as the
                     ' single caption "XTRA Series".
                     If name.ToUpperInvariant = "XM SERIES" Or name.ToUpperInvariant = "XT SERIES" Then name = "XTRA Series"
-                    ThumbnailPreviewer.Add(CapabilityFile.Thumbnail, name, Translate.GetScreenText("Click to create design"), name, "", Thumbnail.TypeEnum.Dia, CapabilityFile.Filename)
+                    ThumbnailPreviewer.Add(CapabilityFile.Thumbnail, name, Translate.GetScreenText("Click to create design"), name, "", Thumbnail.TypeEnum.Dia, CapabilityFile.Filename, Thumbnail.DesignStateEnum.Unchanged)
                 Next
                 m_ThumbnailType = ThumbnailTypeEnum.NewLabel
 

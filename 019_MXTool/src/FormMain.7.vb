@@ -35,7 +35,7 @@ Partial Public Class FormMain
 #End Region 'Controls
 
 #Region " Event Handlers "
-    Private Sub ThumbnailPreviewer_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ThumbnailPreviewer_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ThumbnailPreviewer.Thumbnail_Click
         ' The clicked thumbnail is recorded for any mouse button, but only a left click acts on
         ' it.
         m_ClickedThumb = DirectCast(sender, Thumbnail)

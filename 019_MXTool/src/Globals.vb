@@ -301,11 +301,11 @@ Module Globals
 
         'Start Communications
         Select Case e.CommunicationType
-            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.ResetLogs
+            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.DeleteItemFile
                 ' The last argument is True for every user except the one with UserID "admin".
                 Using frmconfirm As New Database_Editor.DialogConfirmAdminAction(Translate.GetScreenText("Delete Product File"), Translate.GetScreenText("Are you sure you want to delete all products in the scale?"), False, (Database.LoggedInUserRights.UserID <> "admin"))
                     If frmconfirm.ShowDialog(frmJob) = DialogResult.OK Then
-                        Using frmTransferWizard As New DialogDataTransferWizard(DialogDataTransferWizard.CommunicationTypeEnum.DeleteProducts, e.NetworkScales)
+                        Using frmTransferWizard As New DialogDataTransferWizard(DialogDataTransferWizard.CommunicationTypeEnum.DeleteItemFile, e.NetworkScales)
                             frmTransferWizard.ShowDialog(frmJob)
                             'Get results from modal leaving function
                             CommsStatus = frmTransferWizard.CommunicationsStatus
@@ -318,18 +318,18 @@ Module Globals
                     'Get results from modal leaving function
                     CommsStatus = frmTransferWizard.CommunicationsStatus
                 End Using
-            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.ColdBoot
+            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.RebootCold
                 Using frmconfirm As New Database_Editor.DialogConfirmAdminAction(Translate.GetScreenText("Cold Boot?"), Translate.GetScreenText("Are you sure you want to cold boot the scale?"), False, (Database.LoggedInUserRights.UserID <> "admin"))
                     If frmconfirm.ShowDialog(frmJob) = DialogResult.OK Then
-                        Using frmTransferWizard As New DialogDataTransferWizard(DialogDataTransferWizard.CommunicationTypeEnum.ColdBoot, e.NetworkScales)
+                        Using frmTransferWizard As New DialogDataTransferWizard(DialogDataTransferWizard.CommunicationTypeEnum.RebootCold, e.NetworkScales)
                             frmTransferWizard.ShowDialog(frmJob)
                             'Get results from modal leaving function
                             CommsStatus = frmTransferWizard.CommunicationsStatus
                         End Using
                     End If
                 End Using
-            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.GetConfig
-                Using frmTransferWizard As New DialogDataTransferWizard(DialogDataTransferWizard.CommunicationTypeEnum.GetConfig, e.NetworkScales)
+            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.GetAssetDetails
+                Using frmTransferWizard As New DialogDataTransferWizard(DialogDataTransferWizard.CommunicationTypeEnum.AssetDetails, e.NetworkScales)
                     frmTransferWizard.ShowDialog(frmJob)
                     'Get results from modal leaving function
                     CommsStatus = frmTransferWizard.CommunicationsStatus
@@ -355,7 +355,7 @@ Module Globals
             ' The licence check runs before any wizard opens. SuccessfulCommunications is set to
             ' False before the throw, so a caller that catches the exception still sees a failed
             ' result through the ByRef argument.
-            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.UploadAll, Database.CommunicationsEventArgs.CommunicationTypeEnum.UploadChanges
+            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.Send, Database.CommunicationsEventArgs.CommunicationTypeEnum.SendChanges
                 'Validate this functionality
                 If Not GalleNix.GlobalLicenseDetails.IsDataDownloadAllowed(CurrentProject.Scale) Then
                     e.SuccessfulCommunications = False
@@ -363,7 +363,7 @@ Module Globals
                 End If
 
                 Dim CommType As DialogDataTransferWizard.CommunicationTypeEnum
-                If e.CommunicationType = Database.CommunicationsEventArgs.CommunicationTypeEnum.UploadAll Then
+                If e.CommunicationType = Database.CommunicationsEventArgs.CommunicationTypeEnum.Send Then
                     CommType = DialogDataTransferWizard.CommunicationTypeEnum.Send
                 Else
                     CommType = DialogDataTransferWizard.CommunicationTypeEnum.SendChanges
@@ -381,7 +381,7 @@ Module Globals
                     'Get results from modal leaving function
                     CommsStatus = frmTransferWizard.CommunicationsStatus
                 End Using
-            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.CollectLogs
+            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.CollectEventLogs
                 Using frmTransferWizard As New DialogDataTransferWizard(DialogDataTransferWizard.CommunicationTypeEnum.CollectEventLogs)
                     frmTransferWizard.ShowDialog(frmJob)
                     'Get results from modal leaving function
@@ -393,7 +393,7 @@ Module Globals
                     'Get results from modal leaving function
                     CommsStatus = frmTransferWizard.CommunicationsStatus
                 End Using
-            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.[Get]
+            Case Database.CommunicationsEventArgs.CommunicationTypeEnum.Recieve
                 Using frmTransferWizard As New DialogDataTransferWizard(DialogDataTransferWizard.CommunicationTypeEnum.Receive)
                     frmTransferWizard.ShowDialog(frmJob)
                     'Get results from modal leaving function

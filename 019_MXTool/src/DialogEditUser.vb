@@ -1,0 +1,40 @@
+''' <summary>
+''' Edits one user's name and password; OK saves.
+''' </summary>
+Public Class DialogEditUser
+    Inherits Form
+
+    Private ReadOnly m_User As USER
+    Private ReadOnly m_Name As New TextBox With {.Width = 200}
+    Private ReadOnly m_Password As New TextBox With {.Width = 200, .UseSystemPasswordChar = True}
+
+    Public Sub New(ByVal UserToEdit As USER)
+        m_User = UserToEdit
+        Text = Localisation.Translate.GetScreenText("Edit User") & " - " & m_User.ID
+        FormBorderStyle = FormBorderStyle.FixedDialog
+        StartPosition = FormStartPosition.CenterParent
+        Size = New Size(340, 170)
+        Dim Layout As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2}
+        Layout.Controls.Add(New Label With {.Text = Localisation.Translate.GetScreenText("Name"), .AutoSize = True})
+        Layout.Controls.Add(m_Name)
+        Layout.Controls.Add(New Label With {.Text = Localisation.Translate.GetScreenText("Password"), .AutoSize = True})
+        Layout.Controls.Add(m_Password)
+        Dim Button_OK As New Button With {.Text = Localisation.Translate.GetScreenText("OK"), .DialogResult = DialogResult.OK}
+        Dim Button_Cancel As New Button With {.Text = Localisation.Translate.GetScreenText("Cancel"), .DialogResult = DialogResult.Cancel}
+        Layout.Controls.Add(Button_OK)
+        Layout.Controls.Add(Button_Cancel)
+        Controls.Add(Layout)
+        AcceptButton = Button_OK
+        CancelButton = Button_Cancel
+        AddHandler Button_OK.Click, AddressOf Save
+        m_Name.Text = m_User.NAME
+        m_Password.Text = m_User.PASSWORD
+    End Sub
+
+    Private Sub Save(sender As Object, e As EventArgs)
+        m_User.NAME = m_Name.Text
+        m_User.PASSWORD = m_Password.Text
+        SQLCEDatabaseFunctions.DB1Context.SaveChanges()
+    End Sub
+
+End Class
