@@ -437,6 +437,7 @@ Partial Public Class MXDatabase
                         KeyboardMediaIDs = Nothing
                     End If
 
+                    MediaTable.SetMediaUsageForUsedMedia(LabelMediaIDs, KeyboardMediaIDs)
                     SaveDataToSQLDatabase()
                 End If
 

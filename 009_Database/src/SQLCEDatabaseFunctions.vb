@@ -213,7 +213,7 @@ Partial Public Class SQLCEDatabaseFunctions
         m_Logger.Debug("Running the upgrade script")
 
         Dim updateSchemaFile As String = Globals.ApplicationLocation + "\Resources\Database Scripts\Schema\MXBCommsUpgradeSchemaScript.sql"
-        ProcessCommandsFromFile(updateSchemaFile, ConnectionStringDataDB, STR_MXBCOMMS)
+        ProcessCommandsFromFile(updateSchemaFile, ConnectionStringCommDB, STR_MXBCOMMS)
     End Sub
 
     Private Shared Sub ProcessCommandsFromFile(ByVal Filename As String, ByVal ConnString As String, ByVal DBName As String)
