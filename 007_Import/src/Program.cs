@@ -60,6 +60,7 @@ namespace Import
         var directort = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
         Translate.Initialise(Path.Combine(directort, "Language"), "English");
 
+        EntityFrameworkResources.ResourceResolver.Register();
         Database.Common.Init();
         MXSettings.RefreshSettings();
 
