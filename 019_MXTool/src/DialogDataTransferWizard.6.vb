@@ -369,7 +369,7 @@ Partial Public Class DialogDataTransferWizard
                                     vbCrLf, _
                                     String.Join(vbCrLf, JustSecurityTables))
             ' Only Yes adds the reboot. No sends the tables without one.
-            If Common.ShowMessage(Message, _
+            If GalleNix.Common.ShowMessage(Message, _
                                   Translate.GetScreenText("Reboot"), _
                                   MessageBoxButtons.YesNo, _
                                   MessageBoxIcon.Question, _

@@ -122,7 +122,7 @@ Partial Public Class DialogPreferences
         ' stay in the enum's order. The level is only reapplied when it differs from the value
         ' captured at open.
         If ComboBoxEdit_LoggingLevel.SelectedIndex <> m_PreviousLoggingLevel Then
-          Common.SetLoggingLevel(CType(ComboBoxEdit_LoggingLevel.SelectedIndex, Common.Log4NetLoggingLevelEnum))
+          GalleNix.Common.SetLoggingLevel(CType(ComboBoxEdit_LoggingLevel.SelectedIndex, Common.Log4NetLoggingLevelEnum))
         End If
 
         ' The language is not switched live. The user is only told to restart.
@@ -444,21 +444,21 @@ Partial Public Class DialogPreferences
       If ComboBoxEdit_EmailType.EditValue = "Exchange" Then
 
         If EmailSender.SendTestExchangeMail() Then
-          Common.ShowMessage(Translate.GetScreenText("An outlook email window should now be displayed. Please enter your own email address and click send. If you have receive an email with the subject 'Test email from MXBusiness' then the application is configured correctly."), "OK", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
+          GalleNix.Common.ShowMessage(Translate.GetScreenText("An outlook email window should now be displayed. Please enter your own email address and click send. If you have receive an email with the subject 'Test email from MXBusiness' then the application is configured correctly."), "OK", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
         End If
 
       ElseIf EmailSender.SentTestSMTPEmail(CStr(TextEdit_SMTPClient.EditValue), CStr(TextEdit_SMTPEmailAddress.EditValue), CheckEdit_Authenticate.Checked, CStr(TextEdit_UserName.EditValue), CStr(TextEdit_Password.EditValue), CheckEdit_SSL.Checked) Then
-        Common.ShowMessage(Translate.GetScreenText("Please check your inbox, if you have received an email with the subject 'Test email from MXBusiness' then the application is configured correctly."), "OK", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
+        GalleNix.Common.ShowMessage(Translate.GetScreenText("Please check your inbox, if you have received an email with the subject 'Test email from MXBusiness' then the application is configured correctly."), "OK", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
 
       End If
 
     Catch ex As Exception
       ' The wait dialog is hidden before the error is shown so that the error is not covered by
       ' it.
-      Common.SetDialogVisibility(formPleaseWait, False)
-      Common.ShowException(ex, Dialog_Exception, Me)
+      GalleNix.Common.SetDialogVisibility(formPleaseWait, False)
+      GalleNix.Common.ShowException(ex, Dialog_Exception, Me)
     Finally
-      Common.CloseDialog(formPleaseWait)
+      GalleNix.Common.CloseDialog(formPleaseWait)
     End Try
 
   End Sub

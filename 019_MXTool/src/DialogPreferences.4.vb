@@ -22,6 +22,7 @@ Partial Public Class DialogPreferences
             CheckEdit_Fade.EditValue = MXSettings.Gen_Fade
             CheckEdit_AllowCustom.EditValue = MXSettings.App_AllowDatabaseCustomisations
             CheckEdit_LoadDefaults.EditValue = MXSettings.App_LoadDefaultDataWhenConverting
+            CheckEdit_MXBProTrial.EditValue = My.Settings.App_AllowMXBProTrial
             ComboBoxEdit_LoggingLevel.SelectedIndex = MXSettings.App_LoggingLevel
 
             CheckEdit_IsPeer.EditValue = MXSettings.App_IsPeer
@@ -166,6 +167,7 @@ Partial Public Class DialogPreferences
 
         ' My.Settings is saved separately from MXSettings, which SaveSettings writes to the
         ' database.
+        My.Settings.App_AllowMXBProTrial = CBool(CheckEdit_MXBProTrial.EditValue)
         My.Settings.Save()
 
     End Sub
@@ -285,7 +287,7 @@ Partial Public Class DialogPreferences
     Private Sub HideEditors()
         Dim LI = License.CheckLicense2(False, "47", Application.ProductVersion, False) ' Set in MasterServer
         ' The trial-only layout item is hidden for every licence type except Trial.
-        If LI.LicenseType <> LicenseType.Trial Then
+        If LI.LicenseType <> LicenseTypeEnum.Trial Then
             LayoutControlItem_MXBProTrial.HideToCustomization()
         End If
     End Sub

@@ -177,11 +177,11 @@ Partial Public Class FormMain
             m_MXiExportOk = True
         Catch ex As Exception
             m_MXiExportOk = False
-            Common.SetDialogVisibility(StateObject.WaitDialog, False)
+            GalleNix.Common.SetDialogVisibility(StateObject.WaitDialog, False)
             m_Logger.Error(ex)
-            Common.ShowException(ex, Dialog_Exception, Me)
+            GalleNix.Common.ShowException(ex, Dialog_Exception, Me)
         Finally
-            Common.CloseDialog(StateObject.WaitDialog)
+            GalleNix.Common.CloseDialog(StateObject.WaitDialog)
         End Try
     End Sub
 

@@ -169,7 +169,7 @@ Partial Public Class FormMain
 			'Old style calls was causing an error. The pattern '\using DialogFirstRunWizard\FrmScaleSetup\FormMain\DialogFirstRunWizard\' would
 			'Mostly occurr couple of time per intialisation (if setup is run multiple times) Replaced the calls with the SetDialogVisibility instead
 			'of .Hide() and .Show()
-			Common.SetDialogVisibility(Form_Splash, False)
+			GalleNix.Common.SetDialogVisibility(Form_Splash, False)
 			' Using disposes the wizard as soon as it closes.
 			Using lDialog As New DialogFirstRunWizard
 				lDialog.ShowDialog(CType(Me, IWin32Window))
@@ -187,7 +187,7 @@ Partial Public Class FormMain
 
 			If lIsCancelled = False Then
 				' The splash is shown again only when startup continues.
-				Common.SetDialogVisibility(Form_Splash, True)
+				GalleNix.Common.SetDialogVisibility(Form_Splash, True)
 			End If
 
 		End If
@@ -204,7 +204,7 @@ Partial Public Class FormMain
 
 			' The splash is hidden before the project opens so it is not left over the main
 			' window.
-			Common.SetDialogVisibility(Form_Splash, False)
+			GalleNix.Common.SetDialogVisibility(Form_Splash, False)
 			OpenCurrentProject()
 
 			UpdateLicenseCount()

@@ -37,7 +37,7 @@ Partial Public Class FormMain
                 End Try
             End If
 
-            Common.CloseDialog(Form_Splash)
+            GalleNix.Common.CloseDialog(Form_Splash)
             ' After Dispose, Form_Splash cannot be shown again.
             Form_Splash.Dispose() 'want them to manually call the Splash "class"
             Activate()

@@ -241,7 +241,7 @@ Partial Public Class FormMain
             PauseAutoSaveTimer()
             If MXSettings.Comms_AutoDeleteCompleteJobs = True Then
                 SQLCEDatabaseFunctions.ClearJobHistory()
-                Common.DeleteAllBlobs()
+                GalleNix.Common.DeleteAllBlobs()
             End If
 
             ' Totals sync requests skip the settings refresh and the licence check.
@@ -353,7 +353,7 @@ Partial Public Class FormMain
                             projectCorrectionWizard.StartPosition = FormStartPosition.CenterScreen
                             projectCorrectionWizard.ShowInTaskbar = True
                         End If
-                        Common.ShowDialog(projectCorrectionWizard, Me)
+                        GalleNix.Common.ShowDialog(projectCorrectionWizard, Me)
                     End Using
                 Catch ex As Exception
                     m_Logger.Error(ex)
@@ -367,7 +367,7 @@ Partial Public Class FormMain
                     ' GetChangeData closes Dialog_Wait in its Finally, which ends the modal
                     ' ShowDialog below on both success and failure.
                     ThreadPool.QueueUserWorkItem(AddressOf GetChangeData, Dialog_Wait)
-                    Common.ShowDialog(Dialog_Wait, Me)
+                    GalleNix.Common.ShowDialog(Dialog_Wait, Me)
                 End Using
             End If
             SetUIEnableState(True)
@@ -403,14 +403,14 @@ Partial Public Class FormMain
 
         Catch ex As Exception
             'Execute on the UI thread passing the function, dialog and exception to be shown
-            Common.SetDialogVisibility(Dialog, False)
+            GalleNix.Common.SetDialogVisibility(Dialog, False)
             m_Logger.Error(ex)
-            Common.ShowException(ex, Dialog_Exception, GetCurrentModalDialog)
+            GalleNix.Common.ShowException(ex, Dialog_Exception, GetCurrentModalDialog)
         Finally
             MXDatabase.IsLoadingData = False
             ' Closing the dialog releases the ShowDialog call in OpenCurrentProject that is
             ' waiting on it.
-            Common.CloseDialog(Dialog)
+            GalleNix.Common.CloseDialog(Dialog)
         End Try
     End Sub
 
@@ -425,15 +425,15 @@ Partial Public Class FormMain
             stateObject.AddedCount = ChangeDataManagement.GenerateFullChangesFromIMDb(CurrentProject.Database)
         Catch ex As Exception
             'Execute on the UI thread passing the function, dialog and exception to be shown
-            Common.SetDialogVisibility(Dialog, False)
+            GalleNix.Common.SetDialogVisibility(Dialog, False)
             m_Logger.Error(ex)
             ' Lets the caller tell a failure apart from a successful run that added zero changes.
             stateObject.ExceptionOccurred = True
-            Common.ShowException(ex, Dialog_Exception, GetCurrentModalDialog)
+            GalleNix.Common.ShowException(ex, Dialog_Exception, GetCurrentModalDialog)
         Finally
             ' Cleared on every exit, including failure.
             MXDatabase.IsLoadingData = False
-            Common.CloseDialog(Dialog)
+            GalleNix.Common.CloseDialog(Dialog)
         End Try
     End Sub
 
@@ -447,12 +447,12 @@ Partial Public Class FormMain
 
         Catch ex As Exception
             'Execute on the UI thread passing the function, dialog and exception to be shown
-            Common.SetDialogVisibility(Dialog, False)
+            GalleNix.Common.SetDialogVisibility(Dialog, False)
             m_Logger.Error(ex)
-            Common.ShowException(ex, Dialog_Exception, GetCurrentModalDialog)
+            GalleNix.Common.ShowException(ex, Dialog_Exception, GetCurrentModalDialog)
         Finally
             MXDatabase.IsLoadingData = False
-            Common.CloseDialog(Dialog)
+            GalleNix.Common.CloseDialog(Dialog)
         End Try
     End Sub
 
@@ -486,13 +486,13 @@ Partial Public Class FormMain
                                               </meta_data>
 
                 'Get zip file name to save to
-                Common.SetDialogVisibility(Progress_Dialog, False)
+                GalleNix.Common.SetDialogVisibility(Progress_Dialog, False)
                 ReturnFileName = GetArchiveFilename()
                 ' Returning on cancel still runs the Finally, which deletes the temporary files
                 ' and closes the dialog. No message is shown because FileList is not empty.
                 If ReturnFileName Is Nothing Then Return False
-                Common.SetDialogVisibility(Progress_Dialog, True)
-                Common.SetWaitDialogCaption(Progress_Dialog, Translate.GetScreenText("Saving..."))
+                GalleNix.Common.SetDialogVisibility(Progress_Dialog, True)
+                GalleNix.Common.SetWaitDialogCaption(Progress_Dialog, Translate.GetScreenText("Saving..."))
 
                 Using oZipFile As ZipFile = New ZipFile(ReturnFileName)
                     oZipFile.CompressionLevel = Ionic.Zlib.CompressionLevel.BestCompression
@@ -548,10 +548,10 @@ Partial Public Class FormMain
             Catch ex As Exception
                 m_Logger.Error(ex)
             End Try
-            Common.CloseDialog(Progress_Dialog)
+            GalleNix.Common.CloseDialog(Progress_Dialog)
             If bDisplayMsg Then
                 If Result Then
-                    Dim result1 As DialogResult = Common.ShowMessage(
+                    Dim result1 As DialogResult = GalleNix.Common.ShowMessage(
                         String.Format(Translate.GetScreenText("Totals archived to {0}. Do you want to open a Windows Explorer window to the file?"), ReturnFileName), Translate.GetScreenText("Archive Totals"), MessageBoxButtons.YesNo,
                         MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
                     If result1 = DialogResult.Yes Then
@@ -560,7 +560,7 @@ Partial Public Class FormMain
                 Else
                     If FileList IsNot Nothing Then
                         If FileList.Count = 0 Then
-                            Common.ShowMessage(Translate.GetScreenText("There are no totals to Archive."),
+                            GalleNix.Common.ShowMessage(Translate.GetScreenText("There are no totals to Archive."),
                                         Translate.GetScreenText("Archive Totals"), MessageBoxButtons.OK, MessageBoxIcon.Information,
                                         MessageBoxDefaultButton.Button1, Me)
                         End If

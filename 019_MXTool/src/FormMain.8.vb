@@ -63,7 +63,7 @@ Partial Public Class FormMain
                     Else
                         If Directory.GetFiles(ExportLocation).Length > 0 Then
                             SetDialogVisibility(Pbc, False)
-                            Dim Result As DialogResult = Common.ShowMessage(Translate.GetScreenText("The target location is not empty, existing files will be overwritten. Do you want to continue?"), Translate.GetScreenText("Confirm"),
+                            Dim Result As DialogResult = GalleNix.Common.ShowMessage(Translate.GetScreenText("The target location is not empty, existing files will be overwritten. Do you want to continue?"), Translate.GetScreenText("Confirm"),
                                                                 MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2, Me)
                             If Result <> Windows.Forms.DialogResult.Yes Then
                                 Return False
@@ -125,17 +125,17 @@ Partial Public Class FormMain
             ' in the date range.
             If CompletedSuccessfully AndAlso TmpFiles IsNot Nothing Then
                 If TmpFiles.Count = 0 Then
-                    Common.ShowMessage(Translate.GetScreenText("There are no totals to export."), Translate.GetScreenText("Export Totals"), MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
+                    GalleNix.Common.ShowMessage(Translate.GetScreenText("There are no totals to export."), Translate.GetScreenText("Export Totals"), MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
                 Else
                     Dim Result As DialogResult
                     If ExportType = DataProcessorBase.ExportTypeEnum.Text Then
-                        Result = Common.ShowMessage(String.Format(Translate.GetScreenText("Totals exported to {0}. Do you want to open a Windows Explorer window to the files?"), ExportLocation), Translate.GetScreenText("Export Totals"),
+                        Result = GalleNix.Common.ShowMessage(String.Format(Translate.GetScreenText("Totals exported to {0}. Do you want to open a Windows Explorer window to the files?"), ExportLocation), Translate.GetScreenText("Export Totals"),
                                          MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
                         If Result = Windows.Forms.DialogResult.Yes Then
                             ShowInExplorer(ExportLocation, False)
                         End If
                     ElseIf ExportType = DataProcessorBase.ExportTypeEnum.Excel Then
-                        Result = Common.ShowMessage(String.Format(Translate.GetScreenText("Totals exported to {0}. Do you want to open the spreadsheet?"), ExportLocation), Translate.GetScreenText("Export Totals"),
+                        Result = GalleNix.Common.ShowMessage(String.Format(Translate.GetScreenText("Totals exported to {0}. Do you want to open the spreadsheet?"), ExportLocation), Translate.GetScreenText("Export Totals"),
                                          MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
                         If Result = Windows.Forms.DialogResult.Yes Then
                             Try
@@ -146,7 +146,7 @@ Partial Public Class FormMain
                                 ' Win32 error 2 is "file not found", raised here when no "Excel"
                                 ' executable can be located.
                                 If ex.NativeErrorCode = 2 Then
-                                    Common.ShowMessage(Translate.GetScreenText("Spreadsheet cannot be opened as Microsoft Excel is not installed."), "MXBusiness", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, Me)
+                                    GalleNix.Common.ShowMessage(Translate.GetScreenText("Spreadsheet cannot be opened as Microsoft Excel is not installed."), "MXBusiness", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, Me)
                                 Else
                                     m_Logger.Error(ex)
                                     Dialog_Exception.ShowDialog(ex)
@@ -232,7 +232,7 @@ Restart:
 
             SetDialogVisibility(Pbc, False)
             If ExistingTotalsExceptions.Count = 0 Then
-                Common.ShowMessage(Translate.GetScreenText("Totals restored."), Translate.GetScreenText("Restore Totals"), MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
+                GalleNix.Common.ShowMessage(Translate.GetScreenText("Totals restored."), Translate.GetScreenText("Restore Totals"), MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
             Else
                 Dim ExceptionString As New StringBuilder
                 ExceptionString.AppendLine(Translate.GetScreenText("Totals have not been imported as some tables contain data in the date range being imported. You must first archive the data (within the date range shown below)."))
@@ -242,7 +242,7 @@ Restart:
                 ExceptionString.AppendLine("")
                 ExceptionString.AppendLine(Translate.GetScreenText("Do you want to archive the conflicting data and try again?"))
                 SetDialogVisibility(Pbc, False)
-                Dim Result As DialogResult = Common.ShowMessage(ExceptionString.ToString, Translate.GetScreenText("Restore Failed"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Me)
+                Dim Result As DialogResult = GalleNix.Common.ShowMessage(ExceptionString.ToString, Translate.GetScreenText("Restore Failed"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Me)
                 ' Any answer other than Yes leaves the tables untouched; Finally still removes the
                 ' extracted files and closes the dialog.
                 If Result <> Windows.Forms.DialogResult.Yes Then Exit Sub
@@ -258,11 +258,11 @@ Restart:
         Catch exTotals As Database.TotalsExistException
             m_Logger.Error(exTotals)
             SetDialogVisibility(Pbc, False)
-            Common.ShowMessage(exTotals.Message, Translate.GetScreenText("Existing Totals"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, Me)
+            GalleNix.Common.ShowMessage(exTotals.Message, Translate.GetScreenText("Existing Totals"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, Me)
         Catch ex As Exception
             m_Logger.Error(ex)
             SetDialogVisibility(Pbc, False)
-            Common.ShowException(ex, Dialog_Exception, Me)
+            GalleNix.Common.ShowException(ex, Dialog_Exception, Me)
         Finally
             Try
                 If Directory.Exists(TmpDirectory) Then Directory.Delete(TmpDirectory, True)

@@ -130,7 +130,7 @@ Public Class MXSchedulerWSInterface
             Loop
 
         Finally
-            Common.CloseDialog(GetGlobalMutexThreadState.WaitDialog)
+            GalleNix.Common.CloseDialog(GetGlobalMutexThreadState.WaitDialog)
 
         End Try
     End Sub
@@ -151,7 +151,7 @@ Public Class MXSchedulerWSInterface
             GetGlobalMutexThreadState.IsMutexOurs = False
             GetGlobalMutexThreadState.ThrowableException = Nothing
 
-            m_Mutex = Common.GetGlobalMutex(0)
+            m_Mutex = GalleNix.Common.GetGlobalMutex(0)
 
             'Signal that this thread should carry on, as we own the mutex
             GetGlobalMutexThreadState.IsMutexOurs = True
@@ -254,12 +254,12 @@ Public Class MXSchedulerWSInterface
                     Monitor.Exit(m_ExecuteTaskLock)
                 End Try
             Else
-                Common.ShowMessage("A previously executed task is currently running please wait for that to complete before trying again", "Already running", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Form.ActiveForm)
+                GalleNix.Common.ShowMessage("A previously executed task is currently running please wait for that to complete before trying again", "Already running", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Form.ActiveForm)
             End If
 
         Catch ex As Exception
             m_Logger.Error(ex)
-            Common.ShowException(ex, Globals.Dialog_Exception, Form.ActiveForm)
+            GalleNix.Common.ShowException(ex, Globals.Dialog_Exception, Form.ActiveForm)
 
         End Try
 

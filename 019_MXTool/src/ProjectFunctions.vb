@@ -175,11 +175,11 @@ Public Class ProjectFunctions
         Catch ex As Exception
             m_ProjectCreated = False
             ' Hide the wait dialog first so the exception dialog is not hidden behind it.
-            Common.SetDialogVisibility(state.WaitDialog, False)
+            GalleNix.Common.SetDialogVisibility(state.WaitDialog, False)
             m_Logger.Debug(ex)
             Dialog_Exception.ShowDialog(ex, False, False)
         Finally
-            Common.CloseDialog(state.WaitDialog)
+            GalleNix.Common.CloseDialog(state.WaitDialog)
         End Try
 
     End Sub
@@ -491,12 +491,12 @@ Public Class ProjectFunctions
                 If ConvertDuringImport Then
                     ' Convert before the first Open so the project is opened only once, already in
                     ' the target type and version.
-                    Common.SetWaitDialogCaption(DlgWait, Translate.GetScreenText("Converting..."))
+                    GalleNix.Common.SetWaitDialogCaption(DlgWait, Translate.GetScreenText("Converting..."))
                     Projects.ConvertProject(CurrentProject, ScaleType, ScaleVersion, False)
                 End If
 
                 'All networked scales will be added to the project automatically
-                Common.SetWaitDialogCaption(DlgWait, Translate.GetScreenText("Loading..."))
+                GalleNix.Common.SetWaitDialogCaption(DlgWait, Translate.GetScreenText("Loading..."))
                 CurrentProject.Open(False)
 
 
@@ -622,7 +622,7 @@ Public Class ProjectFunctions
                 ' the size of the media once unpacked.
                 TotalRemoved += entry.CompressedSize
 
-                m_Logger.TraceFormat("  Size - {0} : Removed - {1}", Common.GetFormattedBytesSize(entry.CompressedSize), entry.FileName)
+                m_Logger.TraceFormat("  Size - {0} : Removed - {1}", GalleNix.Common.GetFormattedBytesSize(entry.CompressedSize), entry.FileName)
             Next
 
             'Save the temp copy without the media files
@@ -630,7 +630,7 @@ Public Class ProjectFunctions
 
         End Using
 
-        m_Logger.DebugFormat("Total removed - {0} Bytes", Common.GetFormattedBytesSize(TotalRemoved))
+        m_Logger.DebugFormat("Total removed - {0} Bytes", GalleNix.Common.GetFormattedBytesSize(TotalRemoved))
 
 
         ' The caller owns the temp copy and must delete it when finished.

@@ -450,7 +450,7 @@ Public Class Projects
         Catch ex As Exception
             ConversionBase.LogConversionException("General", ex, ConversionProblems, "General")
             overallConversionResult = ConversionBase.andConversionResult(overallConversionResult, ConversionBase.conversionResult.PostConversionFileHandlingFailed)
-            Common.ShowException(ex, Dialog_Exception, GetCurrentModalDialog)
+            GalleNix.Common.ShowException(ex, Dialog_Exception, GetCurrentModalDialog)
         Finally
             If reportSummaryFileName IsNot Nothing Then
                 ' We check error conditions here, but only dump problems if there were any.
