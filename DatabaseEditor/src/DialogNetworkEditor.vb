@@ -103,6 +103,9 @@ Partial Public Class DialogNetworkEditor
             If NS.InternalMachineID = 0 Then NS.InternalMachineID = 1
             If NS.PhysicalMachineID = 0 Then NS.PhysicalMachineID = NS.InternalMachineID
             If String.IsNullOrEmpty(NS.ScaleDescription) Then NS.ScaleDescription = NS.ScaleAddress
+            ' The platform names the type: platform "XM" is type "XM SERIES".
+            If String.IsNullOrEmpty(NS.Platform) Then NS.Platform = NS.NetworkType.ToUpperInvariant().Replace(" SERIES", "")
+            If String.IsNullOrEmpty(NS.ScaleVersion) Then NS.ScaleVersion = NS.NetworkVersion
             SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(NS, IsFromScan, Common.DB)
         Next
         LoadTree()
