@@ -23,7 +23,14 @@ namespace JobManager
         private const String FIELDS = "FIELDS";
         private const String RESPONSE = "RESPONSE";
 
-        internal static DialogException Dialog_Exception;
+        private static DialogException m_DialogException;
+
+        // Created on first use (by the dialogs' error handlers) when no host has called Init.
+        internal static DialogException Dialog_Exception
+        {
+            get { return m_DialogException ?? (m_DialogException = new DialogException()); }
+            private set { m_DialogException = value; }
+        }
 
         public delegate Database_Editor.ConversionBase.conversionResult convertProjectFunctionPtr(BackgroundWorker worker, Database.IProject projectToConvert, String targetScaleType, String targetVersion);
 
@@ -50,7 +57,7 @@ namespace JobManager
             {
                 // One file per batch, named by its ID, under the Blobs folder of the application
                 // data folder.
-                String fullpath = String.Format("{0}\\Blobs\\{1}", IniFile.GetAppDataFolder(), key);
+                String fullpath = Path.Combine(IniFile.GetAppDataFolder(), "Blobs", key.ToString());
                 
                 streams[key] = new Stream(key, fullpath);
             }
@@ -92,7 +99,7 @@ namespace JobManager
                 streams.Remove(key);
             }
 
-            String fullpath = String.Format("{0}\\Blobs\\{1}", IniFile.GetAppDataFolder(), key);
+            String fullpath = Path.Combine(IniFile.GetAppDataFolder(), "Blobs", key.ToString());
             
             File.Delete(fullpath);
         }

@@ -82,7 +82,7 @@ namespace JobManager
         /// </summary>
         public void ProcessResponse(long batchId, ref object userStateData, string shortTableName, Response Response)
         {
-            Driver.CommunicationsStatusEnum Status = Driver.CommunicationsStatusEnum.Success;
+            Driver.CommunicationsStatusEnum Status = Driver.CommunicationsStatusEnum.Ok;
             if (null != Response)
             {
                 foreach (ResponseRecord Record in Response.Records)
@@ -107,10 +107,10 @@ namespace JobManager
                     case "DKYB":
                         // Only key designs carry the network ID, because only they write IDs back
                         // to the MACH table.
-                        ImportDesigns(cbStateData.project, ref record, ref status, ICapabilityFile.CapabilityType.Keys, cbStateData.NetworkID);
+                        ImportDesigns(cbStateData.project, ref record, ref status, ICapabilityFile.CapabilityType.Keyboard, cbStateData.NetworkID);
                         break;
                     case "LFMT":
-                        ImportDesigns(cbStateData.project, ref record, ref status, ICapabilityFile.CapabilityType.Legends);
+                        ImportDesigns(cbStateData.project, ref record, ref status, ICapabilityFile.CapabilityType.Label);
                         break;
                     case "MEDIA":
                         ImportMedia(cbStateData.project, ref record, ref status);
@@ -150,7 +150,7 @@ namespace JobManager
                         // column.
                         project.ReplaceDesign(Field.Value, type, ref k, ref d);
                         //for keys we need to return the DKYB column value and NOT the DKYB.KDIDD value like we do for legends
-                        if (type == ICapabilityFile.CapabilityType.Keys && networkID > 0 && machineID.HasValue)
+                        if (type == ICapabilityFile.CapabilityType.Keyboard && networkID > 0 && machineID.HasValue)
                         {
                             switch (project.Scale.ToUpperInvariant())
                             {
@@ -259,13 +259,13 @@ namespace JobManager
                             EnsurePlainFileName(MediaFilename + RecordMap["MFE"]);
                             switch (Database.MXTable.GetMediaTypeFromFileExtension(Path.GetExtension(RecordMap["MFE"].ToString())))
                             {
-                                case Database.GalrorenCol.MediaTypeEnum.Image:
+                                case Database.GalrorenCol.MediaTypeEnum.picture:
                                     MediaFilePath = project.Location + @"\Data\Media\Images";
                                     break;
-                                case Database.GalrorenCol.MediaTypeEnum.Video:
+                                case Database.GalrorenCol.MediaTypeEnum.movie:
                                     MediaFilePath = project.Location + @"\Data\Media\Videos";
                                     break;
-                                case Database.GalrorenCol.MediaTypeEnum.Sound:
+                                case Database.GalrorenCol.MediaTypeEnum.sound:
                                     MediaFilePath = project.Location + @"\Data\Media\Sounds";
                                     break;
                                 default:
@@ -296,7 +296,7 @@ namespace JobManager
                     File.Delete(MediaFilePath);
                 }
                 File.Move(Filename, MediaFilePath);
-                Common.SetFileAccessPermisions(MediaFilePath);
+                GalleNix.Common.SetFileAccessPermisions(MediaFilePath);
                 // The table stores the final path, not the temporary driver path.
                 RecordMap["MSFNAME"] = MediaFilePath;
                 try
@@ -306,7 +306,7 @@ namespace JobManager
                 catch (Exception ex)
                 {
                     m_Logger.Error(ex);
-                    status = Driver.CommunicationsStatusEnum.CommsFail;
+                    status = Driver.CommunicationsStatusEnum.Errors;
                     Driver.addExceptionInfoToResponse(ResponseRecord, Driver.ExceptionLocationEnum.JobManager_dlBarcodeConversion, ex);
                 }
             }
@@ -442,7 +442,7 @@ namespace JobManager
                 catch (Exception ex)
                 {
                     m_Logger.Error(ex);
-                    status = Driver.CommunicationsStatusEnum.CommsFail;
+                    status = Driver.CommunicationsStatusEnum.Errors;
                     Driver.addExceptionInfoToResponse(ResponseRecord, Driver.ExceptionLocationEnum.JobManager_dlBarcodeConversion, ex);
                 }
             }
@@ -526,7 +526,7 @@ namespace JobManager
                             // Reparsing normalises the result. Any failure here is reported
                             // through ConvertStatus, and the caller turns that into an exception.
                             var Barcode = new Database_Editor.Barcode(ConvertedBarcode, Database_Editor.Barcode.BarcodeTypeEnum.IMlike, ref Imdb);
-                            ConvertedBarcode = Barcode.ToString;
+                            ConvertedBarcode = Barcode.ToString();
 
                             m_Logger.Debug("Corrected barcode = " + ConvertedBarcode);
                         }
@@ -603,7 +603,7 @@ namespace JobManager
             catch (Exception ex)
             {
                 m_Logger.Error("Exception occurred when attempting to create default operator role records", ex);
-                status = Driver.CommunicationsStatusEnum.CommsFail;
+                status = Driver.CommunicationsStatusEnum.Errors;
                 Driver.addExceptionInfoToResponse(responseRecord, Driver.ExceptionLocationEnum.JobManager_dlBarcodeConversion, new Exception(Translate.GetScreenText("Failed to create default operator records"), ex));
             }
         }

@@ -15,9 +15,7 @@ using JobManager.DB;
 using GalleNix;
 using System.Data.Common;
 using System.Diagnostics;
-using Database.ClientSettings.XM;
 using System.Data.Entity;
-using Database.ClientSettings;
 
 namespace JobManager
 {
@@ -381,7 +379,7 @@ namespace JobManager
         private static DB.BATCH BuildBatch(MXBCommsEntities context, ref DB.JOB job, ref MXDatabase imdb, List<string> selectedTableNames, CommunicationsTypeEnum communicationsType, Database.NetworkScale networkScale)
         {
             m_Logger.DebugFormat("Building batch for scale {0} {1}", networkScale.NetworkID, networkScale.ScaleAddressWithPort);
-            networkScale.LogObjectProperties();
+            GalleNix.Common.LogObjectProperties(networkScale);
 
             var overWriteScaleData = false;
             // Only Send follows the user setting. Restore always overwrites, and every other type
@@ -718,23 +716,23 @@ namespace JobManager
             switch (communicationsType)
             {
                 case CommunicationsTypeEnum.SetDateAndTime:
-                    return new Table(STR_DateAndTime, STR_DT, Table.TableActionEnum.Write);
+                    return new Table(STR_DateAndTime, STR_DT, Table.TableActionEnum.Send);
                 case CommunicationsTypeEnum.CollectEventLogs:
                     return new Table("ELR", "ELR", Table.TableActionEnum.ReadOne);
                 case CommunicationsTypeEnum.CollectTotals:
-                    return new Table(STR_AllTotals, STR_ALLTOT, Table.TableActionEnum.Total);
+                    return new Table(STR_AllTotals, STR_ALLTOT, Table.TableActionEnum.ReadAndDelete);
                 case CommunicationsTypeEnum.DeleteItemFile:
                     return new Table("PLU", "PLU", Table.TableActionEnum.Delete);
                 case CommunicationsTypeEnum.DetectScale:
                     return new Table("PING1", "PING1", Table.TableActionEnum.ReadOne);
                 case CommunicationsTypeEnum.GetSystemLogs:
-                    return new Table(STR_DiagnosticLogs, STR_DIAG, Table.TableActionEnum.ReadAll);
+                    return new Table(STR_DiagnosticLogs, STR_DIAG, Table.TableActionEnum.Read);
                 case CommunicationsTypeEnum.RebootWarm:
                 case CommunicationsTypeEnum.RebootCold:
                 case CommunicationsTypeEnum.RebootFactory:
-                    return new Table(STR_Reboot, STR_REB, Table.TableActionEnum.Write);
+                    return new Table(STR_Reboot, STR_REB, Table.TableActionEnum.Send);
                 case CommunicationsTypeEnum.GetAssetDetails:
-                    return new Table(STR_AssetInformation, STR_ASSET, Table.TableActionEnum.ReadAll);
+                    return new Table(STR_AssetInformation, STR_ASSET, Table.TableActionEnum.Read);
                 default:
                     throw new ApplicationException("Unsupported function type!");
             }
@@ -764,10 +762,10 @@ namespace JobManager
             m_Logger.Trace("Generating MXAPI Configuration instruction");
 
             //MXAPI Configuration
-            var table1 = new Table(Translate.GetScreenText(STR_MXAPI_Configuration), STR_MXAPICONFIG, Table.TableActionEnum.Write);
+            var table1 = new Table(Translate.GetScreenText(STR_MXAPI_Configuration), STR_MXAPICONFIG, Table.TableActionEnum.Send);
 
             //add fields
-            var instruction1 = new Instruction(Table.TableActionEnum.Write);
+            var instruction1 = new Instruction(Table.TableActionEnum.Send);
             if (MXSettings.Comms_DriverDebugEnabled)
             {
                 // Session logging, the audit buffer size and, at ALWAYS level, CLOB logging are
@@ -820,8 +818,8 @@ namespace JobManager
             m_Logger.Trace("Generating totals collection instructions");
 
             //GroupTotals
-            Instruction instruction1 = new Instruction(Table.TableActionEnum.Write);
-            instruction1.Fields.Add(new Field(STR_TOTSPD, STR_TOTALS_PERIOD_TWO, Field.FieldTypeEnum.Int8));
+            Instruction instruction1 = new Instruction(Table.TableActionEnum.Send);
+            instruction1.Fields.Add(new Field(STR_TOTSPD, STR_TOTALS_PERIOD_TWO, Field.FieldTypeEnum.Normal));
 
             AddInstructionToBatch(scaleCommsParameters, ref batch, table, instruction1);
         }
@@ -842,10 +840,10 @@ namespace JobManager
                 foreach (var logID in logIDs)
                 {
                     //DiagnosticLogs
-                    Instruction instruction1 = new Instruction(Table.TableActionEnum.ReadAll);
+                    Instruction instruction1 = new Instruction(Table.TableActionEnum.Read);
 
-                    instruction1.Fields.Add(new Field("DLRC", logID.ToString(), Field.FieldTypeEnum.Int8));
-                    instruction1.Fields.Add(new Field("LFE", "100", Field.FieldTypeEnum.Int8));
+                    instruction1.Fields.Add(new Field("DLRC", logID.ToString(), Field.FieldTypeEnum.Normal));
+                    instruction1.Fields.Add(new Field("LFE", "100", Field.FieldTypeEnum.Normal));
 
                     AddInstructionToBatch(scaleCommsParameters, ref batch, table, instruction1);
                 }
@@ -857,7 +855,7 @@ namespace JobManager
             m_Logger.Trace("Generating delete item file instructions");
 
             Instruction instruction1 = new Instruction(Table.TableActionEnum.Delete);
-            instruction1.Fields.Add(new Field("MX Dummy Field", "", Field.FieldTypeEnum.Int8));
+            instruction1.Fields.Add(new Field("MX Dummy Field", "", Field.FieldTypeEnum.Normal));
 
             AddInstructionToBatch(scaleCommsParameters, ref batch, table, instruction1);
         }
@@ -867,7 +865,7 @@ namespace JobManager
             m_Logger.Trace("Generating reboot instructions");
 
             //Reboot
-            Instruction instruction1 = new Instruction(new Field(STR_RT, ((int)rebootType).ToString(), Field.FieldTypeEnum.Int8), Table.TableActionEnum.Write);
+            Instruction instruction1 = new Instruction(new Field(STR_RT, ((int)rebootType).ToString(), Field.FieldTypeEnum.Normal), Table.TableActionEnum.Send);
 
             AddInstructionToBatch(scaleCommsParameters, ref batch, table, instruction1);
         }
@@ -877,10 +875,10 @@ namespace JobManager
             m_Logger.Trace("Generating set date and time instructions");
 
             //SetDateAndTime
-            Instruction instruction1 = new Instruction(Table.TableActionEnum.Write);
+            Instruction instruction1 = new Instruction(Table.TableActionEnum.Send);
             // The date written here is fixed, not the current time.
             DateTime date = new DateTime(2014, 1, 1, 0, 0, 0);
-            instruction1.Fields.Add(new Field(STR_DT, date.ToString("yyyy-MM-dd HH:mm:ss"), Field.FieldTypeEnum.Int8));
+            instruction1.Fields.Add(new Field(STR_DT, date.ToString("yyyy-MM-dd HH:mm:ss"), Field.FieldTypeEnum.Normal));
 
             AddInstructionToBatch(scaleCommsParameters, ref batch, table, instruction1);
         }
@@ -890,7 +888,7 @@ namespace JobManager
             m_Logger.Trace("Generating get asset details instructions");
 
             //GetAssetDetails
-            Instruction instruction1 = new Instruction(Table.TableActionEnum.ReadAll);
+            Instruction instruction1 = new Instruction(Table.TableActionEnum.Read);
 
             AddInstructionToBatch(scaleCommsParameters, ref batch, table, instruction1);
         }
@@ -1031,7 +1029,7 @@ namespace JobManager
                         changedRows = FilterProducts(networkScale, mxTable, changedRows);
                         changedRows = FilterLabels(networkScale, mxTable, changedRows);
 
-                        commsTable = new Table(networkScale, scaleCommsParameters, mxTable, changedRows, Table.TableActionEnum.Write, forcedRecordIds, true);
+                        commsTable = new Table(networkScale, scaleCommsParameters, mxTable, changedRows, Table.TableActionEnum.Send, forcedRecordIds, true);
                     }
                     else if (communicationsType == CommunicationsTypeEnum.Receive)
                     {
@@ -1048,7 +1046,7 @@ namespace JobManager
 
                         // Send passes true for the last flag and Restore passes false. The flag is
                         // otherwise always true, except here for Restore.
-                        commsTable = new Table(networkScale, scaleCommsParameters, mxTable, changedRows, Table.TableActionEnum.Write, forcedRecordIds, CommunicationsTypeEnum.Send == communicationsType);
+                        commsTable = new Table(networkScale, scaleCommsParameters, mxTable, changedRows, Table.TableActionEnum.Send, forcedRecordIds, CommunicationsTypeEnum.Send == communicationsType);
                     }
 
                     if (commsTable != null)
@@ -1312,7 +1310,7 @@ namespace JobManager
                     0,
                     MXSettings.Comms_OverwriteScaleData,
                     true,
-                    NetworkScale.ScaleUsageEnum.Standard,
+                    NetworkScale.ScaleUsageEnum.StandAlone,
                     null,
                     false,
                     null,
@@ -1397,7 +1395,7 @@ namespace JobManager
                     var networkScale = new NetworkScale() { Enabled = true, NetworkID = scaleCommsParameters.NetworkID, NetworkType = scaleCommsParameters.ScaleType, NetworkVersion = scaleCommsParameters.ScalePhase };
 
                     IQueryable<DataRow> changedRows = table.Rows.Cast<DataRow>().AsQueryable();
-                    Table commsTable = new Table(networkScale, scaleCommsParameters, table, changedRows, Table.TableActionEnum.Write, null, true);
+                    Table commsTable = new Table(networkScale, scaleCommsParameters, table, changedRows, Table.TableActionEnum.Send, null, true);
 
                     foreach (var instruction in commsTable.Instructions)
                     {

@@ -11,7 +11,6 @@ using System.Windows;
 using Database;
 
 using GalleNix;
-using AssetScannerForm;
 using DevExpress.XtraTreeList;
 using static JobManager.JobProcessor;
 
@@ -666,16 +665,16 @@ namespace JobManager
                     projectInfo.Add("scale_phase", m_targetVersion);
 
                     INSTRUCTION convertInstruction = JobBuilder.AddInstructionToBatch(m_scale, ref batch, "Project",
-                        Table.TableActionEnum.UPDATE, projectInfo);
+                        Table.TableActionEnum.Update, projectInfo);
 
                     // set ProcessInProgress
-                    job.JOB_STATE = (int)JobProcessor.JobStateEnum.ProcessInProgress;
+                    job.JOB_STATE = (int)JobProcessor.JobStateEnum.Processing;
                     // The job is saved as ProcessInProgress before the conversion, so the database
                     // shows it as running while the conversion is under way.
                     db.SaveChanges();
                     #endregion
 
-                    Driver_Adapter.Driver.CommunicationsStatusEnum resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.INFORM;
+                    Driver_Adapter.Driver.CommunicationsStatusEnum resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Pending;
                     #region conversion hacky stuff
                     Dictionary<string, string> responseArrayValues = new Dictionary<string, string>();
                     var responseValues = new Dictionary<string, string>();
@@ -686,7 +685,7 @@ namespace JobManager
                         var targetScale = m_targetScaleType;
                         if (targetScale != "XT SERIES" && targetScale != "XM SERIES")
                         {
-                            resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.INFORM;
+                            resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Pending;
                             var msg = "The scale type is different to the project type. Project=" + m_projectToConvert.Scale +  " Scale=" + targetScale + ". Could not convert project.";
                             m_Logger.Error(msg + " scale=" + scaleAddress);
 
@@ -700,7 +699,7 @@ namespace JobManager
                     // counted as SUCCESS without calling the conversion function.
                     if (m_targetVersion == m_projectToConvert.Version)
                     {
-                        resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.SUCCESS;
+                        resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Ok;
                         var msg = "Skipping conversion of project, protocol version has not changed. version=" + m_projectToConvert.Version;
                         m_Logger.Info(msg + " scale=" + scaleAddress);
 
@@ -714,7 +713,7 @@ namespace JobManager
                     // no short text and no log data.
                     if (e.Cancel)
                     {
-                        resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.CANCELED;
+                        resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Cancelled;
                     }
                     else
                     {
@@ -737,7 +736,7 @@ namespace JobManager
                     // The job counts as cancelled if either the worker was cancelled or the result
                     // code says CANCELED.
                     e.Result = JobScaleComms.setDbJobStatus(job, batch, convertInstruction,
-                        (e.Cancel || Driver_Adapter.Driver.CommunicationsStatusEnum.CANCELED == resultErrorCodes), resultErrorCodes);
+                        (e.Cancel || Driver_Adapter.Driver.CommunicationsStatusEnum.Cancelled == resultErrorCodes), resultErrorCodes);
 
                     // save all the data to the database
                     db.SaveChanges();
@@ -771,14 +770,14 @@ namespace JobManager
             }
 
             var result1 = (ConvertProjectResults)result;
-            Driver_Adapter.Driver.CommunicationsStatusEnum resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.INFORM;
+            Driver_Adapter.Driver.CommunicationsStatusEnum resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Pending;
             switch (result1.state)
             {
                 case Database_Editor.ConversionBase.conversionResult.PASS:
-                    resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.SUCCESS;
+                    resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Ok;
                     break;
                 case Database_Editor.ConversionBase.conversionResult.FAIL:
-                    resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.FAIL;
+                    resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Errors;
                     break;
             }
 

@@ -12,7 +12,6 @@ using JobManager.Objects;
 using Localisation;
 using GalleNix;
 using Database;
-using Database.Data;
 using log4net;
 using Translate = Localisation.Translate;
 using System.Runtime.CompilerServices;
@@ -484,7 +483,7 @@ namespace JobManager
                                 m_Logger.TraceFormat("Instruction length={0} BLOB: {1}", instructionBuffer.Length, instructionBuffer);
                                 // This value is only the starting value. The driver sets the
                                 // actual status through the ref parameter.
-                                Driver.CommunicationsStatusEnum communicationStatus = Driver.CommunicationsStatusEnum.MxDriverError;
+                                Driver.CommunicationsStatusEnum communicationStatus = Driver.CommunicationsStatusEnum.Errors;
                                 Response response = driver.SendInstructionAndReadResponse(instructionBuffer,
                                                                                 instructionBuffer.Length,
                                                                                 ref communicationStatus,
@@ -505,7 +504,7 @@ namespace JobManager
                                         // DataError, which SetInstructionStatus counts as an
                                         // error. The exception detail is also added to the
                                         // response.
-                                        communicationStatus = Driver.CommunicationsStatusEnum.DataError;
+                                        communicationStatus = Driver.CommunicationsStatusEnum.Errors;
                                         m_Logger.Error("Exception during instruction complete callback.", ex);
                                         Driver.addExceptionInfoToResponse(response.InstructionStatus, Driver.ExceptionLocationEnum.InstructionCompleteCallback, ex);
                                     }
@@ -556,7 +555,7 @@ namespace JobManager
                                 {
                                     break;
                                 }
-                                else if (communicationStatus == Driver.CommunicationsStatusEnum.DriverCrashed)
+                                else if (communicationStatus == Driver.CommunicationsStatusEnum.DriverDied)
                                 {
                                     m_Logger.DebugFormat("Driver crashed for network {0} processing batch {1} is offline. No further instructions for this batch will be processed", batch.NETWORK_ID, batch.ID);
                                     break;
@@ -687,9 +686,9 @@ namespace JobManager
 
             switch (communicationStatus)
             {
-                case Driver.CommunicationsStatusEnum.Success:
-                case Driver.CommunicationsStatusEnum.NoResponse:
-                case Driver.CommunicationsStatusEnum.Warning:
+                case Driver.CommunicationsStatusEnum.Ok:
+                case Driver.CommunicationsStatusEnum.Pending:
+                case Driver.CommunicationsStatusEnum.Warnings:
                     errorsOccurred = false;
                     break;
                 default:
@@ -838,7 +837,7 @@ namespace JobManager
 
                         var r = new Response { ResponseError = new ProductError(errorCode, errorMessage, errorDetail) };
 
-                        SetInstructionStatus(instruction, Driver.CommunicationsStatusEnum.DataError);
+                        SetInstructionStatus(instruction, Driver.CommunicationsStatusEnum.Errors);
                         instruction.ERROR_CODE = Convert.ToString(errorCode);
                         Common.writeResponse(instruction, GalleNix.Common.SerializeObject(r));
                     }

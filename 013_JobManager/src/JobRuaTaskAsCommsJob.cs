@@ -110,7 +110,7 @@ namespace JobManager
 
                 // Counts as cancelled if either the worker was cancelled or the remote state maps
                 // to Terminated.
-                e.Result = JobScaleComms.setDbJobStatus(tempDBJob, tempDBBatch, tempDBInstr, e.Cancel || (Driver.CommunicationsStatusEnum.Terminated == commsState), commsState);
+                e.Result = JobScaleComms.setDbJobStatus(tempDBJob, tempDBBatch, tempDBInstr, e.Cancel || (Driver.CommunicationsStatusEnum.Cancelled == commsState), commsState);
 
                 _CommsDB.SaveChanges();
 
@@ -138,24 +138,24 @@ namespace JobManager
             }
             RuaTaskResults ruaResult = (RuaTaskResults)result;
 
-            Driver.CommunicationsStatusEnum commsState = Driver.CommunicationsStatusEnum.Unknown;
+            Driver.CommunicationsStatusEnum commsState = Driver.CommunicationsStatusEnum.Errors;
             switch (ruaResult.state)
             {
                 case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.ALL_COMPLETE_OK:
-                    commsState = Driver.CommunicationsStatusEnum.Completed;
+                    commsState = Driver.CommunicationsStatusEnum.Ok;
                     break;
                 case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.FAILED:
-                    commsState = Driver.CommunicationsStatusEnum.CompletedWithError;
+                    commsState = Driver.CommunicationsStatusEnum.Errors;
                     break;
                 case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.TERMINATING:
-                    commsState = Driver.CommunicationsStatusEnum.Terminated;
+                    commsState = Driver.CommunicationsStatusEnum.Cancelled;
                     break;
 
                 case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.INITIALISED:
                 case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.PACKAGE_SEARCH:
                 case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.PREPARING:
                 case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.PROCESSING:
-                    commsState = Driver.CommunicationsStatusEnum.InProgress;
+                    commsState = Driver.CommunicationsStatusEnum.Pending;
                     break;
 
                 default: // dont report any state change

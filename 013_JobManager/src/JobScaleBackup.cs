@@ -1,9 +1,8 @@
 using System;
 using Database;
-using Database.Model;
 using log4net;
 using System.ComponentModel;
-using Driver_Adapter.Driver;
+using static Driver_Adapter.Driver;
 
 namespace JobManager
 {

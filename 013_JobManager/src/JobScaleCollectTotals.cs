@@ -1,6 +1,5 @@
 using Database;
 using Driver_Adapter;
-using MXBTool;
 using System.ComponentModel;
 
 namespace JobManager

@@ -1,7 +1,6 @@
 using Database;
 using Driver_Adapter;
 using JobManager.DB;
-using MXBTool;
 using System;
 using System.ComponentModel;
 

@@ -52,7 +52,7 @@ namespace JobManager
                 try
                 {
 
-                    Driver.CommunicationsStatusEnum commsState = Driver.CommunicationsStatusEnum.InProgress;
+                    Driver.CommunicationsStatusEnum commsState = Driver.CommunicationsStatusEnum.Pending;
 
                     base.DoJob(bw, e);
 
@@ -60,7 +60,7 @@ namespace JobManager
                     // before.
                     if (e.Cancel)
                     {
-                        commsState = Driver.CommunicationsStatusEnum.Terminated;
+                        commsState = Driver.CommunicationsStatusEnum.Cancelled;
                     }
                     else
                     {
@@ -73,7 +73,7 @@ namespace JobManager
                         Response tempResponse = JobBuilder.BuildResponse(null, default(string), null, responseParameters);
                         JobProcessor.addResponseToInstruction(tempDBInstr, tempResponse);
 
-                        commsState = Driver.CommunicationsStatusEnum.Completed;
+                        commsState = Driver.CommunicationsStatusEnum.Ok;
                     }
                     e.Result = JobScaleComms.setDbJobStatus(tempDBJob, tempDBBatch, tempDBInstr, e.Cancel, commsState);
 
@@ -84,7 +84,7 @@ namespace JobManager
                 }
                 catch (System.Exception)
                 {
-                    e.Result = JobScaleComms.setDbJobStatus(tempDBJob, tempDBBatch, tempDBInstr, false, Driver.CommunicationsStatusEnum.Unknown);
+                    e.Result = JobScaleComms.setDbJobStatus(tempDBJob, tempDBBatch, tempDBInstr, false, Driver.CommunicationsStatusEnum.Errors);
                     _CommsDB.SaveChanges();
 
                     throw;

@@ -1,5 +1,4 @@
 using Database;
-using MXBTool;
 using System;
 using System.ComponentModel;
 

@@ -39,6 +39,7 @@ namespace DevExpress.XtraGrid
         public NavigatorButton Edit { get; } = new NavigatorButton();
         public NavigatorButton EndEdit { get; } = new NavigatorButton();
         public NavigatorButton CancelEdit { get; } = new NavigatorButton();
+        public readonly NavigatorButton First = new NavigatorButton(), Last = new NavigatorButton(), Next = new NavigatorButton(), NextPage = new NavigatorButton(), Prev = new NavigatorButton(), PrevPage = new NavigatorButton();
     }
     public class NavigatorButton { public bool Visible { get; set; } = true; public bool Enabled { get; set; } = true; public string Hint { get; set; } }
     public class ControlNavigator { public ControlNavigatorButtons Buttons { get; } = new ControlNavigatorButtons(); public bool Visible { get; set; } public string TextStringFormat { get; set; } = "Record {0} of {1}"; }

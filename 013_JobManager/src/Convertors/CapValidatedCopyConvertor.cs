@@ -136,7 +136,7 @@ namespace JobManager.Convertors
         private static readonly ILog m_Logger = LogManager.GetLogger(typeof(CapValidatedCopyConvertor));
         #endregion
 
-        private static String defaultDatabaseCapabilityFolder = Path.GetDirectoryName(Application.ExecutablePath) + "\\Scales\\Capabilities\\Database";
+        private static String defaultDatabaseCapabilityFolder = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Scales", "Capabilities", "Database");
 
         /// <summary>
         /// Cache keyed "type:phase:table:field". A null entry means the capability file has no rule
@@ -210,7 +210,7 @@ namespace JobManager.Convertors
             // is shared by the factory, so this cache lasts for the process.
             if (!alreadyCachedTables.Contains(tableKey))
             {
-                String capabilityPath = String.Format("{0}\\{1}_{2}.xml", defaultDatabaseCapabilityFolder, scaleType, scalePhase);
+                String capabilityPath = Path.Combine(defaultDatabaseCapabilityFolder, String.Format("{0}_{1}.xml", scaleType, scalePhase));
                 XDocument dom = XDocument.Load(capabilityPath);
                 // A table missing from the capability file gives null here, and the next line then
                 // throws NullReferenceException.

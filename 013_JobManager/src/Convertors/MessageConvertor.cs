@@ -25,7 +25,7 @@ namespace JobManager.Convertors
     {
         public override void Convert(MXDatabase imdb, string srcScaleType, string srcScalePhase, string destScaleType, string destScalePhase, Table table, List<Table> results)
         {
-            if (table.TableAction == Driver_Adapter.Table.TableActionEnum.Append)
+            if (table.TableAction == Driver_Adapter.Table.TableActionEnum.Send)
             {
                 results.Add(table);
             }

@@ -11,7 +11,7 @@ namespace JobManager.Convertors
         /// <summary>
         /// Path is not used in this class; capability files are read by CapValidatedCopyConvertor.
         /// </summary>
-        private static String defaultDatabaseCapabilityFolder = Path.GetDirectoryName(Application.ExecutablePath) + "\\Scales\\Capabilities\\Database";
+        private static String defaultDatabaseCapabilityFolder = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Scales", "Capabilities", "Database");
         private static Dictionary<String, Convertor> convertors = new Dictionary<String, Convertor>();
         private static Convertor defaultSkipConvertor = new SkipConvertor();
         private static Convertor defaultCopyConvertor = new CopyConvertor();

@@ -352,7 +352,7 @@ namespace JobManager.DB {
     [EdmEntityTypeAttribute(NamespaceName="MXBCommsModel", Name="JOB")]
     [Serializable()]
     [DataContractAttribute(IsReference=true)]
-    public class JOB : EntityObject {
+    public partial class JOB : EntityObject {
         /// <summary>
         /// Create a new JOB object.
         /// </summary>

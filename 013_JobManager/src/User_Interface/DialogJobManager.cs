@@ -1,4 +1,3 @@
-using Common;
 using DevExpress.XtraGrid.Columns;
 using DevExpress.XtraGrid.Views.Base;
 using DevExpress.XtraGrid.Views.Grid;
@@ -32,7 +31,7 @@ namespace JobManager.User_Interface
         /// <summary>
         /// Loaded once when the dialog is created and never reloaded.
         /// </summary>
-        private readonly List<Database.StoreObject> m_Stores = GetStores();
+        private readonly List<Database.StoreObject> m_Stores = GetStores(null);
         private readonly IEnumerable<long> m_jobList;
         /// <summary>
         /// Static, so refreshes are serialised across all instances of the dialog, not just this
@@ -733,6 +732,8 @@ namespace JobManager.User_Interface
                                     dbEntity.SaveChanges();
                                 }
                             }
+                            // The timer refreshes again while a listed job is still being processed.
+                            m_somethingChanged = jOBBindingSource.Cast<JOB>().Any(j => j.JOB_STATE == (int)JobProcessor.JobStateEnum.Processing);
 
                             refreshBatches(gridView_Main.FocusedRowHandle);
                         }
@@ -852,7 +853,7 @@ namespace JobManager.User_Interface
 
             try
             {
-                Database.SQLCEDatabaseFunctions.BackupDatabaseBCP(tempDir, DatabaseNamesEnum.CommunicationsDB);
+                Database.SQLCEDatabaseFunctions.BackupDatabaseBCP(tempDir, DatabaseNamesEnum.MXBCOMMS);
 
                 using (ZipFile zip = new ZipFile())
                 {
@@ -934,7 +935,7 @@ namespace JobManager.User_Interface
                 GalleNix.Common.GrantAccess(projectsTempDir);
 
                 //Restore the db
-                RestoreDatabase(projectsTempDir, DatabaseNamesEnum.CommunicationsDB);
+                RestoreDatabase(projectsTempDir, DatabaseNamesEnum.MXBCOMMS, null);
             }
             catch (Exception ex)
             {
@@ -995,7 +996,7 @@ namespace JobManager.User_Interface
         {
             // The button is hidden and its events suppressed, so users without the right cannot
             // start an import.
-            if (!IsSecuredFunctionAllowed(SecuredFunctionsEnum.CanImportDatabase))
+            if (!IsSecuredFunctionAllowed(SecuredFunctionsEnum.AllowJobHistoryImport))
             {
                 barButtonItem_Import.Visibility = DevExpress.XtraBars.BarItemVisibility.Never;
                 EventSuppressor.SuppressEvents(barButtonItem_Import, false);
