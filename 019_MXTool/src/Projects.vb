@@ -486,7 +486,7 @@ Public Class Projects
                                             ByRef ConversionProblems As Dictionary(Of String, List(Of String)), FilesToDelete As List(Of String),
                                             FilesAdded As List(Of String), FilesToRename As List(Of String),
                                             ByRef Progress As Integer, ProgressIncrement As Integer,
-                                            NewScale As Scale, OldScale As Scale, TargetScaleType As String, reportFileName As String) As ConversionBase.conversionResult
+                                            NewScale As Database_Editor.Scale, OldScale As Database_Editor.Scale, TargetScaleType As String, reportFileName As String) As ConversionBase.conversionResult
 
         'Database
         '    Copy capability files
@@ -547,7 +547,7 @@ Public Class Projects
     Private Shared Function ConvertKeyboards(bw As System.ComponentModel.BackgroundWorker, ByRef ProjectToConvert As Project,
                                              ByRef ConversionProblems As Dictionary(Of String, List(Of String)), FilesToDelete As List(Of String),
                                              FilesAdded As List(Of String), FilesToRename As List(Of String),
-                                             ByRef Progress As Integer, ProgressIncrement As Integer, NewScale As Scale, OldScale As Scale, TargetScaleType As String) As ConversionBase.conversionResult
+                                             ByRef Progress As Integer, ProgressIncrement As Integer, NewScale As Database_Editor.Scale, OldScale As Database_Editor.Scale, TargetScaleType As String) As ConversionBase.conversionResult
 
         Dim kbdConvResult As ConversionBase.conversionResult = ConversionBase.conversionResult.Success
 
@@ -753,8 +753,8 @@ Public Class Projects
     Private Shared Function ConvertLabels(bw As System.ComponentModel.BackgroundWorker, ByRef ProjectToConvert As Project,
                                           ByRef ConversionProblems As Dictionary(Of String, List(Of String)), FilesToDelete As List(Of String),
                                           FilesAdded As List(Of String), FilesToRename As List(Of String),
-                                          ByRef Progress As Integer, ProgressIncrement As Integer, NewScale As Scale,
-                                          OldScale As Scale, TargetScaleType As String) As ConversionBase.conversionResult
+                                          ByRef Progress As Integer, ProgressIncrement As Integer, NewScale As Database_Editor.Scale,
+                                          OldScale As Database_Editor.Scale, TargetScaleType As String) As ConversionBase.conversionResult
 
 
         Dim labelConversionResult As ConversionBase.conversionResult = ConversionBase.conversionResult.Success
