@@ -86,7 +86,11 @@ Public Class ScaleDetector
         m_Invalid.Clear()
         Dim Found As New List(Of Asset)
         Using Done As New ManualResetEvent(False), Detector As New Scanner()
-            AddHandler Detector.ScaleDetected, Sub(a) SyncLock Found : Found.Add(a) : End SyncLock
+            AddHandler Detector.ScaleDetected, Sub(a)
+                                                   SyncLock Found
+                                                       Found.Add(a)
+                                                   End SyncLock
+                                               End Sub
             AddHandler Detector.ScanCompleted, Sub() Done.Set()
             AddHandler Detector.DeepScanCompleted, Sub() Done.Set()
             Detector.EnableRaisingEvents = True
