@@ -166,7 +166,7 @@ Partial Public Class DialogDataTransferWizard
             Try
 
                 Dim result As DialogResult =
-                        BeldaTor.Show(
+                        ABMessageBox.Show(
                             "The job has been cancelled, would you like to delete it from the database? Choosing No will leave the job in the database and allow you to view it later.",
                             "Delete Job", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
@@ -183,7 +183,7 @@ Partial Public Class DialogDataTransferWizard
                 Exit Sub
             Catch pbex As JobIsProcessingException
                 m_Logger.Error(pbex)
-                BeldaTor.Show("Failed to delete the job as it is still marked as processing!", "Error",
+                ABMessageBox.Show("Failed to delete the job as it is still marked as processing!", "Error",
                                   MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             Finally
@@ -262,7 +262,7 @@ Partial Public Class DialogDataTransferWizard
             If m_CommunicationType = CommunicationTypeEnum.Receive AndAlso
                CBool(currentItem.Value = "PLUDATES" And
                      currentItem.CheckState = CheckState.Checked) Then
-                BeldaTor.Show("Please make sure that you have rebooted the scale before reading Best Sellers",
+                ABMessageBox.Show("Please make sure that you have rebooted the scale before reading Best Sellers",
                                   "Best Sellers", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         End If

@@ -60,6 +60,26 @@ Partial Public Class DialogDataTransferWizard
         CollectEventLogs
     End Enum
 
+    ''' <summary>Positions of the images LoadImages adds to ImageList_Main.</summary>
+    Private Enum Images
+        Database
+        Gear
+        Media
+        Keyboard
+        Label
+        Target
+        Band16x16
+        Store16x16
+        PriceScale
+    End Enum
+
+    ''' <summary>Levels of the scale tree in receive mode (TreeNode.Level).</summary>
+    Private Enum NodeLevels
+        NetworkType
+        Network
+        Scale
+    End Enum
+
     ''' <summary>
     ''' The same numbering applies here, so new states belong at the end.
     ''' </summary>

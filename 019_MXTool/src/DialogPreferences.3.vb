@@ -122,7 +122,7 @@ Partial Public Class DialogPreferences
         ' stay in the enum's order. The level is only reapplied when it differs from the value
         ' captured at open.
         If ComboBoxEdit_LoggingLevel.SelectedIndex <> m_PreviousLoggingLevel Then
-          GalleNix.Common.SetLoggingLevel(CType(ComboBoxEdit_LoggingLevel.SelectedIndex, Common.Log4NetLoggingLevelEnum))
+          GalleNix.Common.SetLoggingLevel(CType(ComboBoxEdit_LoggingLevel.SelectedIndex, GalleNix.Common.Log4NetLoggingLevelEnum))
         End If
 
         ' The language is not switched live. The user is only told to restart.

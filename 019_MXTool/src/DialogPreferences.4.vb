@@ -233,7 +233,7 @@ Partial Public Class DialogPreferences
             ' grouping refresh the grid once.
             .BeginDataUpdate()
             .Columns.Clear()
-            m_Allergens = GetAllergensList(ComboBoxEdit_UILanguage.EditValue)
+            m_Allergens = Allergens.GetAllergensList(ComboBoxEdit_UILanguage.EditValue)
 
             ' Remove all deleted allergens from the main list
             For Each D In m_DeletedAllergens
@@ -356,7 +356,7 @@ Partial Public Class DialogPreferences
                 Dim FontsArray = File.ReadAllLines(FontsFile, System.Text.Encoding.Default)
                 F.UnionWith(FontsArray)
             End If
-            For Each Font In (New Drawing.Text.InstalledFontCollection).Families
+            For Each Font As Drawing.FontFamily In (New Drawing.Text.InstalledFontCollection).Families
                 ' Families with an empty name are skipped.
                 If Font.Name.Length > 0 Then
                     If Not E.Contains(Font.Name) Then

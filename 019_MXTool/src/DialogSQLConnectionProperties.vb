@@ -53,7 +53,7 @@ Public Class DialogSQLConnectionProperties
         InitLanguage()
 
         ' get form specific text
-        Text = GetScreenText(Text)
+        Text = Translate.GetScreenText(Text)
 
         'loop through controls for pupulating text 
         GetScreenTextsRecurse(Me.LayoutControl_SQL)

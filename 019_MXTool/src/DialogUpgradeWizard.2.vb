@@ -47,7 +47,7 @@ Partial Public Class DialogUpgradeWizard
 				'populate just the projects scales if no project is loaded then use the first in the list??
 				If CurrentProject Is Nothing Then
 					' With no current project, the first project in the list is used.
-					CurrentProject = Globals.ScaleProjects.Items.FirstOrDefault
+					CurrentProject = Globals.ScaleProjects.ProjectList.FirstOrDefault
 				End If
 				If CurrentProject IsNot Nothing Then
 					CurrentProject.Open()
