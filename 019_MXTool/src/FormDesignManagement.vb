@@ -243,7 +243,7 @@ Public Class FormDesignManagement
             ' designs that Confirm will mark.
             Dim query = From ctrls As Thumbnail In MXFlowLayoutPanel_Thumbs.Controls Where ctrls.BorderStyle = Windows.Forms.BorderStyle.FixedSingle Select ctrls.Caption
             ListBoxControl_Confirm.Items.Clear()
-            For Each design In query
+            For Each design As String In query
                 ListBoxControl_Confirm.Items.Add(design)
             Next
         End If
@@ -289,7 +289,7 @@ Public Class FormDesignManagement
             ' nothing is selected after a rebuild.
             Me.MXFlowLayoutPanel_Thumbs.Controls.Clear()
 
-            For Each design In DesignFiles
+            For Each design As Object In DesignFiles
                 Dim thumb As New Thumbnail
                 AddHandler thumb.MouseClick, AddressOf PreviewThumb_MouseClick
                 AddHandler thumb.DoubleClick, AddressOf PreviewThumb_DoubleClick
@@ -409,7 +409,7 @@ Public Class FormDesignManagement
                             Design.State = DesignFileBase.DesignStateEnum.AddedOrEdited
                             ' An undeleted design is marked AddedOrEdited in the project, but
                             ' Added on the thumbnail.
-                            Thumb.State = Thumbnail.DesignStateEnum.Added
+                            Thumb.State = Thumbnail.DesignStateEnum.AddedOrEdited
 
                         End If
                     Catch ex As Exception

@@ -897,7 +897,7 @@ nextKey:
             ' design is reported as unaltered.
             If Not ContainingProject.IsOpen Then
                 ' do not change if changes are marked as added or deleted
-                ChangeFlag = DesignStateEnum.Unaltered
+                ChangeFlag = DesignStateEnum.Unchanged
             End If
 
             If Type = ICapabilityFile.CapabilityType.Keyboard Or Type = ICapabilityFile.CapabilityType.Keyboard_Definition_File Then
