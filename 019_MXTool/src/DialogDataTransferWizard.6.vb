@@ -185,7 +185,7 @@ Partial Public Class DialogDataTransferWizard
             BandNode.Tag = BandRow
             For Each Store As StoreObject In Stores
                 'Add the store to the band
-                Dim StoreNode As TreeNode = BandNode.Nodes.Add(Store.ID, Store.StoreName, CInt(Images.Store16x16), CInt(Images.Store16x16))
+                Dim StoreNode As TreeNode = BandNode.Nodes.Add(Store.ID.ToString, Store.StoreName, CInt(Images.Store16x16), CInt(Images.Store16x16))
 
                 'Add the scales to the store
                 Dim LocalNetworks = m_NetworkScales.Where(Function(x As NetworkScale) x.StoreID = Store.ID).ToList
@@ -205,7 +205,7 @@ Partial Public Class DialogDataTransferWizard
                         Else
                             ScaleItemText = String.Format("{0}: {1}", Network.NetworkType, Network)
                         End If
-                        Dim ScaleNode As TreeNode = StoreNode.Nodes.Add(Network.NetworkID, ScaleItemText, CInt(Images.PriceScale), CInt(Images.PriceScale))
+                        Dim ScaleNode As TreeNode = StoreNode.Nodes.Add(Network.NetworkID.ToString, ScaleItemText, CInt(Images.PriceScale), CInt(Images.PriceScale))
                         ScaleNode.Tag = Network
                     End If
                 Next

@@ -278,7 +278,7 @@ Public Class EditorManager
                 RD.Show(m_ParentDock, WeifenLuo.WinFormsUI.Docking.DockState.Document)
             End If
 
-        Catch ex As InvalidLicenseException
+        Catch ex As GalleNix.InvalidLicenseException
             m_Logger.Debug(ex)
         Catch ex As Exception
             RD = Nothing

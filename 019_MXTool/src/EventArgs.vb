@@ -41,13 +41,13 @@ Public Class EmailSender
     Public Shared Sub SendExchangeMail(ByVal Attachment As String)
         Try
             'Create the Outlook application.
-            Dim olApp As Microsoft.Office.Interop.Outlook._Application
-            Dim olAtt As Microsoft.Office.Interop.Outlook.Attachment
-            Dim Attachments As Microsoft.Office.Interop.Outlook.Attachments
+            Dim olApp As Object
+            Dim olAtt As Object
+            Dim Attachments As Object
 
             Dim guid = New Guid("0006F03A-0000-0000-C000-000000000046")
             olApp = Activator.CreateInstance(System.Runtime.InteropServices.Marshal.GetTypeFromCLSID(guid))
-            Dim objMsg As Microsoft.Office.Interop.Outlook._MailItem = olApp.CreateItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
+            Dim objMsg As Object = olApp.CreateItem(0) ' Outlook OlItemType.olMailItem, late bound (no Outlook interop assembly here)
 
             Dim FileName As String = IO.Path.GetFileNameWithoutExtension(Attachment)
 
@@ -161,11 +161,11 @@ Public Class EmailSender
     Public Shared Function SendTestExchangeMail() As Boolean
         Try
             'Create the Outlook application.
-            Dim olApp As Microsoft.Office.Interop.Outlook._Application
+            Dim olApp As Object
 
             Dim guid = New Guid("0006F03A-0000-0000-C000-000000000046")
             olApp = Activator.CreateInstance(System.Runtime.InteropServices.Marshal.GetTypeFromCLSID(guid))
-            Dim objMsg As Microsoft.Office.Interop.Outlook._MailItem = olApp.CreateItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
+            Dim objMsg As Object = olApp.CreateItem(0) ' Outlook OlItemType.olMailItem, late bound (no Outlook interop assembly here)
 
             objMsg.Subject = STR_TEST_EMAIL_SUBJECT
             objMsg.Body = STR_TEST_EMAIL_BODY
@@ -538,7 +538,7 @@ Public Class MXBindingList(Of T)
         Dim CurrentType = Me(index)
         Dim BaseT As String = CurrentType.GetType().ToString()
         If BaseT = "MXTool.DesignFile" Then
-            CurItem = DirectCast(DirectCast(Me(index), System.Object), MXTool.DesignFile)
+            CurItem = DirectCast(DirectCast(Me(index), System.Object), DesignFileBase)
             If TypeOf (CurItem) Is DesignFileBase Then
                 System.IO.File.Delete(DirectCast(CurItem, DesignFileBase).Filename)
                 MyBase.RemoveItem(index)

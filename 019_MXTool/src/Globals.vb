@@ -493,19 +493,19 @@ Module Globals
 
                 'Open the access token of the current process with TOKEN_QUERY
                 If NativeMethods.OpenProcessToken(Process.GetCurrentProcess.Handle, CUInt(NativeMethods.TOKEN_QUERY), hToken) = False Then
-                    Throw New ComponentModel.Win32Exception
+                    Throw New System.ComponentModel.Win32Exception
                 End If
 
                 'Allocate a buffer for the elevation informantions
                 cbTokenIL = Marshal.SizeOf(GetType(NativeMethods.TOKEN_ELEVATION))
                 pchTokenIL = Marshal.AllocHGlobal(cbTokenIL)
                 If pchTokenIL = IntPtr.Zero Then
-                    Throw New ComponentModel.Win32Exception
+                    Throw New System.ComponentModel.Win32Exception
                 End If
 
                 'Retrieve token elevation information
                 If NativeMethods.GetTokenInformation(hToken, NativeMethods.TOKEN_INFORMATION_CLASS.TokenElevation, pchTokenIL, cbTokenIL, cbTokenIL) = False Then
-                    Throw New ComponentModel.Win32Exception
+                    Throw New System.ComponentModel.Win32Exception
                 End If
 
                 ' The structure is copied out of the unmanaged buffer before the Finally block

@@ -31,11 +31,11 @@ Public Class MXAlertControl
         ' Add any initialization after the InitializeComponent() call.
         Me.AlertRecord = AlertRecord
         Select Case AlertRecord.ActionType
-            Case GalleNix.ScheduledTask.Type.Totals
+            Case GalleNix.ScheduledTask.Type.CollectTotals
                 LabelControl_Caption.Text = Localisation.Translate.GetScreenText("Scheduled Totals Collection Error")
-            Case GalleNix.ScheduledTask.Type.Backup
+            Case GalleNix.ScheduledTask.Type.BackupDatabase
                 LabelControl_Caption.Text = Localisation.Translate.GetScreenText("Scheduled Backup Error")
-            Case GalleNix.ScheduledTask.Type.ScaleDetection
+            Case GalleNix.ScheduledTask.Type.DetectScales
                 LabelControl_Caption.Text = Localisation.Translate.GetScreenText("Scale Detection Error")
             Case Else
                 If AlertRecord.AlertType = MXAlert.AlertTypeEnum.License Then
@@ -97,6 +97,27 @@ Public Class MXAlertControl
             Dialog_Exception.ShowDialog(ex, False, False)
         Finally
             Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the exception stored with the alert (or, for a control made empty, one loaded from a file).
+    ''' </summary>
+    Private Sub SimpleButton_View_Click(sender As Object, e As EventArgs)
+        RaiseEvent ButtonClicked(sender, New EventArgs)
+        Dim Filename_Results As String = Nothing
+        Try
+            If AlertRecord Is Nothing Then
+                LoadFromFile()
+            Else
+                Filename_Results = SQLCEDatabaseFunctions.GetAlertBLOB(AlertRecord.ID)
+                ShowExceptionDetails(Filename_Results)
+            End If
+        Catch ex As Exception
+            m_Logger.Error(ex)
+            Dialog_Exception.ShowDialog(ex, False, False)
+        Finally
+            If Filename_Results IsNot Nothing AndAlso File.Exists(Filename_Results) Then File.Delete(Filename_Results)
         End Try
     End Sub
 

@@ -1028,11 +1028,11 @@ Public Class Project
         'Project contains changes if the database has changed or any labels or keyboards have changed
         If m_DatabaseDesigns.Item(0).State = DesignFileBase.DesignStateEnum.AddedOrEdited Then Return True
 
-        For Each Design In m_LabelDesigns
+        For Each Design As DesignFileBase In m_LabelDesigns
             If Design.State = DesignFileBase.DesignStateEnum.AddedOrEdited Then Return True
         Next
 
-        For Each Design In m_KeyboardDesigns
+        For Each Design As DesignFileBase In m_KeyboardDesigns
             If Design.State = DesignFileBase.DesignStateEnum.AddedOrEdited Then Return True
         Next
     End Function
