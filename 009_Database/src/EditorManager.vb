@@ -37,7 +37,7 @@ Public Class EditorManager
 
 #Region "Members"
 
-    Private Shared ReadOnly m_TextEditorLocation As String = Globals.ApplicationLocation & "\TextEditor"
+    Private Shared ReadOnly m_TextEditorLocation As String = Path.Combine(Globals.ApplicationLocation, "TextEditor")
     ''' <summary>
     ''' This is the one exchange file per instance name. Each launch overwrites it, and the result
     ''' is read back from the same path.
@@ -144,7 +144,7 @@ Public Class EditorManager
             End If
         Next
 
-        Dim FontFilename As String = Common.CurrentDatabase.ProjectFolder & "\Fonts.txt"
+        Dim FontFilename As String = Path.Combine(Common.CurrentDatabase.ProjectFolder, "Fonts.txt")
         ' The SortedSet keeps names unique and sorted, so duplicates read from Fonts.txt are
         ' dropped.
         Dim FontList As New SortedSet(Of String)
@@ -175,7 +175,7 @@ Public Class EditorManager
 
                 If File.Exists(FontFilename) Then
                     ' Encoding.Default is the system ANSI code page, not UTF-8.
-                    FontList.UnionWith(File.ReadAllLines(Common.CurrentDatabase.ProjectFolder & "\Fonts.txt", System.Text.Encoding.Default))
+                    FontList.UnionWith(File.ReadAllLines(Path.Combine(Common.CurrentDatabase.ProjectFolder, "Fonts.txt"), System.Text.Encoding.Default))
                 End If
             End If
         End If

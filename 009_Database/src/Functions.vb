@@ -110,7 +110,7 @@ Public Class TotalsFile
     Inherits System.Data.DataSet
 
     Private m_TimeStamp As DateTime
-    Friend Shared ReadOnly TotalsConfigFile As String = Globals.ApplicationLocation & "\Resources\TOTALS_Configuration.xml"
+    Friend Shared ReadOnly TotalsConfigFile As String = IO.Path.Combine(Globals.ApplicationLocation, "Resources", "TOTALS_Configuration.xml")
 
     Public Sub New()
     End Sub

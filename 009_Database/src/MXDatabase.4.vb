@@ -420,7 +420,7 @@ Partial Public Class MXDatabase : Inherits DataSet
         End If
         ' The file is written beside the database file and replaces any earlier
         ' SubstitutionCodes.xml.
-        DeweyListElement.Save(Path.GetDirectoryName(Filename) & "\SubstitutionCodes.xml")
+        DeweyListElement.Save(Path.Combine(Path.GetDirectoryName(Filename), "SubstitutionCodes.xml"))
     End Sub
 
     ''' <summary>

@@ -176,7 +176,7 @@ Partial Public Class MXDatabase
       ' Definitions are read only when the field is still unset. Otherwise, or when the XML
       ' file does not exist, an empty list is returned.
       If m_FunctionParameterDefinitions Is Nothing Then
-         filenane = String.Concat(Globals.ApplicationLocation, "\Resources\FunctionParameterDefinitions.xml")
+         filenane = IO.Path.Combine(Globals.ApplicationLocation, "Resources", "FunctionParameterDefinitions.xml")
 
          If File.Exists(filenane) Then
             document = XDocument.Load(filenane)

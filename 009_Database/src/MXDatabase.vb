@@ -35,7 +35,7 @@ Partial Public Class MXDatabase
 
     Private Shared ReadOnly m_Logger As ILog = log4net.LogManager.GetLogger(GetType(MXDatabase))
 
-    Private ReadOnly m_MenuStructureFile As String = ApplicationLocation & "\Resources\Security Editor Layouts\Menus\ManagerMenuStructure_XM SERIES.xml"
+    Private ReadOnly m_MenuStructureFile As String = Path.Combine(ApplicationLocation, "Resources", "Security Editor Layouts", "Menus", "ManagerMenuStructure_XM SERIES.xml")
 
     Private m_ScaleType As String
     Private m_Version As String
@@ -88,7 +88,7 @@ Partial Public Class MXDatabase
         Me.ProjectFolder = Filename.Substring(0, Filename.Replace("/"c, "\"c).IndexOf("\Data\Database"))
         Me.m_Temp = temp
 
-        Me.m_BarcodeConvertedFile = Path.GetDirectoryName(Me.Filename) & "\ExpressionsConverted"
+        Me.m_BarcodeConvertedFile = Path.Combine(Path.GetDirectoryName(Me.Filename), "ExpressionsConverted")
 
         ' Constraints stay off while tables, relations and default records are added, so partly
         ' built data is not rejected.
@@ -117,7 +117,7 @@ Partial Public Class MXDatabase
         Me.ProjectFolder = Filename.Substring(0, Filename.Replace("/"c, "\"c).IndexOf("\Data\Database"))
         Me.m_Temp = temp
 
-        Me.m_BarcodeConvertedFile = Path.GetDirectoryName(Me.Filename) & "\ExpressionsConverted"
+        Me.m_BarcodeConvertedFile = Path.Combine(Path.GetDirectoryName(Me.Filename), "ExpressionsConverted")
 
         'Open the database into memory
         Me.ReadDatabaseFile(projectLocation)

@@ -208,7 +208,7 @@ Partial Public Class MXTable
         Try
             ' Only a missing file is caught and logged, leaving the map empty; an element without
             ' a value attribute or a repeated extension throws.
-            doc = XDocument.Load(Globals.ApplicationLocation & "\Resources\MediaFileExtensions.xml")
+            doc = XDocument.Load(IO.Path.Combine(Globals.ApplicationLocation, "Resources", "MediaFileExtensions.xml"))
 
             For Each item In doc.<file_extensions>.<extension>
                 m_Extensions.Add(item.@value.ToLower, item.@type)

@@ -39,12 +39,12 @@ Partial Public Class SQLCEDatabaseFunctions
     Private Shared ReadOnly m_Logger As ILog = LogManager.GetLogger(GetType(SQLCEDatabaseFunctions))
     Private Shared ReadOnly m_AllColumnsSchemaData As New Dictionary(Of String, String)
 
-    Private Shared ReadOnly m_ConnectionSettingsFilename As String = Globals.ApplicationDataLocation + "\ConnectionSettings.xml"
+    Private Shared ReadOnly m_ConnectionSettingsFilename As String = Path.Combine(Globals.ApplicationDataLocation, "ConnectionSettings.xml")
 
-    Private Shared ReadOnly m_ZALVIRIO_DefaultFile As String = Globals.ApplicationLocation + "\Resources\Database Scripts\ZALVIRIODefaultData.sql"
-    Private Shared ReadOnly m_ZALVIRIO_ReseedFile As String = Globals.ApplicationLocation + "\Resources\Database Scripts\ZALVIRIOReseed.sql"
+    Private Shared ReadOnly m_ZALVIRIO_DefaultFile As String = Path.Combine(Globals.ApplicationLocation, "Resources", "Database Scripts", "ZALVIRIODefaultData.sql")
+    Private Shared ReadOnly m_ZALVIRIO_ReseedFile As String = Path.Combine(Globals.ApplicationLocation, "Resources", "Database Scripts", "ZALVIRIOReseed.sql")
 
-    Private Shared ReadOnly m_BCPLogsLocation As String = Globals.ApplicationDataLocation + "\Logs\BCP"
+    Private Shared ReadOnly m_BCPLogsLocation As String = Path.Combine(Globals.ApplicationDataLocation, "Logs", "BCP")
 
     Private Shared ReadOnly LOCK As New Object
     Private Shared m_Context As ZALVIRIOEntities
@@ -177,7 +177,7 @@ Partial Public Class SQLCEDatabaseFunctions
         ' Any failure to open counts as "does not exist", including a server that is unreachable
         ' or a login that is refused.
         If Not CheckDatabaseExists(ConnectionStringDataDB) Then
-            Dim dbCreationSchemaFile As String = Globals.ApplicationLocation + "\Resources\Database Scripts\Schema\ZALVIRIOSchema.sql"
+            Dim dbCreationSchemaFile As String = Path.Combine(Globals.ApplicationLocation, "Resources", "Database Scripts", "Schema", "ZALVIRIOSchema.sql")
             ProcessCommandsFromFile(dbCreationSchemaFile, ConnectionString_NoCatalog, STR_ZALVIRIO)
             ' Pauses 10 seconds after the schema script before the default data connects to the
             ' new catalog.
@@ -190,8 +190,8 @@ Partial Public Class SQLCEDatabaseFunctions
 
     Private Shared Sub CreateMXCommsDatabase()
         If Not CheckDatabaseExists(ConnectionStringCommDB) Then
-            Dim dbCreationSchemaFile As String = Globals.ApplicationLocation + "\Resources\Database Scripts\Schema\MXBCommsSchema.sql"
-            Dim defaultData As String = Globals.ApplicationLocation + "\Resources\Database Scripts\MXBCommsDefaultData.sql"
+            Dim dbCreationSchemaFile As String = Path.Combine(Globals.ApplicationLocation, "Resources", "Database Scripts", "Schema", "MXBCommsSchema.sql")
+            Dim defaultData As String = Path.Combine(Globals.ApplicationLocation, "Resources", "Database Scripts", "MXBCommsDefaultData.sql")
 
             ProcessCommandsFromFile(dbCreationSchemaFile, ConnectionString_NoCatalog, STR_MXBCOMMS)
             Threading.Thread.Sleep(10000)
@@ -204,7 +204,7 @@ Partial Public Class SQLCEDatabaseFunctions
     Private Shared Sub UpgradeMXBusinessDatabase()
         m_Logger.Debug("Running the upgrade script")
 
-        Dim updateSchemaFile As String = Globals.ApplicationLocation + "\Resources\Database Scripts\Schema\ZALVIRIOUpgradeSchemaScript.sql"
+        Dim updateSchemaFile As String = Path.Combine(Globals.ApplicationLocation, "Resources", "Database Scripts", "Schema", "ZALVIRIOUpgradeSchemaScript.sql")
         ProcessCommandsFromFile(updateSchemaFile, ConnectionStringDataDB, STR_ZALVIRIO)
     End Sub
 
@@ -212,7 +212,7 @@ Partial Public Class SQLCEDatabaseFunctions
     Private Shared Sub UpgradeMXCommsDatabase()
         m_Logger.Debug("Running the upgrade script")
 
-        Dim updateSchemaFile As String = Globals.ApplicationLocation + "\Resources\Database Scripts\Schema\MXBCommsUpgradeSchemaScript.sql"
+        Dim updateSchemaFile As String = Path.Combine(Globals.ApplicationLocation, "Resources", "Database Scripts", "Schema", "MXBCommsUpgradeSchemaScript.sql")
         ProcessCommandsFromFile(updateSchemaFile, ConnectionStringCommDB, STR_MXBCOMMS)
     End Sub
 
@@ -359,8 +359,8 @@ Partial Public Class SQLCEDatabaseFunctions
                     ' The enum member name is used as the database name, so the DatabaseNamesEnum
                     ' names must match the real database names.
                     Dim SQL As String = String.Format("SELECT * FROM " + DatabaseName.ToString + ".dbo.[{0}]", Table)
-                    Dim DataFilename As String = String.Format("{0}\{1}.dat", Location, Table)
-                    Dim FormatFilename As String = String.Format("{0}\{1}.xml", Location, Table)
+                    Dim DataFilename As String = Path.Combine(Location, Table & ".dat")
+                    Dim FormatFilename As String = Path.Combine(Location, Table & ".xml")
 
                     m_Logger.Debug("Generating data file " + DataFilename)
                     RunBCP(BCPModeEnum.DataMode, SQL, Table, DataFilename, DatabaseName)
@@ -387,7 +387,7 @@ Partial Public Class SQLCEDatabaseFunctions
 
         ' bcp "select * from TABLENAME" queryout test.dat -w -T -e bcp.log -S localhost
         If Mode = BCPModeEnum.DataMode Then
-            LogFile = String.Format("{0}\{1}.data.log", m_BCPLogsLocation, TableName)
+            LogFile = Path.Combine(m_BCPLogsLocation, TableName & ".data.log")
 
             If SQLServerAuthentication Then
                 ' Options: -w is Unicode character format, -C ACP sets the code page, -e writes
@@ -400,7 +400,7 @@ Partial Public Class SQLCEDatabaseFunctions
                                    Chr(34), SQL, Filename, ServerName, LogFile)
             End If
         Else
-            LogFile = String.Format("{0}\{1}.format.log", m_BCPLogsLocation, TableName)
+            LogFile = Path.Combine(m_BCPLogsLocation, TableName & ".format.log")
 
             If SQLServerAuthentication Then
                 ' "format nul" writes only the XML format file (-x) and exports no data. A restore
@@ -429,7 +429,7 @@ Partial Public Class SQLCEDatabaseFunctions
             With Some.StartInfo
                 ' Requires the bcp from the ODBC 17 client tools at this exact path. Otherwise
                 ' Start throws.
-                .FileName = Location & "\Microsoft SQL Server\Client SDK\ODBC\170\Tools\Binn\bcp.exe"
+                .FileName = Path.Combine(Location, "Microsoft SQL Server", "Client SDK", "ODBC", "170", "Tools", "Binn", "bcp.exe")
                 .Arguments = Cmd
                 .CreateNoWindow = True
                 .WindowStyle = ProcessWindowStyle.Hidden
