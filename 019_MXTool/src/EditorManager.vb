@@ -137,6 +137,8 @@ Public Class EditorManager
 
     Public Shared Sub SetParentDock(ByVal ParentDock As WeifenLuo.WinFormsUI.Docking.DockPanel)
         m_ParentDock = ParentDock
+        ' DockPanelSuite shows nothing until a theme is set; no theme package is served (stand-in).
+        m_ParentDock.Theme = New DockPanelTheme.MinimalTheme()
     End Sub
     ''' <summary>
     ''' Returns False when the form is still docked after Close, meaning its close was cancelled. A
