@@ -321,7 +321,7 @@ namespace DevExpress.XtraEditors
         }
         protected override void OnLeave(EventArgs e) { CommitMaskedText(); base.OnLeave(e); }
         protected override void OnKeyDown(KeyEventArgs e) { if (e.KeyCode == Keys.Enter) CommitMaskedText(); base.OnKeyDown(e); }
-        protected TextBox MaskBox { get { return Inner as TextBox; } }
+        public TextBox MaskBox { get { return Inner as TextBox; } }
         protected override void OnPropertiesChanged()
         {
             base.OnPropertiesChanged();
@@ -506,6 +506,7 @@ namespace DevExpress.XtraEditors
     public class ComboBoxEdit : ComboEditBase
     {
         protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemComboBox(); }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public new RepositoryItemComboBox Properties { get { return (RepositoryItemComboBox)base.Properties; } }
         public ComboBoxEdit() { Properties.Items.Changed += (s, e) => Refill(); }
         protected override IList ItemsList { get { return Properties.Items; } }
