@@ -233,7 +233,7 @@ Public Class DialogProjectProperties
         End If
 
         'determine if the logged in user has rights to change Project Category
-        If Not Database.LoggedInUserRights.IsSecuredFunctionAllowed(Database.LoggedInUserRights.SecuredFunctionsEnum.ProjectCategory_CanChange) Then
+        If Not Database.LoggedInUserRights.IsSecuredFunctionAllowed(Database.LoggedInUserRights.SecuredFunctionsEnum.SetMXiProjectCategory) Then
             'If there is a validation rule applied to a control
             'on a form, you must prevent the rule from validation at runtime.
             Me.DxValidationProvider_Project.SetValidationRule(TextEdit_MXiCategory, Nothing)
@@ -244,7 +244,7 @@ Public Class DialogProjectProperties
         End If
 
         'Is the person allowed access to the project file location
-        If Not Database.LoggedInUserRights.IsSecuredFunctionAllowed(Database.LoggedInUserRights.SecuredFunctionsEnum.Project_FileLocation) Or
+        If Not Database.LoggedInUserRights.IsSecuredFunctionAllowed(Database.LoggedInUserRights.SecuredFunctionsEnum.EditProjectProperties) Or
             m_UpdateMode = UpdateModeEnum.CreateNew Then 'Hide if Create New
 
             'Remove control from view

@@ -59,7 +59,7 @@ Partial Public Class FormMain
                         BarButtonItem_ReportCentre.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ReportCentre, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ScheduledTaskManager
+                    Case LoggedInUserRights.SecuredFunctionsEnum.MXScheduledTasks
                         BarButtonItem_ScheduledTaskManager.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ScheduledTaskManager, HasRight)
 
@@ -69,22 +69,22 @@ Partial Public Class FormMain
                         EventSuppressor.SuppressEvents(BarButtonItem_DBE, HasRight)
                         EventSuppressor.SuppressEvents(BarButtonItem_DatabaseEditor_Menu, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ExportTotalsToCsvFile
+                    Case LoggedInUserRights.SecuredFunctionsEnum.TotalsExport
                         BarButtonItem_ExportTotalsToCSV.Visibility = Visibility
                         ' The CSV export right also controls the Excel totals export button.
                         BarButtonItem_ExportTotalsToExcel.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ExportTotalsToCSV, HasRight)
                         EventSuppressor.SuppressEvents(BarButtonItem_ExportTotalsToExcel, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ArchiveTotals
+                    Case LoggedInUserRights.SecuredFunctionsEnum.TotalsArchive
                         BarButtonItem_ArchiveTotals.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ArchiveTotals, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.RestoreFromArchive
+                    Case LoggedInUserRights.SecuredFunctionsEnum.TotalsRestore
                         BarButtonItem_RestoreArchive.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_RestoreArchive, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.AlertsMonitor
+                    Case LoggedInUserRights.SecuredFunctionsEnum.MXAlerts
                         ' GetAlerts is called for every user, with or without this right. Only the
                         ' monitor timer and the two alert items follow the right. These items get
                         ' no SuppressEvents call.
@@ -101,7 +101,7 @@ Partial Public Class FormMain
                         BarButtonItem_ExcelImport.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ExcelImport, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.BasicExcel
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ExcelGenerateBasicSpreadsheet
                         BarButtonItem_BasicExcel.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_BasicExcel, HasRight)
 
@@ -109,7 +109,7 @@ Partial Public Class FormMain
                         BarButtonItem_ExportToMXi.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ExportToMXi, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ProjectProperties
+                    Case LoggedInUserRights.SecuredFunctionsEnum.EditProjectProperties
                         BarButtonItem_ProjectProperties.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ProjectProperties, HasRight)
 
@@ -121,17 +121,17 @@ Partial Public Class FormMain
                         BarButtonItem_New.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_New, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.RestoreProject
+                    Case LoggedInUserRights.SecuredFunctionsEnum.OpenProject
                         BarButtonItem_Restore.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_Restore, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.MixAndMatch
+                    Case LoggedInUserRights.SecuredFunctionsEnum.MixAndMatchEditor
                         BarButtonItem_MixAndMatch.Visibility = Visibility
                         ' Only visibility is set for the two Mix and Match items. No
                         ' SuppressEvents call is made for them.
                         BarButtonItem_MixAndMatch_Menu.Visibility = Visibility
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.RecentProjects
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ShowMRUProjectsMenuItem
                         BarSubItem_RecentProjects.Visibility = Visibility
                         ' The recent-projects manager is created only when the right is granted.
                         ' Without it, MRUProjectManager keeps whatever value it had before this
@@ -142,28 +142,28 @@ Partial Public Class FormMain
                             AddHandler MRUProjectManager.MRUItemClicked, AddressOf MRUItemClicked
                         End If
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.MergeProject
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ImportFromProject
                         BarButtonItem_MergeProject.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_MergeProject, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ExportScaleToMXL
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ExportProject
                         BarButtonItem_Export.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_Export, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ConvertData
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ConvertProject
                         BarButtonItem_ConvertData.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ConvertData, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.Email
+                    Case LoggedInUserRights.SecuredFunctionsEnum.EmailProject
                         BarButtonItem_Email.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_Email, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.KDE
+                    Case LoggedInUserRights.SecuredFunctionsEnum.KeyboardDesigner
                         ' Only the KDE submenu itself is hidden. Its child items are not changed,
                         ' and HideEmptyBarSubItems does not look inside submenus that are hidden.
                         BarSubItem_KDE.Visibility = Visibility
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.LDE
+                    Case LoggedInUserRights.SecuredFunctionsEnum.LabelDesigner
                         ' Same as KDE: only the submenu's own visibility changes, and its children
                         ' keep their settings.
                         BarSubItem_LDE.Visibility = Visibility
@@ -196,7 +196,7 @@ Partial Public Class FormMain
                         BarButtonItem_GroupEditor.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_GroupEditor, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.MediaManager
+                    Case LoggedInUserRights.SecuredFunctionsEnum.MediaEditor
                         ' The Media Manager menu entry and button are set together from the same
                         ' right.
                         BarButtonItem_MediaManager_Menu.Visibility = Visibility
@@ -218,7 +218,7 @@ Partial Public Class FormMain
                         BarButtonItem_PluMacro_Menu.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_PluMacro_Menu, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ScaleScheduledTasksEditor
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ScaleSchedulerEditor
                         BarButtonItem_ScaleScheduledTasksMenu.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ScaleScheduledTasksMenu,
                                                        HasRight)
@@ -270,7 +270,7 @@ Partial Public Class FormMain
                         EventSuppressor.SuppressEvents(BarButtonItem_DepartmentEditor,
                                                        HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.PrinterManagement
+                    Case LoggedInUserRights.SecuredFunctionsEnum.NetworkCenter
                         BarButtonItem_Network.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_Network, HasRight)
 
@@ -282,17 +282,17 @@ Partial Public Class FormMain
                         BarButtonItem_SendChanges.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_SendChanges, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.Send
+                    Case LoggedInUserRights.SecuredFunctionsEnum.RestoreScaleData
                         ' Send and Send Changes are separate rights. Each hides only its own
                         ' button.
                         BarButtonItem_Send.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_Send, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.FullScreen
+                    Case LoggedInUserRights.SecuredFunctionsEnum.AllowFullScreen
                         BarButtonItem_FullScreen.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_FullScreen, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ProjectPreferences
+                    Case LoggedInUserRights.SecuredFunctionsEnum.Preferences
                         BarButtonItem_Preferences.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_Preferences, HasRight)
 
@@ -300,11 +300,11 @@ Partial Public Class FormMain
                         BarButtonItem_JobManager.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_JobManager, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.Import
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ImportFromFile
                         BarButtonItem_Import.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_Import, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ImportDownload
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ImportFromFileAndDownload
                         BarButtonItem_ImportDownload.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ImportDownload, HasRight)
 
@@ -312,11 +312,11 @@ Partial Public Class FormMain
                         BarButtonItem_LoadAlertDetails.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_LoadAlertDetails, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.DiagsLogsViewer
+                    Case LoggedInUserRights.SecuredFunctionsEnum.LoadDiagnostics
                         BarButtonItem_DiagsLogsViewer.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_DiagsLogsViewer, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.LoadAssetInformation
+                    Case LoggedInUserRights.SecuredFunctionsEnum.LoadAssetInfo
                         BarButtonItem_LoadAssetInformation.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_LoadAssetInformation, HasRight)
 
@@ -324,7 +324,7 @@ Partial Public Class FormMain
                         BarButtonItem_Ping.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_Ping, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.MergeScale
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ImportFromScale
                         BarButtonItem_MergeScale.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_MergeScale, HasRight)
 
@@ -344,7 +344,7 @@ Partial Public Class FormMain
                         BarButtonItem_ImportFailedTotals.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ImportFailedTotals, HasRight)
 
-                    Case LoggedInUserRights.SecuredFunctionsEnum.EmailLogs
+                    Case LoggedInUserRights.SecuredFunctionsEnum.EmailApplicationLogs
                         BarButtonItem_EmailLogs.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_EmailLogs, HasRight)
 
@@ -376,7 +376,7 @@ Partial Public Class FormMain
                         ' The tax rate right controls only the item named _Other.
                         BarButtonItem_TaxRateEditor_Other.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_TaxRateEditor_Other, HasRight)
-                    Case LoggedInUserRights.SecuredFunctionsEnum.ESL
+                    Case LoggedInUserRights.SecuredFunctionsEnum.ElectronicShelfLabelEditor
                         BarButtonItem_ESL.Visibility = Visibility
                         EventSuppressor.SuppressEvents(BarButtonItem_ESL, HasRight)
 

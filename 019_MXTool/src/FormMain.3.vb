@@ -177,7 +177,7 @@ Partial Public Class FormMain
 
 			' Startup only stops when the wizard left no project and the user lacks the
 			' CreateProject right.
-			If IsNothing(CurrentProject) And Not LoggedInUserRights.IsSecuredFunctionAllowed(LoggedInUserRights.SecuredFunctionsEnum.CreateProject) Then
+			If IsNothing(CurrentProject) And Not LoggedInUserRights.IsSecuredFunctionAllowed(LoggedInUserRights.SecuredFunctionsEnum.NewProject) Then
 				ABMessageBox.Show("Initialisation of data was cancelled, the application will now exit", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 				lIsCancelled = True
 				' Close does not end this handler, so lIsCancelled is what keeps the serial sync,

@@ -232,7 +232,7 @@ Partial Public Class FormMain
                     m_Logger.Debug("Saving current project")
 
                     ' Save this project.
-                    If Not DoSave(Not LoggedInUserRights.IsSecuredFunctionAllowed(SecuredFunctionsEnum.ProjectSave)) Then
+                    If Not DoSave(Not LoggedInUserRights.IsSecuredFunctionAllowed(SecuredFunctionsEnum.SaveProject)) Then
 
                         m_Logger.Debug("User cancelled saving the current project")
 

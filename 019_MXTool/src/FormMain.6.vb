@@ -414,7 +414,7 @@ Partial Public Class FormMain
         Try
             ' Users with the USER_EDITOR right manage all users. Everyone else can only edit their
             ' own account.
-            If LoggedInUserRights.IsSecuredFunctionAllowed(Database.LoggedInUserRights.SecuredFunctionsEnum.USER_EDITOR) Then
+            If LoggedInUserRights.IsSecuredFunctionAllowed(Database.LoggedInUserRights.SecuredFunctionsEnum.UserEditor) Then
 
                 Using DialogUserEditor As New DialogUserEditor
                     DialogUserEditor.ShowDialog(Me)

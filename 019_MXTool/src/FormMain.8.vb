@@ -314,7 +314,7 @@ Restart:
         Dim NewAlerts As Integer = 0
 
         ' Users without the alerts right get 0, and the panel and button are left as they were.
-        If LoggedInUserRights.IsSecuredFunctionAllowed(LoggedInUserRights.SecuredFunctionsEnum.AlertsSecurity) Then
+        If LoggedInUserRights.IsSecuredFunctionAllowed(LoggedInUserRights.SecuredFunctionsEnum.MXAlerts) Then
             ' With no link on any bar the alert button is not placed, so nothing is loaded and 0
             ' is returned.
             If BarButtonItem_Alerts.Links.Count = 0 Then Return 0
