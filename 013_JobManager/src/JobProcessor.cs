@@ -839,7 +839,10 @@ namespace JobManager
 
                         SetInstructionStatus(instruction, Driver.CommunicationsStatusEnum.Errors);
                         instruction.ERROR_CODE = Convert.ToString(errorCode);
+                        // The batch stream is opened only while a driver processes the batch.
+                        Common.openStream(batch.ID);
                         Common.writeResponse(instruction, GalleNix.Common.SerializeObject(r));
+                        Common.closeStream(batch.ID);
                     }
 
                     context.SaveChanges();

@@ -110,7 +110,7 @@ namespace JobManager
                 results.detailInfoXML = RUAInterface.getTaskInfo(m_ruaHandle);
                 results.errorSummary = RUAInterface.getTaskErrorSummary(m_ruaHandle);
                 m_workerDoWorkEventArgs.Result = results;
-                m_workerDoWorkEventArgs.Cancel = RUAInterface.TASK_STATE_Wrapper.TERMINATING == stateResult.getState();
+                m_workerDoWorkEventArgs.Cancel = RUAInterface.TASK_STATE_Wrapper.Cancelled == stateResult.getState();
 
                 RUAInterface.removeTask(m_ruaHandle);
                 m_ruaHandle.Dispose();

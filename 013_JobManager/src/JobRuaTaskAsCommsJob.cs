@@ -85,11 +85,11 @@ namespace JobManager
                 // other state keeps null.
                 if (ruaResult.errorCode == null)
                 {
-                    if (RUA_Interface.RUAInterface.TASK_STATE_Wrapper.FAILED == ruaResult.state)
+                    if (RUA_Interface.RUAInterface.TASK_STATE_Wrapper.CompleteError == ruaResult.state)
                     {
                         ruaResult.errorCode = "1";
                     }
-                    else if (RUA_Interface.RUAInterface.TASK_STATE_Wrapper.ALL_COMPLETE_OK == ruaResult.state)
+                    else if (RUA_Interface.RUAInterface.TASK_STATE_Wrapper.CompleteOk == ruaResult.state)
                     {
                         ruaResult.errorCode = "0";
                     }
@@ -141,20 +141,20 @@ namespace JobManager
             Driver.CommunicationsStatusEnum commsState = Driver.CommunicationsStatusEnum.Errors;
             switch (ruaResult.state)
             {
-                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.ALL_COMPLETE_OK:
+                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.CompleteOk:
                     commsState = Driver.CommunicationsStatusEnum.Ok;
                     break;
-                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.FAILED:
+                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.CompleteError:
                     commsState = Driver.CommunicationsStatusEnum.Errors;
                     break;
-                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.TERMINATING:
+                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.Cancelled:
                     commsState = Driver.CommunicationsStatusEnum.Cancelled;
                     break;
 
-                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.INITIALISED:
-                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.PACKAGE_SEARCH:
-                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.PREPARING:
-                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.PROCESSING:
+                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.Initial:
+                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.Queued:
+                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.Waiting:
+                case RUA_Interface.RUAInterface.TASK_STATE_Wrapper.Processing:
                     commsState = Driver.CommunicationsStatusEnum.Pending;
                     break;
 

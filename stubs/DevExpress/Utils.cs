@@ -76,7 +76,9 @@ namespace DevExpress.Utils
         public void EndInit() { }
         public ImageCollection() { }
         public ImageCollection(IContainer container) { container?.Add(this); }
-        public ImageCollectionStreamer ImageStream { get; set; }
+        private ImageCollectionStreamer imageStream;
+        /// <summary>The designer's images, kept in the form's resources; they join the list when set.</summary>
+        public ImageCollectionStreamer ImageStream { get { return imageStream; } set { imageStream = value; if (value?.Images != null) list.Images.AddRange(value.Images); } }
         public ImageList.ImageCollection Images { get { return list.Images; } }
         public Size ImageSize { get { return list.ImageSize; } set { list.ImageSize = value; } }
         public Color TransparentColor { get { return list.TransparentColor; } set { list.TransparentColor = value; } }
@@ -86,7 +88,7 @@ namespace DevExpress.Utils
         public Image this[int index] { get { return list.Images[index]; } }
     }
     [Serializable]
-    public class ImageCollectionStreamer { }
+    public class ImageCollectionStreamer { public Image[] Images; }
 
     public class KeyShortcut
     {

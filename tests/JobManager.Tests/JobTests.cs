@@ -1,0 +1,114 @@
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.IO;
+using System.Linq;
+using Database;
+using Driver_Adapter;
+using JobManager.DB;
+using Xunit;
+
+namespace JobManager.Tests
+{
+    public class JobTests : IClassFixture<SqlServerFixture>
+    {
+        private static readonly BackgroundWorker Worker = new BackgroundWorker { WorkerReportsProgress = true, WorkerSupportsCancellation = true };
+
+        /// <summary>A project database from the XM SERIES capability file with two departments, and a network of two scales.</summary>
+        private static long BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales)
+        {
+            // 009 joins its text editor folder with a backslash; the project database reads its fonts there.
+            Directory.CreateDirectory(EditorManager.TextEditorLocation);
+            string folder = Path.Combine(Path.GetTempPath(), "mxproject-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(Path.Combine(folder, "Data", "Database"));
+            db = new MXDatabase(Path.Combine(folder, "Data", "Database", "Database.xml"), false, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Scales", "Capabilities", "Database", "XM SERIES.xml"), false);
+            MXTable departments = db.GetDepartmentTable();
+            departments.AddRecord(new Dictionary<string, object> { { "DID", 1 }, { "DESC", "Fruit" } });
+            departments.AddRecord(new Dictionary<string, object> { { "DID", 2 }, { "DESC", "Bakery" } });
+            StoreObject store = SQLCEDatabaseFunctions.AddUpdateStore(new StoreObject("Market", "", "", "", "", "", "", "", "", 0, ""));
+            string version = db.Version;
+            scales = Enumerable.Range(1, 2).Select(i => new NetworkScale
+            {
+                NetworkID = 7, StoreID = store.ID, NetworkDescripion = "Deli", NetworkType = "XM SERIES", NetworkVersion = version,
+                InternalMachineID = i, PhysicalMachineID = i, ScaleDescription = "Deli " + i, ScaleAddress = "127.0.0.1", ScalePort = 3000 + i,
+                ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, Enabled = true, Platform = "XM", ScaleVersion = "9.1"
+            }).ToArray();
+            PostedJobDetails posted = JobBuilder.BuildJob(db, new List<string> { departments.TableName }, JobBuilder.CommunicationsTypeEnum.SendChanges, scales, Worker, new DoWorkEventArgs(null));
+            Assert.Equal(2, posted.BatchCount);
+            return posted.ID.Value;
+        }
+
+        [Fact]
+        public void SendChangesJobForANetworkOfScales()
+        {
+            long jobId = BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+
+            using (var context = new MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity))
+            {
+                JOB job = context.JOBs.Include("BATCHes.INSTRUCTIONs").Single(j => j.ID == jobId);
+                Assert.Equal((int)JobBuilder.CommunicationsTypeEnum.SendChanges, job.JOB_TYPE);
+                Assert.Equal(new[] { "127.0.0.1:3001", "127.0.0.1:3002" }, job.BATCHes.Select(b => b.SCALE_ADDRESS).OrderBy(a => a));
+                Assert.Equal(job.TOTAL_INSTRUCTION_COUNT, job.BATCHes.Sum(b => b.INSTRUCTIONs.Count));
+                foreach (BATCH batch in job.BATCHes)
+                {
+                    INSTRUCTION[] dept = batch.INSTRUCTIONs.Where(i => i.TABLE_SHORTNAME == "DEPT").ToArray();
+                    Assert.Equal(2, dept.Length);
+                    // Each instruction's fields are kept in the batch's blob file.
+                    var fields = (IEnumerable<Field>)GalleNix.Common.DeserializeObject(Common.readFields(dept[0], true));
+                    Assert.Contains(fields, f => f.Name == "DESC" && f.Value == "Fruit");
+                }
+            }
+
+            // Processing starts the mx-api stand-in, which refuses the licensing instruction sent first:
+            // every batch fails with the driver's licence refusal, and the job ends in error.
+            string driverDirectory = Path.Combine(Path.GetDirectoryName(typeof(Driver).Assembly.Location), "Drivers", "MXAPI");
+            Directory.CreateDirectory(Driver.RunDirFileDirectory);
+            foreach (string file in Directory.GetFiles(Path.Combine(driverDirectory, "RunDir")))
+                File.Copy(file, Path.Combine(Driver.RunDirFileDirectory, Path.GetFileName(file)), true);
+            Driver.DriverAddress = "127.0.0.1";
+            // A port range no earlier run has used (a driver port left in TIME_WAIT cannot be bound again at once).
+            var probe = new System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0);
+            probe.Start();
+            MXSettings.Comms_PortNumberStart = ((System.Net.IPEndPoint)probe.LocalEndpoint).Port;
+            probe.Stop();
+            MXSettings.Comms_PortNumberEnd = MXSettings.Comms_PortNumberStart + 20;
+            // The port run folders exist beforehand (Mono cannot set the access rights 014 gives a new one).
+            for (int port = MXSettings.Comms_PortNumberStart; port <= MXSettings.Comms_PortNumberEnd; port++)
+                Directory.CreateDirectory(Path.Combine(Driver.RunDirFileDirectory, port.ToString()));
+            Driver.Init();
+            var e = new DoWorkEventArgs(null);
+            JobProcessor.ProcessJob(jobId, Worker, e);
+
+            Assert.Equal(JobProcessor.JobStateEnum.ProcessedError, e.Result);
+            using (var context = new MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity))
+            {
+                JOB job = context.JOBs.Include("BATCHes.INSTRUCTIONs").Single(j => j.ID == jobId);
+                Assert.All(job.BATCHes, b => Assert.Equal((int)BatchResult.ExecutedErrors, b.RESULT));
+                foreach (BATCH batch in job.BATCHes)
+                {
+                    INSTRUCTION first = batch.INSTRUCTIONs.OrderBy(i => i.ID).First();
+                    Assert.Equal(((int)Response.ErrorDetailEnum.UnspecifiedError).ToString(), first.ERROR_CODE);
+                    var response = (Response)GalleNix.Common.DeserializeObject(Common.readResponse(first, true));
+                    Assert.Contains("FailedToLicenseDriverException", response.ResponseError.Description);
+                }
+            }
+        }
+        [Fact]
+        public void DialogJobManagerListsTheJobItsBatchesAndInstructions()
+        {
+            long jobId = BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            LoggedInUserRights.Init(SQLCEDatabaseFunctions.DB1Context.USERs.Single(u => u.ID == "admin"));
+
+            using (var dialog = new User_Interface.DialogJobManager(jobId))
+            {
+                dialog.Show();
+                for (int i = 0; i < 20; i++) { System.Windows.Forms.Application.DoEvents(); System.Threading.Thread.Sleep(50); }
+                Func<string, int> rows = name => ((DevExpress.XtraGrid.Views.Grid.GridView)typeof(User_Interface.DialogJobManager)
+                    .GetField(name, System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).GetValue(dialog)).DataRowCount;
+                Assert.Equal(1, rows("gridView_Main"));
+                Assert.Equal(2, rows("gridView_Batches"));
+                Assert.True(rows("gridView_Instructions") > 2);
+            }
+        }
+    }
+}
