@@ -29,6 +29,11 @@ Public Class CommunicationsEventArgs
         ReprocessTotals
         Recieve
         CollectEventLogs
+        ReloadPrice
+        UpgradeFirmware
+        UpgradeApplication
+        UpgradeOperatingSystem
+        Collection_RequestTotalsSync
 
     End Enum
 

@@ -53,6 +53,12 @@ Public Interface ICapabilityFile
       ''' integer.
       ''' </summary>
       [Unknown]
+      ' The capability kinds that 019's CapabilityFile and KeyboardDesignFile tell apart.
+      [Certificate]
+      [Firmware]
+      [Pin]
+      [Screen]
+      [Keyboard_Definition_File]
    End Enum
 
 End Interface
