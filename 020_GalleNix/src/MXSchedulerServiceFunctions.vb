@@ -118,6 +118,7 @@ Public Class MXSchedulerServiceFunctions
 		ReInitialise = 130
 		UnInitialise = 131
 		RefreshSettings = 132
+		LogOffUser = 133
 	End Enum
 
 End Class

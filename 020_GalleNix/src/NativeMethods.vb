@@ -94,4 +94,42 @@ Public NotInheritable Class NativeMethods
 	Declare Function ExtSub2Legacy2 Lib ".\Drivers\MXAPI\LegacyXForm.dll" (ByVal source_buff As String, ByVal dest_buff As StringBuilder, ByVal XFormType As Integer) As Integer
 	Declare Function Legacy2ExtSub Lib ".\Drivers\MXAPI\LegacyXForm.dll" (ByVal source_buff As String, ByVal dest_buff As StringBuilder, ByVal XFormType As Integer) As Integer
 
+	'Process token (Globals.IsProcessElevated)
+	Public Const TOKEN_QUERY As Integer = &H8
+
+	Public Enum TOKEN_INFORMATION_CLASS
+		TokenElevation = 20
+	End Enum
+
+	<StructLayout(LayoutKind.Sequential)> _
+	Public Structure TOKEN_ELEVATION
+		Public TokenIsElevated As Integer
+	End Structure
+
+	<DllImport("advapi32", SetLastError:=True)>
+	Public Shared Function OpenProcessToken(ByVal ProcessHandle As IntPtr, ByVal DesiredAccess As UInteger, ByRef TokenHandle As SafeTokenHandle) As Boolean
+	End Function
+
+	<DllImport("advapi32", SetLastError:=True)>
+	Public Shared Function GetTokenInformation(ByVal TokenHandle As SafeTokenHandle, ByVal TokenInformationClass As TOKEN_INFORMATION_CLASS, ByVal TokenInformation As IntPtr, ByVal TokenInformationLength As Integer, ByRef ReturnLength As Integer) As Boolean
+	End Function
+
+	<DllImport("kernel32", SetLastError:=True)>
+	Friend Shared Function CloseHandle(ByVal handle As IntPtr) As Boolean
+	End Function
+
+End Class
+
+''' <summary>A process token handle, closed with CloseHandle.</summary>
+Public NotInheritable Class SafeTokenHandle
+	Inherits Microsoft.Win32.SafeHandles.SafeHandleZeroOrMinusOneIsInvalid
+
+	Public Sub New()
+		MyBase.New(True)
+	End Sub
+
+	Protected Overrides Function ReleaseHandle() As Boolean
+		Return NativeMethods.CloseHandle(handle)
+	End Function
+
 End Class
