@@ -284,6 +284,7 @@ namespace JobManager
                         break;
 
                 }
+                MediaFilePath = MediaFilePath.Replace('\\', Path.DirectorySeparatorChar);
                 // MSFNAME is required; if it is missing, KeyNotFoundException is thrown.
                 Filename = RecordMap["MSFNAME"].ToString();
                 if (!File.Exists(Filename))

@@ -1094,7 +1094,7 @@ namespace JobManager
                         }
 
                         // Now create the target filename
-                        targetFilename = String.Format(@"{0}\{1:yyyy-MM-dd HH-mm-ss}.{2}.totals", projectTotalsDirectory, DateTime.Now, networkId);
+                        targetFilename = Path.Combine(projectTotalsDirectory, String.Format("{0:yyyy-MM-dd HH-mm-ss}.{1}.totals", DateTime.Now, networkId));
 
                         if (!Directory.Exists(projectTotalsDirectory))
                         {

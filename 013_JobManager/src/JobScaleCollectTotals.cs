@@ -54,7 +54,7 @@ namespace JobManager
         /// </summary>
         private void ResponseRecordReadComplete(long batchId, string ShortTableName, ref object callbackStateData, ref Driver.CommunicationsStatusEnum status, ResponseRecord record)
         {
-            JobProcessor.WriteTotalsFileForNetwork(record, m_scale.NetworkID, m_project.Location + @"\Data\Totals");
+            JobProcessor.WriteTotalsFileForNetwork(record, m_scale.NetworkID, System.IO.Path.Combine(m_project.Location, "Data", "Totals"));
             // Read them into the database
             JobProcessor.ImportTotals(m_project.GetUnprocessedTotalsFiles(), m_project.Database, false);
         }
