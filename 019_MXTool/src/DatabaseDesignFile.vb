@@ -321,7 +321,7 @@ Public Class DatabaseDesignFile
       Me.m_Database = New MXDatabase(Me.Filename, ContainingProject.IsProjectTemp, ContainingProject.Location)
       ' Temporary projects never become the common database.
       If Not ContainingProject.IsProjectTemp Then
-        Common.SetCommonDatabase(m_Database)
+        Database_Editor.Common.SetCommonDatabase(m_Database)
       End If
     End If
   End Sub
@@ -487,7 +487,7 @@ Public Class DatabaseDesignFile
     ' The common database is cleared only when this project is the current one.
     If CurrentProject Is Me.ContainingProject Then
       'No current project to apply this database to
-      Common.SetCommonDatabase(Nothing)
+      Database_Editor.Common.SetCommonDatabase(Nothing)
     End If
 
     Return True

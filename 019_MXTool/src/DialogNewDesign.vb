@@ -53,7 +53,7 @@ Public Class DialogNewDesign
 
         'Based on type, reasonable to assume that only design file has a name
         Select Case m_Type
-            Case Database.ICapabilityFile.CapabilityType.KeyboardDesigner
+            Case Database.ICapabilityFile.CapabilityType.Keyboard
                 ' Keyboard IDs allow up to three digits, so 0 to 999.
                 TextEdit_ID.Properties.Mask.EditMask = "##0"
                 TextEdit_ID.Properties.MaxLength = 3
@@ -94,7 +94,7 @@ Public Class DialogNewDesign
                 End If
 
 
-            Case Database.ICapabilityFile.CapabilityType.LabelDesigner
+            Case Database.ICapabilityFile.CapabilityType.Label
                 ' Label IDs allow at most two digits, so 0 to 99.
                 TextEdit_ID.Properties.Mask.EditMask = "#0"
                 TextEdit_ID.Properties.MaxLength = 2
@@ -165,7 +165,7 @@ Public Class DialogNewDesign
             End If
 
             'Design-specific stuff
-            If m_Type = Database.ICapabilityFile.CapabilityType.LabelDesigner Then
+            If m_Type = Database.ICapabilityFile.CapabilityType.Label Then
                 NumResults = m_project.LabelDesigns.[Select](Function(designs) DirectCast(designs, DesignFileBase)).
                             Where(Function(designs) designs.ID = CDbl(TextEdit_ID.Text)).
                             Select(Function(designs) CType(designs, DesignFileBase)).Count()
@@ -173,7 +173,7 @@ Public Class DialogNewDesign
                 ' selected whenever one of the messages below cancels the close.
                 TextEdit_ID.Focus()
                 TextEdit_ID.SelectAll()
-            ElseIf m_Type = Database.ICapabilityFile.CapabilityType.KeyboardDesigner Then
+            ElseIf m_Type = Database.ICapabilityFile.CapabilityType.Keyboard Then
                 NumResults = m_project.KeyboardDesigns.[Select](Function(designs) DirectCast(designs, DesignFileBase)).
                             Where(Function(designs) designs.ID = CDbl(TextEdit_ID.Text)).
                             Select(Function(designs) CType(designs, DesignFileBase)).Count()
@@ -217,14 +217,14 @@ Public Class DialogNewDesign
         ComboBoxEdit_Stationery.EditValueChanged
         If m_Action <> ActionEnum.Copying Then
             Select Case m_Type
-                Case Database.ICapabilityFile.CapabilityType.LabelDesigner
+                Case Database.ICapabilityFile.CapabilityType.Label
                     If TextEdit_ID.Text <> "" And TextEdit_Name.Text <> "" And ComboBoxEdit_PrinterType.Text <> "" And
                        ComboBoxEdit_Stationery.Text <> "" Then
                         SimpleButton_Ok.Enabled = True
                     Else
                         SimpleButton_Ok.Enabled = False
                     End If
-                Case Database.ICapabilityFile.CapabilityType.KeyboardDesigner
+                Case Database.ICapabilityFile.CapabilityType.Keyboard
                     If TextEdit_ID.Text <> "" And TextEdit_Name.Text <> "" Then
                         SimpleButton_Ok.Enabled = True
                     Else
@@ -382,11 +382,11 @@ activateStationery:
         Dim NextID As Integer
         Dim LatestID As Integer
 
-        If m_Type = Database.ICapabilityFile.CapabilityType.LabelDesigner Then
+        If m_Type = Database.ICapabilityFile.CapabilityType.Label Then
             LatestID = m_project.LabelDesigns.OrderBy(Function(lbls) lbls.ID).
                                            Select(Function(lbls) lbls.ID).
                                            LastOrDefault()
-        ElseIf m_Type = Database.ICapabilityFile.CapabilityType.KeyboardDesigner Then
+        ElseIf m_Type = Database.ICapabilityFile.CapabilityType.Keyboard Then
             LatestID = m_project.KeyboardDesigns.OrderBy(Function(keybs) keybs.ID).
                                                 Select(Function(keybs) keybs.ID).
                                                 LastOrDefault()
@@ -412,9 +412,9 @@ activateStationery:
     Public ReadOnly Property DesignFileName As String
         Get
             Select Case m_Type
-                Case Database.ICapabilityFile.CapabilityType.KeyboardDesigner
+                Case Database.ICapabilityFile.CapabilityType.Keyboard
                     Return String.Format("{0}{1}\{2}.kbd", m_project.Location, "\Data\Keyboards", TextEdit_Name.Text.Trim())
-                Case Database.ICapabilityFile.CapabilityType.LabelDesigner
+                Case Database.ICapabilityFile.CapabilityType.Label
                     Return String.Format("{0}{1}\{2}.awx", m_project.Location, "\Data\Labels", TextEdit_Name.Text.Trim())
                 Case Else
                     Return ""
@@ -431,7 +431,7 @@ activateStationery:
     Public ReadOnly Property PrinterType As String
         Get
             Select Case m_Type
-                Case Database.ICapabilityFile.CapabilityType.LabelDesigner
+                Case Database.ICapabilityFile.CapabilityType.Label
                     ' Rebuilds the full printer path from the bare name in the list, e.g.
                     ' "C:\Proj\Capabilities\Label Designer\Printers\Std.xml".
                     Return String.Format("{0}{1}\{2}.xml", m_project.Location, "\Capabilities\Label Designer\Printers", ComboBoxEdit_PrinterType.Text)
@@ -444,7 +444,7 @@ activateStationery:
     Public ReadOnly Property StationeryItem As String
         Get
             Select Case m_Type
-                Case Database.ICapabilityFile.CapabilityType.LabelDesigner
+                Case Database.ICapabilityFile.CapabilityType.Label
                     Return ComboBoxEdit_Stationery.Text
                 Case Else
                     Return ""

@@ -480,7 +480,7 @@ Partial Public Class FormMain
                     names = name.Split(New [Char]() {"_"c})
                     name = Linq.Enumerable.Last(Of [String])(names)
 
-                    ThumbnailPreviewer.Add(CapabilityFile.Thumbnail, name, Translate.GetScreenText("Click to create design"), name, "", Thumbnail.TypeEnum.Dia, CapabilityFile.Filename, Thumbnail.DesignStateEnum.Unchanged)
+                    ThumbnailPreviewer.Add(CapabilityFile.Thumbnail, name, Translate.GetScreenText("Click to create design"), name, "", Thumbnail.TypeEnum.Keyboard, CapabilityFile.Filename, Thumbnail.DesignStateEnum.Unchanged)
                 Next
                 m_ThumbnailType = ThumbnailTypeEnum.NewKeyboard
 
@@ -497,7 +497,7 @@ Partial Public Class FormMain
 
 
                 For Each designFile As DesignFileBase In sortedProjectKeyboardDesigns
-                    ThumbnailPreviewer.Add(designFile.Thumbnail, designFile.Name, Translate.GetScreenText("Click to open design"), designFile.Name, designFile.ID, Thumbnail.TypeEnum.Dia, designFile.Filename, designFile.State)
+                    ThumbnailPreviewer.Add(designFile.Thumbnail, designFile.Name, Translate.GetScreenText("Click to open design"), designFile.Name, designFile.ID, Thumbnail.TypeEnum.Keyboard, designFile.Filename, designFile.State)
                 Next
 
                 m_ThumbnailType = ThumbnailTypeEnum.ExistingKeyboard
@@ -517,7 +517,7 @@ Partial Public Class FormMain
                     ' The match ignores case, so "xm series" and "XT SERIES" both show as the
                     ' single caption "XTRA Series".
                     If name.ToUpperInvariant = "XM SERIES" Or name.ToUpperInvariant = "XT SERIES" Then name = "XTRA Series"
-                    ThumbnailPreviewer.Add(CapabilityFile.Thumbnail, name, Translate.GetScreenText("Click to create design"), name, "", Thumbnail.TypeEnum.Dia, CapabilityFile.Filename, Thumbnail.DesignStateEnum.Unchanged)
+                    ThumbnailPreviewer.Add(CapabilityFile.Thumbnail, name, Translate.GetScreenText("Click to create design"), name, "", Thumbnail.TypeEnum.Label, CapabilityFile.Filename, Thumbnail.DesignStateEnum.Unchanged)
                 Next
                 m_ThumbnailType = ThumbnailTypeEnum.NewLabel
 
@@ -533,7 +533,7 @@ Partial Public Class FormMain
 
 
                 For Each designFile As DesignFileBase In sortedLabelDesigns
-                    ThumbnailPreviewer.Add(designFile.Thumbnail, designFile.Name, Translate.GetScreenText("Click to open design"), designFile.Name, designFile.ID, Thumbnail.TypeEnum.Dia, designFile.Filename, designFile.State)
+                    ThumbnailPreviewer.Add(designFile.Thumbnail, designFile.Name, Translate.GetScreenText("Click to open design"), designFile.Name, designFile.ID, Thumbnail.TypeEnum.Label, designFile.Filename, designFile.State)
                 Next
 
                 m_ThumbnailType = ThumbnailTypeEnum.ExistingLabel

@@ -46,45 +46,45 @@ Public Class KeyboardDesignFile
         ' For example, keyboard version "05" with IM_Dual gives "UK_05_Dual", and the
         ' capability file becomes "<alias>_UK_05_Dual.xml".
         Select Case m_KeyboardType
-            Case KeyboardTypeEnum.M_S_24_TK1
+            Case KeyboardTypeEnum.MSeries117Keys
                 KeyboardVersion = String.Format("UK_{0}_Large M Style", KeyboardVersion)
-            Case KeyboardTypeEnum.M_S_24_TK1_SM
+            Case KeyboardTypeEnum.MSeries64Keys
                 KeyboardVersion = String.Format("UK_{0}_Small M Style", KeyboardVersion)
-            Case KeyboardTypeEnum.M_S_24_TK2
+            Case KeyboardTypeEnum.MSeriesTK
                 KeyboardVersion = String.Format("UK_{0}_TK1", KeyboardVersion)
-            Case KeyboardTypeEnum.M_S_40_M2
+            Case KeyboardTypeEnum.M2Series117Keys
                 KeyboardVersion = String.Format("UK_{0}_Large M2 Style", KeyboardVersion)
-            Case KeyboardTypeEnum.M_S_24_M2
+            Case KeyboardTypeEnum.M2Series65Keys
                 KeyboardVersion = String.Format("UK_{0}_Small Flexible M2 Style", KeyboardVersion)
-            Case KeyboardTypeEnum.M_S_24_TK2_PLUS
+            Case KeyboardTypeEnum.M2SeriesTouch24Key
                 KeyboardVersion = String.Format("UK_{0}_24 Touch Key", KeyboardVersion)
-            Case KeyboardTypeEnum.M_S_5_TK2_PLUS
+            Case KeyboardTypeEnum.M2SeriesTouch5Key
                 KeyboardVersion = String.Format("UK_{0}_5 Touch Key", KeyboardVersion)
-            Case KeyboardTypeEnum.M_S_12_TK2
+            Case KeyboardTypeEnum.MSeriesTK2
                 KeyboardVersion = String.Format("UK_{0}_TK2", KeyboardVersion)
-            Case KeyboardTypeEnum.IM_Single
+            Case KeyboardTypeEnum.IM42Key
                 KeyboardVersion = String.Format("UK_{0}_Single", KeyboardVersion)
-            Case KeyboardTypeEnum.IM_Dual
+            Case KeyboardTypeEnum.IM60Key
                 KeyboardVersion = String.Format("UK_{0}_Dual", KeyboardVersion)
-            Case KeyboardTypeEnum.IM_S_12_TK1
+            Case KeyboardTypeEnum.IM80KeyTK1
                 KeyboardVersion = String.Format("UK_{0}_TK1", KeyboardVersion)
-            Case KeyboardTypeEnum.IM_S_12_TK2
+            Case KeyboardTypeEnum.IM80KeyTK2
                 KeyboardVersion = String.Format("UK_{0}_TK2", KeyboardVersion)
-            Case KeyboardTypeEnum.XS_Series_58
+            Case KeyboardTypeEnum.XSSeries58Key
                 KeyboardVersion = String.Format("XX_{0}_58 Key", KeyboardVersion)
-            Case KeyboardTypeEnum.XS_Series_TK
+            Case KeyboardTypeEnum.XSSeriesTK
                 KeyboardVersion = String.Format("XX_{0}_TK", KeyboardVersion)
-            Case KeyboardTypeEnum.XM_Main
+            Case KeyboardTypeEnum.XMMain
                 KeyboardVersion = String.Format("XX_{0}_Main Screen", KeyboardVersion)
-            Case KeyboardTypeEnum.XM_Payment
+            Case KeyboardTypeEnum.XMPayment
                 KeyboardVersion = String.Format("XX_{0}_Payment", KeyboardVersion)
-            Case KeyboardTypeEnum.XM_More_Bar
+            Case KeyboardTypeEnum.XMMoreBar
                 KeyboardVersion = String.Format("XX_{0}_More Bar", KeyboardVersion)
-            Case KeyboardTypeEnum.XM_Fixed_Keys
+            Case KeyboardTypeEnum.XMFixed
                 KeyboardVersion = String.Format("XX_{0}_Fixed Keys", KeyboardVersion)
-            Case KeyboardTypeEnum.XM_User_Functions
+            Case KeyboardTypeEnum.XMUserFunctions
                 KeyboardVersion = String.Format("XX_{0}_User Functions", KeyboardVersion)
-            Case KeyboardTypeEnum.XM_Operators
+            Case KeyboardTypeEnum.XMOperators
                 KeyboardVersion = String.Format("XX_{0}_Operators", KeyboardVersion)
             Case Else
                 Throw New ApplicationException(String.Format(Translate.GetScreenText("Design type {0} is not supported"), m_KeyboardType))
@@ -473,9 +473,9 @@ nextKey:
 
         Select Case m_KeyboardType
 
-            Case KeyboardTypeEnum.M_S_24_TK2_PLUS, KeyboardTypeEnum.M_S_5_TK2_PLUS, _
-                 KeyboardTypeEnum.XM_Main, KeyboardTypeEnum.XM_More_Bar, KeyboardTypeEnum.XM_Fixed_Keys, _
-                 KeyboardTypeEnum.XM_User_Functions, KeyboardTypeEnum.XM_Operators
+            Case KeyboardTypeEnum.M2SeriesTouch24Key, KeyboardTypeEnum.M2SeriesTouch5Key, _
+                 KeyboardTypeEnum.XMMain, KeyboardTypeEnum.XMMoreBar, KeyboardTypeEnum.XMFixed, _
+                 KeyboardTypeEnum.XMUserFunctions, KeyboardTypeEnum.XMOperators
                 For Each Prop As XElement In Keyboard.Elements(name_properties).Elements(name_property)
                     If Prop.@type = "grid" And Prop.@name = "rows" Then
                         ' Type 62 is forced to 2 rows by 10 columns, which is 20 keys. The
@@ -500,10 +500,10 @@ nextKey:
                 ' For example, 4 rows and 6 columns give 24 keys.
                 rowsKeys = rows * cols
 
-            Case KeyboardTypeEnum.M_S_24_TK1, KeyboardTypeEnum.M_S_24_TK1_SM, KeyboardTypeEnum.M_S_24_TK2, _
-                KeyboardTypeEnum.M_S_40_M2, KeyboardTypeEnum.M_S_12_TK2, _
-                KeyboardTypeEnum.IM_S_12_TK1, KeyboardTypeEnum.IM_Single, KeyboardTypeEnum.IM_Dual, _
-                KeyboardTypeEnum.IM_S_12_TK2, KeyboardTypeEnum.IM_S_12_TK1, KeyboardTypeEnum.XS_Series_58
+            Case KeyboardTypeEnum.MSeries117Keys, KeyboardTypeEnum.MSeries64Keys, KeyboardTypeEnum.MSeriesTK, _
+                KeyboardTypeEnum.M2Series117Keys, KeyboardTypeEnum.MSeriesTK2, _
+                KeyboardTypeEnum.IM80KeyTK1, KeyboardTypeEnum.IM42Key, KeyboardTypeEnum.IM60Key, _
+                KeyboardTypeEnum.IM80KeyTK2, KeyboardTypeEnum.IM80KeyTK1, KeyboardTypeEnum.XSSeries58Key
                 ' Types not listed in either case return 0, so only slot 0 exists in the
                 ' caller's key array.
                 rowsKeys = Keyboard.Elements(name_keys).Elements(name_key).Count
@@ -927,13 +927,13 @@ nextKey:
     Public Function GetCalculatedScaleType() As String
         Dim ScaleType As String
         Select Case m_KeyboardType
-            Case KeyboardTypeEnum.M_S_24_TK1, KeyboardTypeEnum.M_S_24_TK1_SM, KeyboardTypeEnum.M_S_24_TK2, KeyboardTypeEnum.M_S_40_M2, KeyboardTypeEnum.M_S_24_M2, KeyboardTypeEnum.M_S_24_TK2_PLUS, KeyboardTypeEnum.M_S_5_TK2_PLUS, KeyboardTypeEnum.M_S_12_TK2
+            Case KeyboardTypeEnum.MSeries117Keys, KeyboardTypeEnum.MSeries64Keys, KeyboardTypeEnum.MSeriesTK, KeyboardTypeEnum.M2Series117Keys, KeyboardTypeEnum.M2Series65Keys, KeyboardTypeEnum.M2SeriesTouch24Key, KeyboardTypeEnum.M2SeriesTouch5Key, KeyboardTypeEnum.MSeriesTK2
                 ScaleType = "M SERIES"
-            Case KeyboardTypeEnum.IM_Single, KeyboardTypeEnum.IM_Dual, KeyboardTypeEnum.IM_S_12_TK1, KeyboardTypeEnum.IM_S_12_TK2
+            Case KeyboardTypeEnum.IM42Key, KeyboardTypeEnum.IM60Key, KeyboardTypeEnum.IM80KeyTK1, KeyboardTypeEnum.IM80KeyTK2
                 ScaleType = "IM SERIES"
-            Case KeyboardTypeEnum.XS_Series_58
+            Case KeyboardTypeEnum.XSSeries58Key
                 ScaleType = "XS SERIES"
-            Case KeyboardTypeEnum.XM_Main, KeyboardTypeEnum.XM_Payment, KeyboardTypeEnum.XM_More_Bar, KeyboardTypeEnum.XM_Fixed_Keys, KeyboardTypeEnum.XM_User_Functions, KeyboardTypeEnum.XM_Operators
+            Case KeyboardTypeEnum.XMMain, KeyboardTypeEnum.XMPayment, KeyboardTypeEnum.XMMoreBar, KeyboardTypeEnum.XMFixed, KeyboardTypeEnum.XMUserFunctions, KeyboardTypeEnum.XMOperators
                 ScaleType = "XM SERIES"
             Case Else
                 ' Unlisted types fall back to m_ScaleType, which only the four-argument

@@ -42,9 +42,9 @@ Public Class MXSchedulerWSInterface
                         m_Logger.Debug("Scheduler service is not installed")
                         'Don't bother setting global state if the MXScheduler service is not installed
                         Exit Sub
-                    Case MXSchedulerServiceFunctions.SchedulerStateEnum.NotStarted
+                    Case MXSchedulerServiceFunctions.SchedulerStateEnum.Stopped
                         m_Logger.Debug("Scheduler service is not started")
-                    Case MXSchedulerServiceFunctions.SchedulerStateEnum.Started
+                    Case MXSchedulerServiceFunctions.SchedulerStateEnum.Running
                     Case Else
                         Exit Sub
                 End Select
@@ -221,7 +221,7 @@ Public Class MXSchedulerWSInterface
         Try
             'Get a status object from the server
             Dim Status = ServiceProxy.IsBusy
-            If Status.IsBusy Then
+            If Status.j Then
                 'Get the localised name of the task type
                 Dim TaskName = Localisation.Translate.GetScreenText(System.Enum.GetName(GetType(ScheduledTask.Type), Status.TaskType))
 

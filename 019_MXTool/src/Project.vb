@@ -511,13 +511,13 @@ Public Class Project
             ' than thrown back into the database event.
             Select Case e.DesignType
 
-                Case DesignDeletedEventArgs.DesignTypeEnum.Keyboard
+                Case DesignDeletedEventArgs.DesignTypeEnum.KeyboardDesign
                     Dim ref = m_KeyboardDesigns.Where(Function(w) w.ID = e.Id).FirstOrDefault
                     If ref IsNot Nothing Then
                         m_KeyboardDesigns.Remove(ref)
                     End If
 
-                Case DesignDeletedEventArgs.DesignTypeEnum.Label
+                Case DesignDeletedEventArgs.DesignTypeEnum.LabelDesign
                     Dim ref = m_LabelDesigns.Where(Function(w) w.ID = e.Id).FirstOrDefault
                     If ref IsNot Nothing Then
                         m_LabelDesigns.Remove(ref)
@@ -575,7 +575,7 @@ Public Class Project
             ' Make BCP of database.
             ' Biggest problem is bulk could have a different type of database i.e. 2012 to others
             ' noticed when couldn't upload mdf file
-            SQLCEDatabaseFunctions.BackupDatabaseBCP(dbOldBackupFileLocation, SQLCEDatabaseFunctions.DatabaseNamesEnum.MXDatabase)
+            SQLCEDatabaseFunctions.BackupDatabaseBCP(dbOldBackupFileLocation, SQLCEDatabaseFunctions.DatabaseNamesEnum.ZALVIRIO)
 
             ' Store static reports data in project
             FileIO.FileSystem.CopyDirectory(Globals.ApplicationDataLocation & "\Reports", projectDirectory, True)

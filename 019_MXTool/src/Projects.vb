@@ -148,7 +148,7 @@ Public Class Projects
         End If
 
         Try
-            Dim NewProjectScale As Scale = (From scl As Scale In SupportedScales.Scale
+            Dim NewProjectScale As Database_Editor.Scale = (From scl As Database_Editor.Scale In SupportedScales.Scale
                                             Where scl.Type = TargetScaleType And scl.Version = Version).FirstOrDefault
             ' The scale lookup uses the alias of ScaleType together with the exact Version.
             If NewProjectScale Is Nothing Then
@@ -358,12 +358,12 @@ Public Class Projects
             Dim TargetScaleTypeName As String = TargetScaleType.Replace("XT", "XM")
             ' An XT target is looked up under its XM name, but the project is saved below with
             ' TargetScaleType as passed.
-            Dim NewProjectScale As Scale = (From scl As Scale In SupportedScales.Scale
+            Dim NewProjectScale As Database_Editor.Scale = (From scl As Database_Editor.Scale In SupportedScales.Scale
                                             Where scl.Type = TargetScaleTypeName And scl.Version = TargetVersion).FirstOrDefault
             If NewProjectScale Is Nothing Then
                 Throw New UnsupportedScaleException(TargetScaleTypeName, TargetVersion)
             End If
-            Dim OldProjectScale As Scale = (From scl As Scale In SupportedScales.Scale
+            Dim OldProjectScale As Database_Editor.Scale = (From scl As Database_Editor.Scale In SupportedScales.Scale
                                             Where scl.Type = ProjectToConvert.Scale And scl.Version = ProjectToConvert.Version).FirstOrDefault
             If OldProjectScale Is Nothing Then
                 Throw New UnsupportedScaleException(ProjectToConvert.Scale, ProjectToConvert.Version)
@@ -723,7 +723,7 @@ Public Class Projects
                         ' Progress still advances for it.
                         kbdConvResult = ConversionBase.andConversionResult(kbdConvResult, ConversionBase.conversionResult.PostConversionFileHandlingFailed)
                         m_Logger.Error(ex)
-                        ConversionBase.LogConversionException(kbd, ex, ConversionProblems, "Keyboard")
+                        ConversionBase.LogConversionException(kbd.Filename, ex, ConversionProblems, "Keyboard")
                     End Try
 
                     Progress += ProgressIncrement
@@ -890,7 +890,7 @@ Public Class Projects
                     ' A failing label is recorded and the loop goes on with the rest.
                     labelConversionResult = ConversionBase.andConversionResult(labelConversionResult, ConversionBase.conversionResult.PostConversionFileHandlingFailed)
                     m_Logger.Error(ex)
-                    ConversionBase.LogConversionException(LD, ex, ConversionProblems, "Label")
+                    ConversionBase.LogConversionException(LD.Filename, ex, ConversionProblems, "Label")
                 End Try
                 Progress += ProgressIncrement
                 bw.ReportProgress(Progress)
@@ -1059,7 +1059,7 @@ Public Class Projects
             If System.IO.Directory.Exists(SQLBackupLoc) And RestoreSQLDB And Not TemporaryProject Then
                 'Restore SQL database if backup files have been found
                 m_Logger.Debug("Restoring SQL database")
-                SQLCEDatabaseFunctions.RestoreDatabase(SQLBackupLoc, SQLCEDatabaseFunctions.DatabaseNamesEnum.IMDB_DEFAULTS, NewProject.MXBusinessVersion)
+                SQLCEDatabaseFunctions.RestoreDatabase(SQLBackupLoc, SQLCEDatabaseFunctions.DatabaseNamesEnum.ZALVIRIO, NewProject.MXBusinessVersion)
 
                 SQLCEDatabaseFunctions.AugmentMissingPorts()
 
