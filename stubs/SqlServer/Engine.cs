@@ -49,6 +49,7 @@ namespace SqlServerStandIn
         private bool m_Transaction;
         private long m_RowCount;
         private object m_Identity = DBNull.Value;
+        private bool m_BrowseInfo;
 
         public string CurrentCatalog { get; private set; } = "master";
 
@@ -106,6 +107,16 @@ namespace SqlServerStandIn
             }
             if (m_Transaction && m_InTransaction.Add(c)) Run(c, "BEGIN IMMEDIATE");
             return c;
+        }
+
+        /// <summary>catalog.dbo.name from another catalog: attaches that catalog's file; returns its schema name (null for the current catalog).</summary>
+        public string Attach(string catalog)
+        {
+            if (catalog.Equals(CurrentCatalog, StringComparison.OrdinalIgnoreCase) || catalog.Equals("master", StringComparison.OrdinalIgnoreCase) || !Catalogs.Exists(catalog)) return null;
+            string alias = catalog.ToUpperInvariant();
+            SqliteConnection c = Connection();
+            if (Scalar(c, "SELECT 1 FROM pragma_database_list WHERE name = @a0", alias) == null) Run(c, "ATTACH DATABASE @a0 AS \"" + alias + "\"", Catalogs.PathOf(alias));
+            return "\"" + alias + "\"";
         }
 
         private static void Run(SqliteConnection c, string sql, params object[] args)
@@ -214,6 +225,8 @@ namespace SqlServerStandIn
                         return;
                     }
                 case "SET": case "PRINT": case "DECLARE":
+                    // SqlClient asks for the base tables and keys of a KeyInfo read with SET NO_BROWSETABLE ON.
+                    if (second == "NO_BROWSETABLE") m_BrowseInfo = s[2].Upper == "ON";
                     w.Done(done, moreFlag, 0, 0);
                     return;
                 case "BEGIN": case "COMMIT": case "ROLLBACK":
@@ -250,7 +263,15 @@ namespace SqlServerStandIn
                         return;
                     }
                 case "BULK":
-                    throw new SqlError(4860, "BULK INSERT is not supported by the SQL Server stand-in.");
+                    {
+                        int from = s.FindIndex(t => t.Upper == "FROM");
+                        int format = s.FindIndex(t => t.Upper == "FORMATFILE");
+                        if (format < 0) throw new SqlError(4860, "The SQL Server stand-in takes BULK INSERT with a FORMATFILE only.");
+                        long rows = BulkInsert(Sql.Name(s, 2, from).TrimStart('#'), s[from + 1].Text, s[format + 2].Text, s.Any(t => t.Upper == "KEEPIDENTITY"));
+                        m_RowCount = rows;
+                        w.Done(done, (ushort)(moreFlag | 0x10), 0, rows);
+                        return;
+                    }
                 case "ALTER":
                     if (s.Any(t => t.Upper == "CONSTRAINT") && s.Any(t => t.Upper == "CHECK" || t.Upper == "NOCHECK"))
                     {
@@ -299,7 +320,7 @@ namespace SqlServerStandIn
                 {
                     if (reader.FieldCount > 0)
                     {
-                        long rows = WriteRows(reader, w, name => ExpressionType(c, Sql.Tokenize(text), name, 0));
+                        long rows = WriteRows(reader, w, name => ExpressionType(c, Sql.Tokenize(text), name, 0), m_BrowseInfo);
                         m_RowCount = rows;
                         w.Done(done, (ushort)(moreFlag | 0x10), 0xC1, rows);
                     }
@@ -313,6 +334,51 @@ namespace SqlServerStandIn
                     }
                 }
             }
+        }
+
+        /// <summary>
+        /// BULK INSERT of a character data file described by an XML format file (BCPFORMAT: RECORD/FIELD
+        /// terminators, ROW/COLUMN names and types); empty fields are NULL, binary fields hex.
+        /// Without KEEPIDENTITY the identity column gets new values.
+        /// </summary>
+        private long BulkInsert(string table, string dataFile, string formatFile, bool keepIdentity)
+        {
+            if (!File.Exists(dataFile)) throw new SqlError(4860, "Cannot bulk load. The file \"" + dataFile + "\" does not exist.");
+            System.Xml.Linq.XElement root = System.Xml.Linq.XElement.Load(formatFile);
+            System.Xml.Linq.XNamespace xsi = "http://www.w3.org/2001/XMLSchema-instance";
+            List<string> terminators = root.Descendants().Where(e => e.Name.LocalName == "FIELD").Select(e => ((string)e.Attribute("TERMINATOR")).Replace("\\0", "").Replace("\\t", "\t").Replace("\\n", "\n").Replace("\\r", "\r")).ToList();
+            List<System.Xml.Linq.XElement> columns = root.Descendants().Where(e => e.Name.LocalName == "COLUMN").ToList();
+            SqliteConnection c = Connection();
+            string identity = Scalar(c, "SELECT col FROM __columns WHERE tbl = @a0 AND ident = 1", table) as string;
+            List<int> kept = Enumerable.Range(0, columns.Count).Where(n => keepIdentity || !((string)columns[n].Attribute("NAME")).Equals(identity, StringComparison.OrdinalIgnoreCase)).ToList();
+            string insert = "INSERT INTO \"" + table + "\" (" + string.Join(", ", kept.Select(n => "\"" + (string)columns[n].Attribute("NAME") + "\"").Concat(kept.Count < columns.Count ? new[] { "\"" + identity + "\"" } : new string[0]))
+                + ") VALUES (" + string.Join(", ", Enumerable.Range(0, kept.Count + (kept.Count < columns.Count ? 1 : 0)).Select(n => "@a" + n)) + ")";
+            string text = File.ReadAllText(dataFile, System.Text.Encoding.Unicode);
+            long rows = 0;
+            int at = 0;
+            while (at < text.Length)
+            {
+                var values = new List<object>();
+                for (int f = 0; f < terminators.Count; f++)
+                {
+                    int end = text.IndexOf(terminators[f], at, StringComparison.Ordinal);
+                    if (end < 0) end = text.Length;
+                    string field = text.Substring(at, end - at);
+                    at = end + terminators[f].Length;
+                    string type = (string)columns[f].Attribute(xsi + "type");
+                    values.Add(field.Length == 0 ? (object)DBNull.Value : type == "SQLVARYBIN" || type == "SQLBINARY" || type == "SQLIMAGE" ? Enumerable.Range(0, field.Length / 2).Select(n => System.Convert.ToByte(field.Substring(2 * n, 2), 16)).ToArray() : (object)field);
+                }
+                var args = kept.Select(n => values[n]).ToList();
+                if (kept.Count < columns.Count)
+                {
+                    long next = System.Convert.ToInt64(Scalar(c, "SELECT MAX(IFNULL((SELECT last FROM __identity WHERE tbl = @a0), 0), IFNULL((SELECT MAX(\"" + identity + "\") FROM \"" + table + "\"), 0)) + 1", table));
+                    Run(c, "INSERT OR REPLACE INTO __identity (tbl, last) VALUES (@a0, @a1)", table, next);
+                    args.Add(next);
+                }
+                Run(c, insert, args.ToArray());
+                rows++;
+            }
+            return rows;
         }
 
         /// <summary>sys.databases, sys.dm_exec_sessions and [db].sys.database_files as derived tables.</summary>
@@ -559,8 +625,9 @@ namespace SqlServerStandIn
             return null;
         }
 
-        private static long WriteRows(SqliteDataReader reader, TdsWriter w, Func<string, string> expressionType)
+        private static long WriteRows(SqliteDataReader reader, TdsWriter w, Func<string, string> expressionType, bool browseInfo)
         {
+            System.Data.DataTable schema = browseInfo ? reader.GetSchemaTable() : null;
             int n = reader.FieldCount;
             var columns = new List<ResultColumn>();
             var declared = new bool[n];
@@ -590,6 +657,13 @@ namespace SqlServerStandIn
             }
 
             w.ColumnMetadata(columns);
+            if (schema != null)
+            {
+                // TABNAME and COLINFO: each column's base table (none for an expression) and whether it is a key.
+                List<string> tables = schema.Rows.Cast<System.Data.DataRow>().Select(r => r["BaseTableName"] as string).Where(t => !string.IsNullOrEmpty(t)).Distinct().ToList();
+                w.TableNames(tables);
+                w.ColumnInfo(schema.Rows.Cast<System.Data.DataRow>().Select(r => Tuple.Create(tables.IndexOf(r["BaseTableName"] as string) + 1, r["IsKey"] as bool? == true)).ToList());
+            }
             foreach (object[] row in rows) w.Row(columns, row);
             return rows.Count;
         }

@@ -259,7 +259,14 @@ namespace SqlServerStandIn
                     if (t.Text.Equals("dbo", StringComparison.OrdinalIgnoreCase)) { i++; continue; }
                     if (after == "SYS" && up != "SYS") { sysCatalog = t.Text; i++; continue; }
                     if (t.Text.Equals("sys", StringComparison.OrdinalIgnoreCase)) { o.Append(' ').Append(engine.SystemView(s[i + 2].Text, sysCatalog)); i += 2; continue; }
-                    if (after == "DBO" || after == "." || after == "INFORMATION_SCHEMA") { i++; continue; }
+                    if (after == "DBO" || after == ".")
+                    {
+                        string attached = engine.Attach(t.Text);
+                        if (attached != null) o.Append(' ').Append(attached).Append(" .");
+                        i++;
+                        continue;
+                    }
+                    if (after == "INFORMATION_SCHEMA") { i++; continue; }
                     if (up == "INFORMATION_SCHEMA") { o.Append(" INFORMATION_SCHEMA_" + s[i + 2].Text.ToUpperInvariant()); i += 2; continue; }
                 }
 

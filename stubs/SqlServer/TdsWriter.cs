@@ -2,6 +2,7 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 using System.Text;
 
 namespace SqlServerStandIn
@@ -95,6 +96,31 @@ namespace SqlServerStandIn
                     case ColumnKind.VarBinary: Byte(0xA5); UShort(c.Long ? (ushort)0xFFFF : (ushort)8000); break;
                 }
                 BVarChar(c.Name ?? "");
+            }
+        }
+
+        public void TableNames(IList<string> tables)
+        {
+            Byte(0xA4);
+            UShort((ushort)tables.Sum(t => 3 + 2 * t.Length));
+            foreach (string t in tables)
+            {
+                Byte(1);
+                UShort((ushort)t.Length);
+                Bytes(Encoding.Unicode.GetBytes(t));
+            }
+        }
+
+        /// <summary>COLINFO: per column its table number (0: an expression) and key status.</summary>
+        public void ColumnInfo(IList<Tuple<int, bool>> columns)
+        {
+            Byte(0xA5);
+            UShort((ushort)(3 * columns.Count));
+            for (int i = 0; i < columns.Count; i++)
+            {
+                Byte((byte)(i + 1));
+                Byte((byte)columns[i].Item1);
+                Byte((byte)((columns[i].Item1 == 0 ? 0x04 : 0) | (columns[i].Item2 ? 0x08 : 0)));
             }
         }
 

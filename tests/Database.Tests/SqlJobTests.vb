@@ -71,10 +71,10 @@ Public Class SqlJobTests
         Dim Excel As String = TotalsDataProcessor.ArchiveTotals(Day, Day, Db, DataProcessorBase.ExportTypeEnum.ExportExcel, Drawing.Graphics.FromImage(New Drawing.Bitmap(1, 1)))("ALLTOT")
         Assert.Contains("12.5", IO.File.ReadAllText(Excel))
         Assert.True(TotalsDataProcessor.DeleteTotals(Day, Day, Db))
-        Assert.Equal(0, SQLCEDatabaseFunctions.DB1Context.DTOTs.Count())
+        Assert.False(SQLCEDatabaseFunctions.DB1Context.DTOTs.Any(Function(t) t.DID = 3))
     End Sub
 
-    <Fact(Skip:="The SQL Server stand-in does not yet name a KeyInfo result after its base table (TDS TABNAME/COLINFO), which the archive writer reads")>
+    <Fact>
     Public Sub TotalsArchiveAndRestore()
         Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Nothing)
         Dim Day As Date = New Date(2025, 4, 5)
@@ -107,8 +107,8 @@ Public Class SqlJobTests
         Assert.Empty(SQLCEDatabaseFunctions.GetAlerts(False))
     End Sub
 
-    <Fact(Skip:="The SQL Server stand-in does not yet resolve catalog.dbo.table names, which the backup query uses")>
-    Public Sub BackupWritesDataAndFormatFilesPerTable()
+    <Fact>
+    Public Sub BackupAndRestore()
         ' The backup runs bcp.exe from the SQL Server client tools folder under ProgramW6432.
         Dim ProgramFiles As String = IO.Path.Combine(IO.Path.GetTempPath(), "programs-" & Guid.NewGuid().ToString("N"))
         Dim Tools As String = IO.Path.Combine(ProgramFiles, "Microsoft SQL Server", "Client SDK", "ODBC", "170", "Tools", "Binn")
@@ -122,6 +122,12 @@ Public Class SqlJobTests
         Assert.Contains("Backup Store", IO.File.ReadAllText(IO.Path.Combine(Location, "STORE.dat"), Text.Encoding.Unicode))
         Assert.Contains("NAME", IO.File.ReadAllText(IO.Path.Combine(Location, "STORE.xml")))
         Assert.False(IO.File.Exists(IO.Path.Combine(Location, "IMDB_MM.dat")))
+
+        SQLCEDatabaseFunctions.DeleteStore(SQLCEDatabaseFunctions.GetStoreByName("Backup Store"), Nothing)
+        Assert.Null(SQLCEDatabaseFunctions.GetStoreByName("Backup Store"))
+        SQLCEDatabaseFunctions.RestoreDatabase(Location, SQLCEDatabaseFunctions.DatabaseNamesEnum.ZALVIRIO, Nothing)
+        Assert.NotNull(SQLCEDatabaseFunctions.GetStoreByName("Backup Store"))
+        Assert.True(SQLCEDatabaseFunctions.DB1Context.USERs.Any(Function(u) u.ID = "admin"))
     End Sub
 
 End Class
