@@ -1525,7 +1525,18 @@ namespace JobManager
             {
                 // WaitGetDriver is used here instead of GetDriver, so the wait for a free port
                 // happens inside the factory and not through a semaphore.
-                Driver driver = DriverFactory.WaitGetDriver(bw, e);
+                // A driver that fails to start (for example refused its licence) still marks the
+                // batch as errored below, and the failure is then passed on as before.
+                Driver driver = null;
+                System.Runtime.ExceptionServices.ExceptionDispatchInfo startFailure = null;
+                try
+                {
+                    driver = DriverFactory.WaitGetDriver(bw, e);
+                }
+                catch (Exception ex)
+                {
+                    startFailure = System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex);
+                }
                 if (driver != null)
                 {
                     int driverPort = driver.DriverConnectionPort;
@@ -1563,6 +1574,7 @@ namespace JobManager
                             context.SaveChanges();
                         }
                     }
+                    startFailure?.Throw();
                 }
 
             }

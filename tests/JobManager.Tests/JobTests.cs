@@ -38,6 +38,26 @@ namespace JobManager.Tests
             return posted.ID.Value;
         }
 
+        /// <summary>What the installation and the settings provide: the driver's run folders, its address and ports.</summary>
+        private static void StartDriverSetup()
+        {
+            string driverDirectory = Path.Combine(Path.GetDirectoryName(typeof(Driver).Assembly.Location), "Drivers", "MXAPI");
+            Directory.CreateDirectory(Driver.RunDirFileDirectory);
+            foreach (string file in Directory.GetFiles(Path.Combine(driverDirectory, "RunDir")))
+                File.Copy(file, Path.Combine(Driver.RunDirFileDirectory, Path.GetFileName(file)), true);
+            Driver.DriverAddress = "127.0.0.1";
+            // A port range no earlier run has used (a driver port left in TIME_WAIT cannot be bound again at once).
+            var probe = new System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0);
+            probe.Start();
+            MXSettings.Comms_PortNumberStart = ((System.Net.IPEndPoint)probe.LocalEndpoint).Port;
+            probe.Stop();
+            MXSettings.Comms_PortNumberEnd = MXSettings.Comms_PortNumberStart + 20;
+            // The port run folders exist beforehand (Mono cannot set the access rights 014 gives a new one).
+            for (int port = MXSettings.Comms_PortNumberStart; port <= MXSettings.Comms_PortNumberEnd; port++)
+                Directory.CreateDirectory(Path.Combine(Driver.RunDirFileDirectory, port.ToString()));
+            Driver.Init();
+        }
+
         [Fact]
         public void SendChangesJobForANetworkOfScales()
         {
@@ -61,21 +81,7 @@ namespace JobManager.Tests
 
             // Processing starts the mx-api stand-in, which refuses the licensing instruction sent first:
             // every batch fails with the driver's licence refusal, and the job ends in error.
-            string driverDirectory = Path.Combine(Path.GetDirectoryName(typeof(Driver).Assembly.Location), "Drivers", "MXAPI");
-            Directory.CreateDirectory(Driver.RunDirFileDirectory);
-            foreach (string file in Directory.GetFiles(Path.Combine(driverDirectory, "RunDir")))
-                File.Copy(file, Path.Combine(Driver.RunDirFileDirectory, Path.GetFileName(file)), true);
-            Driver.DriverAddress = "127.0.0.1";
-            // A port range no earlier run has used (a driver port left in TIME_WAIT cannot be bound again at once).
-            var probe = new System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0);
-            probe.Start();
-            MXSettings.Comms_PortNumberStart = ((System.Net.IPEndPoint)probe.LocalEndpoint).Port;
-            probe.Stop();
-            MXSettings.Comms_PortNumberEnd = MXSettings.Comms_PortNumberStart + 20;
-            // The port run folders exist beforehand (Mono cannot set the access rights 014 gives a new one).
-            for (int port = MXSettings.Comms_PortNumberStart; port <= MXSettings.Comms_PortNumberEnd; port++)
-                Directory.CreateDirectory(Path.Combine(Driver.RunDirFileDirectory, port.ToString()));
-            Driver.Init();
+            StartDriverSetup();
             var e = new DoWorkEventArgs(null);
             JobProcessor.ProcessJob(jobId, Worker, e);
 
@@ -109,6 +115,20 @@ namespace JobManager.Tests
                 Assert.Equal(2, rows("gridView_Batches"));
                 Assert.True(rows("gridView_Instructions") > 2);
             }
+        }
+
+        [Fact]
+        public void RebootJobRunsThroughAJobGroupToTheLicenceFailure()
+        {
+            BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            StartDriverSetup();
+            var reboot = new JobScaleReboot(scales[0]);
+
+            Assert.Throws<Driver_Adapter.Exceptions.FailedToLicenseDriverException>(() => reboot.DoJob(Worker, new DoWorkEventArgs(null)));
+
+            long jobId = reboot.GetJobId().Value;
+            using (var context = new MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity))
+                Assert.Equal((int)JobProcessor.JobStateEnum.ProcessedError, context.JOBs.Single(j => j.ID == jobId).JOB_STATE);
         }
     }
 }
