@@ -177,6 +177,24 @@ Partial Public Class DialogNetworkEditor
         LoadTree()
     End Sub
 
+    ''' <summary>Asks the scales for their asset details (serial number, MAC address), which the communications job writes to their records.</summary>
+    Public Sub UpdateSerialNumbersForExistingScales(ByVal Scales As List(Of NetworkScale))
+        If Scales.Count = 0 Then Exit Sub
+        Dim Args As New CommunicationsEventArgs(Scales, CommunicationsEventArgs.CommunicationTypeEnum.GetAssetDetails)
+        RaiseEvent DoCommunications(Me, Args)
+    End Sub
+
+    Public Sub UpdateMACAddressForExistingScales(ByVal Scales As List(Of NetworkScale))
+        UpdateSerialNumbersForExistingScales(Scales)
+    End Sub
+
+    ''' <summary>The network tree's images, in order: store, network, scale (blank placeholders).</summary>
+    Public Shared Sub LoadImages(ByVal Images As ImageList)
+        For i As Integer = 1 To 3
+            Images.Images.Add(New Bitmap(Images.ImageSize.Width, Images.ImageSize.Height))
+        Next
+    End Sub
+
     ''' <summary>Adds the Detect button (DialogNetworkEditor.Detect.vb, built once 006 builds).</summary>
     Partial Private Sub AddDetectButton()
     End Sub

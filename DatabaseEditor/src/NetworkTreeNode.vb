@@ -10,6 +10,12 @@ Public Class NetworkTreeNode
         Tag = Scale
     End Sub
 
+    Public ReadOnly Property NetworkScaleRecord As NetworkScale
+        Get
+            Return Scale
+        End Get
+    End Property
+
     Public ReadOnly Property NetworkID As Integer
         Get
             Return Scale.NetworkID
