@@ -64,6 +64,12 @@ Public Class NetworkScale
         Server
         Client
         Peer
+        ECR
+        Mobile
+        Print_Only
+        Reporting_Print
+        Reporting_Print_Aux
+        Mismatch
     End Enum
 
     ''' <summary>
