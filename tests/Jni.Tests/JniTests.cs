@@ -59,8 +59,8 @@ namespace Jni.Tests
                 if (key == "width") width = text;
                 if (key == "value") value = text;
             }
-            Assert.Equal("132", width);
-            Assert.Equal((132 + 7) / 8 * 32 * 2, value.Length);
+            Assert.Equal("128", width);
+            Assert.Equal(128 / 8 * 32 * 2, value.Length);
             driver.close();
         }
 

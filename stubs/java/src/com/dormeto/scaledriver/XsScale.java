@@ -1,5 +1,5 @@
 // Stand-in: the vendor's Java scale driver is not available; this plain version holds what the C# proxies call.
-// An XS scale stand-in: it keeps a 132x32 one-bit display, takes key strokes and the service
+// An XS scale stand-in: it keeps a 128x32 one-bit display (rows of whole 32-bit words, as GDI+ needs), takes key strokes and the service
 // switch, and answers the driver's instructions from that state.
 package com.dormeto.scaledriver;
 
@@ -12,7 +12,7 @@ import java.awt.Graphics2D;
 import java.awt.image.BufferedImage;
 
 class XsScale implements IScaleDriver {
-    static final int WIDTH = 132, HEIGHT = 32;
+    static final int WIDTH = 128, HEIGHT = 32;
     private final String host, port;
     private final DriverType type;
     private boolean open, service;
