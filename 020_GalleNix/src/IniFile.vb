@@ -27,7 +27,7 @@ Public Class IniFile
     ''' The folder shared by all instances, ending with a separator: {CommonAppData}\DormeTo\MXBusiness\
     ''' </summary>
     Public Shared Function GetAppDataFolderWithoutInstanceName() As String
-        Return String.Format("{0}\DormeTo\MXBusiness\", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData))
+        Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "DormeTo", "MXBusiness") & Path.DirectorySeparatorChar
     End Function
 
     ''' <summary>

@@ -20,9 +20,9 @@ Public Class GalleNixTests
     Public Sub IniFileDataFoldersJoinTheWayTheCallersAppendToThem()
         ' Callers append "Change Data\..." to the shared folder and "\Blobs" to the instance folder.
         Dim SharedFolder As String = IniFile.GetAppDataFolderWithoutInstanceName()
-        Assert.EndsWith("\", SharedFolder)
+        Assert.EndsWith(IO.Path.DirectorySeparatorChar, SharedFolder)
         Assert.Equal(SharedFolder & IniFile.GetLongInstanceName(), IniFile.GetAppDataFolder())
-        Assert.False(IniFile.GetAppDataFolder().EndsWith("\"))
+        Assert.False(IniFile.GetAppDataFolder().EndsWith(IO.Path.DirectorySeparatorChar))
         ' 009 packs the version as major.minor.build.
         Assert.Equal(3, IniFile.GetVersion().Split("."c).Length)
     End Sub
