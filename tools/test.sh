@@ -21,7 +21,7 @@ fi
 dotnet build MXBusiness.sln -nologo -v:q
 log=$(mktemp)
 set +e
-dotnet test MXBusiness.sln --no-build -nologo 2>&1 | tee "$log"
+dotnet test MXBusiness.sln --no-build -nologo -m:1 2>&1 | tee "$log"
 rc=${PIPESTATUS[0]}
 set -e
 passed=$(grep -oE 'Passed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')
