@@ -35,7 +35,7 @@ namespace Asset_Scanner
                 if (IP == null)
                 {
                     // broadcast if not told who to talk to.
-                    IP = IPAddress.Parse("255.255.255.255");
+                    IP = BroadcastAddress;
                 }
                 UDP_Client.BeginSend(BroadcastMessage, BroadcastMessage.Length, new IPEndPoint(IP, destinationPort), 
                     SendComplete, null);

@@ -22,6 +22,12 @@ namespace Asset_Scanner
         /// </summary>
         internal static int numMessagesRecieved = 0;
 
+        /// <summary>
+        /// Where a scan without a target is sent (appSettings "ScanBroadcastAddress", e.g. 127.0.0.1); the
+        /// broadcast address when unset.
+        /// </summary>
+        protected static readonly IPAddress BroadcastAddress = IPAddress.Parse(System.Configuration.ConfigurationManager.AppSettings["ScanBroadcastAddress"] ?? "255.255.255.255");
+
         private readonly int destinationPort;
         private bool isListening;
         private IAsyncResult futureReceive;

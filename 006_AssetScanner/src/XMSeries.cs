@@ -45,7 +45,7 @@ namespace Asset_Scanner
                 {
                     // A null target means the limited broadcast address, reaching every host on
                     // the local segment.
-                    IP = IPAddress.Parse( "255.255.255.255" );
+                    IP = BroadcastAddress;
                 }
                 /* No need to convert to the right Endianness*/
                 UDP_Client.BeginSend( BroadcastMessage, BroadcastMessage.Length,

@@ -13,18 +13,15 @@ using System.Diagnostics;
 using Driver_Adapter.Exceptions;
 using Localisation;
 
-using SDXUtility = Database.SDXUtility;
 using Database;
 
 using log4net;
 using log4net.Config;
 using System.Threading;
 using System.Data.SqlTypes;
-using Database.GalrorenCol;
-using Database.MassUpdate;
+using static Database.GalrorenCol;
 using System.ComponentModel;
 using System.Data;
-using Database.Auditing;
 using GalleNix;
 
 
@@ -60,12 +57,14 @@ namespace Driver_Adapter
             RecordPayload,
             RecordPayloadTooShort,
             ProcessingInstruction,
-            AddingRecordToDatabase
+            AddingRecordToDatabase,
+            InstructionCompleteCallback,
+            JobManager_dlBarcodeConversion
         }
 
         #region Retrieve Error Details Fields
         private static readonly string STR_COMMON_APPLICATION_DATA_FOLDER = GalleNix.IniFile.GetAppDataFolder();
-        private static readonly string STR_DRIVER_LOCATION = (Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + "\\Drivers\\MXAPI\\mx-api.exe");
+        private static readonly string STR_DRIVER_LOCATION = Path.Combine(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location), "Drivers", "MXAPI", "mx-api.exe");
         #endregion Retrieve Error Details Fields
 
         #region Error Codes
@@ -118,6 +117,12 @@ namespace Driver_Adapter
             get { return _DriverStartupDelay; }
             set { _DriverStartupDelay = value; }
         }
+
+        /// <summary>
+        /// The address the driver is reached on (appSettings "MXAPIAddress", e.g. 127.0.0.1). When it
+        /// is empty, the first IPv4 address of the host's DNS entry is used.
+        /// </summary>
+        public static string DriverAddress { get; set; } = System.Configuration.ConfigurationManager.AppSettings["MXAPIAddress"];
 
         #region members
         private readonly int m_DriverConnectionPort = 40000;
@@ -264,7 +269,7 @@ namespace Driver_Adapter
 
             // Each port gets its own working folder, for example "...\MXAPI RunDir\40000", so
             // drivers on different ports do not share working files.
-            string runDirFileDirectory = string.Format(@"{0}\{1}", RunDirFileDirectory, m_DriverConnectionPort);
+            string runDirFileDirectory = Path.Combine(RunDirFileDirectory, m_DriverConnectionPort.ToString());
             if (!Directory.Exists(RunDirFileDirectory))
                 throw new ApplicationException(string.Format(Translate.GetScreenText("Cannot find MXAPI working directory. Reinistalling the application may resolve the problem. {0}"), "\r\n\r\n" + RunDirFileDirectory));
 
@@ -277,13 +282,13 @@ namespace Driver_Adapter
             m_Logger.Trace("Copying runtime files for driver to " + runDirFileDirectory);
             // The master copies overwrite the port folder's copies on every start. If one of these
             // four is missing, the start fails.
-            File.Copy(RunDirFileDirectory + "\\errclass.ctl", runDirFileDirectory + "\\errclass.ctl", true);
-            File.Copy(RunDirFileDirectory + "\\mosver.ctl", runDirFileDirectory + "\\mosver.ctl", true);
-            File.Copy(RunDirFileDirectory + "\\newerrors.xml", runDirFileDirectory + "\\newerrors.xml", true);
-            File.Copy(RunDirFileDirectory + "\\registry.ctl", runDirFileDirectory + "\\registry.ctl", true);
+            File.Copy(Path.Combine(RunDirFileDirectory, "errclass.ctl"), Path.Combine(runDirFileDirectory, "errclass.ctl"), true);
+            File.Copy(Path.Combine(RunDirFileDirectory, "mosver.ctl"), Path.Combine(runDirFileDirectory, "mosver.ctl"), true);
+            File.Copy(Path.Combine(RunDirFileDirectory, "newerrors.xml"), Path.Combine(runDirFileDirectory, "newerrors.xml"), true);
+            File.Copy(Path.Combine(RunDirFileDirectory, "registry.ctl"), Path.Combine(runDirFileDirectory, "registry.ctl"), true);
             try
             {
-                File.Copy(RunDirFileDirectory + "\\allergens.txt", runDirFileDirectory + "\\allergens.txt", true);
+                File.Copy(Path.Combine(RunDirFileDirectory, "allergens.txt"), Path.Combine(runDirFileDirectory, "allergens.txt"), true);
             }
             catch (FileNotFoundException)
             {
@@ -292,7 +297,7 @@ namespace Driver_Adapter
             
             // The first IPv4 address of the host's DNS entry is used, not loopback, so the driver
             // must listen on that interface.
-            IPHostEntry ipHostParameter = Dns.GetHostEntry(Dns.GetHostName());
+            IPHostEntry ipHostParameter = string.IsNullOrEmpty(DriverAddress) ? Dns.GetHostEntry(Dns.GetHostName()) : new IPHostEntry { AddressList = Dns.GetHostAddresses(DriverAddress) };
             foreach (var address in ipHostParameter.AddressList)
             {
                 if (address.AddressFamily == AddressFamily.InterNetwork)
@@ -518,7 +523,7 @@ namespace Driver_Adapter
         {
             get
             {
-                string runDirFileDirectory = string.Format(@"{0}\MXAPI RunDir", STR_COMMON_APPLICATION_DATA_FOLDER);
+                string runDirFileDirectory = Path.Combine(STR_COMMON_APPLICATION_DATA_FOLDER, "MXAPI RunDir");
                 return runDirFileDirectory;
             }
         }
@@ -814,7 +819,7 @@ namespace Driver_Adapter
                                         if (ShortTableName == "ALLTOT")
                                         {
                                             // Generate system alert             
-                                            MXAlert mxAlert = new MXAlert("Totals", MXAlert.AlertTypeEnum.Error, "Clients offline detected", GalleNix.ScheduledTask.Type.Totals, batchId);
+                                            MXAlert mxAlert = new MXAlert("Totals", MXAlert.AlertTypeEnum.Error, "Clients offline detected", GalleNix.ScheduledTask.Type.CollectTotals, batchId);
                                             m_Logger.Debug("Attempting to send the Alert to the database");
                                             string sqlres = "";
                                             SQLCEDatabaseFunctions.AddAlert(mxAlert, ref sqlres);
@@ -1089,7 +1094,7 @@ namespace Driver_Adapter
 
         private void CompressWorkingDirectoryContentsAndAddToResponse(ref Response response, string[] RunDirFiles, Exception e)
         {
-            string crashZipFileName = string.Format(@"{0}\Logs\MXAPICrash {1:yyyy-MM-dd HH-mm-ss}.zip", STR_COMMON_APPLICATION_DATA_FOLDER, DateTime.Now);
+            string crashZipFileName = Path.Combine(STR_COMMON_APPLICATION_DATA_FOLDER, "Logs", string.Format("MXAPICrash {0:yyyy-MM-dd HH-mm-ss}.zip", DateTime.Now));
 
             // Create the zip file
             using (Ionic.Zip.ZipFile zip = new Ionic.Zip.ZipFile())

@@ -11,7 +11,7 @@ namespace Driver_Adapter
 
         public ErrorDetails(string Location)
         {
-            string XMLFileName = Location + @"\Language\ENG\NewErrors.xml";
+            string XMLFileName = Path.Combine(Location, "Language", "ENG", "NewErrors.xml");
             if (!File.Exists(XMLFileName))
             {
                 throw (new FileNotFoundException("File not found", XMLFileName));

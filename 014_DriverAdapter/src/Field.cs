@@ -27,7 +27,8 @@ namespace Driver_Adapter
             /// <summary>
             /// Character Large Object
             /// </summary>
-            CLOB
+            CLOB,
+            Key
         };
         #endregion
 

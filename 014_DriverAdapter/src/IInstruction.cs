@@ -1,4 +1,3 @@
-using MDA_Common;
 using System.ComponentModel;
 
 

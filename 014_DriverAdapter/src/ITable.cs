@@ -1,6 +1,4 @@
 using System.ComponentModel;
-using MDA_Common; 
-using Channels.Adapters;
 
 
 

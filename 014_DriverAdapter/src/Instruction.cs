@@ -5,7 +5,7 @@ using System.Text;
 using System.Xml.Linq;
 using Database;
 using Database_Editor;
-using Driver;
+using static Driver_Adapter.Driver;
 using log4net;
 using GalleNix;
 using System.Collections.Generic;
@@ -360,14 +360,14 @@ namespace Driver_Adapter
                                     {
                                         m_Fields.Add(new Field("PT", "1", Field.FieldTypeEnum.Normal));
                                         m_Fields.Add(new Field("PB",
-                                                               ((int) Database.GalrorenCol.NegativeByCountEnum.CountByUnit).ToString(),
+                                                               ((int) Database.GalrorenCol.NegativeByCountEnum.Enabled).ToString(),
                                                                Field.FieldTypeEnum.Normal));
                                     }
                                     else
                                     {
                                         DefaultAddFieldBehaviour(scaleCommsParameters, column, Row);
                                         m_Fields.Add(new Field("PB",
-                                                               ((int) Database.GalrorenCol.NegativeByCountEnum.None).ToString(),
+                                                               ((int) Database.GalrorenCol.NegativeByCountEnum.Disabled).ToString(),
                                                                Field.FieldTypeEnum.Normal));
                                     }
                                 }

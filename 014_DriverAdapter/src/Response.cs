@@ -11,6 +11,17 @@ namespace Driver_Adapter
     [Serializable()]
     public class Response : IResponse, ISerializable
     {
+        /// <summary>
+        /// Codes of the errors found before the driver answers (failing to start or find it); negative like the
+        /// adapter's own codes (-2 read error, -5 crash, -8 time-out), so they never meet a driver code.
+        /// </summary>
+        public enum ErrorDetailEnum
+        {
+            UnspecifiedError = -1,
+            DriverError = -3,
+            CannotFindDriver = -4
+        }
+
         private readonly ResponseRecord m_InstructionStatus = new ResponseRecord();
         private readonly BindingList<ResponseRecord> m_Records = new BindingList<ResponseRecord>();
 

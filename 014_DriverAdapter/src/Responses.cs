@@ -4,10 +4,7 @@ using System.Data.SqlClient;
 using System.Transactions;
 
 
-using MDA_Common;
 using Database;
-using MXDriverEditor;
-using MXErrorHandling;
 using Localisation;
 
 namespace Driver_Adapter {

@@ -724,7 +724,7 @@ namespace Driver_Adapter
 			{
 			    // Standard usage reads machine IDs 1 to 31, which is 31 instructions. Any other
 			    // usage reads only machine ID 0.
-			    case NetworkScale.ScaleUsageEnum.Standard:
+			    case NetworkScale.ScaleUsageEnum.StandAlone:
 						start = 1;
 						end = 31;
 				    break;
