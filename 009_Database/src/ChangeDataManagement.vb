@@ -26,7 +26,14 @@ Public Class ChangeDataManagement
     ''' same change file and CHANGES table.
     ''' </summary>
     Private Shared ReadOnly m_LocalDBFilename As String = IniFile.GetAppDataFolderWithoutInstanceName() & "Change Data\ChangeData15.mdf"
-    Private Shared ReadOnly m_ChangeDataConnection As String = $"Data Source=(LocalDB)\MSSQLLocalDB;AttachDbFilename='{m_LocalDBFilename}';Integrated Security=True;MultipleActiveResultSets=True;Connect Timeout=30;ConnectRetryCount=3"
+    ''' <summary>
+    ''' The CHANGES catalog on the configured server (ChangeDataSchema.sql, created by SQLCEDatabaseFunctions.Init).
+    ''' </summary>
+    Friend Shared ReadOnly Property m_ChangeDataConnection As String
+        Get
+            Return String.Format("Data Source={0};Initial Catalog=CHANGEDATA;{1};MultipleActiveResultSets=True", SQLCEDatabaseFunctions.ServerName, SQLCEDatabaseFunctions.GetLoginForConnectionString(SQLCEDatabaseFunctions.SQLServerAuthentication, SQLCEDatabaseFunctions.SQLUsername, SQLCEDatabaseFunctions.SQLPassword))
+        End Get
+    End Property
 
 #Region "Adding Changes"
 

@@ -14,7 +14,7 @@ Public Class PeerManagement
     Private Shared ReadOnly m_Logger As log4net.ILog = log4net.LogManager.GetLogger(GetType(PeerManagement))
 
     ' Peers file stored in the RateManager Common AppData folder.
-    Private Shared ReadOnly m_PeerFilename As String = Path.Combine(GalleNix.IniFile.GetAppDataFolderWithoutInstanceName, "Change Data\Peers15.txt")
+    Private Shared ReadOnly m_PeerFilename As String = Path.Combine(GalleNix.IniFile.GetAppDataFolderWithoutInstanceName, "Change Data", "Peers15.txt")
 
     ''' <summary>
     ''' The short instance name is the key this instance is stored under in the Peers file.

@@ -58,6 +58,11 @@ Partial Public Class SQLCEDatabaseFunctions
 
         If Not ZALVIRIODatabaseOnly Then
             CreateMXCommsDatabase()
+            If Not CheckDatabaseExists(ChangeDataManagement.m_ChangeDataConnection) Then
+                ProcessCommandsFromFile(Path.Combine(Globals.ApplicationLocation, "Resources", "Database Scripts", "Schema", "ChangeDataSchema.sql"), ConnectionString_NoCatalog, "CHANGEDATA")
+                ' The pool keeps the failed login of the check for a while; the change data is used at once.
+                SqlConnection.ClearAllPools()
+            End If
         End If
 
         ReCreateContext()

@@ -195,8 +195,9 @@ namespace SqlServerStandIn
         {
             Console.Error.WriteLine("error: " + ex.Message);
             var known = ex as SqlError;
-            int number = known != null ? known.Number : ex.Message.Contains("UNIQUE constraint") ? 2627 : 50000;
-            w.Error(number, 16, ex.Message);
+            bool range = ex.Message.Contains("datetime_range");
+            int number = known != null ? known.Number : ex.Message.Contains("UNIQUE constraint") ? 2627 : range ? 242 : 50000;
+            w.Error(number, 16, range ? "The conversion of a datetime2 data type to a datetime data type resulted in an out-of-range value." : ex.Message);
             w.Done(rpc ? TdsWriter.TokenDoneProc : TdsWriter.TokenDone, 0x02, 0, 0);
         }
 
@@ -240,6 +241,19 @@ namespace SqlServerStandIn
                         long seed = s.Count > 7 && s[7].Kind == TokenKind.Number ? long.Parse(s[7].Text, Inv) : 0;
                         Run(Connection(), "INSERT OR REPLACE INTO __identity (tbl, last) VALUES (@a0, @a1)", table, seed);
                         Run(Connection(), "UPDATE __identity SET last = NULL WHERE tbl = @a0 AND last = 0", table);
+                    }
+                    if (second == "SHRINKDATABASE")
+                    {
+                        if (s[3].Text == "0") s[3] = new Token(TokenKind.Word, CurrentCatalog);
+                        // Compacts the catalog's file and empties its write-ahead log.
+                        if (!Catalogs.Exists(s[3].Text)) throw new SqlError(911, "Database '" + s[3].Text + "' does not exist.");
+                        using (var file = new SqliteConnection("Data Source=" + Catalogs.PathOf(s[3].Text) + ";Version=3;"))
+                        {
+                            file.Open();
+                            Scalar(file, "PRAGMA busy_timeout=30000");
+                            Run(file, "VACUUM");
+                            Scalar(file, "PRAGMA wal_checkpoint(TRUNCATE)");
+                        }
                     }
                     w.Done(done, moreFlag, 0, 0);
                     return;
@@ -487,6 +501,9 @@ namespace SqlServerStandIn
                 // SQL Server's default collation ignores case; so do text columns here (ASCII letters).
                 bool text = type.EndsWith("char") || type.EndsWith("text") || type == "sysname";
                 defs.Add("\"" + column + "\" " + type + (args == "(max)" ? "" : args) + (text ? " COLLATE NOCASE " : " ") + Sql.Translate(rest, this, null));
+                // datetime and smalldatetime hold a narrower range than datetime2; SQL Server refuses values outside it (error 242).
+                if (type == "datetime" || type == "smalldatetime")
+                    defs[defs.Count - 1] += " CONSTRAINT \"datetime_range\" CHECK (\"" + column + "\" BETWEEN '" + (type == "datetime" ? "1753-01-01' AND '9999-12-31 23:59:59.997'" : "1900-01-01' AND '2079-06-06 23:59:00.000'") + ")";
             }
 
             SqliteConnection c = Connection();

@@ -108,6 +108,33 @@ Public Class SqlJobTests
     End Sub
 
     <Fact>
+    Public Sub PeerChangesQueuedForEachPeer()
+        Dim PeerFile As String = IO.Path.Combine(GalleNix.IniFile.GetAppDataFolderWithoutInstanceName(), "Change Data", "Peers15.txt")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(PeerFile))
+        IO.File.WriteAllLines(PeerFile, {"OTHER|Other instance"})
+        PeerManagement.LoadPeers()
+        MXSettings.App_IsPeer = True
+        Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Nothing)
+        Db.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", 20}, {"DESC", "Plums"}})
+        Assert.Equal(1, ChangeDataManagement.GenerateFullChangesFromIMDb(Db))
+        ChangeDataManagement.DeleteAllChangesForAllInstances()
+        MXSettings.App_IsPeer = False
+    End Sub
+
+    <Fact>
+    Public Sub CompactShrinksTheCatalogFile()
+        Dim Data As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllBytes(Data, New Byte(2000000) {})
+        Dim Alert As New MXAlert("Scheduler", MXAlert.AlertTypeEnum.General, "Large log", GalleNix.ScheduledTask.Type.CollectTotals, Nothing)
+        SQLCEDatabaseFunctions.AddAlert(Alert, Data)
+        SQLCEDatabaseFunctions.DeleteAlert(Alert.ID)
+        Dim Size As Func(Of Long) = Function() IO.Directory.GetFiles(SqlServerFixture.m_Data, "ZALVIRIO.sqlite*").Sum(Function(f) New IO.FileInfo(f).Length)
+        Dim Before As Long = Size()
+        SQLCEDatabaseFunctions.CompactDatabase("ZALVIRIO")
+        Assert.InRange(Size(), 0, Before - 1000000)
+    End Sub
+
+    <Fact>
     Public Sub BackupAndRestore()
         ' The backup runs bcp.exe from the SQL Server client tools folder under ProgramW6432.
         Dim ProgramFiles As String = IO.Path.Combine(IO.Path.GetTempPath(), "programs-" & Guid.NewGuid().ToString("N"))

@@ -11,7 +11,7 @@ Public NotInheritable Class SqlServerFixture
     Implements IDisposable
 
     Private ReadOnly m_Process As Process
-    Private ReadOnly m_Data As String = Path.Combine(Path.GetTempPath(), "sqlstandin-" & Guid.NewGuid().ToString("N"))
+    Friend Shared ReadOnly m_Data As String = Path.Combine(Path.GetTempPath(), "sqlstandin-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         Dim Probe As New TcpListener(IPAddress.Loopback, 0)
