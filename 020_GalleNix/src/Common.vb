@@ -488,6 +488,8 @@ Public Class Common
 
 
     Public Shared Function GrantAccess(FullPath As String) As Boolean
+        ' Windows ACLs: Mono has none to set (it throws PlatformNotSupportedException).
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Return True
         Try
 
             Dim DInfo As DirectoryInfo = New DirectoryInfo(FullPath)
