@@ -50,7 +50,7 @@ namespace RUA_Interface {
 					String jvmDllName = executionFolder +"\\Java\\bin\\client\\jvm.dll";
 					// Relative class path entries resolve against the JVM's working directory, and
 					// "*" entries pick up the jar files in that directory.
-					String classPath = ".;*;ScaleUpgrader.jar" + System.IO.Path.PathSeparator + "lib/*";
+					String classPath = executionFolder + "/.;" + executionFolder + "/*;" + executionFolder + "/ScaleUpgrader.jar" + System.IO.Path.PathSeparator + executionFolder + "/lib/*";
 					String libPath = executionFolder + "\\Java\\bin";
 
 					// Need to add the Java/bin directory to the DLL Load Path
@@ -58,7 +58,7 @@ namespace RUA_Interface {
 					// See http://stackoverflow.com/questions/15263931/cannot-load-native-library-java-dll-not-found-in-java-library-path
 					// See http://www.codeproject.com/Articles/520159/Loading-Native-DLLs-for-the-NET-Framework
 					//
-					SetDllDirectory(libPath);
+					if (Environment.OSVersion.Platform == PlatformID.Win32NT) SetDllDirectory(libPath);
 
 
 					m_Logger.Debug("  JVM = " + jvmDllName);

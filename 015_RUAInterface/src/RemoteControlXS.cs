@@ -126,7 +126,7 @@ namespace RUA_Interface
             metaData.Add(new Driver_Adapter.Field("TABLE_ID", "DISPLAY_BITMAP"));
             metaData.Add(new Driver_Adapter.Field("ACTION_ID", "READ"));
 
-            Driver_Adapter.Instruction i = new Driver_Adapter.Instruction(Table.TableActionEnum.TABLE_ACTION_READ);
+            Driver_Adapter.Instruction i = new Driver_Adapter.Instruction(Table.TableActionEnum.Read);
 
             // A timeout of -1 waits for the mutex indefinitely. The result is stored in the field
             // and read on the UI thread in RunWorkerCompleted.
@@ -282,7 +282,7 @@ namespace RUA_Interface
         private void DoKeystroke(int scanCode, string keyState)
         {
             ICollection<Driver_Adapter.Field> metaData = new List<Driver_Adapter.Field>();
-            Driver_Adapter.Instruction i = new Driver_Adapter.Instruction(Table.TableActionEnum.TABLE_ACTION_READ);
+            Driver_Adapter.Instruction i = new Driver_Adapter.Instruction(Table.TableActionEnum.Read);
             if (scanCode == SERVICE_SCANCODE)
             {
                 metaData.Add(new Driver_Adapter.Field("TABLE_ID", "ACTION_SERVICE_SWITCH"));
