@@ -20,7 +20,8 @@ namespace Import
   {
     private const string STR_INSERT_SQL = "INSERT INTO [CHANGES] ([INSTANCE], [TABLE_NAME], [CLOB]) VALUES (@INSTANCE, @TABLE_NAME, @CLOB)";
     private static readonly string localDBFilename = IniFile.GetAppDataFolderWithoutInstanceName() + "Change Data\\ChangeData15.mdf";
-    private static readonly string changeDataConnection = string.Format("Data Source=(LocalDB)\\MSSQLLocalDB;AttachDbFilename='{0}';Integrated Security=True;MultipleActiveResultSets=True;Connect Timeout=30;ConnectRetryCount=3", localDBFilename);
+    // The CHANGES catalog on the configured server, as 009's ChangeDataManagement reads it (LocalDB is Windows-only).
+    private static string changeDataConnection => string.Format("Data Source={0};Initial Catalog=CHANGEDATA;{1};MultipleActiveResultSets=True", SQLCEDatabaseFunctions.ServerName, SQLCEDatabaseFunctions.GetLoginForConnectionString(SQLCEDatabaseFunctions.SQLServerAuthentication, SQLCEDatabaseFunctions.SQLUsername, SQLCEDatabaseFunctions.SQLPassword));
     private static readonly string[] PLUBAND_FIELDS = { "P1", "PB1", "PB2", "PB3", "P2FS" };
     private const string BAND = "BAND";
     private const string DID = "DID";

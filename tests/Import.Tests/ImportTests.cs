@@ -54,13 +54,14 @@ public class ImportTests : IDisposable
   }
 
   [ServiceBehavior(InstanceContextMode = InstanceContextMode.Single)]
-  private class Scheduler : IMXSchedulerIPC
+  private class Servers : IMXSchedulerIPC, IMXBusinessIPC
   {
     public readonly List<string> Calls = new List<string>();
     public IsBusy IsBusy() { return new IsBusy(); }
     public void StartTask(int taskId) { }
     public bool? SendChanges() { Calls.Add("SendChanges"); return true; }
     public void AcceptChangesAndSave() { Calls.Add("AcceptChangesAndSave"); }
+    public void ImportChangeDataAndSave() { Calls.Add("ImportChangeDataAndSave"); }
   }
 
   private static int Import(params string[] args)
@@ -75,29 +76,41 @@ public class ImportTests : IDisposable
     return path;
   }
 
-  private System.Data.DataRow Product()
+  private System.Data.DataRow Product(string plu, bool importChanges = false)
   {
-    var table = new MXDatabase(Path.Combine(projectFolder, "Data", "Database", "Database.xml"), false, projectFolder).GetProductTable();
-    return table.FindRow(new Dictionary<string, string> { { "Department ID", "1" }, { "PLU Number", "10" } });
+    var db = new MXDatabase(Path.Combine(projectFolder, "Data", "Database", "Database.xml"), false, projectFolder);
+    if (importChanges) ChangeDataManagement.ImportChanges(ref db, true);
+    return db.GetProductTable().FindRow(new Dictionary<string, string> { { "Department ID", "1" }, { "PLU Number", plu } });
   }
 
   [Fact]
-  public void ImportsUpdateThenDeleteFileNotifyingTheSchedulerAndReportsAMissingFile()
+  public void ImportsUpdateAndDeleteFilesDirectOrAsChangeDataNotifyingTheServersAndReportsAMissingFile()
   {
-    var scheduler = new Scheduler();
-    using (var host = new ServiceHost(scheduler))
+    var servers = new Servers();
+    using (var host = new ServiceHost(servers))
     {
-      // The address and binding the scheduler service opens (021 InitialiseIPCServer).
+      // The addresses and binding the scheduler service (021) and MXBusiness (019 FormMain) open.
       host.AddServiceEndpoint(typeof(IMXSchedulerIPC), new BasicHttpBinding(), "http://localhost:8731/MXScheduler/" + IniFile.GetLongInstanceName());
+      host.AddServiceEndpoint(typeof(IMXBusinessIPC), new BasicHttpBinding(), "http://localhost:8732/MXBusiness/" + IniFile.GetLongInstanceName());
       host.Open();
 
       Assert.Equal(0, Import("-f", File("plu.1", "DID,PLU,DESC,P1\n1,10,Apples,125\n")));
-      Assert.Equal(new[] { "SendChanges", "AcceptChangesAndSave" }, scheduler.Calls);
+      Assert.Equal(new[] { "SendChanges", "AcceptChangesAndSave" }, servers.Calls);
+
+      // The project locked (MXBusiness has it open): the records go to the change data and MXBusiness is told.
+      using (System.IO.File.Create(Path.Combine(projectFolder, "Project.xml.lock")))
+      {
+        Assert.Equal(0, Import("-d", "-f", File("pears.1", "DID,PLU,DESC,P1\n1,11,Pears,200\n")));
+      }
+      System.IO.File.Delete(Path.Combine(projectFolder, "Project.xml.lock"));
+      Assert.Equal("ImportChangeDataAndSave", servers.Calls[2]);
     }
-    Assert.Equal("Apples", Product()["Description"]);
+    Assert.Equal("Apples", Product("10")["Description"]);
+    Assert.Null(Product("11"));
+    Assert.Equal("Pears", Product("11", true)["Description"]);
 
     Assert.Equal(0, Import("-d", "-f", File("plu.4", "DID,PLU\n1,10\n")));
-    Assert.Equal(2L, Convert.ToInt64(Product()["_CF"]));
+    Assert.Equal(2L, Convert.ToInt64(Product("10")["_CF"]));
 
     Assert.Equal(5, Import("-d", "-f", Path.Combine(files, "missing.1")));
   }
