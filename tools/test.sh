@@ -8,17 +8,20 @@ command -v mono >/dev/null || need+=(mono-complete)
 command -v Xvfb >/dev/null || need+=(xvfb)
 command -v javac >/dev/null || need+=(default-jdk-headless)
 command -v gcc >/dev/null || need+=(gcc)
+[ -f /usr/share/java/log4j-over-slf4j.jar ] || need+=(libslf4j-java)
 if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
 fi
 export MONO_IOMAP=all
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :99 -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
-  export DISPLAY=:99
-  sleep 1
+  n=90; while [ -e /tmp/.X$n-lock ]; do n=$((n+1)); done
+  Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+  export DISPLAY=:$n
+  for _ in $(seq 50); do [ -S /tmp/.X11-unix/X$n ] && break; sleep 0.1; done
 fi
 dotnet build MXBusiness.sln -nologo -v:q
+sh stubs/java/build.sh bin
 log=$(mktemp)
 set +e
 dotnet test MXBusiness.sln --no-build -nologo -m:1 2>&1 | tee "$log"
