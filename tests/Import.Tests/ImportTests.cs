@@ -16,9 +16,13 @@ public class ImportTests : IDisposable
   private readonly string sqlData = Path.Combine(Path.GetTempPath(), "sqlstandin-" + Guid.NewGuid().ToString("N"));
   private readonly string projectFolder = Path.Combine(IniFile.GetAppDataFolderWithoutInstanceName(), IniFile.GetLongInstanceName(), "Project", "MXBusiness - Import");
   private readonly string files = Path.Combine(Path.GetTempPath(), "import-" + Guid.NewGuid().ToString("N"));
+  // The machine's connection settings, which the test points at its own server, are put back afterwards.
+  private readonly string settings = Path.Combine(IniFile.GetAppDataFolder(), "ConnectionSettings.xml");
+  private readonly byte[] savedSettings;
 
   public ImportTests()
   {
+    savedSettings = System.IO.File.Exists(settings) ? System.IO.File.ReadAllBytes(settings) : null;
     var probe = new TcpListener(IPAddress.Loopback, 0);
     probe.Start();
     int port = ((IPEndPoint) probe.LocalEndpoint).Port;
@@ -51,6 +55,7 @@ public class ImportTests : IDisposable
     Directory.Delete(sqlData, true);
     Directory.Delete(projectFolder, true);
     Directory.Delete(files, true);
+    if (savedSettings != null) System.IO.File.WriteAllBytes(settings, savedSettings);
   }
 
   [ServiceBehavior(InstanceContextMode = InstanceContextMode.Single)]
