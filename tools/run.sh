@@ -1,0 +1,31 @@
+#!/usr/bin/env bash
+# Starts one of MXBusiness's programs from bin/ (build first: bash tools/test.sh or dotnet build MXBusiness.sln)
+# with what it needs: Xvfb when there is no DISPLAY, the SQL Server stand-in on 127.0.0.1:14330, the connection
+# settings and the scale driver's run folder in the program's data folder, and the Java stand-in's jar.
+# Usage: bash tools/run.sh MXBusiness.exe | Splash.exe | HotFix0001.exe | import.exe ARGS | MXScheduler.exe
+set -euo pipefail
+root=$(cd "$(dirname "$0")/.." && pwd)
+bin=$root/bin
+export MONO_IOMAP=all ProgramW6432=$bin/ProgramFiles
+if [ -z "${DISPLAY:-}" ]; then
+  n=90; while [ -e /tmp/.X$n-lock ]; do n=$((n+1)); done
+  Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+  export DISPLAY=:$n
+  for _ in $(seq 50); do [ -S /tmp/.X11-unix/X$n ] && break; sleep 0.1; done
+fi
+if ! (exec 3<>/dev/tcp/127.0.0.1/14330) 2>/dev/null; then
+  (cd "$bin" && nohup mono SqlServer.exe 14330 "$bin/SqlServerData" >/dev/null 2>&1 &)
+  for _ in $(seq 100); do (exec 3<>/dev/tcp/127.0.0.1/14330) 2>/dev/null && break; sleep 0.1; done
+fi
+# Mono's CommonApplicationData is /usr/share; the instance's long name comes from MXBusiness.ini.
+data=/usr/share/DormeTo/MXBusiness/MXBusiness
+mkdir -p "$data/MXAPI RunDir"
+cp -n "$bin/ConnectionSettings.xml" "$data/"
+cp -rn "$bin/Drivers/MXAPI/RunDir/." "$data/MXAPI RunDir/"
+[ -f "$bin/ScaleUpgrader.jar" ] || sh "$root/stubs/java/build.sh" "$bin"
+cd "$bin"
+prog=$1; shift
+case "$prog" in
+  MXScheduler.exe) exec mono-service -l:/tmp/MXScheduler.lock MXScheduler.exe "$@" ;;
+  *) exec mono "$prog" "$@" ;;
+esac
