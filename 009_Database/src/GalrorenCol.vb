@@ -493,6 +493,18 @@ Public Module GalrorenCol
         XMPayment = 63
         XMUserFunctions = 64
         XMOperators = 65
+        BTN = 70
+        ARTSN = 71
+        ARTSO = 72
+        AmendBDN = 73
+        AmendBSO = 74
+        AmendCI = 75
+        PalletScreen = 76
+        ArtWorksMDH = 77
+        AmendLDL = 78
+        CustomCommandKeyboard = 79
+        CustomCommandIdleHeaderKeyboard = 80
+        CustomCommandIdleFooterKeyboard = 81
     End Enum
     ''' <summary>
     ''' Keyboard Type (KTY) values that MXColumnWithLookup filters the keyboard designs by, for the

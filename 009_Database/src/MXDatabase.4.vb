@@ -516,7 +516,29 @@ Partial Public Class MXDatabase : Inherits DataSet
     ''' <summary>
     ''' Stops at the first table with changes. Returns False when no table has any.
     ''' </summary>
-    Public Function HasChanges(TimeStamp As DateTime, BandID As Long, NS As NetworkScale) As Boolean
+    ''' <summary>
+    ''' Writes the table data the keyboard and label designers read texts from (dynamic_tables.xml):
+    ''' a table element per table by its lower-case short name, an item per row with its record ID
+    ''' and a field per column.
+    ''' </summary>
+    Public Sub GenerateTables(ByVal FileName As String)
+        Dim Root As New XElement("tables")
+        For Each Table As MXTable In Tables
+            Dim TableElement As New XElement("table", New XAttribute("name", LCase(Table.ShortName)))
+            For Each Row As DataRow In Table.Rows
+                If Row.RowState = DataRowState.Deleted Then Continue For
+                Dim Item As New XElement("item", New XAttribute("id", Table.GetRecordID(Row)))
+                For Each Column As DataColumn In Table.Columns
+                    Item.Add(New XElement("field", New XAttribute("name", Column.ColumnName), Row(Column).ToString))
+                Next
+                TableElement.Add(Item)
+            Next
+            Root.Add(TableElement)
+        Next
+        Root.Save(FileName)
+    End Sub
+
+    Public Overloads Function HasChanges(TimeStamp As DateTime, BandID As Long, NS As NetworkScale) As Boolean
         For Each Table As MXTable In Tables
             If Table.HasChanges(TimeStamp, BandID, NS) Then
                 Return True

@@ -220,6 +220,13 @@ Partial Public Class MXTable
     Public Property Editable As Boolean
     Public Property Custom As Boolean
     Public Property Type As String
+    ''' <summary>MACH for machine tables, SYS for system tables; no capability file sets it yet.</summary>
+    Public Property MachineOrSystem As String
+    Public ReadOnly Property HasData As Boolean
+        Get
+            Return Rows.Count > 0
+        End Get
+    End Property
     ''' <summary>
     ''' Long name of the table, as defined in the .par file
     ''' ***** NOTE THAT THIS IS NOT TRANSLATED *****

@@ -70,5 +70,11 @@ Public Class StoreObject
     ''' No constructor sets this; it stays Nothing until assigned.
     ''' </summary>
     Public Property BandName As String
+    ''' <summary>A store in the default band (0) is the default store.</summary>
+    Public ReadOnly Property IsDefault As Boolean
+        Get
+            Return Band = 0
+        End Get
+    End Property
 
 End Class

@@ -440,7 +440,7 @@ Partial Public Class DialogDataTransferWizard
                                                                    NetworkScale.NetworkDescripion,
                                                                    NetworkScale.ScaleAddressWithPort,
                                                                    JobBuilderProgressNotification.JobGenerationStateEnum.
-                                                                       DownloadPending))
+                                                                       Pending))
                         End If
                     Next
                 End If
@@ -458,7 +458,7 @@ Partial Public Class DialogDataTransferWizard
                 ' Every branch builds from the first database design, so the project needs at
                 ' least one.
                 m_PostedJobDetails = JobBuilder.BuildJob(CurrentProject.DatabaseDesigns(0).Database, GetListOfSelectedTableNames(),
-                                                         JobBuilder.CommunicationsTypeEnum.EventLogs, NetworkScales, Worker, e)
+                                                         JobBuilder.CommunicationsTypeEnum.CollectEventLogs, NetworkScales, Worker, e)
             Case CommunicationTypeEnum.CollectTotals
 
                 m_PostedJobDetails = JobBuilder.BuildJob(CurrentProject.DatabaseDesigns(0).Database, GetListOfSelectedTableNames(),
@@ -517,10 +517,10 @@ Partial Public Class DialogDataTransferWizard
             Case CommunicationTypeEnum.DiagnosticsLogs
 
                 m_PostedJobDetails = JobBuilder.BuildJob(CurrentProject.DatabaseDesigns(0).Database, GetListOfSelectedTableNames(),
-                                                         JobBuilder.CommunicationsTypeEnum.DiagnosticsLogs, NetworkScales, Worker, e)
+                                                         JobBuilder.CommunicationsTypeEnum.GetSystemLogs, NetworkScales, Worker, e)
             Case CommunicationTypeEnum.AssetDetails
                 m_PostedJobDetails = JobBuilder.BuildJob(CurrentProject.DatabaseDesigns(0).Database, GetListOfSelectedTableNames(),
-                                                         JobBuilder.CommunicationsTypeEnum.AssetDetails, NetworkScales, Worker, e)
+                                                         JobBuilder.CommunicationsTypeEnum.GetAssetDetails, NetworkScales, Worker, e)
             Case CommunicationTypeEnum.DetectScale
                 m_PostedJobDetails = JobBuilder.BuildJob(CurrentProject.DatabaseDesigns(0).Database, GetListOfSelectedTableNames(),
                                                          JobBuilder.CommunicationsTypeEnum.DetectScale, NetworkScales, Worker, e)

@@ -20,7 +20,7 @@ Partial Public Class DialogDataTransferWizard
             ' Rows are matched by JobDataType and only the first match is updated. If no row
             ' matches, only the progress bar moves.
             Dim previouslyUnprocessed =
-                    (From a In dataSource Let matched = (a.JobDataType = state.JobDataType) Where matched).FirstOrDefault
+                    (From a In dataSource Let matched = (a.NetworkID = state.NetworkID) Where matched Select a).FirstOrDefault
             If previouslyUnprocessed IsNot Nothing Then
                 'Update earlier items
                 previouslyUnprocessed.JobGenerationState = state.JobGenerationState
@@ -66,7 +66,7 @@ Partial Public Class DialogDataTransferWizard
         ElseIf e.Result IsNot Nothing Then
             ' Any result other than NoInstructionsGenerated is treated as success and moves on to
             ' processing.
-            If e.Result = JobGenerationEnum.NoInstructionsGenerated Then
+            If e.Result = JobGenerationEnum.NotGeneratedAsNoInstructions Then
                 LayoutControlItem_ViewDetail.HideToCustomization()
                 m_ProcessingState = ProcessingStateEnum.BatchGenerationCompletedNoInstructions
                 SetControlText(LabelControl_WizardCompletionState, Translate.GetScreenText("There is no data to send"))
@@ -198,7 +198,7 @@ Partial Public Class DialogDataTransferWizard
         m_JobState = CType(e.Result, JobProcessor.JobStateEnum)
         m_Logger.Debug("Job State is - " & m_JobState.ToString)
         Select Case m_JobState
-            Case JobProcessor.JobStateEnum.Complete
+            Case JobProcessor.JobStateEnum.ProcessedOk
                 m_Logger.Debug("Accepting changes to IMDb")
                 ' Changes are accepted only for send types, and only when NetworkCount(True)
                 ' equals NetworkCount(False). In every other case the database keeps its pending
@@ -214,12 +214,12 @@ Partial Public Class DialogDataTransferWizard
                     End Try
                 End If
                 SetControlText(LabelControl_WizardCompletionState, Translate.GetScreenText("Communications Successful"))
-            Case JobProcessor.JobStateEnum.Failed
+            Case JobProcessor.JobStateEnum.ProcessedError
                 SetControlText(LabelControl_WizardCompletionState, Translate.GetScreenText("Communications Errors!"))
             Case JobProcessor.JobStateEnum.Processing
                 SetControlText(LabelControl_WizardCompletionState,
                                Translate.GetScreenText("Communications is in progress"))
-            Case JobProcessor.JobStateEnum.NonInstructionsGenerated
+            Case JobProcessor.JobStateEnum.InvalidLicense
                 SetControlText(LabelControl_WizardCompletionState,
                                Translate.GetScreenText("Communications did not start!"))
             Case Else
@@ -455,7 +455,7 @@ Partial Public Class DialogDataTransferWizard
                 Dim nextTaskToExecute As SCHEDULED_TASKS = SQLCEDatabaseFunctions.GetNextTaskToExecute
                 ' When no task is due, ?. yields Nothing and no Case matches.
                 Select Case nextTaskToExecute?.TYPE
-                    Case CInt(TaskType.SendMXData), CInt(TaskType.SERBatch)
+                    Case CInt(ScheduledTask.Type.SendChanges), CInt(ScheduledTask.Type.CollectTotals)
                         'The following batch tasks need to auto start and stop the Data Transfer Wizard, so we need to
                         'be in a state where we are able to communicate...
                         'Note     Task executes batch jobs (for auto transfers)

@@ -153,7 +153,7 @@ Partial Public Class DialogDataTransferWizard
         MXFlowLayoutPanel_Labels.Controls.Clear()
 
         ' Pending changes are saved before the reload below reads from the SQL database.
-        If Globals.CurrentProject.DatabaseDesigns.Item(0).Database.HasChanges Then
+        If Globals.CurrentProject.DatabaseDesigns.Item(0).Database.HasChanges() Then
             m_Logger.Debug("Saving database")
             Globals.CurrentProject.DatabaseDesigns.Item(0).Database.Save(False)
         End If

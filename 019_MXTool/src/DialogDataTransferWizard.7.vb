@@ -58,6 +58,10 @@ Partial Public Class DialogDataTransferWizard
         AssetDetails
         DetectScale
         CollectEventLogs
+        SynchPlu
+        UpgradeFirmware
+        UpgradeApplication
+        UpgradeOperatingSystem
     End Enum
 
     ''' <summary>Positions of the images LoadImages adds to ImageList_Main.</summary>

@@ -21,6 +21,19 @@ Partial Public Class DialogDataTransferWizard
     End Sub
 
     ''' <summary>
+    ''' After the transfer: closes the wait dialog of a hidden run; a run that closes itself on
+    ''' success closes when the job ended ProcessedOk, and is shown otherwise so its result is seen.
+    ''' </summary>
+    Private Sub DoPostCommunicationsWork()
+        GalleNix.Common.CloseDialog(m_WaitDialog)
+        If m_AutoCloseOnSuccess AndAlso m_JobState = JobProcessor.JobStateEnum.ProcessedOk Then
+            Close()
+        ElseIf Opacity = 0 Then
+            Opacity = 1
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Asks the job processing worker to stop; its completion handler shows the cancelled state.
     ''' </summary>
     Private Sub CancelJobProcessing()

@@ -362,7 +362,7 @@ Public Class DialogFirstRunWizard
 			Next
 			SB.AppendLine()
 			SB.AppendLine(Translate.GetScreenText("Please contact your support representative to upgrade the scales for use with MXBusiness."))
-			Common.ShowMessage(SB.ToString, Translate.GetScreenText("Incompatible scales"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, GetCurrentModalDialog)
+			GalleNix.Common.ShowMessage(SB.ToString, Translate.GetScreenText("Incompatible scales"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, GetCurrentModalDialog)
 		End If
 	End Sub
 

@@ -28,8 +28,8 @@ Partial Public Class FormMain
     ''' </summary>
     Private Sub InitializeIPCServer()
         Try
-            Dim Address As String = String.Format("net.tcp://localhost:8732/MXBusiness/{0}", IniFile.GetLongInstanceName())
-            Dim Binding As New NetTcpBinding(SecurityMode.None)
+            Dim Address As String = String.Format("http://localhost:8732/MXBusiness/{0}", IniFile.GetLongInstanceName())
+            Dim Binding As New BasicHttpBinding()
             Binding.SendTimeout = New TimeSpan(8, 0, 0)
             Binding.ReceiveTimeout = New TimeSpan(8, 0, 0)
 

@@ -405,10 +405,10 @@ Module Globals
         Select Case CommsStatus
             ' Complete (finished, but not all successful) and Cancel are both reported as
             ' unsuccessful. Only CompletedAllSuccessful sets True.
-            Case JobManager.JobProcessor.JobStateEnum.Complete, JobManager.JobProcessor.JobStateEnum.Cancel
+            Case JobManager.JobProcessor.JobStateEnum.ProcessedError, JobManager.JobProcessor.JobStateEnum.Cancelled
                 'Do Nothing
                 e.SuccessfulCommunications = False
-            Case JobManager.JobProcessor.JobStateEnum.CompletedAllSuccessful
+            Case JobManager.JobProcessor.JobStateEnum.ProcessedOk
                 'Reload changes
                 e.SuccessfulCommunications = True
             Case Else    'Nothing, NOTE = it should never come into this

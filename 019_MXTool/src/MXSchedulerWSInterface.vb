@@ -204,12 +204,12 @@ Public Class MXSchedulerWSInterface
     Private Shared Function CheckSchedulerStatus() As String
         ' The pipe address includes the instance name, so each instance talks to its own
         ' scheduler.
-        Dim ServiceBaseURI = String.Format("net.tcp://localhost:8731/MXScheduler/{0}", IniFile.GetLongInstanceName)
+        Dim ServiceBaseURI = String.Format("http://localhost:8731/MXScheduler/{0}", IniFile.GetLongInstanceName)
         Dim ServiceProxy As IMXSchedulerIPC
         Dim StatusMessage As String = ""
 
         'Create an endpoint for the service in question, which uses the NetNamedPipeBinding
-        Dim Binding As New NetTcpBinding(SecurityMode.None)
+        Dim Binding As New BasicHttpBinding()
         'Set the timeouts to 8 hours
         Binding.SendTimeout = New TimeSpan(8, 0, 0)
         Binding.ReceiveTimeout = New TimeSpan(8, 0, 0)

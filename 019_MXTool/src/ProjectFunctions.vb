@@ -109,8 +109,8 @@ Public Class ProjectFunctions
         ' mode.
         Using dlg As New DialogProjectProperties(If(IsNothing(ScaleType), DialogProjectProperties.UpdateModeEnum.CreateNew, DialogProjectProperties.UpdateModeEnum.CreateNewFromScale),
                                                  ScaleTypeForText,
-                                                 ScaleVersionForText,,
-                                                 Filename)
+                                                 ScaleVersionForText, "",
+                                                 Filename, "")
 
             If dlg.ShowDialog(owner) = DialogResult.OK Then
                 state.ScaleType = dlg.ScaleType
@@ -323,7 +323,7 @@ Public Class ProjectFunctions
         If String.IsNullOrEmpty(Filenname) Then
             Using file As New OpenFileDialog
                 ' The export-for-config right also controls whether .mxi files may be imported.
-                Dim CanImportMXI As Boolean = LoggedInUserRights.IsSecuredFunctionAllowed(LoggedInUserRights.SecuredFunctionsEnum.ExportProjectForConfig)
+                Dim CanImportMXI As Boolean = LoggedInUserRights.IsSecuredFunctionAllowed(LoggedInUserRights.SecuredFunctionsEnum.ExportToMXi)
 
                 If Not CanImportMXI Then
                     file.Filter = "MXBusiness (*.mxb)|*.mxb|Supported Files (*.mxb; *.mxtool; *.mxsbt)|*.mxb; *.mxtool; *.mxsbt"
@@ -403,9 +403,10 @@ Public Class ProjectFunctions
             ' Try the current version number first, then the legacy number. On a legacy match
             ' ScaleVersion is rewritten below to the current Version, so callers always receive
             ' the current form.
-            Dim ScaleExists As Database_Editor.Scale = Database_Editor.SupportedScales.Scale.Where(Function(w) w.Type = ScaleType And w.Version = ScaleVersion).FirstOrDefault
+            Dim FoundType As String = ScaleType, FoundVersion As String = ScaleVersion
+            Dim ScaleExists As Database_Editor.Scale = Database_Editor.SupportedScales.Scale.Where(Function(w) w.Type = FoundType And w.Version = FoundVersion).FirstOrDefault
             If ScaleExists Is Nothing Then
-                ScaleExists = Database_Editor.SupportedScales.Scale.Where(Function(w) w.Type = ScaleType And w.LegacyVersion = ScaleVersion).FirstOrDefault
+                ScaleExists = Database_Editor.SupportedScales.Scale.Where(Function(w) w.Type = FoundType And w.LegacyVersion = FoundVersion).FirstOrDefault
             End If
 
             If Not ScaleExists Is Nothing Then
@@ -516,7 +517,7 @@ Public Class ProjectFunctions
 
     Private Shared Sub ConvertScales(byref WaitDialog As DialogPleaseWait)
 
-        Dim NetworkedScales As List(Of NetworkScale) = SQLCEDatabaseFunctions.GetNetworkScales(True)
+        Dim NetworkedScales As List(Of NetworkScale) = SQLCEDatabaseFunctions.GetNetworkScales(True, False)
 
         'If there are networked scales then see if the version is incorrect and if so convert
         If NetworkedScales.Count > 0 Then

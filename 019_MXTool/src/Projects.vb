@@ -181,7 +181,7 @@ Public Class Projects
             'Copy default designs
             If LoadDefaults Then
                 'copy generic ones first.
-                Regex = String.Format("^{0}_.*?_{1}.kbd$", TargetScaleType.Replace(" ", "\ "), NewProjectScale.DefaultKeyboardDesignVersion)
+                Regex = String.Format("^{0}_.*?_{1}.kbd$", TargetScaleType.Replace(" ", "\ "), NewProjectScale.KeyboardVersion)
                 Dim DefaultDataLoc = m_Default_Data_Keyboards.Replace("%COUNTRY%", "Default")
                 Projects.CopyDefaultDesigns(Regex, DefaultDataLoc, ProjectLoc & Projects.Directory_Keyboards)
 
@@ -216,7 +216,7 @@ Public Class Projects
             If LoadDefaults Then
                 'copy the generic ones first
                 Dim DefaultDataLoc As String
-                Regex = String.Format("^{0}_.*?_{1}.awx$", TargetScaleType.Replace(" ", "\ "), NewProjectScale.DefaultLabelDesignVersion)
+                Regex = String.Format("^{0}_.*?_{1}.awx$", TargetScaleType.Replace(" ", "\ "), NewProjectScale.LabelVersion)
                 DefaultDataLoc = m_Default_Data_Labels.Replace("%COUNTRY%", "Default")
                 Projects.CopyDefaultDesigns(Regex, DefaultDataLoc, ProjectLoc & Projects.Directory_Labels)
 

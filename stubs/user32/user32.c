@@ -6,3 +6,17 @@
 void *FindWindowA(const char *class_name, const char *window_name) { return NULL; }
 
 int SetForegroundWindow(void *window) { return 0; }
+
+/* The window-fade calls of 020_GalleNix (WindowControl.FadeIn/FadeOut, as FormMain opens and closes). With no
+   layered windows here, the rectangle is empty, no style is read or set and nothing is redrawn. */
+typedef struct { int left, top, right, bottom; } RECT;
+
+int GetWindowRect(void *window, RECT *rect) { rect->left = rect->top = rect->right = rect->bottom = 0; return 0; }
+
+int GetWindowLong(void *window, int index) { return 0; }
+
+int SetWindowLong(void *window, int index, int value) { return 0; }
+
+int SetLayeredWindowAttributes(void *window, unsigned int key, unsigned char alpha, unsigned int flags) { return 0; }
+
+int RedrawWindow(void *window, RECT *update, void *region, unsigned int flags) { return 0; }
