@@ -7,6 +7,7 @@ Public Class ScheduledTask
         DetectScales
         SendChanges
         PingScales
+        CheckCapacity
     End Enum
 
   Public Enum Interval
