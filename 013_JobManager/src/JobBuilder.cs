@@ -48,7 +48,8 @@ namespace JobManager
             UpdateFirmware = 16,
             ConvertProject = 17,
             PingScales = 18,
-            CollectEventLogs = 19
+            CollectEventLogs = 19,
+            UpdateItemCache = 20
         }
 
         public const string STR_MXAPICONFIG = "MXAPICONFIG";
