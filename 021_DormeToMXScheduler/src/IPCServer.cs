@@ -29,7 +29,7 @@ namespace DormeTo.MXScheduler
         public bool? SendChanges()
         {
 
-            return MXSchedulerService.ExecuteSpecificTask(ScheduledTask.Type.ChangeToTerminals);
+            return MXSchedulerService.ExecuteSpecificTask(ScheduledTask.Type.SendChanges);
 
 
         }

@@ -44,6 +44,7 @@ namespace DormeTo.MXScheduler
 
         public static void Main()
         {
+            EntityFrameworkResources.ResourceResolver.Register();
             ServiceBase.Run(new MXSchedulerService());
         }
 
@@ -235,15 +236,15 @@ namespace DormeTo.MXScheduler
                                         case GalleNix.ScheduledTask.Type.CollectTotals:
                                         case GalleNix.ScheduledTask.Type.CheckCapacity:
                                         case GalleNix.ScheduledTask.Type.DetectScales:
-                                        case GalleNix.ScheduledTask.Type.PingScalesForModelInformation:
+                                        case GalleNix.ScheduledTask.Type.PingScales:
                                             GenerateAndProcessCommsJob();
                                             break;
-                                        case GalleNix.ScheduledTask.Type.TidyUp:
+                                        case GalleNix.ScheduledTask.Type.DeleteAcknowledgedJobs:
                                             JobManager.JobBuilder.DeleteAllAcknowledgedJobs();
                                             break;
                                     }
 
-                                    schedule.LAST_RESULT = (long)GalleNix.ScheduledTask.Result.Success;
+                                    schedule.LAST_RESULT = (int)GalleNix.ScheduledTask.Result.Success;
                                 }
                                 else
                                 {
@@ -257,7 +258,7 @@ namespace DormeTo.MXScheduler
                         {
                             m_Logger.Error(e);
                             if (schedule != null)
-                                schedule.LAST_RESULT = (long)GalleNix.ScheduledTask.Result.Error;
+                                schedule.LAST_RESULT = (int)GalleNix.ScheduledTask.Result.Errors;
 
                             if (e is GalleNix.InvalidLicenseException)
                             {
@@ -329,15 +330,15 @@ namespace DormeTo.MXScheduler
 
                 switch (CommandEnum)
                 {
-                    case GalleNix.MXSchedulerServiceFunctions.CustomCommandEnum.ScheduledTaskAdded:
-                    case GalleNix.MXSchedulerServiceFunctions.CustomCommandEnum.RefreshSchedules:
+                    case GalleNix.MXSchedulerServiceFunctions.CustomCommandEnum.Initialise:
+                    case GalleNix.MXSchedulerServiceFunctions.CustomCommandEnum.ReInitialise:
                         Initialise();
                         break;
                     case GalleNix.MXSchedulerServiceFunctions.CustomCommandEnum.RefreshSettings:
                         Uninitialise();
                         Initialise();
                         break;
-                    case GalleNix.MXSchedulerServiceFunctions.CustomCommandEnum.CloseDatabase:
+                    case GalleNix.MXSchedulerServiceFunctions.CustomCommandEnum.UnInitialise:
                         Uninitialise();
                         break;
                 }
@@ -394,7 +395,7 @@ namespace DormeTo.MXScheduler
                         m_PostedJobDetails = JobManager.JobBuilder.BuildJob(
                                                     null,
                                                     null,
-                                                    JobManager.JobBuilder.CommunicationsTypeEnum.Poll,
+                                                    JobManager.JobBuilder.CommunicationsTypeEnum.CollectTotals,
                                                     ServerScales,
                                                     this.backgroundWorker_JobBuilder,
                                                     e);
@@ -419,7 +420,7 @@ namespace DormeTo.MXScheduler
                                                                             this.backgroundWorker_JobBuilder,
                                                                             e);
 
-                        MXBusinessLiteProject.Close(ApplyChanges: false);
+                        MXBusinessLiteProject.Close();
                         m_JobId = m_PostedJobDetails.ID;
                         break;
                     }
@@ -430,7 +431,7 @@ namespace DormeTo.MXScheduler
                         m_Logger.Debug("Calling JobManager to build the job");
                         m_PostedJobDetails = JobManager.JobBuilder.BuildJob(null,
                                                                             null,
-                                                                            JobManager.JobBuilder.CommunicationsTypeEnum.Detect,
+                                                                            JobManager.JobBuilder.CommunicationsTypeEnum.DetectScale,
                                                                             ServerScales,
                                                                             this.backgroundWorker_JobBuilder,
                                                                             e);
@@ -438,16 +439,28 @@ namespace DormeTo.MXScheduler
                         break;
                     }
 
-                    case GalleNix.ScheduledTask.Type.PingScalesForModelInformation:
+                    case GalleNix.ScheduledTask.Type.PingScales:
                     {
                         // Generate a job to get the Scale and Vehicle configuration
                         m_Logger.Debug("Calling JobManager to build the job");
                         m_PostedJobDetails = JobManager.JobBuilder.BuildJob(null,
                                                                             null,
-                                                                            JobManager.JobBuilder.CommunicationsTypeEnum.GetModelInformation,
+                                                                            JobManager.JobBuilder.CommunicationsTypeEnum.PingScales,
                                                                             ServerScales,
                                                                             this.backgroundWorker_JobBuilder,
                                                                             e);
+                        m_JobId = m_PostedJobDetails.ID;
+                        break;
+                    }
+
+                    case GalleNix.ScheduledTask.Type.SendChanges:
+                    {
+                        // Generate a job sending every table's changes to the scales
+                        MXBusinessLiteProject.Open(true);
+                        MXBusinessLiteDatabase = MXBusinessLiteProject.Database;
+                        List<string> tableNames = MXBusinessLiteDatabase.Tables.Cast<DataTable>().Select(t => t.TableName).ToList();
+                        m_PostedJobDetails = JobManager.JobBuilder.BuildJob(MXBusinessLiteDatabase, tableNames, JobManager.JobBuilder.CommunicationsTypeEnum.SendChanges, ServerScales, this.backgroundWorker_JobBuilder, e);
+                        MXBusinessLiteProject.Close();
                         m_JobId = m_PostedJobDetails.ID;
                         break;
                     }
@@ -483,7 +496,7 @@ namespace DormeTo.MXScheduler
                 else if (e.Result != null)
                 {
                     m_Logger.Debug("Job generated result = " + e.Result);
-                    if ((JobManager.JobBuilder.JobGenerationEnum)e.Result == JobManager.JobBuilder.JobGenerationEnum.JobGenerated)
+                    if ((JobManager.JobBuilder.JobGenerationEnum)e.Result == JobManager.JobBuilder.JobGenerationEnum.Generated)
                     {
                         m_Logger.Debug("Job generated");
                     }
@@ -528,16 +541,17 @@ namespace DormeTo.MXScheduler
 
                     switch (lastJobstate)
                     {
-                        case JobManager.JobProcessor.JobStateEnum.Created:
+                        case JobManager.JobProcessor.JobStateEnum.Unprocessed:
                             break;
-                        case JobManager.JobProcessor.JobStateEnum.NotReady:
+                        case JobManager.JobProcessor.JobStateEnum.Processing:
                             break;
-                        case JobManager.JobProcessor.JobStateEnum.Failed:
-                        case JobManager.JobProcessor.JobStateEnum.Complete:
+                        case JobManager.JobProcessor.JobStateEnum.ProcessedError:
+                        case JobManager.JobProcessor.JobStateEnum.ProcessedOk:
 
                             switch (m_TaskType)
                             {
                                 case GalleNix.ScheduledTask.Type.CheckCapacity:
+                                case GalleNix.ScheduledTask.Type.SendChanges:
                                     break;
                                 case GalleNix.ScheduledTask.Type.CollectTotals:
                                     ProcessCollectTotalsJob(lastJobstate, m_JobId.Value);
@@ -545,7 +559,7 @@ namespace DormeTo.MXScheduler
                                 case GalleNix.ScheduledTask.Type.DetectScales:
                                     JobManager.JobProcessor.CheckCapacityIsValid(m_JobId.Value);
                                     break;
-                                case GalleNix.ScheduledTask.Type.PingScalesForModelInformation:
+                                case GalleNix.ScheduledTask.Type.PingScales:
                                     CleanupPingScales(m_JobId.Value);
                                     break;
                                 default:
@@ -702,11 +716,11 @@ namespace DormeTo.MXScheduler
         {
             // Inter-process communication services hosted in the scheduling application.
 
-            string address = String.Format("net.pipe://localhost/MXScheduler/{0}", GalleNix.IniFile.GetLongInstanceName());
+            string address = String.Format("http://localhost:8731/MXScheduler/{0}", GalleNix.IniFile.GetLongInstanceName());
 
             ServiceHost host = new ServiceHost(typeof(IPCServer));
 
-            NetNamedPipeBinding binding = new NetNamedPipeBinding(NetNamedPipeSecurityMode.None);
+            BasicHttpBinding binding = new BasicHttpBinding();
             binding.SendTimeout = new System.TimeSpan(8, 0, 0);
             binding.ReceiveTimeout = new System.TimeSpan(8, 0, 0);
 
@@ -802,7 +816,7 @@ namespace DormeTo.MXScheduler
                 return null;
             }
 
-            return lastJobstate == JobManager.JobProcessor.JobStateEnum.Complete;
+            return lastJobstate == JobManager.JobProcessor.JobStateEnum.ProcessedOk;
         }
 
         protected static void UpdateTaskState(long taskId, GalleNix.ScheduledTask.Result taskState, System.Nullable<long> jobId)
@@ -827,25 +841,25 @@ namespace DormeTo.MXScheduler
                             schedule.NEXT_EXECUTION_DATE = newDateTime.Date;
                             schedule.NEXT_EXECUTION_TIME = newDateTime.TimeOfDay;
                             break;
-                        case GalleNix.ScheduledTask.Interval.HalfHourly:
+                        case GalleNix.ScheduledTask.Interval.Minutes30:
                             newDateTime = newDateTime.AddMinutes(30);
                             schedule.NEXT_EXECUTION_DATE = newDateTime.Date;
                             schedule.NEXT_EXECUTION_TIME = newDateTime.TimeOfDay;
                             break;
-                        case GalleNix.ScheduledTask.Interval.QuaterlyHourly:
+                        case GalleNix.ScheduledTask.Interval.Minutes15:
                             newDateTime = newDateTime.AddMinutes(15);
                             schedule.NEXT_EXECUTION_DATE = newDateTime.Date;
                             schedule.NEXT_EXECUTION_TIME = newDateTime.TimeOfDay;
                             break;
                     }
-                    schedule.LAST_RESULT = (long)GalleNix.ScheduledTask.Result.Success;
+                    schedule.LAST_RESULT = (int)GalleNix.ScheduledTask.Result.Success;
                     m_Logger.DebugFormat("NEXT_EXECUTION_DATE for task {0} set to {1}", schedule.ID, schedule.NEXT_EXECUTION_DATE.Date);
                     m_Logger.DebugFormat("NEXT_EXECUTION_TIME for task {0} set to {1}", schedule.ID, schedule.NEXT_EXECUTION_TIME);
                 }
                 else
                 {
                     m_Logger.Debug("Task errored!");
-                    schedule.LAST_RESULT = (long)GalleNix.ScheduledTask.Result.Error;
+                    schedule.LAST_RESULT = (int)GalleNix.ScheduledTask.Result.Errors;
                 }
 
                 schedule.JOB_ID = jobId;
@@ -911,7 +925,7 @@ namespace DormeTo.MXScheduler
             {
                 if (MXBusinessLiteProject != null)
                 {
-                    MXBusinessLiteProject.Close(ApplyChanges: false);
+                    MXBusinessLiteProject.Close();
                     MXBusinessLiteProject = null;
                 }
             }
@@ -923,7 +937,7 @@ namespace DormeTo.MXScheduler
             {
                 m_Logger.Debug("Starting job building");
                 m_BackgroundWorkerBusy = true;                    
-                lastJobstate = JobManager.JobProcessor.JobStateEnum.Complete;
+                lastJobstate = JobManager.JobProcessor.JobStateEnum.ProcessedOk;
 
                 backgroundWorker_JobBuilder.RunWorkerAsync();
 
@@ -994,18 +1008,18 @@ namespace DormeTo.MXScheduler
                     if (MXBusinessLiteProject != null)
                     {
                         m_Logger.Debug("Closing project");
-                        MXBusinessLiteProject.Close(ApplyChanges: false);
+                        MXBusinessLiteProject.Close();
                     }
 
                     switch (jobstate)
                     {
-                        case JobManager.JobProcessor.JobStateEnum.Created:
-                        case JobManager.JobProcessor.JobStateEnum.NotReady:
-                        case JobManager.JobProcessor.JobStateEnum.Failed:
-                        case JobManager.JobProcessor.JobStateEnum.Acknowledged:
+                        case JobManager.JobProcessor.JobStateEnum.Unprocessed:
+                        case JobManager.JobProcessor.JobStateEnum.Processing:
+                        case JobManager.JobProcessor.JobStateEnum.ProcessedError:
+                        case JobManager.JobProcessor.JobStateEnum.Cancelled:
                             LogAlert(new CommunicationsException("A communications error occurred whilst collecting totals"), m_TaskType, jobId);
                             break;
-                        case JobManager.JobProcessor.JobStateEnum.Complete:
+                        case JobManager.JobProcessor.JobStateEnum.ProcessedOk:
                             break;
                     }
                 }
@@ -1177,7 +1191,7 @@ namespace DormeTo.MXScheduler
 
             // Only get what should be the definitive list of networked scales
 
-            List<DB.NetworkScale> serverScales = DB.SQLCEDatabaseFunctions.GetNetworkScales(includeAssetScanned: true, includeDetectedScales: m_TaskType == GalleNix.ScheduledTask.Type.CollectTotals, includeScalesInRangeOfSameProtocolTypes: false, includeWakeAndConfigureScales: false);
+            List<DB.NetworkScale> serverScales = DB.SQLCEDatabaseFunctions.GetNetworkScales(true, m_TaskType == GalleNix.ScheduledTask.Type.CollectTotals, false, false);
             if (m_TaskType == GalleNix.ScheduledTask.Type.DetectScales)
             {
                 GetScannedScales(ref serverScales);
