@@ -25,7 +25,8 @@ Public Class MXSchedulerServiceFunctions
 					SchedulerState = SchedulerStateEnum.Stopped
 				End If
 			End Using
-		Catch ex As InvalidOperationException
+		Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is NotImplementedException
+			' Mono has no service controller on Linux (NotImplementedException): the service counts as not installed.
 			m_Logger.Error("Service is not installed")
 			m_Logger.Error(ex)
 			SchedulerState = SchedulerStateEnum.NotInstalled
@@ -65,7 +66,7 @@ Public Class MXSchedulerServiceFunctions
 					Return False
 				End If
 			End Using
-		Catch ex As InvalidOperationException
+		Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is NotImplementedException
 			m_Logger.Error(ex)
 		End Try
 	End Function
