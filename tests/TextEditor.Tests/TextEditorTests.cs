@@ -57,18 +57,38 @@ namespace TextEditor.Tests
             Assert.Equal("Packed {Packed Date}", shown);
         }
 
-        [Fact]
-        public void AllergensAreHighlighted()
+        private static string AllergenFile()
         {
             string allergens = Path.Combine(Path.GetTempPath(), "Allergens.txt");
             File.WriteAllText(allergens, "milk^Milk\n");
-            System.Drawing.Color fore = System.Drawing.Color.Empty;
-            Edit("XSSERIES1252", "with milk", allergens, rtf =>
+            return allergens;
+        }
+
+        [Fact]
+        public void AllergensAndCodesAreHighlightedOnTheirBackground()
+        {
+            System.Drawing.Color[] colours = new System.Drawing.Color[4];
+            Edit("XSSERIES1252", "%%+001%% with milk", AllergenFile(), rtf =>
             {
-                rtf.Select(5, 4);
-                fore = rtf.SelectionColor;
+                rtf.Select(19, 4);
+                colours[0] = rtf.SelectionColor;
+                colours[1] = rtf.SelectionBackColor;
+                rtf.Select(0, 13);
+                colours[2] = rtf.SelectionColor;
+                colours[3] = rtf.SelectionBackColor;
             });
-            Assert.Equal(Constants.INVERSE_COLOR_FORE, fore);
+            Assert.Equal(new[] { Constants.INVERSE_COLOR_FORE, Constants.INVERSE_COLOR_BACK,
+                Constants.SUBSTITUTIONCODE_COLOR_FORE, Constants.SUBSTITUTIONCODE_COLOR_BACK }, colours);
+        }
+
+        // ABML read into the editor and written back unchanged: fonts, styles, alignment, a code and an allergen
+        // (the editor writes a highlighted allergen as inverse)
+        [Theory]
+        [InlineData("XSSERIES1252", "\u001B<FH>Fresh \u001B<FH>\u001B<Wi>bread\u001B<FH>\u001B<Wio> rolls\u001B<L>Packed %%+001%% with \u001B<I>milk\u001B<Io>")]
+        [InlineData("XTRA", "\u001B<Wft;0, DejaVu Sans;>\u001B<Wf0>\u001B<Wp11>\u001B<Wm>Fresh\u001B<Wmo> bread\u001B<L>Sell by %%+0023,1%% with \u001B<I>milk\u001B<Io>")]
+        public void AbmlComesBackUnchanged(string printer, string text)
+        {
+            Assert.Equal(text, Edit(printer, text, AllergenFile(), rtf => { }));
         }
     }
 }

@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
+using System.Reflection;
 using System.Runtime.InteropServices;
 using System.Text;
 using System.Text.RegularExpressions;
@@ -584,10 +585,11 @@ namespace TextEditor.Objects
 
         // Mono's RichTextBox gives colours back as plain ARGB values where Windows gives the named colour the code
         // compares with, and it neither writes nor reads background colours and alignment in RTF. Under Mono these
-        // members name the colours and carry the background colours and alignment in an RTF group that readers skip,
+        // members name the colours and carry the background colours, alignment and exact point sizes in an RTF group that readers skip,
         // so that copies of the text (ABML conversions, undo) keep substitution-code, inverse and alignment.
         private static readonly bool m_IsMono = Type.GetType("Mono.Runtime") != null;
         private const string BACKCOLOURS_GROUP = @"{\*\gardevanbackcolours";
+        private const string MONO_GENERATOR = @"{\*\generator Mono RichTextBox;}";
 
         public new Color SelectionColor
         {
@@ -595,10 +597,71 @@ namespace TextEditor.Objects
             set { base.SelectionColor = value; }
         }
 
+        // Mono's own SelectionBackColor only keeps the last value set; the colour is kept on the text's tags instead
         public new Color SelectionBackColor
         {
-            get { return KnownColour(base.SelectionBackColor); }
-            set { base.SelectionBackColor = value; }
+            get
+            {
+                if (!m_IsMono)
+                    return base.SelectionBackColor;
+                object[] at = TagAt(SelectionStart);
+                object tag = at[0].GetType().GetMethod("FindTag", ANY_MEMBER).Invoke(at[0], new object[] { (int)at[2] + (SelectionLength > 0 ? 1 : 0) });
+                Color colour = tag == null ? Color.Empty : (Color)tag.GetType().GetProperty("BackColor", ANY_MEMBER).GetValue(tag, null);
+                return colour.IsEmpty ? BackColor : KnownColour(colour);
+            }
+            set
+            {
+                if (!m_IsMono)
+                {
+                    base.SelectionBackColor = value;
+                    return;
+                }
+                object document = m_Document.GetValue(this);
+                object[] start = TagAt(SelectionStart), end = TagAt(SelectionStart + SelectionLength);
+                MethodInfo formatText = document.GetType().GetMethods(ANY_MEMBER).First(m => m.Name == "FormatText" && m.GetParameters().Length == 8);
+                formatText.Invoke(document, new[] { start[0], (int)start[2] + 1, end[0], (int)end[2] + 1, null, Color.Empty, value,
+                    Enum.ToObject(formatText.GetParameters()[7].ParameterType, 2) }); // FormatSpecified.BackColor
+                Invalidate();
+            }
+        }
+
+        private const BindingFlags ANY_MEMBER = BindingFlags.Public | BindingFlags.NonPublic | BindingFlags.Instance;
+        private static readonly FieldInfo m_Document = typeof(TextBoxBase).GetField("document", ANY_MEMBER);
+
+        // the line, tag and position within the line of a character index in Mono's document
+        private object[] TagAt(int index)
+        {
+            object[] args = { index, null, null, 0 };
+            object document = m_Document.GetValue(this);
+            document.GetType().GetMethod("CharIndexToLineTag", ANY_MEMBER).Invoke(document, args);
+            return new[] { args[1], args[2], args[3] };
+        }
+
+        // Mono's SelectionFont at an empty selection gives the font of the character before it, not the one set there
+        private Font m_CaretFont;
+        private int m_CaretFontAt = -1, m_CaretFontTextLength;
+
+        public new Font SelectionFont
+        {
+            get
+            {
+                if (m_IsMono && SelectionLength == 0 && SelectionStart == m_CaretFontAt && TextLength == m_CaretFontTextLength)
+                    return m_CaretFont;
+                return base.SelectionFont;
+            }
+            set
+            {
+                base.SelectionFont = value;
+                m_CaretFont = value;
+                m_CaretFontAt = SelectionLength == 0 ? SelectionStart : -1;
+                m_CaretFontTextLength = TextLength;
+            }
+        }
+
+        // Mono keeps a selection that runs past the end of the text, where Windows shortens it
+        public new void Select(int start, int length)
+        {
+            base.Select(start, Math.Max(0, Math.Min(length, TextLength - start)));
         }
 
         public new string Rtf
@@ -617,11 +680,11 @@ namespace TextEditor.Objects
                 for (int i = 1; i <= TextLength; i++)
                 {
                     base.Select(i - 1, 1);
-                    string run = base.SelectionBackColor.ToArgb() + ":" + (int)base.SelectionAlignment;
-                    if (i < TextLength)
+                    string run = SelectionBackColor.ToArgb() + ":" + (int)base.SelectionAlignment + ":" + base.SelectionFont.Size + ":" + (int)base.SelectionFont.Style;
+                    if (i < TextLength && Text[i - 1] != '\n')
                     {
                         base.Select(i, 1);
-                        if (base.SelectionBackColor.ToArgb() + ":" + (int)base.SelectionAlignment == run)
+                        if (SelectionBackColor.ToArgb() + ":" + (int)base.SelectionAlignment + ":" + base.SelectionFont.Size + ":" + (int)base.SelectionFont.Style == run)
                             continue;
                     }
                     runs.AppendFormat(" {0}:{1}", i - runStart, run);
@@ -629,9 +692,11 @@ namespace TextEditor.Objects
                 }
                 base.Select(selectionStart, selectionLength);
                 IsUndo = isUndo;
-                // Mono leaves a brace unescaped when it ends a line
-                rtf = Regex.Replace(rtf, @"(?<!\\)([{}])(?=(?:\\[a-z]+\d* ?)*\s*\\par\b)", @"\$1");
-                return rtf.Substring(0, rtf.LastIndexOf('}')) + runs + "}}";
+                // Mono leaves a brace unescaped where a run of text ends, and writes one \par more than the text has line
+                // ends; the one its reader adds is kept as the text's last line end
+                int body = rtf.IndexOf(MONO_GENERATOR) + MONO_GENERATOR.Length;
+                int end = Text.EndsWith("\n") ? rtf.LastIndexOf(@"\par") : rtf.LastIndexOf('}');
+                return rtf.Substring(0, body) + Regex.Replace(rtf.Substring(body, end - body), @"(?<!\\)([{}])", @"\$1") + runs + "}}";
             }
             set
             {
@@ -647,11 +712,25 @@ namespace TextEditor.Objects
                 foreach (string run in value.Substring(start, value.IndexOf('}', start) - start).Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries))
                 {
                     string[] parts = run.Split(':');
-                    base.Select(position, int.Parse(parts[0]));
-                    base.SelectionBackColor = Color.FromArgb(int.Parse(parts[1]));
+                    int length = int.Parse(parts[0]);
+                    base.Select(position, length);
+                    SelectionBackColor = Color.FromArgb(int.Parse(parts[1]));
+                    // Mono counts a line end into the line after it when reading alignment, into the line before when setting it
+                    int lineEnd = Text[position] == '\n' ? 1 : 0;
+                    base.Select(position + lineEnd, length - lineEnd);
                     base.SelectionAlignment = (HorizontalAlignment)int.Parse(parts[2]);
-                    position += int.Parse(parts[0]);
+                    // and writes point sizes in whole half points (8.25 comes back as 8)
+                    base.Select(position, 1);
+                    Font font = base.SelectionFont;
+                    base.Select(position, length);
+                    if (font.Size != float.Parse(parts[3]))
+                        base.SelectionFont = new Font(font.FontFamily, float.Parse(parts[3]), font.Style);
+                    position += length;
                 }
+                // the line end Mono's reader adds after the text takes no highlight, so that a code at the end stops there
+                base.Select(TextLength - 1, 1);
+                base.SelectionColor = Color.Black;
+                SelectionBackColor = Color.White;
                 base.Select(0, 0);
                 IsUndo = isUndo;
             }
