@@ -877,10 +877,10 @@ namespace TextEditor.Objects
         {
             Font lf = RTFText.SelectionFont;
             RTFText.AppendText(Environment.NewLine);
+            setRTFAlignment(alignment);
 
             RTFText.SelectionStart = RTFText.Text.Length;
             RTFText.SelectionLength = 0;
-            setRTFAlignment(alignment);
             RTFText.SelectionFont = lf;
 
         }
