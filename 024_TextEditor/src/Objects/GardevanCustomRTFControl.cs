@@ -658,12 +658,6 @@ namespace TextEditor.Objects
             }
         }
 
-        // Mono keeps a selection that runs past the end of the text, where Windows shortens it
-        public new void Select(int start, int length)
-        {
-            base.Select(start, Math.Max(0, Math.Min(length, TextLength - start)));
-        }
-
         public new string Rtf
         {
             get
@@ -681,7 +675,7 @@ namespace TextEditor.Objects
                 {
                     base.Select(i - 1, 1);
                     string run = SelectionBackColor.ToArgb() + ":" + (int)base.SelectionAlignment + ":" + base.SelectionFont.Size + ":" + (int)base.SelectionFont.Style;
-                    if (i < TextLength && Text[i - 1] != '\n')
+                    if (i < TextLength)
                     {
                         base.Select(i, 1);
                         if (SelectionBackColor.ToArgb() + ":" + (int)base.SelectionAlignment + ":" + base.SelectionFont.Size + ":" + (int)base.SelectionFont.Style == run)
@@ -727,10 +721,6 @@ namespace TextEditor.Objects
                         base.SelectionFont = new Font(font.FontFamily, float.Parse(parts[3]), font.Style);
                     position += length;
                 }
-                // the line end Mono's reader adds after the text takes no highlight, so that a code at the end stops there
-                base.Select(TextLength - 1, 1);
-                base.SelectionColor = Color.Black;
-                SelectionBackColor = Color.White;
                 base.Select(0, 0);
                 IsUndo = isUndo;
             }
