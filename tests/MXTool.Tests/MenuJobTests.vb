@@ -1,82 +1,26 @@
-Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Windows.Forms
-Imports Database
 Imports Xunit
 
 ''' <summary>
-''' Menu jobs of the main window, clicked through FormMain's own bar items after the start's steps
-''' (SQL Server stand-in, language, the administrator as user; the licence stand-in refuses).
+''' Menu jobs of the main window, clicked through FormMain's own bar items.
 ''' </summary>
+<Collection("Main window")>
 Public Class MenuJobTests
-    Implements IDisposable
 
-    Private ReadOnly m_Server As Process
-    Private ReadOnly m_Data As String = Path.Combine(Path.GetTempPath(), "sqlstandin-" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly m_Main As MXTool.FormMain
+    Private ReadOnly m_Host As MainWindowHost
 
-    Public Sub New()
-        Dim Probe As New TcpListener(IPAddress.Loopback, 0)
-        Probe.Start()
-        Dim Port As Integer = CType(Probe.LocalEndpoint, IPEndPoint).Port
-        Probe.Stop()
-        m_Server = Process.Start(New ProcessStartInfo("mono", $"""{Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")}"" {Port} ""{m_Data}""") With {.UseShellExecute = False})
-        For i As Integer = 1 To 100
-            Try
-                Using New TcpClient("127.0.0.1", Port)
-                End Using
-                Exit For
-            Catch ex As SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
-        EntityFrameworkResources.ResourceResolver.Register()
-        SQLCEDatabaseFunctions.ServerName = "127.0.0.1," & Port
-        SQLCEDatabaseFunctions.SQLServerAuthentication = True
-        SQLCEDatabaseFunctions.SQLUsername = "MXBusiness"
-        SQLCEDatabaseFunctions.SQLPassword = "StandIn1"
-        SQLCEDatabaseFunctions.Init(False)
-        MXTool.Globals.Dialog_Exception = New GalleNix.DialogException
-        MXTool.Globals.InitLanguage()
-        LoggedInUserRights.Init(SQLCEDatabaseFunctions.DB1Context.USERs.Where(Function(u) u.ID = "admin").FirstOrDefault())
-        m_Main = New MXTool.FormMain
+    Public Sub New(ByVal Host As MainWindowHost)
+        m_Host = Host
     End Sub
-
-    ''' <summary>
-    ''' Clicks the item and returns the dialog it opened on this thread (closed again as soon as it
-    ''' shows; a failing job's exception dialog is returned too). Remote control starts on a pool
-    ''' thread and reports there that its driver isn't beside the test host: that dialog is passed over.
-    ''' </summary>
-    Private Function ClickAndCatchDialog(ByVal Item As DevExpress.XtraBars.BarItem) As Form
-        Dim Opened As Form = Nothing
-        Dim Watch As New Timer With {.Interval = 200}
-        AddHandler Watch.Tick, Sub()
-                                   Opened = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso Not f.InvokeRequired)
-                                   If Opened IsNot Nothing Then Watch.Stop() : Opened.Close()
-                               End Sub
-        Watch.Start()
-        Item.PerformClick()
-        Watch.Stop()
-        Return Opened
-    End Function
 
     <Fact>
     Public Sub JobManagerOpensTheJobList()
-        Assert.IsType(Of JobManager.User_Interface.DialogJobManager)(ClickAndCatchDialog(m_Main.BarButtonItem_JobManager))
+        Assert.IsType(Of JobManager.User_Interface.DialogJobManager)(m_Host.ClickAndCatchDialog(m_Host.Main.BarButtonItem_JobManager))
     End Sub
 
     <Fact>
     Public Sub UsersOpensTheUserEditor()
-        Assert.IsType(Of MXTool.DialogUserEditor)(ClickAndCatchDialog(m_Main.BarButtonItem_User))
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        m_Main.Dispose()
-        SQLCEDatabaseFunctions.Destroy()
-        If Not m_Server.HasExited Then m_Server.Kill()
-        m_Server.WaitForExit()
-        If Directory.Exists(m_Data) Then Directory.Delete(m_Data, True)
+        Assert.IsType(Of MXTool.DialogUserEditor)(m_Host.ClickAndCatchDialog(m_Host.Main.BarButtonItem_User))
     End Sub
 
 End Class

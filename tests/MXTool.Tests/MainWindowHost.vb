@@ -1,0 +1,78 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Windows.Forms
+Imports Database
+Imports Xunit
+
+''' <summary>
+''' The main window after the start's steps (SQL Server stand-in, language, the administrator as
+''' user; the licence stand-in refuses), for the menu job tests to click FormMain's own bar items.
+''' Started once for every test class of the collection "Main window".
+''' </summary>
+Public Class MainWindowHost
+    Implements IDisposable
+
+    Private ReadOnly m_Server As Process
+    Private ReadOnly m_Data As String = Path.Combine(Path.GetTempPath(), "sqlstandin-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Main As MXTool.FormMain
+
+    Public Sub New()
+        Dim Probe As New TcpListener(IPAddress.Loopback, 0)
+        Probe.Start()
+        Dim Port As Integer = CType(Probe.LocalEndpoint, IPEndPoint).Port
+        Probe.Stop()
+        m_Server = Process.Start(New ProcessStartInfo("mono", $"""{Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")}"" {Port} ""{m_Data}""") With {.UseShellExecute = False})
+        For i As Integer = 1 To 100
+            Try
+                Using New TcpClient("127.0.0.1", Port)
+                End Using
+                Exit For
+            Catch ex As SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        EntityFrameworkResources.ResourceResolver.Register()
+        SQLCEDatabaseFunctions.ServerName = "127.0.0.1," & Port
+        SQLCEDatabaseFunctions.SQLServerAuthentication = True
+        SQLCEDatabaseFunctions.SQLUsername = "MXBusiness"
+        SQLCEDatabaseFunctions.SQLPassword = "StandIn1"
+        SQLCEDatabaseFunctions.Init(False)
+        MXTool.Globals.Dialog_Exception = New GalleNix.DialogException
+        MXTool.Globals.InitLanguage()
+        LoggedInUserRights.Init(SQLCEDatabaseFunctions.DB1Context.USERs.Where(Function(u) u.ID = "admin").FirstOrDefault())
+        Main = New MXTool.FormMain
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the item and returns the dialog it opened on this thread (closed again as soon as it
+    ''' shows; a failing job's exception dialog is returned too). Remote control starts on a pool
+    ''' thread and reports there that its driver isn't beside the test host: that dialog is passed over.
+    ''' </summary>
+    Public Function ClickAndCatchDialog(ByVal Item As DevExpress.XtraBars.BarItem) As Form
+        Dim Opened As Form = Nothing
+        Dim Watch As New Timer With {.Interval = 200}
+        AddHandler Watch.Tick, Sub()
+                                   Opened = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso Not f.InvokeRequired)
+                                   If Opened IsNot Nothing Then Watch.Stop() : Opened.Close()
+                               End Sub
+        Watch.Start()
+        Item.PerformClick()
+        Watch.Stop()
+        Return Opened
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Main.Dispose()
+        SQLCEDatabaseFunctions.Destroy()
+        If Not m_Server.HasExited Then m_Server.Kill()
+        m_Server.WaitForExit()
+        If Directory.Exists(m_Data) Then Directory.Delete(m_Data, True)
+    End Sub
+
+End Class
+
+<CollectionDefinition("Main window")>
+Public Class MainWindowCollection
+    Implements ICollectionFixture(Of MainWindowHost)
+End Class
