@@ -123,7 +123,7 @@ Public Class Project
                 ' The database is repointed only when a capability file was copied; the version is
                 ' upgraded either way.
                 If Not String.IsNullOrEmpty(capFile) Then
-                    MXDatabase.ReassignCapabiltyFilename(Me.Location & "\Data\Database" & "\database.xml", capFile)
+                    MXDatabase.ReassignCapabiltyFilename(Me.Location & "\Data\Database" & "\Database.xml", capFile)
                 End If
                 m_Version = scale.Version
                 ' Saving at once writes the dotted version, so the next open skips this upgrade.
@@ -1043,9 +1043,9 @@ Public Class Project
     ''' <remarks></remarks>
     Private Sub LoadDatabase()
 
-        Dim DatabaseFile As String = IO.Path.Combine(m_ProjectDirectories.FullName, "Database", "database.xml")
-        Dim BackupDatabaseFile As String = IO.Path.Combine(m_ProjectDirectories.FullName, "Database", "database.bak")
-        Dim TempDatabaseFile As String = IO.Path.Combine(m_ProjectDirectories.FullName, "Database", "database.tmp")
+        Dim DatabaseFile As String = IO.Path.Combine(m_ProjectDirectories.FullName, "Database", "Database.xml")
+        Dim BackupDatabaseFile As String = IO.Path.Combine(m_ProjectDirectories.FullName, "Database", "Database.bak")
+        Dim TempDatabaseFile As String = IO.Path.Combine(m_ProjectDirectories.FullName, "Database", "Database.tmp")
 
         'Check for the existence of the backup file (i.e. Something went wrong writing the database previously)
         If Not IO.File.Exists(DatabaseFile) Then
