@@ -25,7 +25,7 @@ Module Globals
     ''' </summary>
     Friend Dialog_Exception As GalleNix.DialogException
     Public MainThreadID As Int32
-    Public ApplicationLocation As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
+    Public ApplicationLocation As String = System.IO.Path.GetDirectoryName(GetType(Globals).Assembly.Location) ' MXBusiness.exe's folder, also when a test host runs it
     Friend ApplicationDataLocation As String = GalleNix.IniFile.GetAppDataFolder
     ''' <summary>
     ''' These paths are built once, when the module first initialises. Later changes to
