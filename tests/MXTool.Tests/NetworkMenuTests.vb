@@ -1,0 +1,142 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Database
+Imports JobManager.DB
+Imports Xunit
+
+''' <summary>
+''' Network, communication and totals jobs of the main window, clicked through FormMain's own bar
+''' items with a project open. Each test creates what it needs (project, store, scale at 127.0.0.1)
+''' through the program's code; the project, stores, scales and roles it made are removed again.
+''' </summary>
+<Collection("Main window")>
+Public Class NetworkMenuTests
+    Implements IDisposable
+
+    Private ReadOnly m_Host As MainWindowHost
+    Private ReadOnly m_Project As MXTool.Project
+    Private ReadOnly m_Messages As New List(Of String)
+
+    Public Sub New(ByVal Host As MainWindowHost)
+        m_Host = Host
+        m_Project = MXTool.Globals.ScaleProjects.Create("Network " & Now.Ticks, "XM Series", "9.1.0.0", False, "Network", False, "")
+        MXTool.Globals.CurrentProject = m_Project
+        m_Project.Open(False)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim IMDb As MXDatabase = m_Project.DatabaseDesigns(0).Database
+        For Each NS As NetworkScale In SQLCEDatabaseFunctions.GetNetworkScales(False, False)
+            SQLCEDatabaseFunctions.DeleteNetworkScale(NS, IMDb)
+        Next
+        For Each Store As StoreObject In SQLCEDatabaseFunctions.GetStores(Nothing)
+            SQLCEDatabaseFunctions.DeleteStore(Store, IMDb)
+        Next
+        MXTool.ProjectFunctions.CloseCurrentProject(True)
+        MXTool.Globals.ScaleProjects.Delete(m_Project, False)
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the item; each modal form it opens on this thread is handed to Answer once (message
+    ''' boxes and exception dialogs are closed, their text kept in m_Messages; other forms are closed
+    ''' after Answer, except the transfer wizard, which closes itself).
+    ''' </summary>
+    Private Sub Click(ByVal Item As DevExpress.XtraBars.BarItem, ByVal Answer As Action(Of Form))
+        Dim Seen As New HashSet(Of Form)
+        Dim Watch As New Timer With {.Interval = 200}
+        AddHandler Watch.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not x.InvokeRequired AndAlso Not Seen.Contains(x)).ToList()
+                    Seen.Add(f)
+                    If f.GetType().Name = "MessageBoxForm" Then
+                        m_Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                        f.Close()
+                    ElseIf TypeOf f Is GalleNix.DialogException Then
+                        m_Messages.Add(All(f).OfType(Of DevExpress.XtraEditors.LabelControl).First().Text)
+                        f.Close()
+                    ElseIf TypeOf f IsNot GalleNix.DialogPleaseWait Then
+                        Answer(f)
+                        If TypeOf f IsNot MXTool.DialogDataTransferWizard AndAlso f.Visible Then f.Close()
+                    End If
+                Next
+            End Sub
+        Watch.Start()
+        Item.PerformClick()
+        Watch.Stop()
+    End Sub
+
+    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
+        For Each Child As Control In Parent.Controls
+            Yield Child
+            For Each Grandchild As Control In All(Child)
+                Yield Grandchild
+            Next
+        Next
+    End Function
+
+    Private Shared Sub Press(ByVal Dialog As Form, ByVal Caption As String)
+        All(Dialog).OfType(Of Button).First(Function(b) b.Text = Caption).PerformClick()
+    End Sub
+
+    ''' <summary>In the Network Centre: a new store and a scale at 127.0.0.1 in it, as a scan finds it (with its serial number).</summary>
+    Private Function AddStoreAndScale() As NetworkScale
+        Dim Scale As New NetworkScale With {.NetworkType = "XM Series", .NetworkVersion = "9.1", .NetworkDescripion = "Deli", .ScaleAddress = "127.0.0.1",
+            .ScalePort = 3001, .SerialNumber = "NET-1", .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .CollectTotals = True}
+        Click(m_Host.Main.BarButtonItem_Network,
+              Sub(f)
+                  Dim Centre = CType(f, Database_Editor.DialogNetworkEditor)
+                  Press(Centre, "Add Store")
+                  Centre.CreateDetectedScales(New List(Of NetworkScale) From {Scale}, True, CType(Centre.Nodes(0).Tag, StoreObject).ID, True)
+              End Sub)
+        Return SQLCEDatabaseFunctions.GetNetworkScales(False, False).Single()
+    End Function
+
+    <Fact>
+    Public Sub NetworkCentreAddsAStoreAndAScale()
+        Dim Scale As NetworkScale = AddStoreAndScale()
+        Dim Store As StoreObject = SQLCEDatabaseFunctions.GetStores(Nothing).Single()
+        Assert.Equal({"127.0.0.1", "NET-1", "XM Series"}, {Scale.ScaleAddress, Scale.SerialNumber, Scale.NetworkType})
+        Assert.Equal(Store.ID, Scale.StoreID)
+        Assert.True(Store.IsDefault)
+    End Sub
+
+    <Fact>
+    Public Sub BandManagementSavesTheStores()
+        AddStoreAndScale()
+        Click(m_Host.Main.BarButtonItem_BandManagement,
+              Sub(f)
+                  CType(All(f).OfType(Of DevExpress.XtraGrid.GridControl).Single().DataSource, System.ComponentModel.BindingList(Of StoreObject)).Single().StoreName = "Market"
+                  Press(f, "Save")
+              End Sub)
+        Assert.Equal("Market", SQLCEDatabaseFunctions.GetStores(Nothing).Single().StoreName)
+    End Sub
+
+    <Fact>
+    Public Sub ScheduledTaskManagerAddsATask()
+        Dim Before As Integer = SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS.Count()
+        Click(m_Host.Main.BarButtonItem_ScheduledTaskManager, Sub(f) Press(f, "Add"))
+        Dim Task As SCHEDULED_TASKS = SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS.OrderByDescending(Function(t) t.ID).First()
+        Assert.Equal(Before + 1, SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS.Count())
+        Assert.Equal(CInt(GalleNix.ScheduledTask.Type.CollectTotals), CInt(Task.TYPE))
+        SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS.DeleteObject(Task)
+        SQLCEDatabaseFunctions.DB1Context.SaveChanges()
+    End Sub
+
+    <Fact>
+    Public Sub AssetInformationListsTheScales()
+        AddStoreAndScale()
+        Dim Listed As List(Of NetworkScale) = Nothing
+        Click(m_Host.Main.BarButtonItem_LoadAssetInformation, Sub(f) Listed = CType(All(f).OfType(Of DevExpress.XtraGrid.GridControl).Single().DataSource, List(Of NetworkScale)))
+        Assert.Equal("NET-1", Listed.Single().SerialNumber)
+    End Sub
+
+    <Fact>
+    Public Sub RoleEditorSavesARole()
+        For Each Item In {m_Host.Main.BarButtonItem_Role, m_Host.Main.BarButtonItem_UserRoles}
+            Click(Item, Sub(f) CType(f, Database_Editor.DialogRoleEditor).SaveRole("Network " & Item.Name, {LoggedInUserRights.SecuredFunctionsEnum.NetworkCenter}))
+            Assert.Equal(CInt(LoggedInUserRights.SecuredFunctionsEnum.NetworkCenter), SQLCEDatabaseFunctions.DB1Context.SECURED_FUNCTIONS_IN_ROLE.Where(Function(r) r.ROLE = "Network " & Item.Name).Single().ID)
+            SQLCEDatabaseFunctions.DeleteRole("Network " & Item.Name)
+        Next
+    End Sub
+
+End Class
