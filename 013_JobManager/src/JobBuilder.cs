@@ -468,6 +468,7 @@ namespace JobManager
                 case CommunicationsTypeEnum.Receive:
                 case CommunicationsTypeEnum.SendChanges:
                 case CommunicationsTypeEnum.Restore:
+                case CommunicationsTypeEnum.UpdateItemCache:
                     GenerateIMDbInstructions(scaleCommsParameters, context, ref imdb, selectedTableNames, ref batch, communicationsType, networkScale);
                     break;
                 default:
@@ -1038,7 +1039,7 @@ namespace JobManager
 
                         commsTable = new Table(networkScale, scaleCommsParameters, mxTable, allRows, Table.TableActionEnum.ReadOne, forcedRecordIds, true);
                     }
-                    else if (communicationsType == CommunicationsTypeEnum.Send || CommunicationsTypeEnum.Restore == communicationsType)
+                    else if (communicationsType == CommunicationsTypeEnum.Send || CommunicationsTypeEnum.Restore == communicationsType || communicationsType == CommunicationsTypeEnum.UpdateItemCache)
                     {
                         IQueryable<DataRow> changedRows = mxTable.Rows.Cast<DataRow>().AsQueryable();
                         changedRows = FilterUnusedKeyboards(networkScale, mxTable, changedRows);

@@ -118,6 +118,15 @@ namespace JobManager.Tests
         }
 
         [Fact]
+        public void UpdateItemCacheJobOfTheCapacityCheckHasABatchPerScale()
+        {
+            BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            // The item tables the scheduler's CheckCapacity task names.
+            PostedJobDetails posted = JobBuilder.BuildJob(db, new List<string> { "ITEM", "ITEM in Band" }, JobBuilder.CommunicationsTypeEnum.UpdateItemCache, scales, Worker, new DoWorkEventArgs(null));
+            Assert.Equal(2, posted.BatchCount);
+        }
+
+        [Fact]
         public void RebootJobRunsThroughAJobGroupToTheLicenceFailure()
         {
             BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
