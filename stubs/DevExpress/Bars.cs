@@ -407,15 +407,18 @@ namespace DevExpress.XtraBars
         public BarDockControl() { SetStyle(ControlStyles.Selectable, false); TabStop = false; }
         public BarManager Manager { get; set; }
         
-        /// <summary>Fits its height (or width) to the strips it holds.</summary>
+        /// <summary>Fits its height (or width) to the strips it holds (a window is never under 1 pixel).</summary>
         internal void Fit()
         {
             int extent = 0;
             bool horizontal = !(Dock == DockStyle.Left || Dock == DockStyle.Right);
             foreach (Control c in Controls) if (c.Visible) extent += horizontal ? c.Height : c.Width;
-            if (horizontal) { if (Dock != DockStyle.Fill && Dock != DockStyle.None) Height = extent; }
+            if ((horizontal && (Dock == DockStyle.Fill || Dock == DockStyle.None)) || Math.Max(horizontal ? Height : Width, 1) == Math.Max(extent, 1)) return;
+            if (horizontal) Height = extent;
             else Width = extent;
         }
+        /// <summary>Mono's X11 driver can report a size it was given earlier after a newer one: fit again once it has.</summary>
+        protected override void OnSizeChanged(EventArgs e) { base.OnSizeChanged(e); if (IsHandleCreated) BeginInvoke(new Action(Fit)); }
         protected override void OnControlAdded(ControlEventArgs e) { base.OnControlAdded(e); e.Control.SizeChanged += (s, a) => Fit(); e.Control.VisibleChanged += (s, a) => Fit(); Fit(); }
         protected override void OnControlRemoved(ControlEventArgs e) { base.OnControlRemoved(e); Fit(); }
     }
