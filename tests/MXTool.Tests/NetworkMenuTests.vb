@@ -29,7 +29,7 @@ Public Class NetworkMenuTests
         For Each NS As NetworkScale In SQLCEDatabaseFunctions.GetNetworkScales(False, False)
             SQLCEDatabaseFunctions.DeleteNetworkScale(NS, IMDb)
         Next
-        For Each Store As StoreObject In SQLCEDatabaseFunctions.GetStores(Nothing)
+        For Each Store As StoreObject In SQLCEDatabaseFunctions.GetStores(Nothing).Where(Function(s) s.ID <> 0)
             SQLCEDatabaseFunctions.DeleteStore(Store, IMDb)
         Next
         MXTool.ProjectFunctions.CloseCurrentProject(True)
@@ -78,7 +78,10 @@ Public Class NetworkMenuTests
         All(Dialog).OfType(Of Button).First(Function(b) b.Text = Caption).PerformClick()
     End Sub
 
-    ''' <summary>In the Network Centre: a new store and a scale at 127.0.0.1 in it, as a scan finds it (with its serial number).</summary>
+    ''' <summary>
+    ''' In the Network Centre: a new store, and a scale at 127.0.0.1 as a scan finds it (with its serial
+    ''' number) in the default store (ID 0), the one store communications may use without the multi-store licence.
+    ''' </summary>
     Private Function AddStoreAndScale() As NetworkScale
         Dim Scale As New NetworkScale With {.NetworkType = "XM Series", .NetworkVersion = "9.1", .NetworkDescripion = "Deli", .ScaleAddress = "127.0.0.1",
             .ScalePort = 3001, .SerialNumber = "NET-1", .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .CollectTotals = True}
@@ -86,7 +89,7 @@ Public Class NetworkMenuTests
               Sub(f)
                   Dim Centre = CType(f, Database_Editor.DialogNetworkEditor)
                   Press(Centre, "Add Store")
-                  Centre.CreateDetectedScales(New List(Of NetworkScale) From {Scale}, True, CType(Centre.Nodes(0).Tag, StoreObject).ID, True)
+                  Centre.CreateDetectedScales(New List(Of NetworkScale) From {Scale}, True, 0, True)
               End Sub)
         Return SQLCEDatabaseFunctions.GetNetworkScales(False, False).Single()
     End Function
@@ -94,10 +97,9 @@ Public Class NetworkMenuTests
     <Fact>
     Public Sub NetworkCentreAddsAStoreAndAScale()
         Dim Scale As NetworkScale = AddStoreAndScale()
-        Dim Store As StoreObject = SQLCEDatabaseFunctions.GetStores(Nothing).Single()
         Assert.Equal({"127.0.0.1", "NET-1", "XM Series"}, {Scale.ScaleAddress, Scale.SerialNumber, Scale.NetworkType})
-        Assert.Equal(Store.ID, Scale.StoreID)
-        Assert.True(Store.IsDefault)
+        Assert.Equal(2, SQLCEDatabaseFunctions.GetStores(Nothing).Count)
+        Assert.Equal(0L, Scale.StoreID)
     End Sub
 
     <Fact>
@@ -105,10 +107,10 @@ Public Class NetworkMenuTests
         AddStoreAndScale()
         Click(m_Host.Main.BarButtonItem_BandManagement,
               Sub(f)
-                  CType(All(f).OfType(Of DevExpress.XtraGrid.GridControl).Single().DataSource, System.ComponentModel.BindingList(Of StoreObject)).Single().StoreName = "Market"
+                  CType(All(f).OfType(Of DevExpress.XtraGrid.GridControl).Single().DataSource, System.ComponentModel.BindingList(Of StoreObject)).Last().StoreName = "Market"
                   Press(f, "Save")
               End Sub)
-        Assert.Equal("Market", SQLCEDatabaseFunctions.GetStores(Nothing).Single().StoreName)
+        Assert.Equal({"Default Store", "Market"}, SQLCEDatabaseFunctions.GetStores(Nothing).Select(Function(s) s.StoreName))
     End Sub
 
     <Fact>
