@@ -6,7 +6,7 @@ Imports log4net
 Public Class MXSchedulerServiceFunctions
     Private Shared ReadOnly LongInstanceName = IniFile.GetLongInstanceName
     Private Shared ReadOnly ServiceName = "MXB$" & LongInstanceName
-    Private Shared ReadOnly ServicePath = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\MXScheduler.exe"
+    Private Shared ReadOnly ServicePath = Globals.ApplicationLocation & "\MXScheduler.exe"
     Private Shared ReadOnly ScPath As String = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.System), "sc.exe")
     Private Shared ReadOnly NetPath As String = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.System), "net.exe")
 	Public Shared ReadOnly m_Logger As ILog = LogManager.GetLogger(GetType(MXSchedulerServiceFunctions))

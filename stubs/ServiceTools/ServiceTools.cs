@@ -2,7 +2,8 @@
 // run by mono-service (which has no service manager), not the tools themselves:
 //   sc create NAME ... binPath= EXE ...  registers the service (a file NAME.service in the temp folder)
 //   sc delete NAME                      removes the registration
-//   net start NAME                      runs mono-service with the lock file /tmp/MXScheduler.lock
+//   net start NAME                      runs mono-service with the lock file /tmp/MXScheduler.lock and
+//                                       waits for the service's pid in it
 //   net stop NAME                       sends SIGTERM to the pid in the lock file (OnStop) and waits
 //   ServiceController.Status            Running while the lock file's pid lives, else Stopped when
 //                                       registered, else not found (InvalidOperationException)
@@ -84,8 +85,11 @@ namespace ServiceTools
                 case "start":
                     if (!File.Exists(registration) || ServiceController.RunningPid() != null) return 2;
                     string exe = File.ReadAllText(registration);
+                    // mono-service leaves its lock file behind when stopped, and refuses to start while it is there.
+                    File.Delete(ServiceController.LockFile);
                     Process.Start(new ProcessStartInfo("mono-service", string.Format("-l:{0} -d:\"{1}\" \"{2}\"", ServiceController.LockFile, Path.GetDirectoryName(exe), exe)) { UseShellExecute = false }).WaitForExit();
-                    return 0;
+                    for (int i = 0; i < 300 && ServiceController.RunningPid() == null; i++) Thread.Sleep(100);
+                    return ServiceController.RunningPid() == null ? 2 : 0;
                 case "stop":
                     int? pid = ServiceController.RunningPid();
                     if (pid == null) return 2;
