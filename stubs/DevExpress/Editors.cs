@@ -875,6 +875,7 @@ namespace DevExpress.XtraEditors
         public int Add(object value, string description, CheckState checkState, bool enabled) { Add(new CheckedListBoxItem(value, description, checkState, enabled)); return Count - 1; }
         /// <summary>The item holding this value (Items("Name") in the callers).</summary>
         public CheckedListBoxItem this[object value] { get { foreach (var i in this) if (Equals(i.Value, value)) return i; return null; } }
+        public new CheckedListBoxItem this[int index] { get { return base[index]; } set { base[index] = value; } }
         public void BeginUpdate() { owner.BeginUpdate(); }
         public void EndUpdate() { owner.EndUpdate(); }
         protected override void InsertItem(int index, CheckedListBoxItem item) { base.InsertItem(index, item); owner.BaseItems.Insert(index, item); owner.SyncState(index); }
