@@ -116,8 +116,8 @@ Public Class MXSchedulerWSInterface
 
         Try
             Do
-                'Wait for the dialog to be ready to recieve calls to Invoke
-                While Not GetGlobalMutexThreadState.WaitDialog.IsHandleCreated
+                'Wait for the dialog to be ready to recieve calls to Invoke (under Mono the handle exists a moment before Invoke goes to its thread)
+                While Not (GetGlobalMutexThreadState.WaitDialog.IsHandleCreated AndAlso GetGlobalMutexThreadState.WaitDialog.InvokeRequired)
                     Thread.Sleep(1)
                 End While
 

@@ -291,7 +291,9 @@ Public Class Common
         If DialogWindow IsNot Nothing Then
             Try
                 If Not (DialogWindow.IsDisposed) Then
-                    While Not DialogWindow.IsHandleCreated
+                    ' Under Mono the handle exists a moment before InvokeRequired is true on other threads: closing then,
+                    ' off the dialog's thread, leaves its ShowDialog loop running for good. A UI thread has a WinForms context.
+                    While Not DialogWindow.IsHandleCreated OrElse Not (DialogWindow.InvokeRequired OrElse TypeOf Threading.SynchronizationContext.Current Is WindowsFormsSynchronizationContext)
                         Threading.Thread.Sleep(1)
                     End While
                     If (DialogWindow.InvokeRequired) Then
