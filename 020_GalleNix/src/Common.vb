@@ -302,7 +302,9 @@ Public Class Common
                         DialogWindow.Invoke(cb, DialogWindow)
                     Else
                         DialogWindow.Close()
-                        DialogWindow.Dispose()
+                        ' A modal dialog is disposed by its owner once ShowDialog returns (Mono's modal loop
+                        ' reads the handle again after a close that comes before the loop has started).
+                        If Not DialogWindow.Modal Then DialogWindow.Dispose()
                         DialogWindow = Nothing
                     End If
                 End If

@@ -140,5 +140,86 @@ Public Class NetworkMenuTests
             SQLCEDatabaseFunctions.DeleteRole("Network " & Item.Name)
         Next
     End Sub
+    ''' <summary>What the installation and the start provide for the scale driver (mx-api stand-in): its run folders, address and free ports.</summary>
+    Private Shared Sub StartDriver()
+        If Driver_Adapter.Driver.DriverAddress = "127.0.0.1" Then Exit Sub
+        Directory.CreateDirectory(Driver_Adapter.Driver.RunDirFileDirectory)
+        For Each RunFile As String In Directory.GetFiles(Path.Combine(MXTool.Globals.ApplicationLocation, "Drivers", "MXAPI", "RunDir"))
+            File.Copy(RunFile, Path.Combine(Driver_Adapter.Driver.RunDirFileDirectory, Path.GetFileName(RunFile)), True)
+        Next
+        Driver_Adapter.Driver.DriverAddress = "127.0.0.1"
+        Dim Probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Probe.Start()
+        MXSettings.Comms_PortNumberStart = CType(Probe.LocalEndpoint, Net.IPEndPoint).Port
+        Probe.Stop()
+        MXSettings.Comms_PortNumberEnd = MXSettings.Comms_PortNumberStart + 20
+        For Port As Integer = MXSettings.Comms_PortNumberStart To MXSettings.Comms_PortNumberEnd
+            Directory.CreateDirectory(Path.Combine(Driver_Adapter.Driver.RunDirFileDirectory, Port.ToString()))
+        Next
+        Driver_Adapter.Driver.Init()
+    End Sub
+
+    ''' <summary>Steps the transfer wizard on from its first pages as a user pressing Next does, and closes it on its completion page.</summary>
+    Private Shared Sub RunWizard(ByVal Dialog As Form)
+        Dim Wizard = CType(Dialog, MXTool.DialogDataTransferWizard)
+        Dim Pages As New Timer With {.Interval = 300}
+        AddHandler Pages.Tick,
+            Sub()
+                Dim Page = Wizard.WizardControl_Transfer.SelectedPage
+                If Wizard.IsDisposed Then
+                    Pages.Stop()
+                ElseIf Page Is Wizard.CompletionWizardPage_Transfer Then
+                    Pages.Stop()
+                    Wizard.Close()
+                ElseIf Page Is Wizard.WelcomeWizardPage_Transfer OrElse Page Is Wizard.WizardPage1_SelectData Then
+                    Wizard.WizardControl_Transfer.SetNextPage()
+                End If
+            End Sub
+        Pages.Start()
+    End Sub
+
+    ''' <summary>The last job: its type, and its first instruction's response carries the driver's licence refusal.</summary>
+    Private Shared Sub AssertLicenceRefusal(ByVal Type As JobManager.JobBuilder.CommunicationsTypeEnum)
+        Using Context As New MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity)
+            Dim Job As JOB = Context.JOBs.Include("BATCHes.INSTRUCTIONs").OrderByDescending(Function(j) j.ID).First()
+            Assert.Equal({CInt(Type), CInt(JobManager.JobProcessor.JobStateEnum.ProcessedError)}, {Job.JOB_TYPE, Job.JOB_STATE})
+            Dim First As INSTRUCTION = Job.BATCHes.Single().INSTRUCTIONs.OrderBy(Function(i) i.ID).First()
+            Dim Response = CType(GalleNix.Common.DeserializeObject(JobManager.Common.readResponse(First, True)), Driver_Adapter.Response)
+            Assert.Contains("FailedToLicenseDriverException", Response.ResponseError.Description)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CollectTotalsEndsAtTheLicenceRefusal()
+        AddStoreAndScale()
+        StartDriver()
+        Click(m_Host.Main.BarButtonItem_CollectTotals, AddressOf RunWizard)
+        AssertLicenceRefusal(JobManager.JobBuilder.CommunicationsTypeEnum.CollectTotals)
+    End Sub
+
+    <Fact>
+    Public Sub RestoreScaleDataEndsAtTheLicenceRefusal()
+        AddStoreAndScale()
+        StartDriver()
+        Click(m_Host.Main.BarButtonItem_Send, AddressOf RunWizard)
+        AssertLicenceRefusal(JobManager.JobBuilder.CommunicationsTypeEnum.Send)
+    End Sub
+
+    <Fact>
+    Public Sub SendChangesEndsAtTheLicenceRefusal()
+        AddStoreAndScale()
+        StartDriver()
+        m_Project.Database.GetDepartmentTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"DESC", "Fruit"}})
+        m_Project.Database.Save(False)
+        Click(m_Host.Main.BarButtonItem_SendChanges, AddressOf RunWizard)
+        AssertLicenceRefusal(JobManager.JobBuilder.CommunicationsTypeEnum.SendChanges)
+    End Sub
+
+    <Fact>
+    Public Sub ImportFailedTotalsImportsNone()
+        AddStoreAndScale()
+        Click(m_Host.Main.BarButtonItem_ImportFailedTotals, Sub(f) Return)
+        Assert.Equal({"Failed totals have been imported."}, m_Messages)
+    End Sub
 
 End Class
