@@ -519,7 +519,7 @@ Partial Public Class MXDatabase : Inherits DataSet
     ''' <summary>
     ''' Writes the table data the keyboard and label designers read texts from (dynamic_tables.xml):
     ''' a table element per table by its lower-case short name, an item per row with its record ID
-    ''' and a field per column.
+    ''' and name (its display fields, which the label designer requires) and a field per column.
     ''' </summary>
     Public Sub GenerateTables(ByVal FileName As String)
         Dim Root As New XElement("tables")
@@ -527,7 +527,7 @@ Partial Public Class MXDatabase : Inherits DataSet
             Dim TableElement As New XElement("table", New XAttribute("name", LCase(Table.ShortName)))
             For Each Row As DataRow In Table.Rows
                 If Row.RowState = DataRowState.Deleted Then Continue For
-                Dim Item As New XElement("item", New XAttribute("id", Table.GetRecordID(Row)))
+                Dim Item As New XElement("item", New XAttribute("id", Table.GetRecordID(Row)), New XAttribute("name", String.Join(" ", From c In Table.Columns.OfType(Of MXColumn)() Where c.DisplayField Select Text = Row(c).ToString())))
                 For Each Column As DataColumn In Table.Columns
                     Item.Add(New XElement("field", New XAttribute("name", Column.ColumnName), Row(Column).ToString))
                 Next

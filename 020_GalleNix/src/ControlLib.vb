@@ -170,7 +170,9 @@ Public Class MXFlowLayoutPanel
         Me.SetStyle(ControlStyles.UserPaint, True)
         Me.SetStyle(ControlStyles.AllPaintingInWmPaint, True)
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
-        Me.VScroll = True
+        ' Under Mono a scroll bar shown this way keeps a range that fails the panel's layout once its
+        ' controls are cleared and added again.
+        If Type.GetType("Mono.Runtime") Is Nothing Then Me.VScroll = True
     End Sub
 
     Protected Overrides Sub OnScroll(ByVal se As ScrollEventArgs)

@@ -291,7 +291,7 @@ namespace DevExpress.XtraBars
             var r = link?.ScreenBounds ?? Rectangle.Empty;
             var p = r.IsEmpty ? Control.MousePosition : new Point(r.Left, r.Bottom);
             if (DropDownControl is PopupMenu pm) pm.ShowPopup(p);
-            else if (DropDownControl is PopupControlContainer pc) pc.ShowPopup(p);
+            else if (DropDownControl is PopupControlContainer pc) { pc.Activator = link; pc.ShowPopup(p); }
         }
         internal override ToolStripItem CreateToolStripItem(BarItemLink link, bool inMenu)
         {

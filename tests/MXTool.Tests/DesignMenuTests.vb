@@ -1,0 +1,204 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Database
+Imports Xunit
+
+''' <summary>
+''' Design and data-editor jobs of the main window, clicked through FormMain's own bar items with a
+''' project open (an XM Series project created and opened through Projects/Project as FormMain does,
+''' its editors docked in FormMain's DockPanel as its Load sets it; closed and deleted again).
+''' </summary>
+<Collection("Main window")>
+Public Class DesignMenuTests
+    Implements IDisposable
+
+    Private ReadOnly m_Host As MainWindowHost
+    Private ReadOnly m_Project As MXTool.Project
+    Private ReadOnly m_DB As MXDatabase
+    Private ReadOnly m_Messages As New List(Of String)
+    Private ReadOnly m_Folder As String = Path.Combine(Path.GetTempPath(), "design-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New(ByVal Host As MainWindowHost)
+        m_Host = Host
+        m_Project = MXTool.Globals.ScaleProjects.Create("Design " & Now.Ticks, "XM Series", "9.1.0.0", False, "Design", False, "")
+        MXTool.Globals.CurrentProject = m_Project
+        m_Project.Open(False)
+        m_DB = m_Project.DatabaseDesigns(0).Database
+        m_DB.GetDepartmentTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 7}, {"DESC", "Bakery"}})
+        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
+        Directory.CreateDirectory(m_Folder)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) Press(f, "No"))
+        MXTool.Globals.ScaleProjects.Delete(m_Project, False)
+        Directory.Delete(m_Folder, True)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the click; each modal form it opens on this thread is handed to Answer once (the text
+    ''' of message boxes kept in m_Messages), then closed if Answer left it open. The
+    ''' file dialogs take the name set before the click; Answer presses their Save/Open.
+    ''' </summary>
+    Private Sub Run(ByVal Click As Action, ByVal Answer As Action(Of Form))
+        Dim Seen As New HashSet(Of Form)
+        Dim Watch As New Timer With {.Interval = 200}
+        AddHandler Watch.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not x.InvokeRequired AndAlso Not Seen.Contains(x)).ToList()
+                    Seen.Add(f)
+                    If f.GetType().Name = "MessageBoxForm" Then m_Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                    Answer(f)
+                    If f.Visible Then f.Close()
+                Next
+            End Sub
+        Watch.Start()
+        Click()
+        Watch.Stop()
+    End Sub
+
+    Private Sub Click(ByVal Item As DevExpress.XtraBars.BarItem, Optional ByVal Answer As Action(Of Form) = Nothing)
+        Run(AddressOf Item.PerformClick, If(Answer, Sub(f) Return))
+    End Sub
+
+    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
+        For Each Child As Control In Parent.Controls
+            Yield Child
+            For Each Grandchild As Control In All(Child)
+                Yield Grandchild
+            Next
+        Next
+    End Function
+
+    Private Shared Sub Press(ByVal Dialog As Form, ParamArray Captions() As String)
+        Dim Button As Object = All(Dialog).OfType(Of ButtonBase).FirstOrDefault(Function(b) Captions.Contains(b.Text.Replace("&", "")))
+        If Button IsNot Nothing Then Button.PerformClick()
+    End Sub
+
+    ''' <summary>The new-design dialog named Name (and its ID left as offered), confirmed.</summary>
+    Private Shared Function NameDesign(ByVal Name As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim Dialog As MXTool.DialogNewDesign = TryCast(f, MXTool.DialogNewDesign)
+                   If Dialog Is Nothing Then Return
+                   Dialog.TextEdit_Name.Text = Name
+                   Dialog.SimpleButton_Ok.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>A left click on a design thumbnail (its caption), as the user selects it.</summary>
+    Private Sub ClickThumbnail(ByVal Thumb As GalleNix.Thumbnail, Optional ByVal Answer As Action(Of Form) = Nothing)
+        Dim Caption As Label = All(Thumb).OfType(Of Label).First()
+        Run(Sub() GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caption, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}), If(Answer, Sub(f) Return))
+    End Sub
+
+    Private Sub NoMessages()
+        Assert.True(m_Messages.Count = 0, String.Join(vbLf, m_Messages))
+    End Sub
+
+    Private Function Document(Of T)() As T
+        Return m_Host.Main.DockPanel_Main.Contents.OfType(Of T)().Single()
+    End Function
+
+    <Fact>
+    Public Sub DockedEditorsShowTheProjectTables()
+        Dim Main = m_Host.Main
+        Click(Main.BarButtonItem_DBE)
+        Dim Departments = Document(Of Database_Editor.FormDatabaseEditor)().GetEditor(m_DB.GetDepartmentTable())
+        Assert.Equal(1, Departments.View.RowCount)
+        Assert.Equal("Bakery", Departments.View.GetRowCellValue(0, m_DB.GetDepartmentTable().GetColumnLongName("DESC")))
+        For Each Editor In {(Main.BarButtonItem_PLUEditor, GetType(Database_Editor.FormProductEditor), m_DB.GetProductTable()),
+                            (Main.BarButtonItem_SecurityEditor, GetType(Database_Editor.FormSecurityEditor), Nothing),
+                            (Main.BarButtonItem_OperatorEditor, GetType(Database_Editor.FormOperatorEditor), m_DB.GetOperatorTable())}
+            Click(Editor.Item1)
+            Dim Grid = All(Main.DockPanel_Main.Contents.Cast(Of Form).Single(Function(d) d.GetType() Is Editor.Item2)).OfType(Of Database_Editor.TableEditor).First()
+            If Editor.Item3 IsNot Nothing Then Assert.Same(Editor.Item3, Grid.Table)
+            Assert.Equal(Grid.Table.Rows.Count, Grid.View.RowCount)
+        Next
+        NoMessages()
+    End Sub
+
+    <Fact>
+    Public Sub TableEditorsOpenOnTheirTables()
+        Dim Main = m_Host.Main
+        For Each Editor In {(Main.BarButtonItem_DepartmentEditor, GetType(Database_Editor.DialogDepartmentEdtior), m_DB.GetDepartmentTable()),
+                            (Main.BarButtonItem_GroupEditor, GetType(Database_Editor.DialogGroupEdtior), m_DB.GetGroupTable()),
+                            (Main.BarButtonItem_PaymentTypeEditor, GetType(Database_Editor.DialogPaymentEditor), m_DB.GetPaymentTypeTable())}
+            Dim Opened As Form = Nothing, Rows As Integer = -1
+            Click(Editor.Item1, Sub(f)
+                                    Opened = f
+                                    Dim Grid = All(f).OfType(Of Database_Editor.TableEditor).Single()
+                                    Assert.Same(Editor.Item3, Grid.Table)
+                                    Rows = Grid.View.RowCount
+                                End Sub)
+            NoMessages()
+            Assert.IsType(Editor.Item2, Opened)
+            Assert.Equal(Editor.Item3.Rows.Count, Rows)
+        Next
+        NoMessages()
+    End Sub
+
+    <Fact(Skip:="in progress")>
+    Public Sub KeyboardDesignIsCreatedAndManaged()
+        Dim Main = m_Host.Main
+        ' Create: the drop-down lists the keyboard capabilities; one click names the design and
+        ' docks the keyboard designer, whose save writes the design into the project.
+        Click(Main.BarButtonItem_CreateKDE)
+        ClickThumbnail(All(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Deli"))
+        Dim Designer = Document(Of KeyboardDesigner.FormKeyboardDesigner)()
+        All(Designer).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "toolMainSave").PerformClick()
+        Assert.True(File.Exists(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Keyboards/Deli.kbd")))
+        Assert.Equal({"Deli"}, m_Project.KeyboardDesigns.Select(Function(d) d.Name))
+
+        ' Manage: the design manager lists it; Copy makes a second design file.
+        Click(Main.BarButtonItem_ManageKDE)
+        Dim Manager = Document(Of MXTool.FormDesignManagement)()
+        ClickThumbnail(All(Manager).OfType(Of GalleNix.Thumbnail).Single())
+        Click(Manager.BarButtonItem_Copy, NameDesign("Deli 2"))
+        Assert.True(File.Exists(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Keyboards/Deli 2.kbd")))
+        Assert.Equal(2, All(Manager).OfType(Of GalleNix.Thumbnail).Count())
+
+        ' Delete asks for confirmation, then marks every selected design deleted; Undelete takes it back.
+        Click(Manager.BarButtonItem_SelectAll)
+        Click(Manager.BarButtonItem_Delete)
+        Assert.True(Manager.PanelControl_Confirm.Visible)
+        Manager.SimpleButton_Confirm.PerformClick()
+        Assert.All(m_Project.KeyboardDesigns, Sub(d) Assert.Equal(MXTool.DesignFileBase.DesignStateEnum.Deleted, d.State))
+        Click(Manager.BarButtonItem_Undelete)
+        Assert.All(m_Project.KeyboardDesigns, Sub(d) Assert.Equal(MXTool.DesignFileBase.DesignStateEnum.AddedOrEdited, d.State))
+        Click(Manager.BarButtonItem_None)
+        Assert.DoesNotContain(All(Manager).OfType(Of GalleNix.Thumbnail), Function(t) t.BorderStyle = BorderStyle.FixedSingle)
+
+        ' Edit renames the selected design.
+        ClickThumbnail(All(Manager).OfType(Of GalleNix.Thumbnail).First(Function(t) t.Caption = "Deli 2"))
+        Click(Manager.BarButtonItem_Edit, NameDesign("Butcher"))
+        Assert.Contains("Butcher", m_Project.KeyboardDesigns.Select(Function(d) d.Name))
+        NoMessages()
+    End Sub
+
+    <Fact>
+    Public Sub LabelDesignManagerOpens()
+        Dim Main = m_Host.Main
+        Click(Main.BarButtonItem_ManageLDE)
+        Assert.Equal("Label", Document(Of MXTool.FormDesignManagement)().Text.Split(" "c).Last())
+        NoMessages()
+    End Sub
+
+    <Fact>
+    Public Sub ExcelExportAndImportRoundTripATable()
+        Dim Main = m_Host.Main
+        Dim Workbook As String = Path.Combine(m_Folder, "Export.xml")
+        Dim Name As String = m_DB.GetDepartmentTable().GetColumnLongName("DESC")
+        Main.SaveFileDialog_Excel.FileName = Workbook
+        Click(Main.BarButtonItem_ExcelExport, Sub(f) Press(f, "Save"))
+        NoMessages()
+        Assert.Contains("Departments:DEPT", File.ReadAllText(Workbook))
+
+        m_DB.GetDepartmentTable().Rows(0)(Name) = "Changed"
+        Main.OpenFileDialog_Excel.FileName = Workbook
+        Click(Main.BarButtonItem_ExcelImport, Sub(f) Press(f, "OK", "Open"))
+        Assert.Equal("Bakery", m_DB.GetDepartmentTable().Rows(0)(Name))
+        Document(Of Database_Editor.FormProductEditor)()
+
+    End Sub
+
+End Class
