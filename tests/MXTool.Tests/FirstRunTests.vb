@@ -1,0 +1,87 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' The first-run wizard, shown over the main window as FormMain_Load shows it when no project is
+''' found, creates a project by hand (the XTRA Series it offers first) that the main window then
+''' has as its current project.
+''' </summary>
+<Collection("Main window")>
+Public Class FirstRunTests
+
+    Private ReadOnly m_Host As MainWindowHost
+
+    Public Sub New(ByVal Host As MainWindowHost)
+        m_Host = Host
+    End Sub
+
+    <Fact>
+    Public Sub FirstRunWizardCreatesTheProjectTheMainWindowOpens()
+        ' An empty projects folder is a first run (the machine's own folder is shared with other runs).
+        Dim SavedLocation As String = MXTool.Globals.ProjectsLocation
+        Dim SavedList As List(Of MXTool.Project) = MXTool.Globals.ScaleProjects.ProjectList.ToList()
+        MXTool.Globals.ProjectsLocation = Path.Combine(Path.GetTempPath(), "firstrun-" & Guid.NewGuid().ToString("N"))
+        Dim Failures As New List(Of String)
+        Dim Stepping As Boolean
+        ' The wizard and the dialogs it opens are modal: each tick answers the one on top.
+        Dim Watch As New Timer With {.Interval = 300}
+        AddHandler Watch.Tick,
+            Sub()
+                Dim Open As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
+                Dim Properties = Open.OfType(Of MXTool.DialogProjectProperties).FirstOrDefault()
+                Dim Wizard = Open.OfType(Of MXTool.DialogFirstRunWizard).FirstOrDefault()
+                ' Any other dialog (an exception, a message) is a failure of the job.
+                Dim Failure = Open.FirstOrDefault(Function(f) f.Modal AndAlso Not (TypeOf f Is MXTool.DialogProjectProperties OrElse TypeOf f Is MXTool.DialogFirstRunWizard OrElse TypeOf f Is GalleNix.DialogPleaseWait))
+                If Failure IsNot Nothing Then
+                    Failures.Add(Failure.GetType().Name & ": " & Failure.Text)
+                    Failure.Close()
+                ElseIf Properties IsNot Nothing Then
+                    If Properties.DialogResult = DialogResult.None Then
+                        Properties.TextEdit_CustomerName.EditValue = "First Run"
+                        Properties.TextEdit_ProjectName.EditValue = "First Run Project"
+                        Properties.TextEdit_MXiCategory.EditValue = "First Run"
+                        Properties.DialogResult = DialogResult.OK
+                    End If
+                ElseIf Wizard IsNot Nothing AndAlso Not Open.OfType(Of GalleNix.DialogPleaseWait).Any() Then
+                    Dim Control = Wizard.WizardControl_FirstRun
+                    If Control.SelectedPage Is Wizard.WizardPage_Project Then Wizard.RadioGroup_Project.SelectedIndex = 0
+                    ' Next opens further modal dialogs: run it after this tick, so that the next ticks answer them.
+                    If Control.SelectedPage Is Wizard.CompletionWizardPage_FirstRun Then
+                        Wizard.Close()
+                    ElseIf Not Stepping Then
+                        Stepping = True
+                        Wizard.BeginInvoke(New MethodInvoker(Sub()
+                                                                 Control.SetNextPage()
+                                                                 Stepping = False
+                                                             End Sub))
+                    End If
+                End If
+            End Sub
+        Try
+            Watch.Start()
+            Using Wizard As New MXTool.DialogFirstRunWizard
+                Wizard.ShowDialog(m_Host.Main)
+            End Using
+            Watch.Stop()
+
+            Assert.Empty(Failures)
+            Dim Created As MXTool.Project = MXTool.Globals.CurrentProject
+            Assert.NotNull(Created)
+            Assert.Equal("First Run Project", Created.ProjectName)
+            Assert.True(Created.IsOpen)
+            Assert.True(File.Exists(Path.Combine(Created.Location, "Project.xml")))
+            ' The main window's next start finds it as the project to open.
+            MXTool.Globals.ScaleProjects.GetProjects()
+            Assert.Equal("First Run Project", MXTool.Globals.ScaleProjects.ProjectList.Single().ProjectName)
+        Finally
+            Watch.Dispose()
+            If MXTool.Globals.CurrentProject IsNot Nothing Then MXTool.ProjectFunctions.CloseCurrentProject(True)
+            If Directory.Exists(MXTool.Globals.ProjectsLocation) Then Directory.Delete(MXTool.Globals.ProjectsLocation, True)
+            MXTool.Globals.ProjectsLocation = SavedLocation
+            MXTool.Globals.ScaleProjects.ProjectList.Clear()
+            SavedList.ForEach(AddressOf MXTool.Globals.ScaleProjects.ProjectList.Add)
+        End Try
+    End Sub
+
+End Class
