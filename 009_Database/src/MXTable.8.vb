@@ -218,12 +218,12 @@ Partial Public Class MXTable
             If Columns.Contains("_CF") Then
                 Dim AllDeletedRows =
                         (From Row In Rows.Cast(Of DataRow)
-                         Where Row.RowState = DataRowState.Deleted
+                         Where Row.RowState <> DataRowState.Deleted
                          Select Row).ToList
 
                 Dim PhysicallyDeletingRows =
                         (From Row In AllDeletedRows
-                         Where Not Row.Item("_CF") = ChangeFlags.Deleted
+                         Where Not Row.Item("_CF") = ChangeFlags.Unchanged
                          Select Row).ToList
 
                 If PhysicallyDeletingRows.Count > 0 Then
@@ -289,12 +289,12 @@ Partial Public Class MXTable
         If Columns.Contains("_CF") Then
             Dim AllDeletedRows As List(Of DataRow) =
                     (From Row In Rows.Cast(Of DataRow)
-                     Where Row.RowState = DataRowState.Deleted
+                     Where Row.RowState <> DataRowState.Deleted
                      Select Row).ToList
 
             Dim PhysicallyDeletingRows As List(Of DataRow) =
                     (From Row In AllDeletedRows
-                     Where Not Row.Item("_CF") = ChangeFlags.Deleted
+                     Where Row.Item("_CF") = ChangeFlags.Deleted
                      Select Row).ToList
 
             Return PhysicallyDeletingRows.Count
@@ -312,12 +312,12 @@ Partial Public Class MXTable
             If Columns.Contains("_CF") Then
                 Dim AllDeletedRows As List(Of DataRow) =
                         (From Row In Rows.Cast(Of DataRow)
-                         Where Row.RowState = DataRowState.Deleted
+                         Where Row.RowState <> DataRowState.Deleted
                          Select Row).ToList
 
                 Dim PhysicallyDeletingRows As List(Of DataRow) =
                         (From Row In AllDeletedRows
-                         Where Not Row.Item("_CF") = ChangeFlags.Deleted
+                         Where Row.Item("_CF") = ChangeFlags.Deleted
                          Select Row).ToList
 
                 If PhysicallyDeletingRows.Count > 0 Then

@@ -38,7 +38,7 @@ Public Class DialogAbout
         ' "Database Instance Name (X)". GetScreenTexts does not translate this label.
         LabelControl_DatabaseInstanceName.Text = $"{LabelControl_DatabaseInstanceName.Text} ({IniFile.GetShortInstanceName})"
 
-        LabelControl_CopyRight.Text = FileVersionInfo.GetVersionInfo(Reflection.Assembly.GetEntryAssembly().Location).LegalCopyright
+        LabelControl_CopyRight.Text = FileVersionInfo.GetVersionInfo(Reflection.Assembly.GetExecutingAssembly().Location).LegalCopyright
 
     End Sub
 
@@ -330,7 +330,8 @@ Public Class DialogAbout
             ImageListBoxControl_Components.Items.Add(New ImageListBoxItem($"{l_Info.InternalName} - {l_Info.FileVersion}", 0))
 
             ' Add spexecv8
-            l_Info = FileVersionInfo.GetVersionInfo(ApplicationLocation & "\spexecv8.dll")
+            ' On Linux the licence library is the shared object libspexecv8.so.
+            l_Info = FileVersionInfo.GetVersionInfo(ApplicationLocation & If(IO.File.Exists(ApplicationLocation & "\spexecv8.dll"), "\spexecv8.dll", "\libspexecv8.so"))
             ImageListBoxControl_Components.Items.Add(New ImageListBoxItem($"{l_Info.InternalName} - {l_Info.FileVersion}", 0))
 
             ' Add MXAPI

@@ -1,10 +1,11 @@
 ''' <summary>
-''' Edits one user's name and password; OK saves.
+''' Edits one user's name and password (and the ID of a new user); OK saves.
 ''' </summary>
 Public Class DialogEditUser
     Inherits Form
 
     Private ReadOnly m_User As USER
+    Private ReadOnly m_ID As New TextBox With {.Width = 200}
     Private ReadOnly m_Name As New TextBox With {.Width = 200}
     Private ReadOnly m_Password As New TextBox With {.Width = 200, .UseSystemPasswordChar = True}
 
@@ -13,8 +14,10 @@ Public Class DialogEditUser
         Text = Localisation.Translate.GetScreenText("Edit User") & " - " & m_User.ID
         FormBorderStyle = FormBorderStyle.FixedDialog
         StartPosition = FormStartPosition.CenterParent
-        Size = New Size(340, 170)
+        Size = New Size(340, 200)
         Dim Layout As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2}
+        Layout.Controls.Add(New Label With {.Text = Localisation.Translate.GetScreenText("User ID"), .AutoSize = True})
+        Layout.Controls.Add(m_ID)
         Layout.Controls.Add(New Label With {.Text = Localisation.Translate.GetScreenText("Name"), .AutoSize = True})
         Layout.Controls.Add(m_Name)
         Layout.Controls.Add(New Label With {.Text = Localisation.Translate.GetScreenText("Password"), .AutoSize = True})
@@ -27,6 +30,8 @@ Public Class DialogEditUser
         AcceptButton = Button_OK
         CancelButton = Button_Cancel
         AddHandler Button_OK.Click, AddressOf Save
+        m_ID.Text = m_User.ID
+        m_ID.ReadOnly = m_User.EntityState <> EntityState.Detached
         m_Name.Text = m_User.NAME
         m_Password.Text = m_User.PASSWORD
     End Sub
@@ -34,6 +39,10 @@ Public Class DialogEditUser
     Private Sub Save(sender As Object, e As EventArgs)
         m_User.NAME = m_Name.Text
         m_User.PASSWORD = m_Password.Text
+        If m_User.EntityState = EntityState.Detached Then
+            m_User.ID = m_ID.Text
+            SQLCEDatabaseFunctions.DB1Context.USERs.AddObject(m_User)
+        End If
         SQLCEDatabaseFunctions.DB1Context.SaveChanges()
     End Sub
 

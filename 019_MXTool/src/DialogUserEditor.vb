@@ -1,5 +1,5 @@
 ''' <summary>
-''' The users of MXBusiness: edit the selected one with DialogEditUser.
+''' The users of MXBusiness: add one or edit the selected one with DialogEditUser.
 ''' </summary>
 Public Class DialogUserEditor
     Inherits Form
@@ -13,13 +13,21 @@ Public Class DialogUserEditor
         Dim Buttons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .FlowDirection = FlowDirection.RightToLeft, .Height = 35}
         Dim Button_Close As New Button With {.Text = Localisation.Translate.GetScreenText("Close"), .DialogResult = DialogResult.OK}
         Dim Button_Edit As New Button With {.Text = Localisation.Translate.GetScreenText("Edit")}
+        Dim Button_Add As New Button With {.Text = Localisation.Translate.GetScreenText("Add")}
         AddHandler Button_Edit.Click, AddressOf EditSelected
+        AddHandler Button_Add.Click, AddressOf AddUser
         AddHandler m_Users.DoubleClick, AddressOf EditSelected
-        Buttons.Controls.AddRange(New Control() {Button_Close, Button_Edit})
+        Buttons.Controls.AddRange(New Control() {Button_Close, Button_Edit, Button_Add})
         Controls.Add(m_Users)
         Controls.Add(Buttons)
         CancelButton = Button_Close
         m_Users.DataSource = SQLCEDatabaseFunctions.DB1Context.USERs.ToList()
+    End Sub
+
+    Private Sub AddUser(sender As Object, e As EventArgs)
+        Using dlg As New DialogEditUser(New USER)
+            If dlg.ShowDialog(Me) = DialogResult.OK Then m_Users.DataSource = SQLCEDatabaseFunctions.DB1Context.USERs.ToList()
+        End Using
     End Sub
 
     Private Sub EditSelected(sender As Object, e As EventArgs)

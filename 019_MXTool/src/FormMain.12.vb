@@ -314,15 +314,15 @@ Partial Public Class FormMain
     End Sub
 
     ''' <summary>
-    ''' Writes an empty value into the first non-key column of each table's first row, so that the
-    ''' database errors show.
+    ''' Puts an error on the first non-key column of each table's first row (as validation does for
+    ''' an invalid value), so that the database errors show.
     ''' </summary>
     Private Sub BarButtonItem10_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem10.ItemClick
         For Each Table As MXTable In CurrentProject.Database.Tables
             If Table.Rows.Count > 0 Then
-                For Each Column As DataColumn In Table.Columns
+                For Each Column As MXColumn In Table.Columns.OfType(Of MXColumn)
                     If Not Table.PrimaryKey.Contains(Column) AndAlso Not Column.ReadOnly Then
-                        Table.Rows(0)(Column) = DBNull.Value
+                        Table.Rows(0).SetColumnError(Column, "Error caused from the debug menu")
                         Exit For
                     End If
                 Next

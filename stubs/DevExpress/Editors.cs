@@ -466,6 +466,12 @@ namespace DevExpress.XtraEditors
         protected virtual int IndexOfValue(object value) { for (int i = 0; i < ItemsList.Count; i++) if (Equals(ValueOfIndex(i), value)) return i; return -1; }
         protected virtual string ItemText(int index) { return Convert.ToString(ItemsList[index]); }
         protected virtual void OnSelectedIndexChanged() { }
+        /// <summary>A value set by code moves the selection as well: SelectedIndexChanged is raised for it as for the user's choice.</summary>
+        protected override void OnEditValueChanged()
+        {
+            base.OnEditValueChanged();
+            if (!Updating && IndexOfValue(fOldEditValue) != IndexOfValue(EditValue)) OnSelectedIndexChanged();
+        }
         /// <summary>Refills the combo from the item's list.</summary>
         protected void Refill()
         {
