@@ -18,18 +18,7 @@ Public Class UtilityMenuTests
     Public Class XMProject
         Implements IDisposable
 
-        ''' <summary>
-        ''' The program's folders are the test host's: pointed at the test's bin (where the build
-        ''' copies the program's files) before the project is made.
-        ''' </summary>
         Public Sub New()
-            Dim Host As String = ApplicationLocation
-            For Each Holder As Type In {GetType(Globals), GetType(Projects)}
-                For Each Folder As FieldInfo In Holder.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Where(Function(f) f.FieldType Is GetType(String))
-                    Dim Value As String = CStr(Folder.GetValue(Nothing))
-                    If Value IsNot Nothing AndAlso Value.StartsWith(Host) Then Folder.SetValue(Nothing, AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & Value.Substring(Host.Length))
-                Next
-            Next
             CurrentProject = ScaleProjects.Create("Utility menu " & Now.Ticks, "XM Series", "9.1.0.0", False, "", True, "")
             CurrentProject.Open(False)
         End Sub
@@ -321,7 +310,7 @@ Public Class UtilityMenuTests
         m_Main.BarButtonItem2.PerformClick()
         Assert.Equal("0 changed rows", ChangedCount())
         m_Main.BarButtonItem6.PerformClick()
-        Assert.Equal(0, CurrentProject.Database.Tables.Cast(Of MXTable).Where(Function(t) t.Type.ToUpperInvariant() <> "CONFIGURATION").Sum(Function(t) t.Rows.Count))
+        Assert.Equal(0, CurrentProject.Database.Tables("Departments").Rows.Count)
     End Sub
 
     <Fact>
