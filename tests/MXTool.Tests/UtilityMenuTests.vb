@@ -384,6 +384,37 @@ Public Class UtilityMenuTests
     End Sub
 
     <Fact>
+    Public Sub DeleteAllDataDeletesTheProjectAndResetsTheDatabases()
+        ' On a project of its own; the window's close at the end is refused (the window is shared),
+        ' and the databases are opened again as the next start does.
+        Dim Kept As Project = CurrentProject
+        CurrentProject = ScaleProjects.Create("Utility menu reset " & Now.Ticks, "XM Series", "9.1.0.0", False, "", True, "")
+        CurrentProject.Open(False)
+        Dim Location As String = CurrentProject.Location
+        Dim Reason As CloseReason = CloseReason.None
+        Dim Refuse As FormClosingEventHandler = Sub(s, e)
+                                                    Reason = e.CloseReason
+                                                    e.Cancel = True
+                                                End Sub
+        m_Main.CreateControl()
+        AddHandler m_Main.FormClosing, Refuse
+        Dim Seen As List(Of Form)
+        Try
+            Seen = Click(m_Main.BarButtonItem_DeleteAllData)
+        Finally
+            RemoveHandler m_Main.FormClosing, Refuse
+            SQLCEDatabaseFunctions.Init(False)
+            LoggedInUserRights.Init(SQLCEDatabaseFunctions.DB1Context.USERs.Where(Function(u) u.ID = "admin").FirstOrDefault())
+        End Try
+        Assert.IsType(Of Database_Editor.DialogConfirmAdminAction)(Seen.First())
+        Assert.Equal("All data has been deleted. MXBusiness will now close.", Message(Seen.Last()))
+        Assert.Null(CurrentProject)
+        Assert.False(Directory.Exists(Location))
+        Assert.Equal(CloseReason.UserClosing, Reason)
+        CurrentProject = Kept
+    End Sub
+
+    <Fact>
     Public Sub HelpReportsTheMissingHelpFile()
         Assert.Equal("Cannot find help file! Reinstalling the application may resolve the problem.", Message(Click(m_Main.BarButtonItem_MXBHelp).Single()))
     End Sub
