@@ -495,7 +495,15 @@ namespace DevExpress.XtraBars
         public event ItemClickEventHandler ItemClick;
         public event HighlightedLinkChangedEventHandler HighlightedLinkChanged;
         internal void RaiseItemClick(ItemClickEventArgs e) { ItemClick?.Invoke(this, e); }
-        internal void RaiseHighlighted(BarItemLink link) { if (link == highlighted) return; var prev = highlighted; highlighted = link; HighlightedLinkChanged?.Invoke(this, new HighlightedLinkChangedEventArgs(link, prev)); }
+        internal void RaiseHighlighted(BarItemLink link)
+        {
+            if (link == highlighted) return;
+            var prev = highlighted;
+            highlighted = link;
+            // Moving into a sub-menu's own links does not leave that sub-menu (its link is not the one highlighted before).
+            if (link != null && prev != null && link.LinkedObject == prev.Item) prev = null;
+            HighlightedLinkChanged?.Invoke(this, new HighlightedLinkChangedEventArgs(link, prev));
+        }
         public void BeginInit() { initCount++; }
         public void EndInit() { if (initCount > 0) initCount--; BuildLater(); }
         public void BeginUpdate() { initCount++; }
