@@ -524,6 +524,9 @@ Partial Public Class MXDatabase : Inherits DataSet
     Public Sub GenerateTables(ByVal FileName As String)
         Dim Root As New XElement("tables")
         For Each Table As MXTable In Tables
+            ' The designers key the tables by name: a short name already written (a table the
+            ' capability holds and the database also adds itself) is written once.
+            If Root.Elements("table").Any(Function(t) t.@name = LCase(Table.ShortName)) Then Continue For
             Dim TableElement As New XElement("table", New XAttribute("name", LCase(Table.ShortName)))
             For Each Row As DataRow In Table.Rows
                 If Row.RowState = DataRowState.Deleted Then Continue For

@@ -175,11 +175,15 @@ Public Class DesignMenuTests
     End Sub
 
     <Fact>
-    Public Sub LabelDesignManagerOpens()
+    Public Sub LabelDesignerAndManagerOpen()
         Dim Main = m_Host.Main
+        Click(Main.BarButtonItem_CreateLDE)
+        ClickThumbnail(All(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Price"))
+        Document(Of LabelDesigner.LabelDesignerForm)()
         Click(Main.BarButtonItem_ManageLDE)
         Assert.Equal("Label", Document(Of MXTool.FormDesignManagement)().Text.Split(" "c).Last())
-        NoMessages()
+        ' The designer reports the installer's static table file (Shared Data) missing, and opens.
+        Assert.All(m_Messages, Sub(m) Assert.Contains("static_tables.xml", m))
     End Sub
 
     <Fact>
@@ -198,6 +202,16 @@ Public Class DesignMenuTests
         Assert.Equal("Bakery", m_DB.GetDepartmentTable().Rows(0)(Name))
         Document(Of Database_Editor.FormProductEditor)()
 
+        ' The basic spreadsheet (the customer information pack) is written where the user names it.
+        Dim Basic As String = Path.Combine(m_Folder, "Basic.xml")
+        Click(Main.BarButtonItem_BasicExcel, Sub(f)
+                                                 For Each Box In All(f).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                     Box.Text = Basic
+                                                 Next
+                                                 Press(f, "Save")
+                                             End Sub)
+        Assert.Equal(File.ReadAllText(Path.Combine(MXTool.Globals.ApplicationLocation, "Resources/Spreadsheet/CustomerInformationPack.xml")), File.ReadAllText(Basic))
+        Assert.Empty(Database_Editor.Excel.Import(m_DB, Basic))
     End Sub
 
 End Class
