@@ -23,7 +23,7 @@ Partial Public Class DialogNetworkEditor
 
     Public Sub New()
         Text = "Network Centre"
-        Size = New Size(900, 560)
+        Size = New Size(1000, 560) ' wide enough for its nine buttons in one row
         Dim Panel As New Panel
         m_Tree.Dock = DockStyle.Fill
         Panel.Controls.AddRange({m_Tree, m_Properties})
