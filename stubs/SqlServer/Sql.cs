@@ -139,7 +139,8 @@ namespace SqlServerStandIn
             Token previous = current[current.Count - 1];
             string first = current[0].Upper;
             if (previous.Text == "." || previous.Text == "(") return false;
-            if (previous.Upper == "UNION" || previous.Upper == "ALL" || previous.Upper == "EXCEPT" || previous.Upper == "INTERSECT") return false;
+            // UNION [ALL] SELECT goes on; ALL after anything else (ALTER TABLE ... CHECK CONSTRAINT ALL) ends the statement.
+            if (previous.Upper == "UNION" || (previous.Upper == "ALL" && current.Count > 1 && current[current.Count - 2].Upper == "UNION") || previous.Upper == "EXCEPT" || previous.Upper == "INTERSECT") return false;
             if (first == "BEGIN" || first == "COMMIT" || first == "ROLLBACK") return current.Count > 1 || (word != "TRAN" && word != "TRANSACTION");
             // IF [NOT] EXISTS (...) takes the statement that follows it.
             if (first == "IF" && previous.Text == ")" && Match(current, current.FindIndex(x => x.Text == "(")) == current.Count - 1) return false;

@@ -329,6 +329,21 @@ Public Class UtilityMenuTests
     End Sub
 
     <Fact>
+    Public Sub PurgeAllTotalsEmptiesTheTotalsTables()
+        Using Connection As New SqlClient.SqlConnection(SQLCEDatabaseFunctions.ConnectionStringDataDB)
+            Connection.Open()
+            Using Insert As New SqlClient.SqlCommand("INSERT INTO ACTOT (COLLECT_DATE, NETID, ACID) VALUES (@Date, 1, 'Utility')", Connection)
+                Insert.Parameters.AddWithValue("@Date", Date.Today)
+                Insert.ExecuteNonQuery()
+            End Using
+            m_Main.BarButtonItem11.PerformClick()
+            Using Count As New SqlClient.SqlCommand("SELECT COUNT(*) FROM ACTOT", Connection)
+                Assert.Equal(0, CInt(Count.ExecuteScalar()))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ThrowOnTheMainThreadThrows()
         Assert.Throws(Of Exception)(Sub() m_Main.BarButtonItem7.PerformClick())
     End Sub
