@@ -329,6 +329,15 @@ Public Class UtilityMenuTests
     End Sub
 
     <Fact>
+    Public Sub SaveDatabaseWritesTheChangedData()
+        AddDepartments()
+        Dim Name As String = "Saved " & Now.Ticks
+        CurrentProject.Database.Tables("Departments").Rows(0)("Department Name") = Name
+        m_Main.BarButtonItem9.PerformClick()
+        Assert.Contains(Name, File.ReadAllText(Path.Combine(CurrentProject.Location, "Data", "Database", "Database.xml")))
+    End Sub
+
+    <Fact>
     Public Sub PurgeAllTotalsEmptiesTheTotalsTables()
         Using Connection As New SqlClient.SqlConnection(SQLCEDatabaseFunctions.ConnectionStringDataDB)
             Connection.Open()
