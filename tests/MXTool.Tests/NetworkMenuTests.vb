@@ -39,7 +39,7 @@ Public Class NetworkMenuTests
     ''' <summary>
     ''' Clicks the item; each modal form it opens on this thread is handed to Answer once (message
     ''' boxes and exception dialogs are closed, their text kept in m_Messages; other forms are closed
-    ''' after Answer, except the transfer wizard, which closes itself).
+    ''' after Answer, except the transfer wizard and file dialogs, which close themselves).
     ''' </summary>
     Private Sub Click(ByVal Item As DevExpress.XtraBars.BarItem, ByVal Answer As Action(Of Form))
         Dim Seen As New HashSet(Of Form)
@@ -56,7 +56,7 @@ Public Class NetworkMenuTests
                         f.Close()
                     ElseIf TypeOf f IsNot GalleNix.DialogPleaseWait Then
                         Answer(f)
-                        If TypeOf f IsNot MXTool.DialogDataTransferWizard AndAlso f.Visible Then f.Close()
+                        If TypeOf f IsNot MXTool.DialogDataTransferWizard AndAlso f.GetType().DeclaringType IsNot GetType(CommonDialog) AndAlso f.Visible Then f.Close()
                     End If
                 Next
             End Sub
@@ -220,6 +220,73 @@ Public Class NetworkMenuTests
         AddStoreAndScale()
         Click(m_Host.Main.BarButtonItem_ImportFailedTotals, Sub(f) Return)
         Assert.Equal({"Failed totals have been imported."}, m_Messages)
+    End Sub
+    ''' <summary>Runs SQL with @Date (the totals' collection day) against the project data and returns the first value.</summary>
+    Private Shared Function Query(ByVal Sql As String) As Object
+        Using Connection As New SqlClient.SqlConnection(SQLCEDatabaseFunctions.ConnectionStringDataDB)
+            Connection.Open()
+            Using Command As New SqlClient.SqlCommand(Sql, Connection)
+                Command.Parameters.AddWithValue("@Date", New Date(2026, 12, 1))
+                Return Command.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>Department 77's totals of one day on network 1, as a collection from the scale leaves them.</summary>
+    Private Sub AddTotals()
+        AddStoreAndScale()
+        Query("DELETE FROM DTOT WHERE DID = 77; DELETE FROM DEPT WHERE DID = 77; INSERT INTO DEPT (DID, [DESC]) VALUES (77, 'Fish'); INSERT INTO DTOT (DID, COLLECT_DATE, NETID, RC, RA) VALUES (77, @Date, 1, 3, 12.5)")
+    End Sub
+
+    Private Shared Function TotalsCount() As Integer
+        Return CInt(Query("SELECT COUNT(*) FROM DTOT WHERE DID = 77 AND COLLECT_DATE = @Date"))
+    End Function
+
+    ''' <summary>
+    ''' Answers a file dialog (Mono's own form) with this file, as a user typing the name and pressing
+    ''' Save or Open until it closes (Mono's Open dialog may take a typed path only once its list is filled).
+    ''' </summary>
+    Private Shared Sub ChooseFile(ByVal Dialog As Form, ByVal Filename As String)
+        Dim Again As New Timer With {.Interval = 300}
+        AddHandler Again.Tick,
+            Sub()
+                If Dialog.IsDisposed OrElse Not Dialog.Visible Then
+                    Again.Stop()
+                Else
+                    All(Dialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Filename
+                    All(Dialog).OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                End If
+            End Sub
+        Again.Start()
+    End Sub
+
+    <Fact>
+    Public Sub ExportTotalsToCSVWritesTheTotals()
+        AddTotals()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "totals-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        m_Host.Main.FolderBrowserDialog_Export.SelectedPath = Folder
+        Click(m_Host.Main.BarButtonItem_ExportTotalsToCSV, Sub(f) Press(f, "OK"))
+        Dim Exported As String = File.ReadAllText(Directory.GetFiles(Folder).Single(Function(n) n.Contains("DTOT")))
+        Directory.Delete(Folder, True)
+        Query("DELETE FROM DTOT WHERE DID = 77; DELETE FROM DEPT WHERE DID = 77")
+        Assert.Contains("77", Exported)
+        Assert.Contains("12.5", Exported)
+    End Sub
+
+    <Fact>
+    Public Sub ArchiveTotalsAndRestoreTheArchive()
+        AddTotals()
+        Dim Archive As String = Path.Combine(Path.GetTempPath(), "totals-" & Guid.NewGuid().ToString("N") & ".mta")
+        m_Host.Main.SaveFileDialog_Archive.InitialDirectory = Path.GetTempPath()
+        m_Host.Main.OpenFileDialog_Archive.InitialDirectory = Path.GetTempPath()
+        Click(m_Host.Main.BarButtonItem_ArchiveTotals, Sub(f) If TypeOf f Is Database_Editor.DialogConfirmAdminAction OrElse TypeOf f Is Database_Editor.DialogDateRangeSelector Then Press(f, "OK") Else ChooseFile(f, Archive))
+        Assert.True(File.Exists(Archive))
+        Assert.Equal(0, TotalsCount())
+        Click(m_Host.Main.BarButtonItem_RestoreArchive, Sub(f) ChooseFile(f, Archive))
+        File.Delete(Archive)
+        Assert.Equal(1, TotalsCount())
+        Query("DELETE FROM DTOT WHERE DID = 77; DELETE FROM DEPT WHERE DID = 77")
     End Sub
 
 End Class
