@@ -134,7 +134,16 @@ Public Class DesignMenuTests
             Assert.IsType(Editor.Item2, Opened)
             Assert.Equal(Editor.Item3.Rows.Count, Rows)
         Next
-        NoMessages()
+        ' The XM Series capability file shipped here has none of these editors' tables: each refuses.
+        For Each Item In {Main.BarButtonItem_DiscountEditor, Main.BarButtonItem_MessageEditor, Main.BarButtonItem_TimePeriod, Main.BarButtonItem_PackRunEditor,
+                          Main.BarButtonItem_BinEditor, Main.BarButtonItem_ContainerEditor, Main.BarButtonItem_FunctionEditor, Main.BarButtonItem_BarcodeEditor,
+                          Main.BarButtonItem_ScheduledTasks, Main.BarButtonItem_LedgerEditor, Main.BarButtonItem_PrintDataEditor, Main.BarButtonItem_Nutrient,
+                          Main.BarButtonItem_MixAndMatch, Main.BarButtonItem_PluMacro, Main.BarButtonItem_TaxRateEditor, Main.BarButtonItem_OperatingModeEditor,
+                          Main.BarButtonItem_EftEditor, Main.BarButtonItem_ESL, Main.BarButtonItem_MediaManager, Main.BarButtonItem_TraceSchemeEditor}
+            m_Messages.Clear()
+            Click(Item)
+            Assert.Contains("This scale type does not support", Assert.Single(m_Messages))
+        Next
     End Sub
 
     <Fact>
