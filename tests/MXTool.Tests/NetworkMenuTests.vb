@@ -84,7 +84,7 @@ Public Class NetworkMenuTests
     ''' </summary>
     Private Function AddStoreAndScale() As NetworkScale
         Dim Scale As New NetworkScale With {.NetworkType = "XM Series", .NetworkVersion = "9.1", .NetworkDescripion = "Deli", .ScaleAddress = "127.0.0.1",
-            .ScalePort = 3001, .SerialNumber = "NET-1", .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .CollectTotals = True}
+            .ScalePort = 3001, .RemotePort = 5900, .Platform = "XT", .SerialNumber = "NET-1", .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .CollectTotals = True}
         Click(m_Host.Main.BarButtonItem_Network,
               Sub(f)
                   Dim Centre = CType(f, Database_Editor.DialogNetworkEditor)
@@ -287,6 +287,33 @@ Public Class NetworkMenuTests
         File.Delete(Archive)
         Assert.Equal(1, TotalsCount())
         Query("DELETE FROM DTOT WHERE DID = 77; DELETE FROM DEPT WHERE DID = 77")
+    End Sub
+    <Fact>
+    Public Sub LoadAlertDetailsShowsTheStoredException()
+        Dim Saved As String = Path.Combine(Path.GetTempPath(), "alert-" & Guid.NewGuid().ToString("N") & ".mex")
+        Dim Failure As Object = New ApplicationException("Scale 127.0.0.1 refused the licence")
+        GalleNix.Common.SaveObjectToBinaryFile(Saved, Failure)
+        Click(m_Host.Main.BarButtonItem_LoadAlertDetails, Sub(f) ChooseFile(f, Saved))
+        File.Delete(Saved)
+        Assert.Equal({"Scale 127.0.0.1 refused the licence"}, m_Messages)
+    End Sub
+
+    <Fact>
+    Public Sub NetworkCentreRemoteControlStartsTheScalesViewer()
+        Dim Log As String = Path.Combine(MXTool.Globals.ApplicationLocation, "Drivers", "Remote Control", "Remote Control Drivers", "vnc", "tvnviewer.log")
+        File.Delete(Log)
+        AddStoreAndScale()
+        Click(m_Host.Main.BarButtonItem_Network,
+              Sub(f)
+                  Dim Scale As TreeNode = CType(f, Database_Editor.DialogNetworkEditor).Nodes(0).Nodes(0).Nodes(0)
+                  Scale.TreeView.SelectedNode = Scale
+                  Press(f, "Remote Control")
+              End Sub)
+        For i As Integer = 1 To 100
+            If File.Exists(Log) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Contains("host=127.0.0.1" & Environment.NewLine & "port=5900", File.ReadAllText(Log))
     End Sub
 
 End Class
