@@ -20,12 +20,14 @@ fi
 # Mono's CommonApplicationData is /usr/share; the instance's long name comes from MXBusiness.ini.
 data=/usr/share/DormeTo/MXBusiness/MXBusiness
 mkdir -p "$data/MXAPI RunDir"
-cp -n "$bin/ConnectionSettings.xml" "$data/"
+cp -n "$bin/ConnectionSettings.xml" "$bin/Log4NetConfig.xml" "$bin/MXS_Log4NetConfig.xml" "$data/"
 cp -rn "$bin/Drivers/MXAPI/RunDir/." "$data/MXAPI RunDir/"
 [ -f "$bin/ScaleUpgrader.jar" ] || sh "$root/stubs/java/build.sh" "$bin"
 cd "$bin"
 prog=$1; shift
 case "$prog" in
-  MXScheduler.exe) exec mono-service -l:/tmp/MXScheduler.lock MXScheduler.exe "$@" ;;
+  MXScheduler.exe) # mono-service won't start while a lock file of an ended run is left
+    [ -f /tmp/MXScheduler.lock ] && ! kill -0 "$(cat /tmp/MXScheduler.lock)" 2>/dev/null && rm -f /tmp/MXScheduler.lock
+    exec mono-service -l:/tmp/MXScheduler.lock MXScheduler.exe "$@" ;;
   *) exec mono "$prog" "$@" ;;
 esac
