@@ -16,6 +16,7 @@ Public Class NetworkMenuTests
     Private ReadOnly m_Host As MainWindowHost
     Private ReadOnly m_Project As MXTool.Project
     Private ReadOnly m_Messages As New List(Of String)
+    Private ReadOnly m_Later As New HashSet(Of Form)
 
     Public Sub New(ByVal Host As MainWindowHost)
         m_Host = Host
@@ -39,7 +40,7 @@ Public Class NetworkMenuTests
     ''' <summary>
     ''' Clicks the item; each modal form it opens on this thread is handed to Answer once (message
     ''' boxes and exception dialogs are closed, their text kept in m_Messages; other forms are closed
-    ''' after Answer, except the transfer wizard and file dialogs, which close themselves).
+    ''' after Answer, except the transfer wizard, file dialogs and those answered Later, which close themselves).
     ''' </summary>
     Private Sub Click(ByVal Item As DevExpress.XtraBars.BarItem, ByVal Answer As Action(Of Form))
         Dim Seen As New HashSet(Of Form)
@@ -56,7 +57,7 @@ Public Class NetworkMenuTests
                         f.Close()
                     ElseIf TypeOf f IsNot GalleNix.DialogPleaseWait Then
                         Answer(f)
-                        If TypeOf f IsNot MXTool.DialogDataTransferWizard AndAlso f.GetType().DeclaringType IsNot GetType(CommonDialog) AndAlso f.Visible Then f.Close()
+                        If TypeOf f IsNot MXTool.DialogDataTransferWizard AndAlso f.GetType().DeclaringType IsNot GetType(CommonDialog) AndAlso Not m_Later.Contains(f) AndAlso f.Visible Then f.Close()
                     End If
                 Next
             End Sub
@@ -314,6 +315,36 @@ Public Class NetworkMenuTests
             Threading.Thread.Sleep(100)
         Next
         Assert.Contains("host=127.0.0.1" & Environment.NewLine & "port=5900", File.ReadAllText(Log))
+    End Sub
+
+    ''' <summary>Runs Action on the dialog a moment later, outside the watcher (for a button that opens further dialogs), then closes it.</summary>
+    Private Sub Later(ByVal Dialog As Form, ByVal Action As Action)
+        m_Later.Add(Dialog)
+        Dim Wait As New Timer With {.Interval = 300}
+        AddHandler Wait.Tick,
+            Sub()
+                Wait.Stop()
+                Action()
+                Dialog.Close()
+            End Sub
+        Wait.Start()
+    End Sub
+
+    <Fact>
+    Public Sub NetworkCentreCollectTotalsEndsAtTheLicenceRefusal()
+        AddStoreAndScale()
+        StartDriver()
+        Click(m_Host.Main.BarButtonItem_Network,
+              Sub(f)
+                  If TypeOf f Is MXTool.DialogDataTransferWizard Then
+                      RunWizard(f)
+                  Else
+                      Dim Scale As TreeNode = CType(f, Database_Editor.DialogNetworkEditor).Nodes(0).Nodes(0).Nodes(0)
+                      Scale.TreeView.SelectedNode = Scale
+                      Later(f, Sub() Press(f, "Collect Totals"))
+                  End If
+              End Sub)
+        AssertLicenceRefusal(JobManager.JobBuilder.CommunicationsTypeEnum.CollectTotals)
     End Sub
 
 End Class
