@@ -168,12 +168,15 @@ Partial Public Class FormMain
     End Sub
 
     ''' <summary>
-    ''' Saves the database for the export; DoBackup then writes the MXi export file.
+    ''' Saves the database and writes its scale data (MXI.BIN) for the export; DoBackup then writes the MXi export file.
     ''' </summary>
     Private Sub ExportCurrentDatabaseToMxi(ByVal State As Object)
         Dim StateObject As ExportToMXiThreadStateObject = CType(State, ExportToMXiThreadStateObject)
         Try
             CurrentProject.Database.Save(False)
+            ' The scale data of the selected network's type goes into MXI.BIN beside the project; the export packs it.
+            JobManager.JobBuilder.ExportDatabaseToMxi(CurrentProject.Location, CurrentProject.Database, JobManager.JobBuilder.GetTableNamesFromTableList(JobManager.JobBuilder.GetDefaultSendTableList(CurrentProject.Database)),
+                                                      StateObject.SelectedNetwork.NetworkType, StateObject.SelectedNetwork.NetworkVersion)
             m_MXiExportOk = True
         Catch ex As Exception
             m_MXiExportOk = False

@@ -269,13 +269,15 @@ Partial Public Class FormMain
                     ' while the modal wait dialog is shown.
                     Dim myThread As Threading.Thread = New Threading.Thread( _
                     Sub()
-
+                        Try
                         ' Clean up previous project.
                         ClearProjectData(CurrentProject)
 
                         ' Setup a new, blank, project.
                         CurrentProject = New Project()
-
+                        Finally
+                            GalleNix.Common.CloseDialog(Splash)
+                        End Try
                     End Sub)
 
                     myThread.Start()
