@@ -1050,7 +1050,7 @@ Public Class Projects
             End Try
 
             'Load the project
-            NewProject = New Project(String.Format("{0}\{1}", NewProjectLoc, ProjectFileName), NewProjectLoc, True)
+            NewProject = New Project(String.Format("{0}\{1}", NewProjectLoc, Projects.ProjectFileName), NewProjectLoc, True)
 
             NewProject.IsProjectTemp = TemporaryProject
 

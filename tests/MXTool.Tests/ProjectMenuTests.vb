@@ -1,0 +1,200 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Database
+Imports Xunit
+
+''' <summary>
+''' The File menu's project jobs and the merges, clicked through FormMain's own bar items on a
+''' project made for each test (XM Series, the scale type with capability files) and removed after.
+''' </summary>
+<Collection("Main window")>
+Public Class ProjectMenuTests
+    Implements IDisposable
+
+    Private ReadOnly m_Host As MainWindowHost
+    Private ReadOnly m_Project As MXTool.Project
+    Private ReadOnly m_Files As String = Path.Combine(Path.GetTempPath(), "projectmenu-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly m_Seen As New List(Of String)
+
+    Public Sub New(ByVal Host As MainWindowHost)
+        m_Host = Host
+        ' Where the backup finds the bcp stand-in (tools/run.sh sets it for the program).
+        If Environment.GetEnvironmentVariable("ProgramW6432") Is Nothing Then Environment.SetEnvironmentVariable("ProgramW6432", Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "bin", "ProgramFiles")))
+        Directory.CreateDirectory(m_Files)
+        ' Mono's file dialogs open on the desktop folder and stop with a message box where there is none.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        Directory.CreateDirectory(Path.Combine(MXTool.Globals.ApplicationDataLocation, "Reports"))
+        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
+        m_Project = MXTool.Globals.ScaleProjects.Create("Menu " & Guid.NewGuid().ToString("N"), "XM Series", "9.1.0.0", False, "Customer", False, "Category")
+        MXTool.Globals.CurrentProject = m_Project
+        m_Project.Open(False)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each P As MXTool.Project In New MXTool.Project() {MXTool.Globals.CurrentProject, m_Project}
+            If P IsNot Nothing AndAlso P.Location IsNot Nothing Then
+                P.Close(True)
+                MXTool.Globals.ScaleProjects.Delete(P, False)
+            End If
+        Next
+        MXTool.Globals.CurrentProject = Nothing
+        Directory.Delete(m_Files, True)
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the item; each dialog it shows (not the wait dialogs, which close themselves) is
+    ''' noted in m_Seen and handed to Answer, and closed when Answer returns False.
+    ''' </summary>
+    Private Sub Drive(ByVal Item As DevExpress.XtraBars.BarItem, ByVal Answer As Func(Of Form, Boolean))
+        Dim Handled As New HashSet(Of Form)
+        Dim Watch As New Timer With {.Interval = 200}
+        AddHandler Watch.Tick, Sub()
+                                   ' The newest first, one a tick: a dialog may show a message box of its own.
+                                   Dim Dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso Not f.InvokeRequired AndAlso Not TypeOf f Is GalleNix.DialogPleaseWait AndAlso Not Handled.Contains(f))
+                                   If Dialog Is Nothing Then Return
+                                   Handled.Add(Dialog)
+                                   Dim Message = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                   m_Seen.Add(Dialog.GetType().Name & ": " & If(Message Is Nothing, Dialog.Text, CStr(Message.GetValue(Dialog))))
+                                   If Not Answer(Dialog) Then Dialog.Close()
+                               End Sub
+        Watch.Start()
+        Item.PerformClick()
+        Watch.Stop()
+    End Sub
+
+    ''' <summary>
+    ''' Answers a file dialog as a user does: types the path and presses Save/Open.
+    ''' </summary>
+    Private Shared Function ChooseFile(ByVal Dialog As Form, ByVal Filename As String) As Boolean
+        Dim All As New List(Of Control)
+        Dim Walk As Action(Of Control) = Sub(c)
+                                             All.Add(c)
+                                             For Each Child As Control In c.Controls : Walk(Child) : Next
+                                         End Sub
+        Walk(Dialog)
+        All.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Filename
+        Dim Press As Button = All.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+        Dialog.BeginInvoke(New MethodInvoker(AddressOf Press.PerformClick))
+        Return True
+    End Function
+
+    Private Shared Function Answer(ByVal Dialog As Form, ByVal Result As DialogResult) As Boolean
+        Dialog.DialogResult = Result
+        Return True
+    End Function
+
+    Private Function Seen() As String
+        Return String.Join(" / ", m_Seen)
+    End Function
+
+    <Fact>
+    Public Sub ProjectPropertiesSavesTheNewNames()
+        Drive(m_Host.Main.BarButtonItem_ProjectProperties, Function(d)
+                                                                Dim Properties = DirectCast(d, MXTool.DialogProjectProperties)
+                                                                Properties.TextEdit_CustomerName.EditValue = "Renamed customer"
+                                                                Properties.TextEdit_ProjectName.EditValue = "Renamed project"
+                                                                Return Answer(d, DialogResult.OK)
+                                                            End Function)
+        Dim Stored As New MXTool.Project(Path.Combine(m_Project.Location, "Project.xml"), m_Project.Location)
+        Assert.True(Stored.ProjectName = "Renamed project" AndAlso Stored.Customer = "Renamed customer", Seen() & " " & Stored.ProjectName & "/" & Stored.Customer & " " & m_Project.ProjectName)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheProjectFileAndRemembersIt()
+        Dim Filename As String = Path.Combine(m_Files, "Saved.mxb")
+        MXSettings.App_LastOpenedProjectFilename = ""
+        Drive(m_Host.Main.BarButtonItem_Save, Function(d) If(d.Text = "Backup", ChooseFile(d, Filename), Answer(d, DialogResult.OK)))
+        Assert.True(File.Exists(Filename) AndAlso MXSettings.App_LastOpenedProjectFilename = Filename AndAlso m_Project.IsOpen, Seen())
+        Using Zip As New Ionic.Zip.ZipFile(Filename)
+            Assert.True(Zip.ContainsEntry("Project.xml") AndAlso Zip.ContainsEntry("Data/Database/Database.xml"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportWritesABackupUnderTheNamesGiven()
+        Dim Filename As String = Path.Combine(m_Files, "Exported.mxb")
+        Drive(m_Host.Main.BarButtonItem_Export, Function(d)
+                                                    If TypeOf d Is MXTool.DialogProjectProperties Then DirectCast(d, MXTool.DialogProjectProperties).TextEdit_ProjectName.EditValue = "Exported name"
+                                                    Return If(d.Text = "Export", ChooseFile(d, Filename), Answer(d, DialogResult.OK))
+                                                End Function)
+        Assert.True(File.Exists(Filename), Seen() & m_Host.Main.BarButtonItem_Export.Enabled)
+        Using Zip As New Ionic.Zip.ZipFile(Filename), Reader As New StreamReader(Zip("Project.xml").OpenReader())
+            Assert.Contains("Exported name", Reader.ReadToEnd())
+        End Using
+        Assert.NotEqual("Exported name", m_Project.ProjectName)
+    End Sub
+
+    <Fact>
+    Public Sub RestoreImportsAProjectFile()
+        Dim Filename As String = Path.Combine(m_Files, "Backup.mxb")
+        m_Project.Export(Filename, False, True, False)
+        m_Project.Open(False)
+        Drive(m_Host.Main.BarButtonItem_Restore, Function(d) If(d.Text = "Import Project", ChooseFile(d, Filename), Answer(d, DialogResult.No)))
+        Dim Restored As MXTool.Project = MXTool.Globals.CurrentProject
+        Assert.True(Restored IsNot m_Project AndAlso Restored.IsOpen AndAlso Restored.ProjectName = m_Project.ProjectName, Seen())
+        Assert.False(Directory.Exists(m_Project.Location))
+        Assert.Equal(Filename, MXSettings.App_LastOpenedProjectFilename)
+    End Sub
+
+    <Fact>
+    Public Sub NewClearsTheProjectWithoutSaving()
+        Drive(m_Host.Main.BarButtonItem_New, Function(d) Answer(d, DialogResult.No))
+        Assert.False(Directory.Exists(m_Project.Location), Seen())
+        Assert.NotSame(m_Project, MXTool.Globals.CurrentProject)
+    End Sub
+
+    <Fact>
+    Public Sub EmailAttachesABackupOfTheProject()
+        Dim Attachment As String = String.Format("{0}{1}.mxb", MXTool.Globals.TempLocation, m_Project.Text)
+        Dim Attached As Boolean
+        Drive(m_Host.Main.BarButtonItem_Email, Function(d)
+                                                   If TypeOf d Is MXTool.DialogEmailProject Then Return Answer(d, DialogResult.OK)
+                                                   Attached = Attached OrElse File.Exists(Attachment)
+                                                   Return False
+                                               End Function)
+        Assert.True(Attached, Seen())
+        Assert.Contains("The SMTP server has not been configured", Seen())
+        Assert.False(File.Exists(Attachment))
+    End Sub
+
+    <Fact>
+    Public Sub ConvertOffersTheTargetsAndReopensTheProject()
+        Drive(m_Host.Main.BarButtonItem_ConvertData, Function(d) Answer(d, If(TypeOf d Is MXTool.DialogSelectVersion, DialogResult.Cancel, DialogResult.OK)))
+        Assert.True(Seen().Contains("DialogSelectVersion") AndAlso m_Project.IsOpen AndAlso m_Project.Version = "9.1.0.0", Seen())
+    End Sub
+
+    <Fact>
+    Public Sub ExportToMXiWritesTheMXiFile()
+        Dim Filename As String = Path.Combine(m_Files, "Export.MXI")
+        Dim Store As StoreObject = SQLCEDatabaseFunctions.AddUpdateStore(New StoreObject("MXi store", "", "", "", "", "", "", "", "", 0, ""))
+        Dim Scale As New NetworkScale With {.NetworkID = 71, .StoreID = Store.ID, .NetworkDescripion = "MXi", .NetworkType = "XM SERIES", .NetworkVersion = "9.1",
+            .InternalMachineID = 1, .PhysicalMachineID = 1, .ScaleDescription = "MXi 1", .ScaleAddress = "127.0.0.1", .ScalePort = 3001,
+            .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .Platform = "XM", .ScaleVersion = "9.1", .SerialNumber = "24150071", .PingTimeStamp = Now}
+        SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(Scale, False, m_Project.Database)
+        Try
+            Drive(m_Host.Main.BarButtonItem_ExportToMXi, Function(d) If(d.Text = "MXi Export", ChooseFile(d, Filename), Answer(d, DialogResult.OK)))
+        Finally
+            SQLCEDatabaseFunctions.DeleteNetworkScale(SQLCEDatabaseFunctions.GetNetworkScalesForStore(Store.ID).Single(), m_Project.Database)
+        End Try
+        Assert.True(File.Exists(Filename), Seen())
+        Using Zip As New Ionic.Zip.ZipFile(Filename)
+            Assert.True(Zip.ContainsEntry("MXI.BIN") AndAlso Zip.ContainsEntry("Project.xml"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MergeFromProjectSavesAndOpensTheWizard()
+        Dim Saved As String = Path.Combine(m_Project.Location, "Data", "Database", "Database.xml")
+        File.SetLastWriteTime(Saved, New Date(2000, 1, 1))
+        Drive(m_Host.Main.BarButtonItem_MergeProject, Function(d) False)
+        Assert.StartsWith("DialogImportProjectWizard", Seen())
+        Assert.True(File.GetLastWriteTime(Saved).Year > 2000)
+    End Sub
+
+    <Fact>
+    Public Sub MergeFromScaleAsksForTheScalesToReceiveFrom()
+        Drive(m_Host.Main.BarButtonItem_MergeScale, Function(d) TypeOf d Is Database_Editor.DialogConfirmAdminAction AndAlso Answer(d, DialogResult.OK))
+        Assert.True(Seen().Contains("No scales have been defined"), Seen())
+    End Sub
+
+End Class
