@@ -216,7 +216,7 @@ namespace DevExpress.XtraEditors.Controls
         public void AddRange(object[] items) { foreach (var i in items) List.Add(i); }
         public void AddRange(ICollection items) { foreach (var i in items) List.Add(i); }
         public void Insert(int index, object item) { List.Insert(index, item); }
-        public void Remove(object item) { List.Remove(item); }
+        public void Remove(object item) { if (List.Contains(item)) List.Remove(item); } // a missing item is passed over, as a list does
         public bool Contains(object item) { return List.Contains(item); }
         public int IndexOf(object item) { return List.IndexOf(item); }
         public void BeginUpdate() { updating++; }

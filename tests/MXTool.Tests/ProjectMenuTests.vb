@@ -55,6 +55,7 @@ Public Class ProjectMenuTests
                                    Handled.Add(Dialog)
                                    Dim Message = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                    m_Seen.Add(Dialog.GetType().Name & ": " & If(Message Is Nothing, Dialog.Text, CStr(Message.GetValue(Dialog))))
+                                   If TypeOf Dialog Is GalleNix.DialogException Then m_Seen.Add(AllControls(Dialog).OfType(Of DevExpress.XtraEditors.LabelControl).First().Text)
                                    If Not Answer(Dialog) Then Dialog.Close()
                                End Sub
         Watch.Start()
@@ -66,16 +67,19 @@ Public Class ProjectMenuTests
     ''' Answers a file dialog as a user does: types the path and presses Save/Open.
     ''' </summary>
     Private Shared Function ChooseFile(ByVal Dialog As Form, ByVal Filename As String) As Boolean
-        Dim All As New List(Of Control)
-        Dim Walk As Action(Of Control) = Sub(c)
-                                             All.Add(c)
-                                             For Each Child As Control In c.Controls : Walk(Child) : Next
-                                         End Sub
-        Walk(Dialog)
-        All.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Filename
-        Dim Press As Button = All.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+        AllControls(Dialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Filename
+        Dim Press As Button = AllControls(Dialog).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
         Dialog.BeginInvoke(New MethodInvoker(AddressOf Press.PerformClick))
         Return True
+    End Function
+
+    Private Shared Iterator Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        For Each Child As Control In Parent.Controls
+            Yield Child
+            For Each Grandchild As Control In AllControls(Child)
+                Yield Grandchild
+            Next
+        Next
     End Function
 
     Private Shared Function Answer(ByVal Dialog As Form, ByVal Result As DialogResult) As Boolean
@@ -134,6 +138,19 @@ Public Class ProjectMenuTests
         Assert.True(Restored IsNot m_Project AndAlso Restored.IsOpen AndAlso Restored.ProjectName = m_Project.ProjectName, Seen())
         Assert.False(Directory.Exists(m_Project.Location))
         Assert.Equal(Filename, MXSettings.App_LastOpenedProjectFilename)
+    End Sub
+
+    <Fact>
+    Public Sub RecentProjectRestoresItsFile()
+        Dim Filename As String = Path.Combine(m_Files, "Recent.mxb")
+        m_Project.Export(Filename, False, True, False)
+        m_Project.Open(False)
+        ' FormMain's load applies the user's rights, which make the recent projects list; an import adds its file.
+        GetType(MXTool.FormMain).GetMethod("ApplyUserRights", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m_Host.Main, Nothing)
+        MXTool.Globals.MRUProjectManager.Add(Filename, False)
+        Drive(m_Host.Main.BarSubItem_RecentProjects.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).First(Function(l) CStr(l.Item.Tag) = Filename).Item, Function(d) Answer(d, DialogResult.No))
+        Dim Restored As MXTool.Project = MXTool.Globals.CurrentProject
+        Assert.True(Restored IsNot m_Project AndAlso Restored.IsOpen AndAlso Restored.ProjectName = m_Project.ProjectName, Seen())
     End Sub
 
     <Fact>
