@@ -35,6 +35,7 @@ Public Class ProjectMenuTests
             If P IsNot Nothing AndAlso P.Location IsNot Nothing Then
                 P.Close(True)
                 MXTool.Globals.ScaleProjects.Delete(P, False)
+                If Directory.Exists(P.Location) Then Directory.Delete(P.Location, True)
             End If
         Next
         MXTool.Globals.CurrentProject = Nothing
