@@ -168,6 +168,8 @@ namespace DevExpress.XtraEditors
             Properties.Appearance.Changed += (s, e) => ApplyAppearance();
             SetStyle(ControlStyles.Selectable, true);
             Size = DefaultEditSize;
+            // A null member is shown as DBNull; Mono's binding hands DBNull back to a reference-type member unparsed (and refuses validation), .NET's gives it null.
+            DataBindings.CollectionChanged += (s, e) => { var b = e.Element as Binding; if (e.Action == CollectionChangeAction.Add && b != null) b.Parse += (o, a) => { if (a.Value == DBNull.Value && !a.DesiredType.IsValueType) a.Value = null; }; };
         }
         protected virtual Size DefaultEditSize { get { return new Size(100, 20); } }
         protected virtual RepositoryItem CreateRepositoryItem() { return new RepositoryItem(); }

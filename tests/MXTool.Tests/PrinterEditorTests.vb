@@ -1,0 +1,80 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' FormMain's Printer Editor on an open XM Series project (created, opened, closed and deleted as
+''' DesignMenuTests does): a printer value changed in the editor is saved to its file, and Done closes it.
+''' </summary>
+<Collection("Main window")>
+Public Class PrinterEditorTests
+
+    Private ReadOnly m_Host As MainWindowHost
+
+    Public Sub New(ByVal Host As MainWindowHost)
+        m_Host = Host
+    End Sub
+
+    ''' <summary>Each modal form opened while Click runs is handed to Answer once (closed by the timer if still open).</summary>
+    Private Shared Sub Run(ByVal Click As Action, ByVal Answer As Action(Of Form))
+        Dim Seen As New HashSet(Of Form)
+        Dim Watch As New Timer With {.Interval = 200}
+        AddHandler Watch.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not Seen.Contains(x)).ToList()
+                                       Seen.Add(f)
+                                       Answer(f)
+                                   Next
+                               End Sub
+        Watch.Start()
+        Click()
+        Watch.Stop()
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(ByVal Dialog As Form, ByVal Name As String) As T
+        Return CType(Dialog.Controls.Find(Name, True).Single(), T)
+    End Function
+
+    <Fact>
+    Public Sub ChangedPrinterValueIsSavedAndDoneCloses()
+        Dim Project = MXTool.Globals.ScaleProjects.Create("Printer " & Now.Ticks, "XM Series", "9.1.0.0", False, "Printer", False, "")
+        MXTool.Globals.CurrentProject = Project
+        Project.Open(False)
+        Dim Folder As String = Path.Combine(Project.Location.Replace("\", "/"), "Capabilities/Label Designer/Printers")
+        Dim Listed As Integer = -1, Refused As Boolean, Shipped As Integer = Directory.GetFiles(Folder).Length
+        Try
+            Run(AddressOf m_Host.Main.BarButtonItem_PrinterEditor.PerformClick,
+                Sub(f)
+                    If Not TypeOf f Is GalleNix.DialogPrinterEditor Then Return
+                    ' A click on the first row (the grid reads the row under the pointer) selects it for Edit.
+                    Dim Grid = Find(Of Control)(f, "GridControl1")
+                    Dim Rows = Grid.Controls.OfType(Of DataGridView).Single()
+                    Listed = Rows.RowCount
+                    Cursor.Position = Rows.PointToScreen(Rows.GetCellDisplayRectangle(0, 0, False).Location + New Drawing.Size(3, 3))
+                    GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {EventArgs.Empty})
+                    Find(Of Button)(f, "SimpleButton_Edit").PerformClick()
+                    Dim Width = Find(Of DevExpress.XtraEditors.TextEdit)(f, "TextEdit_CarriageWidth")
+                    Width.Focus()
+                    Width.MaskBox.Text = "12.5"
+                    Dim Update = Find(Of Button)(f, "SimpleButton_Update")
+                    Update.Focus()
+                    Update.PerformClick()
+                    Find(Of Button)(f, "SimpleButton_Done").PerformClick()
+                    ' Done closes the dialog as its modal loop next turns; one still open is refused (closed here unvalidated).
+                    Dim Check As New Timer With {.Interval = 1000}
+                    AddHandler Check.Tick, Sub()
+                                               Check.Stop()
+                                               Refused = f.Visible
+                                               If Refused Then f.AutoValidate = AutoValidate.Disable : f.Close()
+                                           End Sub
+                    Check.Start()
+                End Sub)
+            Assert.False(Refused)
+            Assert.Equal(Shipped, Listed)
+            Assert.Contains(Directory.GetFiles(Folder), Function(p) New GalleNix.PrinterItem(p).CW = 12.5)
+        Finally
+            Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) If f.Visible Then f.Close())
+            MXTool.Globals.ScaleProjects.Delete(Project, False)
+        End Try
+    End Sub
+
+End Class
