@@ -120,29 +120,29 @@ Public Class DesignMenuTests
     <Fact>
     Public Sub TableEditorsOpenOnTheirTables()
         Dim Main = m_Host.Main
-        For Each Editor In {(Main.BarButtonItem_DepartmentEditor, GetType(Database_Editor.DialogDepartmentEdtior), m_DB.GetDepartmentTable()),
-                            (Main.BarButtonItem_GroupEditor, GetType(Database_Editor.DialogGroupEdtior), m_DB.GetGroupTable()),
-                            (Main.BarButtonItem_PaymentTypeEditor, GetType(Database_Editor.DialogPaymentEditor), m_DB.GetPaymentTypeTable())}
-            Dim Opened As Form = Nothing, Rows As Integer = -1
+        ' Each item opens its editor (a dialog, or docked for media and trace schemes) on its table of the XM Series capability, a row added showing.
+        For Each Editor In {(Main.BarButtonItem_DepartmentEditor, "DEPT"), (Main.BarButtonItem_GroupEditor, "PLUGRP"), (Main.BarButtonItem_PaymentTypeEditor, "PAY"),
+                            (Main.BarButtonItem_DiscountEditor, "DISC"), (Main.BarButtonItem_MessageEditor, "MSG"), (Main.BarButtonItem_TimePeriod, "TMPRD"),
+                            (Main.BarButtonItem_PackRunEditor, "PR"), (Main.BarButtonItem_BinEditor, "BLU"), (Main.BarButtonItem_ContainerEditor, "CONT"),
+                            (Main.BarButtonItem_FunctionEditor, "FNCT"), (Main.BarButtonItem_BarcodeEditor, "BCODE"), (Main.BarButtonItem_ScheduledTasks, "SCHED"),
+                            (Main.BarButtonItem_LedgerEditor, "LDG"), (Main.BarButtonItem_PrintDataEditor, "PRND"), (Main.BarButtonItem_Nutrient, "NUTR"),
+                            (Main.BarButtonItem_MixAndMatch, "MM"), (Main.BarButtonItem_PluMacro, "PLUMAC"), (Main.BarButtonItem_TaxRateEditor, "TAX"),
+                            (Main.BarButtonItem_OperatingModeEditor, "MODES"), (Main.BarButtonItem_EftEditor, "EFT"), (Main.BarButtonItem_ESL, "ESL"),
+                            (Main.BarButtonItem_MediaManager, "MEDIA"), (Main.BarButtonItem_TraceSchemeEditor, "TRSCH")}
+            Dim Table As MXTable = m_DB.GetTableByShortName(Editor.Item2)
+            Table.Rows.Add(Table.NewRow())
+            Dim Grid As Database_Editor.TableEditor = Nothing, Rows As Integer = -1
             Click(Editor.Item1, Sub(f)
-                                    Opened = f
-                                    Dim Grid = All(f).OfType(Of Database_Editor.TableEditor).Single()
-                                    Assert.Same(Editor.Item3, Grid.Table)
+                                    Grid = All(f).OfType(Of Database_Editor.TableEditor).First()
                                     Rows = Grid.View.RowCount
                                 End Sub)
             NoMessages()
-            Assert.IsType(Editor.Item2, Opened)
-            Assert.Equal(Editor.Item3.Rows.Count, Rows)
-        Next
-        ' The XM Series capability file shipped here has none of these editors' tables: each refuses.
-        For Each Item In {Main.BarButtonItem_DiscountEditor, Main.BarButtonItem_MessageEditor, Main.BarButtonItem_TimePeriod, Main.BarButtonItem_PackRunEditor,
-                          Main.BarButtonItem_BinEditor, Main.BarButtonItem_ContainerEditor, Main.BarButtonItem_FunctionEditor, Main.BarButtonItem_BarcodeEditor,
-                          Main.BarButtonItem_ScheduledTasks, Main.BarButtonItem_LedgerEditor, Main.BarButtonItem_PrintDataEditor, Main.BarButtonItem_Nutrient,
-                          Main.BarButtonItem_MixAndMatch, Main.BarButtonItem_PluMacro, Main.BarButtonItem_TaxRateEditor, Main.BarButtonItem_OperatingModeEditor,
-                          Main.BarButtonItem_EftEditor, Main.BarButtonItem_ESL, Main.BarButtonItem_MediaManager, Main.BarButtonItem_TraceSchemeEditor}
-            m_Messages.Clear()
-            Click(Item)
-            Assert.Contains("This scale type does not support", Assert.Single(m_Messages))
+            If Grid Is Nothing Then
+                Grid = Main.DockPanel_Main.Contents.Cast(Of Form).SelectMany(AddressOf All).OfType(Of Database_Editor.TableEditor).First(Function(g) g.Table Is Table)
+                Rows = Grid.View.RowCount
+            End If
+            Assert.Same(Table, Grid.Table)
+            Assert.Equal(Table.Rows.Count, Rows)
         Next
     End Sub
 

@@ -120,21 +120,12 @@ Public Class UtilityMenuTests
         Next
     End Sub
 
-    ''' <summary>
-    ''' The XM Series capability sample has no allergen text fields (GPTA1...) for Preferences to
-    ''' offer, and saving needs one chosen: the stored one is chosen, as on a scale that has it.
-    ''' </summary>
-    Private Shared Sub ChooseAllergenField(ByVal Prefs As DialogPreferences)
-        If Prefs.ComboBoxEdit_AllergenField.EditValue Is Nothing Then Prefs.ComboBoxEdit_AllergenField.EditValue = MXSettings.Comms_AllergenList
-    End Sub
-
     <Fact>
     Public Sub PreferencesSavesAChangedSetting()
         Dim Timeout As Integer = MXSettings.App_SQLCommandTimeout
         Dim Seen As List(Of Form) = Click(m_Main.BarButtonItem_Preferences, Function(f)
                                                                                If Not TypeOf f Is DialogPreferences Then Return DialogResult.Yes
                                                                                CType(f, DialogPreferences).SpinEdit_SQLCommandTimeOut.EditValue = Timeout + 1
-                                                                               ChooseAllergenField(CType(f, DialogPreferences))
                                                                                Return DialogResult.OK
                                                                            End Function)
         MXSettings.RefreshSettings()
@@ -154,7 +145,6 @@ Public Class UtilityMenuTests
                 CType(Prefs.XtraTabPage_Allergens.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = Prefs.XtraTabPage_Allergens
                 Dim View = Prefs.GridView_Allergens
                 View.FocusedRowHandle = Enumerable.Range(0, View.RowCount).Single(Function(h) CType(View.GetRow(h), Allergens.AllergenItem).Name = "Utility test")
-                ChooseAllergenField(Prefs)
                 Later(Sub()
                           Prefs.BarButtonItem_DeleteAllergen.PerformClick()
                           Prefs.DialogResult = DialogResult.OK
