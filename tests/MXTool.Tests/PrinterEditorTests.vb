@@ -3,26 +3,52 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' FormMain's Printer Editor on an open XM Series project (created, opened, closed and deleted as
-''' DesignMenuTests does): a printer value changed in the editor is saved to its file, and Done closes it.
+''' FormMain's Printer Editor and label designer on an open XM Series project (created, opened, closed
+''' and deleted as DesignMenuTests does), with the installer's static table file in its shared data folder.
 ''' </summary>
 <Collection("Main window")>
 Public Class PrinterEditorTests
+    Implements IDisposable
 
     Private ReadOnly m_Host As MainWindowHost
+    Private ReadOnly m_Project As MXTool.Project
+    Private ReadOnly m_Messages As New List(Of String)
 
     Public Sub New(ByVal Host As MainWindowHost)
         m_Host = Host
+        Dim Shared_Data As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Gardevan Telbevio", "Shared Data")
+        Directory.CreateDirectory(Shared_Data)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Shared Data", "static_tables.xml"), Path.Combine(Shared_Data, "static_tables.xml"), True)
+        m_Project = MXTool.Globals.ScaleProjects.Create("Printer " & Now.Ticks, "XM Series", "9.1.0.0", False, "Printer", False, "")
+        MXTool.Globals.CurrentProject = m_Project
+        m_Project.Open(False)
+        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) Press(f, "No"))
+        MXTool.Globals.ScaleProjects.Delete(m_Project, False)
+    End Sub
+
+    Private Shared Function All(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(All(c)))
+    End Function
+
+    Private Shared Sub Press(ByVal Dialog As Form, ByVal Caption As String)
+        Dim Button = All(Dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Caption)
+        If Button IsNot Nothing Then Button.PerformClick()
     End Sub
 
     ''' <summary>Each modal form opened while Click runs is handed to Answer once (closed by the timer if still open).</summary>
-    Private Shared Sub Run(ByVal Click As Action, ByVal Answer As Action(Of Form))
+    Private Sub Run(ByVal Click As Action, ByVal Answer As Action(Of Form))
         Dim Seen As New HashSet(Of Form)
         Dim Watch As New Timer With {.Interval = 200}
         AddHandler Watch.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not Seen.Contains(x)).ToList()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not x.InvokeRequired AndAlso Not Seen.Contains(x)).ToList()
                                        Seen.Add(f)
+                                       If f.GetType().Name = "MessageBoxForm" Then m_Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                                        Answer(f)
+                                       If f.Visible AndAlso Not TypeOf f Is GalleNix.DialogPrinterEditor Then f.Close()
                                    Next
                                End Sub
         Watch.Start()
@@ -36,13 +62,9 @@ Public Class PrinterEditorTests
 
     <Fact>
     Public Sub ChangedPrinterValueIsSavedAndDoneCloses()
-        Dim Project = MXTool.Globals.ScaleProjects.Create("Printer " & Now.Ticks, "XM Series", "9.1.0.0", False, "Printer", False, "")
-        MXTool.Globals.CurrentProject = Project
-        Project.Open(False)
-        Dim Folder As String = Path.Combine(Project.Location.Replace("\", "/"), "Capabilities/Label Designer/Printers")
+        Dim Folder As String = Path.Combine(m_Project.Location.Replace("\", "/"), "Capabilities/Label Designer/Printers")
         Dim Listed As Integer = -1, Refused As Boolean, Shipped As Integer = Directory.GetFiles(Folder).Length
-        Try
-            Run(AddressOf m_Host.Main.BarButtonItem_PrinterEditor.PerformClick,
+        Run(AddressOf m_Host.Main.BarButtonItem_PrinterEditor.PerformClick,
                 Sub(f)
                     If Not TypeOf f Is GalleNix.DialogPrinterEditor Then Return
                     ' A click on the first row (the grid reads the row under the pointer) selects it for Edit.
@@ -68,13 +90,27 @@ Public Class PrinterEditorTests
                                            End Sub
                     Check.Start()
                 End Sub)
-            Assert.False(Refused)
-            Assert.Equal(Shipped, Listed)
-            Assert.Contains(Directory.GetFiles(Folder), Function(p) New GalleNix.PrinterItem(p).CW = 12.5)
-        Finally
-            Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) If f.Visible Then f.Close())
-            MXTool.Globals.ScaleProjects.Delete(Project, False)
-        End Try
+        Assert.False(Refused)
+        Assert.Equal(Shipped, Listed)
+        Assert.Contains(Directory.GetFiles(Folder), Function(p) New GalleNix.PrinterItem(p).CW = 12.5)
+    End Sub
+
+    ''' <summary>The label designer (Create drop-down, a capability thumbnail, a name) docks and reads its table files without complaint.</summary>
+    <Fact>
+    Public Sub LabelDesignerReadsTheStaticTables()
+        Dim Main = m_Host.Main
+        Run(AddressOf Main.BarButtonItem_CreateLDE.PerformClick, Sub(f) Return)
+        Dim Thumb = All(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single()
+        Dim Caption = All(Thumb).OfType(Of Label).First()
+        Run(Sub() GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caption, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}),
+            Sub(f)
+                Dim Dialog = TryCast(f, MXTool.DialogNewDesign)
+                If Dialog Is Nothing Then Return
+                Dialog.TextEdit_Name.Text = "Price"
+                Dialog.SimpleButton_Ok.PerformClick()
+            End Sub)
+        Main.DockPanel_Main.Contents.OfType(Of LabelDesigner.LabelDesignerForm)().Single()
+        Assert.Empty(m_Messages)
     End Sub
 
 End Class
