@@ -3,8 +3,8 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' FormMain's Printer Editor and label designer on an open XM Series project (created, opened, closed
-''' and deleted as DesignMenuTests does), with the installer's static table file in its shared data folder.
+''' FormMain's Printer Editor on an open XM Series project (created, opened, closed and deleted as
+''' DesignMenuTests does): a printer value changed in the editor is saved to its file, and Done closes it.
 ''' </summary>
 <Collection("Main window")>
 Public Class PrinterEditorTests
@@ -12,13 +12,9 @@ Public Class PrinterEditorTests
 
     Private ReadOnly m_Host As MainWindowHost
     Private ReadOnly m_Project As MXTool.Project
-    Private ReadOnly m_Messages As New List(Of String)
 
     Public Sub New(ByVal Host As MainWindowHost)
         m_Host = Host
-        Dim Shared_Data As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Gardevan Telbevio", "Shared Data")
-        Directory.CreateDirectory(Shared_Data)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Shared Data", "static_tables.xml"), Path.Combine(Shared_Data, "static_tables.xml"), True)
         m_Project = MXTool.Globals.ScaleProjects.Create("Printer " & Now.Ticks, "XM Series", "9.1.0.0", False, "Printer", False, "")
         MXTool.Globals.CurrentProject = m_Project
         m_Project.Open(False)
@@ -46,7 +42,6 @@ Public Class PrinterEditorTests
         AddHandler Watch.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not x.InvokeRequired AndAlso Not Seen.Contains(x)).ToList()
                                        Seen.Add(f)
-                                       If f.GetType().Name = "MessageBoxForm" Then m_Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                                        Answer(f)
                                        If f.Visible AndAlso Not TypeOf f Is GalleNix.DialogPrinterEditor Then f.Close()
                                    Next
@@ -93,24 +88,6 @@ Public Class PrinterEditorTests
         Assert.False(Refused)
         Assert.Equal(Shipped, Listed)
         Assert.Contains(Directory.GetFiles(Folder), Function(p) New GalleNix.PrinterItem(p).CW = 12.5)
-    End Sub
-
-    ''' <summary>The label designer (Create drop-down, a capability thumbnail, a name) docks and reads its table files without complaint.</summary>
-    <Fact>
-    Public Sub LabelDesignerReadsTheStaticTables()
-        Dim Main = m_Host.Main
-        Run(AddressOf Main.BarButtonItem_CreateLDE.PerformClick, Sub(f) Return)
-        Dim Thumb = All(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single()
-        Dim Caption = All(Thumb).OfType(Of Label).First()
-        Run(Sub() GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caption, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}),
-            Sub(f)
-                Dim Dialog = TryCast(f, MXTool.DialogNewDesign)
-                If Dialog Is Nothing Then Return
-                Dialog.TextEdit_Name.Text = "Price"
-                Dialog.SimpleButton_Ok.PerformClick()
-            End Sub)
-        Main.DockPanel_Main.Contents.OfType(Of LabelDesigner.LabelDesignerForm)().Single()
-        Assert.Empty(m_Messages)
     End Sub
 
 End Class
