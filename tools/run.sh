@@ -19,10 +19,13 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/14330) 2>/dev/null; then
 fi
 # Mono's CommonApplicationData is /usr/share; the instance's long name comes from MXBusiness.ini.
 data=/usr/share/DormeTo/MXBusiness/MXBusiness
-# the installation's Reports folder (backups copy it) and the Desktop Mono's file dialogs open on
-mkdir -p "$data/MXAPI RunDir" "$data/Reports" "$HOME/Desktop"
+# the installation's Reports (backups copy it) and Backups folders and the Desktop Mono's file dialogs open on
+mkdir -p "$data/MXAPI RunDir" "$data/Reports" "$data/Backups" "$HOME/Desktop"
 cp -n "$bin/ConnectionSettings.xml" "$bin/Log4NetConfig.xml" "$bin/MXS_Log4NetConfig.xml" "$data/"
 cp -rn "$bin/Drivers/MXAPI/RunDir/." "$data/MXAPI RunDir/"
+# the label designer's installed static tables
+mkdir -p "/usr/share/Gardevan Telbevio/Shared Data"
+cp -n "$bin/Shared Data/static_tables.xml" "/usr/share/Gardevan Telbevio/Shared Data/"
 [ -f "$bin/ScaleUpgrader.jar" ] || sh "$root/stubs/java/build.sh" "$bin"
 cd "$bin"
 prog=$1; shift

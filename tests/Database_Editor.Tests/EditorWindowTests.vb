@@ -6,30 +6,6 @@ Imports Xunit
 ''' <summary>The docked editors of the data menu, over a project database built from the XM SERIES capability.</summary>
 Public Class EditorWindowTests
 
-    ''' <summary>The XM SERIES capability plus media and trace tables (which it lacks), as a new project database.</summary>
-    Private Shared Function NewDatabaseWithMediaAndTrace() As MXDatabase
-        Dim Capability As XDocument = XDocument.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Scales", "Capabilities", "Database", "XM SERIES.xml"))
-        Dim Write = <actions><action command_no="1">Read</action><action command_no="2">Write</action></actions>
-        Capability.Root.Add(
-            <table name="Media" short_name="MEDIA" custom="false" table_type="master"><%= Write %><category name="General">
-                <column name="Media ID" short_name="MID" validation_type="range" driface_type="numeric" range="1-9999" max_length="4" default="1"/>
-                <column name="File" short_name="MSFNAME" validation_type="string" driface_type="filename" max_length="260" default=""/>
-                <column name="Extension" short_name="MFE" validation_type="string" driface_type="string" max_length="8" default=""/>
-            </category><index><column order="1">Media ID</column></index></table>,
-            <table name="Trace Schemes" short_name="TRSCH" custom="false" table_type="master"><%= Write %><category name="General">
-                <column name="Scheme ID" short_name="TSID" validation_type="range" driface_type="numeric" range="1-999" max_length="3" default="1"/>
-            </category><index><column order="1">Scheme ID</column></index></table>,
-            <table name="Trace Attributes" short_name="TRATT" custom="false" table_type="master"><%= Write %><category name="General">
-                <column name="Scheme" short_name="TSID" validation_type="range" driface_type="numeric" range="1-999" max_length="3" default="1"/>
-                <column name="Attribute ID" short_name="TAID" validation_type="range" driface_type="numeric" range="1-99" max_length="2" default="1"/>
-                <column name="Attribute" short_name="DESC" validation_type="string" driface_type="string" max_length="40" default=""/>
-            </category><index><column order="1">Scheme</column><column order="2">Attribute ID</column></index></table>)
-        Dim Folder As String = Path.Combine(Path.GetTempPath(), "mxproject-" & Guid.NewGuid().ToString("N"), "Data", "Database")
-        Directory.CreateDirectory(Folder)
-        Capability.Save(Path.Combine(Folder, "capability.xml"))
-        Return New MXDatabase(Path.Combine(Folder, "Database.xml"), False, Path.Combine(Folder, "capability.xml"), False)
-    End Function
-
     <Fact>
     Public Sub ProductEditorAddsEditsDeletesAndSavesProductsThenNotifies()
         Dim DB As MXDatabase = EditorTests.NewDatabase()
@@ -66,7 +42,7 @@ Public Class EditorWindowTests
 
     <Fact>
     Public Sub MediaEditorImportsTheResizedFileIntoTheMediaFolder()
-        Dim DB As MXDatabase = NewDatabaseWithMediaAndTrace()
+        Dim DB As MXDatabase = EditorTests.NewDatabase()
         Common.SetCommonDatabase(DB)
         Dim Source As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
         File.WriteAllBytes(Source, {1, 2, 3})
@@ -84,7 +60,7 @@ Public Class EditorWindowTests
 
     <Fact>
     Public Sub TraceSchemeEditorHandsTheSchemesAttributesInOrderToTheLabelBuilder()
-        Dim DB As MXDatabase = NewDatabaseWithMediaAndTrace()
+        Dim DB As MXDatabase = EditorTests.NewDatabase()
         Common.SetCommonDatabase(DB)
         Dim Attributes As MXTable = DB.GetTraceAttributeTable()
         Using Editor As New FormTraceSchemeEditor

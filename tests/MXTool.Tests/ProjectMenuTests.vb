@@ -24,6 +24,7 @@ Public Class ProjectMenuTests
         ' Mono's file dialogs open on the desktop folder and stop with a message box where there is none.
         Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Directory.CreateDirectory(Path.Combine(MXTool.Globals.ApplicationDataLocation, "Reports"))
+        Directory.CreateDirectory(Database.MXSettings.App_BackupLocation)
         MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
         m_Project = MXTool.Globals.ScaleProjects.Create("Menu " & Guid.NewGuid().ToString("N"), "XM Series", "9.1.0.0", False, "Customer", False, "Category")
         MXTool.Globals.CurrentProject = m_Project
