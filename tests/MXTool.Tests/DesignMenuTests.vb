@@ -186,13 +186,16 @@ Public Class DesignMenuTests
     <Fact>
     Public Sub LabelDesignerAndManagerOpen()
         Dim Main = m_Host.Main
+        ' The installer's static table file, in place as the start command puts it.
+        Dim SharedData As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Gardevan Telbevio", "Shared Data")
+        Directory.CreateDirectory(SharedData)
+        If Not File.Exists(Path.Combine(SharedData, "static_tables.xml")) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Shared Data", "static_tables.xml"), Path.Combine(SharedData, "static_tables.xml"))
         Click(Main.BarButtonItem_CreateLDE)
         ClickThumbnail(All(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Price"))
         Document(Of LabelDesigner.LabelDesignerForm)()
         Click(Main.BarButtonItem_ManageLDE)
         Assert.Equal("Label", Document(Of MXTool.FormDesignManagement)().Text.Split(" "c).Last())
-        ' The designer reports the installer's static table file (Shared Data) missing, and opens.
-        Assert.All(m_Messages, Sub(m) Assert.Contains("static_tables.xml", m))
+        Assert.DoesNotContain(m_Messages, Function(m) m.Contains("static_tables.xml"))
     End Sub
 
     <Fact>

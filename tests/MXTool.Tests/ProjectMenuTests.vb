@@ -166,11 +166,20 @@ Public Class ProjectMenuTests
     Public Sub EmailAttachesABackupOfTheProject()
         Dim Attachment As String = String.Format("{0}{1}.mxb", MXTool.Globals.TempLocation, m_Project.Text)
         Dim Attached As Boolean
-        Drive(m_Host.Main.BarButtonItem_Email, Function(d)
-                                                   If TypeOf d Is MXTool.DialogEmailProject Then Return Answer(d, DialogResult.OK)
-                                                   Attached = Attached OrElse File.Exists(Attachment)
-                                                   Return False
-                                               End Function)
+        ' No SMTP server set (another test of the collection may have left one).
+        Dim Settings As String() = {Database.MXSettings.Email_Type, Database.MXSettings.Email_SMTPClient}
+        Database.MXSettings.Email_Type = "SMTP"
+        Database.MXSettings.Email_SMTPClient = ""
+        Try
+            Drive(m_Host.Main.BarButtonItem_Email, Function(d)
+                                                       If TypeOf d Is MXTool.DialogEmailProject Then Return Answer(d, DialogResult.OK)
+                                                       Attached = Attached OrElse File.Exists(Attachment)
+                                                       Return False
+                                                   End Function)
+        Finally
+            Database.MXSettings.Email_Type = Settings(0)
+            Database.MXSettings.Email_SMTPClient = Settings(1)
+        End Try
         Assert.True(Attached, Seen())
         Assert.Contains("The SMTP server has not been configured", Seen())
         Assert.False(File.Exists(Attachment))
