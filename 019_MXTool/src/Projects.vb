@@ -1392,7 +1392,12 @@ Public Class Projects
                 ' PushFrame runs a nested message loop on this thread, so the worker's progress
                 ' and completion events can be handled while Run waits. ConvertCompleted ends the
                 ' loop by clearing Continue.
-                Dispatcher.PushFrame(m_frame)
+                ' Under Mono PushFrame does not run the WinForms queue that the worker's events are
+                ' posted to, so that queue is run here instead.
+                Do While m_frame.Continue
+                    System.Windows.Forms.Application.DoEvents()
+                    Thread.Sleep(10)
+                Loop
                 m_Logger.Debug("project conversion wait exiting")
 
             End SyncLock

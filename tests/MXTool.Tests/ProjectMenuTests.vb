@@ -186,9 +186,28 @@ Public Class ProjectMenuTests
     End Sub
 
     <Fact>
-    Public Sub ConvertOffersTheTargetsAndReopensTheProject()
-        Drive(m_Host.Main.BarButtonItem_ConvertData, Function(d) Answer(d, If(TypeOf d Is MXTool.DialogSelectVersion, DialogResult.Cancel, DialogResult.OK)))
-        Assert.True(Seen().Contains("DialogSelectVersion") AndAlso m_Project.IsOpen AndAlso m_Project.Version = "9.1.0.0", Seen())
+    Public Sub ConvertReportsTheMissingCapabilityAndReopensTheProject()
+        ' The conversion shows its errors over the main window, which these tests don't show: a modal form stands in for it.
+        Using Owner As New Form
+            AddHandler Owner.Shown, Sub()
+                                        ' The program's UI thread posts the conversion's completion to the WinForms queue.
+                                        Dim TestContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+                                        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+                                        Drive(m_Host.Main.BarButtonItem_ConvertData, Function(d)
+                                                                                         If d Is Owner Then Return True
+                                                                                         Dim Target = TryCast(d, MXTool.DialogSelectVersion)
+                                                                                         If Target IsNot Nothing Then Target.ComboBoxEdit_ScaleType.SelectedIndex = Target.ComboBoxEdit_ScaleType.Properties.Items.IndexOf("M Series")
+                                                                                         Return Answer(d, DialogResult.OK)
+                                                                                     End Function)
+                                        Threading.SynchronizationContext.SetSynchronizationContext(TestContext)
+                                        Owner.Close()
+                                    End Sub
+            Owner.ShowDialog()
+        End Using
+        ' Only the XM Series has capability files: converting to the M Series fails, the report says why and the project stays as it was.
+        Assert.Contains("Could not find installed capability file for ScaleType='M Series' Version='7.9.0.0'", Seen())
+        Assert.Contains("DialogLogViewer", Seen())
+        Assert.True(m_Project.IsOpen AndAlso m_Project.Scale = "XM Series" AndAlso m_Project.Version = "9.1.0.0", Seen())
     End Sub
 
     <Fact>
