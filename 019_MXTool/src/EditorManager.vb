@@ -153,7 +153,8 @@ Public Class EditorManager
 
             ' When called from another thread, the call is marshalled back to the UI thread and
             ' returns that result.
-            If Editor.InvokeRequired Then
+            ' A closed editor has no handle to marshal to (Mono's InvokeRequired is True for it from another thread).
+            If Editor.InvokeRequired AndAlso Editor.IsHandleCreated Then
                 Dim delg As New ClosedEditor_CallBack(AddressOf CloseEditor)
                 result = Editor.Invoke(delg, New Object() {Editor})
 
