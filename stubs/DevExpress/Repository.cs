@@ -145,8 +145,10 @@ namespace DevExpress.XtraEditors.Repository
     {
         public MaskProperties Mask { get; private set; } = new MaskProperties();
         public int MaxLength { get; set; }
-        public char PasswordChar { get; set; }
-        public bool UseSystemPasswordChar { get; set; }
+        private char passwordChar;
+        private bool useSystemPasswordChar;
+        public char PasswordChar { get { return passwordChar; } set { passwordChar = value; OnPropertiesChanged(); } }
+        public bool UseSystemPasswordChar { get { return useSystemPasswordChar; } set { useSystemPasswordChar = value; OnPropertiesChanged(); } }
         public CharacterCasing CharacterCasing { get; set; }
         public bool HideSelection { get; set; } = true;
         internal override BaseEdit CreateDefaultEditor() { return new TextEdit(); }
