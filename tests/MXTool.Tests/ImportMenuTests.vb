@@ -1,0 +1,62 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Database
+Imports GalleNix
+Imports Xunit
+
+''' <summary>
+''' The Import item: import.exe run on the files that files.dat in the import folder names, on a
+''' project made for the test (open, so locked: the records come in through the main window) and removed after.
+''' </summary>
+<Collection("Main window")>
+Public Class ImportMenuTests
+    Implements IDisposable
+
+    Private ReadOnly m_Host As MainWindowHost
+    Private ReadOnly m_Project As MXTool.Project
+    Private ReadOnly m_Settings As String = Path.Combine(IniFile.GetAppDataFolder(), "ConnectionSettings.xml")
+    Private ReadOnly m_SavedSettings As Byte()
+
+    Public Sub New(ByVal Host As MainWindowHost)
+        m_Host = Host
+        m_SavedSettings = If(File.Exists(m_Settings), File.ReadAllBytes(m_Settings), Nothing)
+        ' import.exe reads the server from the saved settings.
+        SQLCEDatabaseFunctions.SaveConnectionConfiguration()
+        Directory.CreateDirectory(MXTool.Globals.ImportLocation)
+        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
+        m_Project = MXTool.Globals.ScaleProjects.Create("Import " & Guid.NewGuid().ToString("N"), "XM Series", "9.1.0.0", False, "Customer", False, "Category")
+        MXTool.Globals.CurrentProject = m_Project
+        m_Project.Open(False)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If m_SavedSettings IsNot Nothing Then File.WriteAllBytes(m_Settings, m_SavedSettings)
+        File.Delete(Path.Combine(MXTool.Globals.ImportLocation, "files.dat"))
+        File.Delete(Path.Combine(MXTool.Globals.ImportLocation, "plu.1"))
+        m_Project.Close(True)
+        MXTool.Globals.ScaleProjects.Delete(m_Project, False)
+        MXTool.Globals.CurrentProject = Nothing
+    End Sub
+
+    <Fact>
+    Public Sub ImportRunsImportExeOnTheListedFilesAndReportsItsResult()
+        File.WriteAllText(Path.Combine(MXTool.Globals.ImportLocation, "plu.1"), "DID,PLU,DESC,P1" & vbLf & "1,41,Quinces,175" & vbLf)
+        File.WriteAllText(Path.Combine(MXTool.Globals.ImportLocation, "files.dat"), "plu.1" & vbCrLf)
+        Dim Messages As New List(Of String)
+        Dim Seen As New HashSet(Of Form)
+        Dim Watch As New Timer With {.Interval = 200}
+        AddHandler Watch.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not TypeOf x Is DialogPleaseWait AndAlso Seen.Add(x)).ToList()
+                                       Messages.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
+                                       f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
+                                   Next
+                               End Sub
+        Watch.Start()
+        m_Host.Main.BarButtonItem_Import.PerformClick()
+        Watch.Stop()
+        Dim Row = m_Project.Database.GetProductTable().FindRow(New Dictionary(Of String, String) From {{"Department ID", "1"}, {"PLU Number", "41"}})
+        Assert.True(Row IsNot Nothing AndAlso CStr(Row("Description")) = "Quinces", String.Join(" / ", Messages))
+        Assert.Contains("Import successful", String.Join(" / ", Messages))
+    End Sub
+
+End Class
