@@ -30,48 +30,21 @@ Public Class DesignMenuTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) Press(f, "No"))
+        MainWindowHost.Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) Press(f, "No"), m_Messages)
         MXTool.Globals.ScaleProjects.Delete(m_Project, False)
         Directory.Delete(m_Folder, True)
     End Sub
 
     ''' <summary>
-    ''' Runs the click; each modal form it opens on this thread is handed to Answer once (the text
-    ''' of message boxes kept in m_Messages), then closed if Answer left it open. The
-    ''' file dialogs take the name set before the click; Answer presses their Save/Open.
+    ''' Clicks the item through MainWindowHost.Run (message box texts kept in m_Messages). The file
+    ''' dialogs take the name set before the click; Answer presses their Save/Open.
     ''' </summary>
-    Private Sub Run(ByVal Click As Action, ByVal Answer As Action(Of Form))
-        Dim Seen As New HashSet(Of Form)
-        Dim Watch As New Timer With {.Interval = 200}
-        AddHandler Watch.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not x.InvokeRequired AndAlso Not Seen.Contains(x)).ToList()
-                    Seen.Add(f)
-                    If f.GetType().Name = "MessageBoxForm" Then m_Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                    Answer(f)
-                    If f.Visible Then f.Close()
-                Next
-            End Sub
-        Watch.Start()
-        Click()
-        Watch.Stop()
-    End Sub
-
     Private Sub Click(ByVal Item As DevExpress.XtraBars.BarItem, Optional ByVal Answer As Action(Of Form) = Nothing)
-        Run(AddressOf Item.PerformClick, If(Answer, Sub(f) Return))
+        MainWindowHost.Run(AddressOf Item.PerformClick, If(Answer, Sub(f) Return), m_Messages)
     End Sub
-
-    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
-        For Each Child As Control In Parent.Controls
-            Yield Child
-            For Each Grandchild As Control In All(Child)
-                Yield Grandchild
-            Next
-        Next
-    End Function
 
     Private Shared Sub Press(ByVal Dialog As Form, ParamArray Captions() As String)
-        Dim Button As Object = All(Dialog).OfType(Of ButtonBase).FirstOrDefault(Function(b) Captions.Contains(b.Text.Replace("&", "")))
+        Dim Button As Object = MainWindowHost.AllControls(Dialog).OfType(Of ButtonBase).FirstOrDefault(Function(b) Captions.Contains(b.Text.Replace("&", "")))
         If Button IsNot Nothing Then Button.PerformClick()
     End Sub
 
@@ -87,8 +60,8 @@ Public Class DesignMenuTests
 
     ''' <summary>A left click on a design thumbnail (its caption), as the user selects it.</summary>
     Private Sub ClickThumbnail(ByVal Thumb As GalleNix.Thumbnail, Optional ByVal Answer As Action(Of Form) = Nothing)
-        Dim Caption As Label = All(Thumb).OfType(Of Label).First()
-        Run(Sub() GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caption, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}), If(Answer, Sub(f) Return))
+        Dim Caption As Label = MainWindowHost.AllControls(Thumb).OfType(Of Label).First()
+        MainWindowHost.Run(Sub() GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caption, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}), If(Answer, Sub(f) Return), m_Messages)
     End Sub
 
     Private Sub NoMessages()
@@ -110,7 +83,7 @@ Public Class DesignMenuTests
                             (Main.BarButtonItem_SecurityEditor, GetType(Database_Editor.FormSecurityEditor), Nothing),
                             (Main.BarButtonItem_OperatorEditor, GetType(Database_Editor.FormOperatorEditor), m_DB.GetOperatorTable())}
             Click(Editor.Item1)
-            Dim Grid = All(Main.DockPanel_Main.Contents.Cast(Of Form).Single(Function(d) d.GetType() Is Editor.Item2)).OfType(Of Database_Editor.TableEditor).First()
+            Dim Grid = MainWindowHost.AllControls(Main.DockPanel_Main.Contents.Cast(Of Form).Single(Function(d) d.GetType() Is Editor.Item2)).OfType(Of Database_Editor.TableEditor).First()
             If Editor.Item3 IsNot Nothing Then Assert.Same(Editor.Item3, Grid.Table)
             Assert.Equal(Grid.Table.Rows.Count, Grid.View.RowCount)
         Next
@@ -133,12 +106,12 @@ Public Class DesignMenuTests
             Table.Rows.Add(Table.NewRow())
             Dim Grid As Database_Editor.TableEditor = Nothing, Rows As Integer = -1
             Click(Editor.Item1, Sub(f)
-                                    Grid = All(f).OfType(Of Database_Editor.TableEditor).First()
+                                    Grid = MainWindowHost.AllControls(f).OfType(Of Database_Editor.TableEditor).First()
                                     Rows = Grid.View.RowCount
                                 End Sub)
             NoMessages()
             If Grid Is Nothing Then
-                Grid = Main.DockPanel_Main.Contents.Cast(Of Form).SelectMany(AddressOf All).OfType(Of Database_Editor.TableEditor).First(Function(g) g.Table Is Table)
+                Grid = Main.DockPanel_Main.Contents.Cast(Of Form).SelectMany(AddressOf MainWindowHost.AllControls).OfType(Of Database_Editor.TableEditor).First(Function(g) g.Table Is Table)
                 Rows = Grid.View.RowCount
             End If
             Assert.Same(Table, Grid.Table)
@@ -152,19 +125,19 @@ Public Class DesignMenuTests
         ' Create: the drop-down lists the keyboard capabilities; one click names the design and
         ' docks the keyboard designer, whose save writes the design into the project.
         Click(Main.BarButtonItem_CreateKDE)
-        ClickThumbnail(All(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Deli"))
+        ClickThumbnail(MainWindowHost.AllControls(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Deli"))
         Dim Designer = Document(Of KeyboardDesigner.FormKeyboardDesigner)()
-        All(Designer).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "toolMainSave").PerformClick()
+        MainWindowHost.AllControls(Designer).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "toolMainSave").PerformClick()
         Assert.True(File.Exists(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Keyboards/Deli.kbd")))
         Assert.Equal({"Deli"}, m_Project.KeyboardDesigns.Select(Function(d) d.Name))
 
         ' Manage: the design manager lists it; Copy makes a second design file.
         Click(Main.BarButtonItem_ManageKDE)
         Dim Manager = Document(Of MXTool.FormDesignManagement)()
-        ClickThumbnail(All(Manager).OfType(Of GalleNix.Thumbnail).Single())
+        ClickThumbnail(MainWindowHost.AllControls(Manager).OfType(Of GalleNix.Thumbnail).Single())
         Click(Manager.BarButtonItem_Copy, NameDesign("Deli 2"))
         Assert.True(File.Exists(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Keyboards/Deli 2.kbd")))
-        Assert.Equal(2, All(Manager).OfType(Of GalleNix.Thumbnail).Count())
+        Assert.Equal(2, MainWindowHost.AllControls(Manager).OfType(Of GalleNix.Thumbnail).Count())
 
         ' Delete asks for confirmation (a panel in the manager, the main window being unseen here), then marks every selected design deleted; Undelete takes it back.
         Click(Manager.BarButtonItem_SelectAll)
@@ -174,10 +147,10 @@ Public Class DesignMenuTests
         Click(Manager.BarButtonItem_Undelete)
         Assert.All(m_Project.KeyboardDesigns, Sub(d) Assert.Equal(MXTool.DesignFileBase.DesignStateEnum.AddedOrEdited, d.State))
         Click(Manager.BarButtonItem_None)
-        Assert.DoesNotContain(All(Manager).OfType(Of GalleNix.Thumbnail), Function(t) t.BorderStyle = BorderStyle.FixedSingle)
+        Assert.DoesNotContain(MainWindowHost.AllControls(Manager).OfType(Of GalleNix.Thumbnail), Function(t) t.BorderStyle = BorderStyle.FixedSingle)
 
         ' Edit renames the selected design.
-        ClickThumbnail(All(Manager).OfType(Of GalleNix.Thumbnail).First(Function(t) t.Caption = "Deli 2"))
+        ClickThumbnail(MainWindowHost.AllControls(Manager).OfType(Of GalleNix.Thumbnail).First(Function(t) t.Caption = "Deli 2"))
         Click(Manager.BarButtonItem_Edit, NameDesign("Butcher"))
         Assert.Contains("Butcher", m_Project.KeyboardDesigns.Select(Function(d) d.Name))
         NoMessages()
@@ -191,7 +164,7 @@ Public Class DesignMenuTests
         Directory.CreateDirectory(SharedData)
         If Not File.Exists(Path.Combine(SharedData, "static_tables.xml")) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Shared Data", "static_tables.xml"), Path.Combine(SharedData, "static_tables.xml"))
         Click(Main.BarButtonItem_CreateLDE)
-        ClickThumbnail(All(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Price"))
+        ClickThumbnail(MainWindowHost.AllControls(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Price"))
         Document(Of LabelDesigner.LabelDesignerForm)()
         Click(Main.BarButtonItem_ManageLDE)
         Assert.Equal("Label", Document(Of MXTool.FormDesignManagement)().Text.Split(" "c).Last())
@@ -217,7 +190,7 @@ Public Class DesignMenuTests
         ' The basic spreadsheet (the customer information pack) is written where the user names it.
         Dim Basic As String = Path.Combine(m_Folder, "Basic.xml")
         Click(Main.BarButtonItem_BasicExcel, Sub(f)
-                                                 For Each Box In All(f).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                 For Each Box In MainWindowHost.AllControls(f).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                                                      Box.Text = Basic
                                                  Next
                                                  Press(f, "Save")

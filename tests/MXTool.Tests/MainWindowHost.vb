@@ -62,6 +62,39 @@ Public Class MainWindowHost
         Return Opened
     End Function
 
+    ''' <summary>
+    ''' Runs Click; each modal form it opens on this thread is handed to Answer once (the text of
+    ''' message boxes kept in Messages, when given), then closed if Answer left it open, unless it is a KeepOpen.
+    ''' </summary>
+    Public Shared Sub Run(ByVal Click As Action, ByVal Answer As Action(Of Form), Optional ByVal Messages As List(Of String) = Nothing, Optional ByVal KeepOpen As Type = Nothing)
+        Dim Seen As New HashSet(Of Form)
+        Dim Watch As New Timer With {.Interval = 200}
+        AddHandler Watch.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not x.InvokeRequired AndAlso Not Seen.Contains(x)).ToList()
+                    Seen.Add(f)
+                    If Messages IsNot Nothing AndAlso f.GetType().Name = "MessageBoxForm" Then Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                    Answer(f)
+                    If f.Visible AndAlso Not (KeepOpen IsNot Nothing AndAlso KeepOpen.IsInstanceOfType(f)) Then f.Close()
+                Next
+            End Sub
+        Watch.Start()
+        Click()
+        Watch.Stop()
+    End Sub
+
+    ''' <summary>
+    ''' The form's controls and all theirs, depth first.
+    ''' </summary>
+    Public Shared Iterator Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        For Each Child As Control In Parent.Controls
+            Yield Child
+            For Each Grandchild As Control In AllControls(Child)
+                Yield Grandchild
+            Next
+        Next
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Main.Dispose()
         SQLCEDatabaseFunctions.Destroy()

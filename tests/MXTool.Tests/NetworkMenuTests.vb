@@ -53,7 +53,7 @@ Public Class NetworkMenuTests
                         m_Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                         f.Close()
                     ElseIf TypeOf f Is GalleNix.DialogException Then
-                        m_Messages.Add(All(f).OfType(Of DevExpress.XtraEditors.LabelControl).First().Text)
+                        m_Messages.Add(MainWindowHost.AllControls(f).OfType(Of DevExpress.XtraEditors.LabelControl).First().Text)
                         f.Close()
                     ElseIf TypeOf f IsNot GalleNix.DialogPleaseWait Then
                         Answer(f)
@@ -66,17 +66,8 @@ Public Class NetworkMenuTests
         Watch.Stop()
     End Sub
 
-    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
-        For Each Child As Control In Parent.Controls
-            Yield Child
-            For Each Grandchild As Control In All(Child)
-                Yield Grandchild
-            Next
-        Next
-    End Function
-
     Private Shared Sub Press(ByVal Dialog As Form, ByVal Caption As String)
-        All(Dialog).OfType(Of Button).First(Function(b) b.Text = Caption).PerformClick()
+        MainWindowHost.AllControls(Dialog).OfType(Of Button).First(Function(b) b.Text = Caption).PerformClick()
     End Sub
 
     ''' <summary>
@@ -108,7 +99,7 @@ Public Class NetworkMenuTests
         AddStoreAndScale()
         Click(m_Host.Main.BarButtonItem_BandManagement,
               Sub(f)
-                  CType(All(f).OfType(Of DevExpress.XtraGrid.GridControl).Single().DataSource, System.ComponentModel.BindingList(Of StoreObject)).Last().StoreName = "Market"
+                  CType(MainWindowHost.AllControls(f).OfType(Of DevExpress.XtraGrid.GridControl).Single().DataSource, System.ComponentModel.BindingList(Of StoreObject)).Last().StoreName = "Market"
                   Press(f, "Save")
               End Sub)
         Assert.Equal({"Default Store", "Market"}, SQLCEDatabaseFunctions.GetStores(Nothing).Select(Function(s) s.StoreName))
@@ -129,7 +120,7 @@ Public Class NetworkMenuTests
     Public Sub AssetInformationListsTheScales()
         AddStoreAndScale()
         Dim Listed As List(Of NetworkScale) = Nothing
-        Click(m_Host.Main.BarButtonItem_LoadAssetInformation, Sub(f) Listed = CType(All(f).OfType(Of DevExpress.XtraGrid.GridControl).Single().DataSource, List(Of NetworkScale)))
+        Click(m_Host.Main.BarButtonItem_LoadAssetInformation, Sub(f) Listed = CType(MainWindowHost.AllControls(f).OfType(Of DevExpress.XtraGrid.GridControl).Single().DataSource, List(Of NetworkScale)))
         Assert.Equal("NET-1", Listed.Single().SerialNumber)
     End Sub
 
@@ -254,8 +245,8 @@ Public Class NetworkMenuTests
                 If Dialog.IsDisposed OrElse Not Dialog.Visible Then
                     Again.Stop()
                 Else
-                    All(Dialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Filename
-                    All(Dialog).OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                    MainWindowHost.AllControls(Dialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Filename
+                    MainWindowHost.AllControls(Dialog).OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
                 End If
             End Sub
         Again.Start()

@@ -22,33 +22,13 @@ Public Class PrinterEditorTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) Press(f, "No"))
+        MainWindowHost.Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) Press(f, "No"))
         MXTool.Globals.ScaleProjects.Delete(m_Project, False)
     End Sub
 
-    Private Shared Function All(ByVal Parent As Control) As IEnumerable(Of Control)
-        Return Parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(All(c)))
-    End Function
-
     Private Shared Sub Press(ByVal Dialog As Form, ByVal Caption As String)
-        Dim Button = All(Dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Caption)
+        Dim Button = MainWindowHost.AllControls(Dialog).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Caption)
         If Button IsNot Nothing Then Button.PerformClick()
-    End Sub
-
-    ''' <summary>Each modal form opened while Click runs is handed to Answer once (closed by the timer if still open).</summary>
-    Private Sub Run(ByVal Click As Action, ByVal Answer As Action(Of Form))
-        Dim Seen As New HashSet(Of Form)
-        Dim Watch As New Timer With {.Interval = 200}
-        AddHandler Watch.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not x.InvokeRequired AndAlso Not Seen.Contains(x)).ToList()
-                                       Seen.Add(f)
-                                       Answer(f)
-                                       If f.Visible AndAlso Not TypeOf f Is GalleNix.DialogPrinterEditor Then f.Close()
-                                   Next
-                               End Sub
-        Watch.Start()
-        Click()
-        Watch.Stop()
     End Sub
 
     Private Shared Function Find(Of T As Control)(ByVal Dialog As Form, ByVal Name As String) As T
@@ -59,7 +39,7 @@ Public Class PrinterEditorTests
     Public Sub ChangedPrinterValueIsSavedAndDoneCloses()
         Dim Folder As String = Path.Combine(m_Project.Location.Replace("\", "/"), "Capabilities/Label Designer/Printers")
         Dim Listed As Integer = -1, Refused As Boolean, Shipped As Integer = Directory.GetFiles(Folder).Length
-        Run(AddressOf m_Host.Main.BarButtonItem_PrinterEditor.PerformClick,
+        MainWindowHost.Run(AddressOf m_Host.Main.BarButtonItem_PrinterEditor.PerformClick,
                 Sub(f)
                     If Not TypeOf f Is GalleNix.DialogPrinterEditor Then Return
                     ' A click on the first row (the grid reads the row under the pointer) selects it for Edit.
@@ -84,7 +64,7 @@ Public Class PrinterEditorTests
                                                If Refused Then f.AutoValidate = AutoValidate.Disable : f.Close()
                                            End Sub
                     Check.Start()
-                End Sub)
+                End Sub, KeepOpen:=GetType(GalleNix.DialogPrinterEditor))
         Assert.False(Refused)
         Assert.Equal(Shipped, Listed)
         Assert.Contains(Directory.GetFiles(Folder), Function(p) New GalleNix.PrinterItem(p).CW = 12.5)

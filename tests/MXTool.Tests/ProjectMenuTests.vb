@@ -57,7 +57,7 @@ Public Class ProjectMenuTests
                                    Handled.Add(Dialog)
                                    Dim Message = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                    m_Seen.Add(Dialog.GetType().Name & ": " & If(Message Is Nothing, Dialog.Text, CStr(Message.GetValue(Dialog))))
-                                   If TypeOf Dialog Is GalleNix.DialogException Then m_Seen.Add(AllControls(Dialog).OfType(Of DevExpress.XtraEditors.LabelControl).First().Text)
+                                   If TypeOf Dialog Is GalleNix.DialogException Then m_Seen.Add(MainWindowHost.AllControls(Dialog).OfType(Of DevExpress.XtraEditors.LabelControl).First().Text)
                                    If Not Answer(Dialog) Then Dialog.Close()
                                End Sub
         Watch.Start()
@@ -69,19 +69,10 @@ Public Class ProjectMenuTests
     ''' Answers a file dialog as a user does: types the path and presses Save/Open.
     ''' </summary>
     Private Shared Function ChooseFile(ByVal Dialog As Form, ByVal Filename As String) As Boolean
-        AllControls(Dialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Filename
-        Dim Press As Button = AllControls(Dialog).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+        MainWindowHost.AllControls(Dialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Filename
+        Dim Press As Button = MainWindowHost.AllControls(Dialog).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
         Dialog.BeginInvoke(New MethodInvoker(AddressOf Press.PerformClick))
         Return True
-    End Function
-
-    Private Shared Iterator Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
-        For Each Child As Control In Parent.Controls
-            Yield Child
-            For Each Grandchild As Control In AllControls(Child)
-                Yield Grandchild
-            Next
-        Next
     End Function
 
     Private Shared Function Answer(ByVal Dialog As Form, ByVal Result As DialogResult) As Boolean
