@@ -212,7 +212,8 @@ namespace DevExpress.XtraEditors
             if (changing.Cancel) { UpdateDisplay(); return false; }
             fOldEditValue = fEditValue;
             fEditValue = changing.NewValue;
-            if (fromUser) IsModified = true;
+            // A change made in code counts while the editor has focus, as an open in-place editor has.
+            if (fromUser || ContainsFocus || InplaceType == InplaceType.Grid) IsModified = true;
             if (!fromUser || !Equals(changing.NewValue, value)) UpdateDisplay();
             OnEditValueChanged();
             return true;

@@ -1,0 +1,75 @@
+Imports System.Windows.Forms
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraEditors.Repository
+Imports Xunit
+
+''' <summary>
+''' The text editor as the data editors open it: an ABML text column's button in the product
+''' editor (opened through FormMain's own item) on a project made for the test and removed after.
+''' </summary>
+<Collection("Main window")>
+Public Class TextEditorJobTests
+    Implements IDisposable
+
+    Private ReadOnly m_Host As MainWindowHost
+    Private ReadOnly m_Project As MXTool.Project
+    Private ReadOnly m_Exchange As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Gardevan Telbevio", "MXBusiness", GalleNix.IniFile.GetLongInstanceName())
+
+    Public Sub New(ByVal Host As MainWindowHost)
+        m_Host = Host
+        m_Project = MXTool.Globals.ScaleProjects.Create("Text " & Guid.NewGuid().ToString("N"), "XM Series", "9.1.0.0", False, "Text", False, "")
+        MXTool.Globals.CurrentProject = m_Project
+        m_Project.Open(False)
+        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
+        ' The text editor's exchange folder, made by the install (tools/run.sh for the program).
+        IO.Directory.CreateDirectory(m_Exchange)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_Project.Close(True)
+        MXTool.Globals.ScaleProjects.Delete(m_Project, False)
+        MXTool.Globals.CurrentProject = Nothing
+    End Sub
+
+    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
+        For Each Child As Control In Parent.Controls
+            Yield Child
+            For Each Grandchild As Control In All(Child)
+                Yield Grandchild
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub TextColumnButtonEditsTheCellInTheTextEditor()
+        m_Host.Main.BarButtonItem_PLUEditor.PerformClick()
+        Dim Editor = m_Host.Main.DockPanel_Main.Contents.OfType(Of Database_Editor.FormProductEditor)().Single()
+        Dim Grid As Database_Editor.TableEditor = Editor.GetEditor(m_Project.DatabaseDesigns(0).Database.GetProductTable())
+        Grid.AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"DESC", "Bread"}})
+        Dim Column = Grid.View.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().First(Function(c) TypeOf c.ColumnEdit Is RepositoryItemButtonEdit AndAlso c.ColumnEdit.Name = "TextEditor")
+        Grid.View.FocusedRowHandle = 0
+        Grid.View.FocusedColumn = Column
+        Grid.View.ShowEditor()
+        Dim Cell As ButtonEdit = All(Grid.View.GridControl).OfType(Of ButtonEdit)().Single()
+
+        ' The user types into the text editor and saves it.
+        Dim Watch As New Timer With {.Interval = 200}
+        AddHandler Watch.Tick, Sub()
+                                   Dim Dialog = Application.OpenForms.OfType(Of TextEditor.FormMain)().FirstOrDefault()
+                                   If Dialog Is Nothing OrElse Not Dialog.Visible Then Return
+                                   Watch.Stop()
+                                   DirectCast(Dialog.Controls("gardevanCustomRTF"), RichTextBox).SelectedText = "Fresh bread"
+                                   DirectCast(Dialog.Controls("btnSave"), Button).PerformClick()
+                               End Sub
+        Watch.Start()
+        Cell.PerformClick(Cell.Properties.Buttons(0))
+        Watch.Stop()
+        Grid.View.PostEditor()
+
+        ' The text saved in the editor's exchange file, in stored form (ESC replaced, markup escaped).
+        Dim Stored As String = CStr(Grid.View.GetRowCellValue(0, Column))
+        Assert.Equal(Database.EditorManager.ConvertFromABML(IO.File.ReadAllText(IO.Path.Combine(m_Exchange, "TextEditor.txt"))), Stored)
+        Assert.Equal("Fresh bread", Database.EditorManager.RemoveXMLABML(Stored, Database.EditorManager.LineFeedReplacementEnum.CRLF).Trim())
+    End Sub
+
+End Class
