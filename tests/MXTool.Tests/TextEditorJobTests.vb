@@ -31,15 +31,6 @@ Public Class TextEditorJobTests
         MXTool.Globals.CurrentProject = Nothing
     End Sub
 
-    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
-        For Each Child As Control In Parent.Controls
-            Yield Child
-            For Each Grandchild As Control In All(Child)
-                Yield Grandchild
-            Next
-        Next
-    End Function
-
     <Fact>
     Public Sub TextColumnButtonEditsTheCellInTheTextEditor()
         m_Host.Main.BarButtonItem_PLUEditor.PerformClick()
@@ -50,20 +41,14 @@ Public Class TextEditorJobTests
         Grid.View.FocusedRowHandle = 0
         Grid.View.FocusedColumn = Column
         Grid.View.ShowEditor()
-        Dim Cell As ButtonEdit = All(Grid.View.GridControl).OfType(Of ButtonEdit)().Single()
+        Dim Cell As ButtonEdit = MainWindowHost.AllControls(Grid.View.GridControl).OfType(Of ButtonEdit)().Single()
 
         ' The user types into the text editor and saves it.
-        Dim Watch As New Timer With {.Interval = 200}
-        AddHandler Watch.Tick, Sub()
-                                   Dim Dialog = Application.OpenForms.OfType(Of TextEditor.FormMain)().FirstOrDefault()
-                                   If Dialog Is Nothing OrElse Not Dialog.Visible Then Return
-                                   Watch.Stop()
-                                   DirectCast(Dialog.Controls("gardevanCustomRTF"), RichTextBox).SelectedText = "Fresh bread"
-                                   DirectCast(Dialog.Controls("btnSave"), Button).PerformClick()
-                               End Sub
-        Watch.Start()
-        Cell.PerformClick(Cell.Properties.Buttons(0))
-        Watch.Stop()
+        MainWindowHost.Run(Sub() Cell.PerformClick(Cell.Properties.Buttons(0)),
+                           Sub(f)
+                               DirectCast(f.Controls("gardevanCustomRTF"), RichTextBox).SelectedText = "Fresh bread"
+                               DirectCast(f.Controls("btnSave"), Button).PerformClick()
+                           End Sub)
         Grid.View.PostEditor()
 
         ' The text saved in the editor's exchange file, in stored form (ESC replaced, markup escaped).
