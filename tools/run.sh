@@ -23,8 +23,8 @@ data=/usr/share/DormeTo/MXBusiness/MXBusiness
 mkdir -p "$data/MXAPI RunDir" "$data/Reports" "$data/Backups" "$HOME/Desktop"
 cp -n "$bin/ConnectionSettings.xml" "$bin/Log4NetConfig.xml" "$bin/MXS_Log4NetConfig.xml" "$data/"
 cp -rn "$bin/Drivers/MXAPI/RunDir/." "$data/MXAPI RunDir/"
-# the label designer's installed static tables
-mkdir -p "/usr/share/Gardevan Telbevio/Shared Data"
+# the label designer's installed static tables, and the text editor's exchange folder
+mkdir -p "/usr/share/Gardevan Telbevio/Shared Data" "/usr/share/Gardevan Telbevio/MXBusiness/MXBusiness"
 cp -n "$bin/Shared Data/static_tables.xml" "/usr/share/Gardevan Telbevio/Shared Data/"
 [ -f "$bin/ScaleUpgrader.jar" ] || sh "$root/stubs/java/build.sh" "$bin"
 cd "$bin"
