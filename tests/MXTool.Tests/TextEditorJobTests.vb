@@ -43,12 +43,20 @@ Public Class TextEditorJobTests
         Grid.View.ShowEditor()
         Dim Cell As ButtonEdit = MainWindowHost.AllControls(Grid.View.GridControl).OfType(Of ButtonEdit)().Single()
 
-        ' The user types into the text editor and saves it.
-        MainWindowHost.Run(Sub() Cell.PerformClick(Cell.Properties.Buttons(0)),
-                           Sub(f)
-                               DirectCast(f.Controls("gardevanCustomRTF"), RichTextBox).SelectedText = "Fresh bread"
-                               DirectCast(f.Controls("btnSave"), Button).PerformClick()
-                           End Sub)
+        ' The user types into the text editor and saves it. The editor opens over the first open form, which in the
+        ' program is the main window; these tests don't show it, so a modal form stands in for it.
+        Using Owner As New Form
+            AddHandler Owner.Shown, Sub()
+                                        MainWindowHost.Run(Sub() Cell.PerformClick(Cell.Properties.Buttons(0)),
+                                                           Sub(f)
+                                                               If f Is Owner Then Return
+                                                               DirectCast(f.Controls("gardevanCustomRTF"), RichTextBox).SelectedText = "Fresh bread"
+                                                               DirectCast(f.Controls("btnSave"), Button).PerformClick()
+                                                           End Sub, KeepOpen:=GetType(Form))
+                                        Owner.Close()
+                                    End Sub
+            Owner.ShowDialog()
+        End Using
         Grid.View.PostEditor()
 
         ' The text saved in the editor's exchange file, in stored form (ESC replaced, markup escaped).
