@@ -122,6 +122,14 @@ namespace DevExpress.XtraGrid
         {
             public GridDataView() { DoubleBuffered = true; }
             protected override void OnDataError(bool displayErrorDialogIfNoHandler, DataGridViewDataErrorEventArgs e) { e.ThrowException = false; }
+            /// <summary>Enter and Tab close the view's in-place editor, posting its value, before the grid moves on; a value the column can't hold keeps it open.</summary>
+            protected override bool ProcessDialogKey(Keys keyData)
+            {
+                var view = (Parent as GridControl)?.MainView as ColumnView;
+                var key = keyData & Keys.KeyCode;
+                if ((key == Keys.Enter || key == Keys.Tab) && view != null && view.IsEditing) { view.CloseEditor(); if (view.IsEditing) return true; }
+                return base.ProcessDialogKey(keyData);
+            }
         }
     }
 }

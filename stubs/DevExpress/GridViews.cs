@@ -211,6 +211,7 @@ namespace DevExpress.XtraGrid.Views.Base
             g.CellFormatting += OnCellFormatting;
             g.CurrentCellChanged += OnCurrentCellChanged;
             g.CellBeginEdit += OnCellBeginEdit;
+            g.KeyPress += OnGridKeyPress;
             g.CellValueChanged += OnGridCellValueChanged;
             g.CellDoubleClick += (s, e) => DoubleClick?.Invoke(this, EventArgs.Empty);
             g.CellClick += (s, e) => Click?.Invoke(this, EventArgs.Empty);
@@ -381,22 +382,34 @@ namespace DevExpress.XtraGrid.Views.Base
             FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(prev, now));
         }
 
-        /// <summary>Editing through a column's repository item: its editor is laid over the cell and writes back on leave.</summary>
+        /// <summary>Editing through the cell's repository item (the column's or the one handed for the row): its editor is laid over the cell and writes back on leave.</summary>
         private void OnCellBeginEdit(object sender, DataGridViewCellCancelEventArgs e)
         {
             var c = Grid.Columns[e.ColumnIndex].Tag as GridColumn;
             var showing = new CancelEventArgs();
             ShowingEditor?.Invoke(this, showing);
             if (showing.Cancel) { e.Cancel = true; return; }
-            if (c?.ColumnEdit == null || c.ColumnEdit is RepositoryItemCheckEdit) return;
+            var item = c == null ? null : EditorItem(e.RowIndex, c, true);
+            if (item == null || item is RepositoryItemCheckEdit) return;
             e.Cancel = true;
-            OpenEditor(e.RowIndex, c);
+            OpenEditor(e.RowIndex, c, item);
         }
-        private void OpenEditor(int row, GridColumn c)
+        /// <summary>The keystroke that opened the editor reaches the grid, not the editor: it is typed into the editor, replacing the cell's text.</summary>
+        private void OnGridKeyPress(object sender, KeyPressEventArgs e)
+        {
+            var box = (activeEditor as TextEdit)?.MaskBox;
+            if (box == null || e.Handled || char.IsControl(e.KeyChar)) return;
+            box.SelectAll();
+            var m = Message.Create(box.Handle, 0x0102 /* WM_CHAR */, (IntPtr)e.KeyChar, IntPtr.Zero);
+            typeof(Control).GetMethod("WndProc", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(box, new object[] { m });
+            e.Handled = true;
+        }
+        private void OpenEditor(int row, GridColumn c, RepositoryItem item)
         {
             CloseEditor();
+            if (activeEditor != null) return;
             var g = Grid;
-            var edit = (EditorItem(row, c, true) ?? c.ColumnEdit).CreateEditor();
+            var edit = item.CreateEditor();
             edit.InplaceType = DevExpress.XtraEditors.Controls.InplaceType.Grid;
             edit.EditValue = GetRowCellValue(row, c);
             edit.IsModified = false;
@@ -406,17 +419,20 @@ namespace DevExpress.XtraGrid.Views.Base
             g.Controls.Add(edit);
             edit.BringToFront();
             edit.Focus();
-            edit.KeyDown += (s, k) => { if (k.KeyCode == Keys.Enter && !c.ColumnEdit.IsNeededKey(k.KeyData)) { PostEditor(); CloseEditor(); g.Focus(); } else if (k.KeyCode == Keys.Escape) { HideEditor(); g.Focus(); } };
-            edit.Leave += (s, a) => { if (activeEditor == edit) { PostEditor(); CloseEditor(); } };
+            edit.KeyDown += (s, k) => { if (k.KeyCode == Keys.Enter && !item.IsNeededKey(k.KeyData)) CloseEditor(); else if (k.KeyCode == Keys.Escape) HideEditor(); };
+            edit.Leave += (s, a) => { if (activeEditor == edit) CloseEditor(); };
         }
         public void ShowEditor()
         {
             var g = Grid;
             if (g?.CurrentCell == null) return;
             var c = g.Columns[g.CurrentCell.ColumnIndex].Tag as GridColumn;
-            if (c?.ColumnEdit != null && !(c.ColumnEdit is RepositoryItemCheckEdit)) { var showing = new CancelEventArgs(); ShowingEditor?.Invoke(this, showing); if (!showing.Cancel) OpenEditor(g.CurrentCell.RowIndex, c); }
+            var item = c == null ? null : EditorItem(g.CurrentCell.RowIndex, c, true);
+            if (item != null && !(item is RepositoryItemCheckEdit)) { var showing = new CancelEventArgs(); ShowingEditor?.Invoke(this, showing); if (!showing.Cancel) OpenEditor(g.CurrentCell.RowIndex, c, item); }
             else g.BeginEdit(true);
         }
+        public bool IsEditing { get { return activeEditor != null; } }
+        /// <summary>Writes the editor's value, converted to the column's type; a value the column can't hold is not written: the editor keeps it with its error.</summary>
         public bool PostEditor()
         {
             if (activeEditor == null) { Grid?.EndEdit(); return true; }
@@ -424,17 +440,36 @@ namespace DevExpress.XtraGrid.Views.Base
             var v = new BaseContainerValidateEditorEventArgs(activeEditor.EditValue);
             ValidatingEditor?.Invoke(this, v);
             if (!v.Valid) { activeEditor.ErrorText = v.ErrorText ?? "Invalid value"; return false; }
-            SetRowCellValue(editorRow, editorColumn, v.Value);
+            object value = v.Value;
+            var type = Nullable.GetUnderlyingType(editorColumn.ColumnType) ?? editorColumn.ColumnType;
+            bool written;
+            try
+            {
+                if (value is string text && type != typeof(string) && type != typeof(object)) value = Convert.ChangeType(text, type, System.Globalization.CultureInfo.CurrentCulture);
+                written = WriteCell(editorRow, editorColumn.FieldName, value);
+            }
+            catch (Exception ex) when (ex is FormatException || ex is InvalidCastException || ex is OverflowException || ex is ArgumentException || ex is DataException)
+            {
+                activeEditor.ErrorText = ex.Message;
+                return false;
+            }
+            activeEditor.ErrorText = "";
+            if (written) CellWritten(editorRow, editorColumn, value);
             activeEditor.IsModified = false;
             return true;
         }
+        /// <summary>Posts the editor's value and closes it; an editor whose value could not be written stays open.</summary>
         public void CloseEditor()
         {
             if (activeEditor == null) { Grid?.EndEdit(); return; }
+            if (!PostEditor()) return;
             var e = activeEditor;
+            bool focused = e.ContainsFocus;
             activeEditor = null;
+            e.ErrorText = "";
             e.Parent?.Controls.Remove(e);
             e.Dispose();
+            if (focused) Grid.Focus();
         }
         public void HideEditor() { if (activeEditor != null) { activeEditor.IsModified = false; CloseEditor(); } else Grid?.CancelEdit(); }
         private void OnGridCellValueChanged(object sender, DataGridViewCellEventArgs e)
@@ -515,10 +550,18 @@ namespace DevExpress.XtraGrid.Views.Base
         public void SetRowCellValue(int rowHandle, string fieldName, object value) { SetRowCellValue(rowHandle, fieldName, value, Columns.ColumnByFieldName(fieldName)); }
         private void SetRowCellValue(int rowHandle, string fieldName, object value, GridColumn column)
         {
+            if (WriteCell(rowHandle, fieldName, value)) CellWritten(rowHandle, column, value);
+        }
+        private bool WriteCell(int rowHandle, string fieldName, object value)
+        {
             object row = GetRow(rowHandle);
-            if (row == null) return;
+            if (row == null) return false;
             if (row is DataRowView drv) drv[fieldName] = value ?? DBNull.Value;
             else { var p = TypeDescriptor.GetProperties(row).Find(fieldName, true); if (p != null && !p.IsReadOnly) p.SetValue(row, value == DBNull.Value ? null : value); }
+            return true;
+        }
+        private void CellWritten(int rowHandle, GridColumn column, object value)
+        {
             Grid.InvalidateRow(rowHandle);
             if (column != null) CellValueChanged?.Invoke(this, new CellValueChangedEventArgs(rowHandle, column, value));
         }

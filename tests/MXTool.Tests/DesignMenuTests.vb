@@ -120,6 +120,45 @@ Public Class DesignMenuTests
     End Sub
 
     <Fact>
+    Public Sub DepartmentEditorStoresWhatIsTypedIntoItsGrid()
+        ' The user types a new name over the department's and presses Enter, which moves on to the row added below.
+        Dim Name As String = m_DB.GetDepartmentTable().GetColumnLongName("DESC")
+        Dim Moved As Integer = -1
+        Click(m_Host.Main.BarButtonItem_DepartmentEditor, Sub(f)
+                                                               Press(f, "Add")
+                                                               Dim Grid = MainWindowHost.AllControls(f).OfType(Of Database_Editor.TableEditor).Single()
+                                                               Grid.View.FocusedRowHandle = 0
+                                                               Grid.View.FocusedColumn = Grid.View.Columns.ColumnByFieldName(Name)
+                                                               Grid.View.Focus()
+                                                               MainWindowHost.PressKeys(f, "Dairy", Keys.Enter)
+                                                               Moved = Grid.View.FocusedRowHandle
+                                                           End Sub)
+        NoMessages()
+        Assert.Equal("Dairy", m_DB.GetDepartmentTable().Rows(0)(Name))
+        Assert.Equal(1, Moved)
+    End Sub
+
+    <Fact>
+    Public Sub TaxRateEditorKeepsAnEmptiedTaxIdInItsEditor()
+        ' The user empties the added rate's Tax ID and presses Enter: a value the column can't hold is not stored, the cell stays in its editor with the error.
+        Dim Id As String = m_DB.GetTaxRateTable().GetColumnLongName("TXID")
+        Dim Editing As Boolean, Failure As String = ""
+        Click(m_Host.Main.BarButtonItem_TaxRateEditor, Sub(f)
+                                                            Press(f, "Add")
+                                                            Dim Grid = MainWindowHost.AllControls(f).OfType(Of Database_Editor.TableEditor).Single()
+                                                            Grid.View.FocusedColumn = Grid.View.Columns.ColumnByFieldName(Id)
+                                                            Grid.View.Focus()
+                                                            MainWindowHost.PressKeys(f, Keys.F2, Keys.End, Keys.Back, Keys.Enter)
+                                                            Editing = Grid.View.IsEditing
+                                                            Failure = MainWindowHost.AllControls(Grid).OfType(Of DevExpress.XtraEditors.BaseEdit).Single().ErrorText
+                                                        End Sub)
+        NoMessages()
+        Assert.True(Editing)
+        Assert.NotEqual("", Failure)
+        Assert.Equal(1L, CLng(m_DB.GetTaxRateTable().Rows(0)(Id)))
+    End Sub
+
+    <Fact>
     Public Sub KeyboardDesignIsCreatedAndManaged()
         Dim Main = m_Host.Main
         ' Create: the drop-down lists the keyboard capabilities; one click names the design and

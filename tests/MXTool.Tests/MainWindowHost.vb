@@ -95,6 +95,29 @@ Public Class MainWindowHost
         Next
     End Function
 
+    ''' <summary>
+    ''' Presses the keys (a Keys value, or a string typed character by character) on the form's focused control as
+    ''' Mono's message loop hands a key on: WM_KEYDOWN through PreProcessMessage (command and dialog keys first),
+    ''' then to the control, and the key's character (a typed one, or Backspace, Tab, Enter, Escape) after it to the same
+    ''' control, as TranslateMessage posts it.
+    ''' (Under Xvfb without a window manager no form is active, so SendKeys has no window to send to.)
+    ''' </summary>
+    Public Shared Sub PressKeys(ByVal Form As Form, ParamArray Strokes() As Object)
+        Dim WndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each Stroke As Object In Strokes
+            Dim Presses = If(TypeOf Stroke Is String, CStr(Stroke).Select(Function(c) (CType(AscW(Char.ToUpperInvariant(c)), Keys), c)), {(CType(Stroke, Keys), If({Keys.Back, Keys.Tab, Keys.Enter, Keys.Escape}.Contains(CType(Stroke, Keys)), ChrW(CInt(Stroke)), ChrW(0)))})
+            For Each Press In Presses
+                Dim Target As Control = AllControls(Form).First(Function(c) c.Focused)
+                Dim Down As Message = Message.Create(Target.Handle, &H100, CType(Press.Item1, IntPtr), IntPtr.Zero)
+                If Not Target.PreProcessMessage(Down) Then
+                    WndProc.Invoke(Target, {Down})
+                    If Press.Item2 <> ChrW(0) Then WndProc.Invoke(Target, {Message.Create(Target.Handle, &H102, New IntPtr(AscW(Press.Item2)), IntPtr.Zero)})
+                End If
+                Application.DoEvents()
+            Next
+        Next
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Main.Dispose()
         SQLCEDatabaseFunctions.Destroy()
