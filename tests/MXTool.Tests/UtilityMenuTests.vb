@@ -386,9 +386,13 @@ Public Class UtilityMenuTests
         Dim Seen As List(Of Form) = Click(m_Main.BarButtonItem_About,
             Function(f)
                 If TypeOf f Is DialogAbout Then
-                    ' The Activate button of the focused licence row (the product's).
+                    ' The user clicks the focused licence row's (the product's) Activate cell, then the button its editor shows.
                     Later(Sub()
-                              GetType(DialogAbout).GetMethod("RepositoryItemButtonEdit_Activate_ButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, Nothing})
+                              Dim Grid = Controls(Of DevExpress.XtraGrid.GridControl)(f).Single()
+                              Dim View = DirectCast(Grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                              View.FocusedColumn = View.Columns.ColumnByFieldName("Activate")
+                              View.ShowEditor()
+                              Controls(Of Button)(Grid).Single().PerformClick()
                               f.DialogResult = DialogResult.OK
                           End Sub)
                     Return DialogResult.None
