@@ -105,6 +105,9 @@ Public Class PeerManagement
         For Each Peer As KeyValuePair(Of String, String) In m_Peers
             Peers.Add(Peer.Key & STR_SEPARATOR & Peer.Value)
         Next
+        ' The Change Data folder held the LocalDB change file the installation made; the change data is now a
+        ' catalog, so the folder is made here on the first write.
+        Directory.CreateDirectory(Path.GetDirectoryName(m_PeerFilename))
         ' WriteAllLines replaces the entire file with the in-memory list.
         File.WriteAllLines(m_PeerFilename, Peers.ToArray)
     End Sub

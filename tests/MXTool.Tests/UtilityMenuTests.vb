@@ -204,8 +204,6 @@ Public Class UtilityMenuTests
     <Fact>
     Public Sub PeerDataJobsWorkOnTheKnownPeers()
         Dim PeersFile As String = Path.Combine(GalleNix.IniFile.GetAppDataFolderWithoutInstanceName(), "Change Data", "Peers15.txt")
-        ' The folder the installation makes (no job of the program creates it).
-        Directory.CreateDirectory(Path.GetDirectoryName(PeersFile))
         PeerManagement.RegisterAsPeer()
         File.AppendAllLines(PeersFile, {"UTILITY|Utility test peer"})
         MXSettings.App_IsPeer = True
