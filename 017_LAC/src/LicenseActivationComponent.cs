@@ -104,7 +104,7 @@ namespace LAC
 
         public LicenseActivationComponent()
 		{			
-			if(this.m_langManager.LoadLanguageFile("Language\\LAC_Language.xml").Success)
+			if(this.m_langManager.LoadLanguageFile(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location), "Language", "LAC_Language.xml")).Success)
             {
                 this.m_langManager.SetLanguage("English");
             }
