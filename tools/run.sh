@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
 # Starts one of MXBusiness's programs from bin/ (build first: bash tools/test.sh or dotnet build MXBusiness.sln)
-# with what it needs: Xvfb when there is no DISPLAY, the SQL Server stand-in on 127.0.0.1:14330, the connection
-# settings and the scale driver's run folder in the program's data folder, and the Java stand-in's jar.
+# with what it needs: Xvfb and a window manager (openbox) when there is no DISPLAY, the SQL Server stand-in on
+# 127.0.0.1:14330, the connection settings and the scale driver's run folder in the program's data folder, and the
+# Java stand-in's jar.
 # Usage: bash tools/run.sh MXBusiness.exe | Splash.exe | HotFix0001.exe | import.exe ARGS | MXScheduler.exe
 set -euo pipefail
 root=$(cd "$(dirname "$0")/.." && pwd)
@@ -12,6 +13,8 @@ if [ -z "${DISPLAY:-}" ]; then
   Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
   export DISPLAY=:$n
   for _ in $(seq 50); do [ -S /tmp/.X11-unix/X$n ] && break; sleep 0.1; done
+  # a window manager: X raises Form.Activated (the licence wizard's check starts from it) only under one
+  openbox >/dev/null 2>&1 &
 fi
 if ! (exec 3<>/dev/tcp/127.0.0.1/14330) 2>/dev/null; then
   (cd "$bin" && nohup mono SqlServer.exe 14330 "$bin/SqlServerData" >/dev/null 2>&1 &)

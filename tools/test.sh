@@ -1,11 +1,12 @@
 #!/usr/bin/env bash
 # Builds every part of MXBusiness and runs all tests, on a clean checkout.
-# Installs what it needs (Debian's mono-complete, xvfb, a JDK) when missing and starts Xvfb.
+# Installs what it needs (Debian's mono-complete, xvfb, openbox for tools/run.sh, a JDK) when missing and starts Xvfb.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 need=()
 command -v mono >/dev/null || need+=(mono-complete)
 command -v Xvfb >/dev/null || need+=(xvfb)
+command -v openbox >/dev/null || need+=(openbox)
 command -v javac >/dev/null || need+=(default-jdk-headless)
 command -v gcc >/dev/null || need+=(gcc)
 [ -f /usr/share/java/log4j-over-slf4j.jar ] || need+=(libslf4j-java)

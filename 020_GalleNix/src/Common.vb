@@ -333,6 +333,9 @@ Public Class Common
 
                 DialogWindow.Invoke(cb, DialogWindow, Visible)
             Else
+                ' X shows a transparent window only under a compositor, where it still takes the clicks: a modeless
+                ' window is hidden. A modal one stays shown (hiding it would end its ShowDialog).
+                If Not DialogWindow.Modal Then DialogWindow.Visible = Visible
                 If (Visible) Then
                     DialogWindow.Opacity = 255
                 Else

@@ -1,3 +1,5 @@
+Imports System.Windows.Forms
+Imports DormeTo.Utilities.Language
 Imports GalleNix
 Imports Xunit
 
@@ -14,6 +16,50 @@ Public Class GalleNixTests
         Assert.Equal(LicenseTypeEnum.Unlicensed, GlobalLicenseDetails.LicenseType)
         Assert.False(CBool(GlobalLicenseDetails.IsMXBusinessLicense()))
         Assert.Throws(Of InvalidLicenseException)(Function() License.ValidateCapacity(0, 1))
+    End Sub
+
+    <Fact>
+    Public Sub WithNoLicenceTheCheckOpensTheLicenceWizardInItsLanguage()
+        Dim Wizard As Form = Nothing
+        Dim Watch As New Timer With {.Interval = 300}
+        AddHandler Watch.Tick, Sub()
+                                   Wizard = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
+                                   If Wizard IsNot Nothing Then Watch.Stop() : Wizard.Close()
+                               End Sub
+        Watch.Start()
+        Dim Details As LicenseDetailsObject = License.CheckLicense2(True, 47, License.COMPONENT_GENERIC_STR, False)
+        Watch.Dispose()
+        Assert.Equal(LicenseTypeEnum.None, CType(Details.LicenseType, LicenseTypeEnum))
+        Assert.Equal("MXBusiness Pro Licence Activation", Wizard.Text)
+        ' The wizard's texts come from Language\LAC_Language.xml beside it.
+        Assert.Equal("English", LanguageManagerCollection.GetCreateLanguageManager("LAC").CurrentLanguage?.Name)
+    End Sub
+
+    <Fact>
+    Public Sub SetDialogVisibilityHidesAModelessWaitWindowAndKeepsAModalOneInItsDialog()
+        ' The start's wait window is modeless: hidden, it can't cover (and take the clicks of) the dialogs shown meanwhile.
+        Using Wait As New DialogPleaseWait
+            Wait.Show()
+            Common.SetDialogVisibility(Wait, False)
+            Assert.False(Wait.Visible)
+            Common.SetDialogVisibility(Wait, True)
+            Assert.True(Wait.Visible)
+        End Using
+        ' A job's modal wait window stays shown (hiding it would end its ShowDialog before the job ends).
+        Dim StillShown As Boolean
+        Using Wait As New DialogPleaseWait
+            Dim Watch As New Timer With {.Interval = 200}
+            AddHandler Watch.Tick, Sub()
+                                       Watch.Stop()
+                                       Common.SetDialogVisibility(Wait, False)
+                                       StillShown = Wait.Visible
+                                       Common.CloseDialog(Wait)
+                                   End Sub
+            Watch.Start()
+            Wait.ShowDialog(Nothing)
+            Watch.Dispose()
+        End Using
+        Assert.True(StillShown)
     End Sub
 
     <Fact>

@@ -51,6 +51,8 @@ Namespace My
             Driver_Adapter.Driver.Init()
 
             SetFormSplashCaption("Checking licence")
+            ' The checks show the licence wizard when there is no licence: the topmost wait window goes out of its way.
+            GalleNix.Common.SetDialogVisibility(Form_Splash, False)
             Dim Version As String = System.Windows.Forms.Application.ProductVersion
             Dim Licence As LicenseDetailsObject = GalleNix.License.CheckLicense2(True, 47, Version, True)
             If Licence.LicenseType = LicenseTypeEnum.None Then Licence = GalleNix.License.CheckLicense2(True, 41, Version, True)
@@ -62,6 +64,7 @@ Namespace My
                     My.Settings.Save()
                 End Using
             End If
+            GalleNix.Common.SetDialogVisibility(Form_Splash, True)
 
             ' The program has no log-in dialog: the administrator is the user, as in the scheduler.
             LoggedInUserRights.Init(SQLCEDatabaseFunctions.DB1Context.USERs.Where(Function(u) u.ID = "admin").FirstOrDefault())
