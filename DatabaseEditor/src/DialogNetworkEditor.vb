@@ -160,8 +160,17 @@ Partial Public Class DialogNetworkEditor
     End Sub
 
     Private Sub Save_Click(sender As Object, e As EventArgs)
-        If TypeOf m_Tree.SelectedNode?.Tag Is NetworkScale Then
-            SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(SelectedScale(), False, Common.DB)
+        Dim NS As NetworkScale = SelectedScale()
+        ' AddOrUpdateNetworkScale finds scales by serial number, which a scale entered here has not
+        ' (until the scale is asked for it): such a scale's own row takes its edits.
+        Dim Row = If(NS Is Nothing, Nothing, SQLCEDatabaseFunctions.DB1Context.SCALEs.FirstOrDefault(Function(s) s.MID = NS.InternalMachineID AndAlso s.NETID = NS.NetworkID AndAlso s.SERIAL_NUMBER Is Nothing))
+        If Row IsNot Nothing Then
+            Row.DESC = NS.ScaleDescription
+            Row.IPAD = NS.ScaleAddress
+            Row.PORT = NS.ScalePort
+            SQLCEDatabaseFunctions.DB1Context.SaveChanges()
+        ElseIf NS IsNot Nothing Then
+            SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(NS, False, Common.DB)
         ElseIf TypeOf m_Tree.SelectedNode?.Tag Is StoreObject Then
             SQLCEDatabaseFunctions.AddUpdateStore(CType(m_Tree.SelectedNode.Tag, StoreObject))
         End If

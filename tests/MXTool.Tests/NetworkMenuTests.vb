@@ -95,6 +95,24 @@ Public Class NetworkMenuTests
     End Sub
 
     <Fact>
+    Public Sub NetworkCentreSavesAnEditedScaleAsThatScale()
+        Click(m_Host.Main.BarButtonItem_Network,
+              Sub(f)
+                  Press(f, "Add Scale")
+                  Dim Node As TreeNode = CType(f, Database_Editor.DialogNetworkEditor).Nodes("0").Nodes(0).Nodes(0)
+                  Node.TreeView.SelectedNode = Node
+                  With CType(Node.Tag, NetworkScale)
+                      .ScaleDescription = "Butcher"
+                      .ScaleAddress = "127.0.0.2"
+                      .ScalePort = 3002
+                  End With
+                  Press(f, "Save")
+              End Sub)
+        Dim Scale As NetworkScale = SQLCEDatabaseFunctions.GetNetworkScales(False, False).Single()
+        Assert.Equal({"Butcher", "127.0.0.2:3002"}, {Scale.ScaleDescription, Scale.ScaleAddressWithPort})
+    End Sub
+
+    <Fact>
     Public Sub BandManagementSavesTheStores()
         AddStoreAndScale()
         Click(m_Host.Main.BarButtonItem_BandManagement,
