@@ -29,14 +29,21 @@ Public Class DialogEditUser
         Controls.Add(Layout)
         AcceptButton = Button_OK
         CancelButton = Button_Cancel
-        AddHandler Button_OK.Click, AddressOf Save
+        AddHandler FormClosing, AddressOf Save
         m_ID.Text = m_User.ID
         m_ID.ReadOnly = m_User.EntityState <> EntityState.Detached
         m_Name.Text = m_User.NAME
         m_Password.Text = m_User.PASSWORD
     End Sub
 
-    Private Sub Save(sender As Object, e As EventArgs)
+    ''' <summary>On OK: a new user without an ID is refused (the dialog stays open), else the user is saved.</summary>
+    Private Sub Save(sender As Object, e As FormClosingEventArgs)
+        If DialogResult <> DialogResult.OK Then Exit Sub
+        If String.IsNullOrWhiteSpace(m_ID.Text) Then
+            GalleNix.ABMessageBox.Show("A user ID must be specified", "Invalid user ID", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            e.Cancel = True
+            Exit Sub
+        End If
         m_User.NAME = m_Name.Text
         m_User.PASSWORD = m_Password.Text
         If m_User.EntityState = EntityState.Detached Then

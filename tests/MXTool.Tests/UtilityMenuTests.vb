@@ -155,6 +155,30 @@ Public Class UtilityMenuTests
     End Sub
 
     <Fact>
+    Public Sub UsersRefusesAnEmptyUserID()
+        Dim Visits As Integer = 0
+        Dim Seen As List(Of Form) = Click(m_Main.BarButtonItem_User,
+            Function(f)
+                If TypeOf f Is DialogUserEditor Then
+                    Later(Sub()
+                              Controls(Of Button)(f).Single(Function(b) b.Text = "Add").PerformClick()
+                              f.DialogResult = DialogResult.OK
+                          End Sub)
+                    Return DialogResult.None
+                ElseIf TypeOf f Is DialogEditUser Then
+                    ' OK with the ID left empty, then (the refusal answered) Cancel.
+                    Visits += 1
+                    If Visits > 1 Then Return DialogResult.Cancel
+                    ClickLater(Controls(Of Button)(f).Single(Function(b) b.Text = "OK"))
+                    Return DialogResult.Retry
+                End If
+                Return DialogResult.OK
+            End Function)
+        Assert.Equal("A user ID must be specified", Message(Seen.Single(Function(f) f.Text = "Invalid user ID")))
+        Assert.Empty(SQLCEDatabaseFunctions.DB1Context.ObjectStateManager.GetObjectStateEntries(EntityState.Added))
+    End Sub
+
+    <Fact>
     Public Sub UsersAddsAUser()
         Click(m_Main.BarButtonItem_User,
             Function(f)
