@@ -101,8 +101,8 @@ Public Class KeyboardDesignFile
         PopulateUploadedDesign()
     End Sub
 
-    Public Sub New(containingProject As Project, Filename As String)
-        MyBase.New(containingProject, ICapabilityFile.CapabilityType.Keyboard, Filename, True)
+    Public Sub New(containingProject As Project, Filename As String, Optional updateDesignInDatabase As Boolean = True)
+        MyBase.New(containingProject, ICapabilityFile.CapabilityType.Keyboard, Filename, updateDesignInDatabase)
 
         Dim ns As XNamespace = ""
         Dim name_menu As XName = ns.GetName("menu")

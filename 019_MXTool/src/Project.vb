@@ -919,7 +919,8 @@ Public Class Project
 
             Select Case DesignType
                 Case ICapabilityFile.CapabilityType.Keyboard
-                    NewDesign = New KeyboardDesignFile(Me, NewDesignFile)
+                    ' The copied file still holds the source's ID: its row is written on Save, under the new ID.
+                    NewDesign = New KeyboardDesignFile(Me, NewDesignFile, False)
                     DesignList = m_KeyboardDesigns
 
                 Case ICapabilityFile.CapabilityType.Label

@@ -170,12 +170,16 @@ Public Class DesignMenuTests
         Assert.True(File.Exists(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Keyboards/Deli.kbd")))
         Assert.Equal({"Deli"}, m_Project.KeyboardDesigns.Select(Function(d) d.Name))
 
-        ' Manage: the design manager lists it; Copy makes a second design file.
+        ' Manage: the design manager lists it; Copy makes a second design file, the source's Keyboard Designs row left as it was.
+        Dim Designs As MXTable = m_DB.GetKeyboardDesignTable()
+        Dim SourceFile = Function() Designs.Select(String.Format("[{0}] = {1}", Designs.GetColumnLongName("KID"), m_Project.KeyboardDesigns(0).ID)).Single()(Designs.GetColumnLongName("CLOB"))
+        Assert.Equal("Deli.kbd", SourceFile())
         Click(Main.BarButtonItem_ManageKDE)
         Dim Manager = Document(Of MXTool.FormDesignManagement)()
         ClickThumbnail(MainWindowHost.AllControls(Manager).OfType(Of GalleNix.Thumbnail).Single())
         Click(Manager.BarButtonItem_Copy, NameDesign("Deli 2"))
         Assert.True(File.Exists(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Keyboards/Deli 2.kbd")))
+        Assert.Equal("Deli.kbd", SourceFile())
         Assert.Equal(2, MainWindowHost.AllControls(Manager).OfType(Of GalleNix.Thumbnail).Count())
 
         ' Delete asks for confirmation (a panel in the manager, the main window being unseen here), then marks every selected design deleted; Undelete takes it back.
