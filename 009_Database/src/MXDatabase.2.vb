@@ -158,11 +158,11 @@ Partial Public Class MXDatabase
         End With
         For Each table As MXTable In Tables
             For Each col As MXColumn In table.Columns
-                ' This first pass drops any parent name that matches no table's translated name.
+                ' This first pass drops any parent name that matches no table's translated name or short name.
                 ' For example, "Media, Foo" with no table called Foo becomes "Media".
                 If IsNothing(col.ParentTable) Then Continue For
                 For Each parent As String In col.ParentTable.Split(","c)
-                    Dim parentTable = Tables.Cast(Of MXTable).Where(Function(tabl) tabl.TableNameTranslated = parent.Trim()).Select(Function(m) m).FirstOrDefault
+                    Dim parentTable = Tables.Cast(Of MXTable).Where(Function(tabl) tabl.TableNameTranslated = parent.Trim() OrElse tabl.ShortName = parent.Trim()).Select(Function(m) m).FirstOrDefault
                     If IsNothing(parentTable) Then col.ParentTable = col.ParentTable.Replace(parent, "").Trim(","c)
                 Next parent
             Next col

@@ -5,6 +5,12 @@ Imports Xunit
 
 ''' <summary>The docked editors of the data menu, over a project database built from the XM SERIES capability.</summary>
 Public Class EditorWindowTests
+    Implements IClassFixture(Of SqlServerFixture)
+
+    ''' <summary>The user the program's start logs in: the editors' lookups ask for that user's rights.</summary>
+    Public Sub New()
+        LoggedInUserRights.Init(SQLCEDatabaseFunctions.DB1Context.USERs.Where(Function(u) u.ID = "admin").FirstOrDefault())
+    End Sub
 
     <Fact>
     Public Sub ProductEditorAddsEditsDeletesAndSavesProductsThenNotifies()

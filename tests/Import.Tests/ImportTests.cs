@@ -44,7 +44,9 @@ public class ImportTests : IDisposable
 
     Directory.CreateDirectory(Path.Combine(projectFolder, "Data", "Database"));
     Directory.CreateDirectory(files);
-    new MXDatabase(Path.Combine(projectFolder, "Data", "Database", "Database.xml"), false, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Scales", "Capabilities", "Database", "XM SERIES.xml"), false).Save(false);
+    var db = new MXDatabase(Path.Combine(projectFolder, "Data", "Database", "Database.xml"), false, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Scales", "Capabilities", "Database", "XM SERIES.xml"), false);
+    db.GetDepartmentTable().AddRecord(new Dictionary<string, object> { { "DID", 1 }, { "DESC", "Fruit" } });
+    db.Save(false);
   }
 
   public void Dispose()
@@ -81,11 +83,11 @@ public class ImportTests : IDisposable
     return path;
   }
 
-  private System.Data.DataRow Product(string plu, bool importChanges = false)
+  private System.Data.DataRow Product(string plu, bool importChanges = false, string department = "1")
   {
     var db = new MXDatabase(Path.Combine(projectFolder, "Data", "Database", "Database.xml"), false, projectFolder);
     if (importChanges) ChangeDataManagement.ImportChanges(ref db, true);
-    return db.GetProductTable().FindRow(new Dictionary<string, string> { { "Department ID", "1" }, { "PLU Number", plu } });
+    return db.GetProductTable().FindRow(new Dictionary<string, string> { { "Department ID", department }, { "PLU Number", plu } });
   }
 
   [Fact]
@@ -118,5 +120,9 @@ public class ImportTests : IDisposable
     Assert.Equal(2L, Convert.ToInt64(Product("10")["_CF"]));
 
     Assert.Equal(5, Import("-d", "-f", Path.Combine(files, "missing.1")));
+
+    // A product of a department the project does not have is skipped.
+    Import("-d", "-f", File("plums.1", "DID,PLU,DESC,P1\n9,12,Plums,90\n"));
+    Assert.Null(Product("12", department: "9"));
   }
 }

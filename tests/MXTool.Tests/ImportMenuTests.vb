@@ -27,6 +27,9 @@ Public Class ImportMenuTests
         m_Project = MXTool.Globals.ScaleProjects.Create("Import " & Guid.NewGuid().ToString("N"), "XM Series", "9.1.0.0", False, "Customer", False, "Category")
         MXTool.Globals.CurrentProject = m_Project
         m_Project.Open(False)
+        ' The department of the imported product, saved where import.exe reads the project.
+        m_Project.Database.GetDepartmentTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"DESC", "Fruit"}})
+        m_Project.Database.Save(False)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
