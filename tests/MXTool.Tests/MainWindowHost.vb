@@ -18,6 +18,11 @@ Public Class MainWindowHost
     Public ReadOnly Main As MXTool.FormMain
 
     Public Sub New()
+        ' The addresses the program reads once from its appSettings (scale scan, scale driver) are read
+        ' from this host's as from MXBusiness.exe.config, before the databases open: under Mono the test
+        ' domain's configuration no longer holds them after that.
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(Asset_Scanner.ScaleScannerBase).TypeHandle)
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(Driver_Adapter.Driver).TypeHandle)
         Dim Probe As New TcpListener(IPAddress.Loopback, 0)
         Probe.Start()
         Dim Port As Integer = CType(Probe.LocalEndpoint, IPEndPoint).Port

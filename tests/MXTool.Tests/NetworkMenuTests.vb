@@ -135,6 +135,21 @@ Public Class NetworkMenuTests
     End Sub
 
     <Fact>
+    Public Sub NetworkCentreDetectWithNoRangeFindsTheScaleOnThisMachine()
+        Using StandIn As Process = Process.Start(New ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ScaleStandIn.exe"), "DELI 7.9.0 A1") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Try
+                StandIn.StandardOutput.ReadLine() ' listening
+                ' Detect in the Network Centre, then Detect with no range in the dialog it opens.
+                Click(m_Host.Main.BarButtonItem_Network, Sub(f) Later(f, Sub() Press(f, "Detect")))
+            Finally
+                StandIn.Kill()
+            End Try
+        End Using
+        Dim Scale As NetworkScale = SQLCEDatabaseFunctions.GetNetworkScales(False, False).First()
+        Assert.Equal({"127.0.0.1", "7.9.0.0"}, {Scale.ScaleAddress, Scale.NetworkVersion})
+    End Sub
+
+    <Fact>
     Public Sub AssetInformationListsTheScales()
         AddStoreAndScale()
         Dim Listed As List(Of NetworkScale) = Nothing
@@ -150,14 +165,16 @@ Public Class NetworkMenuTests
             SQLCEDatabaseFunctions.DeleteRole("Network " & Item.Name)
         Next
     End Sub
-    ''' <summary>What the installation and the start provide for the scale driver (mx-api stand-in): its run folders, address and free ports.</summary>
+    Private Shared m_DriverStarted As Boolean
+
+    ''' <summary>What the installation and the start provide for the scale driver (mx-api stand-in): its run folders and free ports (its address is the MXAPIAddress setting).</summary>
     Private Shared Sub StartDriver()
-        If Driver_Adapter.Driver.DriverAddress = "127.0.0.1" Then Exit Sub
+        If m_DriverStarted Then Exit Sub
+        m_DriverStarted = True
         Directory.CreateDirectory(Driver_Adapter.Driver.RunDirFileDirectory)
         For Each RunFile As String In Directory.GetFiles(Path.Combine(MXTool.Globals.ApplicationLocation, "Drivers", "MXAPI", "RunDir"))
             File.Copy(RunFile, Path.Combine(Driver_Adapter.Driver.RunDirFileDirectory, Path.GetFileName(RunFile)), True)
         Next
-        Driver_Adapter.Driver.DriverAddress = "127.0.0.1"
         Dim Probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         Probe.Start()
         MXSettings.Comms_PortNumberStart = CType(Probe.LocalEndpoint, Net.IPEndPoint).Port
