@@ -335,13 +335,13 @@ Public Class DialogAbout
             ImageListBoxControl_Components.Items.Add(New ImageListBoxItem($"{l_Info.InternalName} - {l_Info.FileVersion}", 0))
 
             ' Add MXAPI
-            l_Info = FileVersionInfo.GetVersionInfo(ApplicationLocation & "\drivers\MXAPI\mx-api.exe")
+            l_Info = FileVersionInfo.GetVersionInfo(ApplicationLocation & "\Drivers\MXAPI\mx-api.exe")
             ' The licence path passed here is what the double-click handler reads from Tag. Items
             ' added without a path ignore double clicks.
             ImageListBoxControl_Components.Items.Add(New ImageListBoxItem($"{l_Info.InternalName} - {l_Info.FileVersion} (Double click to view license)", "", 0, ApplicationLocation & "\MXAPI License.txt"))
 
             ' Add MXRemoteControl
-            l_Info = FileVersionInfo.GetVersionInfo(ApplicationLocation & "\drivers\Remote Control\RCDIDriver.dll")
+            l_Info = FileVersionInfo.GetVersionInfo(ApplicationLocation & "\Drivers\Remote Control\RCDIDriver.dll")
             ImageListBoxControl_Components.Items.Add(New ImageListBoxItem($"{l_Info.InternalName} - {l_Info.FileVersion}", 0))
             ' Add MXRemoteControlDrivers
             l_Info = FileVersionInfo.GetVersionInfo(ApplicationLocation & "\drivers\Remote Control\Remote Control Drivers\DalsaRia.dll")

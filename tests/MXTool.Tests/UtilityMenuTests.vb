@@ -405,9 +405,11 @@ Public Class UtilityMenuTests
 
     <Fact>
     Public Sub AboutActivationIsRefusedByTheLicence()
+        Dim Components As String() = Nothing
         Dim Seen As List(Of Form) = Click(m_Main.BarButtonItem_About,
             Function(f)
                 If TypeOf f Is DialogAbout Then
+                    Components = CType(f, DialogAbout).ImageListBoxControl_Components.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()
                     ' The user clicks the focused licence row's (the product's) Activate cell, then the button its editor shows.
                     Later(Sub()
                               Dim Grid = Controls(Of DevExpress.XtraGrid.GridControl)(f).Single()
@@ -423,6 +425,8 @@ Public Class UtilityMenuTests
             End Function)
         Assert.IsType(Of DialogAbout)(Seen.First(Function(f) Not TypeOf f Is GalleNix.DialogException))
         Assert.Equal("No change in license detected", Message(Seen.Last()))
+        ' The scale driver in Drivers\MXAPI is listed.
+        Assert.Contains(Components, Function(c) c.StartsWith("mx-api.exe - "))
     End Sub
 
     <Fact>
