@@ -202,21 +202,8 @@ Public Class MXSchedulerWSInterface
     ''' slow reply holds that thread up to the send timeout.
     ''' </summary>
     Private Shared Function CheckSchedulerStatus() As String
-        ' The pipe address includes the instance name, so each instance talks to its own
-        ' scheduler.
-        Dim ServiceBaseURI = String.Format("http://localhost:8731/MXScheduler/{0}", IniFile.GetLongInstanceName)
-        Dim ServiceProxy As IMXSchedulerIPC
+        Dim ServiceProxy As IMXSchedulerIPC = SchedulerProxy()
         Dim StatusMessage As String = ""
-
-        'Create an endpoint for the service in question, which uses the NetNamedPipeBinding
-        Dim Binding As New BasicHttpBinding()
-        'Set the timeouts to 8 hours
-        Binding.SendTimeout = New TimeSpan(8, 0, 0)
-        Binding.ReceiveTimeout = New TimeSpan(8, 0, 0)
-        Dim endpoint_address As New EndpointAddress(ServiceBaseURI)
-
-        'Create a proxy used to manage the connection used to read exceptions from the service
-        ServiceProxy = ChannelFactory(Of IMXSchedulerIPC).CreateChannel(Binding, endpoint_address)
 
         Try
             'Get a status object from the server
@@ -239,6 +226,25 @@ Public Class MXSchedulerWSInterface
         Return StatusMessage
     End Function
 
+    ''' <summary>
+    ''' A client of the scheduler's IMXSchedulerIPC service.
+    ''' </summary>
+    Private Shared Function SchedulerProxy() As IMXSchedulerIPC
+        ' The pipe address includes the instance name, so each instance talks to its own
+        ' scheduler.
+        Dim ServiceBaseURI = String.Format("http://localhost:8731/MXScheduler/{0}", IniFile.GetLongInstanceName)
+
+        'Create an endpoint for the service in question, which uses the NetNamedPipeBinding
+        Dim Binding As New BasicHttpBinding()
+        'Set the timeouts to 8 hours
+        Binding.SendTimeout = New TimeSpan(8, 0, 0)
+        Binding.ReceiveTimeout = New TimeSpan(8, 0, 0)
+        Dim endpoint_address As New EndpointAddress(ServiceBaseURI)
+
+        'Create a proxy used to manage the connection used to read exceptions from the service
+        Return ChannelFactory(Of IMXSchedulerIPC).CreateChannel(Binding, endpoint_address)
+    End Function
+
     Public Shared Sub ExecuteTask(TaskID As Long)
         m_Logger.Debug("Attempting to execute task with ID " & TaskID)
 
@@ -249,7 +255,8 @@ Public Class MXSchedulerWSInterface
             If Monitor.TryEnter(m_ExecuteTaskLock, 0) Then
 
                 Try
-
+                    ' Asks the running scheduler to start the task.
+                    SchedulerProxy().StartTask(CInt(TaskID))
                 Finally
                     Monitor.Exit(m_ExecuteTaskLock)
                 End Try

@@ -149,6 +149,42 @@ Public Class NetworkMenuTests
         Assert.Equal({"127.0.0.1", "7.9.0.0"}, {Scale.ScaleAddress, Scale.NetworkVersion})
     End Sub
 
+    ''' <summary>The scheduler's IPC service (at 021's address and binding), keeping the tasks it is asked to start.</summary>
+    <System.ServiceModel.ServiceBehavior(InstanceContextMode:=System.ServiceModel.InstanceContextMode.Single, UseSynchronizationContext:=False)>
+    Private Class Scheduler
+        Implements GalleNix.IMXSchedulerIPC
+        Public ReadOnly Started As New List(Of Integer)
+        Public Function IsBusy() As GalleNix.IsBusy Implements GalleNix.IMXSchedulerIPC.IsBusy
+            Return New GalleNix.IsBusy()
+        End Function
+        Public Sub StartTask(taskId As Integer) Implements GalleNix.IMXSchedulerIPC.StartTask
+            Started.Add(taskId)
+        End Sub
+        Public Function SendChanges() As Boolean? Implements GalleNix.IMXSchedulerIPC.SendChanges
+            Return True
+        End Function
+        Public Sub AcceptChangesAndSave() Implements GalleNix.IMXSchedulerIPC.AcceptChangesAndSave
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub ExecuteScheduledTaskAsksTheSchedulerToStartIt()
+        Click(m_Host.Main.BarButtonItem_ScheduledTaskManager, Sub(f) Press(f, "Add"))
+        Dim Task As SCHEDULED_TASKS = SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS.OrderByDescending(Function(t) t.ID).First()
+        ' FormMain's Load fills Utilities > Execute Scheduled Tasks with the tasks.
+        GetType(MXTool.FormMain).GetMethod("SetupScheduledTasksOnMenu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m_Host.Main, Nothing)
+        Dim Service As New Scheduler
+        Using Host As New System.ServiceModel.ServiceHost(Service)
+            Host.AddServiceEndpoint(GetType(GalleNix.IMXSchedulerIPC), New System.ServiceModel.BasicHttpBinding(), "http://localhost:8731/MXScheduler/" & GalleNix.IniFile.GetLongInstanceName())
+            Host.Open()
+            Click(m_Host.Main.BarSubItem_ScheduledTasks.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Single(Function(l) CLng(l.Item.Tag) = Task.ID).Item, Sub(f) Return)
+        End Using
+        SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS.DeleteObject(Task)
+        SQLCEDatabaseFunctions.DB1Context.SaveChanges()
+        Assert.Equal({CInt(Task.ID)}, Service.Started)
+        Assert.Empty(m_Messages)
+    End Sub
+
     <Fact>
     Public Sub AssetInformationListsTheScales()
         AddStoreAndScale()
