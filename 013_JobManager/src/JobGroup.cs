@@ -664,8 +664,11 @@ namespace JobManager
                     projectInfo.Add("scale_type", m_targetScaleType);
                     projectInfo.Add("scale_phase", m_targetVersion);
 
+                    // The batch's blob stream is open only while its instruction and response are written.
+                    Common.openStream(batch.ID);
                     INSTRUCTION convertInstruction = JobBuilder.AddInstructionToBatch(m_scale, ref batch, "Project",
                         Table.TableActionEnum.Update, projectInfo);
+                    Common.closeStream(batch.ID);
 
                     // set ProcessInProgress
                     job.JOB_STATE = (int)JobProcessor.JobStateEnum.Processing;
@@ -730,7 +733,9 @@ namespace JobManager
                 projectConvertAlreadyComplete:
 
                     Driver_Adapter.Response response = JobBuilder.BuildResponse(null, null, responseValues, responseArrayValues);
+                    Common.openStream(batch.ID);
                     addResponseToInstruction(convertInstruction, response);
+                    Common.closeStream(batch.ID);
 
                     #region db save data and db commit
                     // The job counts as cancelled if either the worker was cancelled or the result

@@ -125,6 +125,8 @@ namespace JobManager
             finally
             {
                 m_frame.Continue = false;
+                // Wakes PushFrame to see it, as WPF's Continue setter does (Mono's does not, so the worker stayed blocked).
+                m_frame.Dispatcher.BeginInvoke(DispatcherPriority.Send, new Action(() => { }));
             }
         }
 

@@ -65,7 +65,10 @@ namespace JobManager
                 Dictionary<string, string> ruaParamDictionary = new Dictionary<string, string>();
                 ruaParamDictionary.Add("Package", m_packageName);
                 ruaParamDictionary.Add("TaskName", m_taskName);
+                // The batch's blob stream is open only while its instruction and response are written.
+                Common.openStream(tempDBBatch.ID);
                 INSTRUCTION tempDBInstr = JobBuilder.AddInstructionToBatch(m_scale, ref tempDBBatch, "Firmware", Driver_Adapter.Table.TableActionEnum.Send, ruaParamDictionary);
+                Common.closeStream(tempDBBatch.ID);
 
                 tempDBJob.JOB_STATE = (int)JobProcessor.JobStateEnum.Processing;
                 // Saving the Processing state before the long-running upgrade makes the job
@@ -104,7 +107,9 @@ namespace JobManager
 
                 Response tempResponse = JobBuilder.BuildResponse(ruaResult.errorCode, "RUA", loadReplacementParameters, loadReplacementFields);
 
+                Common.openStream(tempDBBatch.ID);
                 JobProcessor.addResponseToInstruction(tempDBInstr, tempResponse); // log to the DB
+                Common.closeStream(tempDBBatch.ID);
 
                 Driver.CommunicationsStatusEnum commsState = convertResultToCommsState(ruaResult, "Firmware Update");
 

@@ -45,7 +45,10 @@ namespace JobManager
                 m_JobId = tempDBJob.ID;
 
                 BATCH tempDBBatch = JobBuilder.createAndSaveBatch(_CommsDB, tempDBJob, m_scale);
+                // The batch's blob stream is open only while its instruction and response are written.
+                Common.openStream(tempDBBatch.ID);
                 INSTRUCTION tempDBInstr = JobBuilder.AddInstructionToBatch(m_scale, ref tempDBBatch, "Detect", Driver_Adapter.Table.TableActionEnum.Send,null);
+                Common.closeStream(tempDBBatch.ID);
 
                 tempDBJob.JOB_STATE = (int)JobProcessor.JobStateEnum.Processing;
                 _CommsDB.SaveChanges();
@@ -71,7 +74,9 @@ namespace JobManager
                         responseParameters.Add("usage", getDetectedScale().Role.ToString());
 
                         Response tempResponse = JobBuilder.BuildResponse(null, default(string), null, responseParameters);
+                        Common.openStream(tempDBBatch.ID);
                         JobProcessor.addResponseToInstruction(tempDBInstr, tempResponse);
+                        Common.closeStream(tempDBBatch.ID);
 
                         commsState = Driver.CommunicationsStatusEnum.Ok;
                     }

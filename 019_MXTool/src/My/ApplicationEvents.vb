@@ -49,6 +49,8 @@ Namespace My
             InitLanguage()
             GalleNix.Common.SetLoggingLevel(CType(MXSettings.App_LoggingLevel, GalleNix.Common.Log4NetLoggingLevelEnum))
             Driver_Adapter.Driver.Init()
+            ' Upgrades convert the project through this (013's project conversion job).
+            JobManager.Common.Init(AddressOf Projects.ConvertProjectOnThead)
 
             SetFormSplashCaption("Checking licence")
             ' The checks show the licence wizard when there is no licence: the topmost wait window goes out of its way.
