@@ -23,7 +23,7 @@ Partial Public Class DialogUpgradeWizard
 	End Sub
 
 	Private Sub DialogUpgradeWizard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-
+		m_UpgradeDataSource = New List(Of UpgradeDataSource)
 	End Sub
 
 	Private Sub DialogUpgradeWizard_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown

@@ -62,6 +62,17 @@ Partial Public Class FormMain
         If BarSubItem_ScheduledTasks.Links.Count = 0 Then BarSubItem_Utilities.AddItem(BarSubItem_ScheduledTasks)
     End Sub
 
+    ''' <summary>
+    ''' Adds the upgrade wizard's two modes to Utilities: the project's network scales, and scales found by scanning (ad hoc).
+    ''' </summary>
+    Private Sub SetupUpgradeOnMenu()
+        For Each Adhoc As Boolean In {False, True}
+            Dim Item As New DevExpress.XtraBars.BarButtonItem(BarManager_Main, If(Adhoc, "Upgrade Scales by Scanning...", "Upgrade Network Scales..."))
+            AddHandler Item.ItemClick, Sub(s, e) DialogUpgradeWizard.RunWizard(Me, Adhoc)
+            BarSubItem_Utilities.ItemLinks.Add(Item, Not Adhoc)
+        Next
+    End Sub
+
     Private Sub CheckMultistoreAllowed()
         Dim Allowed As Boolean
         Try

@@ -85,6 +85,7 @@ Partial Public Class FormMain
 		ThreadPool.QueueUserWorkItem(AddressOf InitialiseRemoteControl, True)
 
 		InitializeIPCServer()
+		SetupUpgradeOnMenu()
 		GetScreenTexts()
 	End Sub
 

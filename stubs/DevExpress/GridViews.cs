@@ -221,7 +221,7 @@ namespace DevExpress.XtraGrid.Views.Base
             g.ColumnHeaderMouseClick += OnHeaderClick;
             g.DataBindingComplete += (s, e) => { ApplyFormatting(); };
             g.RowsAdded += (s, e) => RaiseRowCountChanged();
-            g.RowsRemoved += (s, e) => RaiseRowCountChanged();
+            g.RowsRemoved += (s, e) => { if (e.RowCount > 0) RaiseRowCountChanged(); };
             g.Scroll += (s, e) => CloseEditor();
             g.ColumnWidthChanged += (s, e) => CloseEditor();
             g.Paint += OnGridPaint;

@@ -6,7 +6,7 @@ Imports Database
 Imports Xunit
 
 ''' <summary>
-''' The main window after the start's steps (SQL Server stand-in, language, the administrator as
+''' The main window after the start's steps (SQL Server stand-in, language, scale driver, the administrator as
 ''' user; the licence stand-in refuses), for the menu job tests to click FormMain's own bar items.
 ''' Started once for every test class of the collection "Main window".
 ''' </summary>
@@ -45,6 +45,7 @@ Public Class MainWindowHost
         SQLCEDatabaseFunctions.Init(False)
         MXTool.Globals.Dialog_Exception = New GalleNix.DialogException
         MXTool.Globals.InitLanguage()
+        Driver_Adapter.Driver.Init()
         LoggedInUserRights.Init(SQLCEDatabaseFunctions.DB1Context.USERs.Where(Function(u) u.ID = "admin").FirstOrDefault())
         Main = New MXTool.FormMain
     End Sub

@@ -460,6 +460,58 @@ Public Class UtilityMenuTests
         CurrentProject = Kept
     End Sub
 
+    Private Shared Function AllNodes(ByVal Nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Return Nodes.Cast(Of TreeNode).SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
+    End Function
+
+    <Fact>
+    Public Sub UpgradeScalesByScanningRunsTheFirmwareTaskOnTheScaleFound()
+        Dim Firmware As String = Path.Combine(Path.GetTempPath(), "MSeries_8100.abf")
+        File.WriteAllText(Firmware, "M series firmware 8.1.0")
+        Dim Placed As String = Path.Combine(Driver_Adapter.Driver.RunDirFileDirectory, "tftp", "write", "127.0.0.1", "MSeries_8100.abf")
+        File.Delete(Placed)
+        Dim Started As Boolean, Result As String = Nothing, GiveUp As Date = Now.AddMinutes(2)
+        Using StandIn As Process = Process.Start(New ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ScaleStandIn.exe"), "DELI 7.9.0 A1") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Try
+                StandIn.StandardOutput.ReadLine() ' listening
+                Click(m_Main.BarSubItem_Utilities.ItemLinks.Cast(Of BarItemLink).Single(Function(l) l.Item.Caption = "Upgrade Scales by Scanning...").Item,
+                    Function(f)
+                        Dim Wizard As DialogUpgradeWizard = TryCast(f, DialogUpgradeWizard)
+                        If f.GetType().DeclaringType Is GetType(CommonDialog) Then
+                            Controls(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Firmware
+                            ClickLater(Controls(Of Button)(f).First(Function(b) b.Text.Replace("&", "") = "Open"))
+                            Return DialogResult.None
+                        ElseIf Wizard Is Nothing Then
+                            Return DialogResult.Yes
+                        ElseIf Wizard.WizardControlUpgrade.SelectedPage Is Wizard.CompletionWizardPage_Upgrade Then
+                            Result = CStr(Wizard.GridView_Status.GetRowCellValue(0, "ProgressText"))
+                            Return DialogResult.OK
+                        ElseIf Now > GiveUp Then
+                            Return DialogResult.Cancel
+                        End If
+                        Dim Found As TreeNode = AllNodes(Wizard.TreeView_DetectedScales.Nodes).OfType(Of Database_Editor.ScaleDetector.ScannedAsset).FirstOrDefault()
+                        If Found Is Nothing OrElse Started Then Return DialogResult.Retry
+                        Started = True
+                        ' As a user: the scale found dropped on the selection, Next, the firmware chosen, backup unticked, Next to the upgrade.
+                        Later(Sub()
+                                  GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Wizard.GridControl_SelectedScales, {New DragEventArgs(New DataObject(Found), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+                                  Wizard.WizardControlUpgrade.SetNextPage()
+                                  Wizard.ButtonEdit_Firmware.PerformClick(Wizard.ButtonEdit_Firmware.Properties.Buttons(0))
+                                  Wizard.CheckEdit_Backup.Checked = False
+                                  Wizard.WizardControlUpgrade.SetNextPage()
+                                  Wizard.WizardControlUpgrade.SetNextPage()
+                              End Sub)
+                        Return DialogResult.Retry
+                    End Function)
+            Finally
+                StandIn.Kill()
+            End Try
+        End Using
+        File.Delete(Firmware)
+        Assert.Equal("Complete", Result)
+        Assert.Equal("M series firmware 8.1.0", File.ReadAllText(Placed))
+    End Sub
+
     <Fact>
     Public Sub HelpReportsTheMissingHelpFile()
         Assert.Equal("Cannot find help file! Reinstalling the application may resolve the problem.", Message(Click(m_Main.BarButtonItem_MXBHelp).Single()))
