@@ -395,7 +395,7 @@ namespace DevExpress.XtraEditors
             buttonPanel.Controls.Clear();
             foreach (EditorButton b in Properties.Buttons)
             {
-                if (!b.Visible) continue;
+                if (!ShowsButton(b)) continue;
                 var eb = b;
                 var btn = new EditButton { Caption = b.DisplayText, Image = b.Image, Enabled = b.Enabled, Margin = new Padding(0), Padding = new Padding(0), TabStop = false, Tag = b };
                 btn.Width = b.Width > 0 ? b.Width : Math.Max(20, TextRenderer.MeasureText(btn.Caption ?? "", btn.Font).Width + 10);
@@ -405,6 +405,7 @@ namespace DevExpress.XtraEditors
                 buttonPanel.Controls.Add(btn);
             }
         }
+        protected virtual bool ShowsButton(EditorButton b) { return b.Visible; }
         protected override void OnSizeChanged(EventArgs e) { base.OnSizeChanged(e); if (buttonPanel != null) foreach (Control c in buttonPanel.Controls) c.Height = Math.Max(18, Height - 2); }
         /// <summary>A button drawing its caption itself, so the caption shows even at a text box's height.</summary>
         private sealed class EditButton : Button
@@ -462,8 +463,8 @@ namespace DevExpress.XtraEditors
             combo.DropDownClosed += (s, e) => { IsPopupOpen = false; };
             return combo;
         }
-        public ComboEditBase() { Controls.Remove(ButtonPanel()); }
-        private Control ButtonPanel() { foreach (Control c in Controls) if (c is FlowLayoutPanel) return c; return null; }
+        /// <summary>The combo box draws its own drop-down arrow: the item's other buttons stand beside it.</summary>
+        protected override bool ShowsButton(EditorButton b) { return base.ShowsButton(b) && b.Kind != ButtonPredefines.Combo; }
         protected abstract IList ItemsList { get; }
         protected virtual object ValueOfIndex(int index) { return index >= 0 && index < ItemsList.Count ? ItemsList[index] : null; }
         protected virtual int IndexOfValue(object value) { for (int i = 0; i < ItemsList.Count; i++) if (Equals(ValueOfIndex(i), value)) return i; return -1; }

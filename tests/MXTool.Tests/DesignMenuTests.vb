@@ -58,10 +58,8 @@ Public Class DesignMenuTests
                End Sub
     End Function
 
-    ''' <summary>A left click on a design thumbnail (its caption), as the user selects it.</summary>
     Private Sub ClickThumbnail(ByVal Thumb As GalleNix.Thumbnail, Optional ByVal Answer As Action(Of Form) = Nothing)
-        Dim Caption As Label = MainWindowHost.AllControls(Thumb).OfType(Of Label).First()
-        MainWindowHost.Run(Sub() GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caption, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}), If(Answer, Sub(f) Return), m_Messages)
+        MainWindowHost.ClickThumbnail(Thumb, If(Answer, Sub(f) Return), m_Messages)
     End Sub
 
     Private Sub NoMessages()

@@ -89,6 +89,12 @@ Public Class MainWindowHost
         Watch.Stop()
     End Sub
 
+    ''' <summary>A left click on a design thumbnail (its caption), as the user selects it; the forms it opens are answered as Run does.</summary>
+    Public Shared Sub ClickThumbnail(ByVal Thumb As GalleNix.Thumbnail, ByVal Answer As Action(Of Form), Optional ByVal Messages As List(Of String) = Nothing, Optional ByVal KeepOpen As Type = Nothing)
+        Dim Caption As Label = AllControls(Thumb).OfType(Of Label).First()
+        Run(Sub() GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caption, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}), Answer, Messages, KeepOpen)
+    End Sub
+
     ''' <summary>
     ''' The form's controls and all theirs, depth first.
     ''' </summary>

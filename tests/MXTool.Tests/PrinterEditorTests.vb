@@ -3,8 +3,9 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' FormMain's Printer Editor on an open XM Series project (created, opened, closed and deleted as
-''' DesignMenuTests does): a printer value changed in the editor is saved to its file, and Done closes it.
+''' The printer and stationery editors on an open XM Series project (created, opened, closed and deleted as
+''' DesignMenuTests does), reached as a user reaches them: the glyph buttons beside the printer and stationery
+''' lists of the new label design dialog. A printer value changed in the editor is saved to its file, and Done closes it.
 ''' </summary>
 <Collection("Main window")>
 Public Class PrinterEditorTests
@@ -35,13 +36,32 @@ Public Class PrinterEditorTests
         Return CType(Dialog.Controls.Find(Name, True).Single(), T)
     End Function
 
+    ''' <summary>The glyph button the dialog's designer adds beside the list (the drop-down arrow is the combo's own).</summary>
+    Private Shared Function Glyph(ByVal List As DevExpress.XtraEditors.ComboBoxEdit) As Button
+        Return MainWindowHost.AllControls(List).OfType(Of Button).SingleOrDefault()
+    End Function
+
     <Fact>
-    Public Sub ChangedPrinterValueIsSavedAndDoneCloses()
+    Public Sub NewLabelDesignButtonsOpenTheEditorsAndAChangedPrinterValueIsSaved()
         Dim Folder As String = Path.Combine(m_Project.Location.Replace("\", "/"), "Capabilities/Label Designer/Printers")
         Dim Listed As Integer = -1, Refused As Boolean, Shipped As Integer = Directory.GetFiles(Folder).Length
-        MainWindowHost.Run(AddressOf m_Host.Main.BarButtonItem_PrinterEditor.PerformClick,
+        Dim Opened As New List(Of Type)
+        MainWindowHost.Run(AddressOf m_Host.Main.BarButtonItem_CreateLDE.PerformClick, Sub(f) Return)
+        MainWindowHost.ClickThumbnail(MainWindowHost.AllControls(m_Host.Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(),
                 Sub(f)
-                    If Not TypeOf f Is GalleNix.DialogPrinterEditor Then Return
+                    Opened.Add(f.GetType())
+                    If TypeOf f Is MXTool.DialogNewDesign Then
+                        ' Each button's editor runs as a dialog over this one, answered by the next ticks; the dialog itself is then closed unconfirmed.
+                        f.BeginInvoke(New MethodInvoker(Sub()
+                                                            Glyph(CType(f, MXTool.DialogNewDesign).ComboBoxEdit_PrinterType)?.PerformClick()
+                                                            Glyph(CType(f, MXTool.DialogNewDesign).ComboBoxEdit_Stationery)?.PerformClick()
+                                                            f.Close()
+                                                        End Sub))
+                        Return
+                    ElseIf Not TypeOf f Is GalleNix.DialogPrinterEditor Then
+                        f.Close()
+                        Return
+                    End If
                     ' A click on the first row (the grid reads the row under the pointer) selects it for Edit.
                     Dim Grid = Find(Of Control)(f, "GridControl1")
                     Dim Rows = Grid.Controls.OfType(Of DataGridView).Single()
@@ -64,7 +84,8 @@ Public Class PrinterEditorTests
                                                If Refused Then f.AutoValidate = AutoValidate.Disable : f.Close()
                                            End Sub
                     Check.Start()
-                End Sub, KeepOpen:=GetType(GalleNix.DialogPrinterEditor))
+                End Sub, KeepOpen:=GetType(Form))
+        Assert.Equal({GetType(MXTool.DialogNewDesign), GetType(GalleNix.DialogPrinterEditor), GetType(GalleNix.DialogStationeryEditor)}, Opened)
         Assert.False(Refused)
         Assert.Equal(Shipped, Listed)
         Assert.Contains(Directory.GetFiles(Folder), Function(p) New GalleNix.PrinterItem(p).CW = 12.5)
