@@ -753,13 +753,20 @@ namespace DevExpress.XtraEditors
             {
                 var item = Properties.Items[i];
                 var rb = new RadioButton { Text = item.Description, Enabled = item.Enabled, AutoSize = true, Tag = item };
-                rb.CheckedChanged += (s, e) => { if (rb.Checked && !Updating) { UserChanged(item.Value); Properties.RaiseSelectedIndexChanged(this); } };
+                int index = i;
+                rb.CheckedChanged += (s, e) => { if (rb.Checked && !Updating) { selectedIndex = index; UserChanged(item.Value); Properties.RaiseSelectedIndexChanged(this); } };
                 panel.Controls.Add(rb);
             }
             UpdateDisplay();
         }
-        protected override void ShowValue(object value) { foreach (RadioButton rb in panel.Controls) rb.Checked = Equals(((RadioGroupItem)rb.Tag).Value, value); }
-        public int SelectedIndex { get { return Properties.Items.GetItemIndexByValue(EditValue); } set { EditValue = value >= 0 && value < Properties.Items.Count ? Properties.Items[value].Value : null; } }
+        protected override void ShowValue(object value) { int selected = SelectedIndex; for (int i = 0; i < panel.Controls.Count; i++) ((RadioButton)panel.Controls[i]).Checked = i == selected; }
+        /// <summary>The chosen item; items may share a value, so the index is kept while EditValue is still its value.</summary>
+        private int selectedIndex = -1;
+        public int SelectedIndex
+        {
+            get { return selectedIndex >= 0 && selectedIndex < Properties.Items.Count && Equals(Properties.Items[selectedIndex].Value, EditValue) ? selectedIndex : Properties.Items.GetItemIndexByValue(EditValue); }
+            set { selectedIndex = value; EditValue = value >= 0 && value < Properties.Items.Count ? Properties.Items[value].Value : null; UpdateDisplay(); }
+        }
         public event EventHandler SelectedIndexChanged { add { Properties.SelectedIndexChanged += value; } remove { Properties.SelectedIndexChanged -= value; } }
     }
 

@@ -4,8 +4,9 @@ Imports Xunit
 
 ''' <summary>
 ''' The first-run wizard, shown over the main window as FormMain_Load shows it when no project is
-''' found, creates a project by hand (the XTRA Series it offers first) that the main window then
-''' has as its current project.
+''' found: each choice of its project page, clicked as a user clicks it, leads to its own step (the
+''' import's file dialog, cancelled; the scan page, left by Back), and the manual choice creates a
+''' project by hand (the XTRA Series it offers first) that the main window then has as its current project.
 ''' </summary>
 <Collection("Main window")>
 Public Class FirstRunTests
@@ -24,6 +25,8 @@ Public Class FirstRunTests
         MXTool.Globals.ProjectsLocation = Path.Combine(Path.GetTempPath(), "firstrun-" & Guid.NewGuid().ToString("N"))
         Dim Failures As New List(Of String)
         Dim Stepping As Boolean
+        Dim Choices As New Queue(Of String)({"Import a project", "Create data from a scale", "Create data manually"})
+        Dim Reached As New List(Of String)
         ' The wizard and the dialogs it opens are modal: each tick answers the one on top.
         Dim Watch As New Timer With {.Interval = 300}
         AddHandler Watch.Tick,
@@ -34,7 +37,7 @@ Public Class FirstRunTests
                 ' Any other dialog (an exception, a message) is a failure of the job.
                 Dim Failure = Open.FirstOrDefault(Function(f) f.Modal AndAlso Not (TypeOf f Is MXTool.DialogProjectProperties OrElse TypeOf f Is MXTool.DialogFirstRunWizard OrElse TypeOf f Is GalleNix.DialogPleaseWait))
                 If Failure IsNot Nothing Then
-                    Failures.Add(Failure.GetType().Name & ": " & Failure.Text)
+                    If Failure.Text = "Import Project" Then Reached.Add("import file dialog") Else Failures.Add(Failure.GetType().Name & ": " & Failure.Text)
                     Failure.Close()
                 ElseIf Properties IsNot Nothing Then
                     If Properties.DialogResult = DialogResult.None Then
@@ -43,16 +46,20 @@ Public Class FirstRunTests
                         Properties.TextEdit_MXiCategory.EditValue = "First Run"
                         Properties.DialogResult = DialogResult.OK
                     End If
-                ElseIf Wizard IsNot Nothing AndAlso Not Open.OfType(Of GalleNix.DialogPleaseWait).Any() Then
-                    Dim Control = Wizard.WizardControl_FirstRun
-                    If Control.SelectedPage Is Wizard.WizardPage_Project Then Wizard.RadioGroup_Project.SelectedIndex = 0
-                    ' Next opens further modal dialogs: run it after this tick, so that the next ticks answer them.
-                    If Control.SelectedPage Is Wizard.CompletionWizardPage_FirstRun Then
+                ElseIf Wizard IsNot Nothing AndAlso Not Open.OfType(Of GalleNix.DialogPleaseWait).Any() AndAlso Not Stepping Then
+                    Dim Page = Wizard.WizardControl_FirstRun.SelectedPage
+                    If Page Is Wizard.WizardPage_Project AndAlso Choices.Count > 0 Then
+                        Dim Choice As String = Choices.Dequeue()
+                        MainWindowHost.AllControls(Wizard.RadioGroup_Project).OfType(Of RadioButton).Single(Function(r) r.Text.StartsWith(Choice)).PerformClick()
+                    End If
+                    If Page Is Wizard.WizardPage_FromScale Then Reached.Add("scan page")
+                    ' Next opens further modal dialogs: press it after this tick, so that the next ticks answer them.
+                    If Page Is Wizard.CompletionWizardPage_FirstRun Then
                         Wizard.Close()
-                    ElseIf Not Stepping Then
+                    Else
                         Stepping = True
                         Wizard.BeginInvoke(New MethodInvoker(Sub()
-                                                                 Control.SetNextPage()
+                                                                 MainWindowHost.AllControls(Wizard).OfType(Of Button).Single(Function(b) b.Text = If(Page Is Wizard.WizardPage_FromScale, "< Back", "Next >")).PerformClick()
                                                                  Stepping = False
                                                              End Sub))
                     End If
@@ -66,6 +73,7 @@ Public Class FirstRunTests
             Watch.Stop()
 
             Assert.Empty(Failures)
+            Assert.Equal({"import file dialog", "scan page"}, Reached)
             Dim Created As MXTool.Project = MXTool.Globals.CurrentProject
             Assert.NotNull(Created)
             Assert.Equal("First Run Project", Created.ProjectName)
