@@ -647,6 +647,7 @@ namespace DevExpress.XtraBars
         public void BeginInit() { }
         public void EndInit() { }
         private ToolStripDropDown dropDown;
+        private ToolStripControlHost host;
         public PopupControlContainer() { Visible = false; }
         public PopupControlContainer(IContainer container) : this() { container?.Add(this); }
         public bool FireScrollEventOnMouseWheel { get; set; }
@@ -662,13 +663,16 @@ namespace DevExpress.XtraBars
             if (dropDown == null)
             {
                 Parent?.Controls.Remove(this);
-                var host = new ToolStripControlHost(this) { AutoSize = false, Margin = System.Windows.Forms.Padding.Empty, Padding = System.Windows.Forms.Padding.Empty, Size = Size };
+                // The designer's place on the form means nothing in the drop-down: the panel fills it.
+                Location = Point.Empty;
+                host = new ToolStripControlHost(this) { AutoSize = false, Margin = System.Windows.Forms.Padding.Empty, Padding = System.Windows.Forms.Padding.Empty };
                 dropDown = new ToolStripDropDown { AutoClose = CloseOnOuterMouseClick, Padding = System.Windows.Forms.Padding.Empty };
                 dropDown.Items.Add(host);
                 dropDown.Closed += (s, e) => CloseUp?.Invoke(this, EventArgs.Empty);
             }
             Visible = true;
             Popup?.Invoke(this, EventArgs.Empty);
+            host.Size = Size;   // as the Popup handler sized the panel
             dropDown.Show(screenPoint);
         }
         public void ShowPopup(BarManager manager, Point screenPoint) { if (manager != null) Manager = manager; ShowPopup(screenPoint); }

@@ -210,15 +210,24 @@ Public Class UtilityMenuTests
 
     <Fact>
     Public Sub PingShowsTheRepliesOfTheAddress()
-        ' The address box and Detect button sit in the Ping item's drop-down, off screen here: the
-        ' address is typed and Detect's click handler run as the button would.
-        CType(GetType(FormMain).GetProperty("TextEdit_IPAddress", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m_Main), Control).Text = "127.0.0.1"
-        Dim Detect As MethodInfo = GetType(FormMain).GetMethod("SimpleButton_Detect_Click", BindingFlags.NonPublic Or BindingFlags.Instance)
+        ' Utilities > Ping drops down the address box and its Ping button, both in view.
+        Dim Box = CType(GetType(FormMain).GetProperty("TextEdit_IPAddress", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m_Main), DevExpress.XtraEditors.TextEdit)
+        Dim Ping = CType(GetType(FormMain).GetProperty("SimpleButton_Detect", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m_Main), Button)
+        Assert.Empty(Click(m_Main.BarButtonItem_Ping))
+        Dim DropDown As Control = Ping.TopLevelControl
+        For Each Part As Control In {Box, Ping}
+            Assert.True(DropDown.Visible AndAlso DropDown.RectangleToScreen(DropDown.ClientRectangle).Contains(Part.RectangleToScreen(Part.ClientRectangle)), Part.Name & " is out of view")
+        Next
+        ' An empty address is refused; the drop-down is opened again and the address typed.
+        Assert.Equal("Please supply a valid IP address", Message(Run(AddressOf Ping.PerformClick).Single()))
+        Assert.Empty(Click(m_Main.BarButtonItem_Ping))
+        Box.Focus()
+        Box.MaskBox.Text = "127.0.0.1"
         Dim Shown As String = Nothing
-        Dim Seen As List(Of Form) = Run(Sub() Detect.Invoke(m_Main, {Nothing, EventArgs.Empty}), Function(f)
-                                                                                               Shown = Controls(Of TextBox)(f).Single().Text
-                                                                                               Return DialogResult.OK
-                                                                                           End Function)
+        Dim Seen As List(Of Form) = Run(AddressOf Ping.PerformClick, Function(f)
+                                                                     Shown = Controls(Of TextBox)(f).Single().Text
+                                                                     Return DialogResult.OK
+                                                                 End Function)
         Assert.IsType(Of DialogLogViewer)(Seen.Single())
         Assert.Contains("Attempt 4", Shown)
         Assert.DoesNotContain("Failed", Shown)
