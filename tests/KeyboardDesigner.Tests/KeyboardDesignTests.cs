@@ -1,5 +1,8 @@
+using System;
+using System.Collections.Generic;
 using System.Drawing;
 using System.IO;
+using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using WeifenLuo.WinFormsUI.Docking;
@@ -52,6 +55,37 @@ public class KeyboardDesignTests
         Assert.Equal("", design.LookUp("4").Text);
     }
 
+    /// <summary>A left click on the key in the designer's canvas, then a double click, as the user opens the key's
+    /// operation dialog; the dialog gets operation and text and is confirmed with OK.</summary>
+    private static void EditKeyByHand(FormKeyboardDesigner designer, string id, int operation, string text)
+    {
+        KeyboardDesignCanvas canvas = AllControls(designer).OfType<KeyboardDesignCanvas>().Single();
+        var keyPath = (System.Drawing.Drawing2D.GraphicsPath)typeof(KeyboardDesignCanvas).GetMethod("GetScaledKeyPath", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(canvas, new object[] { designer.GetCurrentKeyboard().LookUp(id) });
+        RectangleF bounds = keyPath.GetBounds();
+        var click = new MouseEventArgs(MouseButtons.Left, 1, (int)(bounds.X + bounds.Width / 2), (int)(bounds.Y + bounds.Height / 2), 0);
+        var watch = new Timer { Interval = 200 };
+        watch.Tick += (s, e) =>
+        {
+            Form dialog = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Modal);
+            if (dialog == null) return;
+            watch.Stop();
+            ComboBox operations = AllControls(dialog).OfType<ComboBox>().First();
+            operations.SelectedItem = operations.Items.Cast<object>().First(o => o.ToString().StartsWith(operation + ":"));
+            AllControls(dialog).OfType<TextBox>().First(t => !(t.Parent is UpDownBase)).Text = text;
+            AllControls(dialog).OfType<Button>().First(b => b.DialogResult == DialogResult.OK).PerformClick();
+        };
+        watch.Start();
+        foreach (string handler in new[] { "OnMouseDown", "OnMouseUp" })
+            typeof(Control).GetMethod(handler, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(canvas, new object[] { click });
+        typeof(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(canvas, new object[] { EventArgs.Empty });
+        watch.Stop();
+    }
+
+    private static IEnumerable<Control> AllControls(Control parent)
+    {
+        return parent.Controls.Cast<Control>().SelectMany(c => new[] { c }.Concat(AllControls(c)));
+    }
+
     [Fact]
     public void KeyEditSavedInTheHostedDesignerRaisesDesignSaved()
     {
@@ -67,12 +101,14 @@ public class KeyboardDesignTests
             string saved = null;
             designer.DesignSaved += (s, e) => saved = ((EventArgsFilename)e).m_FileName;
             designer.Show(dock, DockState.Document);
-            designer.GetCurrentKeyboard().LookUp("1").Text = "PEAR";
+            EditKeyByHand(designer, "1", 302, "PEAR");
             // The designer's Save button.
             ((ToolStripItem)typeof(FormKeyboardDesigner).GetField("toolMainSave", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(designer)).PerformClick();
 
             Assert.Equal(file, saved);
-            Assert.Equal("PEAR", KeyboardLoader.LoadKeyoard(file).ReturnObject.GetKeyboardToRender().LookUp("1").Text);
+            KeyboardKey key = KeyboardLoader.LoadKeyoard(file).ReturnObject.GetKeyboardToRender().LookUp("1");
+            Assert.Equal("PEAR", key.Text);
+            Assert.Equal(302, key.Operation.OperationID);
             designer.Close();
         }
     }
