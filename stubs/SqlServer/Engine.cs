@@ -88,7 +88,10 @@ namespace SqlServerStandIn
             if (!m_Connections.TryGetValue(CurrentCatalog, out c))
             {
                 bool master = CurrentCatalog == "master";
-                c = new SqliteConnection("Data Source=" + (master ? ":memory:" : Catalogs.PathOf(CurrentCatalog)) + ";Version=3;");
+                // A catalog dropped while this session was in it stays absent until it is created again (SQLite would
+                // otherwise make an empty file, which 009 then takes for an existing catalog).
+                if (!Catalogs.Exists(CurrentCatalog)) throw new SqlError(911, "Database '" + CurrentCatalog + "' does not exist.");
+                c = new SqliteConnection("Data Source=" + (master ? ":memory:" : Catalogs.PathOf(CurrentCatalog) + ";FailIfMissing=True") + ";Version=3;");
                 c.Open();
                 // A PRAGMA returns a row; Scalar reads and releases it so that no statement keeps a lock.
                 Scalar(c, "PRAGMA busy_timeout=30000");

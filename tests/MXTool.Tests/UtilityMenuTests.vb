@@ -438,10 +438,13 @@ Public Class UtilityMenuTests
         Assert.Contains(Components, Function(c) c.StartsWith("mx-api.exe - "))
     End Sub
 
-    <Fact>
-    Public Sub DeleteAllDataDeletesTheProjectAndResetsTheDatabases()
+    <Theory>
+    <InlineData("BarButtonItem_DeleteAllData")>
+    <InlineData("BarButtonItem3")>
+    Public Sub DeleteAllDataDeletesTheProjectAndResetsTheDatabases(ByVal Item As String)
+        ' Delete ALL data, and the debug menu's Reset MXBusiness to Initial settings (which drops the catalogs).
         ' On a project of its own; the window's close at the end is refused (the window is shared),
-        ' and the databases are opened again as the next start does.
+        ' and the databases are opened (made again) as the next start does.
         Dim Kept As Project = CurrentProject
         CurrentProject = ScaleProjects.Create("Utility menu reset " & Now.Ticks, "XM Series", "9.1.0.0", False, "", True, "")
         CurrentProject.Open(False)
@@ -455,7 +458,7 @@ Public Class UtilityMenuTests
         AddHandler m_Main.FormClosing, Refuse
         Dim Seen As List(Of Form)
         Try
-            Seen = Click(m_Main.BarButtonItem_DeleteAllData)
+            Seen = Click(CType(GetType(FormMain).GetProperty(Item, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(m_Main), BarItem))
         Finally
             RemoveHandler m_Main.FormClosing, Refuse
             SQLCEDatabaseFunctions.Init(False)
