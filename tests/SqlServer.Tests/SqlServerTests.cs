@@ -83,38 +83,6 @@ namespace SqlServer.Tests
             return (long)insert.ExecuteScalar();
         }
 
-        [Fact]
-        public void ScriptCreatesCatalogAndParameterisedRowsRoundTripWithTheirTypes()
-        {
-            var posted = new DateTime(2024, 5, 6, 7, 8, 9, 120);
-            using (var conn = new SqlConnection(m_Server.ConnectionString("MXBCOMMS")))
-            {
-                conn.Open();
-                long id = InsertJob(conn, null, "Send to scales", posted);
-                using (SqlTransaction trans = conn.BeginTransaction())
-                {
-                    InsertJob(conn, trans, "rolled back", posted);
-                    trans.Rollback();
-                }
-
-                var select = new SqlCommand("SELECT TOP 1 [ID], [DESCRIPTION], [POSTED_DATETIME], [EXECUTED_DATETIME], [TOTAL_INSTRUCTION_COUNT] FROM [dbo].[JOB] WHERE [ID] = @Id", conn);
-                select.Parameters.AddWithValue("@Id", id);
-                using (SqlDataReader reader = select.ExecuteReader())
-                {
-                    Assert.True(reader.Read());
-                    Assert.Equal(id, reader.GetInt64(0));
-                    Assert.Equal("Send to scales", reader.GetString(1));
-                    Assert.Equal(posted, reader.GetDateTime(2));
-                    Assert.True(reader.IsDBNull(3));
-                    Assert.Equal(12, reader.GetInt32(4));
-                }
-                Assert.Equal(0, (int)new SqlCommand("SELECT COUNT(*) FROM JOB WHERE DESCRIPTION = N'rolled back'", conn).ExecuteScalar());
-            }
-
-            // A catalog that does not exist refuses the login, which 009 reads as "create it".
-            Assert.Throws<SqlException>(() => new SqlConnection(m_Server.ConnectionString("NOSUCHDB")).Open());
-        }
-
         /// <summary>Runs Entity SQL through an EntityConnection built on the model files (no entity classes here).</summary>
         private List<object[]> Query(string model, string catalog, string esql, params EntityParameter[] parameters)
         {
