@@ -91,7 +91,8 @@ Public Class ScaleDetector
                                                        Found.Add(a)
                                                    End SyncLock
                                                End Sub
-            AddHandler Detector.ScanCompleted, Sub() Done.Set()
+            ' A range sweep raises ScanCompleted for each address it asks; only its DeepScanCompleted ends it.
+            AddHandler Detector.ScanCompleted, Sub() If DetectionType <> DialogDetectScales.DetectionTypeEnum.Network Then Done.Set()
             AddHandler Detector.DeepScanCompleted, Sub() Done.Set()
             Detector.EnableRaisingEvents = True
             Select Case DetectionType

@@ -136,11 +136,29 @@ Public Class NetworkMenuTests
 
     <Fact>
     Public Sub NetworkCentreDetectWithNoRangeFindsTheScaleOnThisMachine()
+        DetectInNetworkCentre("", "")
+    End Sub
+
+    ''' <summary>A range is swept by ping, then each address that answers is asked for its scale.</summary>
+    <Fact>
+    Public Sub NetworkCentreDetectInARangeFindsTheScaleOnThisMachine()
+        DetectInNetworkCentre("127.0.0.1", "127.0.0.2")
+    End Sub
+
+    Private Sub DetectInNetworkCentre(ByVal StartIP As String, ByVal EndIP As String)
         Using StandIn As Process = Process.Start(New ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ScaleStandIn.exe"), "DELI 7.9.0 A1") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Try
                 StandIn.StandardOutput.ReadLine() ' listening
-                ' Detect in the Network Centre, then Detect with no range in the dialog it opens.
-                Click(m_Host.Main.BarButtonItem_Network, Sub(f) Later(f, Sub() Press(f, "Detect")))
+                ' Detect in the Network Centre, then Detect with the range in the dialog it opens.
+                Click(m_Host.Main.BarButtonItem_Network,
+                      Sub(f) Later(f, Sub()
+                                          If TypeOf f Is Database_Editor.DialogDetectScales Then
+                                              Dim Range = MainWindowHost.AllControls(f).OfType(Of DevExpress.XtraEditors.TextEdit).ToList()
+                                              Range(0).Text = StartIP
+                                              Range(1).Text = EndIP
+                                          End If
+                                          Press(f, "Detect")
+                                      End Sub))
             Finally
                 StandIn.Kill()
             End Try
