@@ -197,19 +197,62 @@ Public Class DesignMenuTests
         NoMessages()
     End Sub
 
-    <Fact>
-    Public Sub LabelDesignerAndManagerOpen()
-        Dim Main = m_Host.Main
-        ' The installer's static table file, in place as the start command puts it.
+    ''' <summary>A label design named Price created from the main window and docked (the installer's static table file in place first, as the start command puts it).</summary>
+    Private Sub CreateLabelDesign()
         Dim SharedData As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Gardevan Telbevio", "Shared Data")
         Directory.CreateDirectory(SharedData)
         If Not File.Exists(Path.Combine(SharedData, "static_tables.xml")) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Shared Data", "static_tables.xml"), Path.Combine(SharedData, "static_tables.xml"))
-        Click(Main.BarButtonItem_CreateLDE)
-        ClickThumbnail(MainWindowHost.AllControls(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Price"))
+        Click(m_Host.Main.BarButtonItem_CreateLDE)
+        ClickThumbnail(MainWindowHost.AllControls(m_Host.Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Price"))
+    End Sub
+
+    <Fact>
+    Public Sub LabelDesignerAndManagerOpen()
+        Dim Main = m_Host.Main
+        CreateLabelDesign()
         Document(Of LabelDesigner.LabelDesignerForm)()
         Click(Main.BarButtonItem_ManageLDE)
         Assert.Equal("Label", Document(Of MXTool.FormDesignManagement)().Text.Split(" "c).Last())
         Assert.DoesNotContain(m_Messages, Function(m) m.Contains("static_tables.xml"))
+    End Sub
+
+    ''' <summary>
+    ''' Kept apart from the manager test: a manager never shown (the main window being unseen here) is disposed
+    ''' on close without its FormClosing, so it would go on listening to the closing project's label designs.
+    ''' </summary>
+    <Fact>
+    Public Sub LabelDesignKeepsAFieldDraggedOntoIt()
+        Dim Main = m_Host.Main
+        CreateLabelDesign()
+        Dim Designer = Document(Of LabelDesigner.LabelDesignerForm)()
+        ' A field dragged from the field list and let go over the label, carried by Mono's drag and drop:
+        ' the designer on screen (floated, the main window being unseen here), the pointer over the label,
+        ' the list's ItemDrag, and the left button released there.
+        Designer.Show(Main.DockPanel_Main, New Drawing.Rectangle(0, 0, 1200, 900))
+        Application.DoEvents()
+        Dim Area = MainWindowHost.AllControls(Designer).OfType(Of LabelDesigner.UI.LabelArea).Single()
+        Dim Tree = MainWindowHost.AllControls(Designer).OfType(Of LabelDesigner.UI.FieldList).Single().Controls.OfType(Of TreeView).Single()
+        Cursor.Position = Area.PointToScreen(New Drawing.Point(LabelDesigner.UI.LabelArea.LabelMargin + 20, LabelDesigner.UI.LabelArea.LabelMargin + 20))
+        Application.DoEvents()
+        Dim Target As IntPtr = Area.Handle
+        Dim Release As New Threading.Thread(Sub()
+                                                Threading.Thread.Sleep(500)
+                                                Dim Msg As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
+                                                GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing, {GetType(IntPtr), Msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).Invoke(Nothing, {Target, [Enum].ToObject(Msg, &H202), IntPtr.Zero, IntPtr.Zero})
+                                            End Sub)
+        Release.Start()
+        GetType(TreeView).GetMethod("OnItemDrag", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tree, {New ItemDragEventArgs(MouseButtons.Left, Tree.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "PRICE"))})
+        Dim Dropped As LabelDesigner.LabelField = Area.LabelDesign.Fields.Cast(Of LabelDesigner.LabelField).Single()
+
+        ' Saved, then opened again from the existing designs: the field is on the label where it was dropped.
+        ' (Mono's PerformClick raises no ItemClicked, which the designer's toolbar handles: the click is the toolbar's.)
+        Dim Bar = MainWindowHost.AllControls(Designer).OfType(Of ToolStrip).Single(Function(s) s.Items.ContainsKey("saveToolStripButton"))
+        MainWindowHost.Run(Sub() GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Bar, {New ToolStripItemClickedEventArgs(Bar.Items("saveToolStripButton"))}), Sub(f) Return, m_Messages)
+        Click(Main.BarButtonItem_OpenLDE)
+        ClickThumbnail(MainWindowHost.AllControls(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single())
+        Dim Field = MainWindowHost.AllControls(Document(Of LabelDesigner.LabelDesignerForm)()).OfType(Of LabelDesigner.UI.LabelArea).Single().LabelDesign.Fields.Cast(Of LabelDesigner.LabelField).Single()
+        Assert.Equal(Dropped.FieldType, Field.FieldType)
+        Assert.True(Math.Abs(Field.PositionX - Dropped.PositionX) < 0.1 AndAlso Math.Abs(Field.PositionY - Dropped.PositionY) < 0.1, $"{Field.PositionX}, {Field.PositionY}")
     End Sub
 
     <Fact>

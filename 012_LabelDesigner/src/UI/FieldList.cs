@@ -183,7 +183,8 @@ namespace LabelDesigner.UI
         public void AddField( string fieldName, string type )
         {
             fieldTreeView.BeginUpdate();
-            fieldTreeView.Nodes.Add( m_ApplicationData.LanguageResource.GetString( fieldName ) );
+            fieldName = m_ApplicationData.LanguageResource.GetString( fieldName );
+            fieldTreeView.Nodes.Add( fieldName );
             if ( !fieldTypes.Contains( fieldName ) )
             {
                 fieldTypes.Add( fieldName, type );
