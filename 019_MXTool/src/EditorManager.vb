@@ -164,7 +164,7 @@ Public Class EditorManager
                     ' The document is activated before Close so the closing editor is the visible
                     ' tab.
                     m_ParentDock.Contents(m_ParentDock.Contents.IndexOf(Editor)).DockHandler.Show()
-                    Editor.Close()
+                    CloseForm(Editor)
                 End If
 
                 If Not IsNothing(Editor) Then
@@ -1352,8 +1352,26 @@ Public Class EditorManager
 
         For Each F As Form In AllForms
             If F.Name = "RemoteControlXs" Then
-                F.Close()
+                CloseForm(F)
             End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Closes the form as Close does on Windows. Mono's Close does nothing for a disabled form, and a modal
+    ''' dialog (a wait dialog, the communications wizard) disables every other form, the main window that
+    ''' holds the docked editors among them: the form and its window are enabled for the Close and disabled
+    ''' again after it, while they are still there.
+    ''' </summary>
+    Private Shared Sub CloseForm(ByVal F As Form)
+        Dim Disabled As New List(Of Control)
+        ' The window first: a control is not Enabled while its window is disabled.
+        For Each C As Control In {F.TopLevelControl, F}.Distinct()
+            If Not C.Enabled Then C.Enabled = True : Disabled.Add(C)
+        Next
+        F.Close()
+        For Each C As Control In Disabled.Where(Function(x) Not x.IsDisposed)
+            C.Enabled = False
         Next
     End Sub
 
