@@ -275,6 +275,7 @@ Partial Public Class FormMain
 
                         ' Setup a new, blank, project.
                         CurrentProject = New Project()
+                        bJustInstalled = True
                         Finally
                             GalleNix.Common.CloseDialog(Splash)
                         End Try
