@@ -21,11 +21,9 @@ Public Class DesignMenuTests
     Public Sub New(ByVal Host As MainWindowHost)
         m_Host = Host
         m_Project = MXTool.Globals.ScaleProjects.Create("Design " & Now.Ticks, "XM Series", "9.1.0.0", False, "Design", False, "")
-        MXTool.Globals.CurrentProject = m_Project
-        m_Project.Open(False)
+        Host.Open(m_Project)
         m_DB = m_Project.DatabaseDesigns(0).Database
         m_DB.GetDepartmentTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 7}, {"DESC", "Bakery"}})
-        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
         Directory.CreateDirectory(m_Folder)
     End Sub
 

@@ -51,6 +51,17 @@ Public Class MainWindowHost
     End Sub
 
     ''' <summary>
+    ''' Opens the project as the program's start leaves it (FormMain's Load and OpenCurrentProject): the editors'
+    ''' dock set, the project current and open, and the Product Editor docked by a click on its bar item.
+    ''' </summary>
+    Public Sub Open(ByVal Project As MXTool.Project)
+        MXTool.EditorManager.SetParentDock(Main.DockPanel_Main)
+        MXTool.Globals.CurrentProject = Project
+        Project.Open(False)
+        Main.BarButtonItem_PLUEditor.PerformClick()
+    End Sub
+
+    ''' <summary>
     ''' Clicks the item and returns the dialog it opened on this thread (closed again as soon as it
     ''' shows; a failing job's exception dialog is returned too). Remote control starts on a pool
     ''' thread and reports there that its driver isn't beside the test host: that dialog is passed over.

@@ -21,8 +21,7 @@ Public Class NetworkMenuTests
     Public Sub New(ByVal Host As MainWindowHost)
         m_Host = Host
         m_Project = MXTool.Globals.ScaleProjects.Create("Network " & Now.Ticks, "XM Series", "9.1.0.0", False, "Network", False, "")
-        MXTool.Globals.CurrentProject = m_Project
-        m_Project.Open(False)
+        Host.Open(m_Project)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -271,10 +270,14 @@ Public Class NetworkMenuTests
     End Sub
 
     <Fact>
-    Public Sub CollectTotalsEndsAtTheLicenceRefusal()
+    Public Sub CollectTotalsClosesTheRemoteControlSessionsAndEndsAtTheLicenceRefusal()
         AddStoreAndScale()
         StartDriver()
+        ' An XS scale's remote control left open: communications ask to close it before they go on.
+        MXTool.EditorManager.StartRemoteControl("XS", "127.0.0.1", 0, "", "", 0)
         Click(m_Host.Main.BarButtonItem_CollectTotals, AddressOf RunWizard)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) f.Name = "RemoteControlXs")
+        Assert.True(m_Messages.Any(Function(m) m.StartsWith("Remote control sessions are currently active")) AndAlso Not m_Messages.Any(Function(m) m.StartsWith("Failed to stop")), String.Join(" / ", m_Messages))
         AssertLicenceRefusal(JobManager.JobBuilder.CommunicationsTypeEnum.CollectTotals)
     End Sub
 

@@ -17,9 +17,7 @@ Public Class PrinterEditorTests
     Public Sub New(ByVal Host As MainWindowHost)
         m_Host = Host
         m_Project = MXTool.Globals.ScaleProjects.Create("Printer " & Now.Ticks, "XM Series", "9.1.0.0", False, "Printer", False, "")
-        MXTool.Globals.CurrentProject = m_Project
-        m_Project.Open(False)
-        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
+        Host.Open(m_Project)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -25,10 +25,8 @@ Public Class ProjectMenuTests
         Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Directory.CreateDirectory(Path.Combine(MXTool.Globals.ApplicationDataLocation, "Reports"))
         Directory.CreateDirectory(Database.MXSettings.App_BackupLocation)
-        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
         m_Project = MXTool.Globals.ScaleProjects.Create("Menu " & Guid.NewGuid().ToString("N"), "XM Series", "9.1.0.0", False, "Customer", False, "Category")
-        MXTool.Globals.CurrentProject = m_Project
-        m_Project.Open(False)
+        Host.Open(m_Project)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -147,10 +145,45 @@ Public Class ProjectMenuTests
     End Sub
 
     <Fact>
-    Public Sub NewClearsTheProjectWithoutSaving()
-        Drive(m_Host.Main.BarButtonItem_New, Function(d) Answer(d, DialogResult.No))
+    Public Sub NewClearsTheProjectWithoutSavingAndOpensTheWizardsProject()
+        ' The wizard stays open over its pages: each tick steps it on, or answers the dialog it opened.
+        Dim Stepping As Boolean
+        Dim Watch As New Timer With {.Interval = 300}
+        AddHandler Watch.Tick,
+            Sub()
+                Dim Dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not TypeOf f Is GalleNix.DialogPleaseWait)
+                Dim Wizard = TryCast(Dialog, MXTool.DialogFirstRunWizard)
+                If Dialog Is Nothing Then Return
+                If Wizard Is Nothing Then
+                    m_Seen.Add(Dialog.GetType().Name & ": " & Dialog.Text)
+                    If TypeOf Dialog Is MXTool.DialogProjectProperties Then
+                        Dim Properties = DirectCast(Dialog, MXTool.DialogProjectProperties)
+                        Properties.TextEdit_CustomerName.EditValue = "New customer"
+                        Properties.TextEdit_ProjectName.EditValue = "New project"
+                        Properties.TextEdit_MXiCategory.EditValue = "New"
+                    End If
+                    Dialog.DialogResult = If(Dialog.Text = "Save", DialogResult.No, DialogResult.OK)
+                ElseIf Stepping Then
+                    Return
+                ElseIf Wizard.WizardControl_FirstRun.SelectedPage Is Wizard.CompletionWizardPage_FirstRun Then
+                    Wizard.Close()
+                Else
+                    If Wizard.WizardControl_FirstRun.SelectedPage Is Wizard.WizardPage_Project Then MainWindowHost.AllControls(Wizard.RadioGroup_Project).OfType(Of RadioButton).Single(Function(r) r.Text.StartsWith("Create data manually")).PerformClick()
+                    ' Next opens further modal dialogs: pressed after this tick, so that the next ticks answer them.
+                    Stepping = True
+                    Wizard.BeginInvoke(New MethodInvoker(Sub()
+                                                             MainWindowHost.AllControls(Wizard).OfType(Of Button).Single(Function(b) b.Text = "Next >").PerformClick()
+                                                             Stepping = False
+                                                         End Sub))
+                End If
+            End Sub
+        Watch.Start()
+        m_Host.Main.BarButtonItem_New.PerformClick()
+        Watch.Stop()
         Assert.False(Directory.Exists(m_Project.Location), Seen())
-        Assert.NotSame(m_Project, MXTool.Globals.CurrentProject)
+        Dim Created As MXTool.Project = MXTool.Globals.CurrentProject
+        Assert.True(Created IsNot m_Project AndAlso Created.IsOpen AndAlso Created.ProjectName = "New project", Seen())
+        Assert.Contains(m_Host.Main.DockPanel_Main.Contents, Function(c) TypeOf c Is Database_Editor.FormProductEditor)
     End Sub
 
     <Fact>

@@ -18,9 +18,7 @@ Public Class TextEditorJobTests
     Public Sub New(ByVal Host As MainWindowHost)
         m_Host = Host
         m_Project = MXTool.Globals.ScaleProjects.Create("Text " & Guid.NewGuid().ToString("N"), "XM Series", "9.1.0.0", False, "Text", False, "")
-        MXTool.Globals.CurrentProject = m_Project
-        m_Project.Open(False)
-        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
+        Host.Open(m_Project)
         ' The text editor's exchange folder, made by the install (tools/run.sh for the program).
         IO.Directory.CreateDirectory(m_Exchange)
     End Sub
