@@ -663,13 +663,17 @@ namespace TextEditor.Objects
             get
             {
                 string rtf = base.Rtf;
-                if (!m_IsMono || TextLength == 0)
+                if (!m_IsMono)
                     return rtf;
 
                 int selectionStart = SelectionStart, selectionLength = SelectionLength;
                 bool isUndo = IsUndo;
                 IsUndo = true;
                 StringBuilder runs = new StringBuilder(BACKCOLOURS_GROUP);
+                // the first line's alignment, which no character gives where that line is empty (or the text is), in a
+                // run of no characters
+                base.Select(0, 0);
+                runs.AppendFormat(" 0:{0}:{1}:{2}:{3}", SelectionBackColor.ToArgb(), (int)base.SelectionAlignment, base.SelectionFont.Size, (int)base.SelectionFont.Style);
                 int runStart = 0;
                 for (int i = 1; i <= TextLength; i++)
                 {
@@ -687,10 +691,12 @@ namespace TextEditor.Objects
                 base.Select(selectionStart, selectionLength);
                 IsUndo = isUndo;
                 // Mono leaves a brace unescaped where a run of text ends, and writes one \par more than the text has line
-                // ends; the one its reader adds is kept as the text's last line end
+                // ends, or none after a last line it wrapped (as SelectedRtf leaves it; read back, that line's last
+                // character takes the colour of an empty line after it); the one its reader adds is kept as the text's
+                // last line end, and an empty text is read back empty
                 int body = rtf.IndexOf(MONO_GENERATOR) + MONO_GENERATOR.Length;
-                int end = Text.EndsWith("\n") ? rtf.LastIndexOf(@"\par") : rtf.LastIndexOf('}');
-                return rtf.Substring(0, body) + Regex.Replace(rtf.Substring(body, end - body), @"(?<!\\)([{}])", @"\$1") + runs + "}}";
+                string text = Regex.Replace(rtf.Substring(body, rtf.LastIndexOf('}') - body), @"\\par\s*$", "") + (TextLength > 0 && !Text.EndsWith("\n") ? @"\par" : "");
+                return rtf.Substring(0, body) + Regex.Replace(text, @"(?<!\\)([{}])", @"\$1") + runs + "}}";
             }
             set
             {
@@ -710,14 +716,16 @@ namespace TextEditor.Objects
                     base.Select(position, length);
                     SelectionBackColor = Color.FromArgb(int.Parse(parts[1]));
                     // Mono counts a line end into the line after it when reading alignment, into the line before when setting it
-                    int lineEnd = Text[position] == '\n' ? 1 : 0;
+                    int lineEnd = length > 0 && Text[position] == '\n' ? 1 : 0;
                     base.Select(position + lineEnd, length - lineEnd);
                     base.SelectionAlignment = (HorizontalAlignment)int.Parse(parts[2]);
-                    // and writes point sizes in whole half points (8.25 comes back as 8)
+                    // and writes point sizes in whole half points (8.25 comes back as 8); a line end at the run's end is
+                    // left out, as Mono gives a font set up to a line end to the first character after it too
+                    int fontLength = length > 0 && Text[position + length - 1] == '\n' ? length - 1 : length;
                     base.Select(position, 1);
-                    Font font = base.SelectionFont;
-                    base.Select(position, length);
-                    if (font.Size != float.Parse(parts[3]))
+                    Font font = fontLength > 0 ? base.SelectionFont : null;
+                    base.Select(position, fontLength);
+                    if (font != null && font.Size != float.Parse(parts[3]))
                         base.SelectionFont = new Font(font.FontFamily, float.Parse(parts[3]), font.Style);
                     position += length;
                 }
