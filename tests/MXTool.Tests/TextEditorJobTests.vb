@@ -41,14 +41,39 @@ Public Class TextEditorJobTests
         Grid.View.ShowEditor()
         Dim Cell As ButtonEdit = MainWindowHost.AllControls(Grid.View.GridControl).OfType(Of ButtonEdit)().Single()
 
-        ' The user types into the text editor and saves it. The editor opens over the first open form, which in the
-        ' program is the main window; these tests don't show it, so a modal form stands in for it.
+        ' The user types a line and makes it bold from the editor's toolbar, types a second line in another size and
+        ' saves; the editor opened again on the cell shows the text as it was entered and saves it unchanged. The editor
+        ' opens over the first open form, which in the program is the main window; these tests don't show it, so a
+        ' modal form stands in for it.
+        Dim First As String = Nothing
+        Dim Reopened As String = Nothing
+        Dim Bold, Size As Single
         Using Owner As New Form
             AddHandler Owner.Shown, Sub()
                                         MainWindowHost.Run(Sub() Cell.PerformClick(Cell.Properties.Buttons(0)),
                                                            Sub(f)
                                                                If f Is Owner Then Return
-                                                               DirectCast(f.Controls("gardevanCustomRTF"), RichTextBox).SelectedText = "Fresh bread"
+                                                               Dim Text = DirectCast(f.Controls("gardevanCustomRTF"), RichTextBox)
+                                                               Dim Tools = DirectCast(f.Controls("toolstrip_Main"), ToolStrip)
+                                                               Text.SelectedText = "Fresh bread"
+                                                               Text.Select(0, 11)
+                                                               Tools.Items("boldButton").PerformClick()
+                                                               Text.Select(11, 0)
+                                                               Text.SelectedText = vbLf & "Rolls"
+                                                               Text.Select(12, 5)
+                                                               DirectCast(Tools.Items("toolStripComboFontSize"), ToolStripComboBox).SelectedItem = "18"
+                                                               DirectCast(f.Controls("btnSave"), Button).PerformClick()
+                                                           End Sub, KeepOpen:=GetType(Form))
+                                        First = CStr(Cell.EditValue)
+                                        MainWindowHost.Run(Sub() Cell.PerformClick(Cell.Properties.Buttons(0)),
+                                                           Sub(f)
+                                                               If f Is Owner Then Return
+                                                               Dim Text = DirectCast(f.Controls("gardevanCustomRTF"), RichTextBox)
+                                                               Reopened = Text.Text
+                                                               Text.Select(0, 11)
+                                                               Bold = If(Text.SelectionFont.Bold, 1, 0)
+                                                               Text.Select(12, 5)
+                                                               Size = Text.SelectionFont.Size
                                                                DirectCast(f.Controls("btnSave"), Button).PerformClick()
                                                            End Sub, KeepOpen:=GetType(Form))
                                         Owner.Close()
@@ -57,10 +82,15 @@ Public Class TextEditorJobTests
         End Using
         Grid.View.PostEditor()
 
-        ' The text saved in the editor's exchange file, in stored form (ESC replaced, markup escaped).
+        ' The text saved in the editor's exchange file, in stored form (ESC replaced, markup escaped), without an
+        ' inverse mark; opened again, it starts on the first line, bold, with its second line in the size given.
         Dim Stored As String = CStr(Grid.View.GetRowCellValue(0, Column))
         Assert.Equal(Database.EditorManager.ConvertFromABML(IO.File.ReadAllText(IO.Path.Combine(m_Exchange, "TextEditor.txt"))), Stored)
-        Assert.Equal("Fresh bread", Database.EditorManager.RemoveXMLABML(Stored, Database.EditorManager.LineFeedReplacementEnum.CRLF).Trim())
+        Assert.Equal("Fresh bread Rolls", Database.EditorManager.RemoveXMLABML(Stored, Database.EditorManager.LineFeedReplacementEnum.Space))
+        Assert.DoesNotContain("␛&lt;I&gt;", First)
+        Assert.StartsWith("Fresh bread" & vbLf & "Rolls", Reopened)
+        Assert.Equal({1, 18}, {Bold, Size})
+        Assert.Equal(First, Stored)
     End Sub
 
 End Class
