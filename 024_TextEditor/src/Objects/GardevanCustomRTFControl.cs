@@ -647,7 +647,9 @@ namespace TextEditor.Objects
             {
                 if (m_IsMono && SelectionLength == 0 && SelectionStart == m_CaretFontAt && TextLength == m_CaretFontTextLength)
                     return m_CaretFont;
-                return base.SelectionFont;
+                // and finds none (it throws) while Enter splits a centred last line, as the empty text is; no font is
+                // given then, as for a selection of several
+                try { return base.SelectionFont; } catch (NullReferenceException) when (m_IsMono) { return null; }
             }
             set
             {
@@ -721,7 +723,7 @@ namespace TextEditor.Objects
                     base.SelectionAlignment = (HorizontalAlignment)int.Parse(parts[2]);
                     // and writes point sizes in whole half points (8.25 comes back as 8); a line end at the run's end is
                     // left out, as Mono gives a font set up to a line end to the first character after it too
-                    int fontLength = length > 0 && Text[position + length - 1] == '\n' ? length - 1 : length;
+                    int fontLength = length > 0 && Text[Math.Min(position + length, TextLength) - 1] == '\n' ? length - 1 : length;
                     base.Select(position, 1);
                     Font font = fontLength > 0 ? base.SelectionFont : null;
                     base.Select(position, fontLength);
