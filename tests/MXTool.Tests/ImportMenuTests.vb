@@ -23,10 +23,8 @@ Public Class ImportMenuTests
         ' import.exe reads the server from the saved settings.
         SQLCEDatabaseFunctions.SaveConnectionConfiguration()
         Directory.CreateDirectory(MXTool.Globals.ImportLocation)
-        MXTool.EditorManager.SetParentDock(Host.Main.DockPanel_Main)
         m_Project = MXTool.Globals.ScaleProjects.Create("Import " & Guid.NewGuid().ToString("N"), "XM Series", "9.1.0.0", False, "Customer", False, "Category")
-        MXTool.Globals.CurrentProject = m_Project
-        m_Project.Open(False)
+        Host.Open(m_Project)
         ' The department of the imported product, saved where import.exe reads the project.
         m_Project.Database.GetDepartmentTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"DESC", "Fruit"}})
         m_Project.Database.Save(False)
