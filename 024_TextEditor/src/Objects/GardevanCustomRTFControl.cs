@@ -694,10 +694,14 @@ namespace TextEditor.Objects
                 IsUndo = isUndo;
                 // Mono leaves a brace unescaped where a run of text ends, and writes one \par more than the text has line
                 // ends, or none after a last line it wrapped (as SelectedRtf leaves it; read back, that line's last
-                // character takes the colour of an empty line after it); the one its reader adds is kept as the text's
-                // last line end, and an empty text is read back empty
+                // character takes the colour of an empty line after it), or as many as line ends once a second SelectedRtf
+                // has put a line end after that line (only a \par more than the line ends is dropped); the one its reader
+                // adds is kept as the text's last line end, and an empty text is read back empty
                 int body = rtf.IndexOf(MONO_GENERATOR) + MONO_GENERATOR.Length;
-                string text = Regex.Replace(rtf.Substring(body, rtf.LastIndexOf('}') - body), @"\\par\s*$", "") + (TextLength > 0 && !Text.EndsWith("\n") ? @"\par" : "");
+                string text = rtf.Substring(body, rtf.LastIndexOf('}') - body);
+                if (Regex.Matches(text, @"(?<=(^|[^\\])(\\\\)*)\\par\b").Count > Text.Count(c => c == '\n'))
+                    text = Regex.Replace(text, @"\\par\s*$", "");
+                text += TextLength > 0 && !Text.EndsWith("\n") ? @"\par" : "";
                 return rtf.Substring(0, body) + Regex.Replace(text, @"(?<!\\)([{}])", @"\$1") + runs + "}}";
             }
             set
@@ -736,9 +740,10 @@ namespace TextEditor.Objects
             }
         }
 
+        // (and for a system colour, as a copy reads text in the control's ForeColor: Mono writes no colour table then)
         private static Color KnownColour(Color colour)
         {
-            if (!m_IsMono || colour.IsKnownColor)
+            if (!m_IsMono || colour.IsKnownColor && !colour.IsSystemColor)
                 return colour;
             foreach (KnownColor known in Enum.GetValues(typeof(KnownColor)))
             {
