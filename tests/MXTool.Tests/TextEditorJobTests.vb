@@ -41,7 +41,7 @@ Public Class TextEditorJobTests
         Grid.View.ShowEditor()
         Dim Cell As ButtonEdit = MainWindowHost.AllControls(Grid.View.GridControl).OfType(Of ButtonEdit)().Single()
 
-        ' The user types a line and makes it bold from the editor's toolbar, types a second line in another size and
+        ' The user types a line and makes it bold from the editor's toolbar, types a second line in a chosen font and size and
         ' saves; the editor opened again on the cell shows the text as it was entered and saves it unchanged. The editor
         ' opens over the first open form, which in the program is the main window; these tests don't show it, so a
         ' modal form stands in for it.
@@ -61,6 +61,8 @@ Public Class TextEditorJobTests
                                                                Text.Select(11, 0)
                                                                Text.SelectedText = vbLf & "Rolls"
                                                                Text.Select(12, 5)
+                                                               Dim Fonts = DirectCast(Tools.Items("toolStripComboFontName"), ToolStripComboBox).ComboBox
+                                                               Fonts.SelectedIndex = Fonts.FindStringExact("DejaVu Sans")
                                                                DirectCast(Tools.Items("toolStripComboFontSize"), ToolStripComboBox).SelectedItem = "18"
                                                                DirectCast(f.Controls("btnSave"), Button).PerformClick()
                                                            End Sub, KeepOpen:=GetType(Form))

@@ -40,6 +40,8 @@ namespace TextEditor.Tests
                 rtf.SelectedText = " rolls";
             });
             Assert.Contains("\u001B<FH>Fresh bread rolls", result);
+            // typed into an empty text, in the editor's own colour, it comes back without an inverse mark
+            Assert.Equal("\u001B<FE>Fresh bread", Edit("XSSERIES1252", "", null, rtf => rtf.SelectedText = "Fresh bread"));
         }
 
         [Fact]
