@@ -1361,7 +1361,8 @@ Public Class EditorManager
     ''' Closes the form as Close does on Windows. Mono's Close does nothing for a disabled form, and a modal
     ''' dialog (a wait dialog, the communications wizard) disables every other form, the main window that
     ''' holds the docked editors among them: the form and its window are enabled for the Close and disabled
-    ''' again after it, while they are still there.
+    ''' again after it, while they are still there. Under a window manager Mono's Close also does nothing while
+    ''' another modal form is the active window: that form counts as not modal for the Close.
     ''' </summary>
     Private Shared Sub CloseForm(ByVal F As Form)
         Dim Disabled As New List(Of Control)
@@ -1369,7 +1370,13 @@ Public Class EditorManager
         For Each C As Control In {F.TopLevelControl, F}.Distinct()
             If Not C.Enabled Then C.Enabled = True : Disabled.Add(C)
         Next
+        ' Mono's own field (none on Windows, where Close has neither check).
+        Dim IsModal As FieldInfo = GetType(Form).GetField("is_modal", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim Active As Form = Form.ActiveForm
+        If IsModal Is Nothing OrElse Active Is Nothing OrElse Active Is F OrElse Not Active.Modal Then Active = Nothing
+        If Active IsNot Nothing Then IsModal.SetValue(Active, False)
         F.Close()
+        If Active IsNot Nothing Then IsModal.SetValue(Active, True)
         For Each C As Control In Disabled.Where(Function(x) Not x.IsDisposed)
             C.Enabled = False
         Next
