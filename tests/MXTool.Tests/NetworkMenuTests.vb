@@ -273,8 +273,17 @@ Public Class NetworkMenuTests
     Public Sub CollectTotalsClosesTheRemoteControlSessionsAndEndsAtTheLicenceRefusal()
         AddStoreAndScale()
         StartDriver()
-        ' An XS scale's remote control left open: communications ask to close it before they go on.
+        ' An XS scale's remote control left open: communications ask to close it before they go on. Its first poll of
+        ' the display would find no XS scale here and close it: the poll is held once the window has started it, as a
+        ' scale that answers keeps the window open.
         MXTool.EditorManager.StartRemoteControl("XS", "127.0.0.1", 0, "", "", 0)
+        Dim Remote As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Name = "RemoteControlXs")
+        Dim Poll = CType(Remote.GetType().GetField("timer1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Remote), Timer)
+        Dim Started As Date = Now
+        Do Until Poll.Enabled OrElse Remote.IsDisposed OrElse (Now - Started).TotalSeconds > 10
+            Application.DoEvents()
+        Loop
+        Poll.Enabled = False
         Click(m_Host.Main.BarButtonItem_CollectTotals, AddressOf RunWizard)
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) f.Name = "RemoteControlXs")
         Assert.True(m_Messages.Any(Function(m) m.StartsWith("Remote control sessions are currently active")) AndAlso Not m_Messages.Any(Function(m) m.StartsWith("Failed to stop")), String.Join(" / ", m_Messages))
