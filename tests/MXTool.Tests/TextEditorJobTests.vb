@@ -31,7 +31,6 @@ Public Class TextEditorJobTests
 
     <Fact>
     Public Sub TextColumnButtonEditsTheCellInTheTextEditor()
-        m_Host.Main.BarButtonItem_PLUEditor.PerformClick()
         Dim Editor = m_Host.Main.DockPanel_Main.Contents.OfType(Of Database_Editor.FormProductEditor)().Single()
         Dim Grid As Database_Editor.TableEditor = Editor.GetEditor(m_Project.DatabaseDesigns(0).Database.GetProductTable())
         Grid.AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"DESC", "Bread"}})
