@@ -221,7 +221,7 @@ Public Class NetworkMenuTests
     Private Shared m_DriverStarted As Boolean
 
     ''' <summary>What the installation and the start provide for the scale driver (mx-api stand-in): its run folders and free ports (its address is the MXAPIAddress setting).</summary>
-    Private Shared Sub StartDriver()
+    Friend Shared Sub StartDriver()
         If m_DriverStarted Then Exit Sub
         m_DriverStarted = True
         Directory.CreateDirectory(Driver_Adapter.Driver.RunDirFileDirectory)
@@ -259,7 +259,7 @@ Public Class NetworkMenuTests
     End Sub
 
     ''' <summary>The last job: its type, and its first instruction's response carries the driver's licence refusal.</summary>
-    Private Shared Sub AssertLicenceRefusal(ByVal Type As JobManager.JobBuilder.CommunicationsTypeEnum)
+    Friend Shared Sub AssertLicenceRefusal(ByVal Type As JobManager.JobBuilder.CommunicationsTypeEnum)
         Using Context As New MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity)
             Dim Job As JOB = Context.JOBs.Include("BATCHes.INSTRUCTIONs").OrderByDescending(Function(j) j.ID).First()
             Assert.Equal({CInt(Type), CInt(JobManager.JobProcessor.JobStateEnum.ProcessedError)}, {Job.JOB_TYPE, Job.JOB_STATE})
