@@ -10,7 +10,9 @@ import java.util.List;
 import java.util.Map;
 import java.util.concurrent.ConcurrentHashMap;
 import java.util.concurrent.ExecutorService;
-import java.util.concurrent.Executors;
+import java.util.concurrent.LinkedBlockingQueue;
+import java.util.concurrent.ThreadPoolExecutor;
+import java.util.concurrent.TimeUnit;
 import javax.xml.parsers.DocumentBuilderFactory;
 import javax.xml.parsers.ParserConfigurationException;
 import org.w3c.dom.Document;
@@ -24,12 +26,21 @@ public class TaskManager {
 
     public static void init() { tasks.clear(); notifications.clear(); }
 
+    /**
+     * A worker ends once it has been idle for a moment: the completion notification enters the host's
+     * runtime on it, and Mono's exit waits for every such thread to end (it never ended in a fixed pool).
+     */
     public static synchronized void start() {
-        if (workers == null) workers = Executors.newFixedThreadPool(ConfigBase.getPropertyInt("_threads_", 5), r -> {
-            Thread t = new Thread(r, "upgrade-worker");
-            t.setDaemon(true);
-            return t;
-        });
+        if (workers == null) {
+            int n = ConfigBase.getPropertyInt("_threads_", 5);
+            ThreadPoolExecutor pool = new ThreadPoolExecutor(n, n, 100, TimeUnit.MILLISECONDS, new LinkedBlockingQueue<>(), r -> {
+                Thread t = new Thread(r, "upgrade-worker");
+                t.setDaemon(true);
+                return t;
+            });
+            pool.allowCoreThreadTimeOut(true);
+            workers = pool;
+        }
     }
 
     public static synchronized void shutdown() {
