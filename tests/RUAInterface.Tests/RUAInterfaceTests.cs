@@ -25,8 +25,9 @@ namespace RUAInterface.Tests
             File.WriteAllText(package, "package");
 
             var done = new ManualResetEventSlim();
+            Thread notifier = null;
             var notification = new RUA_Interface.RUAInterface.TaskCompleteNotificationWrapper();
-            notification.Completed += () => done.Set();
+            notification.Completed += () => { notifier = Thread.CurrentThread; done.Set(); };
             var handle = RUA_Interface.RUAInterface.StartUpgrade(new[] { new[] { "XS", "127.0.0.1" } }, new[] { package, "upgrade" }, notification);
             Assert.True(done.Wait(10000));
 
@@ -35,6 +36,10 @@ namespace RUAInterface.Tests
             Assert.Equal(100, state.getPercentComplete());
             Assert.Contains("state=\"CompleteOk\"", RUA_Interface.RUAInterface.getTaskInfo(handle));
             Assert.Null(RUA_Interface.RUAInterface.getTaskErrorSummary(handle));
+            // Mono's exit waits for every thread that ran managed code: the Java thread that delivered the
+            // completion must end (MXBusiness hung on exit after an upgrade while it stayed).
+            for (var until = DateTime.Now.AddSeconds(10); notifier.IsAlive && DateTime.Now < until; ) Thread.Sleep(50);
+            Assert.False(notifier.IsAlive);
         }
 
         [Fact]
