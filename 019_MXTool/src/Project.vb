@@ -986,7 +986,8 @@ Public Class Project
         m_LabelDesigns.Clear()
 
         Dim Directory As DirectoryInfo
-        For Each Directory In m_ProjectDirectories.GetDirectories
+        ' In name order, as Windows lists them: Database first, which the keyboard and label loads point at their folders.
+        For Each Directory In m_ProjectDirectories.GetDirectories.OrderBy(Function(d) d.Name)
             LoadData(Directory.Name, "")
         Next
 

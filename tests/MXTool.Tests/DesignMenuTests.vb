@@ -204,6 +204,14 @@ Public Class DesignMenuTests
         ClickThumbnail(MainWindowHost.AllControls(m_Host.Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Price"))
     End Sub
 
+    ''' <summary>
+    ''' The label designer's Save. (Mono's PerformClick raises no ItemClicked, which the designer's toolbar handles: the click is the toolbar's.)
+    ''' </summary>
+    Private Sub SaveLabelDesign()
+        Dim Bar = MainWindowHost.AllControls(Document(Of LabelDesigner.LabelDesignerForm)()).OfType(Of ToolStrip).Single(Function(s) s.Items.ContainsKey("saveToolStripButton"))
+        MainWindowHost.Run(Sub() GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Bar, {New ToolStripItemClickedEventArgs(Bar.Items("saveToolStripButton"))}), Sub(f) Return, m_Messages)
+    End Sub
+
     <Fact>
     Public Sub LabelDesignerAndManagerOpen()
         Dim Main = m_Host.Main
@@ -243,14 +251,23 @@ Public Class DesignMenuTests
         Dim Dropped As LabelDesigner.LabelField = Area.LabelDesign.Fields.Cast(Of LabelDesigner.LabelField).Single()
 
         ' Saved, then opened again from the existing designs: the field is on the label where it was dropped.
-        ' (Mono's PerformClick raises no ItemClicked, which the designer's toolbar handles: the click is the toolbar's.)
-        Dim Bar = MainWindowHost.AllControls(Designer).OfType(Of ToolStrip).Single(Function(s) s.Items.ContainsKey("saveToolStripButton"))
-        MainWindowHost.Run(Sub() GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Bar, {New ToolStripItemClickedEventArgs(Bar.Items("saveToolStripButton"))}), Sub(f) Return, m_Messages)
+        SaveLabelDesign()
         Click(Main.BarButtonItem_OpenLDE)
         ClickThumbnail(MainWindowHost.AllControls(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single())
         Dim Field = MainWindowHost.AllControls(Document(Of LabelDesigner.LabelDesignerForm)()).OfType(Of LabelDesigner.UI.LabelArea).Single().LabelDesign.Fields.Cast(Of LabelDesigner.LabelField).Single()
         Assert.Equal(Dropped.FieldType, Field.FieldType)
         Assert.True(Math.Abs(Field.PositionX - Dropped.PositionX) < 0.1 AndAlso Math.Abs(Field.PositionY - Dropped.PositionY) < 0.1, $"{Field.PositionX}, {Field.PositionY}")
+    End Sub
+
+    <Fact>
+    Public Sub ProjectWithALabelDesignOpensAgainWithIt()
+        ' A label design saved, the project closed (its database saved) and opened again as the start opens it:
+        ' the design records are checked against the design folders once the database is loaded.
+        CreateLabelDesign()
+        SaveLabelDesign()
+        MainWindowHost.Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(False), Sub(f) Press(f, "Yes"), m_Messages)
+        m_Host.Open(m_Project)
+        Assert.Equal({"Price"}, m_Project.LabelDesigns.Select(Function(d) d.Name))
     End Sub
 
     <Fact>
