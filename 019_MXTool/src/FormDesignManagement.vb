@@ -145,7 +145,7 @@ Public Class FormDesignManagement
             fullFile = m_SelectedThumb.Filename
 
             Using dlg As New DialogNewDesign
-                Dim dialogResult = dlg.ShowDialog(m_project, Me, m_DesignType, DialogNewDesign.ActionEnum.Copying, m_SelectedThumb.ID, $"{Translate.GetScreenText("Copy of")} {m_SelectedThumb.Tag}", m_SelectedThumb.StationeryName, "", Nothing, Nothing)
+                Dim dialogResult = dlg.ShowDialog(m_project, Me, m_DesignType, DialogNewDesign.ActionEnum.Copying, m_SelectedThumb.ID, $"{Translate.GetScreenText("Copy of")} {m_SelectedThumb.Tag}", m_SelectedThumb.StationeryName, m_project.LabelDesigns.FirstOrDefault(Function(d) d.Filename = fullFile)?.PrinterCapabilityFile, Nothing, Nothing)
 
                 If dialogResult = System.Windows.Forms.DialogResult.OK Then
                     m_project.CopyDesign(fullFile, dlg.DesignFileName, dlg.DesignName, dlg.ID, m_DesignType, dlg.StationeryItem)

@@ -196,12 +196,12 @@ Public Class DesignMenuTests
     End Sub
 
     ''' <summary>A label design named Price created from the main window and docked (the installer's static table file in place first, as the start command puts it).</summary>
-    Private Sub CreateLabelDesign()
+    Private Sub CreateLabelDesign(Optional ByVal Answer As Action(Of Form) = Nothing)
         Dim SharedData As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Gardevan Telbevio", "Shared Data")
         Directory.CreateDirectory(SharedData)
         If Not File.Exists(Path.Combine(SharedData, "static_tables.xml")) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Shared Data", "static_tables.xml"), Path.Combine(SharedData, "static_tables.xml"))
         Click(m_Host.Main.BarButtonItem_CreateLDE)
-        ClickThumbnail(MainWindowHost.AllControls(m_Host.Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Price"))
+        ClickThumbnail(MainWindowHost.AllControls(m_Host.Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), If(Answer, NameDesign("Price")))
     End Sub
 
     ''' <summary>
@@ -257,6 +257,28 @@ Public Class DesignMenuTests
         Dim Field = MainWindowHost.AllControls(Document(Of LabelDesigner.LabelDesignerForm)()).OfType(Of LabelDesigner.UI.LabelArea).Single().LabelDesign.Fields.Cast(Of LabelDesigner.LabelField).Single()
         Assert.Equal(Dropped.FieldType, Field.FieldType)
         Assert.True(Math.Abs(Field.PositionX - Dropped.PositionX) < 0.1 AndAlso Math.Abs(Field.PositionY - Dropped.PositionY) < 0.1, $"{Field.PositionX}, {Field.PositionY}")
+    End Sub
+
+    <Fact>
+    Public Sub LabelDesignCopyShowsTheDesignsPrinter()
+        ' A second printer beside the shipped one, and the design made on the one listed second.
+        Dim Printers As String = Path.Combine(m_Project.Location.Replace("\", "/"), "Capabilities/Label Designer/Printers")
+        File.Copy(Path.Combine(Printers, "XM Series_Printer.xml"), Path.Combine(Printers, "Other.xml"))
+        Dim Printer As String = Nothing
+        CreateLabelDesign(Sub(f)
+                              Dim Dialog = TryCast(f, MXTool.DialogNewDesign)
+                              If Dialog Is Nothing Then Return
+                              Dialog.ComboBoxEdit_PrinterType.SelectedIndex = 1
+                              Printer = Dialog.ComboBoxEdit_PrinterType.Text
+                              NameDesign("Price")(f)
+                          End Sub)
+        SaveLabelDesign()
+        Click(m_Host.Main.BarButtonItem_ManageLDE)
+        Dim Manager = Document(Of MXTool.FormDesignManagement)()
+        ClickThumbnail(MainWindowHost.AllControls(Manager).OfType(Of GalleNix.Thumbnail).Single())
+        Dim Shown As String = Nothing
+        Click(Manager.BarButtonItem_Copy, Sub(f) If TypeOf f Is MXTool.DialogNewDesign Then Shown = CType(f, MXTool.DialogNewDesign).ComboBoxEdit_PrinterType.Text)
+        Assert.Equal(Printer, Shown)
     End Sub
 
     <Fact>
