@@ -309,6 +309,20 @@ Public Class NetworkMenuTests
     End Sub
 
     <Fact>
+    Public Sub SendUnderTheXsOnlyLicenceShowsItsMessageWithItsBlankLine()
+        ' The start's last licence check (46, XS scales only), refused, leaves its feature code: Send to this XM Series project is refused.
+        Dim FeatureCode As String = GalleNix.GlobalLicenseDetails.FeatureCode
+        GalleNix.GlobalLicenseDetails.FeatureCode = "46"
+        Try
+            Click(m_Host.Main.BarButtonItem_Send, Sub(f) Return)
+        Finally
+            GalleNix.GlobalLicenseDetails.FeatureCode = FeatureCode
+        End Try
+        Assert.Equal({"The application is currently licensed for XS scales only, therefore communications to other scale types is not allowed." & vbCrLf & vbCrLf &
+                      "To enable communications to other scale types please contact your sales representative to purchase an upgrade."}, m_Messages)
+    End Sub
+
+    <Fact>
     Public Sub ImportFailedTotalsImportsNone()
         AddStoreAndScale()
         Click(m_Host.Main.BarButtonItem_ImportFailedTotals, Sub(f) Return)
