@@ -217,6 +217,8 @@ namespace DevExpress.XtraGrid.Views.Base
             g.CellClick += (s, e) => Click?.Invoke(this, EventArgs.Empty);
             g.MouseDown += (s, e) => MouseDown?.Invoke(this, e);
             g.MouseUp += (s, e) => MouseUp?.Invoke(this, e);
+            g.MouseUp += OnGridMouseUp;
+            g.CellPainting += OnCellPainting;
             g.UserDeletingRow += OnUserDeletingRow;
             g.ColumnHeaderMouseClick += OnHeaderClick;
             g.DataBindingComplete += (s, e) => { ApplyFormatting(); };
@@ -374,6 +376,7 @@ namespace DevExpress.XtraGrid.Views.Base
         private void OnCurrentCellChanged(object sender, EventArgs e)
         {
             var g = Grid;
+            g.Invalidate();   // the focused cell's editor buttons move with it
             int now = g.CurrentCell == null ? GridControl.InvalidRowHandle : g.CurrentCell.RowIndex;
             if (now == focusedHandle) return;
             CloseEditor();
@@ -430,6 +433,44 @@ namespace DevExpress.XtraGrid.Views.Base
             var item = c == null ? null : EditorItem(g.CurrentCell.RowIndex, c, true);
             if (item != null && !(item is RepositoryItemCheckEdit)) { var showing = new CancelEventArgs(); ShowingEditor?.Invoke(this, showing); if (!showing.Cancel) OpenEditor(g.CurrentCell.RowIndex, c, item); }
             else g.BeginEdit(true);
+        }
+        /// <summary>A click on a cell opens its editor where the column is editable, as DevExpress does; the click goes on to the editor's button under it.</summary>
+        private void OnGridMouseUp(object sender, MouseEventArgs e)
+        {
+            var g = Grid;
+            var t = g.HitTest(e.X, e.Y);
+            var cell = g.CurrentCell;
+            if (e.Button != MouseButtons.Left || t.Type != DataGridViewHitTestType.Cell || cell == null || cell.RowIndex != t.RowIndex || cell.ColumnIndex != t.ColumnIndex) return;
+            if (cell.ReadOnly || !OptionsBehavior.Editable || OptionsBehavior.ReadOnly || cell is DataGridViewCheckBoxCell || cell is DataGridViewImageCell || IsEditing || g.IsCurrentCellInEditMode) return;
+            ShowEditor();
+            Control c = activeEditor;
+            while (c != null && !(c is Button)) c = c.GetChildAtPoint(c.PointToClient(g.PointToScreen(e.Location)));
+            (c as Button)?.PerformClick();
+        }
+        /// <summary>A button editor's buttons are drawn at the right of the cells that ShowButtonMode names (by default the focused cell), as its editor places them.</summary>
+        private void OnCellPainting(object sender, DataGridViewCellPaintingEventArgs e)
+        {
+            var c = e.RowIndex < 0 || e.ColumnIndex < 0 ? null : Grid.Columns[e.ColumnIndex].Tag as GridColumn;
+            var item = c == null ? null : EditorItem(e.RowIndex, c, false) as RepositoryItemButtonEdit;
+            if (item == null || item is RepositoryItemPopupBase || item is RepositoryItemTimeEdit || item is RepositoryItemSpinEdit || (activeEditor != null && editorRow == e.RowIndex && editorColumn == c)) return;
+            var mode = c.ShowButtonMode != ShowButtonModeEnum.Default ? c.ShowButtonMode : OptionsView.ShowButtonMode;
+            var cur = Grid.CurrentCell;
+            bool focusedCell = cur != null && cur.RowIndex == e.RowIndex && cur.ColumnIndex == e.ColumnIndex;
+            if (mode == ShowButtonModeEnum.ShowOnlyInEditor || (mode == ShowButtonModeEnum.ShowForFocusedRow && e.RowIndex != focusedHandle) || ((mode == ShowButtonModeEnum.Default || mode == ShowButtonModeEnum.ShowForFocusedCell) && !focusedCell)) return;
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All);
+            int right = e.CellBounds.Right - 1;
+            for (int i = item.Buttons.Count - 1; i >= 0; i--)
+            {
+                var b = item.Buttons[i];
+                if (!b.Visible) continue;
+                int w = b.Width > 0 ? b.Width : Math.Max(20, TextRenderer.MeasureText(b.DisplayText ?? "", Grid.Font).Width + 10);
+                var r = new Rectangle(right - w, e.CellBounds.Top + 1, w, e.CellBounds.Height - 3);
+                ControlPaint.DrawButton(e.Graphics, r, b.Enabled ? ButtonState.Normal : ButtonState.Inactive);
+                if (b.Image != null) e.Graphics.DrawImage(b.Image, r.X + (r.Width - b.Image.Width) / 2, r.Y + (r.Height - b.Image.Height) / 2);
+                else TextRenderer.DrawText(e.Graphics, b.DisplayText, Grid.Font, r, b.Enabled ? SystemColors.ControlText : SystemColors.GrayText, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.NoPadding);
+                right -= w;
+            }
+            e.Handled = true;
         }
         public bool IsEditing { get { return activeEditor != null; } }
         /// <summary>Writes the editor's value, converted to the column's type; a value the column can't hold is not written: the editor keeps it with its error.</summary>

@@ -218,11 +218,19 @@ Public Class UtilityMenuTests
         For Each Part As Control In {Box, Ping}
             Assert.True(DropDown.Visible AndAlso DropDown.RectangleToScreen(DropDown.ClientRectangle).Contains(Part.RectangleToScreen(Part.ClientRectangle)), Part.Name & " is out of view")
         Next
-        ' An empty address is refused; the drop-down is opened again and the address typed.
+        ' Keys typed into the box, with the shortcuts of a menu opened twice before (Help: F1) known to Mono's menus: an emptied
+        ' address is refused; the drop-down is opened again and the address typed.
+        Dim Help = Controls(Of MenuStrip)(m_Main).SelectMany(Function(m) m.Items.OfType(Of ToolStripMenuItem)).Single(Function(i) i.Text.Replace("&", "") = "Help")
+        For Each Time As Integer In {1, 2}
+            Help.ShowDropDown()
+            Help.HideDropDown()
+        Next
+        Box.MaskBox.Focus()
+        MainWindowHost.PressKeys(DropDown, "1", Keys.Back)
         Assert.Equal("Please supply a valid IP address", Message(Run(AddressOf Ping.PerformClick).Single()))
         Assert.Empty(Click(m_Main.BarButtonItem_Ping))
-        Box.Focus()
-        Box.MaskBox.Text = "127.0.0.1"
+        Box.MaskBox.Focus()
+        MainWindowHost.PressKeys(DropDown, "127.0.0.1")
         Dim Shown As String = Nothing
         Dim Seen As List(Of Form) = Run(AddressOf Ping.PerformClick, Function(f)
                                                                      Shown = Controls(Of TextBox)(f).Single().Text
@@ -419,13 +427,16 @@ Public Class UtilityMenuTests
             Function(f)
                 If TypeOf f Is DialogAbout Then
                     Components = CType(f, DialogAbout).ImageListBoxControl_Components.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()
-                    ' The user clicks the focused licence row's (the product's) Activate cell, then the button its editor shows.
+                    ' The user clicks the licence row's (the product's) Activate cell, whose editor opens and shows its Activate button, and clicks that.
                     Later(Sub()
                               Dim Grid = Controls(Of DevExpress.XtraGrid.GridControl)(f).Single()
-                              Dim View = DirectCast(Grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-                              View.FocusedColumn = View.Columns.ColumnByFieldName("Activate")
-                              View.ShowEditor()
-                              Controls(Of Button)(Grid).Single().PerformClick()
+                              Dim Cells = Controls(Of DataGridView)(Grid).Single()
+                              Dim Cell As System.Drawing.Rectangle = Cells.GetCellDisplayRectangle(Cells.Columns("GridColumn_Activate").Index, 0, False)
+                              Dim Press As New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 5, Cell.Y + Cell.Height \ 2, 0)
+                              For Each Handler As String In {"OnMouseDown", "OnMouseUp"}
+                                  GetType(DataGridView).GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cells, {Press})
+                              Next
+                              Controls(Of Button)(Grid).Single(Function(b) b.Visible).PerformClick()
                               f.DialogResult = DialogResult.OK
                           End Sub)
                     Return DialogResult.None
