@@ -317,5 +317,10 @@ namespace DevExpress.XtraLayout
             }
         }
         protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); RequestLayout(); }
+        /// <summary>Mono's ContainerControl offers every key to the menus' shortcuts first, and each casts the key's top-level window to a Form,
+        /// as its menu key (an Alt+character no control took) does: in a PopupControlContainer's drop-down (Utilities > Ping) that window is a
+        /// ToolStripDropDown, and the cast ended the program. No shortcut or menu of a form applies there, so such keys go no further.</summary>
+        protected override bool ProcessCmdKey(ref Message msg, Keys keyData) { return !(TopLevelControl is ToolStripDropDown) && base.ProcessCmdKey(ref msg, keyData); }
+        protected override bool ProcessDialogChar(char charCode) { return TopLevelControl is ToolStripDropDown || base.ProcessDialogChar(charCode); }
     }
 }

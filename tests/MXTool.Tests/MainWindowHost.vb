@@ -119,13 +119,13 @@ Public Class MainWindowHost
     End Function
 
     ''' <summary>
-    ''' Presses the keys (a Keys value, or a string typed character by character) on the form's focused control as
+    ''' Presses the keys (a Keys value, or a string typed character by character) on the form's (or drop-down's) focused control as
     ''' Mono's message loop hands a key on: WM_KEYDOWN through PreProcessMessage (command and dialog keys first),
     ''' then to the control, and the key's character (a typed one, or Backspace, Tab, Enter, Escape) after it to the same
     ''' control, as TranslateMessage posts it.
     ''' (Under Xvfb without a window manager no form is active, so SendKeys has no window to send to.)
     ''' </summary>
-    Public Shared Sub PressKeys(ByVal Form As Form, ParamArray Strokes() As Object)
+    Public Shared Sub PressKeys(ByVal Form As Control, ParamArray Strokes() As Object)
         Dim WndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         For Each Stroke As Object In Strokes
             Dim Presses = If(TypeOf Stroke Is String, CStr(Stroke).Select(Function(c) (CType(AscW(Char.ToUpperInvariant(c)), Keys), c)), {(CType(Stroke, Keys), If({Keys.Back, Keys.Tab, Keys.Enter, Keys.Escape}.Contains(CType(Stroke, Keys)), ChrW(CInt(Stroke)), ChrW(0)))})
