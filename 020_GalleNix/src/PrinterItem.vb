@@ -71,11 +71,11 @@ Public Class PrinterItem
         m_Scale = CStr(doc.Elements(name_PRINTER).Attributes(attribute_scale).FirstOrDefault())
         m_Renderer = CStr(doc.Elements(name_PRINTER).Attributes(attribute_renderer).FirstOrDefault())
 
-        m_DEADSPACE1 = Convert.ToInt32((From deadspace In doc.Elements(name_PRINTER)
+        m_DEADSPACE1 = Convert.ToInt32((From deadspace In doc.Elements(name_PRINTER).Elements(ns.GetName("DEADSPACE"))
                                         Where CStr(deadspace.Attribute(attribute_type)) = "PNPA"
                                         Select deadspace.Value).FirstOrDefault())
 
-        m_DEADSPACE2 = Convert.ToInt32((From deadspace In doc.Elements(name_PRINTER)
+        m_DEADSPACE2 = Convert.ToInt32((From deadspace In doc.Elements(name_PRINTER).Elements(ns.GetName("DEADSPACE"))
                                         Where CStr(deadspace.Attribute(attribute_type)) = "PSNPA"
                                         Select deadspace.Value).FirstOrDefault())
 

@@ -5,7 +5,8 @@ Imports Xunit
 ''' <summary>
 ''' The printer and stationery editors on an open XM Series project (created, opened, closed and deleted as
 ''' DesignMenuTests does), reached as a user reaches them: the glyph buttons beside the printer and stationery
-''' lists of the new label design dialog. A printer value changed in the editor is saved to its file, and Done closes it.
+''' lists of the new label design dialog. The shipped printer shows its values there; values changed in the editor are
+''' saved to its file, shown again when the editor reopens, and used by the label designer for a design made on that printer.
 ''' </summary>
 <Collection("Main window")>
 Public Class PrinterEditorTests
@@ -40,20 +41,24 @@ Public Class PrinterEditorTests
     End Function
 
     <Fact>
-    Public Sub NewLabelDesignButtonsOpenTheEditorsAndAChangedPrinterValueIsSaved()
+    Public Sub NewLabelDesignButtonsOpenTheEditorsAndTheDesignerUsesTheEditedPrinter()
         Dim Folder As String = Path.Combine(m_Project.Location.Replace("\", "/"), "Capabilities/Label Designer/Printers")
-        Dim Listed As Integer = -1, Refused As Boolean, Shipped As Integer = Directory.GetFiles(Folder).Length
+        Dim Listed As Integer = -1, Refused As Boolean, Shipped As Integer = Directory.GetFiles(Folder).Length, ShownWidth As Object = Nothing
+        Dim SharedData As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Gardevan Telbevio", "Shared Data")
+        Directory.CreateDirectory(SharedData)
+        If Not File.Exists(Path.Combine(SharedData, "static_tables.xml")) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Shared Data", "static_tables.xml"), Path.Combine(SharedData, "static_tables.xml"))
         Dim Opened As New List(Of Type)
         MainWindowHost.Run(AddressOf m_Host.Main.BarButtonItem_CreateLDE.PerformClick, Sub(f) Return)
         MainWindowHost.ClickThumbnail(MainWindowHost.AllControls(m_Host.Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(),
                 Sub(f)
                     Opened.Add(f.GetType())
                     If TypeOf f Is MXTool.DialogNewDesign Then
-                        ' Each button's editor runs as a dialog over this one, answered by the next ticks; the dialog itself is then closed unconfirmed.
+                        ' Each button's editor runs as a dialog over this one, answered by the next ticks; a design is then made on the edited printer.
                         f.BeginInvoke(New MethodInvoker(Sub()
                                                             Glyph(CType(f, MXTool.DialogNewDesign).ComboBoxEdit_PrinterType)?.PerformClick()
                                                             Glyph(CType(f, MXTool.DialogNewDesign).ComboBoxEdit_Stationery)?.PerformClick()
-                                                            f.Close()
+                                                            CType(f, MXTool.DialogNewDesign).TextEdit_Name.Text = "Printed"
+                                                            CType(f, MXTool.DialogNewDesign).SimpleButton_Ok.PerformClick()
                                                         End Sub))
                         Return
                     ElseIf Not TypeOf f Is GalleNix.DialogPrinterEditor Then
@@ -67,9 +72,12 @@ Public Class PrinterEditorTests
                     Cursor.Position = Rows.PointToScreen(Rows.GetCellDisplayRectangle(0, 0, False).Location + New Drawing.Size(3, 3))
                     GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {EventArgs.Empty})
                     Find(Of Button)(f, "SimpleButton_Edit").PerformClick()
-                    Dim Width = Find(Of DevExpress.XtraEditors.TextEdit)(f, "TextEdit_CarriageWidth")
-                    Width.Focus()
-                    Width.MaskBox.Text = "12.5"
+                    ShownWidth = Find(Of DevExpress.XtraEditors.TextEdit)(f, "TextEdit_PrinterWidth").EditValue
+                    For Each Edited In {("TextEdit_CarriageWidth", "80.5"), ("TextEdit_DeadspacePNPA", "2.5")}
+                        Dim Box = Find(Of DevExpress.XtraEditors.TextEdit)(f, Edited.Item1)
+                        Box.Focus()
+                        Box.MaskBox.Text = Edited.Item2
+                    Next
                     Dim Update = Find(Of Button)(f, "SimpleButton_Update")
                     Update.Focus()
                     Update.PerformClick()
@@ -86,7 +94,12 @@ Public Class PrinterEditorTests
         Assert.Equal({GetType(MXTool.DialogNewDesign), GetType(GalleNix.DialogPrinterEditor), GetType(GalleNix.DialogStationeryEditor)}, Opened)
         Assert.False(Refused)
         Assert.Equal(Shipped, Listed)
-        Assert.Contains(Directory.GetFiles(Folder), Function(p) New GalleNix.PrinterItem(p).CW = 12.5)
+        Assert.Equal(56.0F, CSng(ShownWidth))
+        ' The editor's list read again: the shipped printer's own file holds the values (no copy beside it).
+        Dim Saved = New GalleNix.Printer(Folder).PrinterItems.Single()
+        Assert.Equal({80.5F, 2.5F}, {Saved.CW, Saved.Deadspace1})
+        Dim Design = MainWindowHost.AllControls(m_Host.Main.DockPanel_Main.Contents.OfType(Of LabelDesigner.LabelDesignerForm)().Single()).OfType(Of LabelDesigner.UI.LabelArea).Single().LabelDesign
+        Assert.Equal({80.5F, 56.0F, 2.5F, Saved.Pseudonym}, {Design.CarriageWidth, Design.PrinterHeadWidth, Design.PNPA, Design.PrinterName})
     End Sub
 
 End Class
