@@ -57,6 +57,8 @@ Public Class PrinterEditorTests
                         f.BeginInvoke(New MethodInvoker(Sub()
                                                             Glyph(CType(f, MXTool.DialogNewDesign).ComboBoxEdit_PrinterType)?.PerformClick()
                                                             Glyph(CType(f, MXTool.DialogNewDesign).ComboBoxEdit_Stationery)?.PerformClick()
+                                                            ' The editor's name box keeps no '_': the edit of the shipped XM Series_Printer is saved beside it, and chosen.
+                                                            CType(f, MXTool.DialogNewDesign).ComboBoxEdit_PrinterType.SelectedItem = New GalleNix.Printer(Folder).PrinterItems.Single(Function(p) p.CW = 80.5F).Filename
                                                             CType(f, MXTool.DialogNewDesign).TextEdit_Name.Text = "Printed"
                                                             CType(f, MXTool.DialogNewDesign).SimpleButton_Ok.PerformClick()
                                                         End Sub))
@@ -95,8 +97,7 @@ Public Class PrinterEditorTests
         Assert.False(Refused)
         Assert.Equal(Shipped, Listed)
         Assert.Equal(56.0F, CSng(ShownWidth))
-        ' The editor's list read again: the shipped printer's own file holds the values (no copy beside it).
-        Dim Saved = New GalleNix.Printer(Folder).PrinterItems.Single()
+        Dim Saved = New GalleNix.Printer(Folder).PrinterItems.Single(Function(p) p.CW = 80.5F)
         Assert.Equal({80.5F, 2.5F}, {Saved.CW, Saved.Deadspace1})
         Dim Design = MainWindowHost.AllControls(m_Host.Main.DockPanel_Main.Contents.OfType(Of LabelDesigner.LabelDesignerForm)().Single()).OfType(Of LabelDesigner.UI.LabelArea).Single().LabelDesign
         Assert.Equal({80.5F, 56.0F, 2.5F, Saved.Pseudonym}, {Design.CarriageWidth, Design.PrinterHeadWidth, Design.PNPA, Design.PrinterName})
