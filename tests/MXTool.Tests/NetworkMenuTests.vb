@@ -93,22 +93,42 @@ Public Class NetworkMenuTests
         Assert.Equal(0L, Scale.StoreID)
     End Sub
 
-    <Fact>
-    Public Sub NetworkCentreSavesAnEditedScaleAsThatScale()
+    ''' <summary>Adds a scale in the Network Centre, edits it in the Centre's property grid as Edit does, and saves it.</summary>
+    Private Sub EditNewScaleInNetworkCentre(ByVal Edit As Action(Of NetworkScale))
         Click(m_Host.Main.BarButtonItem_Network,
               Sub(f)
                   Press(f, "Add Scale")
                   Dim Node As TreeNode = CType(f, Database_Editor.DialogNetworkEditor).Nodes("0").Nodes(0).Nodes(0)
                   Node.TreeView.SelectedNode = Node
-                  With CType(Node.Tag, NetworkScale)
-                      .ScaleDescription = "Butcher"
-                      .ScaleAddress = "127.0.0.2"
-                      .ScalePort = 3002
-                  End With
+                  Edit(CType(Node.Tag, NetworkScale))
                   Press(f, "Save")
               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NetworkCentreSavesAnEditedScaleAsThatScale()
+        EditNewScaleInNetworkCentre(Sub(NS)
+                                        NS.ScaleDescription = "Butcher"
+                                        NS.ScaleAddress = "127.0.0.2"
+                                        NS.ScalePort = 3002
+                                        NS.NetworkDescripion = "Meat"
+                                    End Sub)
         Dim Scale As NetworkScale = SQLCEDatabaseFunctions.GetNetworkScales(False, False).Single()
-        Assert.Equal({"Butcher", "127.0.0.2:3002"}, {Scale.ScaleDescription, Scale.ScaleAddressWithPort})
+        Assert.Equal({"Butcher", "127.0.0.2:3002", "Meat"}, {Scale.ScaleDescription, Scale.ScaleAddressWithPort, Scale.NetworkDescripion})
+    End Sub
+
+    ''' <summary>Collect Totals sets aside scales without a serial number (detection gives none): one typed in the Network Centre is kept, and the job is built for the scale.</summary>
+    <Fact>
+    Public Sub NetworkCentreKeepsATypedSerialNumberAndCollectTotalsBuildsItsJob()
+        StartDriver()
+        EditNewScaleInNetworkCentre(Sub(NS)
+                                        NS.SerialNumber = "NET-2"
+                                        NS.NetworkDescripion = "Bakery"
+                                    End Sub)
+        Dim Scale As NetworkScale = SQLCEDatabaseFunctions.GetNetworkScales(False, False).Single()
+        Assert.Equal({"NET-2", "Bakery"}, {Scale.SerialNumber, Scale.NetworkDescripion})
+        Click(m_Host.Main.BarButtonItem_CollectTotals, AddressOf RunWizard)
+        AssertLicenceRefusal(JobManager.JobBuilder.CommunicationsTypeEnum.CollectTotals)
     End Sub
 
     <Fact>
