@@ -19,8 +19,7 @@ namespace DormeTo.MXScheduler
 
         public void StartTask(Int32 taskId)
         {
-            // This operation is not offered here, so every caller gets NotSupportedException.
-            throw new NotSupportedException();
+            MXSchedulerService.Instance.OnTimedEvent((long)taskId);
         }
 
         /// <summary>

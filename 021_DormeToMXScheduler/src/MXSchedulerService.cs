@@ -193,7 +193,10 @@ namespace DormeTo.MXScheduler
             m_Logger.DebugFormat("Session changed. SessionID = {0} Reason = {1}", changeDescription.SessionId, changeDescription.Reason);
         }
 
-        private void OnTimedEvent(object state)
+        /// <summary>
+        /// The timer's call (state null) runs the next due task; IPCServer.StartTask passes the ID of the task to run now.
+        /// </summary>
+        protected internal void OnTimedEvent(object state)
         {
             //Monitor.TryEnter(m_TimerLock, 0) response returns immediately.
             // if the lock is not taken the state status and date/time time will not be updated
@@ -217,7 +220,7 @@ namespace DormeTo.MXScheduler
                             if (Initialise())
                             {
                                 // Fetch the next pending task to execute
-                                schedule = DB.SQLCEDatabaseFunctions.GetNextTaskToExecute();
+                                schedule = state == null ? DB.SQLCEDatabaseFunctions.GetNextTaskToExecute() : DB.SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS.Where(w => w.ID == (long)state).FirstOrDefault();
 
                                 if (schedule != null)
                                 {
