@@ -61,7 +61,7 @@ public class SchedulerTests : IDisposable
   }
 
   [Fact]
-  public void DueTaskAndIpcSendChangesEndAtTheRefusedLicence()
+  public void DueTaskStartedTaskAndIpcSendChangesEndAtTheRefusedLicence()
   {
     var task = SCHEDULED_TASKS.CreateSCHEDULED_TASKS(0, (int) ScheduledTask.Type.BackupDatabase, (int) ScheduledTask.Interval.Hourly, 0, TimeSpan.Zero, DateTime.Today, DateTime.Now.AddMinutes(-1).TimeOfDay);
     task.ENABLED = 1;
@@ -95,5 +95,21 @@ public class SchedulerTests : IDisposable
     Assert.Equal(due, ran.NEXT_EXECUTION_TIME);
     var alert = SQLCEDatabaseFunctions.GetAlerts(false).Single();
     Assert.Equal(new object[] { MXAlert.AlertTypeEnum.LicenseError, ScheduledTask.Type.BackupDatabase }, new object[] { alert.AlertType, alert.ActionType });
+
+    // A task that is not due, started through IPC (Utilities > Execute Scheduled Tasks): it runs now as the timer
+    // runs a due task. A start while the timer's own run still holds its lock does nothing, so it is asked again.
+    var later = SCHEDULED_TASKS.CreateSCHEDULED_TASKS(0, (int) ScheduledTask.Type.CollectTotals, (int) ScheduledTask.Interval.Daily, 0, TimeSpan.Zero, DateTime.Today.AddDays(1), TimeSpan.Zero);
+    later.ENABLED = 1;
+    SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS.AddObject(later);
+    SQLCEDatabaseFunctions.DB1Context.SaveChanges();
+    for (int i = 0; i < 10 && later.LAST_OCCURRED == null; i++)
+    {
+      client.StartTask((int) later.ID);
+      SQLCEDatabaseFunctions.DB1Context.Refresh(System.Data.Objects.RefreshMode.StoreWins, SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS);
+      later = SQLCEDatabaseFunctions.DB1Context.SCHEDULED_TASKS.ToList().Single(t => t.ID == later.ID);
+      if (later.LAST_OCCURRED == null) System.Threading.Thread.Sleep(1000);
+    }
+    Assert.Equal((int) ScheduledTask.Result.Errors, later.LAST_RESULT);
+    Assert.NotNull(later.LAST_OCCURRED);
   }
 }
