@@ -60,8 +60,12 @@ Public Class EditorWindowTests
             Assert.Equal(Path.Combine(MediaFolder, Path.GetFileName(Path.ChangeExtension(Source, ".small.png"))), Copy)
             Assert.True(File.Exists(Copy))
             Assert.Equal("png", Row(DB.GetMediaTable().GetColumnLongName("MFE")))
+            Editor.ImportMedia(Source, GalrorenCol.MediaUsageEnum.LabelLogo)
+            Editor.SaveChanges()
         End Using
-        Assert.Equal({True, False}, Host.Busy)
+        Assert.Equal({True, False, True, False}, Host.Busy)
+        ' The saved media rows are there when the project's database is opened again.
+        Assert.Equal(2, New MXDatabase(DB.Filename, False, DB.ProjectFolder).GetMediaTable().Rows.Count)
     End Sub
 
     <Fact>
