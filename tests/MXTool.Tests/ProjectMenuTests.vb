@@ -242,14 +242,20 @@ Public Class ProjectMenuTests
             .InternalMachineID = 1, .PhysicalMachineID = 1, .ScaleDescription = "MXi 1", .ScaleAddress = "127.0.0.1", .ScalePort = 3001,
             .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .Platform = "XM", .ScaleVersion = "9.1", .SerialNumber = "24150071", .PingTimeStamp = Now}
         SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(Scale, False, m_Project.Database)
+        For Each Product In {(1, "Apples"), (2, "Pears")}
+            m_Project.Database.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", Product.Item1}, {"DESC", Product.Item2}, {"P1", 1.25D}})
+        Next
         Try
             Drive(m_Host.Main.BarButtonItem_ExportToMXi, Function(d) If(d.Text = "MXi Export", ChooseFile(d, Filename), Answer(d, DialogResult.OK)))
         Finally
             SQLCEDatabaseFunctions.DeleteNetworkScale(SQLCEDatabaseFunctions.GetNetworkScalesForStore(Store.ID).Single(), m_Project.Database)
         End Try
         Assert.True(File.Exists(Filename), Seen())
-        Using Zip As New Ionic.Zip.ZipFile(Filename)
+        Using Zip As New Ionic.Zip.ZipFile(Filename), Data As New MemoryStream
             Assert.True(Zip.ContainsEntry("MXI.BIN") AndAlso Zip.ContainsEntry("Project.xml"))
+            Zip("MXI.BIN").Extract(Data)
+            Dim Written As String = Text.Encoding.UTF8.GetString(Data.ToArray())
+            Assert.True(Written.Contains("Apples") AndAlso Written.Contains("Pears"), Seen())
         End Using
     End Sub
 
