@@ -86,7 +86,7 @@ Partial Public Class DialogDataTransferWizard
 
             'they have no permissions so limit to the one store.
             For ipos As Integer = 0 To Cnt - 1
-                If NetworkScales(NetworkScales.Count - 1).StoreID <> 0 Then NetworkScales.Remove(NetworkScales(NetworkScales.Count - 1))
+                If NetworkScales(Cnt - 1 - ipos).StoreID <> 0 Then NetworkScales.Remove(NetworkScales(Cnt - 1 - ipos))
             Next
         End Try
 

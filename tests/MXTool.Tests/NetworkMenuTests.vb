@@ -131,6 +131,22 @@ Public Class NetworkMenuTests
         AssertLicenceRefusal(JobManager.JobBuilder.CommunicationsTypeEnum.CollectTotals)
     End Sub
 
+    ''' <summary>Without the multi-store licence Collect Totals sets aside every scale outside the Default Store, also one that comes before a Default Store scale.</summary>
+    <Fact>
+    Public Sub CollectTotalsSetsAsideTheScalesOfOtherStores()
+        StartDriver()
+        Dim Scales = {"127.0.0.2", "127.0.0.1"}.Select(Function(Address) New NetworkScale With {.NetworkType = "XM Series", .NetworkVersion = "9.1", .NetworkDescripion = Address, .ScaleAddress = Address, .ScalePort = 3001,
+            .Platform = "XT", .SerialNumber = Address, .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .CollectTotals = True}).ToList()
+        Click(m_Host.Main.BarButtonItem_Network,
+              Sub(f)
+                  Press(f, "Add Store")
+                  CType(f, Database_Editor.DialogNetworkEditor).CreateDetectedScales(Scales.Take(1).ToList(), True, SQLCEDatabaseFunctions.GetStores(Nothing).Max(Function(s) s.ID), True)
+                  CType(f, Database_Editor.DialogNetworkEditor).CreateDetectedScales(Scales.Skip(1).ToList(), True, 0, True)
+              End Sub)
+        Click(m_Host.Main.BarButtonItem_CollectTotals, AddressOf RunWizard)
+        AssertLicenceRefusal(JobManager.JobBuilder.CommunicationsTypeEnum.CollectTotals)
+    End Sub
+
     <Fact>
     Public Sub BandManagementSavesTheStores()
         AddStoreAndScale()
