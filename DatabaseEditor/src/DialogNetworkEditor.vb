@@ -151,7 +151,7 @@ Partial Public Class DialogNetworkEditor
         Dim Selected As NetworkScale = SelectedScale()
         Dim Template As Scale = SupportedScales.Scale.First(Function(s) s.Supported AndAlso Not s.ConversionOnly)
         Dim NS As New NetworkScale With {.StoreID = If(StoreNode Is Nothing, 0, CLng(StoreNode.Name)), .NetworkID = If(Selected Is Nothing, 0, Selected.NetworkID),
-            .NetworkType = If(Selected Is Nothing, Template.Type, Selected.NetworkType), .NetworkVersion = If(Selected Is Nothing, Template.DisplayVersion, Selected.NetworkVersion),
+            .NetworkType = If(Selected Is Nothing, Template.Type, Selected.NetworkType), .NetworkVersion = If(Selected Is Nothing, Template.Version, Selected.NetworkVersion),
             .NetworkDescripion = If(Selected Is Nothing, "New Network", Selected.NetworkDescripion), .ScaleAddress = "127.0.0.1", .ScalePort = SQLCEDatabaseFunctions.GetServicePortNumber(If(Selected Is Nothing, Template.Type, Selected.NetworkType)),
             .InternalMachineID = If(Selected Is Nothing, 1, SQLCEDatabaseFunctions.GetNetworkScales(False, False).Where(Function(s) s.NetworkID = Selected.NetworkID).Max(Function(s) s.InternalMachineID) + 1),
             .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .CollectTotals = True}
