@@ -122,13 +122,28 @@ Public Class ProjectMenuTests
     <Fact>
     Public Sub RestoreImportsAProjectFile()
         Dim Filename As String = Path.Combine(m_Files, "Backup.mxb")
+        ' A product, and a scale added in the Network Centre (answered No, the restore keeps the network data).
+        m_Project.Database.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", 1}, {"DESC", "Apples"}})
+        Drive(m_Host.Main.BarButtonItem_Network, Function(d)
+                                                     MainWindowHost.AllControls(d).OfType(Of Button).First(Function(b) b.Text = "Add Scale").PerformClick()
+                                                     Return False
+                                                 End Function)
+        Dim IMDb As MXDatabase = m_Project.Database
+        IMDb.Save(False)
         m_Project.Export(Filename, False, True, False)
         m_Project.Open(False)
-        Drive(m_Host.Main.BarButtonItem_Restore, Function(d) If(d.Text = "Import Project", ChooseFile(d, Filename), Answer(d, DialogResult.No)))
+        Dim Scales As List(Of NetworkScale)
+        Try
+            Drive(m_Host.Main.BarButtonItem_Restore, Function(d) If(d.Text = "Import Project", ChooseFile(d, Filename), Answer(d, DialogResult.No)))
+        Finally
+            Scales = SQLCEDatabaseFunctions.GetNetworkScales(False, False)
+            SQLCEDatabaseFunctions.DeleteNetworkScale(Scales.Single(), IMDb)
+        End Try
         Dim Restored As MXTool.Project = MXTool.Globals.CurrentProject
-        Assert.True(Restored IsNot m_Project AndAlso Restored.IsOpen AndAlso Restored.ProjectName = m_Project.ProjectName, Seen())
+        Assert.True(Restored IsNot m_Project AndAlso Restored.IsOpen AndAlso Restored.ProjectName = m_Project.ProjectName AndAlso MXSettings.App_LastOpenedProjectFilename = Filename, Seen())
+        Assert.Equal("Apples", CStr(Restored.Database.GetProductTable().Rows.Cast(Of Data.DataRow).Single()(Restored.Database.GetProductTable().GetColumnLongName("DESC"))))
+        Assert.Equal("127.0.0.1", Scales.Single().ScaleAddress)
         Assert.False(Directory.Exists(m_Project.Location))
-        Assert.Equal(Filename, MXSettings.App_LastOpenedProjectFilename)
     End Sub
 
     <Fact>
