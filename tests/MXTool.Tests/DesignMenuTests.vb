@@ -302,11 +302,32 @@ Public Class DesignMenuTests
         NoMessages()
         Assert.Contains("Departments:DEPT", File.ReadAllText(Workbook))
 
+        ' In the workbook, the band sheet's default band is renamed and a band added below it.
+        Dim Book As XDocument = XDocument.Load(Workbook)
+        Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+        Dim Bands As List(Of XElement) = Book.Descendants(ss + "Worksheet").Where(Function(w) w.Attribute(ss + "Name").Value = "BAND").
+            Select(Function(w) w.Descendants(ss + "Row").ToList()).Single(Function(r) r.Count > 2)
+        Dim Added As New XElement(Bands(2))
+        Bands(2).Descendants(ss + "Data")(1).Value = "Main Band"
+        Added.Descendants(ss + "Data")(0).Value = "1"
+        Added.Descendants(ss + "Data")(1).Value = "Second Band"
+        Bands(2).AddAfterSelf(Added)
+        Book.Save(Workbook)
+
         m_DB.GetDepartmentTable().Rows(0)(Name) = "Changed"
         Main.OpenFileDialog_Excel.FileName = Workbook
         Click(Main.BarButtonItem_ExcelImport, Sub(f) Press(f, "OK", "Open"))
         Assert.Equal("Bakery", m_DB.GetDepartmentTable().Rows(0)(Name))
         Document(Of Database_Editor.FormProductEditor)()
+        ' The bands as the program reads them: there after import, and after the project is saved and opened again.
+        Dim BandNames As Func(Of Object()) = Function()
+                                                  Dim Table As MXTable = m_Project.DatabaseDesigns(0).Database.GetBandTable()
+                                                  Return Table.GetSortedRows().Select(Function(r) r(Table.GetColumnLongName("DESC"))).ToArray()
+                                              End Function
+        Assert.Equal({"Main Band", "Second Band"}, BandNames())
+        MainWindowHost.Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(False), Sub(f) Press(f, "Yes"), m_Messages)
+        m_Host.Open(m_Project)
+        Assert.Equal({"Main Band", "Second Band"}, BandNames())
 
         ' The basic spreadsheet (the customer information pack) is written where the user names it.
         Dim Basic As String = Path.Combine(m_Folder, "Basic.xml")
