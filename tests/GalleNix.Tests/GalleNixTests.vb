@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports DormeTo.Utilities.Language
 Imports GalleNix
@@ -21,14 +22,26 @@ Public Class GalleNixTests
     <Fact>
     Public Sub WithNoLicenceTheCheckOpensTheLicenceWizardInItsLanguage()
         Dim Wizard As Form = Nothing
+        Dim Footer As Control = Nothing
         Dim Watch As New Timer With {.Interval = 300}
         AddHandler Watch.Tick, Sub()
                                    Wizard = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
-                                   If Wizard IsNot Nothing Then Watch.Stop() : Wizard.Close()
+                                   If Wizard Is Nothing Then Return
+                                   Watch.Stop()
+                                   Footer = Wizard.Controls.Find("labelFooter", True).Single()
+                                   ' Activated (a window manager's, which the tests lack) starts the wizard's licence check; the user cancels at once, while it runs.
+                                   GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Wizard, {EventArgs.Empty})
+                                   Wizard.Close()
                                End Sub
         Watch.Start()
         Dim Details As LicenseDetailsObject = License.CheckLicense2(True, 47, License.COMPONENT_GENERIC_STR, False)
         Watch.Dispose()
+        ' The check goes on to its end on the closed wizard's pages (an exception on its thread would end the program).
+        Dim Until As Date = Now.AddSeconds(20)
+        While Footer.Text = "" AndAlso Now < Until
+            Application.DoEvents()
+        End While
+        Assert.Equal("Click Next to continue.", Footer.Text)
         Assert.Equal(LicenseTypeEnum.None, CType(Details.LicenseType, LicenseTypeEnum))
         Assert.Equal("MXBusiness Pro Licence Activation", Wizard.Text)
         ' The wizard's texts come from Language\LAC_Language.xml beside it.

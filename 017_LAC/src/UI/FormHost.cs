@@ -96,10 +96,15 @@ namespace LAC.UI
 			
     }
 
+    /// <summary>
+    /// This, EnableButttons, SetupButtons, StartWait and EndWait are called by the licence check's
+    /// thread; once the wizard is cancelled its window is gone and, as .NET does, they act directly
+    /// (Mono still reports InvokeRequired there, and Invoke throws).
+    /// </summary>
     public void SetFocusOn(WizardButton button)
     {
       MethodInvoker mi = null;
-      if (InvokeRequired == true)
+      if (InvokeRequired == true && IsHandleCreated)
       {
         if (mi == null)
           mi = delegate { SetFocusOn(button); };
@@ -140,7 +145,7 @@ namespace LAC.UI
     public void EnableButttons(WizardButtons buttons, bool enable)
     {
       MethodInvoker mi = null;
-      if (InvokeRequired == true)
+      if (InvokeRequired == true && IsHandleCreated)
       {
         if (mi == null)
           mi = delegate { EnableButttons(buttons, enable); };
@@ -175,7 +180,7 @@ namespace LAC.UI
     public void SetupButtons(WizardButtons buttons)
     {
       MethodInvoker mi = null;
-      if (InvokeRequired == true)
+      if (InvokeRequired == true && IsHandleCreated)
       {
         if (mi == null)
           mi = delegate { SetupButtons(buttons); };
@@ -240,7 +245,7 @@ namespace LAC.UI
     public void StartWait(string message)
     {
       MethodInvoker mi = null;
-      if (InvokeRequired == true)
+      if (InvokeRequired == true && IsHandleCreated)
       {
         if (mi == null)
           mi = delegate { StartWait(message); };
@@ -258,7 +263,7 @@ namespace LAC.UI
     public void EndWait()
     {
       MethodInvoker mi = null;
-      if (InvokeRequired == true)
+      if (InvokeRequired == true && IsHandleCreated)
       {
         if (mi == null)
           mi = delegate { EndWait(); };

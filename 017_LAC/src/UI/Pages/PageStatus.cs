@@ -7,7 +7,9 @@ namespace LAC.UI.Pages
     /// <summary>
     /// The licence status page (used for the status, licensed, continue-trial and activated steps):
     /// a title, three lines of text, the licence details and a footer. Every property may be used from
-    /// any thread; calls are marshalled to the UI thread.
+    /// any thread; calls are marshalled to the UI thread. Once the page's window is gone (the wizard
+    /// cancelled while its check runs) Mono still reports InvokeRequired, where Invoke throws: the
+    /// labels are then used directly, as .NET does.
     /// </summary>
     [NonTranslatable]
     internal partial class PageStatus : PageActionBase
@@ -59,13 +61,13 @@ namespace LAC.UI.Pages
 
         private string GetText(Label label)
         {
-            if (InvokeRequired) return (string)Invoke(new ReturnInvoker<string>(() => label.Text));
+            if (InvokeRequired && IsHandleCreated) return (string)Invoke(new ReturnInvoker<string>(() => label.Text));
             return label.Text;
         }
 
         private void SetText(Label label, string value)
         {
-            if (InvokeRequired) { Invoke(new MethodInvoker(() => label.Text = value)); return; }
+            if (InvokeRequired && IsHandleCreated) { Invoke(new MethodInvoker(() => label.Text = value)); return; }
             label.Text = value;
         }
     }
