@@ -1,4 +1,5 @@
-// Stand-in: TDS protocol side of the SQL Server stand-in (one session per client connection).
+// Stand-in: TDS protocol side of the SQL Server stand-in (one session per client connection; with MARS the
+// client multiplexes its sessions over the connection with SMP headers, each session keeping its own TDS message).
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -12,10 +13,21 @@ namespace SqlServerStandIn
         private const byte PacketSqlBatch = 0x01, PacketRpc = 0x03, PacketReply = 0x04, PacketAttention = 0x06;
         private const byte PacketTransaction = 0x0E, PacketLogin7 = 0x10, PacketPrelogin = 0x12;
         private const int OutPacketSize = 4096;
+        private const byte SmpId = 0x53, SmpSyn = 0x01, SmpFin = 0x04, SmpData = 0x08, SmpAck = 0x02;
+        private const uint SmpWindow = 4;
+
+        /// <summary>A MARS session (SMP), or the connection itself (Id -1) without MARS.</summary>
+        private sealed class Smp
+        {
+            public int Id = -1;
+            public uint Sequence, Highwater = SmpWindow;
+            public readonly MemoryStream Message = new MemoryStream();
+        }
 
         private readonly TcpClient m_Client;
         private readonly NetworkStream m_Stream;
         private readonly Engine m_Engine = new Engine();
+        private readonly Dictionary<int, Smp> m_Sessions = new Dictionary<int, Smp> { { -1, new Smp() } };
         private long m_TransactionId;
 
         public TdsSession(TcpClient client)
@@ -29,11 +41,22 @@ namespace SqlServerStandIn
         {
             try
             {
+                var header = new byte[8];
                 while (true)
                 {
-                    byte type;
-                    byte[] message = ReadMessage(out type);
-                    if (message == null) break;
+                    Smp session;
+                    byte[] body = ReadPacket(header, out session);
+                    if (body == null) break;
+                    session.Message.Write(body, 0, body.Length);
+                    if ((header[1] & 0x01) == 0)
+                    {
+                        // Not the message's last packet: a MARS client sends on only within the window.
+                        if (session.Id >= 0) WriteSmp(session, SmpAck, 0);
+                        continue;
+                    }
+                    byte type = header[0];
+                    byte[] message = session.Message.ToArray();
+                    session.Message.SetLength(0);
                     var w = new TdsWriter();
                     switch (type)
                     {
@@ -45,7 +68,7 @@ namespace SqlServerStandIn
                         case PacketAttention: w.Done(TdsWriter.TokenDone, 0x20, 0, 0); break;
                         default: w.Error(50000, 16, "Unsupported TDS packet type " + type); w.Done(TdsWriter.TokenDone, 0x02, 0, 0); break;
                     }
-                    Send(w.ToArray());
+                    Send(w.ToArray(), session);
                 }
             }
             catch (IOException) { }
@@ -57,21 +80,45 @@ namespace SqlServerStandIn
             }
         }
 
-        private byte[] ReadMessage(out byte type)
+        /// <summary>
+        /// Reads the next TDS packet (its header into header) and the session it is for. A MARS client puts
+        /// a 16-byte SMP header (0x53, flags, session id, length, sequence number, window) before each packet
+        /// it sends; its SYN opens a session, FIN closes it and ACK moves its receive window, which the stand-in,
+        /// writing each reply whole, does not wait for.
+        /// </summary>
+        private byte[] ReadPacket(byte[] header, out Smp session)
         {
-            var ms = new MemoryStream();
-            type = 0;
-            var header = new byte[8];
             while (true)
             {
+                session = m_Sessions[-1];
                 if (!ReadExactly(header, 8)) return null;
-                type = header[0];
-                int length = (header[2] << 8) | header[3];
-                var body = new byte[length - 8];
-                if (!ReadExactly(body, body.Length)) return null;
-                ms.Write(body, 0, body.Length);
-                if ((header[1] & 0x01) != 0) return ms.ToArray();
+                if (header[0] == SmpId)
+                {
+                    var smp = new byte[8];
+                    if (!ReadExactly(smp, 8)) return null;
+                    int id = BitConverter.ToUInt16(header, 2);
+                    if (header[1] == SmpSyn) m_Sessions[id] = new Smp { Id = id };
+                    if (header[1] == SmpFin) m_Sessions.Remove(id);
+                    if (header[1] != SmpData) continue;
+                    session = m_Sessions[id];
+                    session.Highwater = BitConverter.ToUInt32(smp, 0) + SmpWindow;
+                    if (!ReadExactly(header, 8)) return null;
+                }
+                var body = new byte[((header[2] << 8) | header[3]) - 8];
+                return ReadExactly(body, body.Length) ? body : null;
             }
+        }
+
+        private void WriteSmp(Smp session, byte flags, int length)
+        {
+            var header = new byte[16];
+            header[0] = SmpId;
+            header[1] = flags;
+            BitConverter.GetBytes((ushort)session.Id).CopyTo(header, 2);
+            BitConverter.GetBytes(16 + length).CopyTo(header, 4);
+            BitConverter.GetBytes(flags == SmpData ? ++session.Sequence : session.Sequence).CopyTo(header, 8);
+            BitConverter.GetBytes(session.Highwater).CopyTo(header, 12);
+            m_Stream.Write(header, 0, 16);
         }
 
         private bool ReadExactly(byte[] buffer, int count)
@@ -86,7 +133,7 @@ namespace SqlServerStandIn
             return true;
         }
 
-        private void Send(byte[] data)
+        private void Send(byte[] data, Smp session)
         {
             int offset = 0;
             byte packetId = 1;
@@ -101,6 +148,7 @@ namespace SqlServerStandIn
                 packet[3] = (byte)(chunk + 8);
                 packet[6] = packetId++;
                 Buffer.BlockCopy(data, offset, packet, 8, chunk);
+                if (session.Id >= 0) WriteSmp(session, SmpData, packet.Length);
                 m_Stream.Write(packet, 0, packet.Length);
                 offset += chunk;
             } while (offset < data.Length);
@@ -109,14 +157,14 @@ namespace SqlServerStandIn
 
         private static void WritePrelogin(TdsWriter w)
         {
-            // Options: VERSION, ENCRYPTION (not supported), INSTOPT, THREADID, MARS (off), terminator.
+            // Options: VERSION, ENCRYPTION (not supported), INSTOPT, THREADID, MARS (on: the client uses it when it asks), terminator.
             byte[][] values =
             {
                 new byte[] { 11, 0, 0x08, 0x34, 0, 0 },
                 new byte[] { 2 },
                 new byte[] { 0 },
                 new byte[] { 0, 0, 0, 0 },
-                new byte[] { 0 },
+                new byte[] { 1 },
             };
             byte[] tokens = { 0, 1, 2, 3, 4 };
             int offset = values.Length * 5 + 1;
