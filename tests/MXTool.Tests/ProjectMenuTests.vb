@@ -119,10 +119,10 @@ Public Class ProjectMenuTests
         Assert.NotEqual("Exported name", m_Project.ProjectName)
     End Sub
 
-    <Fact>
-    Public Sub RestoreImportsAProjectFile()
+    <Theory, InlineData(DialogResult.Yes), InlineData(DialogResult.No)>
+    Public Sub RestoreImportsAProjectFile(ByVal Replace As DialogResult)
         Dim Filename As String = Path.Combine(m_Files, "Backup.mxb")
-        ' A product, and a scale added in the Network Centre (answered No, the restore keeps the network data).
+        ' A product, and a scale added in the Network Centre (Yes restores the backup's network data, No keeps the current).
         m_Project.Database.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", 1}, {"DESC", "Apples"}})
         Drive(m_Host.Main.BarButtonItem_Network, Function(d)
                                                      MainWindowHost.AllControls(d).OfType(Of Button).First(Function(b) b.Text = "Add Scale").PerformClick()
@@ -134,7 +134,7 @@ Public Class ProjectMenuTests
         m_Project.Open(False)
         Dim Scales As List(Of NetworkScale)
         Try
-            Drive(m_Host.Main.BarButtonItem_Restore, Function(d) If(d.Text = "Import Project", ChooseFile(d, Filename), Answer(d, DialogResult.No)))
+            Drive(m_Host.Main.BarButtonItem_Restore, Function(d) If(d.Text = "Import Project", ChooseFile(d, Filename), Answer(d, Replace)))
         Finally
             Scales = SQLCEDatabaseFunctions.GetNetworkScales(False, False)
             SQLCEDatabaseFunctions.DeleteNetworkScale(Scales.Single(), IMDb)
