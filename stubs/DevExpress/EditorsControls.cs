@@ -5,6 +5,7 @@ using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Drawing;
+using System.Linq;
 using System.Windows.Forms;
 using DevExpress.Utils;
 
@@ -297,13 +298,19 @@ namespace DevExpress.XtraEditors.Mask
                 default: return true;
             }
         }
-        /// <summary>A prefix the user is still typing: regular expressions accept any prefix of a match, so this only refuses obviously foreign characters for numbers.</summary>
+        /// <summary>A prefix the user is still typing: this only refuses obviously foreign characters, for numbers those of no number,
+        /// for regular expressions those that no character class, escape or literal of the expression matches.</summary>
         internal bool AcceptsPartial(string text)
         {
             if (string.IsNullOrEmpty(text) || string.IsNullOrEmpty(EditMask)) return true;
             if (MaskType == MaskType.Numeric)
             {
                 foreach (char c in text) if (!char.IsDigit(c) && "-+.,".IndexOf(c) < 0 && c.ToString() != System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) return false;
+            }
+            if (MaskType == MaskType.RegEx)
+            {
+                var atoms = System.Text.RegularExpressions.Regex.Matches(EditMask, @"\{[\d,]*\}|\[(?:\\.|[^\]\\])*\]|\\.|[^(){}|?*+^$]").Cast<System.Text.RegularExpressions.Match>().Select(m => m.Value).Where(a => a[0] != '{');
+                if (!System.Text.RegularExpressions.Regex.IsMatch(text, "^(?:" + string.Join("|", atoms) + ")*$")) return false;
             }
             return true;
         }

@@ -230,7 +230,9 @@ Public Class UtilityMenuTests
         Assert.Equal("Please supply a valid IP address", Message(Run(AddressOf Ping.PerformClick).Single()))
         Assert.Empty(Click(m_Main.BarButtonItem_Ping))
         Box.MaskBox.Focus()
-        MainWindowHost.PressKeys(DropDown, "127.0.0.1")
+        ' Letters typed among the digits are refused as they are typed.
+        MainWindowHost.PressKeys(DropDown, "12x7.0.0.1a")
+        Assert.Equal("127.0.0.1", Box.Text)
         Dim Shown As String = Nothing
         Dim Seen As List(Of Form) = Run(AddressOf Ping.PerformClick, Function(f)
                                                                      Shown = Controls(Of TextBox)(f).Single().Text
