@@ -662,17 +662,29 @@ namespace DevExpress.XtraBars
         {
             if (dropDown == null)
             {
-                Parent?.Controls.Remove(this);
-                // The designer's place on the form means nothing in the drop-down: the panel fills it.
-                Location = Point.Empty;
-                host = new ToolStripControlHost(this) { AutoSize = false, Margin = System.Windows.Forms.Padding.Empty, Padding = System.Windows.Forms.Padding.Empty };
                 dropDown = new ToolStripDropDown { AutoClose = CloseOnOuterMouseClick, Padding = System.Windows.Forms.Padding.Empty };
-                dropDown.Items.Add(host);
                 dropDown.Closed += (s, e) => CloseUp?.Invoke(this, EventArgs.Empty);
             }
+            // Each popup gives the panel a new parent before Popup: a frame holding the panel and a close button under it
+            // (shown with ShowCloseButton), its second control, beside which the alerts popup puts its own button.
+            // The frame of the popup before, with what the code added to it, goes with its host.
+            var old = host;
+            var frame = new Panel();
+            frame.Controls.Add(this);
+            var close = new Button { Text = "X", Size = new Size(22, 23), Visible = ShowCloseButton };
+            close.Click += (s, e) => HidePopup();
+            frame.Controls.Add(close);
+            dropDown.Items.Clear();
+            old?.Dispose();
+            // The designer's place on the form means nothing in the drop-down: the panel fills it.
+            Location = Point.Empty;
+            // Mono centres the hosted control in the host's old bounds when it is resized: the frame is kept at the top left.
+            host = new ToolStripControlHost(frame) { AutoSize = false, Margin = System.Windows.Forms.Padding.Empty, Padding = System.Windows.Forms.Padding.Empty, ControlAlign = ContentAlignment.TopLeft };
+            dropDown.Items.Add(host);
             Visible = true;
             Popup?.Invoke(this, EventArgs.Empty);
-            host.Size = Size;   // as the Popup handler sized the panel
+            close.Location = new Point(0, Height);   // under the panel as the Popup handler sized it
+            host.Size = frame.Size = new Size(Width, ShowCloseButton ? close.Bottom : Height);
             dropDown.Show(screenPoint);
         }
         public void ShowPopup(BarManager manager, Point screenPoint) { if (manager != null) Manager = manager; ShowPopup(screenPoint); }

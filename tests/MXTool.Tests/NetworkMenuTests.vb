@@ -442,6 +442,27 @@ Public Class NetworkMenuTests
     End Sub
 
     <Fact>
+    Public Sub AlertsPopupAcknowledgesAllTheAlerts()
+        ' Two alerts as the scheduler stores them; FormMain's load applies the user's rights, which fill the alerts popup.
+        For Each Message As String In {"Backup Database failed", "Collect Totals failed"}
+            SQLCEDatabaseFunctions.AddAlert(New MXAlert("Scheduler", MXAlert.AlertTypeEnum.InvalidLicense, Message, GalleNix.ScheduledTask.Type.BackupDatabase, Nothing), Nothing)
+        Next
+        GetType(MXTool.FormMain).GetMethod("ApplyUserRights", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m_Host.Main, Nothing)
+        m_Host.Main.BarButtonItem_Alerts.PerformClick()
+        Dim Popup As Control = m_Host.Main.PopupControlContainer_Alerts.Parent
+        Dim Acknowledge As Button = MainWindowHost.AllControls(Popup).OfType(Of Button).Single(Function(b) b.Text = "Acknowledge All")
+        Dim Shown = Popup.TopLevelControl.RectangleToScreen(Popup.TopLevelControl.ClientRectangle)
+        For Each Part As Control In {m_Host.Main.MXFlowLayoutPanel_Alerts, Acknowledge}
+            Assert.True(Shown.Contains(Part.RectangleToScreen(Part.ClientRectangle)), Part.Text & Part.Name & " is out of view")
+        Next
+        ' A click of the mouse (the button takes no focus, so PerformClick does nothing), answered Yes.
+        MainWindowHost.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Acknowledge, {EventArgs.Empty}), Sub(f) f.DialogResult = DialogResult.Yes, m_Messages)
+        Assert.Equal({"Are you sure you want to acknowledge all alerts, doing so will remove them permanantly are you sure?"}, m_Messages)
+        Assert.Empty(SQLCEDatabaseFunctions.GetAlerts(False))
+        Assert.False(m_Host.Main.BarButtonItem_Alerts.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub NetworkCentreRemoteControlStartsTheScalesViewer()
         Dim Log As String = Path.Combine(MXTool.Globals.ApplicationLocation, "Drivers", "Remote Control", "Remote Control Drivers", "vnc", "tvnviewer.log")
         File.Delete(Log)
