@@ -119,7 +119,8 @@ Public Class MainWindowHost
     End Function
 
     ''' <summary>
-    ''' Presses the keys (a Keys value, or a string typed character by character) on the form's (or drop-down's) focused control as
+    ''' Presses the keys (a Keys value, or a string typed character by character) on the form's (or drop-down's) focused control
+    ''' (on the control given where none in it has the focus, as in the main window, which the tests don't show) as
     ''' Mono's message loop hands a key on: WM_KEYDOWN through PreProcessMessage (command and dialog keys first),
     ''' then to the control, and the key's character (a typed one, or Backspace, Tab, Enter, Escape) after it to the same
     ''' control, as TranslateMessage posts it.
@@ -130,7 +131,7 @@ Public Class MainWindowHost
         For Each Stroke As Object In Strokes
             Dim Presses = If(TypeOf Stroke Is String, CStr(Stroke).Select(Function(c) (CType(AscW(Char.ToUpperInvariant(c)), Keys), c)), {(CType(Stroke, Keys), If({Keys.Back, Keys.Tab, Keys.Enter, Keys.Escape}.Contains(CType(Stroke, Keys)), ChrW(CInt(Stroke)), ChrW(0)))})
             For Each Press In Presses
-                Dim Target As Control = AllControls(Form).First(Function(c) c.Focused)
+                Dim Target As Control = If(AllControls(Form).FirstOrDefault(Function(c) c.Focused), Form)
                 Dim Down As Message = Message.Create(Target.Handle, &H100, CType(Press.Item1, IntPtr), IntPtr.Zero)
                 If Not Target.PreProcessMessage(Down) Then
                     WndProc.Invoke(Target, {Down})

@@ -257,9 +257,17 @@ Public Class ProjectMenuTests
             .InternalMachineID = 1, .PhysicalMachineID = 1, .ScaleDescription = "MXi 1", .ScaleAddress = "127.0.0.1", .ScalePort = 3001,
             .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .Platform = "XM", .ScaleVersion = "9.1", .SerialNumber = "24150071", .PingTimeStamp = Now}
         SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(Scale, False, m_Project.Database)
-        For Each Product In {(1, "Apples"), (2, "Pears")}
-            m_Project.Database.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", Product.Item1}, {"DESC", Product.Item2}, {"P1", 1.25D}})
+        ' The user adds two products in the Product Editor that the start docked, types their prices into the grid and saves.
+        Dim Editor = m_Host.Main.DockPanel_Main.Contents.OfType(Of Database_Editor.FormProductEditor)().Single()
+        Dim Grid As Database_Editor.TableEditor = Editor.GetEditor(m_Project.Database.GetProductTable())
+        For Each Product In {("Apples", "1.25"), ("Pears", "3.40")}
+            Grid.AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"DESC", Product.Item1}})
+            Grid.View.FocusedRowHandle = Grid.View.RowCount - 1
+            Grid.View.FocusedColumn = Grid.View.Columns.ColumnByFieldName(m_Project.Database.GetProductTable().GetColumnLongName("P1"))
+            Grid.View.ShowEditor()
+            MainWindowHost.PressKeys(MainWindowHost.AllControls(Grid).OfType(Of DevExpress.XtraEditors.TextEdit)().Single().MaskBox, Product.Item2, Keys.Enter)
         Next
+        Editor.SaveChanges()
         Try
             Drive(m_Host.Main.BarButtonItem_ExportToMXi, Function(d) If(d.Text = "MXi Export", ChooseFile(d, Filename), Answer(d, DialogResult.OK)))
         Finally
@@ -270,7 +278,10 @@ Public Class ProjectMenuTests
             Assert.True(Zip.ContainsEntry("MXI.BIN") AndAlso Zip.ContainsEntry("Project.xml"))
             Zip("MXI.BIN").Extract(Data)
             Dim Written As String = Text.Encoding.UTF8.GetString(Data.ToArray())
-            Assert.True(Written.Contains("Apples") AndAlso Written.Contains("Pears"), Seen())
+            ' Each field is its name and its value, each after its length in 8 bytes; a price is in hundredths.
+            Dim Field = Function(Name As String, Value As String) String.Concat({Name, Value}.Select(Function(t) Text.Encoding.UTF8.GetString(BitConverter.GetBytes(CLng(t.Length))) & t))
+            Assert.True(Written.Contains(Field("DESC", "Apples")) AndAlso Written.Contains(Field("DESC", "Pears")), Seen())
+            Assert.True(Written.Contains(Field("P1", "125")) AndAlso Written.Contains(Field("P1", "340")), Seen())
         End Using
     End Sub
 
