@@ -99,21 +99,54 @@ namespace JobManager.Tests
                 }
             }
         }
+        /// <summary>The dialog lists the job, processed to the licence refusal; Refresh, pressed again and again, and "Delete all processed jobs" answered No keep it listed, Yes deletes it.</summary>
         [Fact]
         public void DialogJobManagerListsTheJobItsBatchesAndInstructions()
         {
+            StartDriverSetup();
             long jobId = BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            JobProcessor.ProcessJob(jobId, Worker, new DoWorkEventArgs(null));
             LoggedInUserRights.Init(SQLCEDatabaseFunctions.DB1Context.USERs.Single(u => u.ID == "admin"));
 
             using (var dialog = new User_Interface.DialogJobManager(jobId))
             {
                 dialog.Show();
                 for (int i = 0; i < 20; i++) { System.Windows.Forms.Application.DoEvents(); System.Threading.Thread.Sleep(50); }
-                Func<string, int> rows = name => ((DevExpress.XtraGrid.Views.Grid.GridView)typeof(User_Interface.DialogJobManager)
-                    .GetField(name, System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).GetValue(dialog)).DataRowCount;
-                Assert.Equal(1, rows("gridView_Main"));
-                Assert.Equal(2, rows("gridView_Batches"));
-                Assert.True(rows("gridView_Instructions") > 2);
+                Func<string, object> field = name => typeof(User_Interface.DialogJobManager)
+                    .GetField(name, System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).GetValue(dialog);
+                Func<string, int> rows = name => ((DevExpress.XtraGrid.Views.Grid.GridView)field(name)).DataRowCount;
+                // Clicks the item, answering its question with the given button; a window another thread opens (an error) is closed and kept.
+                var errors = new List<string>();
+                Action<string, System.Windows.Forms.DialogResult> click = (name, answer) =>
+                {
+                    var watch = new System.Windows.Forms.Timer { Interval = 200 };
+                    watch.Tick += (s, e) =>
+                    {
+                        foreach (System.Windows.Forms.Form f in System.Windows.Forms.Application.OpenForms.Cast<System.Windows.Forms.Form>().ToList())
+                            if (f.InvokeRequired) { errors.Add(f.Text); f.BeginInvoke((Action)f.Close); }
+                            else if (f.GetType().Name == "MessageBoxForm") f.DialogResult = answer;
+                    };
+                    watch.Start();
+                    ((DevExpress.XtraBars.BarItem)field(name)).PerformClick();
+                    watch.Dispose();
+                };
+                Action listed = () =>
+                {
+                    Assert.Equal(1, rows("gridView_Main"));
+                    Assert.Equal(2, rows("gridView_Batches"));
+                    Assert.True(rows("gridView_Instructions") > 2);
+                };
+                listed();
+                click("barButtonItem_Refresh", System.Windows.Forms.DialogResult.None);
+                listed();
+                click("barButtonItem_Refresh", System.Windows.Forms.DialogResult.None);
+                listed();
+                click("barButtonItem_DeleteAllJobs", System.Windows.Forms.DialogResult.No);
+                listed();
+                click("barButtonItem_DeleteAllJobs", System.Windows.Forms.DialogResult.Yes);
+                Assert.Equal(0, rows("gridView_Main"));
+                Assert.Equal(0, rows("gridView_Batches"));
+                Assert.Empty(errors);
             }
         }
 
