@@ -115,7 +115,7 @@ namespace JobManager.Tests
                 Func<string, object> field = name => typeof(User_Interface.DialogJobManager)
                     .GetField(name, System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).GetValue(dialog);
                 Func<string, int> rows = name => ((DevExpress.XtraGrid.Views.Grid.GridView)field(name)).DataRowCount;
-                // Clicks the item, answering its question with the given button; a window another thread opens (an error) is closed and kept.
+                // Clicks the item as a user can, enabled, answering its question with the given button; a window another thread opens (an error) is closed and kept.
                 var errors = new List<string>();
                 Action<string, System.Windows.Forms.DialogResult> click = (name, answer) =>
                 {
@@ -126,8 +126,10 @@ namespace JobManager.Tests
                             if (f.InvokeRequired) { errors.Add(f.Text); f.BeginInvoke((Action)f.Close); }
                             else if (f.GetType().Name == "MessageBoxForm") f.DialogResult = answer;
                     };
+                    var item = (DevExpress.XtraBars.BarItem)field(name);
+                    Assert.True(item.Enabled, name);
                     watch.Start();
-                    ((DevExpress.XtraBars.BarItem)field(name)).PerformClick();
+                    item.PerformClick();
                     watch.Dispose();
                 };
                 Action listed = () =>
