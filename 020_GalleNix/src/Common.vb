@@ -301,7 +301,9 @@ Public Class Common
 
                         DialogWindow.Invoke(cb, DialogWindow)
                     Else
-                        DialogWindow.Close()
+                        ' Mono's Close passes over a form while another modal form is the active window, as the dialog's owner
+                        ' still is until a window manager activates the dialog: a modal dialog is ended by its DialogResult.
+                        If DialogWindow.Modal Then DialogWindow.DialogResult = DialogResult.Cancel Else DialogWindow.Close()
                         ' A modal dialog is disposed by its owner once ShowDialog returns (Mono's modal loop
                         ' reads the handle again after a close that comes before the loop has started).
                         If Not DialogWindow.Modal Then DialogWindow.Dispose()
