@@ -73,6 +73,10 @@ namespace DevExpress.XtraGrid
             Grid.DragOver += (s, e) => OnDragOver(e);
             MainView = new GridView();
         }
+        /// <summary>The parent's, as DevExpress's grid takes it: a UserControl asked before its form is built would make its own, apart from the fields bound beside it.</summary>
+        public override BindingContext BindingContext { get { return Parent?.BindingContext; } set { base.BindingContext = value; } }
+        /// <summary>Put into a form whose context is made, the rows are bound to it (Mono's DataGridView binds them only when that context is made, or on showing).</summary>
+        protected override void OnParentChanged(EventArgs e) { base.OnParentChanged(e); if (BindingContext != null) Rebind(); }
         public BaseView MainView
         {
             get { return mainView; }

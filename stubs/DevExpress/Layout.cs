@@ -185,6 +185,8 @@ namespace DevExpress.XtraLayout
             SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer | ControlStyles.AllPaintingInWmPaint, true);
             Root = new LayoutControlGroup { Name = "Root", GroupBordersVisible = false, TextVisible = false };
         }
+        /// <summary>The parent's, as for the grid: the controls laid out share the form's currency managers.</summary>
+        public override BindingContext BindingContext { get { return Parent?.BindingContext; } set { base.BindingContext = value; } }
         public LayoutControlGroup Root
         {
             get { return root; }
