@@ -162,9 +162,9 @@ Partial Public Class DialogNetworkEditor
     Private Sub Save_Click(sender As Object, e As EventArgs)
         Dim NS As NetworkScale = SelectedScale()
         ' AddOrUpdateNetworkScale finds scales by serial number, which a scale entered here has not
-        ' (until the scale is asked for it): such a scale's own row takes a serial number typed here, by which
-        ' AddOrUpdateNetworkScale then finds it and saves every field; without one, the row takes its edits.
-        Dim Row = If(NS Is Nothing, Nothing, SQLCEDatabaseFunctions.DB1Context.SCALEs.FirstOrDefault(Function(s) s.MID = NS.InternalMachineID AndAlso s.NETID = NS.NetworkID AndAlso s.SERIAL_NUMBER Is Nothing))
+        ' (until the scale is asked for it) and which may be typed or corrected here: the scale's own row takes a
+        ' serial number typed here, by which AddOrUpdateNetworkScale then finds it and saves every field; without one, the row takes its edits.
+        Dim Row = If(NS Is Nothing, Nothing, SQLCEDatabaseFunctions.DB1Context.SCALEs.FirstOrDefault(Function(s) s.MID = NS.InternalMachineID AndAlso s.NETID = NS.NetworkID))
         If Row IsNot Nothing AndAlso Not String.IsNullOrEmpty(NS.SerialNumber) Then
             Row.SERIAL_NUMBER = NS.SerialNumber
             SQLCEDatabaseFunctions.DB1Context.SaveChanges()

@@ -93,11 +93,11 @@ Public Class NetworkMenuTests
         Assert.Equal(0L, Scale.StoreID)
     End Sub
 
-    ''' <summary>Adds a scale in the Network Centre, edits it in the Centre's property grid as Edit does, and saves it.</summary>
-    Private Sub EditNewScaleInNetworkCentre(ByVal Edit As Action(Of NetworkScale))
+    ''' <summary>Adds a scale in the Network Centre (unless Add is False), edits it in the Centre's property grid as Edit does, and saves it.</summary>
+    Private Sub EditNewScaleInNetworkCentre(ByVal Edit As Action(Of NetworkScale), Optional ByVal Add As Boolean = True)
         Click(m_Host.Main.BarButtonItem_Network,
               Sub(f)
-                  Press(f, "Add Scale")
+                  If Add Then Press(f, "Add Scale")
                   Dim Node As TreeNode = CType(f, Database_Editor.DialogNetworkEditor).Nodes("0").Nodes(0).Nodes(0)
                   Node.TreeView.SelectedNode = Node
                   Edit(CType(Node.Tag, NetworkScale))
@@ -117,7 +117,10 @@ Public Class NetworkMenuTests
         Assert.Equal({"Butcher", "127.0.0.2:3002", "Meat"}, {Scale.ScaleDescription, Scale.ScaleAddressWithPort, Scale.NetworkDescripion})
     End Sub
 
-    ''' <summary>Collect Totals sets aside scales without a serial number (detection gives none): one typed in the Network Centre is kept, and the job is built for the scale.</summary>
+    ''' <summary>
+    ''' Collect Totals sets aside scales without a serial number (detection gives none): one typed in the Network Centre is kept, and the
+    ''' job is built for the scale; the serial number, address and descriptions corrected and saved again are there when the Centre is reopened.
+    ''' </summary>
     <Fact>
     Public Sub NetworkCentreKeepsATypedSerialNumberAndCollectTotalsBuildsItsJob()
         StartDriver()
@@ -129,6 +132,14 @@ Public Class NetworkMenuTests
         Assert.Equal({"NET-2", "Bakery"}, {Scale.SerialNumber, Scale.NetworkDescripion})
         Click(m_Host.Main.BarButtonItem_CollectTotals, AddressOf RunWizard)
         AssertLicenceRefusal(JobManager.JobBuilder.CommunicationsTypeEnum.CollectTotals)
+        EditNewScaleInNetworkCentre(Sub(NS)
+                                        NS.SerialNumber = "NET-3"
+                                        NS.ScaleAddress = "127.0.0.2"
+                                        NS.ScaleDescription = "Counter"
+                                        NS.NetworkDescripion = "Patisserie"
+                                    End Sub, False)
+        Click(m_Host.Main.BarButtonItem_Network, Sub(f) Scale = CType(CType(f, Database_Editor.DialogNetworkEditor).Nodes("0").Nodes(0).Nodes(0).Tag, NetworkScale))
+        Assert.Equal({"NET-3", "127.0.0.2", "Counter", "Patisserie"}, {Scale.SerialNumber, Scale.ScaleAddress, Scale.ScaleDescription, Scale.NetworkDescripion})
     End Sub
 
     ''' <summary>Without the multi-store licence Collect Totals sets aside every scale outside the Default Store, also one that comes before a Default Store scale.</summary>
