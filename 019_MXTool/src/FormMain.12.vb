@@ -372,12 +372,7 @@ Public Class MXBusinessIPCServer
     Implements IMXBusinessIPC
 
     Public Sub ImportChangeDataAndSave() Implements IMXBusinessIPC.ImportChangeDataAndSave
-        Try
-            MXDatabase.IsLoadingData = True
-            ChangeDataManagement.ImportChanges(CurrentProject.Database, True)
-        Finally
-            MXDatabase.IsLoadingData = False
-        End Try
+        ChangeDataManagement.ImportChanges(CurrentProject.Database, True)
         CurrentProject.Database.Save(False)
     End Sub
 

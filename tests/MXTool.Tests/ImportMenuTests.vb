@@ -58,6 +58,17 @@ Public Class ImportMenuTests
         Dim Row = m_Project.Database.GetProductTable().FindRow(New Dictionary(Of String, String) From {{"Department ID", "1"}, {"PLU Number", "41"}})
         Assert.True(Row IsNot Nothing AndAlso CStr(Row("Description")) = "Quinces", String.Join(" / ", Messages))
         Assert.Contains("Import successful", String.Join(" / ", Messages))
+        ' The Product Editor shows the imported price (1.75), and keeps it in the product and its default band row (which Export to MXi sends) after the description is edited there.
+        Dim Products As MXTable = m_Project.Database.GetProductTable()
+        Dim Grid As Database_Editor.TableEditor = m_Host.Main.DockPanel_Main.Contents.OfType(Of Database_Editor.FormProductEditor)().Single().GetEditor(Products)
+        Grid.View.FocusedRowHandle = Enumerable.Range(0, Grid.View.RowCount).Single(Function(h) Grid.View.GetDataRow(h) Is Row)
+        Assert.Equal(1.75D, CDec(Grid.View.GetFocusedRowCellValue(Products.GetColumnLongName("P1"))))
+        Grid.View.FocusedColumn = Grid.View.Columns.ColumnByFieldName(Products.GetColumnLongName("DESC"))
+        Grid.View.ShowEditor()
+        MainWindowHost.PressKeys(MainWindowHost.AllControls(Grid).OfType(Of DevExpress.XtraEditors.TextEdit)().Single().MaskBox, "Ripe ", Keys.Enter)
+        Dim Bands As MXTable = m_Project.Database.GetPLUInBandTable()
+        Dim Band = Bands.FindRow(New Dictionary(Of String, String) From {{Bands.GetColumnLongName("BANDID"), "0"}, {Bands.GetColumnLongName("DID"), "1"}, {Bands.GetColumnLongName("PLU"), "41"}})
+        Assert.Equal({"Ripe Quinces", "1.75", "1.75"}, {CStr(Row("Description")), CDec(Row("Retail Price (1st)")).ToString(), CDec(Band("Retail Price (1st)")).ToString()})
     End Sub
 
 End Class
