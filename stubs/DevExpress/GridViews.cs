@@ -170,6 +170,7 @@ namespace DevExpress.XtraGrid.Views.Base
     public class ColumnView : BaseView
     {
         private int focusedHandle = GridControl.InvalidRowHandle;
+        private IBindingList boundList;
         private bool building;
         private BaseEdit activeEditor;
         private int editorRow = -1;
@@ -296,6 +297,10 @@ namespace DevExpress.XtraGrid.Views.Base
         internal void AfterBind()
         {
             if (Columns.Count == 0) BuildColumns();
+            // The list itself is listened to: its currency manager, which passes the change on to the rows, is told first.
+            if (boundList != null) boundList.ListChanged -= OnListChanged;
+            boundList = GridControl?.CurrencyManager?.List as IBindingList;
+            if (boundList != null) boundList.ListChanged += OnListChanged;
             foreach (GridColumn c in Columns)
             {
                 var cm = GridControl?.CurrencyManager;
@@ -374,6 +379,12 @@ namespace DevExpress.XtraGrid.Views.Base
         protected virtual void OnGridPaint(object sender, PaintEventArgs e) { }
         internal virtual RepositoryItem EditorItem(int rowHandle, GridColumn column, bool forEditing) { return column.ColumnEdit; }
 
+        /// <summary>OptionsNavigation.AutoFocusNewRow: a record added to the data source becomes the focused row, and so the current one of the fields bound beside the grid.</summary>
+        private void OnListChanged(object sender, ListChangedEventArgs e)
+        {
+            var cm = GridControl?.CurrencyManager;
+            if (e.ListChangedType == ListChangedType.ItemAdded && OptionsNavigation.AutoFocusNewRow && cm?.List == boundList) cm.Position = e.NewIndex;
+        }
         private void OnCurrentCellChanged(object sender, EventArgs e)
         {
             var g = Grid;
