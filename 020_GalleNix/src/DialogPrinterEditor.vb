@@ -66,8 +66,7 @@ Public Class DialogPrinterEditor
     Private Sub SimpleButton_New_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton_New.Click
         Try
             ' The item is added to the list before editing so the bound fields show it.
-            CurrentItem = New PrinterItem
-            m_Printer.PrinterItems.Add(CurrentItem)
+            CurrentItem = m_Printer.PrinterItems.AddNew()
             GridControl1.RefreshDataSource()
             Call Edit(False)
         Catch ex As Exception

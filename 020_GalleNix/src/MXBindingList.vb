@@ -24,7 +24,8 @@ Public Class MXBindingList(Of T)
             Case "GalleNix.PrinterItem"
                 Dim PrinterObject As Object = Me.Items(index)
                 If TypeOf PrinterObject Is PrinterItem Then
-                    File.Delete(CType(PrinterObject, PrinterItem).FullFilename)
+                    ' A new item cancelled before its first Update has no file.
+                    If File.Exists(CType(PrinterObject, PrinterItem).FullFilename) Then File.Delete(CType(PrinterObject, PrinterItem).FullFilename)
                     MyBase.RemoveItem(index)
                 End If
             Case "GalleNix.StationeryItem"
