@@ -385,7 +385,7 @@ Public Class PrinterItem
             Return m_DEADSPACE1 / 100
         End Get
         Set(value As Single)
-            m_DEADSPACE1 = value * 100
+            m_DEADSPACE1 = CInt(value * 100)
         End Set
     End Property
 
@@ -394,7 +394,7 @@ Public Class PrinterItem
             Return m_DEADSPACE2 / 100
         End Get
         Set(value As Single)
-            m_DEADSPACE2 = value * 100
+            m_DEADSPACE2 = CInt(value * 100)
         End Set
     End Property
 
