@@ -6,8 +6,9 @@ Imports Xunit
 ''' The printer and stationery editors on an open XM Series project (created, opened, closed and deleted as
 ''' DesignMenuTests does), reached as a user reaches them: the glyph buttons beside the printer and stationery
 ''' lists of the new label design dialog. With a second printer and stationery item beside the shipped ones, each row clicked
-''' shows its own values; values changed in the editor are saved to that item's file and used by the label designer for a
-''' design made on that printer.
+''' shows its own values; values changed in the editor are saved to that item's file; New then Cancel leaves no row, and a
+''' printer and a stationery item made with New are saved as typed (dead spaces 1.2 and 0.35 among them), beside the
+''' others, and the printer is used by the label designer for a design made on it.
 ''' </summary>
 <Collection("Main window")>
 Public Class PrinterEditorTests
@@ -53,9 +54,9 @@ Public Class PrinterEditorTests
         Return Find(Of DevExpress.XtraEditors.TextEdit)(Dialog, Field).EditValue
     End Function
 
-    ''' <summary>Edit on the clicked row, the values typed into their boxes, then Update and Done.</summary>
-    Private Shared Sub EditRow(ByVal Dialog As Form, ParamArray Values() As (Box As String, Text As String))
-        Find(Of Button)(Dialog, "SimpleButton_Edit").PerformClick()
+    ''' <summary>Start (Edit on the clicked row, or New), the values typed into their boxes, then Update.</summary>
+    Private Shared Sub EditRow(ByVal Dialog As Form, ByVal Start As String, ParamArray Values() As (Box As String, Text As String))
+        Find(Of Button)(Dialog, Start).PerformClick()
         For Each Edited In Values
             Dim Box = Find(Of DevExpress.XtraEditors.TextEdit)(Dialog, Edited.Box)
             Box.Focus()
@@ -64,7 +65,32 @@ Public Class PrinterEditorTests
         Dim Update = Find(Of Button)(Dialog, "SimpleButton_Update")
         Update.Focus()
         Update.PerformClick()
-        Find(Of Button)(Dialog, "SimpleButton_Done").PerformClick()
+    End Sub
+
+    ''' <summary>New, then Cancel: the rows the grid holds afterwards.</summary>
+    Private Shared Function NewAndCancel(ByVal Dialog As Form, ByVal Grid As String) As Integer
+        Find(Of Button)(Dialog, "SimpleButton_New").PerformClick()
+        Find(Of Button)(Dialog, "SimpleButton_Cancel").PerformClick()
+        Return Find(Of Control)(Dialog, Grid).Controls.OfType(Of DataGridView).Single().RowCount
+    End Function
+
+    ''' <summary>Runs the steps; a message box they open is closed, its caption kept in Boxes, as is the message of an exception they end in (neither is expected).</summary>
+    Private Shared Sub Unprompted(ByVal Boxes As List(Of String), ByVal Steps As Action)
+        Dim Watch As New Timer With {.Interval = 300}
+        AddHandler Watch.Tick, Sub()
+                                   For Each Box In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                       Boxes.Add(Box.Text)
+                                       Box.Close()
+                                   Next
+                               End Sub
+        Watch.Start()
+        Try
+            Steps()
+        Catch ex As Exception
+            Boxes.Add(ex.Message)
+        Finally
+            Watch.Stop()
+        End Try
     End Sub
 
     <Fact>
@@ -79,7 +105,7 @@ Public Class PrinterEditorTests
         Dim Stock As New GalleNix.Stationery(StationeryFile)
         Stock.StationeryItems.Add(New GalleNix.StationeryItem("62 x 30", False, 6200, 3000, 100, 100, 300, ""))
         Stock.Save()
-        Dim Listed As Integer = -1, Refused As Boolean, Shipped As Integer = Directory.GetFiles(Folder).Length, ShownWidths As Object() = Nothing, ShownRolls As Object() = Nothing
+        Dim Listed As Integer = -1, Refused As Boolean, Shipped As Integer = Directory.GetFiles(Folder).Length, ShownWidths As Object() = Nothing, ShownRolls As Object() = Nothing, AfterCancel As Integer() = {-1, -1}, Boxes As New List(Of String)
         Dim SharedData As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Gardevan Telbevio", "Shared Data")
         Directory.CreateDirectory(SharedData)
         If Not File.Exists(Path.Combine(SharedData, "static_tables.xml")) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Shared Data", "static_tables.xml"), Path.Combine(SharedData, "static_tables.xml"))
@@ -93,14 +119,19 @@ Public Class PrinterEditorTests
                         f.BeginInvoke(New MethodInvoker(Sub()
                                                             Glyph(CType(f, MXTool.DialogNewDesign).ComboBoxEdit_PrinterType)?.PerformClick()
                                                             Glyph(CType(f, MXTool.DialogNewDesign).ComboBoxEdit_Stationery)?.PerformClick()
-                                                            CType(f, MXTool.DialogNewDesign).ComboBoxEdit_PrinterType.SelectedItem = New GalleNix.Printer(Folder).PrinterItems.Single(Function(p) p.CW = 80.5F).Filename
+                                                            CType(f, MXTool.DialogNewDesign).ComboBoxEdit_PrinterType.SelectedItem = "Rb Deli"
                                                             CType(f, MXTool.DialogNewDesign).TextEdit_Name.Text = "Printed"
                                                             CType(f, MXTool.DialogNewDesign).SimpleButton_Ok.PerformClick()
                                                         End Sub))
                         Return
                     ElseIf TypeOf f Is GalleNix.DialogStationeryEditor Then
                         ShownRolls = {ClickRow(f, "GridControl_Stationery", 0, "TextEdit_RollWidth"), ClickRow(f, "GridControl_Stationery", 1, "TextEdit_RollWidth")}
-                        EditRow(f, ("TextEdit_RollWidth", "70"))
+                        Unprompted(Boxes, Sub()
+                                              EditRow(f, "SimpleButton_Edit", ("TextEdit_RollWidth", "70"))
+                                              EditRow(f, "SimpleButton_New", ("TextEdit_Name", "Rb 80 x 50"), ("TextEdit_RollWidth", "80"), ("TextEdit_LabelHeight", "50"))
+                                              AfterCancel(1) = NewAndCancel(f, "GridControl_Stationery")
+                                          End Sub)
+                        Find(Of Button)(f, "SimpleButton_Done").PerformClick()
                         Return
                     ElseIf Not TypeOf f Is GalleNix.DialogPrinterEditor Then
                         f.Close()
@@ -111,13 +142,18 @@ Public Class PrinterEditorTests
                     Listed = Rows.RowCount
                     Dim Last As Integer = Rows.Rows.Cast(Of DataGridViewRow).Single(Function(r) CType(r.DataBoundItem, GalleNix.PrinterItem).Pseudonym = "Second").Index
                     ShownWidths = {ClickRow(f, "GridControl1", 1 - Last, "TextEdit_PrinterWidth"), ClickRow(f, "GridControl1", Last, "TextEdit_PrinterWidth")}
-                    EditRow(f, ("TextEdit_CarriageWidth", "80.5"), ("TextEdit_DeadspacePNPA", "2.5"))
+                    Unprompted(Boxes, Sub()
+                                          EditRow(f, "SimpleButton_Edit", ("TextEdit_CarriageWidth", "80.5"), ("TextEdit_DeadspacePNPA", "2.5"))
+                                          EditRow(f, "SimpleButton_New", ("TextEdit_Name", "Rb Deli"), ("TextEdit_Pseudonym", "Rb Deli"), ("TextEdit_Scale", "Sample Scale"), ("TextEdit_PrinterWidth", "80"), ("TextEdit_CarriageWidth", "90"), ("TextEdit_DeadspacePNPA", "1.2"), ("TextEdit_DeadSpacePSNPA", "0.35"))
+                                          AfterCancel(0) = NewAndCancel(f, "GridControl1")
+                                      End Sub)
+                    Find(Of Button)(f, "SimpleButton_Done").PerformClick()
                     ' Done closes the dialog as its modal loop next turns; one still open is refused (closed here unvalidated).
                     Dim Check As New Timer With {.Interval = 1000}
                     AddHandler Check.Tick, Sub()
                                                Check.Stop()
                                                Refused = f.Visible
-                                               If Refused Then f.AutoValidate = AutoValidate.Disable : f.Close()
+                                               If Refused Then f.AutoValidate = AutoValidate.Disable : f.DialogResult = DialogResult.Cancel
                                            End Sub
                     Check.Start()
                 End Sub, KeepOpen:=GetType(Form))
@@ -126,11 +162,13 @@ Public Class PrinterEditorTests
         Assert.Equal(Shipped, Listed)
         Assert.Equal({56.0F, 64.0F}, ShownWidths.Select(Function(w) CSng(w)))
         Assert.Equal({60.0F, 62.0F}, ShownRolls.Select(Function(w) CSng(w)))
-        Dim Saved = New GalleNix.Printer(Folder).PrinterItems.ToDictionary(Function(p) p.Filename, Function(p) (p.CW, p.Deadspace1, p.PW))
-        Assert.Equal({(60.0F, 0.0F, 56.0F), (80.5F, 2.5F, 64.0F)}, {Saved("XM Series_Printer"), Saved("Second Printer")})
-        Assert.Equal({60.0F, 70.0F}, New GalleNix.Stationery(StationeryFile).StationeryItems.Select(Function(s) s.RollWidth))
+        Assert.Empty(Boxes)
+        Assert.Equal({Shipped + 1, 3}, AfterCancel)
+        Dim Saved = New GalleNix.Printer(Folder).PrinterItems.OrderBy(Function(p) p.Filename).Select(Function(p) (p.Filename, p.CW, p.Deadspace1, p.Deadspace2, p.PW))
+        Assert.Equal({("Rb Deli", 90.0F, 1.2F, 0.35F, 80.0F), ("Second Printer", 80.5F, 2.5F, 0.0F, 64.0F), ("XM Series_Printer", 60.0F, 0.0F, 0.0F, 56.0F)}, Saved)
+        Assert.Equal({("58 x 40", 60.0F, 40.0F), ("62 x 30", 70.0F, 30.0F), ("Rb 80 x 50", 80.0F, 50.0F)}, New GalleNix.Stationery(StationeryFile).StationeryItems.Select(Function(s) (s.Name, s.RollWidth, s.LabelHeight)))
         Dim Design = MainWindowHost.AllControls(m_Host.Main.DockPanel_Main.Contents.OfType(Of LabelDesigner.LabelDesignerForm)().Single()).OfType(Of LabelDesigner.UI.LabelArea).Single().LabelDesign
-        Assert.Equal({80.5F, 64.0F, 2.5F, "Second"}, {Design.CarriageWidth, Design.PrinterHeadWidth, Design.PNPA, Design.PrinterName})
+        Assert.Equal({90.0F, 80.0F, 1.2F, 0.35F, "Rb Deli"}, {Design.CarriageWidth, Design.PrinterHeadWidth, Design.PNPA, Design.PSNPA, Design.PrinterName})
     End Sub
 
 End Class
