@@ -538,7 +538,10 @@ Partial Public Class MXDatabase : Inherits DataSet
             Next
             Root.Add(TableElement)
         Next
-        Root.Save(FileName)
+        ' Written beside the file and moved over it in one step: the keyboard designer re-reads the
+        ' file on every change, and a write into the file itself is refused while such a read holds it.
+        Root.Save(FileName & ".tmp")
+        If File.Exists(FileName) Then File.Replace(FileName & ".tmp", FileName, Nothing) Else File.Move(FileName & ".tmp", FileName)
     End Sub
 
     Public Overloads Function HasChanges(TimeStamp As DateTime, BandID As Long, NS As NetworkScale) As Boolean

@@ -166,6 +166,20 @@ Public Class DesignMenuTests
         Assert.True(File.Exists(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Keyboards/Deli.kbd")))
         Assert.Equal({"Deli"}, m_Project.KeyboardDesigns.Select(Function(d) d.Name))
 
+        ' The designer (on screen, the main window being unseen here) re-reads the designers' table data whenever it changes:
+        ' each Save of the docked Product Editor, which writes it twice (the database's save, then the products'), goes through
+        ' and leaves the file whole.
+        Designer.Show(Main.DockPanel_Main, New Drawing.Rectangle(0, 0, 1200, 900))
+        Dim Tables As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Gardevan Telbevio", "Shared Data", "dynamic_tables.xml")
+        Click(Main.BarButtonItem_PLUEditor)
+        Dim Save = MainWindowHost.AllControls(Document(Of Database_Editor.FormProductEditor)()).OfType(Of DevExpress.XtraEditors.SimpleButton).Single(Function(b) b.Text = "Save")
+        Dim Failures As New List(Of String)
+        For Each Attempt In Enumerable.Range(1, 20)
+            MainWindowHost.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Save, {EventArgs.Empty}), Sub(f) Failures.Add(MainWindowHost.AllControls(f).OfType(Of DevExpress.XtraEditors.LabelControl).FirstOrDefault()?.Text), m_Messages)
+            Assert.Contains("Bakery", File.ReadAllText(Tables))
+        Next
+        Assert.Empty(Failures)
+
         ' Manage: the design manager lists it; Copy makes a second design file, the source's Keyboard Designs row left as it was.
         Dim Designs As MXTable = m_DB.GetKeyboardDesignTable()
         Dim SourceFile = Function() Designs.Select(String.Format("[{0}] = {1}", Designs.GetColumnLongName("KID"), m_Project.KeyboardDesigns(0).ID)).Single()(Designs.GetColumnLongName("CLOB"))
