@@ -168,9 +168,10 @@ namespace DevExpress.XtraWizard
             UpdateChrome();
         }
         private bool IsLast { get { return selected != null && (selected is CompletionWizardPage || Pages.IndexOf(selected) == Pages.Count - 1); } }
+        /// <summary>Next or Finish, refused while the page allows neither (Mono clicks a disabled button on Space).</summary>
         private void Next()
         {
-            if (selected == null) return;
+            if (selected == null || !(IsLast ? selected.AllowFinish : selected.AllowNext)) return;
             if (IsLast)
             {
                 CloseForm(DialogResult.OK);
