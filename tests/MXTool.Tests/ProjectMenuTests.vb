@@ -295,6 +295,47 @@ Public Class ProjectMenuTests
     End Sub
 
     <Fact>
+    Public Sub MergeWizardLeavesTheProjectPageOnlyOnceAProjectIsChosen()
+        Dim Filename As String = Path.Combine(m_Files, "Merge.mxb")
+        m_Project.Export(Filename, False, True, False)
+        m_Project.Open(False)
+        Dim Pages As New List(Of String)
+        Drive(m_Host.Main.BarButtonItem_MergeProject,
+              Function(d)
+                  Dim Wizard = TryCast(d, MXTool.DialogImportProjectWizard)
+                  If Wizard Is Nothing Then Return d.Text = "Import Project" AndAlso ChooseFile(d, Filename)
+                  ' Stepped after this tick, so that the next ticks answer the dialogs the steps open.
+                  Wizard.BeginInvoke(New MethodInvoker(
+                      Sub()
+                          Try
+                              Dim NextButton As Button = MainWindowHost.AllControls(Wizard.WizardControl_ProjectMerge).OfType(Of Button).Single(Function(b) b.Text = "Next >")
+                              ' Space on Next: from the welcome page, on the project page with no file chosen (Next greyed), then with one chosen.
+                              PressSpace(NextButton)
+                              PressSpace(NextButton)
+                              Pages.Add(Wizard.WizardControl_ProjectMerge.SelectedPage.Name & " " & NextButton.Enabled)
+                              Wizard.ButtonEdit_ProjectFile.PerformClick(Wizard.ButtonEdit_ProjectFile.Properties.Buttons(0))
+                              PressSpace(NextButton)
+                              Pages.Add(Wizard.WizardControl_ProjectMerge.SelectedPage.Name)
+                          Finally
+                              Wizard.Close()
+                          End Try
+                      End Sub))
+                  Return True
+              End Function)
+        Assert.Equal({"WizardPage_SelectProject False", "WizardPage_SelectData"}, Pages)
+        Assert.False(Seen().Contains("DialogException"), Seen())
+    End Sub
+
+    ''' <summary>
+    ''' Space pressed and let go on the button, as Mono's message loop hands both keys to it when it has the focus.
+    ''' </summary>
+    Private Shared Sub PressSpace(ByVal Target As Button)
+        MainWindowHost.PressKeys(Target, Keys.Space)
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Message.Create(Target.Handle, &H101, New IntPtr(Keys.Space), IntPtr.Zero)})
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
     Public Sub MergeFromScaleAsksForTheScalesToReceiveFrom()
         Drive(m_Host.Main.BarButtonItem_MergeScale, Function(d) TypeOf d Is Database_Editor.DialogConfirmAdminAction AndAlso Answer(d, DialogResult.OK))
         Assert.True(Seen().Contains("No scales have been defined"), Seen())
