@@ -1362,9 +1362,14 @@ Public Class EditorManager
     ''' dialog (a wait dialog, the communications wizard) disables every other form, the main window that
     ''' holds the docked editors among them: the form and its window are enabled for the Close and disabled
     ''' again after it, while they are still there. Under a window manager Mono's Close also does nothing while
-    ''' another modal form is the active window: that form counts as not modal for the Close.
+    ''' another modal form is the active window: that form counts as not modal for the Close. Mono's Form.Select makes a
+    ''' docked form the main window's active control, past its dock pane, and the form's removal clears it only in the pane:
+    ''' the active main window would select it again after the Close ("Cannot activate invisible or disabled control"), so
+    ''' the main window forgets it first (Mono's own field; selecting the pane instead would hand it back to its first form).
     ''' </summary>
     Private Shared Sub CloseForm(ByVal F As Form)
+        Dim Window As ContainerControl = TryCast(F.TopLevelControl, ContainerControl)
+        If Window IsNot Nothing AndAlso Window.ActiveControl Is F Then GetType(ContainerControl).GetField("active_control", BindingFlags.Instance Or BindingFlags.NonPublic)?.SetValue(Window, Nothing)
         Dim Disabled As New List(Of Control)
         ' The window first: a control is not Enabled while its window is disabled.
         For Each C As Control In {F.TopLevelControl, F}.Distinct()
