@@ -20,7 +20,7 @@ namespace KeyboardDesigner.BL
         /// paths without regard to case.
         /// </summary>
         private static String dynamicFileName = Utils.GetFile(PathDir.TABLES, "dynamic_tables.xml");
-        private static String staticFileName = Utils.GetFile(PathDir.TABLES, "Static_Tables.xml");
+        private static String staticFileName = Utils.GetFile(PathDir.TABLES, "static_tables.xml");
         /// <summary>
         /// Holds the last hex hash of the dynamic file. It is reset to empty when the file is
         /// missing, so the file's reappearance counts as a change.
@@ -69,11 +69,11 @@ namespace KeyboardDesigner.BL
             Table dynamicKBD = null;
 
             // Load dynamic tables into _loadedTables
-            dynamicKBDResult = LoadTablesFile("Dynamic_Tables.xml");
+            dynamicKBDResult = LoadTablesFile("dynamic_tables.xml");
             if (!dynamicKBDResult.Success)
             {
                 LoadResult<Tables> staticKBDResult;
-                staticKBDResult = LoadTablesFile("Static_Tables.xml");
+                staticKBDResult = LoadTablesFile("static_tables.xml");
                 if (staticKBDResult.Success)
                 {
                     dynamicKBD = staticKBDResult.ReturnObject.LookUp(tableName, StringComparison.CurrentCultureIgnoreCase);
@@ -113,7 +113,7 @@ namespace KeyboardDesigner.BL
                 // If dynamic tables could not be loaded then load tables from Static_Tables.xml
                 if (!dynamicKBD.Success)
                 {
-                    LoadTablesFile("Static_Tables.xml");
+                    LoadTablesFile("static_tables.xml");
                 }
                 else
                 {
