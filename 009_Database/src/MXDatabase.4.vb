@@ -520,9 +520,13 @@ Partial Public Class MXDatabase : Inherits DataSet
     ''' Writes the table data the keyboard and label designers read texts from (dynamic_tables.xml):
     ''' a table element per table by its lower-case short name, an item per row with its record ID
     ''' and name (its display fields, which the label designer requires) and a field per column.
+    ''' The keyboard designer reads ids as whole numbers and finds a product by the department, PLU
+    ''' number and group it reads from the item's attributes: a product (keyed by department and PLU
+    ''' number) has these attributes and is numbered by its place in the table.
     ''' </summary>
     Public Sub GenerateTables(ByVal FileName As String)
         Dim Root As New XElement("tables")
+        Dim Products As MXTable = GetProductTable()
         For Each Table As MXTable In Tables
             ' The designers key the tables by name: a short name already written (a table the
             ' capability holds and the database also adds itself) is written once.
@@ -530,7 +534,8 @@ Partial Public Class MXDatabase : Inherits DataSet
             Dim TableElement As New XElement("table", New XAttribute("name", LCase(Table.ShortName)))
             For Each Row As DataRow In Table.Rows
                 If Row.RowState = DataRowState.Deleted Then Continue For
-                Dim Item As New XElement("item", New XAttribute("id", Table.GetRecordID(Row)), New XAttribute("name", String.Join(" ", From c In Table.Columns.OfType(Of MXColumn)() Where c.DisplayField Select Text = Row(c).ToString())))
+                Dim Item As New XElement("item", New XAttribute("id", If(Table Is Products, CStr(Table.Rows.IndexOf(Row) + 1), Table.GetRecordID(Row))), New XAttribute("name", String.Join(" ", From c In Table.Columns.OfType(Of MXColumn)() Where c.DisplayField Select Text = Row(c).ToString())))
+                If Table Is Products Then Item.Add(New XAttribute("department", Row(Table.GetColumnLongName("DID"))), New XAttribute("scale_plu_number", Row(Table.GetColumnLongName("PLU"))), New XAttribute("group", Row(Table.GetColumnLongName("LGID"))))
                 For Each Column As DataColumn In Table.Columns
                     Item.Add(New XElement("field", New XAttribute("name", Column.ColumnName), Row(Column).ToString))
                 Next
