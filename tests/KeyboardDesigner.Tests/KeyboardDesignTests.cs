@@ -30,7 +30,7 @@ public class KeyboardDesignTests
         KeyboardKey key = design.LookUp("3");
         key.Text = "APPLE";
         key.Colour = Color.Yellow;
-        key.Operation = new OperationData(300) { Reference1 = new KeyboardDesigner.BL.TableItem(12) };
+        key.Operation = new OperationData(300) { Reference1 = new KeyboardDesigner.BL.TableItem(12), Reference2 = new KeyboardDesigner.BL.TableItem(345) };
         design.FileName = file;
         design.SaveKeyboard();
         return file;
