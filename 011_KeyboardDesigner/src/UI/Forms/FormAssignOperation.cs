@@ -94,9 +94,17 @@ namespace KeyboardDesigner.UI.Forms
             if (details == null)
                 return OperationData.Empty;
             OperationData data = new OperationData(details.OperationID);
-            data.Reference1 = new TableItem((long)numericReference1.Value);
-            data.Reference2 = new TableItem((long)numericReference2.Value);
+            data.Reference1 = new TableItem(TypedValue(numericReference1));
+            data.Reference2 = new TableItem(TypedValue(numericReference2));
             return data;
+        }
+
+        /// <summary>The box's value as typed, within its range: under Mono a NumericUpDown's Value takes no edit from the
+        /// first keystroke after its text was set (a reference of one digit stayed 0), so its text is read.</summary>
+        private static long TypedValue(NumericUpDown box)
+        {
+            decimal typed;
+            return (long)(decimal.TryParse(box.Text, out typed) ? Math.Max(box.Minimum, Math.Min(box.Maximum, typed)) : box.Value);
         }
 
         private class OperationItem
