@@ -28,7 +28,8 @@ Public Class DesignMenuTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        MainWindowHost.Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) Press(f, "No"), m_Messages)
+        ' No to saving the project; a keyboard design a failed test left unsaved is closed without saving.
+        MainWindowHost.Run(Sub() MXTool.ProjectFunctions.CloseCurrentProject(True), Sub(f) Press(f, If(f.Text = "KEYBOARD DESIGNER", "Yes", "No")), m_Messages)
         MXTool.Globals.ScaleProjects.Delete(m_Project, False)
         Directory.Delete(m_Folder, True)
     End Sub
@@ -207,6 +208,56 @@ Public Class DesignMenuTests
         Click(Manager.BarButtonItem_Edit, NameDesign("Butcher"))
         Assert.Contains("Butcher", m_Project.KeyboardDesigns.Select(Function(d) d.Name))
         NoMessages()
+    End Sub
+
+    ''' <summary>
+    ''' A key of the designer (on screen, the main window being unseen here) clicked and double-clicked, as the user opens its
+    ''' ASSIGN OPERATION dialog: the operation chosen, each reference typed over the box's 0, OK.
+    ''' </summary>
+    Private Sub AssignOperation(ByVal Designer As KeyboardDesigner.FormKeyboardDesigner, ByVal Key As Object, ByVal Operation As Integer, ParamArray References() As String)
+        Dim Canvas As Control = MainWindowHost.AllControls(Designer).Single(Function(c) c.GetType().Name = "KeyboardDesignCanvas")
+        Dim Bounds = CType(Canvas.GetType().GetMethod("GetScaledKeyPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Canvas, {Key}), Drawing.Drawing2D.GraphicsPath).GetBounds()
+        Dim At As New MouseEventArgs(MouseButtons.Left, 1, CInt(Bounds.X + Bounds.Width / 2), CInt(Bounds.Y + Bounds.Height / 2), 0)
+        For Each Handler In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Canvas, {At})
+        Next
+        MainWindowHost.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Canvas, {EventArgs.Empty}),
+                           Sub(f)
+                               Dim Operations = MainWindowHost.AllControls(f).OfType(Of ComboBox).First()
+                               Operations.SelectedItem = Operations.Items.Cast(Of Object).First(Function(o) o.ToString().StartsWith(Operation & ":"))
+                               For Each Box In MainWindowHost.AllControls(f).OfType(Of NumericUpDown).Zip(References, Function(b, r) (b.Controls.OfType(Of TextBox).Single(), r))
+                                   Box.Item1.SelectAll()
+                                   MainWindowHost.PressKeys(Box.Item1, Box.Item2)
+                               Next
+                               Press(f, "OK")
+                           End Sub, m_Messages)
+    End Sub
+
+    <Fact>
+    Public Sub KeyboardKeysFindTheirProductsAndDepartments()
+        Dim Main = m_Host.Main
+        ' Product 7/101 of department 7, saved in the docked Product Editor (the save writes the designers' table data).
+        m_DB.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 7}, {"PLU", 101}, {"DESC", "Brie"}})
+        Dim SaveProducts = MainWindowHost.AllControls(Document(Of Database_Editor.FormProductEditor)()).OfType(Of DevExpress.XtraEditors.SimpleButton).Single(Function(b) b.Text = "Save")
+        MainWindowHost.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(SaveProducts, {EventArgs.Empty}), Sub(f) Return, m_Messages)
+        Click(Main.BarButtonItem_CreateKDE)
+        ClickThumbnail(MainWindowHost.AllControls(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), NameDesign("Deli"))
+        Dim Designer = Document(Of KeyboardDesigner.FormKeyboardDesigner)()
+        Designer.Show(Main.DockPanel_Main, New Drawing.Rectangle(0, 0, 1200, 900))
+        Dim Keyboard As Object = GetType(KeyboardDesigner.FormKeyboardDesigner).GetMethod("GetCurrentKeyboard", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Designer, Nothing)
+        Dim SaveDesign As ToolStripItem = MainWindowHost.AllControls(Designer).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "toolMainSave")
+
+        ' Keys for the product (department, PLU number) and the department are valid, named after them: the design saves without warning.
+        AssignOperation(Designer, Keyboard.LookUp("1"), 300, "7", "101")
+        AssignOperation(Designer, Keyboard.LookUp("2"), 301, "7")
+        Assert.Equal("Bakery (7)", Keyboard.LookUp("2").Operation.Reference1.ToString())
+        MainWindowHost.Run(AddressOf SaveDesign.PerformClick, Sub(f) Return, m_Messages)
+        NoMessages()
+
+        ' A key for a product that doesn't exist is warned about.
+        AssignOperation(Designer, Keyboard.LookUp("3"), 300, "7", "999")
+        MainWindowHost.Run(AddressOf SaveDesign.PerformClick, Sub(f) Return, m_Messages)
+        Assert.Contains("NO LONGER EXIST", Assert.Single(m_Messages))
     End Sub
 
     ''' <summary>A label design named Price created from the main window and docked (the installer's static table file in place first, as the start command puts it).</summary>
