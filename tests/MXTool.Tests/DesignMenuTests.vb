@@ -251,6 +251,8 @@ Public Class DesignMenuTests
         AssignOperation(Designer, Keyboard.LookUp("1"), 300, "7", "101")
         AssignOperation(Designer, Keyboard.LookUp("2"), 301, "7")
         Assert.Equal("Bakery (7)", Keyboard.LookUp("2").Operation.Reference1.ToString())
+        ' DESCRIPTION left blank: the keys are named after the product and the department.
+        Assert.Equal({"Brie", "Bakery"}, {Keyboard.LookUp("1").Text, Keyboard.LookUp("2").Text})
         MainWindowHost.Run(AddressOf SaveDesign.PerformClick, Sub(f) Return, m_Messages)
         NoMessages()
 

@@ -3,6 +3,7 @@ using System.Drawing;
 using System.Windows.Forms;
 using KeyboardDesigner.BL;
 using KeyboardDesigner.BL.KB;
+using KeyboardDesigner.BL.KDUtilities;
 using KeyboardDesigner.BL.Language;
 using KeyboardDesigner.UI.DockWindows;
 using KeyboardDesigner.UI.KeyboardUI;
@@ -79,7 +80,18 @@ namespace KeyboardDesigner.UI.Forms
             table.RowCount++;
         }
 
-        public string Description { get { return textDescription.Text; } }
+        /// <summary>The key's text: as typed or, left blank, the name of the product or department its references find (the
+        /// designer gives this text to the product in the assignment pane and to its other keys, so a blank one cleared its name).</summary>
+        public string Description { get { return textDescription.Text.Length > 0 ? textDescription.Text : ReferencedName(GetOperation(false)); } }
+
+        private static string ReferencedName(OperationData data)
+        {
+            if (data == OperationData.Empty)
+                return string.Empty;
+            OperationData.SetItemDescription(data.Reference1, ReferenceType.Reference1, data);
+            OperationData.SetItemDescription(data.Reference2, ReferenceType.Reference2, data);
+            return string.IsNullOrEmpty(data.Reference2.TableItemName) ? data.Reference1.TableItemName ?? string.Empty : data.Reference2.TableItemName;
+        }
 
         public string MediaID { get { return textMedia.Text; } }
 
