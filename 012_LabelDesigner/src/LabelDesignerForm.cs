@@ -507,7 +507,9 @@ namespace LabelDesigner
         /// </summary>
         private static bool MouseInForm(DockContent frm)
         {
-            if (frm == null)
+            // A pane with no window yet is not on screen. Under Mono, RectangleToScreen would create
+            // its window before its dock pane has one, as a top-level window that stays unmapped.
+            if (frm == null || !frm.IsHandleCreated)
                 return false;
 
             // RectangleToScreen expects client coordinates, but it is given Bounds, which are
