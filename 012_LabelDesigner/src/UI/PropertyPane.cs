@@ -402,6 +402,10 @@ namespace LabelDesigner.UI
 		        i = 0;
 	        }
 
+            // Mono's grid, bound meanwhile, moves its current cell on the rows' reset before it has
+            // rows for them and then ignores every later move; so it is unbound until they are built.
+            object dataSource = this.dataGrid1.DataSource;
+            this.dataGrid1.DataSource = null;
             dataTable1.BeginLoadData();
 
             // While true, the edit paths in CellSelectionChanged do not write into rows that are
@@ -600,6 +604,7 @@ namespace LabelDesigner.UI
                 dataTable1.EndLoadData();
                 dataTable1.AcceptChanges();
                 externalUpdate = false;
+                this.dataGrid1.DataSource = dataSource;
             }
             // Run after EndLoadData: Mono's grid sees the rebuilt rows only once loading has ended.
             // Moving to i first scrolls that row into view, then the position is set to the
@@ -897,12 +902,16 @@ namespace LabelDesigner.UI
                         string childAttribute = "";
                         // Clicks on the label column move to the value column. Setting CurrentCell
                         // raises CurrentCellChanged again, which re-enters here for column 1, so
-                        // this call returns.
+                        // this call returns. Mono ignores a move made while its grid moves the
+                        // current cell (CurrentCellChanged), so the move waits for the grid's end.
                         if (dataGrid1.CurrentCell.ColumnNumber == 0)
                         {
-                            DataGridCell myCell = dataGrid1.CurrentCell;
-                            myCell.ColumnNumber = 1;
-                            dataGrid1.CurrentCell = myCell;
+                            dataGrid1.BeginInvoke((MethodInvoker)delegate
+                            {
+                                DataGridCell myCell = dataGrid1.CurrentCell;
+                                myCell.ColumnNumber = 1;
+                                dataGrid1.CurrentCell = myCell;
+                            });
                             return;
                         }
 
