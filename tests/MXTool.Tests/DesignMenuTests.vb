@@ -297,11 +297,24 @@ Public Class DesignMenuTests
     Public Sub LabelDesignKeepsAFieldDraggedOntoIt()
         Dim Main = m_Host.Main
         CreateLabelDesign()
-        Dim Designer = Document(Of LabelDesigner.LabelDesignerForm)()
-        ' A field dragged from the field list and let go over the label, carried by Mono's drag and drop:
-        ' the designer on screen (floated, the main window being unseen here), the pointer over the label,
-        ' the list's ItemDrag, and the left button released there.
-        Designer.Show(Main.DockPanel_Main, New Drawing.Rectangle(0, 0, 1200, 900))
+        Dim Dropped As LabelDesigner.LabelField = DropField(Document(Of LabelDesigner.LabelDesignerForm)(), "PRICE")
+
+        ' Saved, then opened again from the existing designs: the field is on the label where it was dropped.
+        SaveLabelDesign()
+        Click(Main.BarButtonItem_OpenLDE)
+        ClickThumbnail(MainWindowHost.AllControls(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single())
+        Dim Field = MainWindowHost.AllControls(Document(Of LabelDesigner.LabelDesignerForm)()).OfType(Of LabelDesigner.UI.LabelArea).Single().LabelDesign.Fields.Cast(Of LabelDesigner.LabelField).Single()
+        Assert.Equal(Dropped.FieldType, Field.FieldType)
+        Assert.True(Math.Abs(Field.PositionX - Dropped.PositionX) < 0.1 AndAlso Math.Abs(Field.PositionY - Dropped.PositionY) < 0.1, $"{Field.PositionX}, {Field.PositionY}")
+    End Sub
+
+    ''' <summary>
+    ''' The field named Name dragged from the field list and let go over the label, carried by Mono's drag and drop:
+    ''' the designer on screen (floated, the main window being unseen here), the pointer over the label,
+    ''' the list's ItemDrag, and the left button released there. The label's only field is returned.
+    ''' </summary>
+    Private Function DropField(ByVal Designer As LabelDesigner.LabelDesignerForm, ByVal Name As String) As LabelDesigner.LabelField
+        Designer.Show(m_Host.Main.DockPanel_Main, New Drawing.Rectangle(0, 0, 1200, 900))
         Application.DoEvents()
         Dim Area = MainWindowHost.AllControls(Designer).OfType(Of LabelDesigner.UI.LabelArea).Single()
         Dim Tree = MainWindowHost.AllControls(Designer).OfType(Of LabelDesigner.UI.FieldList).Single().Controls.OfType(Of TreeView).Single()
@@ -314,16 +327,29 @@ Public Class DesignMenuTests
                                                 GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing, {GetType(IntPtr), Msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).Invoke(Nothing, {Target, [Enum].ToObject(Msg, &H202), IntPtr.Zero, IntPtr.Zero})
                                             End Sub)
         Release.Start()
-        GetType(TreeView).GetMethod("OnItemDrag", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tree, {New ItemDragEventArgs(MouseButtons.Left, Tree.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "PRICE"))})
-        Dim Dropped As LabelDesigner.LabelField = Area.LabelDesign.Fields.Cast(Of LabelDesigner.LabelField).Single()
+        GetType(TreeView).GetMethod("OnItemDrag", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tree, {New ItemDragEventArgs(MouseButtons.Left, Tree.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = Name))})
+        Return Area.LabelDesign.Fields.Cast(Of LabelDesigner.LabelField).Single()
+    End Function
 
-        ' Saved, then opened again from the existing designs: the field is on the label where it was dropped.
+    ''' <summary>
+    ''' The dropped field's X1 typed into its attribute grid as a user does: its VALUE cell clicked (the left button
+    ''' pressed and let go there, through the grid's own message handling; the grid rebuilt its rows for the field
+    ''' while shown), 12 typed and Return. The field takes it and the saved design keeps it (in tenths of a millimetre).
+    ''' </summary>
+    <Fact>
+    Public Sub LabelFieldAttributeIsTypedIntoItsGrid()
+        CreateLabelDesign()
+        Dim Designer = Document(Of LabelDesigner.LabelDesignerForm)()
+        Dim Field As LabelDesigner.LabelField = DropField(Designer, "PRICE")
+        Dim Grid = MainWindowHost.AllControls(Designer).First(Function(c) c.Name = "fieldPropertyGrid").Controls.OfType(Of LabelDesigner.UI.CustomDataGrid).Single()
+        Dim Cell As Drawing.Rectangle = Grid.GetCellBounds(Enumerable.Range(0, 5).First(Function(r) CStr(Grid(r, 0)).StartsWith("X1")), 1)
+        For Each Button As Integer In {&H201, &H202}
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {Message.Create(Grid.Handle, Button, New IntPtr(If(Button = &H201, 1, 0)), New IntPtr((Cell.Y + 3) << 16 Or (Cell.X + 5)))})
+        Next
+        MainWindowHost.PressKeys(Grid, "12", Keys.Enter)
+        Assert.Equal("12.00", Field.Attributes.GetAttributeByFileName("X1").Value)
         SaveLabelDesign()
-        Click(Main.BarButtonItem_OpenLDE)
-        ClickThumbnail(MainWindowHost.AllControls(Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single())
-        Dim Field = MainWindowHost.AllControls(Document(Of LabelDesigner.LabelDesignerForm)()).OfType(Of LabelDesigner.UI.LabelArea).Single().LabelDesign.Fields.Cast(Of LabelDesigner.LabelField).Single()
-        Assert.Equal(Dropped.FieldType, Field.FieldType)
-        Assert.True(Math.Abs(Field.PositionX - Dropped.PositionX) < 0.1 AndAlso Math.Abs(Field.PositionY - Dropped.PositionY) < 0.1, $"{Field.PositionX}, {Field.PositionY}")
+        Assert.Contains("<X1 value=""120""", File.ReadAllText(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Labels/Price.awx")))
     End Sub
 
     <Fact>
