@@ -336,8 +336,9 @@ Public Class Common
                 DialogWindow.Invoke(cb, DialogWindow, Visible)
             Else
                 ' X shows a transparent window only under a compositor, where it still takes the clicks: a modeless
-                ' window is hidden. A modal one stays shown (hiding it would end its ShowDialog).
-                If Not DialogWindow.Modal Then DialogWindow.Visible = Visible
+                ' window is hidden. A modal one stays shown (hiding it would end its ShowDialog), below the windows
+                ' shown while it is hidden (it is topmost, and would cover the message that ends its work).
+                If Not DialogWindow.Modal Then DialogWindow.Visible = Visible Else If Not Visible Then DialogWindow.TopMost = False
                 If (Visible) Then
                     DialogWindow.Opacity = 255
                 Else

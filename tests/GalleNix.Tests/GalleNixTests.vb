@@ -58,14 +58,16 @@ Public Class GalleNixTests
             Common.SetDialogVisibility(Wait, True)
             Assert.True(Wait.Visible)
         End Using
-        ' A job's modal wait window stays shown (hiding it would end its ShowDialog before the job ends).
-        Dim StillShown As Boolean
+        ' A job's modal wait window stays shown (hiding it would end its ShowDialog before the job ends), no longer
+        ' topmost, so the message that ends the job comes above it.
+        Dim StillShown, StillOnTop As Boolean
         Using Wait As New DialogPleaseWait
             Dim Watch As New Timer With {.Interval = 200}
             AddHandler Watch.Tick, Sub()
                                        Watch.Stop()
                                        Common.SetDialogVisibility(Wait, False)
                                        StillShown = Wait.Visible
+                                       StillOnTop = Wait.TopMost
                                        Common.CloseDialog(Wait)
                                    End Sub
             Watch.Start()
@@ -73,6 +75,7 @@ Public Class GalleNixTests
             Watch.Dispose()
         End Using
         Assert.True(StillShown)
+        Assert.False(StillOnTop)
     End Sub
 
     <Fact>
