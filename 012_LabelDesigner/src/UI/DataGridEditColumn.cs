@@ -373,6 +373,9 @@ namespace LabelDesigner.UI {
                     return;
                 }
                 SetColumnValueAtRow(_source, _rowNum, ColumnComboBox.SelectedItem);
+                // The grid's edit is ended while this field is still selected: under Mono the
+                // hidden box keeps the focus, so no Leave ends it before another field is picked.
+                DataGridTableStyle.DataGrid.EndEdit(this, _rowNum, false);
                 TextBox.Text = ColumnComboBox.Text;
                 Invalidate();
             }

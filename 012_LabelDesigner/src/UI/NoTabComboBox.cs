@@ -26,6 +26,38 @@ namespace LabelDesigner.UI
 
         public event EventHandler<SelectedIndexEventArgs> ComboBoxKeyDown;
 
+        private bool commitRaised;
+
+        // Mono sets the index of a choice from the dropped list (SelectedIndexChanged) before it
+        // raises SelectionChangeCommitted; Windows commits first, and the grid column writes the
+        // choice on the index change only once committed. The commit is raised first here and
+        // Mono's later one dropped.
+        protected override void OnSelectedIndexChanged(EventArgs e)
+        {
+            if(DroppedDown && !commitRaised)
+            {
+                commitRaised = true;
+                base.OnSelectionChangeCommitted(e);
+            }
+            base.OnSelectedIndexChanged(e);
+        }
+
+        protected override void OnSelectionChangeCommitted(EventArgs e)
+        {
+            if(commitRaised)
+                commitRaised = false;
+            else
+                base.OnSelectionChangeCommitted(e);
+        }
+
+        // The item already selected, chosen again, gets Mono's commit first and a second one here;
+        // the flag that leaves is cleared when the list drops next.
+        protected override void OnDropDown(EventArgs e)
+        {
+            commitRaised = false;
+            base.OnDropDown(e);
+        }
+
         [SecurityPermission(SecurityAction.LinkDemand, Flags = SecurityPermissionFlag.UnmanagedCode)]
         protected override void WndProc(ref Message m)
         {
