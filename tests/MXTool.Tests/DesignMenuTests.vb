@@ -338,18 +338,53 @@ Public Class DesignMenuTests
     ''' </summary>
     <Fact>
     Public Sub LabelFieldAttributeIsTypedIntoItsGrid()
-        CreateLabelDesign()
-        Dim Designer = Document(Of LabelDesigner.LabelDesignerForm)()
-        Dim Field As LabelDesigner.LabelField = DropField(Designer, "PRICE")
-        Dim Grid = MainWindowHost.AllControls(Designer).First(Function(c) c.Name = "fieldPropertyGrid").Controls.OfType(Of LabelDesigner.UI.CustomDataGrid).Single()
-        Dim Cell As Drawing.Rectangle = Grid.GetCellBounds(Enumerable.Range(0, 5).First(Function(r) CStr(Grid(r, 0)).StartsWith("X1")), 1)
-        For Each Button As Integer In {&H201, &H202}
-            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {Message.Create(Grid.Handle, Button, New IntPtr(If(Button = &H201, 1, 0)), New IntPtr((Cell.Y + 3) << 16 Or (Cell.X + 5)))})
-        Next
+        Dim Grid As LabelDesigner.UI.CustomDataGrid = Nothing
+        Dim Field As LabelDesigner.LabelField = ClickAttributeOfDroppedField("PRICE", "X1", Grid)
         MainWindowHost.PressKeys(Grid, "12", Keys.Enter)
         Assert.Equal("12.00", Field.Attributes.GetAttributeByFileName("X1").Value)
         SaveLabelDesign()
         Assert.Contains("<X1 value=""120""", File.ReadAllText(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Labels/Price.awx")))
+    End Sub
+
+    ''' <summary>
+    ''' A label design made, the field Name dropped on it and the VALUE cell of its attribute Property (the first row
+    ''' that starts so) clicked in its attribute Grid. The field is returned.
+    ''' </summary>
+    Private Function ClickAttributeOfDroppedField(ByVal Name As String, ByVal [Property] As String, ByRef Grid As LabelDesigner.UI.CustomDataGrid) As LabelDesigner.LabelField
+        CreateLabelDesign()
+        Dim Designer = Document(Of LabelDesigner.LabelDesignerForm)()
+        Dim Field As LabelDesigner.LabelField = DropField(Designer, Name)
+        Grid = MainWindowHost.AllControls(Designer).First(Function(c) c.Name = "fieldPropertyGrid").Controls.OfType(Of LabelDesigner.UI.CustomDataGrid).Single()
+        Dim Shown As LabelDesigner.UI.CustomDataGrid = Grid
+        Dim Cell As Drawing.Rectangle = Grid.GetCellBounds(Enumerable.Range(0, 5).First(Function(r) CStr(Shown(r, 0)).StartsWith([Property])), 1)
+        LeftClick(Grid, New Drawing.Point(Cell.X + 5, Cell.Y + 3))
+        Return Field
+    End Function
+
+    ''' <summary>The left button pressed and let go at At in Target, through Target's own message handling.</summary>
+    Private Shared Sub LeftClick(ByVal Target As Control, ByVal At As Drawing.Point)
+        For Each Button As Integer In {&H201, &H202}
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Message.Create(Target.Handle, Button, New IntPtr(If(Button = &H201, 1, 0)), New IntPtr(At.Y << 16 Or At.X))})
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A dropped DESCRIPTION's BOLD chosen from its list as a user does: its VALUE cell clicked, the list dropped and
+    ''' TRUE clicked in it (Mono's list, clicked through its own message handling, sets the index before it commits the
+    ''' choice). The field takes it at once and the saved design keeps it (the pane's save writes the last clicked
+    ''' attribute back in its shown form, TRUE).
+    ''' </summary>
+    <Fact>
+    Public Sub LabelFieldBoldIsChosenFromItsList()
+        Dim Grid As LabelDesigner.UI.CustomDataGrid = Nothing
+        Dim Field As LabelDesigner.LabelField = ClickAttributeOfDroppedField("DESCRIPTION", "BOLD", Grid)
+        Dim Box = Grid.Controls.OfType(Of LabelDesigner.UI.NoTabComboBox)().Single(Function(b) b.Visible)
+        Box.DroppedDown = True
+        Dim List = CType(GetType(ComboBox).GetField("listbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box), Control)
+        LeftClick(List, New Drawing.Point(5, Box.FindStringExact("TRUE") * Box.ItemHeight + Box.ItemHeight \ 2 + 1))
+        Assert.Equal("true", Field.Attributes.GetAttributeByFileName("BOLD").Value)
+        SaveLabelDesign()
+        Assert.Matches("(?i)<BOLD value=""true""", File.ReadAllText(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Labels/Price.awx")))
     End Sub
 
     <Fact>
