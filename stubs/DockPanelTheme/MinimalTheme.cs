@@ -149,7 +149,18 @@ namespace DockPanelTheme
                 }
             }
 
-            protected override void OnRefreshChanges() { Invalidate(); }
+            protected override void OnRefreshChanges()
+            {
+                Invalidate();
+                // Under Mono the DockPanel follows no focus (it does through Windows hooks), so a document made active
+                // here (shown, or its tab clicked) became its ActiveDocument only at the next layout resume: one is made.
+                DockPanel panel = DockPane.DockPanel;
+                if (panel != null && DockPane.DockState == DockState.Document && DockPane.ActiveContent != null && DockPane.ActiveContent != panel.ActiveDocument)
+                {
+                    panel.SuspendLayout(false);
+                    panel.ResumeLayout(false, false);
+                }
+            }
             protected override void EnsureTabVisible(IDockContent content) { Invalidate(); }
 
             protected override int HitTest(Point point)
