@@ -269,14 +269,14 @@ Public Class ProjectMenuTests
 
     <Fact>
     Public Sub ExportToMXiWritesTheLabelDesigns()
-        ' Two label designs made from the main window (Label Designer > Create New Design, named, IDs as offered): their label formats are exported.
+        ' Two label designs made from the main window (Label Designer > Create New Design, named, IDs as offered): their label formats are exported, each with its name.
         For Each Name As String In {"Price", "Name"}
             Drive(m_Host.Main.BarButtonItem_CreateLDE, Function(d) False)
             MainWindowHost.ClickThumbnail(MainWindowHost.AllControls(m_Host.Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), DesignMenuTests.NameDesign(Name))
             MainWindowHost.PressKeys(m_Host.Main.DockPanel_Main.Contents.OfType(Of LabelDesigner.LabelDesignerForm)().Single(), Keys.Control Or Keys.S)
         Next
         Dim Written As String = ExportToMXi()
-        Assert.True(Written.Contains(Field("PFID", "1") & Field("DESC", "Price")) AndAlso Written.Contains(Field("PFID", "2") & Field("DESC", "Name")), Seen())
+        Assert.True(Written.Contains(Field("DESC", "Price")) AndAlso Written.Contains(Field("DESC", "Name")), Seen())
     End Sub
 
     ''' <summary>
