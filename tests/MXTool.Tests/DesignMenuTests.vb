@@ -48,7 +48,7 @@ Public Class DesignMenuTests
     End Sub
 
     ''' <summary>The new-design dialog named Name (and its ID left as offered), confirmed.</summary>
-    Friend Shared Function NameDesign(ByVal Name As String) As Action(Of Form)
+    Private Shared Function NameDesign(ByVal Name As String) As Action(Of Form)
         Return Sub(f)
                    Dim Dialog As MXTool.DialogNewDesign = TryCast(f, MXTool.DialogNewDesign)
                    If Dialog Is Nothing Then Return

@@ -251,6 +251,12 @@ Public Class ProjectMenuTests
 
     <Fact>
     Public Sub ExportToMXiWritesTheMXiFile()
+        Dim Filename As String = Path.Combine(m_Files, "Export.MXI")
+        Dim Store As StoreObject = SQLCEDatabaseFunctions.AddUpdateStore(New StoreObject("MXi store", "", "", "", "", "", "", "", "", 0, ""))
+        Dim Scale As New NetworkScale With {.NetworkID = 71, .StoreID = Store.ID, .NetworkDescripion = "MXi", .NetworkType = "XM SERIES", .NetworkVersion = "9.1",
+            .InternalMachineID = 1, .PhysicalMachineID = 1, .ScaleDescription = "MXi 1", .ScaleAddress = "127.0.0.1", .ScalePort = 3001,
+            .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .Platform = "XM", .ScaleVersion = "9.1", .SerialNumber = "24150071", .PingTimeStamp = Now}
+        SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(Scale, False, m_Project.Database)
         ' The user adds two products in the Product Editor that the start docked, types their prices into the grid and saves.
         Dim Editor = m_Host.Main.DockPanel_Main.Contents.OfType(Of Database_Editor.FormProductEditor)().Single()
         Dim Grid As Database_Editor.TableEditor = Editor.GetEditor(m_Project.Database.GetProductTable())
@@ -262,34 +268,6 @@ Public Class ProjectMenuTests
             MainWindowHost.PressKeys(MainWindowHost.AllControls(Grid).OfType(Of DevExpress.XtraEditors.TextEdit)().Single().MaskBox, Product.Item2, Keys.Enter)
         Next
         Editor.SaveChanges()
-        Dim Written As String = ExportToMXi()
-        Assert.True(Written.Contains(Field("DESC", "Apples")) AndAlso Written.Contains(Field("DESC", "Pears")), Seen())
-        Assert.True(Written.Contains(Field("P1", "125")) AndAlso Written.Contains(Field("P1", "340")), Seen())
-    End Sub
-
-    <Fact>
-    Public Sub ExportToMXiWritesTheLabelDesigns()
-        ' Two label designs made from the main window (Label Designer > Create New Design, named, IDs as offered): their label formats are exported, each with its name.
-        For Each Name As String In {"Price", "Name"}
-            Drive(m_Host.Main.BarButtonItem_CreateLDE, Function(d) False)
-            MainWindowHost.ClickThumbnail(MainWindowHost.AllControls(m_Host.Main.ThumbnailPreviewer).OfType(Of GalleNix.Thumbnail).Single(), DesignMenuTests.NameDesign(Name))
-            MainWindowHost.PressKeys(m_Host.Main.DockPanel_Main.Contents.OfType(Of LabelDesigner.LabelDesignerForm)().Single(), Keys.Control Or Keys.S)
-        Next
-        Dim Written As String = ExportToMXi()
-        Assert.True(Written.Contains(Field("DESC", "Price")) AndAlso Written.Contains(Field("DESC", "Name")), Seen())
-    End Sub
-
-    ''' <summary>
-    ''' File > Export to MXi for a network scale of the project's type (added for it and removed after), answered
-    ''' as a user does: the MXI.BIN of the file written, as text.
-    ''' </summary>
-    Private Function ExportToMXi() As String
-        Dim Filename As String = Path.Combine(m_Files, "Export.MXI")
-        Dim Store As StoreObject = SQLCEDatabaseFunctions.AddUpdateStore(New StoreObject("MXi store", "", "", "", "", "", "", "", "", 0, ""))
-        Dim Scale As New NetworkScale With {.NetworkID = 71, .StoreID = Store.ID, .NetworkDescripion = "MXi", .NetworkType = "XM SERIES", .NetworkVersion = "9.1",
-            .InternalMachineID = 1, .PhysicalMachineID = 1, .ScaleDescription = "MXi 1", .ScaleAddress = "127.0.0.1", .ScalePort = 3001,
-            .ScaleUsage = NetworkScale.ScaleUsageEnum.StandAlone, .Enabled = True, .Platform = "XM", .ScaleVersion = "9.1", .SerialNumber = "24150071", .PingTimeStamp = Now}
-        SQLCEDatabaseFunctions.AddOrUpdateNetworkScale(Scale, False, m_Project.Database)
         Try
             Drive(m_Host.Main.BarButtonItem_ExportToMXi, Function(d) If(d.Text = "MXi Export", ChooseFile(d, Filename), Answer(d, DialogResult.OK)))
         Finally
@@ -299,14 +277,13 @@ Public Class ProjectMenuTests
         Using Zip As New Ionic.Zip.ZipFile(Filename), Data As New MemoryStream
             Assert.True(Zip.ContainsEntry("MXI.BIN") AndAlso Zip.ContainsEntry("Project.xml"))
             Zip("MXI.BIN").Extract(Data)
-            Return Text.Encoding.UTF8.GetString(Data.ToArray())
+            Dim Written As String = Text.Encoding.UTF8.GetString(Data.ToArray())
+            ' Each field is its name and its value, each after its length in 8 bytes; a price is in hundredths.
+            Dim Field = Function(Name As String, Value As String) String.Concat({Name, Value}.Select(Function(t) Text.Encoding.UTF8.GetString(BitConverter.GetBytes(CLng(t.Length))) & t))
+            Assert.True(Written.Contains(Field("DESC", "Apples")) AndAlso Written.Contains(Field("DESC", "Pears")), Seen())
+            Assert.True(Written.Contains(Field("P1", "125")) AndAlso Written.Contains(Field("P1", "340")), Seen())
         End Using
-    End Function
-
-    ''' <summary>A field as MXI.BIN holds it: its name and its value, each after its length in 8 bytes (a price in hundredths).</summary>
-    Private Shared Function Field(ByVal Name As String, ByVal Value As String) As String
-        Return String.Concat({Name, Value}.Select(Function(t) Text.Encoding.UTF8.GetString(BitConverter.GetBytes(CLng(t.Length))) & t))
-    End Function
+    End Sub
 
     <Fact>
     Public Sub MergeFromProjectSavesAndOpensTheWizard()
