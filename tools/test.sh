@@ -17,7 +17,9 @@ fi
 export MONO_IOMAP=all
 if [ -z "${DISPLAY:-}" ]; then
   n=90; while [ -e /tmp/.X$n-lock ]; do n=$((n+1)); done
-  Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+  # -noreset: by default Xvfb resets whenever its last client leaves, and a test process's connection made during
+  # that reset fails ("Could not open display"); a desktop's X server stays up between programs
+  Xvfb :$n -noreset -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
   export DISPLAY=:$n
   for _ in $(seq 50); do [ -S /tmp/.X11-unix/X$n ] && break; sleep 0.1; done
 fi
