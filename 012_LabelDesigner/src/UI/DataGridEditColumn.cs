@@ -552,6 +552,12 @@ namespace LabelDesigner.UI {
         /// all.
         /// </summary>
         private void TextBox_KeyPress(object sender, KeyPressEventArgs e) {
+            // Mono's grid moves on Tab's key down; the Tab character that follows reaches this box, hidden by then
+            // with the left row's text, and must not mark it typed into (as the grid's box does for Return), or the
+            // grid's next end of edit writes that text into the row it moved to.
+            if (e.KeyChar == '\t') {
+                ((DataGridTextBox)TextBox).IsInEditOrNavigateMode = true;
+            }
             if (selectedAttribute == null) {
                 return;
             }
