@@ -347,6 +347,21 @@ Public Class DesignMenuTests
     End Sub
 
     ''' <summary>
+    ''' Values typed into the grid and left with Tab (the key through the text box's own message handling, as Return
+    ''' above): FONT HEIGHT 12 leaves the next row, X1, as it was, and X1 then typed 10 takes it (Y1, next, as it was).
+    ''' </summary>
+    <Fact>
+    Public Sub LabelFieldAttributeLeftWithTabChangesOnlyItsRow()
+        Dim Grid As LabelDesigner.UI.CustomDataGrid = Nothing
+        Dim Field As LabelDesigner.LabelField = ClickAttributeOfDroppedField("PRICE", "FONT HEIGHT", Grid)
+        Dim X1 As String = Field.Attributes.GetAttributeByFileName("X1").Value, Y1 As String = Field.Attributes.GetAttributeByFileName("Y1").Value
+        MainWindowHost.PressKeys(Grid, "12", Keys.Tab)
+        Assert.Equal({"4.2", X1}, {Field.Attributes.GetAttributeByFileName("FNH").Value, Field.Attributes.GetAttributeByFileName("X1").Value})
+        MainWindowHost.PressKeys(Grid, "10", Keys.Tab)
+        Assert.Equal({"10.00", Y1}, {Field.Attributes.GetAttributeByFileName("X1").Value, Field.Attributes.GetAttributeByFileName("Y1").Value})
+    End Sub
+
+    ''' <summary>
     ''' A label design made, the field Name dropped on it and the VALUE cell of its attribute Property (the first row
     ''' that starts so) clicked in its attribute Grid. The field is returned.
     ''' </summary>
