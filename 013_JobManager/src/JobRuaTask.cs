@@ -24,6 +24,7 @@ namespace JobManager
         private DoWorkEventArgs m_workerDoWorkEventArgs = null;
         private DispatcherFrame m_frame = null;
         private Exception m_completionError = null;
+        private bool m_completed = false;
         #endregion
 
         public JobRuaTask(string[][] machineTypeAndAddresses, string packageName, string taskName)
@@ -55,16 +56,18 @@ namespace JobManager
             // is not lost.
             notification.Completed += OnRuaTaskCompleted;
 
-            m_ruaHandle = RUAInterface.StartUpgrade(m_machineTypeAndAddresses, new string[] { m_packageName, m_taskName }, notification);
-
-            // These must be set before the task joins the active list, because the timer reads
-            // m_worker as soon as it sees the task.
+            // These must be set before the task starts and joins the active list, because the
+            // completion handler and the timer read them.
             m_worker = bw;
             m_workerDoWorkEventArgs = e;
+            m_frame = new DispatcherFrame();
 
-            m_Logger.Debug("rua task started = " + m_ruaHandle);
             lock (g_ActiveRuaTasks)
             {
+                // Started under the lock, so a completion that fires at once waits in
+                // OnRuaTaskCompleted until the handle is set and the task is listed.
+                m_ruaHandle = RUAInterface.StartUpgrade(m_machineTypeAndAddresses, new string[] { m_packageName, m_taskName }, notification);
+                m_Logger.Debug("rua task started = " + m_ruaHandle);
                 g_ActiveRuaTasks.Add(this);
                 // Turning the timer on under the same lock means it cannot stop itself for an
                 // empty list while this task is being added.
@@ -72,7 +75,7 @@ namespace JobManager
             }
             // Blocks here until OnRuaTaskCompleted sets Continue to false. The completion error is
             // thrown only after the thread is detached and the handler removed.
-            Dispatcher.PushFrame(m_frame = new DispatcherFrame());
+            Dispatcher.PushFrame(m_frame);
             notification.Dispose();
             RUAInterface.DetachCurrentThread();
             
@@ -93,6 +96,14 @@ namespace JobManager
         /// </summary>
         protected void OnRuaTaskCompleted()
         {
+            lock (g_ActiveRuaTasks)
+            {
+                if (m_completed)
+                {
+                    return;
+                }
+                m_completed = true;
+            }
             try
             {
                 lock (g_ActiveRuaTasks)
