@@ -995,9 +995,9 @@ Public MustInherit Class MXColumn
 
 		End If
 
-		Dim dvB As Object = control.DataBindings.Item(0).DataSource
-		Dim cmC As BindingManagerBase = control.BindingContext(dvB)
-		Dim drv As DataRowView = cmC.Current
+		Dim dataSource As Object = control.DataBindings.Item(0).DataSource
+		Dim bindingManager As BindingManagerBase = control.BindingContext(dataSource)
+		Dim drv As DataRowView = bindingManager.Current
 		Return drv.Row
 	End Function
 

@@ -416,10 +416,10 @@ Public MustInherit Class MXColumnWithLookup
 
         If m_ReferenceTable.ShortName = "MMG" Then
             'Exclude any product range. 'UT47528
-            Dim toASsign As New DataView(CType(m_ReferenceTable, DataTable))
+            Dim mmgView As New DataView(CType(m_ReferenceTable, DataTable))
             ' Gives "[_CF] <> 2", so rows whose _CF is 2 are left out of the MMG list.
-            toASsign.RowFilter = String.Format("[{0}] <> {1}", "_CF", 2)
-            LookUpcolView = toASsign
+            mmgView.RowFilter = String.Format("[{0}] <> {1}", "_CF", 2)
+            LookUpcolView = mmgView
         End If
 
         ' MEDIA lookups of a column with a known MediaUsage list only media whose MEU1 value

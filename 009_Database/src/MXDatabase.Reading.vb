@@ -28,34 +28,34 @@ Partial Public Class MXDatabase
         Using keyTable As MXTable = Tables.Cast(Of MXTable).Where(Function(t) t.ShortName = "KYB").FirstOrDefault
             If keyTable Is Nothing Then Exit Sub
             Dim SubKybKeyColumns As MXColumn()
-            Dim SubKyCol = New MXTable(SUB_KEYBOARD_TABLE_NAME) With {.Custom = True,
+            Dim subKeyboardsTable = New MXTable(SUB_KEYBOARD_TABLE_NAME) With {.Custom = True,
             .Description = "",
             .TableNameTranslated = Localisation.Translate.GetDataText(SUB_KEYBOARD_TABLE_NAME),
             .ShortName = "DKYB_SK",
             .Type = keyTable.Type,
             .LinkTable = False}
-            SubKyCol.TableActions.Add(New MXAction(TableAction.INTERNAL, "INTERNAL"))
-            SubKyCol.Editable = True ' Needed to force the table to be saveable
-            Dim sub_key_key = MXColumn.Create(GalrorenCol.XEL_KDISK, False, False, SubKyCol.ShortName, "")
-            Dim key_ido As MXColumn = MXColumn.Create(GalrorenCol.XEL_KIDSK, False, False, SubKyCol.ShortName, "")
-            SubKyCol.Columns.Add(sub_key_key)
-            SubKyCol.Columns.Add(key_ido)
-            SubKyCol.Columns.Add(MXColumn.Create(GalrorenCol.XEL_DESC, False, False, SubKyCol.ShortName, ""))
+            subKeyboardsTable.TableActions.Add(New MXAction(TableAction.INTERNAL, "INTERNAL"))
+            subKeyboardsTable.Editable = True ' Needed to force the table to be saveable
+            Dim keyboardIdColumn = MXColumn.Create(GalrorenCol.XEL_KDISK, False, False, subKeyboardsTable.ShortName, "")
+            Dim subKeyboardIdColumn As MXColumn = MXColumn.Create(GalrorenCol.XEL_KIDSK, False, False, subKeyboardsTable.ShortName, "")
+            subKeyboardsTable.Columns.Add(keyboardIdColumn)
+            subKeyboardsTable.Columns.Add(subKeyboardIdColumn)
+            subKeyboardsTable.Columns.Add(MXColumn.Create(GalrorenCol.XEL_DESC, False, False, subKeyboardsTable.ShortName, ""))
 
-            SubKybKeyColumns = {sub_key_key, key_ido}
+            SubKybKeyColumns = {keyboardIdColumn, subKeyboardIdColumn}
             ' The index names and short names must stay in the same order as the key columns.
-            SubKyCol.Index.AddRange(New List(Of String) From {sub_key_key.ColumnName,
-             key_ido.ColumnName})
-            SubKyCol.IndexShortNames.AddRange(New List(Of String) From {sub_key_key.ShortName,
-             key_ido.ShortName})
-            sub_key_key.IconIndex = 0
-            sub_key_key.IndexID = 0
-            key_ido.IconIndex = 0
-            key_ido.IndexID = 0
+            subKeyboardsTable.Index.AddRange(New List(Of String) From {keyboardIdColumn.ColumnName,
+             subKeyboardIdColumn.ColumnName})
+            subKeyboardsTable.IndexShortNames.AddRange(New List(Of String) From {keyboardIdColumn.ShortName,
+             subKeyboardIdColumn.ShortName})
+            keyboardIdColumn.IconIndex = 0
+            keyboardIdColumn.IndexID = 0
+            subKeyboardIdColumn.IconIndex = 0
+            subKeyboardIdColumn.IndexID = 0
             ' The two key columns together form the unique primary key, so the same pair cannot
             ' appear twice.
-            SubKyCol.Constraints.Add(New UniqueConstraint("Index", SubKybKeyColumns, True))
-            AddTableToDatabase(SubKyCol)
+            subKeyboardsTable.Constraints.Add(New UniqueConstraint("Index", SubKybKeyColumns, True))
+            AddTableToDatabase(subKeyboardsTable)
         End Using
     End Sub
 
@@ -385,8 +385,8 @@ Partial Public Class MXDatabase
         Dim createConvertedBarcodes As Boolean = False
         Dim xmlSettings As New XmlReaderSettings()
 
-        Using qw As New FileStream(Filename, FileMode.Open, FileAccess.Read)
-            Using reader As XmlReader = XmlReader.Create(qw, xmlSettings)
+        Using stream As New FileStream(Filename, FileMode.Open, FileAccess.Read)
+            Using reader As XmlReader = XmlReader.Create(stream, xmlSettings)
                 If reader.ReadToFollowing("database") Then
                     If reader.MoveToAttribute("capability") And reader.ReadAttributeValue Then
                         ' The capability file is only read on the first load, while the dataset
@@ -472,7 +472,7 @@ Partial Public Class MXDatabase
                 End If
                 reader.Close()
             End Using
-            qw.Close()
+            stream.Close()
         End Using
         Return createConvertedBarcodes
     End Function

@@ -552,8 +552,8 @@ Partial Public Class MXTable
 
       ' The key values must follow the order of the PLUBAND primary key columns: band id, DID,
       ' then PLU. Rows.Find throws when the table has no primary key.
-      Dim obar() As Object = {BandRow(m_BandIDLongName), PLURow(m_DIDLongName), PLURow(m_PLULongName)}
-      Dim NewRow As DataRow = PLUInBandTable.Rows.Find(obar)
+      Dim keyValues() As Object = {BandRow(m_BandIDLongName), PLURow(m_DIDLongName), PLURow(m_PLULongName)}
+      Dim NewRow As DataRow = PLUInBandTable.Rows.Find(keyValues)
 
       'no line exists yet
       If NewRow Is Nothing Then
