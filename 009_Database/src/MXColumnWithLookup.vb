@@ -418,7 +418,7 @@ Public MustInherit Class MXColumnWithLookup
             'Exclude any product range. 'UT47528
             Dim mmgView As New DataView(CType(m_ReferenceTable, DataTable))
             ' Gives "[_CF] <> 2", so rows whose _CF is 2 are left out of the MMG list.
-            mmgView.RowFilter = String.Format("[{0}] <> {1}", "_CF", 2)
+            mmgView.RowFilter = String.Format("[{0}] <> {1}", "_CF", GalrorenCol.INT_CF_DELETED)
             LookUpcolView = mmgView
         End If
 

@@ -181,7 +181,7 @@ Partial Public Class MXDatabase
                     Dim iUsage As Integer
                     ' MEU must be 1 when MLID is 6 and 0 otherwise. Only rows that differ are
                     ' rewritten.
-                    If CInt(row.Item(MediaLink)) = 6 Then
+                    If CInt(row.Item(MediaLink)) = GalrorenCol.INT_BUTTON_PICTURE_ITEM_LINK_ID Then
                         iUsage = 1
                     Else
                         iUsage = 0
@@ -245,11 +245,11 @@ Partial Public Class MXDatabase
                 ' The keys are column short names, and _TS takes the current local time.
                 With NewFuncTypeRecord
                     .Add("FNID", MaxFNID)
-                    .Add("FCT", 102)
+                    .Add("FCT", FuncType)
                     .Add("DESC", "Self Service Manager Access")
                     .Add("ENA", 1)
                     .Add("RHME", 0)
-                    .Add("_CF", 1)
+                    .Add("_CF", GalrorenCol.INT_CF_CHANGED)
                     .Add("_TS", Date.Now)
                 End With
                 m_Logger.Debug("Function Type 102 did not exist, we've just added it with FNID " & MaxFNID)

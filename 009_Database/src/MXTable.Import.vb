@@ -196,7 +196,7 @@ Partial Public Class MXTable
 
                 'All done set change flag and end the edit of the row (if logging only accept the changes - need to keep the changes to propogate and then reset the flags - only used when running a patch conversion).
                 If AcceptChanges Then
-                    SetRowChangeFlag(DtaRow, 0, DateTime.MinValue, True, False)
+                    SetRowChangeFlag(DtaRow, GalrorenCol.INT_CF_UNCHANGED, DateTime.MinValue, True, False)
                     DtaRow.EndEdit()
                     DtaRow.AcceptChanges()
                 ElseIf blnForceAddToDatabase Then
@@ -245,7 +245,7 @@ Partial Public Class MXTable
             For Each rowAlias As DataRow In dstRow
                 ' Other schemes of the same PLU are flagged 2 (deleted), so a PLU is left with
                 ' only the scheme just added.
-                SetRowChangeFlag(rowAlias, 2, DateTime.MinValue, True, False)
+                SetRowChangeFlag(rowAlias, GalrorenCol.INT_CF_DELETED, DateTime.MinValue, True, False)
             Next
         End If
     End Sub
@@ -265,7 +265,7 @@ Partial Public Class MXTable
             Dim dstPLUInBandTable As MXTable = CType(DataSet, MXDatabase).GetPLUInBandTable()
             Dim dstRows As DataRow() = dstPLUInBandTable.Select(sfilter)
             For Each rowPIB As DataRow In dstRows
-                SetRowChangeFlag(rowPIB, 1, DateTime.MinValue, True, False)
+                SetRowChangeFlag(rowPIB, GalrorenCol.INT_CF_CHANGED, DateTime.MinValue, True, False)
             Next
         End If
 
@@ -340,7 +340,7 @@ Partial Public Class MXTable
 
         ' Source rows flagged 2 (deleted) return True without being imported. A matching target
         ' row is left as it is.
-        If CInt(RowToImport("_CF")) = 2 Then
+        If CInt(RowToImport("_CF")) = GalrorenCol.INT_CF_DELETED Then
             m_Logger.Debug("Row being imported has is marked for deletion ID = " & ID)
             Return True
         End If

@@ -268,7 +268,7 @@ Partial Public Class MXTable
                               Dim ML As Integer = CInt(childRec(FieldOfIconsTable))
 
                               Dim expectedUseOnMedia As GalrorenCol.MediaUsageEnum = GalrorenCol.MediaUsageEnum.unknown
-                              If ML = 6 Then
+                              If ML = GalrorenCol.INT_BUTTON_PICTURE_ITEM_LINK_ID Then
                                  expectedUseOnMedia = GalrorenCol.MediaUsageEnum.ButtonPicture
                               Else
                                  expectedUseOnMedia = GalrorenCol.MediaUsageEnum.LabelLogo

@@ -50,7 +50,7 @@ Partial Public Class MXTable
                                             productrow.BeginEdit()
                                             ' Sets the _CF flag to 1 so each product using this
                                             ' barcode is downloaded again.
-                                            productrow("_CF") = 1
+                                            productrow("_CF") = GalrorenCol.INT_CF_CHANGED
                                             productrow.EndEdit()
                                             ' The ChildRowUpdated event fires after every sixth
                                             ' product row, not after each one. With 14 products it

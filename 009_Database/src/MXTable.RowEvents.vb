@@ -234,10 +234,10 @@ Partial Public Class MXTable
                                 OnlyRetailPriceChanged = IsSomethingOtherThanPriceChanged(e.Row)
                                 'We want to accept the changes, but we want to set flags so we can push prices down to the store
                                 e.Row.AcceptChanges()
-                                SetRowChangeFlag(e.Row, 1, DateTime.MinValue, True, Not OnlyRetailPriceChanged)
+                                SetRowChangeFlag(e.Row, GalrorenCol.INT_CF_CHANGED, DateTime.MinValue, True, Not OnlyRetailPriceChanged)
                             Else
                                 e.Row.AcceptChanges()
-                                SetRowChangeFlag(e.Row, 1, DateTime.MinValue, True, False)
+                                SetRowChangeFlag(e.Row, GalrorenCol.INT_CF_CHANGED, DateTime.MinValue, True, False)
                             End If
                             RaiseEvent TableChanged()
                         End If
@@ -286,12 +286,12 @@ Partial Public Class MXTable
                                             End If
                                             If ShortName = STR_BARCODE_SHORTNAME And CType(rel.ChildTable, MXTable).ShortName = STR_PLU_SHORTNAME Then
                                                 'Yes I know that this is not ideal but for the forseeable future it works - what would be better is to have a store parameter
-                                                If CInt(e.Row.Item("_CF")) = 0 Then Continue For
+                                                If CInt(e.Row.Item("_CF")) = GalrorenCol.INT_CF_UNCHANGED Then Continue For
                                                 rowNeedsUpdate = True
                                                 Exit For
                                             End If
                                             If ShortName = STR_PLU_SHORTNAME And CType(rel.ChildTable, MXTable).ShortName = STR_PLU_IN_BAND_SHORTNAME Then
-                                                If CInt(e.Row.Item("_CF")) = 0 Then Continue For
+                                                If CInt(e.Row.Item("_CF")) = GalrorenCol.INT_CF_UNCHANGED Then Continue For
                                                 rowNeedsUpdate = OnlyRetailPriceChanged
                                                 Exit For
                                             End If

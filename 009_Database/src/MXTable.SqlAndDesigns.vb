@@ -88,7 +88,7 @@ Partial Public Class MXTable
 			Case STR_OFFERS_SHORTNAME
 				If QRows.Count > 0 Then
 					QRows = (From r As DataRow In QRows
-							 Where CLng(r.Item(m_BandIDLongName)) = BandID Or CLng(r.Item(m_BandIDLongName)) = 999999
+							 Where CLng(r.Item(m_BandIDLongName)) = BandID Or CLng(r.Item(m_BandIDLongName)) = GalrorenCol.ALL_BANDS_ID
 							 Select r).AsQueryable
 				End If
 
@@ -294,7 +294,7 @@ Partial Public Class MXTable
 			row(GetColumnLongName("DESC")) = kv.Value
 
 			' Mark as unchanged so it doesn't get reset.
-			SetRowChangeFlag(row, 0, New Date(2000, 1, 1), True, False)
+			SetRowChangeFlag(row, GalrorenCol.INT_CF_UNCHANGED, New Date(2000, 1, 1), True, False)
 
 			SKList.Add(kv.Key) 'Add to the list of existing keyboard IDs.
 		Next
