@@ -134,7 +134,7 @@ Public MustInherit Class MXColumnWithLookup
         colPfid = m_ReferenceTable.GetColumnLongName("PFID")
         colDesc = m_ReferenceTable.GetColumnLongName("DESC")
         ' ScaleType is upper-cased, so the series names match regardless of case.
-        Dim pm60TypeFilter As String = CType(CType(Table.DataSet, MXDatabase).ScaleType, String).ToUpperInvariant()
+        Dim pm60TypeFilter As String = CType(Table.DataSet, MXDatabase).ScaleType.ToUpperInvariant()
         Dim pm60VersionFilter As Integer = CType(Table.DataSet, MXDatabase).VersionNumber
         Dim toDisplayList As New BindingList(Of LabelFormat)
 
@@ -398,14 +398,14 @@ Public MustInherit Class MXColumnWithLookup
 
         If m_ReferenceTable Is Nothing Then Throw New ApplicationException("Unexpected null referenced table when setting up value lookup")
 
-        Dim LookUpcolView As New DataView(CType(m_ReferenceTable, DataTable))
+        Dim LookUpcolView As New DataView(m_ReferenceTable)
         Dim DisplayFieldNum As Integer = 0
-        Dim pm60TypeFilter As String = CType(CType(Table.DataSet, MXDatabase).ScaleType, String).ToUpperInvariant()
+        Dim pm60TypeFilter As String = CType(Table.DataSet, MXDatabase).ScaleType.ToUpperInvariant()
         Dim pm60VersionFilter As Integer = CType(Table.DataSet, MXDatabase).VersionNumber
 
 
         If m_ReferenceTable.ShortName = "THEME" Then
-            Using themeView As New DataView(CType(ReferenceTable, DataTable))
+            Using themeView As New DataView(ReferenceTable)
                 ' ToTable(True, ...) keeps one row per distinct key value, in a new detached table
                 ' holding only the key column. Later edits to THEME rows are not seen until
                 ' LookupEditWithViewDataSource_QueryPopup rebuilds it.
@@ -416,7 +416,7 @@ Public MustInherit Class MXColumnWithLookup
 
         If m_ReferenceTable.ShortName = "MMG" Then
             'Exclude any product range. 'UT47528
-            Dim mmgView As New DataView(CType(m_ReferenceTable, DataTable))
+            Dim mmgView As New DataView(m_ReferenceTable)
             ' Gives "[_CF] <> 2", so rows whose _CF is 2 are left out of the MMG list.
             mmgView.RowFilter = String.Format("[{0}] <> {1}", "_CF", GalrorenCol.INT_CF_DELETED)
             LookUpcolView = mmgView
@@ -435,7 +435,7 @@ Public MustInherit Class MXColumnWithLookup
 
                 If Not columnKey2Filter Is Nothing AndAlso columnKey2Filter <> "" Then
 
-                    Dim LookUpcolNoDeleted As New DataView(CType(m_ReferenceTable, DataTable))
+                    Dim LookUpcolNoDeleted As New DataView(m_ReferenceTable)
                     LookUpcolNoDeleted.RowFilter = String.Format("[{0}] = {1}", columnKey2Filter, CType(Me.MediaUsage, Int32))
                     LookUpcolView = LookUpcolNoDeleted
                     m_Logger.DebugFormat("filtering column={0} to media usage={1}", ShortName, CType(Me.MediaUsage, Int32))
@@ -470,7 +470,7 @@ Public MustInherit Class MXColumnWithLookup
                         KBTypeValue = GalrorenCol.KBType.Parked 'UT 48858
                 End Select
 
-                Dim LookUpcolKBType As New DataView(CType(m_ReferenceTable, DataTable))
+                Dim LookUpcolKBType As New DataView(m_ReferenceTable)
                 LookUpcolKBType.RowFilter = String.Format("[{0}] = {1}", columnKeyTY, KBTypeValue)
                 LookUpcolView = LookUpcolKBType
 
@@ -492,7 +492,7 @@ Public MustInherit Class MXColumnWithLookup
 
             End Select
 
-            Dim LookUpcolKBType As New DataView(CType(m_ReferenceTable, DataTable))
+            Dim LookUpcolKBType As New DataView(m_ReferenceTable)
             LookUpcolKBType.RowFilter = String.Format("[{0}] = {1}", columnKeyTY, KBTypeValue)
             LookUpcolView = LookUpcolKBType
         End If
@@ -1302,7 +1302,7 @@ NextCol:
         Else
             Exit Sub
         End If
-        Using themeView As New DataView(CType(m_ReferenceTable, DataTable))
+        Using themeView As New DataView(m_ReferenceTable)
             LookupEdit.DataSource = New DataView(themeView.ToTable(True, LookupEdit.ValueMember))
         End Using
 

@@ -526,8 +526,8 @@ Partial Public Class MXTable
    ''' </summary>
    Public Sub CreateMissingPLUInBandRows()
 
-      Dim PLUTable As MXTable = DirectCast(DirectCast(Me.DataSet, MXDatabase).GetProductTable(), MXTable)
-      Dim BandTable As MXTable = DirectCast(DirectCast(Me.DataSet, MXDatabase).GetBandTable(), MXTable)
+      Dim PLUTable As MXTable = DirectCast(Me.DataSet, MXDatabase).GetProductTable()
+      Dim BandTable As MXTable = DirectCast(Me.DataSet, MXDatabase).GetBandTable()
 
       For Each PLUR As DataRow In PLUTable.Rows
          If PLUR.RowState <> DataRowState.Deleted Then
@@ -548,7 +548,7 @@ Partial Public Class MXTable
    ''' <param name="BandRow">link ot the BAND table</param>
    Public Sub CreateMissingPLUInBandRows(PLURow As DataRow, BandRow As DataRow)
 
-      Dim PLUInBandTable As MXTable = DirectCast(DirectCast(Me.DataSet, MXDatabase).GetPLUInBandTable(), MXTable)
+      Dim PLUInBandTable As MXTable = DirectCast(Me.DataSet, MXDatabase).GetPLUInBandTable()
 
       ' The key values must follow the order of the PLUBAND primary key columns: band id, DID,
       ' then PLU. Rows.Find throws when the table has no primary key.
