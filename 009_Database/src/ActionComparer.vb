@@ -11,7 +11,6 @@ Public Class ActionComparer
     Public Overloads Function GetHashCode(ByVal obj As MXAction) As Integer Implements IEqualityComparer(Of MXAction).GetHashCode
         If Object.ReferenceEquals(obj, Nothing) Then Return 0
         ' Hashing the lowered name keeps case variants in one bucket, in step with Equals.
-        Dim hashAccount As Integer = If(obj.Name Is Nothing, 0, obj.Name.ToLowerInvariant.GetHashCode)
-        Return hashAccount
+        Return If(obj.Name Is Nothing, 0, obj.Name.ToLowerInvariant.GetHashCode)
     End Function
 End Class

@@ -13,8 +13,7 @@ Public Class ColumnNameComparer
         If Object.ReferenceEquals(obj, Nothing) Then Return 0
         ' Lowering before hashing must mirror Equals; change both together or case variants land
         ' in different buckets.
-        Dim hashAccount As Integer = If(obj.ColumnName Is Nothing, 0, obj.ColumnName.ToLowerInvariant.GetHashCode)
-        Return hashAccount
+        Return If(obj.ColumnName Is Nothing, 0, obj.ColumnName.ToLowerInvariant.GetHashCode)
     End Function
 End Class
 
@@ -30,7 +29,6 @@ Public Class ColumnShortNameComparer
     End Function
     Public Overloads Function GetHashCode(ByVal obj As MXColumn) As Integer Implements IEqualityComparer(Of MXColumn).GetHashCode
         If Object.ReferenceEquals(obj, Nothing) Then Return 0
-        Dim hashAccount As Integer = If(obj.ShortName Is Nothing, 0, obj.ShortName.ToLowerInvariant.GetHashCode)
-        Return hashAccount
+        Return If(obj.ShortName Is Nothing, 0, obj.ShortName.ToLowerInvariant.GetHashCode)
     End Function
 End Class

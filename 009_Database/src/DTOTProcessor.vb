@@ -7,8 +7,7 @@ Public Class DTOTProcessor
         'Get or create department parent record
         Dim deptID As Integer = CInt(importRow.Item(ParentTable.IndexShortNames(0)))
         ' Gets the department record, creating it if needed, so new DTOT rows can be linked to it.
-        Dim deptRecord As DEPT = CType(CheckAndAddParentRecord(New List(Of String)({CStr(deptID)}), Nothing), DEPT)
-        Return deptRecord
+        Return CType(CheckAndAddParentRecord(New List(Of String)({CStr(deptID)}), Nothing), DEPT)
     End Function
 
     Protected Overrides Function createParent(ByVal SourceRow As DTOT) As List(Of EntityObject)

@@ -70,13 +70,11 @@ Public Class MXColumnColour
     Public Overrides Function getValueFromXmlFile(ByVal fileValue As String) As Object
         ' XML holds the raw ARGB integer, with no Win32 conversion. Text that is empty or not
         ' numeric makes CInt throw.
-        Dim value = CInt(fileValue)
-        Return value
+        Return CInt(fileValue)
     End Function
 
     Public Overrides Function setValueToXmlFile(ByVal databaseValue As Object) As String
-        Dim value As String = CInt(databaseValue).ToString()
-        Return value
+        Return CInt(databaseValue).ToString()
     End Function
 
 
@@ -89,8 +87,7 @@ Public Class MXColumnColour
         ' The API integer is read as COLORREF (red in the low byte). For example, 255 gives
         ' red, which ToArgb turns into -65536 (alpha 255).
         Dim color As Color = ColorTranslator.FromWin32(CInt(apiValue))
-        Dim argbValue As Object = color.ToArgb
-        Return argbValue
+        Return color.ToArgb
     End Function
 
     Public Overrides Function setValueToMxApi(ByVal databaseValue As Object, ByRef bIsBlob As Boolean, ByRef bAddField As Boolean) As String
@@ -100,8 +97,7 @@ Public Class MXColumnColour
         ' way to the API.
         Dim color As Color = Color.FromArgb(CInt(databaseValue))
         Dim colorAsMxApiValue = ColorTranslator.ToWin32(color)
-        Dim stringValue As String = colorAsMxApiValue.ToString()
-        Return stringValue
+        Return colorAsMxApiValue.ToString()
     End Function
 
     Public Overrides Function getExcelDataType() As String

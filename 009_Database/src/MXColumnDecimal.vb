@@ -89,8 +89,7 @@ Public MustInherit Class MXColumnDecimal
 
     Public Overrides Function getValueFromXmlFile(ByVal fileValue As String) As Object
         Try
-            Dim value As Object = Decimal.Parse(fileValue, m_DBNumberInfo)
-            Return value
+            Return Decimal.Parse(fileValue, m_DBNumberInfo)
         Catch ex As FormatException
             ' Only FormatException gives Nothing. Overflow and null input still throw.
             Return Nothing

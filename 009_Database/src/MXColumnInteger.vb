@@ -137,8 +137,7 @@ Public Class MXColumnInteger
     End Function
 
     Public Overrides Function setValueToXmlFile(ByVal databaseValue As Object) As String
-        Dim result As String = CLng(databaseValue).ToString
-        Return result
+        Return CLng(databaseValue).ToString
     End Function
 
     Public Overrides Function getValueFromMxApi(ByVal apiValue As String, Optional ByRef bAbmlRemoved As Boolean = False, Optional ByVal RowValues As Dictionary(Of String, String) = Nothing) As Object

@@ -105,8 +105,7 @@ Public Class MXColumnString
     Public Overrides Function getValueFromXmlFile(ByVal fileValue As String) As Object
         ' XML files keep line breaks as CRLF, unlike spreadsheet and API input, which turn
         ' them into spaces.
-        Dim result As Object = EditorManager.RemoveXMLABML(MXDatabase.FilterReader.fixString(fileValue), EditorManager.LineFeedReplacementEnum.CRLF)
-        Return result
+        Return EditorManager.RemoveXMLABML(MXDatabase.FilterReader.fixString(fileValue), EditorManager.LineFeedReplacementEnum.CRLF)
     End Function
 
     Public Overrides Function setValueToXmlFile(ByVal databaseValue As Object) As String

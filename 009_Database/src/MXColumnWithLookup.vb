@@ -713,8 +713,7 @@ NextCol:
                     ' new row.. take its default value
                     messageCategory = CInt(CorrespondingCategoryColumn.DefaultValue)
                 End If
-                Dim filter As String = String.Format("[{0}] = {1}", getMessageCategoryColumn, messageCategory)
-                Return filter
+                Return String.Format("[{0}] = {1}", getMessageCategoryColumn, messageCategory)
             End If
         Catch ex As Exception
 
@@ -743,11 +742,9 @@ NextCol:
                 Dim dr As Object
                 dr = objEdit.Properties.GetDataSourceRowByKeyValue(objEdit.EditValue)
                 If Not dr Is Nothing Then
-                    Dim filter As String = String.Format("[{0}] = {1}", GalrorenCol.XEL_KDISK.@name, Value)
-                    Return filter
+                    Return String.Format("[{0}] = {1}", GalrorenCol.XEL_KDISK.@name, Value)
                 Else
-                    Dim filter As String = String.Format("[{0}] = {1}", GalrorenCol.XEL_KDISK.@name, "-1")
-                    Return filter
+                    Return String.Format("[{0}] = {1}", GalrorenCol.XEL_KDISK.@name, "-1")
                 End If
 
             End If

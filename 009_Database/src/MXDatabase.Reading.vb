@@ -273,8 +273,7 @@ Partial Public Class MXDatabase
             m_Logger.ErrorFormat("Could not convert absolute path '{0}' to relative path within project location '{1}'", fileName, projectLocation)
             Return fileName
         End If
-        Dim newFilename As String = projectLocation & fileName.Substring(fileName.IndexOf(STR_CAPABILITY_DIRECTORY))
-        Return newFilename
+        Return projectLocation & fileName.Substring(fileName.IndexOf(STR_CAPABILITY_DIRECTORY))
     End Function
 
     Private Sub ReadDatabaseFile(projectLocation As String)

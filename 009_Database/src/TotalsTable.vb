@@ -21,8 +21,7 @@ Public Class TotalsTable : Inherits MXTable
 
    Private Shared Function GetTableDefinitions() As XDocument
       If System.IO.File.Exists(TotalsFile.TotalsConfigFile) Then
-         Dim TotalsConfig As XDocument = XDocument.Load(TotalsFile.TotalsConfigFile)
-         Return TotalsConfig
+         Return XDocument.Load(TotalsFile.TotalsConfigFile)
       Else
          Throw New ApplicationException(Translate.GetScreenText("Totals definition does not exist. Reinstalling the application may resolve the problem."))
       End If
