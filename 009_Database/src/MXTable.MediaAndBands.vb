@@ -213,10 +213,9 @@ Partial Public Class MXTable
 
             For Each mediaID As String In mediaIDs
                Try
-                  Dim mIDval As String = mediaID
                   ' This is a linear search that takes the first match, so a duplicated ID always
                   ' resolves to the same row.
-                  Dim mediaRow As DataRow = Me.Rows.Cast(Of DataRow).Where(Function(r) CStr(r(idColumnLongName)) = mIDval).Select(Function(r) r).FirstOrDefault
+                  Dim mediaRow As DataRow = Me.Rows.Cast(Of DataRow).Where(Function(r) CStr(r(idColumnLongName)) = mediaID).Select(Function(r) r).FirstOrDefault
 
                   ' The extension is lowercased, so the keys in m_Extensions must be lowercase to
                   ' match.
@@ -311,7 +310,7 @@ Partial Public Class MXTable
                   Next
 
                   'see if media is assigned to label designs.
-                  If MediaAssignedToLabels IsNot Nothing AndAlso MediaAssignedToLabels.Contains(mIDval) Then
+                  If MediaAssignedToLabels IsNot Nothing AndAlso MediaAssignedToLabels.Contains(mediaID) Then
                      ' Label design use always counts as use, even when the usage is already
                      ' LabelLogo. Column stays Nothing, so only the returned rename map records
                      ' it.
@@ -325,7 +324,7 @@ Partial Public Class MXTable
                   End If
 
                   'see if media is assigned to keyboard designs.
-                  If MediaAssignedToKeyboards IsNot Nothing AndAlso MediaAssignedToKeyboards.Contains(mIDval) Then
+                  If MediaAssignedToKeyboards IsNot Nothing AndAlso MediaAssignedToKeyboards.Contains(mediaID) Then
                      anyInvalidUsages = True
                      'the media is used on keyboards.
                      If currentMEU <> GalrorenCol.MediaUsageEnum.ButtonPicture Then

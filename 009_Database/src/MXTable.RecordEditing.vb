@@ -492,7 +492,6 @@ Partial Public Class MXTable
     End Sub
 
     Public Function CopyRecord(ByVal Row As DataRow, ByVal NewIndexValues As Dictionary(Of String, String)) As DataRow
-        Dim OldRow As DataRow = Row
         Dim NewRow As DataRow = Nothing
         Dim NewKeyValues As New ArrayList
         Dim RowAlreadyExists As Boolean
@@ -510,7 +509,7 @@ Partial Public Class MXTable
                     NewKeyValues.Add(NewIndexValues(CType(Me.Columns(Column), MXColumn).ShortName))
                     IndexValueFound = True
                 Else
-                    NewKeyValues.Add(OldRow.Item(Column))
+                    NewKeyValues.Add(Row.Item(Column))
                 End If
             Next
 
@@ -556,7 +555,7 @@ Partial Public Class MXTable
                         If Row.Table.Columns.Contains(Column.ColumnName) Then
                             If Column.ShortName = "MSFNAME" Then
                                 Dim source As String
-                                source = CStr(OldRow.Item(GetColumnLongName("MSFNAME")))
+                                source = CStr(Row.Item(GetColumnLongName("MSFNAME")))
                                 ' The image file is copied to a random name in the same folder
                                 ' with the same extension, so the two rows never share a file. If
                                 ' the source file is missing, the column is not set. The copy is
@@ -571,7 +570,7 @@ Partial Public Class MXTable
                                 End If
 
                             Else
-                                NewRow.Item(Column) = OldRow.Item(Column)
+                                NewRow.Item(Column) = Row.Item(Column)
                             End If
                         End If
                     End If
@@ -701,7 +700,7 @@ Partial Public Class MXTable
                 End If
 
                 If ShouldAddChildRelation Then
-                    Dim ChildRows() As DataRow = OldRow.GetChildRows(ChildRelation.RelationName)
+                    Dim ChildRows() As DataRow = Row.GetChildRows(ChildRelation.RelationName)
                     ' The flag is set on the child table only while its rows are copied. No
                     ' Finally resets it, so an exception in a child copy leaves it True.
                     DirectCast(ChildRelation.ChildTable, MXTable).m_CopyingFlag = True

@@ -41,9 +41,8 @@ Partial Class SQLCEDatabaseFunctions
                 ' default value.
                 For Each Column As MXColumn In DefaultsTable.Columns
                     If Column.InternalUseOnly = False Then
-                        Dim Column1 = Column
-                        Dim ScaleColumn = NetParamsRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
-                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
+                        Dim ScaleColumn = NetParamsRecord.Columns.Where(Function(x) x.ShortName = Column.ShortName).FirstOrDefault
+                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.ShortName = Column.ShortName).FirstOrDefault
                         ' Only if both exist
                         If ScaleColumn Is Nothing = False And DefaultColumn Is Nothing = False Then
                             ' Set the value
@@ -63,9 +62,8 @@ Partial Class SQLCEDatabaseFunctions
 
                 For Each Column As MXColumn In DefaultsTable.Columns
                     If Column.InternalUseOnly = False Then
-                        Dim Column1 = Column
-                        Dim ScaleColumn = MachRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
-                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
+                        Dim ScaleColumn = MachRecord.Columns.Where(Function(x) x.ShortName = Column.ShortName).FirstOrDefault
+                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.ShortName = Column.ShortName).FirstOrDefault
                         ' Only if both exist
                         If ScaleColumn Is Nothing = False And DefaultColumn Is Nothing = False Then
                             ' Set the value
@@ -84,9 +82,8 @@ Partial Class SQLCEDatabaseFunctions
 
                 For Each Column As MXColumn In DefaultsTable.Columns
                     If Column.InternalUseOnly = False Then
-                        Dim Column1 = Column
-                        Dim ScaleColumn = ScaleRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
-                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.ShortName = Column1.ShortName).FirstOrDefault
+                        Dim ScaleColumn = ScaleRecord.Columns.Where(Function(x) x.ShortName = Column.ShortName).FirstOrDefault
+                        Dim DefaultColumn = DefaultRecord.Columns.Where(Function(x) x.ShortName = Column.ShortName).FirstOrDefault
                         ' Only if both exist
                         If ScaleColumn Is Nothing = False And DefaultColumn Is Nothing = False Then
                             ' Set the value

@@ -122,8 +122,7 @@ Public Class TotalsTable : Inherits MXTable
       ' FieldSequence are in the totals namespace.
       columnName = attrNameFromLocal.GetName("field")
       For Each fieldDefinition As XElement In Record.Elements(columnName)
-         Dim currRec As XElement = fieldDefinition
-         Dim recName As String = CStr(currRec.Attribute(attrColumnName))
+         Dim recName As String = CStr(fieldDefinition.Attribute(attrColumnName))
          Dim FieldIndex As String
          If FieldSequence IsNot Nothing Then
             FieldIndex = FieldSequence.Elements(fieldElement).
