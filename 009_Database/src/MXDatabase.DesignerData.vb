@@ -167,16 +167,16 @@ Partial Public Class MXDatabase : Inherits DataSet
         Const STR_XM_ID As String = "id"
 
         Dim GrpsTable As MXTable = GetGroupTable()
-        Dim DepIdCol As MXColumn = TryCast(GrpsTable.Columns(GrpsTable.GetColumnLongName("LGID")), MXColumn)
+        Dim GrpIdCol As MXColumn = TryCast(GrpsTable.Columns(GrpsTable.GetColumnLongName("LGID")), MXColumn)
         Dim DescCol As MXColumn = TryCast(GrpsTable.Columns(GrpsTable.GetColumnLongName("DESC")), MXColumn)
 
-        Dim DeptsLiveRecords As List(Of DataRow) = GetLiveRecords(GrpsTable)
+        Dim GrpsLiveRecords As List(Of DataRow) = GetLiveRecords(GrpsTable)
 
         ' A fixed "All Groups" item with id 0 always comes before the real groups.
         Dim GroupElement As New XElement(STR_XM_TABLE, New XAttribute(STR_XM_NAME, "bestseller-group"),
                                         New XElement(STR_XM_ITEM, New XAttribute(STR_XM_ID, "0"), New XAttribute(STR_XM_NAME, "All Groups")),
-                                         From Row In DeptsLiveRecords
-                                         Select New XElement(STR_XM_ITEM, New XAttribute(STR_XM_ID, Row.Item(DepIdCol.ColumnName).ToString),
+                                         From Row In GrpsLiveRecords
+                                         Select New XElement(STR_XM_ITEM, New XAttribute(STR_XM_ID, Row.Item(GrpIdCol.ColumnName).ToString),
                                              New XAttribute(STR_XM_NAME, Row.Item(DescCol.ColumnName)))
                                          )
 
@@ -329,31 +329,31 @@ Partial Public Class MXDatabase : Inherits DataSet
         Dim _XMLString As String = ""
 
         Try
-            Dim MaTable As MXTable = (From Table As MXTable In Tables.Cast(Of MXTable)() Where Table.ShortName = TableShortName Select Table).FirstOrDefault()
-            If Not IsNothing(MaTable) Then
+            Dim SourceTable As MXTable = (From Table As MXTable In Tables.Cast(Of MXTable)() Where Table.ShortName = TableShortName Select Table).FirstOrDefault()
+            If Not IsNothing(SourceTable) Then
                 Dim WhereCondition As String = ""
-                If MaTable.Index.Count = 1 Then
-                    WhereCondition = String.Format("[{0}] = '{1}'", MaTable.Index(0), Reference1)
-                ElseIf MaTable.Index.Count = 2 Then
-                    WhereCondition = String.Format("[{0}] = '{1}' AND [{2}] = '{3}'", MaTable.Index(0), Reference1, MaTable.Index(1), Reference2)
+                If SourceTable.Index.Count = 1 Then
+                    WhereCondition = String.Format("[{0}] = '{1}'", SourceTable.Index(0), Reference1)
+                ElseIf SourceTable.Index.Count = 2 Then
+                    WhereCondition = String.Format("[{0}] = '{1}' AND [{2}] = '{3}'", SourceTable.Index(0), Reference1, SourceTable.Index(1), Reference2)
                 End If
-                Dim Dr As DataRow = MaTable.Select(WhereCondition).FirstOrDefault
+                Dim Dr As DataRow = SourceTable.Select(WhereCondition).FirstOrDefault
 
                 If Not IsNothing(Dr) Then
                     ' For PLU records the label text comes first. If it is empty, the display text
                     ' is used, then the pick-list text.
-                    If MaTable.ShortName = "PLU" Then
+                    If SourceTable.ShortName = "PLU" Then
                         Const DISPLAYTEXTCOL As String = "DYT"
                         Const PICKLISTCOL As String = "GPTA1"
                         Const LABELTEXTCOL As String = "DBT"
 
-                        Dim DYTCOL As MXColumn = MaTable.GetColumn(DISPLAYTEXTCOL)
-                        Dim PICKLCol As MXColumn = MaTable.GetColumn(PICKLISTCOL)
+                        Dim DYTCOL As MXColumn = SourceTable.GetColumn(DISPLAYTEXTCOL)
+                        Dim PICKLCol As MXColumn = SourceTable.GetColumn(PICKLISTCOL)
 
 
-                        Dim LABELCol2 As MXColumn = MaTable.GetColumn(LABELTEXTCOL)
-                        If Not LABELCol2 Is Nothing Then
-                            _XMLString = LABELCol2.setValueToXmlFile(Dr(LABELCol2))
+                        Dim LABELCol As MXColumn = SourceTable.GetColumn(LABELTEXTCOL)
+                        If Not LABELCol Is Nothing Then
+                            _XMLString = LABELCol.setValueToXmlFile(Dr(LABELCol))
                         End If
 
                         If _XMLString = "" Then
@@ -366,7 +366,7 @@ Partial Public Class MXDatabase : Inherits DataSet
                         End If
                     Else
                         'Retrieving first non-empty column
-                        Dim Col As MXColumn = (From DbCol As MXColumn In MaTable.Columns.Cast(Of MXColumn)() Where Not AreEqual(Dr(DbCol.ColumnName), "") Select DbCol).FirstOrDefault
+                        Dim Col As MXColumn = (From DbCol As MXColumn In SourceTable.Columns.Cast(Of MXColumn)() Where Not AreEqual(Dr(DbCol.ColumnName), "") Select DbCol).FirstOrDefault
 
                         If Not Col Is Nothing Then
                             _XMLString = Col.setValueToXmlFile(Dr(Col))
@@ -427,9 +427,9 @@ Partial Public Class MXDatabase : Inherits DataSet
     ''' Returns False by default when no column is flagged.
     ''' </summary>
     Private Shared Function TableContainsDeweyCodes(Table As MXTable) As Boolean
-        Dim TimeDateCol = From Col As MXColumn In Table.Columns.Cast(Of MXColumn)() Where Col.DeweyCode Select Col
+        Dim DeweyCodeCols = From Col As MXColumn In Table.Columns.Cast(Of MXColumn)() Where Col.DeweyCode Select Col
 
-        If TimeDateCol.Count > 0 Then
+        If DeweyCodeCols.Count > 0 Then
             Return True
         End If
 
@@ -514,9 +514,6 @@ Partial Public Class MXDatabase : Inherits DataSet
     End Sub
 
     ''' <summary>
-    ''' Stops at the first table with changes. Returns False when no table has any.
-    ''' </summary>
-    ''' <summary>
     ''' Writes the table data the keyboard and label designers read texts from (dynamic_tables.xml):
     ''' a table element per table by its lower-case short name, an item per row with its record ID
     ''' and name (its display fields, which the label designer requires) and a field per column.
@@ -549,6 +546,9 @@ Partial Public Class MXDatabase : Inherits DataSet
         If File.Exists(FileName) Then File.Replace(FileName & ".tmp", FileName, Nothing) Else File.Move(FileName & ".tmp", FileName)
     End Sub
 
+    ''' <summary>
+    ''' Stops at the first table with changes. Returns False when no table has any.
+    ''' </summary>
     Public Overloads Function HasChanges(TimeStamp As DateTime, BandID As Long, NS As NetworkScale) As Boolean
         For Each Table As MXTable In Tables
             If Table.HasChanges(TimeStamp, BandID, NS) Then
