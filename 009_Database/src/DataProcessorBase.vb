@@ -1167,9 +1167,9 @@ Public MustInherit Class DataProcessorBase
                 'MID is some type of address rather than a number
                 'Network should already be loaded
                 NetworkRecord.SCALEs.Load()
-                Dim mac As SCALE = (From w As SCALE In NetworkRecord.SCALEs Where w.MAC_ADDRESS = MID).FirstOrDefault()
-                If mac IsNot Nothing Then
-                    MID = mac.PHYSICAL_MID
+                Dim macScale As SCALE = (From w As SCALE In NetworkRecord.SCALEs Where w.MAC_ADDRESS = MID).FirstOrDefault()
+                If macScale IsNot Nothing Then
+                    MID = macScale.PHYSICAL_MID
                 Else
                     'Problem, address or MID cannot be found
                     Throw New ApplicationException("Failed to find a scale with a MAC Address of " & MID)

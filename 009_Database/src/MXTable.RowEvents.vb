@@ -385,7 +385,7 @@ Partial Public Class MXTable
         DeleteIMDB_RECORDRow(Me, e.Row)
     End Sub
     Private Sub MXTable_RowDeleted(sender As Object, e As DataRowChangeEventArgs) Handles Me.RowDeleted
-        Dim ml As MXDatabase = Me.DataSet
+        Dim projectDatabase As MXDatabase = Me.DataSet
         Dim dType As DesignDeletedEventArgs.DesignTypeEnum
         Dim FileFieldName As String = Nothing
         Dim FileName As String = Nothing
@@ -405,14 +405,14 @@ Partial Public Class MXTable
                 IDFieldName = GetColumnLongName("PFID")
                 FileFieldName = GetColumnLongName("CLOBFILE")
                 ID = m_RowDataBeforeDelete.Item(IDFieldName)
-                FileName = Path.Combine(ml.LabelDesignLocation, CStr(m_RowDataBeforeDelete.Item(FileFieldName)))
+                FileName = Path.Combine(projectDatabase.LabelDesignLocation, CStr(m_RowDataBeforeDelete.Item(FileFieldName)))
 
             Case STR_KEYBOARD_SHORTNAME
                 dType = DesignDeletedEventArgs.DesignTypeEnum.KeyboardDesign
                 IDFieldName = GetColumnLongName("KID")
                 FileFieldName = GetColumnLongName("CLOB")
                 ID = CInt(m_RowDataBeforeDelete.Item(IDFieldName))
-                FileName = Path.Combine(ml.KeyboardDesignLocation, CStr(m_RowDataBeforeDelete.Item(FileFieldName)))
+                FileName = Path.Combine(projectDatabase.KeyboardDesignLocation, CStr(m_RowDataBeforeDelete.Item(FileFieldName)))
             Case STR_BAND_SHORTNAME
                 'If the band ID is zero, dont allow the delete - reject the changes
                 IDFieldName = GetColumnLongName("BANDID")
