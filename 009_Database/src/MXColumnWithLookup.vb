@@ -1040,7 +1040,7 @@ NextCol:
                     If Not barcodeTable Is Nothing Then
                         Dim bmcKey As String = barcodeTable.GetColumnLongName("BMC")
                         If Not bmcKey Is Nothing Then
-                            Filter = String.Format("[{0}] = {1}", barcodeTable.GetColumnLongName("BMC"), 4)
+                            Filter = String.Format("[{0}] = {1}", bmcKey, GalrorenCol.INT_BMC_VOUCHER_ONLY_BARCODE)
                         End If
                     End If
                 ' Without NewFilterValue the DKYB_SK filter stays "" and the previous one is kept.

@@ -98,12 +98,12 @@ Partial Public Class MXTable
                     'negative FLAG
                     If NameValuePairs.ContainsKey("PB") Then
                         Dim PB = CInt(NameValuePairs("PB"))
-                        If PB = 1 Then 'negative
+                        If PB = GalrorenCol.NegativeByCountEnum.Enabled Then 'negative
                             'check PLU_TARE = 99
                             If NameValuePairs.ContainsKey("PT") Then
                                 ' PT is overwritten only if the record already has it. A negative
                                 ' PLU without PT gets no tare set.
-                                NameValuePairs("PT") = 99
+                                NameValuePairs("PT") = GalrorenCol.INT_NEGATIVE_BY_COUNT_PRODUCT_TYPE_VALUE
                                 m_Logger.Debug("Setting PT to 99 for a negative PLU")
                             End If
 
