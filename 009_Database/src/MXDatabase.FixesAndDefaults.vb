@@ -182,9 +182,9 @@ Partial Public Class MXDatabase
                     ' MEU must be 1 when MLID is 6 and 0 otherwise. Only rows that differ are
                     ' rewritten.
                     If CInt(row.Item(MediaLink)) = GalrorenCol.INT_BUTTON_PICTURE_ITEM_LINK_ID Then
-                        iUsage = 1
+                        iUsage = GalrorenCol.MediaUsageEnum.ButtonPicture
                     Else
-                        iUsage = 0
+                        iUsage = GalrorenCol.MediaUsageEnum.LabelLogo
                     End If
                     If CInt(row.Item(UsageColumnName)) <> iUsage Then
                         'Just in a strange  situation, data from 3.5 mach should not have a MEU, since MEU1 wasn't available till sm 2.7.
