@@ -1,4 +1,0 @@
-Partial Class FormMain
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
