@@ -54,10 +54,10 @@ Partial Public Class DialogDataTransferWizard
         ' pending auto-close. Add a message number here to make another kind of input cancel it
         ' too.
         Select Case M.Msg
-            Case 33,
-                522,
-                161,
-                167,
+            Case WM_MOUSEACTIVATE,
+                WM_MOUSEWHEEL,
+                WM_NCLBUTTONDOWN,
+                WM_NCMBUTTONDOWN,
                 WM_CONTEXTMENU
 
                 ' Messages that arrive while the form is fully transparent are not counted as user

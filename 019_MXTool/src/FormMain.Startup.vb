@@ -211,7 +211,7 @@ Partial Public Class FormMain
 			UpdateLicenseCount()
 
 			' Set up timer to reset the auto save
-			m_AutoSaveTimer = New Timers.Timer(120000)
+			m_AutoSaveTimer = New Timers.Timer(INT_AUTOSAVE_PERIOD)
 			' The handler is attached before the timer starts, so no elapse can go unhandled.
 			AddHandler m_AutoSaveTimer.Elapsed, AddressOf OnTimedEvent_AutoSave
 			RestartAutoSaveTimer()
