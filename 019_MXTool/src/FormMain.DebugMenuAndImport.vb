@@ -79,7 +79,7 @@ Partial Public Class FormMain
 
                 For Each tbl As MXTable In CurrentProject.Database.Tables
                     Dim keycol As MXColumn = Nothing
-                    Dim datecol As MXColumn = Nothing
+                    Dim displaycol As MXColumn = Nothing
                     Select Case tbl.ShortName
 
                         Case "LFMT"
@@ -109,7 +109,7 @@ Partial Public Class FormMain
 
                         keycol = tbl.Columns(tbl.Index(0))
                         ' The last DisplayField column receives the "Record n" text.
-                        datecol = (From cols As MXColumn In tbl.Columns Where cols.DisplayField Select cols).LastOrDefault
+                        displaycol = (From cols As MXColumn In tbl.Columns Where cols.DisplayField Select cols).LastOrDefault
 
 
                         Dim rowCount As Integer = 10
@@ -150,9 +150,9 @@ Partial Public Class FormMain
                                     End If
                             End Select
 
-                            If datecol IsNot Nothing Then
+                            If displaycol IsNot Nothing Then
 
-                                newrow(datecol.ColumnName) = "Record " & index
+                                newrow(displaycol.ColumnName) = "Record " & index
 
                             End If
 

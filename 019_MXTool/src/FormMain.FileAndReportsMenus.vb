@@ -528,7 +528,7 @@ Partial Public Class FormMain
     ''' The window state from before full-screen mode, restored on leaving it. It holds a meaningful
     ''' value only after a Down click has set it.
     ''' </summary>
-    Private fl As System.Windows.Forms.FormWindowState
+    Private m_WindowStateBeforeFullScreen As System.Windows.Forms.FormWindowState
 
     Private Sub BarButtonItem_FullScreen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem_FullScreen.ItemClick
         m_Logger.Info("Clicked Full Screen")
@@ -536,7 +536,7 @@ Partial Public Class FormMain
 
             ' Must be saved before WindowState is changed to Maximized, or the restore would
             ' return to a maximized window.
-            fl = WindowState 'save the window state in the fl variable
+            m_WindowStateBeforeFullScreen = WindowState 'save the window state
             Bar_MainMenu.Visible = False
             FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
             WindowState = System.Windows.Forms.FormWindowState.Maximized
@@ -545,7 +545,7 @@ Partial Public Class FormMain
         Else 'normal mode
             Bar_MainMenu.Visible = True
             FormBorderStyle = System.Windows.Forms.FormBorderStyle.Sizable
-            WindowState = fl 'restore the window state
+            WindowState = m_WindowStateBeforeFullScreen 'restore the window state
         End If
     End Sub
 

@@ -26,7 +26,7 @@ Partial Public Class FormMain
         ' State layout: 0 start date, 1 end date, 2 wait dialog, 3 export type as an integer.
         Dim StartDate As Date = CDate(State(0))
         Dim EndDate As Date = CDate(State(1))
-        Dim Pbc As DialogPleaseWait = CType(State(2), DialogPleaseWait)
+        Dim WaitDialog As DialogPleaseWait = CType(State(2), DialogPleaseWait)
         Dim ExportType As DataProcessorBase.ExportTypeEnum = CInt(State(3))
 
         Dim TmpFiles As Dictionary(Of String, String) = Nothing
@@ -38,7 +38,7 @@ Partial Public Class FormMain
             If TmpFiles.Count > 0 Then
                 ' The wait dialog is hidden while the location is chosen so it does not cover the
                 ' chooser. It is shown again before the files are moved.
-                SetDialogVisibility(Pbc, False)
+                SetDialogVisibility(WaitDialog, False)
 
                 Dim Extension As String
                 If ExportType = DataProcessorBase.ExportTypeEnum.Text Then
@@ -49,8 +49,8 @@ Partial Public Class FormMain
                     ExportLocation = GetExcelFilename()
                 End If
 
-                SetDialogVisibility(Pbc, True)
-                SetWaitDialogCaption(Pbc, Translate.GetScreenText("Saving..."))
+                SetDialogVisibility(WaitDialog, True)
+                SetWaitDialogCaption(WaitDialog, Translate.GetScreenText("Saving..."))
 
                 If ExportLocation Is Nothing Then
                     CompletedSuccessfully = False
@@ -62,13 +62,13 @@ Partial Public Class FormMain
                         Directory.CreateDirectory(ExportLocation)
                     Else
                         If Directory.GetFiles(ExportLocation).Length > 0 Then
-                            SetDialogVisibility(Pbc, False)
+                            SetDialogVisibility(WaitDialog, False)
                             Dim Result As DialogResult = GalleNix.Common.ShowMessage(Translate.GetScreenText("The target location is not empty, existing files will be overwritten. Do you want to continue?"), Translate.GetScreenText("Confirm"),
                                                                 MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2, Me)
                             If Result <> Windows.Forms.DialogResult.Yes Then
                                 Return False
                             End If
-                            SetDialogVisibility(Pbc, True)
+                            SetDialogVisibility(WaitDialog, True)
                         End If
                     End If
                 End If
@@ -98,7 +98,7 @@ Partial Public Class FormMain
             CompletedSuccessfully = True
             FunctionReturnValue = True
         Catch ex As Exception
-            SetDialogVisibility(Pbc, False)
+            SetDialogVisibility(WaitDialog, False)
             ' On the UI thread the exception goes to the caller. On a worker thread it is logged
             ' and shown here. Finally runs in both cases.
             If Thread.CurrentThread.ManagedThreadId = MainThreadID Then Throw
@@ -106,7 +106,7 @@ Partial Public Class FormMain
             Dialog_Exception.ShowDialog(ex)
             Return False
         Finally
-            CloseDialog(Pbc)
+            CloseDialog(WaitDialog)
 
             ' Temporary files are removed on every path. Files already moved no longer exist at
             ' their temporary path, and File.Delete ignores a missing file.
@@ -173,7 +173,7 @@ Partial Public Class FormMain
     Private Sub RestoreArchivedTotals(ByVal State As List(Of Object))
         ' State layout: 0 wait dialog, 1 archive filename. A Nothing filename ends at once;
         ' Finally still closes the dialog.
-        Dim Pbc As DialogPleaseWait = CType(State(0), DialogPleaseWait)
+        Dim WaitDialog As DialogPleaseWait = CType(State(0), DialogPleaseWait)
         Dim Filename As String = State(1)
         Dim MetaData As New Dictionary(Of String, String)
         ' A random folder under the temp path is used per restore and is deleted recursively in
@@ -222,7 +222,7 @@ Partial Public Class FormMain
 ' Restore is retried from here after the conflicting range has been archived. The loop ends only
 ' when RestoreTotals reports no conflicts or the user declines.
 Restart:
-            SetDialogVisibility(Pbc, True)
+            SetDialogVisibility(WaitDialog, True)
             Dim ExistingTotalsExceptions As New List(Of Database.TotalsExistException)
             ' Entries are ordered by key so RestoreTotals receives them in key order rather than
             ' in archive order.
@@ -230,7 +230,7 @@ Restart:
             Dim SortedMetadataDictionary As Dictionary(Of String, String) = SortedMetadata.ToDictionary(Function(KeyValuePair) KeyValuePair.Key, Function(KeyValuePair) KeyValuePair.Value)
             Database.TotalsDataProcessor.RestoreTotals(SortedMetadataDictionary, CurrentProject.DatabaseDesigns(0).Database, StartDate, EndDate, ExistingTotalsExceptions)
 
-            SetDialogVisibility(Pbc, False)
+            SetDialogVisibility(WaitDialog, False)
             If ExistingTotalsExceptions.Count = 0 Then
                 GalleNix.Common.ShowMessage(Translate.GetScreenText("Totals restored."), Translate.GetScreenText("Restore Totals"), MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
             Else
@@ -241,7 +241,7 @@ Restart:
                 ExceptionString.AppendLine(Translate.GetScreenText("    End Date:") & EndDate.ToString(System.Globalization.DateTimeFormatInfo.CurrentInfo.ShortDatePattern))
                 ExceptionString.AppendLine("")
                 ExceptionString.AppendLine(Translate.GetScreenText("Do you want to archive the conflicting data and try again?"))
-                SetDialogVisibility(Pbc, False)
+                SetDialogVisibility(WaitDialog, False)
                 Dim Result As DialogResult = GalleNix.Common.ShowMessage(ExceptionString.ToString, Translate.GetScreenText("Restore Failed"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Me)
                 ' Any answer other than Yes leaves the tables untouched; Finally still removes the
                 ' extracted files and closes the dialog.
@@ -257,11 +257,11 @@ Restart:
 
         Catch exTotals As Database.TotalsExistException
             m_Logger.Error(exTotals)
-            SetDialogVisibility(Pbc, False)
+            SetDialogVisibility(WaitDialog, False)
             GalleNix.Common.ShowMessage(exTotals.Message, Translate.GetScreenText("Existing Totals"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, Me)
         Catch ex As Exception
             m_Logger.Error(ex)
-            SetDialogVisibility(Pbc, False)
+            SetDialogVisibility(WaitDialog, False)
             GalleNix.Common.ShowException(ex, Dialog_Exception, Me)
         Finally
             Try
@@ -269,7 +269,7 @@ Restart:
             Catch ex As Exception
                 m_Logger.Error(ex)
             End Try
-            CloseDialog(Pbc)
+            CloseDialog(WaitDialog)
         End Try
     End Sub
 
@@ -533,23 +533,23 @@ Restart:
         ' An empty filename from GetBackupFileName skips the backup and is returned as the failure
         ' value.
         If BackupFileName <> "" Then
-            Using Pbc As New DialogPleaseWait(0)
-                Dim TSO As BackupProjectThreadStateObject
+            Using WaitDialog As New DialogPleaseWait(0)
+                Dim BackupStateObject As BackupProjectThreadStateObject
                 ' Both branches build the same state object; only the dialog caption differs.
                 If Not Exporting Then
-                    TSO = New BackupProjectThreadStateObject(CurrentProject, Me, Pbc, BackupFileName, True, ShowPrompts, ReOpen, ExportForMXi, SavingToExistingFile)
-                    Pbc.Caption = Translate.GetScreenText("Backing up...")
+                    BackupStateObject = New BackupProjectThreadStateObject(CurrentProject, Me, WaitDialog, BackupFileName, True, ShowPrompts, ReOpen, ExportForMXi, SavingToExistingFile)
+                    WaitDialog.Caption = Translate.GetScreenText("Backing up...")
                 Else
-                    TSO = New BackupProjectThreadStateObject(CurrentProject, Me, Pbc, BackupFileName, True, ShowPrompts, ReOpen, ExportForMXi, SavingToExistingFile)
-                    Pbc.Caption = Translate.GetScreenText("Exporting...")
+                    BackupStateObject = New BackupProjectThreadStateObject(CurrentProject, Me, WaitDialog, BackupFileName, True, ShowPrompts, ReOpen, ExportForMXi, SavingToExistingFile)
+                    WaitDialog.Caption = Translate.GetScreenText("Exporting...")
                 End If
 
                 ' The backup runs on a pool thread while the modal wait dialog blocks here.
-                ' TSO.Success is read only after the dialog has closed.
-                System.Threading.ThreadPool.QueueUserWorkItem(New System.Threading.WaitCallback(AddressOf BackupProject), TSO)
+                ' BackupStateObject.Success is read only after the dialog has closed.
+                System.Threading.ThreadPool.QueueUserWorkItem(New System.Threading.WaitCallback(AddressOf BackupProject), BackupStateObject)
 
-                Pbc.ShowDialog(Me)
-                If TSO.Success = False Then BackupFileName = ""
+                WaitDialog.ShowDialog(Me)
+                If BackupStateObject.Success = False Then BackupFileName = ""
             End Using
 
         End If

@@ -463,7 +463,7 @@ Public Class LabelDesignFile
     ''' <summary>
     ''' In case others need to know how we should be dealing with this particular case. 
     ''' </summary>
-    Private Const STR_FONT_HEIGHT_DELTA As Integer = 35
+    Private Const INT_FONT_HEIGHT_DELTA As Integer = 35
 
     Private Shared Function ConvertDSRSubstitutionCode(
             ConvertUp As Boolean, ByRef AL As List(Of String), ByRef Field As XElement
@@ -553,10 +553,10 @@ Public Class LabelDesignFile
         If ConvertUp Then
             ' FNH must hold an integer, or CInt throws.
             Field.<FNH>.@value =
-                CInt(Field.<FNH>.@value) - STR_FONT_HEIGHT_DELTA
+                CInt(Field.<FNH>.@value) - INT_FONT_HEIGHT_DELTA
         Else
             Field.<FNH>.@value =
-                CInt(Field.<FNH>.@value) + STR_FONT_HEIGHT_DELTA
+                CInt(Field.<FNH>.@value) + INT_FONT_HEIGHT_DELTA
         End If
 
     End Sub

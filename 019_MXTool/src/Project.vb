@@ -1366,17 +1366,17 @@ Public Class Project
     End Sub
 
     Public Function GetUnprocessedTotalsFiles() As List(Of String) Implements IProject.GetUnprocessedTotalsFiles
-        Dim totalSfiles As List(Of String)
+        Dim totalsFiles As List(Of String)
         Dim totalsDirectory As String = String.Format("{0}\{1}", Location, "\Data\Totals")
 
         If Directory.Exists(totalsDirectory) Then
             ' Only files directly inside Data\Totals are returned, without searching subfolders.
-            totalSfiles = Directory.GetFiles(totalsDirectory, "*.totals").ToList()
+            totalsFiles = Directory.GetFiles(totalsDirectory, "*.totals").ToList()
         Else
-            totalSfiles = New List(Of String)
+            totalsFiles = New List(Of String)
         End If
 
-        Return totalSfiles
+        Return totalsFiles
     End Function
 
     ''' <summary>
