@@ -519,12 +519,12 @@ Public Class EditorManager
         ' The scale capability always comes from the first label capability of the project.
         designFile = CurrentProject.LabelCapabilities(0).Filename
 
-        Dim div As Printer = New GalleNix.Printer(String.Format("{0}\{1}", CurrentProject.Location, "\Capabilities\Label Designer\Printers"))
+        Dim printer As Printer = New GalleNix.Printer(String.Format("{0}\{1}", CurrentProject.Location, "\Capabilities\Label Designer\Printers"))
         Dim stationery As Stationery = New Stationery(String.Format("{0}\{1}\Stationery.xml", CurrentProject.Location, "\Data\Labels\Stationery"))
 
         ' The printer is matched by full filename ignoring case, and the stationery by exact name.
         ' Both lookups must find a match, because the document below reads their properties.
-        Dim printerItem As PrinterItem = div.PrinterItems.Where(Function(p)
+        Dim printerItem As PrinterItem = printer.PrinterItems.Where(Function(p)
                                                                     Return p.FullFilename.ToLowerInvariant = FormDesignName.PrinterType.ToLowerInvariant
                                                                 End Function).
                                                         Select(Function(p)
