@@ -61,12 +61,12 @@ Partial Public Class DialogDataTransferWizard
             ' Keyboard designs
             Dim kbDesignTable As Database.MXTable = Globals.CurrentProject.DatabaseDesigns.Item(0).Database.GetKeyboardDesignTable
             If kbDesignTable IsNot Nothing Then _
-                retVal.Add(CStr(Globals.CurrentProject.DatabaseDesigns.Item(0).Database.GetKeyboardDesignTable.TableName))
+                retVal.Add(Globals.CurrentProject.DatabaseDesigns.Item(0).Database.GetKeyboardDesignTable.TableName)
         End If
 
         If CheckedListBoxControl_DataTypes.Items.Item(STR_DATA_TYPE_LABEL_DESIGNS).CheckState = CheckState.Checked Then
             ' Label designs
-            retVal.Add(CStr(Globals.CurrentProject.DatabaseDesigns.Item(0).Database.GetLabelDesignTable.TableName))
+            retVal.Add(Globals.CurrentProject.DatabaseDesigns.Item(0).Database.GetLabelDesignTable.TableName)
         End If
 
         If CheckedListBoxControl_DataTypes.Items.Item(STR_DATA_TYPE_MEDIA).CheckState = CheckState.Checked Then
@@ -196,7 +196,7 @@ Partial Public Class DialogDataTransferWizard
         For Each mxTable As Database.MXTable In listOfTables
             ' The value is the real table name and the caption is the translated name; the value
             ' is what ends up in the name list and the review tree.
-            Dim item As New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CStr(mxTable.TableName), CStr(mxTable.TableNameTranslated), CheckState.Checked, True)
+            Dim item As New DevExpress.XtraEditors.Controls.CheckedListBoxItem(mxTable.TableName, mxTable.TableNameTranslated, CheckState.Checked, True)
 
             ' These tables should default to unchecked and be moved to Optional Data
             Select Case mxTable.ShortName
@@ -237,7 +237,7 @@ Partial Public Class DialogDataTransferWizard
         End If
 
         For Each mxTable As Database.MXTable In listOfTables
-            CheckedListBoxControl_Media.Items.Add(CStr(mxTable.TableName), CStr(mxTable.TableNameTranslated), CheckState.Checked, True)
+            CheckedListBoxControl_Media.Items.Add(mxTable.TableName, mxTable.TableNameTranslated, CheckState.Checked, True)
         Next
     End Sub
 
@@ -265,7 +265,7 @@ Partial Public Class DialogDataTransferWizard
         Dim itemIndex As Integer
         For Each mxTable As Database.MXTable In listOfTables
             ' Add returns the new item's index, used below to adjust just that item.
-            itemIndex = CheckedListBoxControl_Configuration.Items.Add(CStr(mxTable.TableName), CStr(mxTable.TableNameTranslated), CheckState.Checked, True)
+            itemIndex = CheckedListBoxControl_Configuration.Items.Add(mxTable.TableName, mxTable.TableNameTranslated, CheckState.Checked, True)
 
             ' It doesn't make sense that an MX install comes from the barcode or the RTL system
             If (m_CommunicationType = CommunicationTypeEnum.Receive Or m_CommunicationType = CommunicationTypeEnum.ReceiveAutomatic) _
@@ -296,7 +296,7 @@ Partial Public Class DialogDataTransferWizard
                 With thumb
                     .BorderStyle = BorderStyle.FixedSingle
                     .BackColor = Color.LightBlue
-                    .Filename = CStr(designFile.Filename)
+                    .Filename = designFile.Filename
                     .Caption = designFile.Name
                     .Size = New System.Drawing.Size(128, 128)
                     .ThumbnailImage = designFile.Thumbnail
@@ -316,7 +316,7 @@ Partial Public Class DialogDataTransferWizard
                 With thumb
                     .BorderStyle = BorderStyle.FixedSingle
                     .BackColor = Color.LightBlue
-                    .Filename = CStr(designFile.Filename)
+                    .Filename = designFile.Filename
                     .Caption = designFile.Name
                     .Size = New System.Drawing.Size(128, 128)
                     .ThumbnailImage = designFile.Thumbnail

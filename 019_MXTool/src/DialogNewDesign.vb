@@ -167,16 +167,14 @@ Public Class DialogNewDesign
             'Design-specific stuff
             If m_Type = Database.ICapabilityFile.CapabilityType.Label Then
                 NumResults = m_project.LabelDesigns.[Select](Function(designs) DirectCast(designs, DesignFileBase)).
-                            Where(Function(designs) designs.ID = CDbl(TextEdit_ID.Text)).
-                            Select(Function(designs) CType(designs, DesignFileBase)).Count()
+                            Where(Function(designs) designs.ID = CDbl(TextEdit_ID.Text)).Count()
                 ' Runs before the duplicate check decides anything, so the ID is focused and
                 ' selected whenever one of the messages below cancels the close.
                 TextEdit_ID.Focus()
                 TextEdit_ID.SelectAll()
             ElseIf m_Type = Database.ICapabilityFile.CapabilityType.Keyboard Then
                 NumResults = m_project.KeyboardDesigns.[Select](Function(designs) DirectCast(designs, DesignFileBase)).
-                            Where(Function(designs) designs.ID = CDbl(TextEdit_ID.Text)).
-                            Select(Function(designs) CType(designs, DesignFileBase)).Count()
+                            Where(Function(designs) designs.ID = CDbl(TextEdit_ID.Text)).Count()
                 TextEdit_ID.Focus()
                 TextEdit_ID.SelectAll()
             End If

@@ -1244,7 +1244,7 @@ Public Class EditorManager
             ' The window title built here, "ScaleType IPAddress", is the exact title
             ' StopRemoteControlSession later searches for with FindWindow.
             Dim args As Object = {ScaleType, IPAddress, Port, String.Format("{0} {1}", ScaleType, IPAddress), ScriptLocation, AuditLocation, MXSettings.Int_Language_UI, ScaleVersion}
-            Dim str As Object = RCDI_Type.InvokeMember("Start", BindingFlags.InvokeMethod, Nothing, RCDI_INST, args)
+            RCDI_Type.InvokeMember("Start", BindingFlags.InvokeMethod, Nothing, RCDI_INST, args)
         End If
 
         Return True

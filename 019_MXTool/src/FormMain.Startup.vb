@@ -173,7 +173,7 @@ Partial Public Class FormMain
 			GalleNix.Common.SetDialogVisibility(Form_Splash, False)
 			' Using disposes the wizard as soon as it closes.
 			Using lDialog As New DialogFirstRunWizard
-				lDialog.ShowDialog(CType(Me, IWin32Window))
+				lDialog.ShowDialog(Me)
 			End Using
 
 			' Startup only stops when the wizard left no project and the user lacks the
