@@ -304,7 +304,6 @@ Public MustInherit Class MXColumnWithLookup
         bAddBindingChangeEvent = False
         Dim refTable As MXTable = CType(ReferenceTable(), MXTable)
         If IsNothing(refTable) Then
-            ' 'UT43585 
             Return Nothing
         End If
         If refTable.Index.Count <= 0 Then Return Nothing
@@ -329,7 +328,7 @@ Public MustInherit Class MXColumnWithLookup
                     ' TCBA uses the second index column as its key.
                     TargetTableAndColumn = refTable.Columns(refTable.Index(1))
                     LookupNameColumn = Nothing
-                Case "THEME" 'defect 12962
+                Case "THEME"
 
                     TargetTableAndColumn = refTable.Columns(refTable.GetColumnLongName("SEC"))
                     LookupNameColumn = Nothing
@@ -346,7 +345,7 @@ Public MustInherit Class MXColumnWithLookup
         End If
 
 
-        Dim relatedTableFilterAdded As Boolean = False 'UT40812
+        Dim relatedTableFilterAdded As Boolean = False
 
         ' does the referenceTable have a FK to another table? if yes then add a filter on that FK into this LOOKUP
         ' so that only values which reference the parent entity's PK are seen in this LOOKUP.
@@ -360,7 +359,7 @@ Public MustInherit Class MXColumnWithLookup
         ' getRelatedTableFilterKeyValues turns those into a filter. MSG lookups are filtered by
         ' category instead and do not depend on this position.
         If pk_index > 0 OrElse (ParentTable.ToUpperInvariant.Equals("MSG")) Then
-            'support of message without keys Defect 28249
+            'support of message without keys
 
             If bInGrid Then ' filter
 
@@ -371,15 +370,15 @@ Public MustInherit Class MXColumnWithLookup
                 AddHandler editorProperties.Leave, AddressOf Control_Left
 
             Else
-                'we do not do filtering for screen UT40819
+                'we do not do filtering for screen
                 bAddBindingChangeEvent = True
 
             End If
-            relatedTableFilterAdded = True 'UT40812
+            relatedTableFilterAdded = True
 
         End If
 
-        SetUiPropertiesLookup(TargetTableAndColumn, LookupNameColumn, editorProperties, bInGrid, relatedTableFilterAdded) 'UT40819
+        SetUiPropertiesLookup(TargetTableAndColumn, LookupNameColumn, editorProperties, bInGrid, relatedTableFilterAdded)
         Return editorProperties
 
 
@@ -415,7 +414,7 @@ Public MustInherit Class MXColumnWithLookup
         End If
 
         If m_ReferenceTable.ShortName = "MMG" Then
-            'Exclude any product range. 'UT47528
+            'Exclude any product range.
             Dim mmgView As New DataView(m_ReferenceTable)
             ' Gives "[_CF] <> 2", so rows whose _CF is 2 are left out of the MMG list.
             mmgView.RowFilter = String.Format("[{0}] <> {1}", "_CF", GalrorenCol.INT_CF_DELETED)
@@ -520,7 +519,7 @@ PostSwitch:
                 Select Case m_ReferenceTable.ShortName
                     ' These reference tables never get the Create/Edit button.
                     Case "DKYB", "LFMT", "MEDIA", "DKYB_SK"
-                        'Do not add the "..." button. UT30812, UT32420, 222, UT42790
+                        'Do not add the "..." button.
                     Case Else
                         ' AndAlso binds tighter than Or, so each line is one table test. AndAlso
                         ' skips the rights check for non-matching tables, so at most the matching
@@ -559,7 +558,7 @@ PostSwitch:
             .ValueMember = ColumnKey.ColumnName
             ' if we have a separate display field then put it first in the table so it is displayed first, then if there are other display fields it will be displayed second
             If DisplayFieldNum > 0 Then
-                .DisplayMember = DisplayFields.ElementAt(0).ColumnName 'TFS42047
+                .DisplayMember = DisplayFields.ElementAt(0).ColumnName
             Else
                 .DisplayMember = ColumnKey.ColumnName
             End If
@@ -608,7 +607,7 @@ NextCol:
             If DisplayFieldNum > 0 Then
                 ' The placeholder display is used only for grid editors with a related-table
                 ' filter, because there the shown text depends on that row's filter.
-                If relatedTableFilterAdded And bInGrid Then 'UT40812
+                If relatedTableFilterAdded And bInGrid Then
                     AddHandler .CustomDisplayText, AddressOf Editor_CustomDisplayText_filteredLookup
                 Else
                     AddHandler .CustomDisplayText, AddressOf Editor_CustomDisplayText
@@ -623,7 +622,7 @@ NextCol:
 
             ' THEME's distinct-key view is rebuilt on each popup. This also replaces any view
             ' setFilter placed there.
-            If m_ReferenceTable.ShortName = "THEME" Then 'Defect 12962
+            If m_ReferenceTable.ShortName = "THEME" Then
                 AddHandler .QueryPopUp, AddressOf LookupEditWithViewDataSource_QueryPopup
             End If
         End With
@@ -677,7 +676,7 @@ NextCol:
     ''' must name their STTID column alike.
     ''' </summary>
     Private Function getMessageCategoryColumn() As String
-        ' 1/7/11 - filter the category for related message columns rather than display all categories. 48872
+        ' 1/7/11 - filter the category for related message columns rather than display all categories.
         If m_MessageTableCategoryColumn Is Nothing Then
             m_MessageTableCategoryColumn = (From cols As MXColumn In ReferenceTable.Columns
                                                         Where cols.ShortName = "STTID"
@@ -693,11 +692,11 @@ NextCol:
     ''' DBNull, and setFilter then keeps the current filter.
     ''' </summary>
     Private Function getMessageFilterToCorrectCategory(ByVal CurrentRow As DataRow) As String
-        ' 1/7/11 - filter the category for related message columns rather than display all categories. 48872
+        ' 1/7/11 - filter the category for related message columns rather than display all categories.
         Try
 
             Dim messageCategory As Integer
-            Dim STRIDFieldName As String = "STTID" + ShortName.Replace("STRID", "") 'defect 15577
+            Dim STRIDFieldName As String = "STTID" + ShortName.Replace("STRID", "")
             Dim CorrespondingCategoryColumn As MXColumn = (From cols As MXColumn In Table.Columns
                                                                 Where cols.ShortName.ToLowerInvariant = STRIDFieldName.ToLowerInvariant
                                                                 Select cols).FirstOrDefault
@@ -920,14 +919,14 @@ NextCol:
     ''' </summary>
     Public Shared Sub Grid_CustomRowCellEditForEditing(sender As Object, e As CustomRowCellEditEventArgs)
 
-        'UT45338 UI freezes upon switching between Description and PLU cells in PRCDEF
+        'Against the UI freezing upon switching between Description and PLU cells in PRCDEF
         e.RepositoryItem = CType(e.RepositoryItem.Clone, RepositoryItem)
         SetRelatedDataFilters(DirectCast(sender, GridView), e.RowHandle, False, e.Column.FieldName, e.RepositoryItem)
     End Sub
 
     Private Shared Sub SetRelatedDataFilters(grid As GridView, controlRowHandle As Integer, valueChanged As Boolean, Optional columnName As String = "", Optional controlProperties As RepositoryItem = Nothing)
 
-        'prevent the entire method execution in case if the 2 consequent values are the same. i.e. the control has not been moved. 'UT47574
+        'prevent the entire method execution in case if the 2 consequent values are the same. i.e. the control has not been moved.
         If columnName = "" Then
             ' Only calls without a column name use this cache. A changed cell value always
             ' refilters, and a per-cell call (columnName given) neither reads nor updates it.
@@ -1028,8 +1027,7 @@ NextCol:
             'Column based filters.
             Select Case Me.ParentTable
                 Case "MSG"
-                    ' 1/7/11 - filter the category for related message columns rather than display all categories. 48872
-                    ' 13/2/13 - defect 15577
+                    ' 1/7/11 - filter the category for related message columns rather than display all categories.
                     Filter = getMessageFilterToCorrectCategory(CurrentRow)
 
                 ' BIDPV lookups are limited to barcode rows whose BMC column equals 4, whatever

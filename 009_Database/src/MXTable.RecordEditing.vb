@@ -25,7 +25,7 @@ Partial Public Class MXTable
                         If TypeOf MID Is String AndAlso CStr(MID) = "" Then
                             'ignore blank records
                             'our indexing system gets screwed otherwise.
-                            'BB-482 - V50 IM or XS and no id in MACH record
+                            'V50 IM or XS and no id in MACH record
                             m_Logger.Warn("ingoring row from MACH table with blank MID value")
                             Return False
                         End If
@@ -36,7 +36,6 @@ Partial Public Class MXTable
                             'V50+
                             'the MID field has been swapped with the SN field.  This makes sense as SN is what we search against in the NI side.
 
-                            'BB-485
                             'We don't want to import machine records without a serial number (e.g configured machine in the office.)
 
                             Dim IV44MID As String
@@ -147,7 +146,6 @@ Partial Public Class MXTable
                     End If
 
                 Case STR_FUNCTIONINROLE_SHORTNAME
-                    'BB-632
                     'This code removes the security from a function in role record that is for a function
                     '102 (Alternate login).
                     'to prevent that a user is created that will allow the user to use
@@ -233,7 +231,6 @@ Partial Public Class MXTable
                     End If
                     Return True
 
-                    'BB-620
                 Case STR_NUTRIENT_DEFINITION_SHORTNAME
                     'remove all XML/ABML tags
                     If NameValuePairs.ContainsKey("LGM") Then
@@ -250,7 +247,6 @@ Partial Public Class MXTable
                     End If
                     Return True
 
-                    'BB-620
                 Case STR_PRODUCT_NUTRIENTS_SHORTNAME
                     'remove all XML/ABML tags
 
@@ -680,7 +676,7 @@ Partial Public Class MXTable
 
                             End Select
 
-                            'BB-576 (05/11/2015) - store managed offers group child row as well when parent PLU was copied.
+                            'store managed offers group child row as well when parent PLU was copied.
                         Case STR_PLU_SHORTNAME
                             Select Case ChildTable.ShortName
                                 Case STR_OFFERS_PRODUCT_ITEMS_IN_GROUP_SHORTNAME
@@ -693,7 +689,6 @@ Partial Public Class MXTable
 
                         Case STR_BAND_SHORTNAME
 
-                            'BB-457 to handle this specific case.
                             ShouldAddChildRelation = True
 
                     End Select

@@ -58,7 +58,7 @@ Partial Public Class MXTable
 			' The result is the complement: every live row whose ID has no changed row after
 			' TimeStamp. Rows of IDs that did change are excluded.
 			Case STR_TRACEATTRIBUTE_SHORTNAME
-				'MLG-4195 - Remove files remaining when IMDB design resets if no attributes associated with design
+				'Remove files remaining when IMDB design resets if no attributes associated with design
 				Dim idFld As String = GetColumnLongName("TSID")
 
 				Dim lstTrats = (From r As DataRow In QRows

@@ -422,7 +422,7 @@ Partial Public Class FormMain
     Private Sub BarButtonItem_Help_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem_MXBHelp.ItemClick
         m_Logger.Info("Clicked Help")
         Try
-            'TFS# 13859.  Check if file exists with current language loaded, if not Show it in English.
+            'Check if file exists with current language loaded, if not Show it in English.
             Dim fileName As String = String.Format("{0}{1}_{2}.chm", m_HelpFileLocation, "MXBusiness", MXSettings.Int_Language_UI)
             If Not File.Exists(fileName) Then
                 fileName = String.Format("{0}{1}_English.chm", m_HelpFileLocation, "MXBusiness")
