@@ -397,7 +397,7 @@ namespace KeyboardDesigner
                                     copySource.CopyToNormalKey(dstKey, e.DragAction == KDDragAction.MOVE);
                                     isEnabled = true;
                                 }
-                                else if (operation != null && operation.OperationID == 304 && e.DragAction == KDDragAction.COPY)
+                                else if (operation != null && operation.OperationID == OperationFormat.SwitchMenu && e.DragAction == KDDragAction.COPY)
                                 {
                                     KeyboardMenu menu = (KeyboardMenu)GetCurrentIKeyboard();
                                     if (dstKey.Contains.Count > 0)
@@ -617,7 +617,7 @@ namespace KeyboardDesigner
             // Enter opens the operation dialog, or it follows the link when the selected key holds
             // operation 304.
             if (e.KeyChar == '\r' && _toolSelectedKey != null)
-                if (_toolSelectedKey.Operation == null || _toolSelectedKey.Operation.OperationID != 304)
+                if (_toolSelectedKey.Operation == null || _toolSelectedKey.Operation.OperationID != OperationFormat.SwitchMenu)
                     this.contextMenuEditAssignOperation_Click(sender, new EventArgs());
                 else
                     ProcessEditForKey(_toolSelectedKey);
@@ -632,7 +632,7 @@ namespace KeyboardDesigner
 
             if (key.Operation != null)
             {
-                if (key.Operation.OperationID == 304)
+                if (key.Operation.OperationID == OperationFormat.SwitchMenu)
                 {
                     // The link is followed only when its reference ID is greater than 0 and less
                     // than the capability's MaxRefs.
@@ -662,7 +662,7 @@ namespace KeyboardDesigner
                         }
                     }
                 }
-                else if (key.Operation.OperationID == 999)
+                else if (key.Operation.OperationID == OperationFormat.ReturnMain)
                 {
                     if (key.Operation.Reference1.ID > 0 && key.Operation.Reference1.ID < key.ParentKeyboard.Capability.MaxRefs)
                     {

@@ -154,7 +154,7 @@ namespace KeyboardDesigner
             if (this._toolSelectedKey == null) return;
             // Operation 304 keys go to the edit path unless the click came from the assign menu
             // item itself.
-            if (this._toolSelectedKey.Operation.OperationID == 304 && sender != contextMenuEditAssignOperation)
+            if (this._toolSelectedKey.Operation.OperationID == OperationFormat.SwitchMenu && sender != contextMenuEditAssignOperation)
             {
                 ProcessEditForKey(_toolSelectedKey);
                 return;
@@ -176,7 +176,7 @@ namespace KeyboardDesigner
 
                         // Operation 304 keeps its existing operation; only text and media change
                         // below.
-                        if (this._toolSelectedKey.Operation.OperationID != 304)
+                        if (this._toolSelectedKey.Operation.OperationID != OperationFormat.SwitchMenu)
                             _toolSelectedKey.Operation = assignDialog.GetOperation(false);
 
                         if (_toolSelectedKey != null)
@@ -191,7 +191,7 @@ namespace KeyboardDesigner
 
                                 // Media for operation 304 also goes onto the menu it references,
                                 // but only for IDs greater than 0 and below Capability.MaxRefs.
-                                if (_toolSelectedKey.Operation.OperationID == 304
+                                if (_toolSelectedKey.Operation.OperationID == OperationFormat.SwitchMenu
                                     && _toolSelectedKey.Operation.Reference1 != null
                                     && _toolSelectedKey.Operation.Reference1.ID > 0
                                     && _toolSelectedKey.Operation.Reference1.ID < _toolSelectedKey.ParentKeyboard.Capability.MaxRefs)
@@ -483,7 +483,7 @@ namespace KeyboardDesigner
                                 }
                                 editData.SourceKey.CopyToNormalKey(key);
                             }
-                            else if (opDetails != null && opDetails.OperationID == 304)
+                            else if (opDetails != null && opDetails.OperationID == OperationFormat.SwitchMenu)
                             {
                                 // Operation 304 is copied as a whole key only when several keys
                                 // are selected or the action is a copy; a single-key cut gets the

@@ -55,7 +55,7 @@ namespace KeyboardDesigner
                                         // Operation 304 ties each selected key to a sub menu page
                                         // made or picked by CreateSelectSubMenu. Every selected
                                         // key is handled, not just the sender.
-                                        if (key.Operation.OperationID == 304)
+                                        if (key.Operation.OperationID == KeyboardDesigner.BL.KB.OperationFormat.SwitchMenu)
                                         {
                                             // Edits made here are added to the undo entry that the
                                             // PropertyChanged handler already created, so one undo
@@ -132,7 +132,7 @@ namespace KeyboardDesigner
                                             this.UpdateMenuTree();
                                             this.RefreshDesign();
                                         }
-                                        else if (key.Operation.OperationID == 999)
+                                        else if (key.Operation.OperationID == KeyboardDesigner.BL.KB.OperationFormat.ReturnMain)
                                         {
                                             KeyboardDesigner.BL.KB.KeyboardDocument currentDoc = this.GetCurrentKeyboard();
                                             if (currentDoc != null)
@@ -201,7 +201,7 @@ namespace KeyboardDesigner
                                 }
                                 else if (e.PropertyName.Equals("Text", StringComparison.OrdinalIgnoreCase))
                                 {
-                                    if (key.Operation != null && key.Operation.OperationID == 304 && key.Text != null)
+                                    if (key.Operation != null && key.Operation.OperationID == KeyboardDesigner.BL.KB.OperationFormat.SwitchMenu && key.Text != null)
                                     {
                                         KeyboardDesigner.BL.KB.KeyboardDocument referenced = menu.FindReferencedKeyboard(key.Operation.Reference1.ID);
                                         if (referenced != null && !referenced.Name.Equals(key.Text, StringComparison.Ordinal))
@@ -214,7 +214,7 @@ namespace KeyboardDesigner
                                     // The referenced page is looked up only when Reference1 is
                                     // within the range the capability allows. Its menu image then
                                     // follows the key's background image.
-                                    if (key.Operation != null && key.Operation.OperationID == 304 && key.Operation.Reference1 != null && key.Operation.Reference1.ID > 0 && key.Operation.Reference1.ID < key.ParentKeyboard.Capability.MaxRefs)
+                                    if (key.Operation != null && key.Operation.OperationID == KeyboardDesigner.BL.KB.OperationFormat.SwitchMenu && key.Operation.Reference1 != null && key.Operation.Reference1.ID > 0 && key.Operation.Reference1.ID < key.ParentKeyboard.Capability.MaxRefs)
                                     {
                                         KeyboardDesigner.BL.KB.KeyboardDocument referenced = menu.FindReferencedKeyboard(key.Operation.Reference1.ID);
                                         referenced.MenuImage = key.BackgroundImage;
@@ -237,11 +237,11 @@ namespace KeyboardDesigner
                                 }
                                 foreach (KeyboardDesigner.BL.KB.KeyboardKey docKey in doc)
                                 {
-                                    if (docKey.Operation != null && docKey.Operation.OperationID == 304)
+                                    if (docKey.Operation != null && docKey.Operation.OperationID == KeyboardDesigner.BL.KB.OperationFormat.SwitchMenu)
                                     {
                                         foreach (KeyboardDesigner.BL.KB.KeyboardKey refDocKey in menu.FindReferencedKeyboard(docKey.Operation.Reference1.ID))
                                         {
-                                            if (refDocKey.Operation != null && refDocKey.Operation.OperationID == 999)
+                                            if (refDocKey.Operation != null && refDocKey.Operation.OperationID == KeyboardDesigner.BL.KB.OperationFormat.ReturnMain)
                                             {
                                                 refDocKey.BackgroundImage = doc.MenuImage;
                                             }

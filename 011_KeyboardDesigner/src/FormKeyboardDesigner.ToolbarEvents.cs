@@ -602,7 +602,7 @@ namespace KeyboardDesigner
                             bAllArtworkKeys = false;
                             break;
                         }
-                        if (selectedKey.Operation.OperationID != 304)
+                        if (selectedKey.Operation.OperationID != OperationFormat.SwitchMenu)
                         {
                             bAllSubMenus = false;
                             continue;
@@ -618,7 +618,7 @@ namespace KeyboardDesigner
                         bAllArtworkKeys = false;
                         bAllSubMenus = false;
                     }
-                    else if (key.Operation.OperationID != 304)
+                    else if (key.Operation.OperationID != OperationFormat.SwitchMenu)
                     {
                         bAllSubMenus = false;
                     }

@@ -103,7 +103,7 @@ namespace KeyboardDesigner
                     if (
                             ik.KeyboardType == KDKeyboardType.MENU &&
                             selectedKey.Operation != null &&
-                            selectedKey.Operation.OperationID == 304
+                            selectedKey.Operation.OperationID == OperationFormat.SwitchMenu
                        )
                     {
                         KeyboardDocument doc = menu.FindReferencedKeyboard(selectedKey.Operation.Reference1.ID);
@@ -456,7 +456,7 @@ namespace KeyboardDesigner
                     {
                         foreach (KeyboardKey item in editData.CurrentKey.ParentKeyboard.SelectedKeys)
                         {
-                            if (item.Operation.OperationID == 304)
+                            if (item.Operation.OperationID == OperationFormat.SwitchMenu)
                             {
                                 doc = menu.FindReferencedKeyboard(item.Operation.Reference1.ID);
                                 withmenukeycount++;
@@ -812,10 +812,10 @@ namespace KeyboardDesigner
 
                 // The operation is replaced only when the key does not already have operation 304.
                 // It is also remembered as the last operation chosen.
-                if (_toolSelectedKey.Operation.OperationID != 304)
+                if (_toolSelectedKey.Operation.OperationID != OperationFormat.SwitchMenu)
                 {
-                    _toolSelectedKey.Operation = new OperationData(304);
-                    OperationSelector.LastOperation = 304;
+                    _toolSelectedKey.Operation = new OperationData(OperationFormat.SwitchMenu);
+                    OperationSelector.LastOperation = OperationFormat.SwitchMenu;
 
                     // The tree selection is moved back to the node of the current keyboard if
                     // another node is selected.

@@ -143,8 +143,8 @@ namespace KeyboardDesigner {
                         }
                     }
 					break;
-				case 304:
-				case 999:
+				case OperationFormat.SwitchMenu:
+				case OperationFormat.ReturnMain:
 					return;
 				default:
 					if (doperation.IsReferenceRequired(ReferenceType.Reference1) && !string.IsNullOrEmpty(doperation.Table)) {
@@ -630,7 +630,7 @@ namespace KeyboardDesigner {
         private void KeyboardDesignDocument_SubMenuDropped(object sender, ItemDragEventArgs<KeyboardDocument> e) {
 	        // A key that already opens a menu (304) is only replaced after the user confirms.
 	        // Answering No, the default, leaves it unchanged.
-	        if (e.TargetKey.Operation != null && e.TargetKey.Operation.OperationID == 304) {
+	        if (e.TargetKey.Operation != null && e.TargetKey.Operation.OperationID == OperationFormat.SwitchMenu) {
 		        if (KDMessageBox.ShowMessageBox(this,
 			            KDGlobal.GetKDMessage(KDMessageType.KeyContainsMenuOperation), this.Text,
 			            KDMessageBoxButtons.YESNO, KDMessageBoxIcon.QUESTION, KDMessageBoxResult.NO) ==
@@ -652,7 +652,7 @@ namespace KeyboardDesigner {
                 keyboard.PropertyChanged += prop;
 		        // The same OperationData instance is shared by the target key and every key it
 		        // contains, so they all open this submenu.
-		        var newOp = new OperationData(304);
+		        var newOp = new OperationData(OperationFormat.SwitchMenu);
 		        var subMenu = e.Item;
 		        newOp.Reference1 = new TableItem(subMenu.ID);
                 e.TargetKey.Operation = newOp;
@@ -674,7 +674,7 @@ namespace KeyboardDesigner {
                 // keyboard, using its reference, name and menu image.
                 foreach (var key in subMenu)
                 {
-                    if (key.Operation != null && key.Operation.OperationID == 999)
+                    if (key.Operation != null && key.Operation.OperationID == OperationFormat.ReturnMain)
                     {
                         key.BackgroundImage = keyboard.MenuImage;
                         key.Text = keyboard.Name;

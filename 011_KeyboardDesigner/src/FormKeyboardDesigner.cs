@@ -322,8 +322,8 @@ namespace KeyboardDesigner
                                             // before the supported-operations lookup, so their key
                                             // text is never rewritten on a table reload.
                                             case 000:
-                                            case 304:
-                                            case 999:
+                                            case OperationFormat.SwitchMenu:
+                                            case OperationFormat.ReturnMain:
                                                 continue;
                                         }
 

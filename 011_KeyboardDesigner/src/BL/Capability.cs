@@ -76,7 +76,7 @@ namespace KeyboardDesigner.BL
         public bool IsMenu
         {
             // Operation id 304 marks a menu keyboard. Null operations count as not a menu.
-            get { return OperationsAllowed == null ? false : OperationsAllowed.FindOperation(304) != null; }
+            get { return OperationsAllowed == null ? false : OperationsAllowed.FindOperation(OperationFormat.SwitchMenu) != null; }
         }
 
         public string ScaleType

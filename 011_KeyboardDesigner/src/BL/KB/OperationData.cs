@@ -555,12 +555,12 @@ namespace KeyboardDesigner.BL.KB
 				bool result = true;
 				switch (_operationID)
 				{
-					case 304://weight help reference but no required
+					case OperationFormat.SwitchMenu://weight help reference but no required
 						if (_reference1 != null && _reference1.ID > 0)
 							return true;
 						else
 							return false;
-					case 999:
+					case OperationFormat.ReturnMain:
 						if (_reference1 != null && _reference1.ID > 0)
 							return true;
 						else

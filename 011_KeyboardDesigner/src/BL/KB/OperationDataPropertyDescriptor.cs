@@ -78,7 +78,7 @@ namespace KeyboardDesigner.BL.KB
 
         // Operations 304 and 999 hide every property of this descriptor, not only the reference
         // fields.
-        if (_reference.OperationID == 304 || _reference.OperationID == 999)
+        if (_reference.OperationID == OperationFormat.SwitchMenu || _reference.OperationID == OperationFormat.ReturnMain)
         {
           show = false;
           change = true;

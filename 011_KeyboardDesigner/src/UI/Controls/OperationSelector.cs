@@ -165,12 +165,12 @@ namespace KeyboardDesigner.UI.Controls
 				// others get category ID 0 and are collected as functions.
 				CategoryType category = (bop.IsReferenceRequired(ReferenceType.Reference1)) ? bop.Category : emptyCategory;
                 // ID 304 is never listed.
-                if (bop.OperationID == 304)
+                if (bop.OperationID == OperationFormat.SwitchMenu)
                 {
                     continue;
                 }
 				// ID 999 always goes to the functions group, even if it needs a reference.
-				if (bop.OperationID == 999)
+				if (bop.OperationID == OperationFormat.ReturnMain)
                 {
 					category = emptyCategory;
                 }

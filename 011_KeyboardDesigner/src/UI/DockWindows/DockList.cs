@@ -126,7 +126,7 @@ namespace KeyboardDesigner.UI.DockWindows
                     // with it.
                     foreach (var item in doc)
                     {
-                        if (item.Operation != null && item.Operation.OperationID == 999)
+                        if (item.Operation != null && item.Operation.OperationID == OperationFormat.ReturnMain)
                             item.Text = doc.Name;
                     }
                 }
