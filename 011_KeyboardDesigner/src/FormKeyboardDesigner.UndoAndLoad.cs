@@ -46,9 +46,9 @@ namespace KeyboardDesigner {
 			if (key == null) {return;}
 			if (key.Operation == null) {return;}
 			if (!key.Operation.IsComplete) {return;}
-            var xd = ScaleOperation.LoadOperation();
-            if (!xd.Success) { return; }
-            var scaleOp = xd.ReturnObject;
+            var loadResult = ScaleOperation.LoadOperation();
+            if (!loadResult.Success) { return; }
+            var scaleOp = loadResult.ReturnObject;
             // The key's operation ID must exist in the loaded operation set. Otherwise the key is
             // left unchanged.
             var doperation = scaleOp.OperationsSupported.FindOperation(key.Operation.OperationID);

@@ -53,10 +53,10 @@ namespace KeyboardDesigner.UI.Controls
             switch (m_itemType)
             {
                 case DropDownItemType.Operation:
-                    OperationDetails yon = m_item as OperationDetails;
-                    if (yon != null)
+                    OperationDetails operationDetails = m_item as OperationDetails;
+                    if (operationDetails != null)
                     {
-                        return yon.ToString();
+                        return operationDetails.ToString();
                     }
                     break;
             }
