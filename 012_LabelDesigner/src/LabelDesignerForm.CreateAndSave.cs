@@ -43,7 +43,7 @@ namespace LabelDesigner
             string label_ID)
         {
             Attributes attributes;
-            var or = 0F;
+            var orientation = 0F;
             TableData tableData;
             TableData staticTableData;
 
@@ -87,9 +87,9 @@ namespace LabelDesigner
                             // the same under any regional setting. The last matching ORIENTATION
                             // entry wins. If the scale file has no such entry, the orientation
                             // stays 0.
-                            or = Single.Parse(cldw.scaleCap.ScaleAttributes.GetAttributeByName(de.Key.ToString()).Value, CultureInfo.InvariantCulture);
+                            orientation = Single.Parse(cldw.scaleCap.ScaleAttributes.GetAttributeByName(de.Key.ToString()).Value, CultureInfo.InvariantCulture);
                             /* Label Orientation value cannot be anything other than 0, 90, 180, or 270 degrees */
-                            if (or != 0 && or != 90 && or != 180 && or != 270)
+                            if (orientation != 0 && orientation != 90 && orientation != 180 && orientation != 270)
                             {
                                 // The design is closed before the message is shown. The return
                                 // that follows skips loading the printer capability, the tables
@@ -109,7 +109,7 @@ namespace LabelDesigner
                     }
                     // The feed direction takes the orientation read above, or 0 when none was
                     // found.
-                    labelDesignArea.FeedDirection = or;
+                    labelDesignArea.FeedDirection = orientation;
                     fieldsTabControl.SelectedIndex = 0;
                     // Selecting tab index 1 changes the selected tab, so AttributesType is
                     // re-synced to that tab's caption.
@@ -118,7 +118,7 @@ namespace LabelDesigner
                     {
                         m_ApplicationData.AttributesType = attributesTabControl.SelectedTab.Text;
                     }
-                    UpdateLabelRotation(or);
+                    UpdateLabelRotation(orientation);
                 }
                 catch (DuplicateKeyException de)
                 {
