@@ -1087,15 +1087,15 @@ namespace TextEditor.Objects
         /// </summary>
         public static string getNearestPointSize(float fps)
         {
-            int prv = 8;
+            int nearest = 8;
             foreach (String fSize in getPointSizes())
             {
-                int nfs = Convert.ToInt32(fSize);
-                if (!(nfs <= fps))
+                int pointSize = Convert.ToInt32(fSize);
+                if (!(pointSize <= fps))
                     break;
-                prv = nfs;
+                nearest = pointSize;
             }
-            return String.Format("{0}", prv);
+            return String.Format("{0}", nearest);
         }
 
         protected String getMSeriesFont(Font cf)
