@@ -58,8 +58,7 @@ namespace java.io {
                 /// </summary>
                 public override void close()
                 {
-                        var _m0 = close_mid0;
-                        _m0.CallVoid(this);
+                        close_mid0.CallVoid(this);
                 }
                 /// <summary>
                 /// The read-ahead limit is ignored in Java; reset always returns to the marked
@@ -67,18 +66,15 @@ namespace java.io {
                 /// </summary>
                 public override void mark(int arg0)
                 {
-                        var _m0 = mark_mid1;
-                        _m0.CallVoid(this, arg0);
+                        mark_mid1.CallVoid(this, arg0);
                 }
                 public override void reset()
                 {
-                        var _m0 = reset_mid2;
-                        _m0.CallVoid(this);
+                        reset_mid2.CallVoid(this);
                 }
                 public override int available()
                 {
-                        var _m0 = available_mid3;
-                        return _m0.CallInt(this);
+                        return available_mid3.CallInt(this);
                 }
                 /// <summary>
                 /// Returns -1 at end of stream and 0 when the length is 0; the bytes land in the
@@ -86,13 +82,11 @@ namespace java.io {
                 /// </summary>
                 public override int read(byte[] arg0, int arg1, int arg2)
                 {
-                        var _m0 = read_mid4;
-                        return _m0.CallInt(this, arg0, arg1, arg2);
+                        return read_mid4.CallInt(this, arg0, arg1, arg2);
                 }
                 public override int read()
                 {
-                        var _m0 = read_mid5;
-                        return _m0.CallInt(this);
+                        return read_mid5.CallInt(this);
                 }
                 /// <summary>
                 /// Negative or too-large counts are clamped, and the return value is the number
@@ -100,13 +94,11 @@ namespace java.io {
                 /// </summary>
                 public override long skip(long arg0)
                 {
-                        var _m0 = skip_mid6;
-                        return _m0.CallLong(this, arg0);
+                        return skip_mid6.CallLong(this, arg0);
                 }
                 public override bool markSupported()
                 {
-                        var _m0 = markSupported_mid7;
-                        return _m0.CallBoolean(this);
+                        return markSupported_mid7.CallBoolean(this);
                 }
         }
 }

@@ -49,13 +49,11 @@ namespace java.io {
 
                 public override bool equals(Object arg0)
                 {
-                        var _m0 = equals_mid0;
-                        return _m0.CallBoolean(this, arg0);
+                        return equals_mid0.CallBoolean(this, arg0);
                 }
                 public override int hashCode()
                 {
-                        var _m0 = hashCode_mid1;
-                        return _m0.CallInt(this);
+                        return hashCode_mid1.CallInt(this);
                 }
                 /// <summary>
                 /// Returns the actions in Java's fixed canonical order, not the order given to the
@@ -63,13 +61,11 @@ namespace java.io {
                 /// </summary>
                 public override String getActions()
                 {
-                        var _m0 = getActions_mid2;
-                        return new String(_m0.CallObject(this));
+                        return new String(getActions_mid2.CallObject(this));
                 }
                 public override bool implies(Permission arg0)
                 {
-                        var _m0 = implies_mid3;
-                        return _m0.CallBoolean(this, arg0);
+                        return implies_mid3.CallBoolean(this, arg0);
                 }
                 /// <summary>
                 /// Returned through the generic collection wrapper, because the concrete Java type
@@ -77,8 +73,7 @@ namespace java.io {
                 /// </summary>
                 public override PermissionCollection newPermissionCollection()
                 {
-                        var _m0 = newPermissionCollection_mid4;
-                        return new PermissionCollectionJNIImpl(_m0.CallObject(this));
+                        return new PermissionCollectionJNIImpl(newPermissionCollection_mid4.CallObject(this));
                 }
         }
 }

@@ -45,8 +45,7 @@ namespace java.io {
                 /// </summary>
                 public override void add(Permission arg0)
                 {
-                        var _m0 = add_mid0;
-                        _m0.CallVoid(this, arg0);
+                        add_mid0.CallVoid(this, arg0);
                 }
                 /// <summary>
                 /// The enumeration is wrapped through the interface implementation, since its
@@ -54,8 +53,7 @@ namespace java.io {
                 /// </summary>
                 public override Enumeration elements()
                 {
-                        var _m0 = elements_mid1;
-                        return new EnumerationJNIImpl(_m0.CallObject(this));
+                        return new EnumerationJNIImpl(elements_mid1.CallObject(this));
                 }
                 /// <summary>
                 /// Can return true for a permission that no single stored entry implies, because
@@ -63,8 +61,7 @@ namespace java.io {
                 /// </summary>
                 public override bool implies(Permission arg0)
                 {
-                        var _m0 = implies_mid2;
-                        return _m0.CallBoolean(this, arg0);
+                        return implies_mid2.CallBoolean(this, arg0);
                 }
         }
 }

@@ -40,8 +40,7 @@ namespace java.io {
                 /// </summary>
                 public override String getMessage()
                 {
-                        var _m0 = getMessage_mid0;
-                        return new String(_m0.CallObject(this));
+                        return new String(getMessage_mid0.CallObject(this));
                 }
         }
 }

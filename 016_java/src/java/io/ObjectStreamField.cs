@@ -58,8 +58,7 @@ namespace java.io {
 
                 public virtual bool isPrimitive()
                 {
-                        var _m0 = isPrimitive_mid0;
-                        return _m0.CallBoolean(this);
+                        return isPrimitive_mid0.CallBoolean(this);
                 }
                 /// <summary>
                 /// Comparing with an object that is not an ObjectStreamField throws in Java, and
@@ -67,18 +66,15 @@ namespace java.io {
                 /// </summary>
                 public virtual int compareTo(Object arg0)
                 {
-                        var _m0 = compareTo_mid1;
-                        return _m0.CallInt(this, arg0);
+                        return compareTo_mid1.CallInt(this, arg0);
                 }
                 public virtual String getName()
                 {
-                        var _m0 = getName_mid2;
-                        return new String(_m0.CallObject(this));
+                        return new String(getName_mid2.CallObject(this));
                 }
                 public virtual Class getType()
                 {
-                        var _m0 = getType_mid3;
-                        return new Class(_m0.CallObject(this));
+                        return new Class(getType_mid3.CallObject(this));
                 }
                 /// <summary>
                 /// The offset is set during serialization layout; before that it is whatever the
@@ -86,8 +82,7 @@ namespace java.io {
                 /// </summary>
                 public virtual int getOffset()
                 {
-                        var _m0 = getOffset_mid4;
-                        return _m0.CallInt(this);
+                        return getOffset_mid4.CallInt(this);
                 }
                 /// <summary>
                 /// Returns a single JVM type code such as 'I' or 'L'; the Java char maps straight
@@ -95,8 +90,7 @@ namespace java.io {
                 /// </summary>
                 public virtual char getTypeCode()
                 {
-                        var _m0 = getTypeCode_mid5;
-                        return _m0.CallChar(this);
+                        return getTypeCode_mid5.CallChar(this);
                 }
                 /// <summary>
                 /// Java returns null here for primitive fields, yet the result is still wrapped, so
@@ -104,18 +98,15 @@ namespace java.io {
                 /// </summary>
                 public virtual String getTypeString()
                 {
-                        var _m0 = getTypeString_mid6;
-                        return new String(_m0.CallObject(this));
+                        return new String(getTypeString_mid6.CallObject(this));
                 }
                 public virtual bool isUnshared()
                 {
-                        var _m0 = isUnshared_mid7;
-                        return _m0.CallBoolean(this);
+                        return isUnshared_mid7.CallBoolean(this);
                 }
                 public override String toString()
                 {
-                        var _m0 = toString_mid8;
-                        return new String(_m0.CallObject(this));
+                        return new String(toString_mid8.CallObject(this));
                 }
         }
 }

@@ -44,13 +44,11 @@ namespace java.lang {
                 /// </summary>
                 public virtual Throwable getException()
                 {
-                        var _m0 = getException_mid0;
-                        return new Throwable(_m0.CallObject(this));
+                        return new Throwable(getException_mid0.CallObject(this));
                 }
                 public override Throwable getCause()
                 {
-                        var _m0 = getCause_mid1;
-                        return new Throwable(_m0.CallObject(this));
+                        return new Throwable(getCause_mid1.CallObject(this));
                 }
         }
 }

@@ -128,93 +128,75 @@ namespace java.lang {
                 public static String toString(double arg0)
                 {
                         // Static methods are called with a null target object.
-                        var _m0 = toString_mid0;
-                        return new String(_m0.CallObject(null, arg0));
+                        return new String(toString_mid0.CallObject(null, arg0));
                 }
                 public static long doubleToRawLongBits(double arg0)
                 {
-                        var _m0 = doubleToRawLongBits_mid1;
-                        return _m0.CallLong(null, arg0);
+                        return doubleToRawLongBits_mid1.CallLong(null, arg0);
                 }
                 public static long doubleToLongBits(double arg0)
                 {
-                        var _m0 = doubleToLongBits_mid2;
-                        return _m0.CallLong(null, arg0);
+                        return doubleToLongBits_mid2.CallLong(null, arg0);
                 }
                 public static double longBitsToDouble(long arg0)
                 {
-                        var _m0 = longBitsToDouble_mid3;
-                        return _m0.CallDouble(null, arg0);
+                        return longBitsToDouble_mid3.CallDouble(null, arg0);
                 }
                 public int compareTo(Double arg0)
                 {
-                        var _m0 = compareTo_mid4;
-                        return _m0.CallInt(this, arg0);
+                        return compareTo_mid4.CallInt(this, arg0);
                 }
                 public int compareTo(Object arg0)
                 {
-                        var _m0 = compareTo_mid5;
-                        return _m0.CallInt(this, arg0);
+                        return compareTo_mid5.CallInt(this, arg0);
                 }
                 public static Double valueOf(double arg0)
                 {
-                        var _m0 = valueOf_mid6;
-                        return new Double(_m0.CallObject(null, arg0));
+                        return new Double(valueOf_mid6.CallObject(null, arg0));
                 }
                 public static Double valueOf(String arg0)
                 {
-                        var _m0 = valueOf_mid7;
-                        return new Double(_m0.CallObject(null, arg0));
+                        return new Double(valueOf_mid7.CallObject(null, arg0));
                 }
                 public static String toHexString(double arg0)
                 {
-                        var _m0 = toHexString_mid8;
-                        return new String(_m0.CallObject(null, arg0));
+                        return new String(toHexString_mid8.CallObject(null, arg0));
                 }
                 public static int compare(double arg0, double arg1)
                 {
-                        var _m0 = compare_mid9;
-                        return _m0.CallInt(null, arg0, arg1);
+                        return compare_mid9.CallInt(null, arg0, arg1);
                 }
                 public static bool isNaN(double arg0)
                 {
-                        var _m0 = isNaN_mid10;
-                        return _m0.CallBoolean(null, arg0);
+                        return isNaN_mid10.CallBoolean(null, arg0);
                 }
                 public bool isNaN()
                 {
-                        var _m0 = isNaN_mid11;
-                        return _m0.CallBoolean(this);
+                        return isNaN_mid11.CallBoolean(this);
                 }
                 public static bool isInfinite(double arg0)
                 {
-                        var _m0 = isInfinite_mid12;
-                        return _m0.CallBoolean(null, arg0);
+                        return isInfinite_mid12.CallBoolean(null, arg0);
                 }
                 public bool isInfinite()
                 {
-                        var _m0 = isInfinite_mid13;
-                        return _m0.CallBoolean(this);
+                        return isInfinite_mid13.CallBoolean(this);
                 }
                 public static double parseDouble(String arg0)
                 {
-                        var _m0 = parseDouble_mid14;
-                        return _m0.CallDouble(null, arg0);
+                        return parseDouble_mid14.CallDouble(null, arg0);
                 }
                 public override bool equals(Object arg0)
                 {
-                        var _m0 = equals_mid15;
-                        return _m0.CallBoolean(this, arg0);
+                        return equals_mid15.CallBoolean(this, arg0);
                 }
                 public override String toString()
                 {
-                        var _m0 = toString_mid16;
-                        return new String(_m0.CallObject(this));
+                        return new String(toString_mid16.CallObject(this));
                 }
                 public override int hashCode()
                 {
-                        var _m0 = hashCode_mid17;
-                        return _m0.CallInt(this);
+                        return hashCode_mid17.CallInt(this);
                 }
                 /// <summary>
                 /// Narrowing in Java truncates the double toward zero and then keeps the low bits,
@@ -222,33 +204,27 @@ namespace java.lang {
                 /// </summary>
                 public override sbyte byteValue()
                 {
-                        var _m0 = byteValue_mid18;
-                        return _m0.CallByte(this);
+                        return byteValue_mid18.CallByte(this);
                 }
                 public override short shortValue()
                 {
-                        var _m0 = shortValue_mid19;
-                        return _m0.CallShort(this);
+                        return shortValue_mid19.CallShort(this);
                 }
                 public override int intValue()
                 {
-                        var _m0 = intValue_mid20;
-                        return _m0.CallInt(this);
+                        return intValue_mid20.CallInt(this);
                 }
                 public override long longValue()
                 {
-                        var _m0 = longValue_mid21;
-                        return _m0.CallLong(this);
+                        return longValue_mid21.CallLong(this);
                 }
                 public override float floatValue()
                 {
-                        var _m0 = floatValue_mid22;
-                        return _m0.CallFloat(this);
+                        return floatValue_mid22.CallFloat(this);
                 }
                 public override double doubleValue()
                 {
-                        var _m0 = doubleValue_mid23;
-                        return _m0.CallDouble(this);
+                        return doubleValue_mid23.CallDouble(this);
                 }
         }
 }

@@ -38,18 +38,15 @@ namespace java.lang.annotation {
 
                 public bool equals(Object arg0)
                 {
-                        var _m0 = equals_mid0;
-                        return _m0.CallBoolean(this, arg0);
+                        return equals_mid0.CallBoolean(this, arg0);
                 }
                 public String toString()
                 {
-                        var _m0 = toString_mid1;
-                        return new String(_m0.CallObject(this));
+                        return new String(toString_mid1.CallObject(this));
                 }
                 public int hashCode()
                 {
-                        var _m0 = hashCode_mid2;
-                        return _m0.CallInt(this);
+                        return hashCode_mid2.CallInt(this);
                 }
                 /// <summary>
                 /// Returns the annotation's interface type, not the class of the implementing
@@ -57,8 +54,7 @@ namespace java.lang.annotation {
                 /// </summary>
                 public Class annotationType()
                 {
-                        var _m0 = annotationType_mid3;
-                        return new Class(_m0.CallObject(this));
+                        return new Class(annotationType_mid3.CallObject(this));
                 }
         }
 }
