@@ -722,8 +722,8 @@ namespace KeyboardDesigner
                     // disposed and the existing tab is brought to the front.
                     foreach (KeyboardDesigner.UI.KeyboardUI.KeyboardTabPage page in this.tabKeyboard.Pages)
                     {
-                        KeyboardDesigner.UI.KeyboardUI.IKeyboard dwd = GetKeyboardFromTabPage(page);
-                        if (dwd != null && dwd.FileName == kb.FileName)
+                        KeyboardDesigner.UI.KeyboardUI.IKeyboard openKeyboard = GetKeyboardFromTabPage(page);
+                        if (openKeyboard != null && openKeyboard.FileName == kb.FileName)
                         {
                             kb.Dispose();//dispose the repeat keyboard before continuing
                             this.tabKeyboard.CurrentPage = page;

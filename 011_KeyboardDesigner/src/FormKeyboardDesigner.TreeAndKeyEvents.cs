@@ -23,10 +23,10 @@ namespace KeyboardDesigner
     {
         private void removeKeyToolStripMenuItem_Click(object sender, EventArgs e)
         {
-            KeyboardDocument aktif = GetCurrentKeyboard();
-            if (aktif != null)
+            KeyboardDocument currentKeyboard = GetCurrentKeyboard();
+            if (currentKeyboard != null)
             {
-                if (aktif.Count < 1)
+                if (currentKeyboard.Count < 1)
                 {
                     return;
                 }
@@ -34,16 +34,16 @@ namespace KeyboardDesigner
                 tabKeyboard_PageChanged(this, new KeyboardTabPageEventArgs(null));
 
                 List<KeyboardKey> keysToBeRemoved = new List<KeyboardKey>();
-                Capability cp = aktif.Capability;
+                Capability cp = currentKeyboard.Capability;
                 // SelfService always removes the last key, whatever is selected. Configurable
                 // removes exactly the selected keys.
                 switch (cp.AutoLayout)
                 {
                     case KeyboardLayoutType.SelfService:
-                        keysToBeRemoved.Add(aktif[aktif.Count - 1]);
+                        keysToBeRemoved.Add(currentKeyboard[currentKeyboard.Count - 1]);
                         break;
                     case KeyboardLayoutType.Configurable:
-                        keysToBeRemoved.AddRange(aktif.SelectedKeys);
+                        keysToBeRemoved.AddRange(currentKeyboard.SelectedKeys);
                         break;
                     default:
                         break;
@@ -63,7 +63,7 @@ namespace KeyboardDesigner
 
                 // Removal is also refused when any key on this keyboard groups one of the keys to
                 // be removed. Keys are matched by name, ignoring case under the current culture.
-                foreach (KeyboardKey key in aktif)
+                foreach (KeyboardKey key in currentKeyboard)
                 {
                     if (key.Contains.Count > 0)
                     {
@@ -81,7 +81,7 @@ namespace KeyboardDesigner
                     }
                 }
 
-                aktif.Dirty = true;
+                currentKeyboard.Dirty = true;
                 //-- Dont track PropertyChanged events during Lay operations
 
                 UndoRedoData undoData = CreateUndo("Key Removed", UndoRedoAction.KeyRemoved);
@@ -89,8 +89,8 @@ namespace KeyboardDesigner
                 // change by change; the single "Key Removed" undo entry above holds the removed
                 // keys instead. They are attached again only after the tree, title and layout have
                 // been updated.
-                aktif.PropertyChanged -= propChangeHandler;
-                aktif.AfterPropertyChanged -= afterPropChangeHandler;
+                currentKeyboard.PropertyChanged -= propChangeHandler;
+                currentKeyboard.AfterPropertyChanged -= afterPropChangeHandler;
 
                 var ik = GetCurrentIKeyboard();
                 var menu = ik as KeyboardMenu;
@@ -115,8 +115,8 @@ namespace KeyboardDesigner
                     // The parent link is cleared before the key is stored in the undo record and
                     // taken out of the collection.
                     selectedKey.ParentKeyboard = null;
-                    undoData.AddProperty(aktif, "KEY" + selectedKey.Name, selectedKey);
-                    aktif.Remove(selectedKey);
+                    undoData.AddProperty(currentKeyboard, "KEY" + selectedKey.Name, selectedKey);
+                    currentKeyboard.Remove(selectedKey);
 
                     // The operation-changed handler is called directly so that listeners react to
                     // the removed key as they would to an operation change.
@@ -125,20 +125,20 @@ namespace KeyboardDesigner
 
                 UpdateMenuTree();
                 tabKeyboard.CurrentPage.UpdateTitle();
-                KeyboardManager.ArrangeKeyboard(aktif);
+                KeyboardManager.ArrangeKeyboard(currentKeyboard);
 
-                aktif.PropertyChanged += propChangeHandler;
-                aktif.AfterPropertyChanged += afterPropChangeHandler;
+                currentKeyboard.PropertyChanged += propChangeHandler;
+                currentKeyboard.AfterPropertyChanged += afterPropChangeHandler;
 
                 // The toolbar shows the first key that is still selected, or nothing if no key is
                 // selected.
-                if (aktif.SelectedKeys.Count < 1)
+                if (currentKeyboard.SelectedKeys.Count < 1)
                 {
                     RefreshToolbar(null);
                     return;
                 }
 
-                using (var enumerator = aktif.SelectedKeys.GetEnumerator())
+                using (var enumerator = currentKeyboard.SelectedKeys.GetEnumerator())
                 {
                     if (enumerator.MoveNext())
                     {
