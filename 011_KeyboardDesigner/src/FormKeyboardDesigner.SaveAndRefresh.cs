@@ -251,15 +251,15 @@ namespace KeyboardDesigner
         private void RefreshToolbar(KeyboardKey key)
         {
             _toolSelectedKey = key;
-            RefreshToolbar1();
+            RefreshToolbarOnUiThread();
         }
 
         private void RefreshToolbar()
         {
-            RefreshToolbar1();
+            RefreshToolbarOnUiThread();
         }
 
-        private void RefreshToolbar1()
+        private void RefreshToolbarOnUiThread()
         {
             // Off the UI thread, the refresh is marshalled through Invoke while holding
             // newSyncLockObj.
