@@ -810,10 +810,10 @@ namespace LabelDesigner
             throw new XmlProcessingException(applicationData.LanguageResource.GetString("Printer capability file name missing"));
           }
 
-          string xmlFilename = nodes.Attributes["scale_cap_file"].InnerText;
-          if (!xmlFilename.EndsWith(".xml", StringComparison.Ordinal))
-            xmlFilename += ".xml";
-          labelDesign.scaleXMLFilename = xmlFilename;
+          string scaleFileName = nodes.Attributes["scale_cap_file"].InnerText;
+          if (!scaleFileName.EndsWith(".xml", StringComparison.Ordinal))
+            scaleFileName += ".xml";
+          labelDesign.scaleXMLFilename = scaleFileName;
 
           try
           {
@@ -840,10 +840,10 @@ namespace LabelDesigner
             labelDesign.mismatchedAttributesHashtable.Add("#Label Attributes", attmissing);
           }
 
-          string xmlFilename2 = nodes.Attributes["printer_cap_file"].InnerText;
-          if (!xmlFilename2.EndsWith(".xml", StringComparison.Ordinal))
-            xmlFilename2 += ".xml";
-          labelDesign.printerXMLFilename = xmlFilename2;
+          string printerFileName = nodes.Attributes["printer_cap_file"].InnerText;
+          if (!printerFileName.EndsWith(".xml", StringComparison.Ordinal))
+            printerFileName += ".xml";
+          labelDesign.printerXMLFilename = printerFileName;
 
           labelDesign.printerCap = new PrinterCapability(labelDesign.printerXMLFilename, applicationData);
           // bool.Parse accepts only "true" or "false", case-insensitive. Any other value ends up
