@@ -571,7 +571,7 @@ namespace JobManager
                         case "XS SERIES":
                         case "XSM SERIES":
 
-                            var orldColName = databaseTable.GetColumnLongName("ORID");
+                            var oridColName = databaseTable.GetColumnLongName("ORID");
                             var descColName = databaseTable.GetColumnLongName("DESC");
                             var orRange = databaseTable.GetColumn("ORID").Range1;
 
@@ -581,11 +581,11 @@ namespace JobManager
                                 int operatorRoleID = orRoleCount;
 
                                 //We need to create the operator role if it doesn't exist
-                                DataRow row = databaseTable.Rows.Cast<DataRow>().Where(r => Convert.ToInt64(r[orldColName]) == operatorRoleID).FirstOrDefault();
+                                DataRow row = databaseTable.Rows.Cast<DataRow>().Where(r => Convert.ToInt64(r[oridColName]) == operatorRoleID).FirstOrDefault();
                                 if (null == row)
                                 {
                                     row = databaseTable.NewRow();
-                                    row[orldColName] = operatorRoleID;
+                                    row[oridColName] = operatorRoleID;
                                     // For example, a table named "Operator Role" and ID 3 give the
                                     // description "Operator Role 3".
                                     row[descColName] = string.Format("{0} {1}", databaseTable.TableNameTranslated, operatorRoleID);

@@ -467,10 +467,10 @@ namespace Driver_Adapter
 				{
 					// A _CF of 2 marks a row for deletion. These rows are turned into deletes
 					// before any sends are queued.
-					var uxe = m_Rows
+					var deletedRows = m_Rows
 						        .Cast<DataRow>()
 						        .Where(r => (Convert.ToInt32(r["_CF"]) == 2));
-					foreach (DataRow Row in uxe)
+					foreach (DataRow Row in deletedRows)
 					{ 
 						if (SkipDataRow(scaleCommsParameters, Row, cache))
 						{
@@ -481,10 +481,10 @@ namespace Driver_Adapter
 					}
 				}
 
-				var se = m_Rows
+				var keptRows = m_Rows
 					.Cast<DataRow>()
 					.Where(r => (Convert.ToInt32(r["_CF"]) != 2));
-				foreach (DataRow Row in se)
+				foreach (DataRow Row in keptRows)
 				{
 				    try
 				    {

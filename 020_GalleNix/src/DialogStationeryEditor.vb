@@ -244,9 +244,9 @@ Public Class DialogStationeryEditor
         GroupControl_Grid.Text = Translate.GetScreenText(GroupControl_Grid.Text)
 
         ' GridView columns
-        Dim Theetyn As DevExpress.XtraGrid.Columns.GridColumn
-        For Each Theetyn In GridView_Stationery.Columns
-            Theetyn.Caption = Translate.GetScreenText(Theetyn.Caption)
+        Dim Column As DevExpress.XtraGrid.Columns.GridColumn
+        For Each Column In GridView_Stationery.Columns
+            Column.Caption = Translate.GetScreenText(Column.Caption)
         Next
 
         ' LayoutControls

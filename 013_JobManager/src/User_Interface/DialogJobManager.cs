@@ -977,8 +977,7 @@ namespace JobManager.User_Interface
             {
                 gridControl.Tag = new Bitmap(gridControl.Size.Width, gridControl.Size.Height);
                 var imageBounds = gridControl.Bounds;
-                var just1 = gridControl.Location;
-                imageBounds.Offset(-just1.X, -gridControl.Location.Y);
+                imageBounds.Offset(-gridControl.Location.X, -gridControl.Location.Y);
                 gridControl.DrawToBitmap((Bitmap)gridControl.Tag, imageBounds);
                 gridControl.Paint += gridControl_Paint;
 
