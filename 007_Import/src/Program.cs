@@ -574,13 +574,13 @@ namespace Import
               // the PLU's band entry is instead rewritten with _CF 1.
               if (bandId == 0)
               {
-                record.AddOrUpdateField("_CF", 2.ToString());
+                record.AddOrUpdateField("_CF", ((int)Database.ChangeFlags.Deleted).ToString());
                 records.Add(record);
               }
               else
               {
                 Record pluInBandRecord = getDeletePluInBandRecord(record, bandId);
-                pluInBandRecord.AddOrUpdateField("_CF", 1.ToString());
+                pluInBandRecord.AddOrUpdateField("_CF", ((int)Database.ChangeFlags.NewChanged).ToString());
                 records.Add(pluInBandRecord);
               }
             }
@@ -604,7 +604,7 @@ namespace Import
     {
       Record pluRecord = new Record(record.Table, record.Action);
 
-      pluRecord.AddOrUpdateField("_CF", 1.ToString());
+      pluRecord.AddOrUpdateField("_CF", ((int)Database.ChangeFlags.NewChanged).ToString());
       pluRecord.AddOrUpdateField("_TS", DateTime.Now.ToString());
       pluRecord.AddOrUpdateField("_FORCE", "");
 
@@ -625,7 +625,7 @@ namespace Import
     {
       Record bandPLURecord = new Record("PLUBAND", record.Action);
 
-      bandPLURecord.AddOrUpdateField("_CF", 1.ToString());
+      bandPLURecord.AddOrUpdateField("_CF", ((int)Database.ChangeFlags.NewChanged).ToString());
       bandPLURecord.AddOrUpdateField("_TS", DateTime.Now.ToString());
       bandPLURecord.AddOrUpdateField("_FORCE", "");
 
@@ -650,7 +650,7 @@ namespace Import
       var pluColName = PLUInBand.GetColumnLongName(PLU);
 
       Record pluInBandRecord = new Record("PLUBAND", "UPDATE");
-      pluInBandRecord.AddOrUpdateField("_CF", 1.ToString());
+      pluInBandRecord.AddOrUpdateField("_CF", ((int)Database.ChangeFlags.NewChanged).ToString());
 
       pluInBandRecord.AddOrUpdateField("BANDID", bandId.ToString());
       pluInBandRecord.AddOrUpdateField(DID, record.GetField(DID));

@@ -469,7 +469,7 @@ namespace Driver_Adapter
 					// before any sends are queued.
 					var deletedRows = m_Rows
 						        .Cast<DataRow>()
-						        .Where(r => (Convert.ToInt32(r["_CF"]) == 2));
+						        .Where(r => (Convert.ToInt32(r["_CF"]) == (int)ChangeFlags.Deleted));
 					foreach (DataRow Row in deletedRows)
 					{ 
 						if (SkipDataRow(scaleCommsParameters, Row, cache))
@@ -483,7 +483,7 @@ namespace Driver_Adapter
 
 				var keptRows = m_Rows
 					.Cast<DataRow>()
-					.Where(r => (Convert.ToInt32(r["_CF"]) != 2));
+					.Where(r => (Convert.ToInt32(r["_CF"]) != (int)ChangeFlags.Deleted));
 				foreach (DataRow Row in keptRows)
 				{
 				    try
@@ -640,7 +640,7 @@ namespace Driver_Adapter
 					continue;
 				}
 
-				if (Convert.ToInt32(row["_CF"]) == 2) // Its marked for deletion
+				if (Convert.ToInt32(row["_CF"]) == (int)ChangeFlags.Deleted) // Its marked for deletion
 				{
 					AddDeleteInstructionForRow(row, scaleCommsParameters);
 				}
@@ -881,7 +881,7 @@ namespace Driver_Adapter
 					case "BLU":
 						var items = m_Rows
 							.Cast<DataRow>()
-							.Where(r => (Convert.ToInt32(r["_CF"]) != 2));
+							.Where(r => (Convert.ToInt32(r["_CF"]) != (int)ChangeFlags.Deleted));
 						if (items.Count() > 0)
 						{
 							result = true;
@@ -961,11 +961,11 @@ namespace Driver_Adapter
 				case "PLUBAND":
                     // PLUBAND rows are kept only for this scale's band. Rows marked for deletion
                     // are always skipped, and so is any row whose PLU was already sent.
-                    if (Convert.ToInt32(Row["_CF"]) != 2 && Convert.ToInt32(Row["Band ID"]) != scaleCommsParameters.BandID)
+                    if (Convert.ToInt32(Row["_CF"]) != (int)ChangeFlags.Deleted && Convert.ToInt32(Row["Band ID"]) != scaleCommsParameters.BandID)
 					{
 						result = true;
 					}
-				    else if (Convert.ToInt32(Row["_CF"]) == 2)
+				    else if (Convert.ToInt32(Row["_CF"]) == (int)ChangeFlags.Deleted)
 				    {
 				        result = true;
 				    }
@@ -993,7 +993,7 @@ namespace Driver_Adapter
 					}
 					break;
 				case "BLU":
-					if (Convert.ToInt32(Row["_CF"]) == 2)
+					if (Convert.ToInt32(Row["_CF"]) == (int)ChangeFlags.Deleted)
 					{
 						result = true;
 					}
