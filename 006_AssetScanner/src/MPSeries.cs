@@ -120,7 +120,7 @@ namespace Asset_Scanner
             Mp.ID = "";
             Mp.ActiveIPAddress = IPAddress;
             Mp.Port = 999999;
-            Mp.HostPort = Convert.ToInt32(HostPort == 0 ? 3001 : HostPort);
+            Mp.HostPort = HostPort == 0 ? 3001 : HostPort;
             Mp.Version = Version;
             Mp.ProtocolVersion = Version;
             Mp.Role = Database.NetworkScale.ScaleUsageEnum.ECR;

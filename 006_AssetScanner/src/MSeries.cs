@@ -203,7 +203,7 @@ namespace Asset_Scanner
             m.ID = "";
             m.ActiveIPAddress = IPAddress;
             m.Port = 999999;
-            m.HostPort = Convert.ToInt32( HostPort == 0 ? 3001 : HostPort);
+            m.HostPort = HostPort == 0 ? 3001 : HostPort;
             m.Version = Version;
             m.ProtocolVersion = Version;
             m.Role = Database.NetworkScale.ScaleUsageEnum.ECR;

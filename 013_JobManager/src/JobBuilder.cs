@@ -1219,14 +1219,14 @@ namespace JobManager
                 case CommunicationsTypeEnum.Restore:
                     // TRSCH is moved to the front after TRACE, so the final order is TRSCH, TRACE,
                     // then the rest.
-                    var traceTable = ((List<MXTable>)tables).FirstOrDefault(table => table.ShortName == "TRACE");
+                    var traceTable = tables.FirstOrDefault(table => table.ShortName == "TRACE");
                     if (traceTable != null)
                     {
                         tables.Remove(traceTable);
                         tables.Insert(0, traceTable);
                     }
 
-                    var trSchedTable = ((List<MXTable>)tables).FirstOrDefault(table => table.ShortName == "TRSCH");
+                    var trSchedTable = tables.FirstOrDefault(table => table.ShortName == "TRSCH");
                     if (trSchedTable != null)
                     {
                         tables.Remove(trSchedTable);
