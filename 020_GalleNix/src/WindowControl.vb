@@ -4,13 +4,13 @@ Public Class WindowControl
 
         Dim Trans As Integer
 
-        ' -20 is GWL_EXSTYLE. The layered bit is added without clearing other extended styles.
-        Trans = NativeMethods.GetWindowLong(Handle, -20)
+        ' The layered bit is added without clearing other extended styles.
+        Trans = NativeMethods.GetWindowLong(Handle, NativeMethods.GWL_EXSTYLE)
 
-        NativeMethods.SetWindowLong(Handle, -20, Trans Or &H80000)
+        NativeMethods.SetWindowLong(Handle, NativeMethods.GWL_EXSTYLE, Trans Or NativeMethods.WS_EX_LAYERED)
 
-        ' Flag 2 is LWA_ALPHA, so only nTrans matters. CByte throws outside 0 to 255.
-        NativeMethods.SetLayeredWindowAttributes(Handle, RGB(255, 255, 255), CByte(nTrans), 2)
+        ' With LWA_ALPHA only nTrans matters. CByte throws outside 0 to 255.
+        NativeMethods.SetLayeredWindowAttributes(Handle, RGB(255, 255, 255), CByte(nTrans), NativeMethods.LWA_ALPHA)
 
     End Sub
     Public Shared Sub FadeIn(ByVal Handle As IntPtr, Optional ByVal Min As Integer = 0, _
@@ -31,7 +31,7 @@ Public Class WindowControl
         ' 15.
         For i As Integer = Min To Max Step 15
 
-            NativeMethods.RedrawWindow(Handle, r, IntPtr.Zero, &H100)
+            NativeMethods.RedrawWindow(Handle, r, IntPtr.Zero, NativeMethods.RDW_UPDATENOW)
 
             SetTranslucent(Handle.ToInt32, i)
             NativeMethods.Sleep(16)
@@ -52,7 +52,7 @@ Public Class WindowControl
 
         For i As Integer = Max To Min Step -15
 
-            NativeMethods.RedrawWindow(Handle, r, IntPtr.Zero, &H1)
+            NativeMethods.RedrawWindow(Handle, r, IntPtr.Zero, NativeMethods.RDW_INVALIDATE)
 
             SetTranslucent(Handle.ToInt32, i)
             NativeMethods.Sleep(16)
