@@ -245,8 +245,7 @@ namespace DormeTo.Utilities
                                                       {
                                                           // Image.FromFile keeps the file locked while the
                                                           // image is alive.
-                                                          var result = Image.FromFile(imageFile);
-                                                          return result;
+                                                          return Image.FromFile(imageFile);
                                                       };
                     }
                     return (Image)loadInvoker.DynamicInvoke();

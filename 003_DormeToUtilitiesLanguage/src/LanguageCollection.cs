@@ -102,8 +102,7 @@ namespace DormeTo.Utilities.Language
         {
             if (language != null)
             {
-                Translation trans = language.GetTranslation(type, resID);
-                return trans;
+                return language.GetTranslation(type, resID);
             }
             return null;
         }

@@ -34,8 +34,7 @@ namespace DormeTo.Utilities.Language
         {
             if(_translations.ContainsKey(type))
             {
-                Translation trans = _translations[type].Find(lookFor, StringComparison.CurrentCultureIgnoreCase);
-                return trans;
+                return _translations[type].Find(lookFor, StringComparison.CurrentCultureIgnoreCase);
             }
             return null;
         }

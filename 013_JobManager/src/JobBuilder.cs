@@ -1326,8 +1326,7 @@ namespace JobManager
 
         public static List<string> GetTableNamesFromTableList(IEnumerable<MXTable> list)
         {
-            List<string> selectedTableNames = list.Cast<MXTable>().Select(table => table.TableName).ToList();
-            return selectedTableNames;
+            return list.Select(table => table.TableName).ToList();
         }
 
         public static List<MXTable> GetDefaultSendTableList(MXDatabase imdb)

@@ -437,8 +437,7 @@ namespace Driver_Adapter
         {
             // Socket.Connected reflects the last operation on the socket. It does not probe
             // whether the driver is still there.
-            var result = (m_DriverSocket != null) && m_DriverSocket.Connected;
-            return result;
+            return (m_DriverSocket != null) && m_DriverSocket.Connected;
         }
 
         static private Process[] getExistingMxApiProcess()
@@ -523,8 +522,7 @@ namespace Driver_Adapter
         {
             get
             {
-                string runDirFileDirectory = Path.Combine(STR_COMMON_APPLICATION_DATA_FOLDER, "MXAPI RunDir");
-                return runDirFileDirectory;
+                return Path.Combine(STR_COMMON_APPLICATION_DATA_FOLDER, "MXAPI RunDir");
             }
         }
         #endregion

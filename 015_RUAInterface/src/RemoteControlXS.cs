@@ -275,8 +275,7 @@ namespace RUA_Interface
             float keyHeight = (float)Height / Rows;
             Int32 col = (int)(X / keyWidth);
             Int32 row = (int)(Y / keyHeight);
-            Int32 index = (row * Columns) + col;
-            return index;
+            return (row * Columns) + col;
         }
 
         private void DoKeystroke(int scanCode, string keyState)

@@ -23,8 +23,7 @@ Public Class StationeryComparer
         'Handle null
         If Object.ReferenceEquals(obj, Nothing) Then Return 0
         ' Lowercases the same way Equals does so equal names always hash alike.
-        Dim nameHc As Integer = If(obj.Name Is Nothing, 0, obj.Name.ToLowerInvariant().GetHashCode())
-        Return nameHc
+        Return If(obj.Name Is Nothing, 0, obj.Name.ToLowerInvariant().GetHashCode())
     End Function
 
 
