@@ -211,7 +211,7 @@ Partial Public Class DialogNetworkEditor
         Next
     End Sub
 
-    ''' <summary>Adds the Detect button (DialogNetworkEditor.Detect.vb, built once 006 builds).</summary>
+    ''' <summary>Adds the Detect button (in DialogNetworkEditor.Detect.vb).</summary>
     Partial Private Sub AddDetectButton()
     End Sub
 
