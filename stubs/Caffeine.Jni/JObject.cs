@@ -1,5 +1,5 @@
 // Stand-in: object, class, method and configuration types of the Caffeine.Jni bridge, with only the
-// members the proxies in 016_java, 023_comdormeto and 015_RUAInterface call.
+// members the proxies in java, com.dormeto and RUA_Interface call.
 using System;
 using System.Collections.Concurrent;
 using System.Collections.Generic;

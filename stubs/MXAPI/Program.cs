@@ -1,4 +1,4 @@
-// Stand-in: mx-api.exe, the external scale driver process that 014_DriverAdapter's Driver starts
+// Stand-in: mx-api.exe, the external scale driver process that Driver_Adapter's Driver starts
 // ("mx-api.exe -p <port>", working folder <AppData>/MXAPI RunDir/<port>) and talks to over TCP.
 // It listens on this machine's loopback address only and reads 014's binary instruction stream
 // (every count and length a UInt64 little-endian; instruction = [n][metadata fields][payload length]

@@ -1,5 +1,5 @@
 // Stand-in: a scale on this machine, of the M family or (chosen by an argument) of the XM Series. It
-// answers on 127.0.0.1 only the UDP detection enquiry that 006_AssetScanner's Scanner sends for its family:
+// answers on 127.0.0.1 only the UDP detection enquiry that Asset_Scanner's Scanner sends for its family:
 // - M: ":DORMETOENQ:" to port 23452, answered with the reply line MSeries parses: "Hello from <role>
 //   <name> [<family> APP. v<version> ] Scale Port = <port> (<address>)", then 0x1D and "{ASSET_ID}<id>".
 // - XM: ":DORMETOXTRAENQ:" to port 23453, answered with the XML that XMSeries parses: a <Response> of

@@ -1,4 +1,4 @@
-// Stand-in: a small T-SQL tokenizer in place of the SQL parser library 009_Database calls, not that
+// Stand-in: a small T-SQL tokenizer in place of the SQL parser library Database calls, not that
 // library. Parse splits a statement into its tokens; ParsedDocumentAsString gives them as an XML
 // document of <Text Value="..."/> elements, in statement order, in the namespace the caller reads.
 using System.Text;

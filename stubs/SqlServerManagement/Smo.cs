@@ -1,5 +1,5 @@
 // Stand-in: a small replacement for SQL Server Management Objects (SMO), not SMO. It holds only the
-// members 009_Database calls (CompactDatabase, DeleteDatabase, the restore progress event) and does
+// members Database calls (CompactDatabase, DeleteDatabase, the restore progress event) and does
 // their work by sending T-SQL over the caller's System.Data.SqlClient connection.
 using System;
 using System.Collections.Generic;

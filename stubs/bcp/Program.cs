@@ -1,5 +1,5 @@
 // Stand-in: a small replacement for SQL Server's bcp.exe, not bcp. It runs the two commands that
-// 009_Database's backup sends, over System.Data.SqlClient:
+// Database's backup sends, over System.Data.SqlClient:
 //   bcp "<query>" queryout "<data file>" -w [-C cp] -S server (-U user -P password | -T) [-e errfile]
 //   bcp <db>.dbo.[<table>] format nul -f "<format file>" -w [-C cp] -x -S server (...) [-e errfile]
 // -w writes Unicode (UTF-16LE) character data, fields ended by tab and rows by newline; -x writes

@@ -1,5 +1,5 @@
 /* Stand-in: the native SafeNet licence library "spexecv8.dll" (not to be had) for Linux/Mono.
-   It holds only the exports that GalleNix (License.vb, NativeMethods.vb) and 017_LAC (BL/SafenetLib.cs)
+   It holds only the exports that GalleNix (License.vb, NativeMethods.vb) and LAC (BL/SafenetLib.cs)
    call, and it ALWAYS refuses: no licence is found, no licence is written, no server is known.
    It never fills the challenge response, makes no key and lets nothing pass the check. */
 #include <string.h>

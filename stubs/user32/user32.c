@@ -1,4 +1,4 @@
-/* Stand-in: the two Windows window-manager calls of "user32.dll" that 017_LAC makes when its wizard starts
+/* Stand-in: the two Windows window-manager calls of "user32.dll" that LAC makes when its wizard starts
    (LicenseActivationComponent.Start), for Linux/Mono where no user32 exists. This stand-in knows no windows
    of other programs: FindWindowA finds none and SetForegroundWindow brings nothing to the front. */
 #include <stddef.h>
@@ -7,7 +7,7 @@ void *FindWindowA(const char *class_name, const char *window_name) { return NULL
 
 int SetForegroundWindow(void *window) { return 0; }
 
-/* The window-fade calls of 020_GalleNix (WindowControl.FadeIn/FadeOut, as FormMain opens and closes). With no
+/* The window-fade calls of GalleNix (WindowControl.FadeIn/FadeOut, as FormMain opens and closes). With no
    layered windows here, the rectangle is empty, no style is read or set and nothing is redrawn. */
 typedef struct { int left, top, right, bottom; } RECT;
 
