@@ -1225,7 +1225,7 @@ Public MustInherit Class DataProcessorBase
         Archive
         ExportCSV
         ExportExcel
-        ' The names the callers in 019 use.
+        ' The names the callers in MXTool use.
         CSV = ExportCSV
         Text = ExportCSV
         Excel = ExportExcel

@@ -53,7 +53,7 @@ Public Interface ICapabilityFile
       ''' integer.
       ''' </summary>
       [Unknown]
-      ' The capability kinds that 019's CapabilityFile and KeyboardDesignFile tell apart.
+      ' The capability kinds that MXTool's CapabilityFile and KeyboardDesignFile tell apart.
       [Certificate]
       [Firmware]
       [Pin]

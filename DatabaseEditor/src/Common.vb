@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The project database the editors and the Excel import/export work on. It is the same
-''' database that Database.Common hands to 009's editors, so both are set together; it is kept
-''' here as well, as 009 makes every database it loads its current one, a temporary one too.
+''' database that Database.Common hands to Database's editors, so both are set together; it is kept
+''' here as well, as Database makes every database it loads its current one, a temporary one too.
 ''' </summary>
 Public NotInheritable Class Common
 

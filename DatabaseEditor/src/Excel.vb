@@ -2,7 +2,7 @@ Imports System.Xml
 
 ''' <summary>
 ''' Exports the project's tables to an Excel XML Spreadsheet (SpreadsheetML) workbook and imports
-''' such a workbook back, each table on its own worksheet, through 009's ExcelBase writer/reader.
+''' such a workbook back, each table on its own worksheet, through Database's ExcelBase writer/reader.
 ''' </summary>
 Public Class Excel
     Inherits ExcelBase

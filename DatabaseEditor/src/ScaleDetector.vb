@@ -9,7 +9,7 @@ Public Class InvalidDetectedScale
 End Class
 
 ''' <summary>
-''' Detects scales through 006's Scanner (a local broadcast, a ping sweep of an address range, or
+''' Detects scales through Asset_Scanner's Scanner (a local broadcast, a ping sweep of an address range, or
 ''' one address) and sorts them into supported and unsupported scales.
 ''' </summary>
 Public Class ScaleDetector

@@ -20,7 +20,7 @@ namespace Import
   {
     private const string STR_INSERT_SQL = "INSERT INTO [CHANGES] ([INSTANCE], [TABLE_NAME], [CLOB]) VALUES (@INSTANCE, @TABLE_NAME, @CLOB)";
     private static readonly string localDBFilename = IniFile.GetAppDataFolderWithoutInstanceName() + "Change Data\\ChangeData15.mdf";
-    // The CHANGES catalog on the configured server, as 009's ChangeDataManagement reads it (LocalDB is Windows-only).
+    // The CHANGES catalog on the configured server, as Database's ChangeDataManagement reads it (LocalDB is Windows-only).
     private static string changeDataConnection => string.Format("Data Source={0};Initial Catalog=CHANGEDATA;{1};MultipleActiveResultSets=True", SQLCEDatabaseFunctions.ServerName, SQLCEDatabaseFunctions.GetLoginForConnectionString(SQLCEDatabaseFunctions.SQLServerAuthentication, SQLCEDatabaseFunctions.SQLUsername, SQLCEDatabaseFunctions.SQLPassword));
     private static readonly string[] PLUBAND_FIELDS = { "P1", "PB1", "PB2", "PB3", "P2FS" };
     private const string BAND = "BAND";

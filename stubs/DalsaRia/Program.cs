@@ -1,4 +1,4 @@
-// Stand-in: the DalsaRia remote-control viewer (DalsaRia.exe) that 018 (DalsaRia_RCDriver) starts. It does
+// Stand-in: the DalsaRia remote-control viewer (DalsaRia.exe) that DalsaRia_RCDriver starts. It does
 // not connect to the scale: it prints its arguments (-ip= -port= -language= -script_location=
 // -audit_location= -window_caption=) one a line and appends them to DalsaRia.log beside itself, then exits.
 using System;

@@ -157,7 +157,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public void Focus() { GridControl?.Focus(); }
         public virtual void RefreshData() { GridControl?.RefreshDataSource(); }
         public void Invalidate() { GridControl?.Grid.Invalidate(); }
-        /// <summary>Until EndDataUpdate the grid is unbound, so a change of its data source (013 makes them on a worker thread) touches no control; EndDataUpdate binds it again.</summary>
+        /// <summary>Until EndDataUpdate the grid is unbound, so a change of its data source (JobManager makes them on a worker thread) touches no control; EndDataUpdate binds it again.</summary>
         public void BeginDataUpdate() { if (GridControl != null) GridControl.Grid.DataSource = null; }
         public void EndDataUpdate() { if (GridControl != null) { GridControl.Grid.DataSource = GridControl.DataSource; RefreshData(); } }
         public void BeginUpdate() { BeginDataUpdate(); }

@@ -1,4 +1,4 @@
-// Stand-in: FluentCommandLineParser (Fclp) is not served; this holds only the members 007 Import calls.
+// Stand-in: FluentCommandLineParser (Fclp) is not served; this holds only the members Import calls.
 // Options are given as -x or --name; a bool option is true when present (or takes a following true/false),
 // a List<string> option takes every following value up to the next option.
 using System;

@@ -1,9 +1,9 @@
 // Stand-in: mx-api.exe, the external scale driver process that Driver_Adapter's Driver starts
 // ("mx-api.exe -p <port>", working folder <AppData>/MXAPI RunDir/<port>) and talks to over TCP.
-// It listens on this machine's loopback address only and reads 014's binary instruction stream
+// It listens on this machine's loopback address only and reads Driver_Adapter's binary instruction stream
 // (every count and length a UInt64 little-endian; instruction = [n][metadata fields][payload length]
 // [n][payload fields]; field = [len][UTF-8 name][len][value]). It holds no licence key: the
-// licensing instruction that 014 sends first on every connection is refused, and so is every
+// licensing instruction that Driver_Adapter sends first on every connection is refused, and so is every
 // instruction after it, since the driver is not licensed. It never reaches a scale. Each
 // instruction received is written to mx-api.log in the working folder (the licensing value
 // masked). It exits when its client disconnects.

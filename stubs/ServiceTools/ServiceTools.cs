@@ -1,4 +1,4 @@
-// Stand-in: the Windows service manager's tools that 020's MXSchedulerServiceFunctions uses, for a service
+// Stand-in: the Windows service manager's tools that GalleNix's MXSchedulerServiceFunctions uses, for a service
 // run by mono-service (which has no service manager), not the tools themselves:
 //   sc create NAME ... binPath= EXE ...  registers the service (a file NAME.service in the temp folder)
 //   sc delete NAME                      removes the registration

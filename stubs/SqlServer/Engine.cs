@@ -89,7 +89,7 @@ namespace SqlServerStandIn
             {
                 bool master = CurrentCatalog == "master";
                 // A catalog dropped while this session was in it stays absent until it is created again (SQLite would
-                // otherwise make an empty file, which 009 then takes for an existing catalog).
+                // otherwise make an empty file, which Database then takes for an existing catalog).
                 if (!Catalogs.Exists(CurrentCatalog)) throw new SqlError(911, "Database '" + CurrentCatalog + "' does not exist.");
                 c = new SqliteConnection("Data Source=" + (master ? ":memory:" : Catalogs.PathOf(CurrentCatalog) + ";FailIfMissing=True") + ";Version=3;");
                 c.Open();

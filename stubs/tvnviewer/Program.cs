@@ -1,4 +1,4 @@
-// Stand-in: the TightVNC viewer (tvnviewer.exe) that 005 (XT_RCDriver) starts. It does not connect to
+// Stand-in: the TightVNC viewer (tvnviewer.exe) that XT_RCDriver starts. It does not connect to
 // anything: it prints its arguments and the options file they name, and appends both to tvnviewer.log
 // beside itself, then exits.
 using System;

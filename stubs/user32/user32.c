@@ -21,7 +21,7 @@ int SetLayeredWindowAttributes(void *window, unsigned int key, unsigned char alp
 
 int RedrawWindow(void *window, RECT *update, void *region, unsigned int flags) { return 0; }
 
-/* SendMessage: the one message the callers send is WM_SETREDRAW (0x0B), around batches of changes in 011's keyboard
+/* SendMessage: the one message the callers send is WM_SETREDRAW (0x0B), around batches of changes in KeyboardDesigner's keyboard
    designer (SuspandPaint/ResumePaint). Mono's windows are drawn by Mono, which keeps no such flag: what changes in a
    batch is drawn as it changes, and the callers invalidate the whole control when they resume. A window returns 0
    when it has processed WM_SETREDRAW, the answer the callers wait for before they count drawing as suspended. */

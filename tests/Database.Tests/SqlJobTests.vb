@@ -87,7 +87,7 @@ Public Class SqlJobTests
         TotalsDataProcessor.ProcessTotals(TotalsFile, Db, 6, Nothing)
         Dim Archive As Dictionary(Of String, String) = TotalsDataProcessor.ArchiveTotals(Day, Day, Db, DataProcessorBase.ExportTypeEnum.Archive, Nothing)
         TotalsDataProcessor.DeleteTotals(Day, Day, Db)
-        ' 019 keys the archive files by the table name after the restore order.
+        ' MXTool keys the archive files by the table name after the restore order.
         Assert.True(TotalsDataProcessor.RestoreTotals(Archive.ToDictionary(Function(f) f.Key.Split(" "c)(1), Function(f) f.Value), Db, Day, Day, New List(Of TotalsExistException)))
         Assert.Equal(7.25D, SQLCEDatabaseFunctions.DB1Context.DTOTs.Single(Function(t) t.DID = 4).CAG)
     End Sub

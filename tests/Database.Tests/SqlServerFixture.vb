@@ -4,8 +4,8 @@ Imports System.Net.Sockets
 Imports Database
 
 ''' <summary>
-''' Starts the SQL Server stand-in on a free loopback port with an empty data folder, points 009's
-''' connection settings at it and lets 009 create its catalogs (SQLCEDatabaseFunctions.Init).
+''' Starts the SQL Server stand-in on a free loopback port with an empty data folder, points Database's
+''' connection settings at it and lets Database create its catalogs (SQLCEDatabaseFunctions.Init).
 ''' </summary>
 Public NotInheritable Class SqlServerFixture
     Implements IDisposable

@@ -5,7 +5,7 @@ Imports Database
 Imports Database_Editor
 Imports Xunit
 
-''' <summary>Starts the SQL Server stand-in on a free loopback port and lets 009 create its catalogs.</summary>
+''' <summary>Starts the SQL Server stand-in on a free loopback port and lets Database create its catalogs.</summary>
 Public NotInheritable Class SqlServerFixture
     Implements IDisposable
 

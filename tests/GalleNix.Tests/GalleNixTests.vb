@@ -85,7 +85,7 @@ Public Class GalleNixTests
         Assert.EndsWith(IO.Path.DirectorySeparatorChar, SharedFolder)
         Assert.Equal(SharedFolder & IniFile.GetLongInstanceName(), IniFile.GetAppDataFolder())
         Assert.False(IniFile.GetAppDataFolder().EndsWith(IO.Path.DirectorySeparatorChar))
-        ' 009 packs the version as major.minor.build.
+        ' Database packs the version as major.minor.build.
         Assert.Equal(3, IniFile.GetVersion().Split("."c).Length)
     End Sub
 

@@ -96,7 +96,7 @@ public class ImportTests : IDisposable
     var servers = new Servers();
     using (var host = new ServiceHost(servers))
     {
-      // The addresses and binding the scheduler service (021) and MXBusiness (019 FormMain) open.
+      // The addresses and binding the scheduler service (DormeTo.MXScheduler) and MXBusiness (MXTool's FormMain) open.
       host.AddServiceEndpoint(typeof(IMXSchedulerIPC), new BasicHttpBinding(), "http://localhost:8731/MXScheduler/" + IniFile.GetLongInstanceName());
       host.AddServiceEndpoint(typeof(IMXBusinessIPC), new BasicHttpBinding(), "http://localhost:8732/MXBusiness/" + IniFile.GetLongInstanceName());
       host.Open();

@@ -17,7 +17,7 @@ namespace JobManager.Tests
         /// <summary>A project database from the XM SERIES capability file with two departments, and a network of two scales.</summary>
         private static long BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales)
         {
-            // 009 joins its text editor folder with a backslash; the project database reads its fonts there.
+            // Database joins its text editor folder with a backslash; the project database reads its fonts there.
             Directory.CreateDirectory(EditorManager.TextEditorLocation);
             string folder = Path.Combine(Path.GetTempPath(), "mxproject-" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(Path.Combine(folder, "Data", "Database"));
@@ -52,7 +52,7 @@ namespace JobManager.Tests
             MXSettings.Comms_PortNumberStart = ((System.Net.IPEndPoint)probe.LocalEndpoint).Port;
             probe.Stop();
             MXSettings.Comms_PortNumberEnd = MXSettings.Comms_PortNumberStart + 20;
-            // The port run folders exist beforehand (Mono cannot set the access rights 014 gives a new one).
+            // The port run folders exist beforehand (Mono cannot set the access rights Driver_Adapter gives a new one).
             for (int port = MXSettings.Comms_PortNumberStart; port <= MXSettings.Comms_PortNumberEnd; port++)
                 Directory.CreateDirectory(Path.Combine(Driver.RunDirFileDirectory, port.ToString()));
             Driver.Init();

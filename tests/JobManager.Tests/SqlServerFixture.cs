@@ -8,8 +8,8 @@ using Database;
 namespace JobManager.Tests
 {
     /// <summary>
-    /// Starts the SQL Server stand-in on a free loopback port with an empty data folder, points 009's
-    /// connection settings at it and lets 009 create its catalogs (ZALVIRIO and MXBCOMMS).
+    /// Starts the SQL Server stand-in on a free loopback port with an empty data folder, points Database's
+    /// connection settings at it and lets Database create its catalogs (ZALVIRIO and MXBCOMMS).
     /// </summary>
     public sealed class SqlServerFixture : IDisposable
     {
@@ -29,7 +29,7 @@ namespace JobManager.Tests
                 try { using (new TcpClient("127.0.0.1", port)) { } break; }
                 catch (SocketException) { System.Threading.Thread.Sleep(100); }
             }
-            // 009 builds its script paths with backslashes and skips scripts it cannot find, so the
+            // Database builds its script paths with backslashes and skips scripts it cannot find, so the
             // catalogs are created here from the same scripts.
             string scripts = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources", "Database Scripts");
             RunScript(port, null, Path.Combine(scripts, "Schema", "ZALVIRIOSchema.sql"));

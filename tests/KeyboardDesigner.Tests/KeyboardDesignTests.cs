@@ -93,7 +93,7 @@ public class KeyboardDesignTests
         File.Delete(file);
         using (var host = new Form { IsMdiContainer = true, Size = new Size(1000, 700) })
         {
-            // Hosted as 019's EditorManager hosts it: a document of the main window's DockPanel.
+            // Hosted as MXTool's EditorManager hosts it: a document of the main window's DockPanel.
             var dock = new DockPanel { Dock = DockStyle.Fill, DocumentStyle = DocumentStyle.DockingWindow, Theme = new DockPanelTheme.MinimalTheme() };
             host.Controls.Add(dock);
             host.Show();

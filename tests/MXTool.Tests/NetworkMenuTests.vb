@@ -213,7 +213,7 @@ Public Class NetworkMenuTests
         Assert.Equal({"127.0.0.1", "7.9.0.0"}, {Scale.ScaleAddress, Scale.NetworkVersion})
     End Sub
 
-    ''' <summary>The scheduler's IPC service (at 021's address and binding), keeping the tasks it is asked to start.</summary>
+    ''' <summary>The scheduler's IPC service (at DormeTo.MXScheduler's address and binding), keeping the tasks it is asked to start.</summary>
     <System.ServiceModel.ServiceBehavior(InstanceContextMode:=System.ServiceModel.InstanceContextMode.Single, UseSynchronizationContext:=False)>
     Private Class Scheduler
         Implements GalleNix.IMXSchedulerIPC

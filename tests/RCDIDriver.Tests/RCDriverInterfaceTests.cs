@@ -20,7 +20,7 @@ public class RCDriverInterfaceTests
     [Fact]
     public void Start_LaunchesTheViewerOfTheScaleTypeWithTheSessionsSettings()
     {
-        // Loaded and called the way 019's EditorManager does it.
+        // Loaded and called the way MXTool's EditorManager does it.
         Type type = Assembly.LoadFrom(Path.Combine(Folder, "RCDIDriver.dll")).GetType("RCDIDriver.RCDriverInterface");
         int port = new Random().Next(10000, 60000);
         using (var remoteControl = (IDisposable)Activator.CreateInstance(type))

@@ -42,7 +42,7 @@ namespace SqlServer.Tests
             return "Data Source=" + Server + (catalog == null ? "" : ";Initial Catalog=" + catalog) + ";persist security info=True;user id=MXBusiness;password=";
         }
 
-        /// <summary>Runs a script the way 009's ProcessCommandsFromFile does: split on GO, CREATE DATABASE batch replaced.</summary>
+        /// <summary>Runs a script the way Database's ProcessCommandsFromFile does: split on GO, CREATE DATABASE batch replaced.</summary>
         public void RunScript(string file, string catalog, string database)
         {
             using (var conn = new SqlConnection(ConnectionString(catalog)))

@@ -12,7 +12,7 @@ namespace TextEditor.Tests
 {
     public class TextEditorTests
     {
-        // The host's path (009 EditorManager.LaunchTextEditor): write TextEditor.txt, show FormMain modally, read the file back.
+        // The host's path (Database's EditorManager.LaunchTextEditor): write TextEditor.txt, show FormMain modally, read the file back.
         private static string Edit(string printer, string text, string allergenFile, Action<GardevanCustomRTFControl> edit)
         {
             string file = Path.Combine(Path.GetTempPath(), "TextEditor.txt");

@@ -49,7 +49,7 @@ Namespace My
             InitLanguage()
             GalleNix.Common.SetLoggingLevel(CType(MXSettings.App_LoggingLevel, GalleNix.Common.Log4NetLoggingLevelEnum))
             Driver_Adapter.Driver.Init()
-            ' Upgrades convert the project through this (013's project conversion job).
+            ' Upgrades convert the project through this (JobManager's project conversion job).
             JobManager.Common.Init(AddressOf Projects.ConvertProjectOnThead)
 
             SetFormSplashCaption("Checking licence")
