@@ -51,11 +51,14 @@ public class BufferedReader : java.io.Reader {
         }
     }
     /// <summary>
-    /// Java's readLine returns null at end of stream, but the result is always wrapped, so callers
-    /// do not see a C# null.
+    /// Java's readLine returns null at end of stream, and callers then get a C# null.
     /// </summary>
     public virtual java.lang.String readLine() {
-        var __return = new java.lang.String(readLine_mid0.CallObject(this));
+        var __obj = readLine_mid0.CallObject(this);
+        if (__obj == null) {
+            return null;
+        }
+        var __return = new java.lang.String(__obj);
         return __return;
     }
     public override void close() {
