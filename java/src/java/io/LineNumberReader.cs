@@ -78,11 +78,15 @@ namespace java.io {
 
 
         /// <summary>
-        /// The Java result is wrapped as it comes back; a Java null at end of stream is not checked
-        /// here.
+        /// The Java result is wrapped as it comes back; a Java null at end of stream is returned
+        /// as null.
         /// </summary>
         public override java.lang.String readLine() {
-            java.lang.String __ret = new java.lang.String(readLine_mid2.CallObject(this));
+            var __obj = readLine_mid2.CallObject(this);
+            if (__obj == null) {
+                return null;
+            }
+            java.lang.String __ret = new java.lang.String(__obj);
             return __ret;
         }
 
