@@ -370,10 +370,9 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         public java.lang.reflect.Constructor getConstructor(Class[] arg0)
         {
             JMethod mid = getConstructor_mid19;
-            // The Class[] is passed directly as the whole argument list, so each parameter type
-            // becomes a separate JNI argument rather than one Java array. Contrast getMethod,
-            // which places the array in a single slot.
-            java.lang.reflect.Constructor resultObject =  new java.lang.reflect.Constructor(mid.CallObject(this, (object[])arg0));
+            // The Class[] is placed in a single argument slot as one Java array, as in
+            // getMethod.
+            java.lang.reflect.Constructor resultObject =  new java.lang.reflect.Constructor(mid.CallObject(this, new object[] { arg0 }));
         
             return resultObject;
         }
@@ -411,9 +410,8 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         public java.lang.reflect.Constructor getDeclaredConstructor(Class[] arg0)
         {
             JMethod mid = getDeclaredConstructor_mid23;
-            // Same argument passing as getConstructor: the array elements themselves are used as
-            // the argument list.
-            java.lang.reflect.Constructor resultObject =  new java.lang.reflect.Constructor(mid.CallObject(this, (object[])arg0));
+            // Same argument passing as getConstructor: the array is passed as one argument.
+            java.lang.reflect.Constructor resultObject =  new java.lang.reflect.Constructor(mid.CallObject(this, new object[] { arg0 }));
         
             return resultObject;
         }
