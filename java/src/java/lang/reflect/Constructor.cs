@@ -155,10 +155,10 @@ namespace java.lang.reflect {
 			getExceptionTypes_mid8 = clazz.GetMethod("getExceptionTypes","()[Ljava/lang/Class;");
 			getGenericExceptionTypes_mid9 = clazz.GetMethod("getGenericExceptionTypes","()[Ljava/lang/reflect/Type;");
 			getGenericParameterTypes_mid10 = clazz.GetMethod("getGenericParameterTypes","()[Ljava/lang/reflect/Type;");
-			// "[[" is absent here: the descriptor is written as
-			// "[Ljava/lang/annotation/Annotation[];", and lookup succeeds only if this exact text
+			// The descriptor uses "[[" for the array of arrays:
+			// "[[Ljava/lang/annotation/Annotation;", and lookup succeeds only if this exact text
 			// matches the Java method.
-			getParameterAnnotations_mid11 = clazz.GetMethod("getParameterAnnotations","()[Ljava/lang/annotation/Annotation[];");
+			getParameterAnnotations_mid11 = clazz.GetMethod("getParameterAnnotations","()[[Ljava/lang/annotation/Annotation;");
 			isVarArgs_mid12 = clazz.GetMethod("isVarArgs","()Z");
 			equals_mid13 = clazz.GetMethod("equals","(Ljava/lang/Object;)Z");
 			toString_mid14 = clazz.GetMethod("toString","()Ljava/lang/String;");
