@@ -47,12 +47,15 @@ namespace java.net {
 		public abstract CacheRequest put(URI arg0, URLConnection arg1);
 
 		/// <summary>
-		/// The result is always wrapped as ResponseCacheJNIImpl, whatever the Java subclass of the
-		/// returned cache is.
+		/// A non-null result is always wrapped as ResponseCacheJNIImpl, whatever the Java subclass of the
+		/// returned cache is; null is returned when no default cache is set.
 		/// </summary>
 		public static ResponseCache getDefault()
 		{
-			var ret = new ResponseCacheJNIImpl(getDefault_mid2.CallObject(null));
+			var obj = getDefault_mid2.CallObject(null);
+			if (obj == null)
+				return null;
+			var ret = new ResponseCacheJNIImpl(obj);
 			return ret;
 		}
 
