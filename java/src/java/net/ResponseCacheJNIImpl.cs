@@ -28,9 +28,11 @@ namespace java.net {
 		
 		public override CacheResponse get(URI arg0, java.lang.String arg1, java.util.Map arg2)
 		{
-			// The result is always wrapped, even when Java returns no response, so callers cannot
-			// compare it with C# null.
-			var ret = new CacheResponseJNIImpl(get_mid0.CallObject(this, arg0, arg1, arg2));
+			// When Java returns no response, C# null is returned so callers can detect the miss.
+			var obj = get_mid0.CallObject(this, arg0, arg1, arg2);
+			if (obj == null)
+				return null;
+			var ret = new CacheResponseJNIImpl(obj);
 			return ret;
 		}
 
