@@ -158,12 +158,11 @@ namespace java.net {
 			return new java.lang.String(getRef_mid10.CallObject(this, new object[0]));
 		}
 		/// <summary>
-		/// The Class array itself becomes the argument list, so each element is passed as a
-		/// separate argument instead of one Java array; an empty array passes no arguments.
+		/// The Class array is passed as one argument, matching the single Java array parameter.
 		/// </summary>
 		public java.lang.Object getContent(java.lang.Class[] arg0)
 		{
-			object[] args = arg0;
+			object[] args = new object[] { arg0 };
 			return new java.lang.Object(getContent_mid11.CallObject(this, args));
 		}
 		public java.lang.Object getContent()
