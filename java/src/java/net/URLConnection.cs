@@ -180,9 +180,9 @@ namespace java.net
 
     public virtual java.lang.Object getContent(java.lang.Class[] arg0)
     {
-      // The .NET array is passed as one object[] cast, so its elements reach CallObject as the
+      // The .NET array is passed as a single object, so it reaches CallObject as the one
       // Java Class array argument.
-      java.lang.Object __result = new java.lang.Object(getContent_mid3.CallObject(this, (object[])arg0));
+      java.lang.Object __result = new java.lang.Object(getContent_mid3.CallObject(this, (object)arg0));
       return __result;
     }
 
