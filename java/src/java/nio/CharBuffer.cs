@@ -218,7 +218,7 @@ namespace java.nio
 		public sealed override java.lang.Object array()
 		{
 			JCharArray result = new JCharArray(array_mid37.CallObject(this));
-			return null;
+			return new java.lang.Object(result);
 		}
 
 		public sealed override int arrayOffset()
