@@ -190,7 +190,7 @@ namespace java.nio
 		{
 			JObject result = array_mid22.CallObject (this, new object[0]);
 			new JFloatArray (result);
-			return null;
+			return new java.lang.Object (result);
 		}
 		
 		/// <summary>
