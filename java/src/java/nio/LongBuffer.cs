@@ -151,13 +151,12 @@ namespace java.nio
 		}
 
 		/// <summary>
-		/// The Java long[] is wrapped but the method returns null, so callers get no array object
-		/// from it.
+		/// The Java long[] is returned to callers wrapped as a java.lang.Object proxy.
 		/// </summary>
 		public override sealed java.lang.Object array() {
 			var jobj = array_mid22.CallObject(this);
 			var result = new JLongArray(jobj);
-			return null;
+			return new java.lang.Object(jobj);
 		}
 
 		/// <summary>
