@@ -185,11 +185,12 @@ namespace java.nio.channels {
         private static readonly  Caffeine.Jni.JMethod tryLock_mid20;
         
         /// <summary>
-        /// Java's tryLock may return null when the lock is held elsewhere, but the result is
-        /// wrapped unconditionally.
+        /// Java's tryLock may return null when the lock is held elsewhere; null is then returned
+        /// instead of a wrapper.
         /// </summary>
         public  FileLock tryLock(){
-            return new FileLockJNIImpl(tryLock_mid20.CallObject((Caffeine.Jni.JObject)this));
+            var result = tryLock_mid20.CallObject((Caffeine.Jni.JObject)this);
+            return result == null ? null : new FileLockJNIImpl(result);
         }
         private static readonly  Caffeine.Jni.JMethod force_mid21;
         
