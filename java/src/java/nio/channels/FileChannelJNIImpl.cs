@@ -118,7 +118,8 @@ namespace java.nio.channels {
         private static readonly  Caffeine.Jni.JMethod map_mid18;
         
         public override  FileLock tryLock(long arg0,long arg1,bool arg2){
-            return new FileLockJNIImpl(tryLock_mid19.CallObject((Caffeine.Jni.JObject)this,arg0,arg1,arg2));
+            var result=tryLock_mid19.CallObject((Caffeine.Jni.JObject)this,arg0,arg1,arg2);
+            return result==null ? null : new FileLockJNIImpl(result);
         }
         private static readonly  Caffeine.Jni.JMethod tryLock_mid19;
         
