@@ -149,11 +149,13 @@ namespace java.nio.channels
         }
 
         /// <summary>
-        /// Whole-file tryLock; the returned reference is wrapped in FileLockJNIImpl.
+        /// Whole-file tryLock; null when the lock is held elsewhere, else wrapped in FileLockJNIImpl.
         /// </summary>
         public FileLock tryLock()
         {
-            var _ret = new FileLockJNIImpl(tryLock_mid12.CallObject(this));
+            var _obj = tryLock_mid12.CallObject(this);
+            if (_obj == null) return null;
+            var _ret = new FileLockJNIImpl(_obj);
             return _ret;
         }
     }
