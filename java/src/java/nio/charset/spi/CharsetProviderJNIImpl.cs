@@ -48,6 +48,10 @@ namespace java.nio.charset.spi
         public override java.nio.charset.Charset charsetForName(global::java.lang.String arg0)
         {
             var __return_val = charsetForName_mid0.CallObject(this, arg0);
+            if (__return_val == null)
+            {
+                return null;
+            }
             // The result is wrapped as CharsetJNIImpl because Charset is abstract on the .NET
             // side.
             java.nio.charset.Charset __result_ret = new java.nio.charset.CharsetJNIImpl(__return_val);
