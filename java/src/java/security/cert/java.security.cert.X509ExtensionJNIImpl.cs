@@ -70,9 +70,10 @@ namespace java.security.cert
 		// </java-name>
 		public byte[] getExtensionValue(global::java.lang.String arg0)
 		{
-			// Java returns null when no extension has this OID; the result is passed to JByteArray
-			// unchecked.
+			// Java returns null when no extension has this OID; a null result is returned as null.
 			var obj = getExtensionValue_mid0.CallObject((global::Caffeine.Jni.JObject)this, arg0);
+			if (obj == null)
+				return null;
 			// Elements copies the Java array into a managed byte array.
 			var arr = new global::Caffeine.Jni.JByteArray(obj);
 			return (byte[])arr.Elements;
