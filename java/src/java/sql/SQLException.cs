@@ -125,8 +125,9 @@ namespace java.sql
         public virtual SQLException getNextException()
         {
             JObject _ret = getNextException_mid3.CallObject(this);
-            // The returned reference is wrapped even when Java returns null for the end of the
-            // chain, so callers cannot test the result against null to find the end.
+            // Null marks the end of the chain, so callers can test the result against null to
+            // find the end.
+            if (_ret == null) return null;
             return new SQLException(_ret);
         }
 
