@@ -111,7 +111,7 @@ namespace java.text{
 		}
 
 		public Object clone() {
-			return new Object(clone_mid9.CallObject(this, new object[]{}));
+			return new AttributedCharacterIteratorJNIImpl(clone_mid9.CallObject(this, new object[]{}));
 		}
 
 		/// <summary>
