@@ -34,18 +34,18 @@ namespace java.text
             getWeekdays_mid9 = clazz.GetMethod("getWeekdays", "()[Ljava/lang/String;");
             setEras_mid10 = clazz.GetMethod("setEras", "([Ljava/lang/String;)V");
             getLocalPatternChars_mid11 = clazz.GetMethod("getLocalPatternChars", "()Ljava/lang/String;");
-            // The descriptor "[Ljava/lang/String[];" must match the Java signature exactly; a
+            // The descriptor "[[Ljava/lang/String;" must match the Java signature exactly; a
             // descriptor that differs by one character makes the lookup fail when the static
             // constructor runs, and every later use of the type then throws
             // TypeInitializationException.
-            getZoneStrings_mid12 = clazz.GetMethod("getZoneStrings", "()[Ljava/lang/String[];");
+            getZoneStrings_mid12 = clazz.GetMethod("getZoneStrings", "()[[Ljava/lang/String;");
             setAmPmStrings_mid13 = clazz.GetMethod("setAmPmStrings", "([Ljava/lang/String;)V");
             setLocalPatternChars_mid14 = clazz.GetMethod("setLocalPatternChars", "(Ljava/lang/String;)V");
             setMonths_mid15 = clazz.GetMethod("setMonths", "([Ljava/lang/String;)V");
             setShortMonths_mid16 = clazz.GetMethod("setShortMonths", "([Ljava/lang/String;)V");
             setShortWeekdays_mid17 = clazz.GetMethod("setShortWeekdays", "([Ljava/lang/String;)V");
             setWeekdays_mid18 = clazz.GetMethod("setWeekdays", "([Ljava/lang/String;)V");
-            setZoneStrings_mid19 = clazz.GetMethod("setZoneStrings", "([Ljava/lang/String[];)V");
+            setZoneStrings_mid19 = clazz.GetMethod("setZoneStrings", "([[Ljava/lang/String;)V");
             equals_mid20 = clazz.GetMethod("equals", "(Ljava/lang/Object;)Z");
             hashCode_mid21 = clazz.GetMethod("hashCode", "()I");
         }
