@@ -286,10 +286,9 @@ namespace java.util
 
 		public java.lang.Object[] toArray(java.lang.Object[] arg0)
 		{
-			// The caller's array is passed in as the whole argument list, not as one argument
-			// inside a new array. Each of its elements therefore becomes its own argument to the
-			// native call.
-			return (java.lang.Object[])((new JObjectArray((JObject)(toArray_mid32.CallObject(this, (object[])arg0))))).Elements;
+			// The caller's array is passed in as one argument inside a new array, so the native
+			// call receives it as a single array argument.
+			return (java.lang.Object[])((new JObjectArray((JObject)(toArray_mid32.CallObject(this, new object[]{arg0}))))).Elements;
 		}
 
 		private static readonly JMethod addAll_mid33 = clazz.GetMethod("addAll", "(Ljava/util/Collection;)Z");
