@@ -231,16 +231,16 @@ namespace java.util
             return (java.lang.Object[])_arr.Elements;
         }
         /// <summary>
-        /// The supplied array is passed as the whole varargs parameter of CallObject, not wrapped
-        /// in an args array as the other methods do. Its length and element type therefore reach
-        /// Java as the toArray argument.
+        /// The supplied array is wrapped in an args array, as the other methods do, so it reaches
+        /// Java as the single toArray argument.
         /// </summary>
         public java.lang.Object[] toArray(java.lang.Object[] arg0)
         {
             var _method = toArray_mid15;
             var _self = this;
             JObject _result_obj;
-            _result_obj = _method.CallObject(_self, arg0);
+            var _args = new object[] { arg0 };
+            _result_obj = _method.CallObject(_self, _args);
             JObjectArray _arr = new JObjectArray(_result_obj);
             return (java.lang.Object[])_arr.Elements;
         }
