@@ -24,5 +24,26 @@ namespace Jni.Tests
             Assert.Contains("IndexOutOfBoundsException", ex.Message);
             Assert.NotNull(ex.JThrowable);
         }
+
+        [Fact]
+        public void JavaNullEndsReadLoopsAndChainWalks()
+        {
+            // Two lines and end of stream: each reader's loop stops on the C# null that readLine returns.
+            var lines = 0;
+            var reader = new java.io.BufferedReader(new java.io.InputStreamReader(new java.io.ByteArrayInputStream(new byte[] { 65, 10, 66, 10 })));
+            while (reader.readLine() != null) lines++;
+            var numbered = new java.io.LineNumberReader(new java.io.InputStreamReader(new java.io.ByteArrayInputStream(new byte[] { 65, 10, 66, 10 })));
+            while (numbered.readLine() != null) lines++;
+            Assert.Equal(4, lines);
+
+            var first = new java.sql.SQLException((java.lang.String)"first", (java.lang.String)"08001");
+            first.setNextException(new java.sql.SQLException((java.lang.String)"second", (java.lang.String)"08001"));
+            var chain = 0;
+            for (var e = first; e != null; e = e.getNextException()) chain++;
+            Assert.Equal(2, chain);
+
+            // No response cache is installed by default.
+            Assert.Null(java.net.ResponseCache.getDefault());
+        }
     }
 }
