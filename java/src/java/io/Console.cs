@@ -59,13 +59,15 @@ namespace java.io
 
 		public java.lang.String readLine()
 		{
-			java.lang.String ret = new java.lang.String(readLine_mid2.CallObject(this));
+			var obj = readLine_mid2.CallObject(this);
+			java.lang.String ret = obj == null ? null : new java.lang.String(obj);
 			return ret;
 		}
 
 		public java.lang.String readLine(java.lang.String arg0, java.lang.Object[] arg1)
 		{
-			java.lang.String ret = new java.lang.String(readLine_mid3.CallObject(this, arg0, arg1));
+			var obj = readLine_mid3.CallObject(this, arg0, arg1);
+			java.lang.String ret = obj == null ? null : new java.lang.String(obj);
 			return ret;
 		}
 
