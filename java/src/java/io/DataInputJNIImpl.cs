@@ -53,8 +53,9 @@ namespace java.io {
 
 
         public java.lang.String readLine() {
-            // The result is wrapped without a null check.
-            java.lang.String __ret = new java.lang.String(readLine_mid0.CallObject(this));
+            // A Java null (end of stream) is returned as null.
+            var __obj = readLine_mid0.CallObject(this);
+            java.lang.String __ret = __obj == null ? null : new java.lang.String(__obj);
             return __ret;
         }
 
