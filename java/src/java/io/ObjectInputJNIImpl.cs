@@ -123,9 +123,9 @@ namespace java.io
 
         public java.lang.String readLine()
         {
-            // The result is wrapped unconditionally, so a null from Java reaches the caller inside
-            // a String wrapper rather than as a null reference.
-            java.lang.String result = new java.lang.String(readLine_mid7.CallObject(this, new object[0]));
+            // A null from Java (end of stream) reaches the caller as a null reference.
+            var obj = readLine_mid7.CallObject(this, new object[0]);
+            java.lang.String result = obj == null ? null : new java.lang.String(obj);
 
             return result;
         }
@@ -156,7 +156,7 @@ namespace java.io
 
         public java.lang.String readUTF()
         {
-            // Wrapped the same way as readLine, so a null result also comes back inside a wrapper.
+            // The result is wrapped as it comes back.
             java.lang.String result = new java.lang.String(readUTF_mid12.CallObject(this, new object[0]));
 
             return result;
