@@ -112,7 +112,8 @@ namespace java.io
 
 		public virtual java.lang.String readLine()
 		{
-			return new java.lang.String(readLine_mid2.CallObject(this));
+			var obj = readLine_mid2.CallObject(this);
+			return obj == null ? null : new java.lang.String(obj);
 		}
 
 		public virtual int readInt()
