@@ -66,7 +66,8 @@ namespace java.io {
       public new static JClass JClass {get {return clazz;}}
 
       public java.lang.String readLine() {
-         java.lang.String retValue = new java.lang.String(readLine_mid0.CallObject(this));
+         JObject obj = readLine_mid0.CallObject(this);
+         java.lang.String retValue = obj == null ? null : new java.lang.String(obj);
          return retValue;
       }
 
