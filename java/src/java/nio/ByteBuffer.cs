@@ -291,13 +291,13 @@ namespace java.nio {
 		}
 		/// <summary>
 		/// Sealed so subclasses cannot replace the array-backed members. The Java byte array is
-		/// fetched and wrapped, but the method returns null.
+		/// returned wrapped as a java.lang.Object.
 		/// </summary>
 		public sealed override java.lang.Object array()
 		{
 			Caffeine.Jni.JObject result = array_mid54.CallObject(this, new object[0]);
 			new Caffeine.Jni.JByteArray(result);
-			return null;
+			return new java.lang.Object(result);
 		}
 		/// <summary>
 		/// Offset of this buffer's first element within its backing array; only meaningful when
