@@ -256,7 +256,7 @@ namespace java.nio {
 		{
 			global::Caffeine.Jni.JObject o = array_mid22.CallObject (this);
 			new global::Caffeine.Jni.JShortArray (o);
-			return null;
+			return new global::java.lang.Object (o);
 		}
 		
 		/// <java-name>
