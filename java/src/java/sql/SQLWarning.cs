@@ -124,8 +124,9 @@ namespace java.sql {
         
         public virtual SQLWarning getNextWarning() {
             // Every call builds a new C# wrapper. Two calls therefore give distinct C# objects for
-            // the same Java warning.
-            return new SQLWarning(getNextWarning_mid1.CallObject(this));
+            // the same Java warning. Null marks the end of the chain.
+            JObject _ret = getNextWarning_mid1.CallObject(this);
+            return _ret == null ? null : new SQLWarning(_ret);
         }
     }
 }
