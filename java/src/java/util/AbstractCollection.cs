@@ -117,7 +117,7 @@ namespace java.util
         {
             // The Java array comes back as a raw reference and is wrapped before its elements are
             // read.
-            JObject _ret = toArray_mid6.CallObject(this, arg0);
+            JObject _ret = toArray_mid6.CallObject(this, new object[] { arg0 });
             // The double cast through object converts the element array to the wrapper array type.
             return (java.lang.Object[]) (object) new JObjectArray(_ret).Elements;
         }
