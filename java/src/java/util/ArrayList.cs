@@ -187,7 +187,7 @@ namespace java.util
         public override java.lang.Object[] toArray(java.lang.Object[] arg0) {
             // arg0 is passed to Java as a typed array, and the Java result is read back through
             // Elements in the same way as the overload above.
-            JObjectArray ret = new JObjectArray(toArray_mid16.CallObject(this, arg0));
+            JObjectArray ret = new JObjectArray(toArray_mid16.CallObject(this, new object[] { arg0 }));
             return (java.lang.Object[])ret.Elements;
         }
 
