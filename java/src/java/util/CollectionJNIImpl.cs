@@ -137,9 +137,9 @@ namespace java.util {
         }
         
         public java.lang.Object[] toArray(java.lang.Object[] arg0) {
-            // The argument array is passed as an object array, and the returned array may be a
+            // The argument array is passed as one argument, and the returned array may be a
             // different Java array from the one passed in.
-            JObjectArray arr = new JObjectArray(toArray_mid9.CallObject(this, ((object[])(arg0))));
+            JObjectArray arr = new JObjectArray(toArray_mid9.CallObject(this, new object[] { arg0 }));
             return ((java.lang.Object[])(arr.Elements));
         }
         
