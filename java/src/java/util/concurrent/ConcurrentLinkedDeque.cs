@@ -153,7 +153,7 @@ namespace java.util.concurrent {
 		public override java.lang.Object[] toArray(java.lang.Object[] arg0) {
 			// The array argument is handed to Java, which decides whether to fill it or allocate a
 			// new one; the result is always copied from the returned reference.
-			return (java.lang.Object[]) (object) new JObjectArray(toArray_mid29.CallObject(this, arg0)).Elements;
+			return (java.lang.Object[]) (object) new JObjectArray(toArray_mid29.CallObject(this, new object[] { arg0 })).Elements;
 		}
 		public override bool addAll(Collection arg0) {
 			return addAll_mid30.CallBoolean(this, arg0);
