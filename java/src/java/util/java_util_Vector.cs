@@ -344,7 +344,7 @@ namespace java.util
     {
       // Java may fill the array passed in or allocate a new one; either way the result is read
       // back from the returned reference, not from arg0.
-      return ((java.lang.Object[])(new JObjectArray(toArray_mid34.CallObject(this, arg0)).Elements));
+      return ((java.lang.Object[])(new JObjectArray(toArray_mid34.CallObject(this, new object[] { arg0 })).Elements));
     }
 
     public override bool addAll(int arg0, Collection arg1)
@@ -582,7 +582,7 @@ namespace java.util
 
     public java.lang.Object[] toArray(java.lang.Object[] arg0)
     {
-      return ((java.lang.Object[])(new JObjectArray(toArray_mid9.CallObject(this, arg0)).Elements));
+      return ((java.lang.Object[])(new JObjectArray(toArray_mid9.CallObject(this, new object[] { arg0 })).Elements));
     }
 
     public bool addAll(Collection arg0)
