@@ -129,9 +129,9 @@ namespace java.util {
 
 		public Object[] toArray (Object[] arg0)
 		{
-            // The array is passed as object[] so it goes to JNI as one argument; Java may fill it
+            // The array is passed as a single object so it goes to JNI as one argument; Java may fill it
             // or return a new array, and the returned reference is the one read back.
-            var objs = toArray_mid14.CallObject(this, (object[])arg0);
+            var objs = toArray_mid14.CallObject(this, (object)arg0);
 			var arr = new JObjectArray (objs);
 			return (java.lang.Object[])(object)arr.Elements;
 		}
