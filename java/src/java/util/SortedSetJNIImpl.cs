@@ -87,7 +87,12 @@ namespace java.util
         public global::java.util.Comparator comparator()
         {
             // Wrapped as ComparatorJNIImpl, because Comparator is an interface.
-            var __ret = new java.util.ComparatorJNIImpl(comparator_mid2.CallObject(this));
+            var __obj = comparator_mid2.CallObject(this);
+            if (__obj == null)
+            {
+                return null;
+            }
+            var __ret = new java.util.ComparatorJNIImpl(__obj);
             return __ret;
         }
 
