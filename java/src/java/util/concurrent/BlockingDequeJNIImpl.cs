@@ -529,9 +529,9 @@ namespace java.util.concurrent
 
         public java.lang.Object[] toArray(java.lang.Object[] arg0)
         {
-            // arg0 is passed directly rather than through an args array, so the bridge's params
-            // handling builds the argument list.
-            global::Caffeine.Jni.JObject obj_ret = toArray_mid37.CallObject(this, arg0);
+            // arg0 is placed in an args array so the bridge passes the whole array as one
+            // argument.
+            global::Caffeine.Jni.JObject obj_ret = toArray_mid37.CallObject(this, new object[] { arg0 });
             global::Caffeine.Jni.JObjectArray jArr_ret = new global::Caffeine.Jni.JObjectArray(obj_ret);
             return (java.lang.Object[])jArr_ret.Elements;
         }
