@@ -244,7 +244,7 @@ namespace java.util.concurrent
         public java.lang.Object[] toArray(java.lang.Object[] arg0)
         {
             // The return value is converted the same way as in the parameterless toArray.
-            Caffeine.Jni.JObject wrapper = toArray_mid21.CallObject(this, (object[]) arg0);
+            Caffeine.Jni.JObject wrapper = toArray_mid21.CallObject(this, (object) arg0);
             Caffeine.Jni.JObjectArray retarr = new Caffeine.Jni.JObjectArray(wrapper);
             return (java.lang.Object[])(System.Object)retarr.Elements;
         }
