@@ -101,10 +101,10 @@ namespace java.util.concurrent
         public CopyOnWriteArrayList(Collection arg0) : base(ctor0, new object[]{arg0}) { }
         public CopyOnWriteArrayList() : base(ctor1) { }
         /// <summary>
-        /// The array is passed directly as the params array, so its elements, not the array itself,
-        /// become the constructor arguments.
+        /// The array is wrapped in an outer array explicitly so the array itself, not its elements,
+        /// becomes the single constructor argument.
         /// </summary>
-        public CopyOnWriteArrayList(java.lang.Object[] arg0) : base(ctor2, arg0) { }
+        public CopyOnWriteArrayList(java.lang.Object[] arg0) : base(ctor2, new object[]{arg0}) { }
 
         protected CopyOnWriteArrayList(JConstructor ctr, params object[] args) : base(ctr, args) { }
         
