@@ -123,10 +123,9 @@ namespace java.util.concurrent
     }
     public override java.lang.Object[] toArray(java.lang.Object[] arg0)
     {
-      // The array argument goes through directly instead of in a wrapper object[], unlike the
-      // other calls; this line must be changed with care, because the params expansion depends on
-      // it.
-      var _temp_object = toArray_mid8.CallObject(this, arg0);
+      // The array argument is wrapped in an object[] like the other calls, so it reaches Java as
+      // one argument instead of being expanded as the params list.
+      var _temp_object = toArray_mid8.CallObject(this, new object[] { arg0 });
       var _temp_array = new JObjectArray(_temp_object);
       return (java.lang.Object[])(object)((JArray)_temp_array).Elements;
     }
