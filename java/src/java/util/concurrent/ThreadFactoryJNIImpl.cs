@@ -14,9 +14,12 @@ namespace java.util.concurrent {
   public static JClass JClass { get { return clazz; } }
  
   public java.lang.Thread newThread(java.lang.Runnable arg0) {
-   // The Java result is wrapped directly, so a null thread from the factory becomes a wrapper
-   // around a null reference.
-   return new java.lang.Thread(newThread_mid0.CallObject(this, arg0));
+   // The Java result is wrapped directly; a null thread from the factory is returned as null.
+   var result = newThread_mid0.CallObject(this, arg0);
+   if (result == null) {
+    return null;
+   }
+   return new java.lang.Thread(result);
   }
  }
 }
