@@ -236,9 +236,8 @@ namespace java.util.concurrent
 
 		public java.lang.Object[] toArray(java.lang.Object[] arg0)
 		{
-			// The caller's array is cast to object[] and passed in as the argument list itself, so
-			// each element becomes a separate native argument.
-			return (java.lang.Object[])((new JObjectArray((JObject)(toArray_mid26.CallObject(this, (object[])arg0))))).Elements;
+			// The caller's array is passed as the single array argument that the signature expects.
+			return (java.lang.Object[])((new JObjectArray((JObject)(toArray_mid26.CallObject(this, new object[]{arg0}))))).Elements;
 		}
 
 		private static readonly JMethod addAll_mid27 = clazz.GetMethod("addAll", "(Ljava/util/Collection;)Z");
