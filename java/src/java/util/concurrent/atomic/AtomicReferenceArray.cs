@@ -62,9 +62,9 @@ namespace java.util.concurrent.atomic {
         public AtomicReferenceArray(int arg0) : base(ctor0, (object)arg0) {}
         /// <summary>
         /// Copies the elements into a new Java array through the ([Ljava/lang/Object;)V
-        /// constructor. The cast to object[] passes the array as the params list itself.
+        /// constructor. The cast to object passes the array as one argument instead of spreading it as params.
         /// </summary>
-        public AtomicReferenceArray(global::java.lang.Object[] arg0) : base(ctor1, (object[])arg0) {}
+        public AtomicReferenceArray(global::java.lang.Object[] arg0) : base(ctor1, (object)arg0) {}
         
         private static readonly JConstructor ctor0;
         
