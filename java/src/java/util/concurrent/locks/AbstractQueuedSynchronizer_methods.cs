@@ -137,8 +137,13 @@ namespace java.util.concurrent.locks
 
         /**<summary>Calls AbstractQueuedSynchronizer.getFirstQueuedThread.</summary>*/
         public java.lang.Thread getFirstQueuedThread() {
-            // Wraps the Java reference directly, so a Java null is not mapped to a C# null here.
-            java.lang.Thread __ret = new java.lang.Thread(getFirstQueuedThread_mid14.CallObject(this, new object[] {  }));
+            // A Java null is mapped to a C# null; any other reference is wrapped directly.
+            var __obj = getFirstQueuedThread_mid14.CallObject(this, new object[] {  });
+            if (__obj == null)
+            {
+                return null;
+            }
+            java.lang.Thread __ret = new java.lang.Thread(__obj);
             return __ret;
         }
 
