@@ -144,9 +144,9 @@ namespace java.util.logging
         }
         public virtual void setParameters(global::java.lang.Object[] arg0)
         {
-            // The array is passed as a single object[] argument so it maps to the one Object[]
+            // The array is passed as a single argument so it maps to the one Object[]
             // parameter in the descriptor.
-            setParameters_mid7.CallVoid(this, (object[])arg0);
+            setParameters_mid7.CallVoid(this, (object)arg0);
         }
         public virtual void setResourceBundle(global::java.util.ResourceBundle arg0)
         {
