@@ -49,7 +49,8 @@ namespace java.util.regex
 		
 		public global::java.lang.String group (int @arg0)
 		{
-			return new global::java.lang.String (group_mid1.CallObject (this, new object[] { @arg0 }));
+			var result = group_mid1.CallObject (this, new object[] { @arg0 });
+			return result == null ? null : new global::java.lang.String (result);
 		}
 		
 		public int start (int @arg0)
