@@ -35,10 +35,10 @@ namespace javax.lang.model.element
         public int hashCode() => hashCode_mid1.CallInt(this);
         public java.util.Set getModifiers() => new java.util.SetJNIImpl(getModifiers_mid2.CallObject(this));
         /// <summary>
-        /// Whatever object comes back is wrapped in an Annotation wrapper, and the result is never
-        /// checked for null here.
+        /// Whatever non-null object comes back is wrapped in an Annotation wrapper; a null result
+        /// gives null.
         /// </summary>
-        public java.lang.annotation.Annotation getAnnotation(java.lang.Class arg0) => new java.lang.annotation.AnnotationJNIImpl(getAnnotation_mid3.CallObject(this, arg0));
+        public java.lang.annotation.Annotation getAnnotation(java.lang.Class arg0) => getAnnotation_mid3.CallObject(this, arg0) is JObject o ? new java.lang.annotation.AnnotationJNIImpl(o) : null;
         public Name getSimpleName() => new NameJNIImpl(getSimpleName_mid4.CallObject(this));
         public javax.lang.model.type.TypeMirror asType() => new javax.lang.model.type.TypeMirrorJNIImpl(asType_mid5.CallObject(this));
         /// <summary>
@@ -53,6 +53,6 @@ namespace javax.lang.model.element
         /// Each call builds a new wrapper, so two calls give two distinct .NET objects even when
         /// they refer to the same Java element.
         /// </summary>
-        public Element getEnclosingElement() => new ElementJNIImpl(getEnclosingElement_mid10.CallObject(this));
+        public Element getEnclosingElement() => getEnclosingElement_mid10.CallObject(this) is JObject o ? new ElementJNIImpl(o) : null;
     }
 }
