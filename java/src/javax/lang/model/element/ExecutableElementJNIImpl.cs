@@ -172,7 +172,10 @@ namespace javax.lang.model.element
         {
             // The returned annotation is wrapped as a plain AnnotationJNIImpl, not as the concrete
             // annotation type named by the Class argument.
-            var __ret = new java.lang.annotation.AnnotationJNIImpl(getAnnotation_mid10.CallObject(this, arg0));
+            var __obj = getAnnotation_mid10.CallObject(this, arg0);
+            if (__obj == null)
+                return null;
+            var __ret = new java.lang.annotation.AnnotationJNIImpl(__obj);
             return __ret;
         }
         
