@@ -7,7 +7,7 @@ namespace javax.lang.model.element
     /// Wrapper for the Java exception; the static constructor resolves the class and its
     /// constructor and getters once, and every call goes through those handles.
     /// </summary>
-    public class UnknownAnnotationValueException : javax.lang.model.element.UnknownEntityException
+    public class UnknownAnnotationValueException : javax.lang.model.UnknownEntityException
     {
         static readonly JClass clazz;
         static readonly JConstructor ctor0;
