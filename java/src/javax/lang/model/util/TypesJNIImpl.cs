@@ -98,7 +98,8 @@ namespace javax.lang.model.util {
 
         public javax.lang.model.element.Element asElement(javax.lang.model.type.TypeMirror arg0)
         {
-            javax.lang.model.element.Element __ret = new javax.lang.model.element.ElementJNIImpl(asElement_mid5.CallObject(this, arg0));
+            JObject __obj = asElement_mid5.CallObject(this, arg0);
+            javax.lang.model.element.Element __ret = __obj == null ? null : new javax.lang.model.element.ElementJNIImpl(__obj);
             return __ret;
         }
 
