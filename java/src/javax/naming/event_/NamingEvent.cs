@@ -221,9 +221,10 @@ namespace javax.naming.event_ {
      /// If it is due to a modication of a binding, this method returns non-null.
      /// </summary>
       public virtual javax.naming.Binding getNewBinding() {
-          // Always returns a Binding wrapper, even for a removal event where the Java side returns
-          // null; callers cannot test the result for null to detect a removal.
-          return new javax.naming.Binding(getNewBinding_mid4.CallObject(this));
+          // Returns null for a removal event where the Java side returns null, so callers can
+          // test the result for null to detect a removal.
+          var peer = getNewBinding_mid4.CallObject(this);
+          return peer == null ? null : new javax.naming.Binding(peer);
       }
       
     /// <summary>Returns the binding of the object before the change.
@@ -235,8 +236,9 @@ namespace javax.naming.event_ {
      ///            i.e. the method returns the old binding.
      /// </summary>
       public virtual javax.naming.Binding getOldBinding() {
-          // Same as the new binding: an added-object event still yields a wrapper, not null.
-          return new javax.naming.Binding(getOldBinding_mid5.CallObject(this));
+          // Same as the new binding: an added-object event yields null, not a wrapper.
+          var peer = getOldBinding_mid5.CallObject(this);
+          return peer == null ? null : new javax.naming.Binding(peer);
       }
     }
 }
