@@ -30,7 +30,7 @@ namespace javax.security.auth
         static PrivateCredentialPermission() {
             clazz = Caffeine.Jni.JClass.ForName("javax/security/auth/PrivateCredentialPermission");
             ctor0 = clazz.GetConstructor("(Ljava/lang/String;Ljava/lang/String;)V");
-            getPrincipals_mid0 = clazz.GetMethod("getPrincipals", "()[Ljava/lang/String[];");
+            getPrincipals_mid0 = clazz.GetMethod("getPrincipals", "()[[Ljava/lang/String;");
             getCredentialClass_mid1 = clazz.GetMethod("getCredentialClass", "()Ljava/lang/String;");
             equals_mid2 = clazz.GetMethod("equals", "(Ljava/lang/Object;)Z");
             hashCode_mid3 = clazz.GetMethod("hashCode", "()I");
@@ -69,13 +69,13 @@ namespace javax.security.auth
         }
         
         /// <summary>
-        /// The result comes back as a Java object array. The cast goes through object, so its type
-        /// is checked only at run time, and a mismatch throws InvalidCastException.
+        /// The result comes back as a Java array of String arrays; each inner array is read as a
+        /// String array of its own.
         /// </summary>
         public unsafe global::java.lang.String[][] getPrincipals() {
             global::Caffeine.Jni.JObject a_Ret = getPrincipals_mid0.CallObject(this, new object[0]);
             global::Caffeine.Jni.JObjectArray a_Conv = new global::Caffeine.Jni.JObjectArray(a_Ret);
-            return ((global::java.lang.String[][])((object)(a_Conv.Elements)));
+            return System.Array.ConvertAll(a_Conv.Elements, a => (global::java.lang.String[])new global::Caffeine.Jni.JObjectArray(a).Elements);
         }
         
         public unsafe global::java.lang.String getCredentialClass() {
