@@ -262,10 +262,17 @@ namespace javax.security.auth.login {
 			JObjectArray tmp1;
 			// The application name is passed as it is. The result is a Java array of entries.
 			tmp0 = ConfigurationJNIImpl.getAppConfigurationEntry_mid7.CallObject(this, arg0);
+			if (tmp0 == null) {
+				return null;
+			}
 			tmp1 = new JObjectArray(tmp0);
-			// Cast to the AppConfigurationEntry array type. The elements must already be of that
-			// type for the cast to succeed.
-			return (javax.security.auth.login.AppConfigurationEntry[]) tmp1.Elements;
+			// Each raw element is wrapped in a new AppConfigurationEntry wrapper.
+			object[] elements = tmp1.Elements;
+			javax.security.auth.login.AppConfigurationEntry[] result = new javax.security.auth.login.AppConfigurationEntry[elements.Length];
+			for (int i = 0; i < elements.Length; i++) {
+				result[i] = elements[i] == null ? null : new javax.security.auth.login.AppConfigurationEntry((JObject) elements[i]);
+			}
+			return result;
 		}
     }
 }
