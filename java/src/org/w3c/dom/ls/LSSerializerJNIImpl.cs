@@ -36,9 +36,10 @@ public bool write(org.w3c.dom.Node arg0,LSOutput arg1){
 return write_mid0.CallBoolean(this,arg0,arg1);
 }
 public LSSerializerFilter getFilter(){
-// The returned filter is always wrapped in a new LSSerializerFilterJNIImpl, even when Java returns
-// no filter.
-return new LSSerializerFilterJNIImpl(getFilter_mid1.CallObject(this));
+// The returned filter is wrapped in a new LSSerializerFilterJNIImpl; null is returned when Java
+// returns no filter.
+Caffeine.Jni.JObject filter=getFilter_mid1.CallObject(this);
+return filter==null?null:new LSSerializerFilterJNIImpl(filter);
 }
 public void setFilter(LSSerializerFilter arg0){
 setFilter_mid2.CallVoid(this,arg0);
