@@ -26,7 +26,7 @@ namespace Jni.Tests
         }
 
         [Fact]
-        public void JavaNullEndsReadLoopsAndChainWalks()
+        public void AJavaNullComesBackAsNull()
         {
             // Two lines and end of stream: each reader's loop stops on the C# null that readLine returns.
             var lines = 0;
@@ -44,6 +44,23 @@ namespace Jni.Tests
 
             // No response cache is installed by default.
             Assert.Null(java.net.ResponseCache.getDefault());
+
+            // A set in natural ordering has no comparator.
+            Assert.Null(new java.util.SortedSetJNIImpl(new java.util.TreeSet()).comparator());
+
+            // A group that took no part in the match has no text.
+            var scanner = new java.util.Scanner((java.lang.String)"b");
+            scanner.findInLine((java.lang.String)"(a)|b");
+            Assert.Null(scanner.match().group(1));
+        }
+
+        [Fact]
+        public void APrivateCredentialPermissionListsItsPrincipals()
+        {
+            var permission = new javax.security.auth.PrivateCredentialPermission((java.lang.String)"com.example.Key com.example.User \"alice\"", (java.lang.String)"read");
+            var principals = permission.getPrincipals();
+            Assert.Equal("com.example.User", (string)principals[0][0]);
+            Assert.Equal("alice", (string)principals[0][1]);
         }
     }
 }
