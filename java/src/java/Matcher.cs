@@ -123,14 +123,15 @@ namespace java
                     java.lang.String _ret;
                     object[] _args = new object[1];
                     _args[0] = arg0;
-                    _ret = new java.lang.String(_method.CallObject(_this, _args));
+                    JObject _obj = _method.CallObject(_this, _args);
+                    _ret = _obj == null ? null : new java.lang.String(_obj);
                     return _ret;
                 }
                 
                 /// <summary>
                 /// Group 0 is the whole match, and valid indexes run from 0 to groupCount(). A
-                /// group that took no part in the match yields a Java null, which is still wrapped
-                /// in a String here.
+                /// group that took no part in the match yields a Java null, which comes back as
+                /// null.
                 /// </summary>
                 public java.lang.String group(int arg0)
                 {
@@ -139,7 +140,8 @@ namespace java
                     java.lang.String _ret;
                     object[] _args = new object[1];
                     _args[0] = arg0;
-                    _ret = new java.lang.String(_method.CallObject(_this, _args));
+                    JObject _obj = _method.CallObject(_this, _args);
+                    _ret = _obj == null ? null : new java.lang.String(_obj);
                     return _ret;
                 }
                 
