@@ -157,11 +157,12 @@ namespace java.util {
       }
 
       /// <summary>
-      /// Java returns null under natural ordering, but the result is still wrapped as
-      /// ComparatorJNIImpl.
+      /// Java returns null under natural ordering, and so does this; any other result is
+      /// wrapped as ComparatorJNIImpl.
       /// </summary>
       public virtual Comparator comparator() {
-        return new java.util.ComparatorJNIImpl(comparator_mid7.CallObject(this));
+        var result = comparator_mid7.CallObject(this);
+        return result == null ? null : new java.util.ComparatorJNIImpl(result);
       }
 
       /// <summary>
