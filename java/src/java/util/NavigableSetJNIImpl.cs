@@ -200,9 +200,9 @@ namespace java.util {
     }
     //-------- comparator --------
     public Comparator comparator() {
-      // A set using natural ordering returns null from Java, which still comes back wrapped.
-      return new ComparatorJNIImpl(
-        comparator_mid17.CallObject(this));
+      // A set using natural ordering returns null from Java, which comes back as null.
+      var result = comparator_mid17.CallObject(this);
+      return result == null ? null : new ComparatorJNIImpl(result);
     }
     //-------- add --------
     public bool add(java.lang.Object arg0) {
