@@ -190,12 +190,13 @@ namespace java.util.concurrent.locks
         }
 
         /// <summary>
-        /// The Java result may be null when nothing is queued; it is wrapped in a Thread wrapper
-        /// all the same.
+        /// The Java result may be null when nothing is queued, and then so is this one; any
+        /// other result is wrapped in a Thread wrapper.
         /// </summary>
         public java.lang.Thread getFirstQueuedThread()
         {
-            var tmp0 = new java.lang.Thread(getFirstQueuedThread_mid14.CallObject(this));
+            var ref0 = getFirstQueuedThread_mid14.CallObject(this);
+            var tmp0 = ref0 == null ? null : new java.lang.Thread(ref0);
             return tmp0;
         }
 
