@@ -110,8 +110,9 @@ namespace javax.lang.model.element
         public new java.lang.annotation.Annotation getAnnotation(java.lang.Class arg0)
         {
             // The Java class argument selects the annotation; the result is typed only as
-            // Annotation and callers must narrow it themselves.
-            java.lang.annotation.AnnotationJNIImpl cs_retVar = (java.lang.annotation.AnnotationJNIImpl)new java.lang.annotation.AnnotationJNIImpl(getAnnotation_mid4.CallObject(this, arg0));
+            // Annotation and callers must narrow it themselves; an absent annotation gives null.
+            JObject cs_ref = getAnnotation_mid4.CallObject(this, arg0);
+            java.lang.annotation.AnnotationJNIImpl cs_retVar = cs_ref == null ? null : new java.lang.annotation.AnnotationJNIImpl(cs_ref);
             return cs_retVar;
         }
 
@@ -164,8 +165,9 @@ namespace javax.lang.model.element
         //@Override
         public new Element getEnclosingElement()
         {
-            // Top-level elements may yield a null Java reference, which still comes back wrapped.
-            ElementJNIImpl cs_retVar = (ElementJNIImpl)new ElementJNIImpl(getEnclosingElement_mid11.CallObject(this));
+            // Top-level elements may yield a null Java reference, which comes back as null.
+            JObject cs_ref = getEnclosingElement_mid11.CallObject(this);
+            ElementJNIImpl cs_retVar = cs_ref == null ? null : new ElementJNIImpl(cs_ref);
             return cs_retVar;
         }
     }
