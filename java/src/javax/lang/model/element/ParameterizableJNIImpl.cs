@@ -109,8 +109,9 @@ namespace javax.lang.model.element
         public new java.lang.annotation.Annotation getAnnotation(java.lang.Class arg0)
         {
             // The returned annotation is wrapped under the base Annotation type; a null Java
-            // result is still wrapped.
-            java.lang.annotation.AnnotationJNIImpl cs_retVar = (java.lang.annotation.AnnotationJNIImpl)new java.lang.annotation.AnnotationJNIImpl(getAnnotation_mid4.CallObject(this, arg0));
+            // result gives null.
+            JObject cs_ref = getAnnotation_mid4.CallObject(this, arg0);
+            java.lang.annotation.AnnotationJNIImpl cs_retVar = cs_ref == null ? null : new java.lang.annotation.AnnotationJNIImpl(cs_ref);
             return cs_retVar;
         }
 
