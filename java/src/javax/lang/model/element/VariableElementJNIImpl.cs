@@ -72,10 +72,11 @@ namespace javax.lang.model.element {
 
       /// <summary>
       /// The Java result is wrapped as AnnotationJNIImpl regardless of the annotation type
-      /// requested through arg0.
+      /// requested through arg0; an absent annotation gives null.
       /// </summary>
       public java.lang.annotation.Annotation getAnnotation(java.lang.Class arg0) {
-        return new java.lang.annotation.AnnotationJNIImpl(getAnnotation_mid4.CallObject(this, arg0));
+        var result = getAnnotation_mid4.CallObject(this, arg0);
+        return result == null ? null : new java.lang.annotation.AnnotationJNIImpl(result);
       }
 
       public Name getSimpleName() {
