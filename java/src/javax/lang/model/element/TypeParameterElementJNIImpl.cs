@@ -109,7 +109,8 @@ namespace javax.lang.model.element
 
         public Annotation getAnnotation(Class arg0)
         {
-            AnnotationJNIImpl res = new AnnotationJNIImpl(getAnnotation_mid6.CallObject(this, arg0));
+            JObject obj = getAnnotation_mid6.CallObject(this, arg0);
+            AnnotationJNIImpl res = obj == null ? null : new AnnotationJNIImpl(obj);
             return res;
         }
 
