@@ -149,9 +149,10 @@ namespace javax.lang.model.element
 		}
 		public java.lang.annotation.Annotation getAnnotation(java.lang.Class arg0)
 		{
-			// The result is always wrapped as the Annotation interface, whatever annotation type
-			// arg0 asks for.
-			var __return = new java.lang.annotation.AnnotationJNIImpl(getAnnotation_mid11.CallObject(this, arg0));
+			// The result is wrapped as the Annotation interface, whatever annotation type arg0
+			// asks for; an absent annotation gives null.
+			var __obj = getAnnotation_mid11.CallObject(this, arg0);
+			var __return = __obj == null ? null : new java.lang.annotation.AnnotationJNIImpl(__obj);
 			return __return;
 
 		}
