@@ -73,8 +73,9 @@ namespace javax.lang.model.element
 		public global::javax.lang.model.element.Element getEnclosingElement ()
 		{
 			// The enclosing element is wrapped in the generic ElementJNIImpl, not in a
-			// package-specific type.
-			return new global::javax.lang.model.element.ElementJNIImpl (getEnclosingElement_mid3.CallObject (this, new object[0]));
+			// package-specific type; a Java null gives null.
+			var result = getEnclosingElement_mid3.CallObject (this, new object[0]);
+			return result == null ? null : new global::javax.lang.model.element.ElementJNIImpl (result);
 		}
 		
 		public bool equals (global::java.lang.Object @arg0)
@@ -94,9 +95,10 @@ namespace javax.lang.model.element
 		
 		public global::java.lang.annotation.Annotation getAnnotation (global::java.lang.Class @arg0)
 		{
-			// The Class argument selects the annotation type. The result is always wrapped in
-			// AnnotationJNIImpl.
-			return new global::java.lang.annotation.AnnotationJNIImpl (getAnnotation_mid7.CallObject (this, new object[] { @arg0 }));
+			// The Class argument selects the annotation type. A result is wrapped in
+			// AnnotationJNIImpl; an absent annotation gives null.
+			var result = getAnnotation_mid7.CallObject (this, new object[] { @arg0 });
+			return result == null ? null : new global::java.lang.annotation.AnnotationJNIImpl (result);
 		}
 		
 		public global::javax.lang.model.type.TypeMirror asType ()
