@@ -48,10 +48,9 @@ namespace DormeTo.Utilities
             _message = message;
             if (innerException != null)
             {
-                // The given exception is always wrapped in an extra ArgumentException with an
-                // empty message. Callers must look one level deeper, through
-                // InnerException.InnerException, to reach the original cause.
-                _innerException = new ArgumentException("", innerException);
+                // The given exception is stored as it is, so callers reach the original
+                // cause directly through InnerException.
+                _innerException = innerException;
             }
         }
 
