@@ -392,13 +392,16 @@ namespace DormeTo.Utilities.Language
                 return;
             }
             control.SuspendLayout();
-            // Each item is cast to ToolStripMenuItem, so any other item type at top level throws
-            // InvalidCastException.
-            foreach (ToolStripMenuItem subControl in control.Items)
+            // Only drop-down items at top level are translated; other item types are skipped.
+            foreach (ToolStripItem subControl in control.Items)
             {
                 if (subControl != null && subControl.GetType() != typeof(ToolStripSeparator))
                 {
-                    TranslateMenuStripItem(subControl);
+                    ToolStripDropDownItem menuItem = subControl as ToolStripDropDownItem;
+                    if (menuItem != null)
+                    {
+                        TranslateMenuStripItem(menuItem);
+                    }
                 }
             }
             control.ResumeLayout();
@@ -472,6 +475,7 @@ namespace DormeTo.Utilities.Language
             foreach (Control subControl in control.ContentPanel.Controls)
             {
                 TranslateControls(subControl);
+                TranslateControl(subControl);
             }
             control.ResumeLayout();
             control.PerformLayout();
