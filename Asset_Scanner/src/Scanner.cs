@@ -408,11 +408,11 @@ namespace Asset_Scanner
                 // Events are silenced so the nested scan only records LastDetectedScale, and this
                 // method raises ScaleDetected itself. The finally block sets the flag back to true
                 // whatever it was before.
-                EnableRaisingEvents = false;
                 if( e.Reply.Status == IPStatus.Success )
                 {
                     lock( m_BroadcastLock )
                     {
+                        EnableRaisingEvents = false;
                         m_Logger.DebugFormat( "Device detected at IP address {0} sending broadcast packet to it", e.Reply.Address );
 
                         // This should trigger the detection event if a scale is detected.
@@ -448,7 +448,10 @@ namespace Asset_Scanner
             }
             finally
             {
-                EnableRaisingEvents = true;
+                lock( m_BroadcastLock )
+                {
+                    EnableRaisingEvents = true;
+                }
             }
         }
 
@@ -518,6 +521,13 @@ namespace Asset_Scanner
                     if( ScaleDetectedEvent != null )
                     {
                         ScaleDetectedEvent( XMSeries.CreateDummyScale( ScaleTypeEnum.XT, IPAddress, Version, HostPort ) );
+                    }
+                    break;
+
+                case ScaleTypeEnum.XS:
+                    if( ScaleDetectedEvent != null )
+                    {
+                        ScaleDetectedEvent( MSeries.CreateDummyScale( ScaleTypeEnum.XS, IPAddress, Version, HostPort ) );
                     }
                     break;
 
