@@ -81,9 +81,8 @@ namespace Import
               openDatabase();
               setupProxies();
 
-              // parseFiles runs even with -v so validation output is produced; records are cleared
-              // per instance, but augmentation actions are appended on every pass and so
-              // accumulate across instances.
+              // parseFiles runs even with -v so validation output is produced; records and
+              // augmentation actions are cleared per instance.
               bool validated = parseFiles();
 
               if (!options.ValidateOnly)
@@ -121,9 +120,12 @@ namespace Import
           }
           else
           {
-            // A missing project sets WARNING, which can overwrite an earlier ERROR from another
-            // instance, because returnCode holds only the most recent assignment.
-            returnCode = RETURN_CODES.WARNING;
+            // A missing project sets WARNING only when no other result has been recorded, so an
+            // earlier ERROR from another instance is kept.
+            if (returnCode == RETURN_CODES.OK)
+            {
+              returnCode = RETURN_CODES.WARNING;
+            }
           }
         }
       }
@@ -281,6 +283,8 @@ namespace Import
     private static bool parseAugmentationFile()
     {
       bool validated = true;
+
+      actions.Clear();
 
       if (options.AugmentationFile != null)
       {
