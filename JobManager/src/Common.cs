@@ -105,7 +105,7 @@ namespace JobManager
         }
         
         /// <summary>
-        /// Records where the compressed bytes begin and their uncompressed length on the
+        /// Records where the compressed bytes begin and their compressed length on the
         /// instruction; the same pattern follows for meta, fields and response.
         /// </summary>
         public static void writeBlob(DB.INSTRUCTION instruction, byte[] bytes)
@@ -166,11 +166,11 @@ namespace JobManager
                 writer.BaseStream.Seek(0, SeekOrigin.End);
                 
                 start = writer.BaseStream.Position;
-                // length is the uncompressed size, while the bytes written are compressed; the
-                // stored length and the bytes on disk can differ.
-                length = bytes.Length;
+                // length is the compressed size, matching the bytes on disk that read takes back.
+                byte[] compressed = GalleNix.Common.Compress(bytes);
+                length = compressed.Length;
                 
-                writer.Write(GalleNix.Common.Compress(bytes));
+                writer.Write(compressed);
                 
             } else
                 throw new ApplicationException("Unknown key");
