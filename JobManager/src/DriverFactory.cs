@@ -105,6 +105,9 @@ namespace JobManager
                     }
                     try
                     {
+                        if (portsInUse.ContainsKey (portNumber) && portsInUse[portNumber])
+                            continue;
+
                         m_Logger.Debug ("Starting driver on port " + portNumber);
 
                         // use an existing driver if the db setting is true
@@ -190,17 +193,21 @@ namespace JobManager
             m_Logger.Debug ("Queueing release of port number " + portNumber);
             // One-shot timer that fires once after Comms_DriverStartupDelay milliseconds on a
             // thread-pool thread.
-            var portReleaseTimer = new Timer (new TimerCallback (DoReleasePortNumber),
-                portNumber, MXSettings.Comms_DriverStartupDelay, Timeout.Infinite);
-            // Keeps the timer referenced until it fires. Add throws if a release for the same port
-            // is already queued.
-            g_releaseTimers.Add (portNumber, portReleaseTimer);
+            lock (g_releaseTimers)
+            {
+                var portReleaseTimer = new Timer (new TimerCallback (DoReleasePortNumber),
+                    portNumber, MXSettings.Comms_DriverStartupDelay, Timeout.Infinite);
+                // Keeps the timer referenced until it fires. Add throws if a release for the same port
+                // is already queued.
+                g_releaseTimers.Add (portNumber, portReleaseTimer);
+            }
         }
 
         private static void DoReleasePortNumber (object portNo)
         {
             var int_portNumber = (int)portNo;
-            g_releaseTimers.Remove (int_portNumber);
+            lock (g_releaseTimers)
+                g_releaseTimers.Remove (int_portNumber);
             DriverFactory.ReleasePortNumber (int_portNumber);
         }
     }
