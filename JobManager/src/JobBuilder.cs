@@ -432,7 +432,7 @@ namespace JobManager
             switch (communicationsType)
             {
                 case CommunicationsTypeEnum.CollectEventLogs:
-                    GenerateCollectTotalsInstructions(scaleCommsParameters, GetFunctionTable(communicationsType), ref batch);
+                    GenerateCollectEventLogsInstructions(scaleCommsParameters, GetFunctionTable(communicationsType), ref batch);
                     break;
                 case CommunicationsTypeEnum.CollectTotals:
                     GenerateCollectTotalsInstructions(scaleCommsParameters, GetFunctionTable(communicationsType), ref batch);
@@ -679,6 +679,7 @@ namespace JobManager
         public static bool IsJobStateInvalid(DB.JOB job)
         {
             bool AreRunning = false;
+            var originalJobState = job.JOB_STATE;
             // Load refreshes the batches from the database, so the check sees the current PIDs
             // rather than only those already tracked.
             job.BATCHes.Load();
@@ -707,6 +708,10 @@ namespace JobManager
                         job.JOB_STATE = (int)DB.JOB.jobState.COMPLETE;
                     }
                 }
+            }
+            if (AreRunning)
+            {
+                job.JOB_STATE = originalJobState;
             }
             return AreRunning;
         }
@@ -826,6 +831,15 @@ namespace JobManager
             AddInstructionToBatch(scaleCommsParameters, ref batch, table, instruction1);
         }
 
+        private static void GenerateCollectEventLogsInstructions(ScaleCommsParameters scaleCommsParameters, Table table, ref DB.BATCH batch)
+        {
+            m_Logger.Trace("Generating event logs collection instructions");
+
+            Instruction instruction1 = new Instruction(Table.TableActionEnum.ReadOne);
+
+            AddInstructionToBatch(scaleCommsParameters, ref batch, table, instruction1);
+        }
+
         private static void GenerateCollectDiagnosticsLogsInstructions(ScaleCommsParameters scaleCommsParameters, Table table, ref DB.BATCH batch)
         {
             m_Logger.Trace("Generating diagnostics logs instructions");
@@ -878,8 +892,8 @@ namespace JobManager
 
             //SetDateAndTime
             Instruction instruction1 = new Instruction(Table.TableActionEnum.Send);
-            // The date written here is fixed, not the current time.
-            DateTime date = new DateTime(2014, 1, 1, 0, 0, 0);
+            // The date written here is the current time.
+            DateTime date = DateTime.Now;
             instruction1.Fields.Add(new Field(STR_DT, date.ToString("yyyy-MM-dd HH:mm:ss"), Field.FieldTypeEnum.Normal));
 
             AddInstructionToBatch(scaleCommsParameters, ref batch, table, instruction1);
