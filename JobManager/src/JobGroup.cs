@@ -594,6 +594,7 @@ namespace JobManager
 
         public JobProjectConvertAsCommsJob(IProject projectToConvert, NetworkScale scale) : base(projectToConvert, scale.NetworkType, scale.NetworkVersion)
         {
+            m_scale = scale;
         }
 
         public override long? GetJobId()
@@ -686,7 +687,7 @@ namespace JobManager
                     if (m_projectToConvert.Scale == "XT SERIES" || m_projectToConvert.Scale == "XM SERIES")
                     {
                         var targetScale = m_targetScaleType;
-                        if (targetScale != "XT SERIES" && targetScale != "XM SERIES")
+                        if (targetScale != m_projectToConvert.Scale)
                         {
                             resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Pending;
                             var msg = "The scale type is different to the project type. Project=" + m_projectToConvert.Scale +  " Scale=" + targetScale + ". Could not convert project.";
