@@ -97,9 +97,9 @@ namespace JobManager.User_Interface
             barButtonItem_Refresh.PerformClick();
 
             // The job list is compared with the loaded row count to detect deleted jobs. Duplicate
-            // ids also make the counts differ. With more than 100 ids every job is loaded, so the
-            // comparison is against the full job count.
-            if (m_jobList.Count() == 0 || m_jobList.Count() == gridView_Main.DataRowCount)
+            // ids also make the counts differ. With more than 100 ids every job is loaded, so no
+            // comparison is made.
+            if (m_jobList.Count() == 0 || m_jobList.Count() > 100 || m_jobList.Count() == gridView_Main.DataRowCount)
             {
                 // A handle of -1 is the first group row. The jobs grid is grouped one level deep,
                 // so this opens the first group.
