@@ -421,7 +421,7 @@ namespace Driver_Adapter
 			if (table.ShortName == "PLU")
 			{
 				// Prices come from the in-band row that matches the current band and the row's DID
-				// and PLU. If no row matches, pluInBandRow is null and reading its Table throws.
+				// and PLU. If no row matches, no prices are merged.
 				var pluInBand = ((MXDatabase)table.DataSet).GetPLUInBandTable();
 
 				string did = pluInBand.GetColumnLongName("DID");
@@ -431,6 +431,10 @@ namespace Driver_Adapter
 																		"Band ID", scaleCommsParameters.BandID,
 																		did, Row[did],
 																		plu, Row[plu])).FirstOrDefault();
+				if (pluInBandRow == null)
+				{
+					return;
+				}
 				foreach (MXColumn column in pluInBandRow.Table.Columns)
 				{
 					switch (column.ShortName)
