@@ -63,6 +63,10 @@ namespace Driver_Adapter
                         for (ulong remaining = Size; remaining > 0; )
                         {
                             int BytesToRead = BR.Read(Buffer, 0, (int)Math.Min(8192UL, remaining));
+                            if (BytesToRead <= 0)
+                            {
+                                throw new EndOfStreamException();
+                            }
                             BytesRead += (ulong)BytesToRead;
 
                             remaining -= (ulong)BytesToRead;
@@ -160,8 +164,12 @@ namespace Driver_Adapter
             string[] SubFieldArray = this.Value.Split('|');
             foreach (string Tuple in SubFieldArray)
             {
+                if (Tuple.Trim().Length == 0)
+                {
+                    continue;
+                }
                 string[] SubFieldTokens = Tuple.Split('=');
-                ResponseField SubField = new ResponseField(SubFieldTokens[0].Trim(), SubFieldTokens[1].Trim());
+                ResponseField SubField = new ResponseField(SubFieldTokens[0].Trim(), SubFieldTokens.Length > 1 ? SubFieldTokens[1].Trim() : "");
                 this.SubFields.Add(SubField);
             }
         }
