@@ -193,7 +193,7 @@ namespace Driver_Adapter
 					// On these network types a keyboard key is not stored in the row. It comes
 					// from the keyboard routing type (KTY 60 to 65) and must match the ID assigned
 					// for that role in the machine record. If it does not match, the key field is
-					// left out of the instruction, which is still queued.
+					// left out of the instruction, and an instruction with no key fields is not queued.
 					if (m_ShortName == "DKYB" &&
 					    (m_NetworkScale.NetworkType.ToUpperInvariant() == "XM SERIES" || m_NetworkScale.NetworkType.ToUpperInvariant() == "XT SERIES"))
 					{
@@ -280,7 +280,10 @@ namespace Driver_Adapter
 						i.Fields.Add(new Field(type.ShortName, Row[type.ColumnName, version].ToString(), Field.FieldTypeEnum.Normal, true));
 					}
 				}
-				m_Instructions.Add(i);
+				if (i.Fields.Count > 0)
+				{
+					m_Instructions.Add(i);
+				}
 			}
 		}
 
@@ -346,6 +349,10 @@ namespace Driver_Adapter
 							else
 							{
 								decimal[] second = m_KeyFields.ElementAt(1).Range;
+								if (second == null)
+								{
+									continue;
+								}
 								for (long field2 = (long)second[0]; field2 <= second[1]; field2++)
 								{									
 									field = new Instruction(TableActionEnum.ReadOne);
