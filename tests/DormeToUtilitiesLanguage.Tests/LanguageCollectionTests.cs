@@ -27,6 +27,30 @@ public class LanguageCollectionTests
         }
     }
 
+    // A separator at the menu's top level and a control placed straight in a tool strip container's content panel.
+    [Fact]
+    public void Translate_ReachesMenuItemsBesideASeparatorAndControlsInAToolStripContainer()
+    {
+        var manager = LanguageManagerCollection.GetCreateLanguageManager("Tests.Strips");
+        string file = WriteFile("<languages><language name='Deutsch'><translations type='screen_texts'><text value='NEXT' translation='WEITER'/></translations></language></languages>");
+        Assert.True(manager.LoadLanguageFile(file).Success);
+        using (var form = new Form())
+        {
+            var menu = new MenuStrip();
+            var item = new ToolStripMenuItem("&Next");
+            menu.Items.Add(new ToolStripSeparator());
+            menu.Items.Add(item);
+            var container = new ToolStripContainer();
+            var label = new Label { Text = "Next" };
+            container.ContentPanel.Controls.Add(label);
+            form.Controls.Add(menu);
+            form.Controls.Add(container);
+            manager.Translate(form);
+            Assert.Equal("&WEITER", item.Text);
+            Assert.Equal("WEITER", label.Text);
+        }
+    }
+
     [Fact]
     public void LoadLanguageFile_OutsideTheSchema_Fails()
     {
