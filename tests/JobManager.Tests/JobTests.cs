@@ -161,6 +161,27 @@ namespace JobManager.Tests
             Assert.Equal(2, posted.BatchCount);
         }
 
+        /// <summary>Set Date and Time sends the scale the current time; Collect Event Logs reads the event log table.</summary>
+        [Fact]
+        public void SetDateAndTimeAndCollectEventLogsJobsAskTheScaleForWhatTheyAreNamed()
+        {
+            BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            Func<JobBuilder.CommunicationsTypeEnum, string, INSTRUCTION> built = (type, table) =>
+            {
+                PostedJobDetails posted = JobBuilder.BuildJob(db, new List<string>(), type, scales.Take(1), Worker, new DoWorkEventArgs(null));
+                using (var context = new MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity))
+                    return context.JOBs.Include("BATCHes.INSTRUCTIONs").Single(j => j.ID == posted.ID.Value).BATCHes.Single().INSTRUCTIONs.Single(i => i.TABLE_SHORTNAME == table);
+            };
+            DateTime before = DateTime.Now.AddSeconds(-1);
+            INSTRUCTION date = built(JobBuilder.CommunicationsTypeEnum.SetDateAndTime, "DT");
+            string sent = ((IEnumerable<Field>)GalleNix.Common.DeserializeObject(Common.readFields(date, true))).Single(f => f.Name == "DT").Value;
+            Assert.InRange(DateTime.ParseExact(sent, "yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture), before, DateTime.Now);
+
+            INSTRUCTION eventLogs = built(JobBuilder.CommunicationsTypeEnum.CollectEventLogs, "ELR");
+            Assert.Equal("ReadOne", eventLogs.ACTION_NAME);
+            Assert.Empty((IEnumerable<Field>)GalleNix.Common.DeserializeObject(Common.readFields(eventLogs, true)));
+        }
+
         [Fact]
         public void RebootJobRunsThroughAJobGroupToTheLicenceFailure()
         {
