@@ -152,6 +152,35 @@ namespace JobManager.Tests
             }
         }
 
+        /// <summary>Opened on more than 100 jobs, as the upgrade wizard does for many scales, the dialog lists every job and reports none deleted.</summary>
+        [Fact]
+        public void DialogJobManagerOnMoreThanAHundredJobsListsThem()
+        {
+            BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            long[] jobIds = Enumerable.Range(0, 101).Select(i => JobBuilder.BuildJob(db, new List<string>(), JobBuilder.CommunicationsTypeEnum.RebootWarm, scales.Take(1), Worker, new DoWorkEventArgs(null)).ID.Value).ToArray();
+            LoggedInUserRights.Init(SQLCEDatabaseFunctions.DB1Context.USERs.Single(u => u.ID == "admin"));
+
+            var messages = new List<string>();
+            var watch = new System.Windows.Forms.Timer { Interval = 200 };
+            watch.Tick += (s, e) =>
+            {
+                foreach (System.Windows.Forms.Form f in System.Windows.Forms.Application.OpenForms.Cast<System.Windows.Forms.Form>().ToList())
+                    if (f.GetType().Name == "MessageBoxForm") { messages.Add(f.Text); f.DialogResult = System.Windows.Forms.DialogResult.OK; }
+            };
+            watch.Start();
+            using (var dialog = new User_Interface.DialogJobManager(jobIds))
+            {
+                dialog.Show();
+                for (int i = 0; i < 20; i++) { System.Windows.Forms.Application.DoEvents(); System.Threading.Thread.Sleep(50); }
+                watch.Dispose();
+                Assert.Empty(messages);
+                Assert.True(dialog.Visible);
+                var grid = (DevExpress.XtraGrid.Views.Grid.GridView)typeof(User_Interface.DialogJobManager)
+                    .GetField("gridView_Main", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).GetValue(dialog);
+                Assert.True(grid.DataRowCount > jobIds.Length);
+            }
+        }
+
         [Fact]
         public void UpdateItemCacheJobOfTheCapacityCheckHasABatchPerScale()
         {
