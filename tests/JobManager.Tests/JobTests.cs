@@ -181,6 +181,32 @@ namespace JobManager.Tests
             }
         }
 
+        /// <summary>A job being processed, its first scale's driver gone and its second's still running, is not deleted.</summary>
+        [Fact]
+        public void DeleteJobRefusesAJobWithABatchStillRunningAfterADeadOne()
+        {
+            long jobId = BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            int deadPid;
+            using (var gone = System.Diagnostics.Process.Start(new System.Diagnostics.ProcessStartInfo("true") { UseShellExecute = false }))
+            {
+                gone.WaitForExit();
+                deadPid = gone.Id;
+            }
+            using (var context = new MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity))
+            {
+                JOB job = context.JOBs.Include("BATCHes").Single(j => j.ID == jobId);
+                job.JOB_STATE = (int)JobProcessor.JobStateEnum.Processing;
+                BATCH[] batches = job.BATCHes.OrderBy(b => b.ID).ToArray();
+                batches[0].MXAPI_PID = deadPid;
+                batches[1].MXAPI_PID = System.Diagnostics.Process.GetCurrentProcess().Id;
+                context.SaveChanges();
+            }
+
+            Assert.Throws<Exceptions.JobIsProcessingException>(() => JobBuilder.DeleteJob(jobId));
+            using (var context = new MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity))
+                Assert.True(context.JOBs.Any(j => j.ID == jobId));
+        }
+
         [Fact]
         public void UpdateItemCacheJobOfTheCapacityCheckHasABatchPerScale()
         {
