@@ -469,9 +469,8 @@ namespace LabelDesigner
         /// <returns>Unit Value of supplied pixels</returns>
         public int PixelsToUnitsX(int pixels)
         {
-            // Multiplies by zoom where the float overloads divide, so the int and float
-            // pixel-to-unit results agree only at 100 % zoom.
-            return (int)(pixels / (pixelPerUnitHorizontal / labelUnits) * zoom);
+            // Divides by zoom like the float overloads, then truncates the result to int.
+            return (int)(pixels / (pixelPerUnitHorizontal / labelUnits) / zoom);
         }
 
         /// <summary>
@@ -481,7 +480,7 @@ namespace LabelDesigner
         /// <returns>Unit Value of supplied pixels</returns>
         public int PixelsToUnitsY(int pixels)
         {
-            return (int)(pixels / (pixelPerUnitVertical / labelUnits) * zoom);
+            return (int)(pixels / (pixelPerUnitVertical / labelUnits) / zoom);
         }
 
 
