@@ -675,10 +675,7 @@ namespace LabelDesigner
         return attributes[index];
       }
       set {
-        object key = attributes[index];
-
-        attributes[index] = key;
-        attributes.Add(key, value);
+        attributes[index] = value;
       }
     }
 
@@ -1014,6 +1011,9 @@ namespace LabelDesigner
       OrderedKeyCollection keyCol = new OrderedKeyCollection();
 
       foreach (System.Xml.XmlNode Attri in node.ChildNodes){
+        if (Attri.NodeType != System.Xml.XmlNodeType.Element) {
+          continue;
+        }
         // Enum keys are the raw stored values and the display text is localized. A duplicate value
         // throws from Add.
         keyCol.Add(Attri.Attributes["value"].InnerText, m_ApplicationData.LanguageResource.GetString(Attri.Attributes["screen_name"].InnerText));
@@ -1031,6 +1031,9 @@ namespace LabelDesigner
       foreach (System.Xml.XmlNode Attri in node.ChildNodes)
       {
 
+        if (Attri.NodeType != System.Xml.XmlNodeType.Element) {
+          continue;
+        }
         Condition cond = new Condition();
         cond.SetNumberType(Attri.Attributes["number"].InnerText);
         
