@@ -14,26 +14,37 @@ namespace LabelDesigner
         private static StreamWriter logFile = null;
         private static Mutex mutex = null;
         private static string filename = "";
+        private static readonly object instanceLock = new object();
+        private static int instanceCount = 0;
         private ApplicationData m_ApplicationData;
 
         public AuditLog(ApplicationData data)
         {
             m_ApplicationData = data;
 
-            if (mutex == null)
+            lock (instanceLock)
             {
-                mutex = new Mutex();
+                instanceCount++;
+                if (mutex == null)
+                {
+                    mutex = new Mutex();
+                }
             }
         }
 
         ~AuditLog()
         {
             // The writer is closed after every entry, so the finaliser only clears the reference
-            // and closes the shared mutex.
+            // and closes the shared mutex once no instance remains.
             logFile = null;
-            if (mutex != null)
+            lock (instanceLock)
             {
-                mutex.Close();
+                instanceCount--;
+                if (mutex != null && instanceCount == 0)
+                {
+                    mutex.Close();
+                    mutex = null;
+                }
             }
         }
 
@@ -68,6 +79,8 @@ namespace LabelDesigner
             // each entry, so no handle stays open between entries.
             if (mutex != null && mutex.WaitOne())
             {
+                try
+                {
                 if (logFile == null)
                 {
                     // When SetLogName has not been called the name is empty, and the else branch
@@ -89,7 +102,12 @@ namespace LabelDesigner
                 logFile.Flush();
                 logFile.Close();
                 logFile = null;
-                mutex.ReleaseMutex();
+                }
+                finally
+                {
+                    // A file that cannot be opened or written still releases the mutex.
+                    mutex.ReleaseMutex();
+                }
             }
         }
 
