@@ -91,7 +91,7 @@ namespace DotNetScrollbarSetting
 			}
 			metrics.iScrollWidth = tempscrollwidth;
 			metrics.iScrollHeight = tempscrollheight;
-			metrics.iCaptionWidth = 18;
+			metrics.iCaptionWidth = tempcaptionwidth;
 			metrics.iCaptionHeight = tempcaptionheight;
 			metrics.iBorderWidth = tempborderwidth;
 			metrics.iMenuHeight = tempmenuheight;
