@@ -61,6 +61,10 @@ namespace LabelDesigner
 		public void SetApplicationData(ApplicationData data)
 		{
 			m_ApplicationData = data;
+			if(traceLog == null)
+			{
+				traceLog = new TraceLog("FieldAttribute");
+			}
 		}
 		
 		/// <summary>
@@ -207,7 +211,7 @@ namespace LabelDesigner
 					foreach(string conditionName in conditions.Keys)
 					{
 						Condition condition = (Condition)conditions[conditionName];
-						valueList.Add(condition.ScreenName);
+						valueList.Add(m_ApplicationData.LanguageResource.GetString(condition.ScreenName));
 					}
 				}
 			}
@@ -274,7 +278,7 @@ namespace LabelDesigner
 					// with an empty value come after. For a numeric column, rows other than -1
 					// come first and rows equal to 0 follow, so a row holding 0 passes both
 					// filters and is listed twice.
-					if (sortedValues.Columns["ordering"].DataType == Type.GetType("System.String"))
+					if (sortedValues.Columns[temporderby].DataType == Type.GetType("System.String"))
 					{
 						filterOrder = temporderby + " <> ''";
 						filterRepeat = temporderby + " = ''";
@@ -456,8 +460,9 @@ namespace LabelDesigner
 		                newValue = newValue * 100;
 		            }
 		        }
-		        // The cast truncates rather than rounds, so 12.345 with DP 2 gives 1234.
-		        int whole = (int)newValue;
+		        // Going through decimal drops float noise (0.53 * 100 is 52.999996, read as 53);
+		        // the cast then truncates, so 12.345 with DP 2 gives 1234.
+		        int whole = (int)(decimal)newValue;
 		        attrElement.SetAttribute("value", whole.ToString(System.Globalization.CultureInfo.InvariantCulture));	
 		     
 		    }	
@@ -615,10 +620,9 @@ namespace LabelDesigner
 		                    {
 		                        try
 		                        {
-		                            // The lookup uses subAttr, the last child scanned, and not
-		                            // subKeyAttr itself, so the nested choices come from that
-		                            // entry.
-		                            OrderedKeyCollection subAttrChoice = (OrderedKeyCollection)subAttr.choiceAttributes[subKeyAttr.aValue];
+		                            // The lookup uses subKeyAttr, the chosen child, so the nested
+		                            // choices come from that entry.
+		                            OrderedKeyCollection subAttrChoice = (OrderedKeyCollection)subKeyAttr.choiceAttributes[subKeyAttr.aValue];
 		                            // This is never true here, because the enclosing branch runs
 		                            // only when targetChoiceAttributes is not null.
 		                            if(targetChoiceAttributes == null)
