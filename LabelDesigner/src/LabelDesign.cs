@@ -78,6 +78,9 @@ namespace LabelDesigner
       labelStationery = labelFile;
       Extension = m_ApplicationData.DesignFileExtension;
       labelSize = new RectangleF(0, 0, labelStationery.LabelWidth, labelStationery.LabelHeight);
+      // The mapped attributes are read once here, before the temporary size is set. Later
+      // orientation changes arrive through the AttributeChanged handler attached below.
+      CheckMappedLabelAttributes();
       // The temporary width and height are swapped for 90 and 270 degrees, so they describe the
       // label as drawn on screen. Other angles leave them unchanged.
       if (LabelOrientation == 0 || LabelOrientation == 180)
@@ -93,9 +96,6 @@ namespace LabelDesigner
       }
 
       attributes.AttributeChanged += AttributeChanged;
-      // This runs once at construction. Later orientation changes arrive through the
-      // AttributeChanged handler attached just above.
-      CheckMappedLabelAttributes();
     }
 
     private void AttributeChanged(object sender, AttributeChangedEventArgs ace)
@@ -1005,10 +1005,11 @@ namespace LabelDesigner
 
         // Long validation messages are cut at the first newline at or after character 455, and the
         // user is pointed to the log. A message longer than 455 characters with no newline after
-        // that point makes IndexOf return -1, and Substring then throws.
+        // that point is cut at character 455.
         if (vex.Message.Length > 455)
         {
-          arg = vex.Message.Substring(0, vex.Message.IndexOf("\n", 455, StringComparison.Ordinal));
+          int cutIndex = vex.Message.IndexOf("\n", 455, StringComparison.Ordinal);
+          arg = vex.Message.Substring(0, cutIndex < 0 ? 455 : cutIndex);
           moremsg += "\n\n" + applicationData.LanguageResource.GetString("See log file for more details");
         }
 
@@ -1258,9 +1259,8 @@ namespace LabelDesigner
         copyNumbers = (int)fieldTypeCounts[field.ScreenName];
         copyNumbers++;
 
-        // Here the limit is reached at copyNumbers == MaxFieldCount. UpdateFieldsStatus flags only
-        // copyNumbers > MaxFieldCount, so a later status update can clear this flag.
-        if (copyNumbers >= field.MaxFieldCount)
+        // Flagged only above MaxFieldCount, the same rule that UpdateFieldsStatus uses.
+        if (copyNumbers > field.MaxFieldCount)
         {
           field.Status = FieldStatus.FieldCopyCountExceeded;
         }
