@@ -728,6 +728,8 @@ namespace LabelDesigner
 					defaultZoom = this.m_ApplicationData.DefaultZoomValue;
 					this.m_ApplicationData.Zoom = defaultZoom;
 					this.labelArea.Zoom			= defaultZoom;
+					verticalRule.Zoom			= defaultZoom;
+					horizontalRule.Zoom			= defaultZoom;
 				}
 
 				// A null design skips the zoom reset but still reaches this point. The rulers read
