@@ -301,10 +301,12 @@ namespace LabelDesigner
                 {
                     string exceptionMessage = exception.InnerException.Message;
                     // Long duplicate-key lists are cut at the first comma at or after position
-                    // 255, and a pointer to the log is added. The log keeps the full list.
+                    // 255 (kept whole when there is none), and a pointer to the log is added. The
+                    // log keeps the full list.
                     if (exceptionMessage.Length > 255)
                     {
-                        exceptionMessage = exceptionMessage.Substring(0, exceptionMessage.IndexOf(",", 255, StringComparison.Ordinal));
+                        int cutIndex = exceptionMessage.IndexOf(",", 255, StringComparison.Ordinal);
+                        exceptionMessage = exceptionMessage.Substring(0, cutIndex >= 0 ? cutIndex : exceptionMessage.Length);
                         exceptionMessage = exceptionMessage + "\n\n" + m_ApplicationData.LanguageResource.GetString("See log for more details");
                     }
                     // Keys arrive comma-separated and are shown one per line.
