@@ -141,6 +141,7 @@ namespace LabelDesigner
 
                 foreach (XmlNode subNode in fieldList)
                 {
+                    fieldScreenName = "";
                     // The custom name is used only when custom_field is exactly "true". An empty
                     // custom name falls back to the screen name.
                     if (subNode.Attributes["custom_field"] != null && subNode.Attributes["custom_field"].InnerText == "true")
