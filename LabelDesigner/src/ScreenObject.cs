@@ -1125,6 +1125,7 @@ namespace LabelDesigner
                     {
                         lIntersect.intersect = rect;
                         intersections.Add(field, lIntersect);
+                        status = true;
                     }
                     else
                     {
@@ -1184,6 +1185,7 @@ namespace LabelDesigner
                         // crossing, so Paint clips the other field's line to this rectangle.
                         lIntersect.intersect = location;
                         intersections.Add(field, lIntersect);
+                        status = true;
                     }
                     else
                     {
@@ -1250,6 +1252,7 @@ namespace LabelDesigner
                         // back into a widened path to clip the red marking to that line.
                         lIntersect.intersect = secondField.FindLocation();
                         intersections.Add(field, lIntersect);
+                        status = true;
                     }
                     else
                     {
@@ -1289,6 +1292,7 @@ namespace LabelDesigner
                         // and (5,5,10,10) give (5,5,5,5).
                         lIntersect.intersect = RectangleF.Intersect(this.location, rect);
                         intersections.Add(field, lIntersect);
+                        status = true;
                     }
                     else
                     {
