@@ -223,7 +223,8 @@ namespace LabelDesigner
 		}
 		public void CopyTo(SerializableDictionary array, int index)
 		{
-			m_table.CopyTo(new object[] { array }, index);
+			foreach (DictionaryEntry de in m_table)
+				array.Add(de.Key, de.Value);
 		}
 
 		public int Count
