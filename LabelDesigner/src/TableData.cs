@@ -186,6 +186,11 @@ namespace LabelDesigner
 								// whole load. ordering is optional.
 								foreach (XmlNode sxn in subcnodes)
 								{
+									if (sxn.NodeType == XmlNodeType.Comment)
+									{
+										continue;
+									}
+
 									// check the attribute for name
 									if(sxn.Attributes["name"] != null)
 									{
@@ -227,9 +232,9 @@ namespace LabelDesigner
 
 									// The column switches to Int64 so it can hold count.
 									// DataColumn allows this only before any row stores a value
-									// there. After the switch, an explicit ordering must convert
-									// to Int64.
-									if(ordering == "" && dc3.DataType == System.Type.GetType("System.String"))
+									// there, so a table with rows keeps text. After the switch, an
+									// explicit ordering must convert to Int64.
+									if(ordering == "" && dc3.DataType == System.Type.GetType("System.String") && dt.Rows.Count == 0)
 									{
 										dc3.DataType = System.Type.GetType("System.Int64");
 									}
