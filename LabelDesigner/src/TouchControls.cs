@@ -2153,11 +2153,14 @@ namespace LabelDesigner
             e.Graphics.DrawRectangle(pen, e.Bounds);
 
             var fontO = this.comboBox1.Font;
-            e.Graphics.DrawString(
-                (string)this.comboBox1.Items[e.Index],
-                fontO,
-                Brushes.Black,
-                new RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height));
+            if (e.Index >= 0)
+            {
+                e.Graphics.DrawString(
+                    (string)this.comboBox1.Items[e.Index],
+                    fontO,
+                    Brushes.Black,
+                    new RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height));
+            }
 
             e.DrawFocusRectangle();
         }
@@ -2391,6 +2394,7 @@ namespace LabelDesigner
             this.symbol5Button.Visible = false;
             this.UpdateKeyboard();
             this.shiftButton.Enabled = true;
+            this.capsbutton.Enabled = true;
         }
 
         /// <summary>
