@@ -63,6 +63,8 @@ namespace LabelDesigner
 			// opened and closed on every write.
 			if(true == mutex.WaitOne())
 			{
+				try
+				{
 				if(logFile == null)
 				{
 					if(!logAll)
@@ -106,6 +108,23 @@ namespace LabelDesigner
 				logFile.Close();
 				logFile = null;
 				mutex.ReleaseMutex();
+				}
+				catch
+				{
+					if(logFile != null)
+					{
+						try
+						{
+							logFile.Close();
+						}
+						catch(Exception)
+						{
+						}
+						logFile = null;
+					}
+					mutex.ReleaseMutex();
+					throw;
+				}
 			}
 		}
 
