@@ -54,7 +54,7 @@ namespace LabelDesigner.UI
 		private string fileName;
 		/// <summary>
 		/// These fields hold the values last parsed by the Validating handlers and feed
-		/// LabelWidthValid. They start at zero, and selecting an entry does not set them.
+		/// LabelWidthValid. They start at zero, and selecting an entry sets them from the shown values.
 		/// </summary>
 		private float rollWidth;
 		private float labelWidth;
@@ -650,15 +650,15 @@ namespace LabelDesigner.UI
 									// and is stored as 123. The image name is escaped because it
 									// is spliced into markup.
 									stationeryNode.InnerXml = @"<ROLL_WIDTH>" +
-										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(rollWidthTextBox.Text, CultureInfo.InvariantCulture)), 2)*100) +
+										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(rollWidthTextBox.Text, CultureInfo.InvariantCulture)), 2)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</ROLL_WIDTH><LABEL_HEIGHT>" +
-										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(heightTextBox.Text, CultureInfo.InvariantCulture)), 2)*100) +
+										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(heightTextBox.Text, CultureInfo.InvariantCulture)), 2)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</LABEL_HEIGHT><MARGIN_LEFT>" +
-										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(leftMarignTextBox.Text, CultureInfo.InvariantCulture)), 2)*100) +
+										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(leftMarignTextBox.Text, CultureInfo.InvariantCulture)), 2)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</MARGIN_LEFT><MARGIN_RIGHT>" +
-										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(rightMarginTextBox.Text, CultureInfo.InvariantCulture)), 2)*100) +
+										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(rightMarginTextBox.Text, CultureInfo.InvariantCulture)), 2)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</MARGIN_RIGHT><GAP>" +
-										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(gapTextBox.Text, CultureInfo.InvariantCulture)), 2)*100) +
+										(Math.Round(m_ApplicationData.InchesToUnits(float.Parse(gapTextBox.Text, CultureInfo.InvariantCulture)), 2)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</GAP><IMAGE>" + System.Security.SecurityElement.Escape(tracingImageTextBox.Text) + @"</IMAGE>";
 								}
 								else
@@ -666,15 +666,15 @@ namespace LabelDesigner.UI
 									// Metric values are scaled without rounding. For example, 50.5
 									// is stored as 5050.
 									stationeryNode.InnerXml = @"<ROLL_WIDTH>" +
-										float.Parse(rollWidthTextBox.Text, CultureInfo.InvariantCulture)*100 +
+										(float.Parse(rollWidthTextBox.Text, CultureInfo.InvariantCulture)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</ROLL_WIDTH><LABEL_HEIGHT>" +
-										float.Parse(heightTextBox.Text, CultureInfo.InvariantCulture)*100 +
+										(float.Parse(heightTextBox.Text, CultureInfo.InvariantCulture)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</LABEL_HEIGHT><MARGIN_LEFT>" +
-										float.Parse(leftMarignTextBox.Text, CultureInfo.InvariantCulture)*100 +
+										(float.Parse(leftMarignTextBox.Text, CultureInfo.InvariantCulture)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</MARGIN_LEFT><MARGIN_RIGHT>" +
-										float.Parse(rightMarginTextBox.Text, CultureInfo.InvariantCulture)*100 +
+										(float.Parse(rightMarginTextBox.Text, CultureInfo.InvariantCulture)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</MARGIN_RIGHT><GAP>" +
-										float.Parse(gapTextBox.Text, CultureInfo.InvariantCulture)*100 +
+										(float.Parse(gapTextBox.Text, CultureInfo.InvariantCulture)*100).ToString(CultureInfo.InvariantCulture) +
 										@"</GAP><IMAGE>" + System.Security.SecurityElement.Escape(tracingImageTextBox.Text) + @"</IMAGE>";
 								}
 								// ReplaceChild keeps the entry at its original position in the
@@ -728,8 +728,8 @@ namespace LabelDesigner.UI
 							// LABEL_HEIGHT, MARGIN_LEFT, MARGIN_RIGHT, GAP must match what
 							// updateButton_Click writes.
 							nav2.MoveToFirstChild();
-							// These are locals that shadow the fields of the same name, so the
-							// Validating fields keep their earlier values.
+							// These are locals that shadow the fields of the same name. The
+							// Validating fields are set from the shown text below.
 							float rollWidth = float.Parse(nav2.Value, CultureInfo.InvariantCulture)/100;
 							nav2.MoveToNext();
 							float height = float.Parse(nav2.Value, CultureInfo.InvariantCulture)/100;
@@ -772,6 +772,11 @@ namespace LabelDesigner.UI
 								widthTextBox.Text = labelWidth.ToString(CultureInfo.InvariantCulture);
 								tracingImageTextBox.Text = tracingImage;
 							}
+							this.rollWidth = float.Parse(rollWidthTextBox.Text, CultureInfo.InvariantCulture);
+							this.height = float.Parse(heightTextBox.Text, CultureInfo.InvariantCulture);
+							this.leftMargin = float.Parse(leftMarignTextBox.Text, CultureInfo.InvariantCulture);
+							this.rightMargin = float.Parse(rightMarginTextBox.Text, CultureInfo.InvariantCulture);
+							this.gap = float.Parse(gapTextBox.Text, CultureInfo.InvariantCulture);
 						}
 					};
 				}
