@@ -57,8 +57,6 @@ namespace LabelDesigner.UI
             { return; }
 
             DrawArrow(e.Graphics);
-
-            e.Graphics.Dispose();
         }
 
         private void FeedDirection_SizeChanged(object sender, EventArgs e)
@@ -81,7 +79,7 @@ namespace LabelDesigner.UI
                 int right = Height / 2;
 
                 graphicsPath.AddLine(left, right, left + 50, right);
-                if (feedDirection == LabelFeedDirection.Left)
+                if (feedDirection != LabelFeedDirection.Left)
                 {
                     // Each arrowhead stroke goes 10 pixels back along the shaft and 10 pixels to
                     // one side.
