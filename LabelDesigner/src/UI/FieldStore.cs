@@ -204,7 +204,8 @@ namespace LabelDesigner.UI
             {
                 e.Graphics.DrawString( m_ApplicationData.LanguageResource.GetString( "Attributes" ), drawFont, Brushes.Black, new PointF( 5, 10 ), drawFormat );
             }
-            e.Graphics.Dispose();
+            drawFont.Dispose();
+            drawFormat.Dispose();
         }
 
         /// <summary>
@@ -219,7 +220,7 @@ namespace LabelDesigner.UI
             Pen blackPen = new Pen( SystemColors.ControlDark, 1 );
             e.Graphics.DrawRectangle( blackPen, 0, 0, Width - 1, Height - 1 );
 
-            e.Graphics.Dispose();
+            blackPen.Dispose();
         }
 
         /// <summary>
@@ -310,7 +311,8 @@ namespace LabelDesigner.UI
         /// </summary>
         public void AddField( string fieldName, string type )
         {
-            fieldTreeView.Nodes.Add( m_ApplicationData.LanguageResource.GetString( fieldName ) );
+            fieldName = m_ApplicationData.LanguageResource.GetString( fieldName );
+            fieldTreeView.Nodes.Add( fieldName );
             if ( !fieldTypes.Contains( fieldName ) )
             {
                 fieldTypes.Add( fieldName, type );
