@@ -310,7 +310,8 @@ namespace LabelDesigner.UI
             // Selecting the first scale raises scaleComboBox_SelectedIndexChanged. That fills the
             // printer list and, through the printer selection, the stationery list. This must
             // happen before the fixed values are restored below.
-            scaleComboBox.SelectedIndex = 0;
+            if (scaleComboBox.Items.Count > 0)
+                scaleComboBox.SelectedIndex = 0;
             // With a DropDownList, setting Text selects the matching item. Restoring the scale and
             // printer therefore runs the same refills for the fixed values.
             if (m_ApplicationData.StationeryError)
@@ -375,8 +376,9 @@ namespace LabelDesigner.UI
                         foreach (XmlNode n in stationeryNode)
                         {
                             XmlNode rwNode = n.SelectSingleNode("ROLL_WIDTH");
-                            if (rwNode != null)
-                                tempRW = float.Parse(rwNode.InnerText, CultureInfo.InvariantCulture)/100;
+                            if (rwNode == null)
+                                continue;
+                            tempRW = float.Parse(rwNode.InnerText, CultureInfo.InvariantCulture)/100;
                             // Only stationery strictly narrower than the printer CW is listed.
                             // Stationery of equal width is left out.
                             if (tempCW > tempRW)
@@ -494,7 +496,10 @@ namespace LabelDesigner.UI
         {
             tempPrevSName = stationeryComboBox.Text;
             XmlDocument xmlDoc2 = new XmlDocument();
-            using (XmlTextReader xmlRReader = new XmlTextReader(m_ApplicationData.DataPath + m_ApplicationData.StationeryDir + "\\stationery.xml"))
+            string sFile = m_ApplicationData.LabelStationery != null
+                ? m_ApplicationData.LabelStationery.FileName
+                : m_ApplicationData.DataPath + m_ApplicationData.StationeryDir + "\\stationery.xml";
+            using (XmlTextReader xmlRReader = new XmlTextReader(sFile))
             {
                 xmlRReader.XmlResolver = null;
                 xmlDoc2.Load(xmlRReader);
