@@ -318,7 +318,7 @@ namespace LabelDesigner.UI
         // Setting SelectedItem raises SelectedIndexChanged, which rebuilds the value controls for
         // the new type.
         typeComboBox.SelectedItem = m_TouchControls.Value;
-        selectedValue = inputAttribute.ConvertScreenValue (m_TouchControls.Value);
+        selectedValue = inputAttribute.Value;
       }
     } /* typeComboBox_Click() */
 
