@@ -561,7 +561,7 @@ namespace LabelDesigner.UI
                                                     {
                                                         if (f != selectedField)
                                                         {
-                                                            FieldAttributes fa_field = f.Attributes.GetAttributeByName(screenNameKey);
+                                                            FieldAttributes fa_field = f.Attributes.GetAttributeByName(childAttributesKey);
                                                             OrderedKeyCollection childAttributes_field = fa_field.AttributesForChoice(choice);
                                                             if (childAttributes_field != null)
                                                             {
@@ -1309,7 +1309,10 @@ namespace LabelDesigner.UI
                             {
                                 if (f2.FirstSelected == false)
                                 {
-                                    f2.Attributes.SetAttributeUsingScreenName(selectedAttribute.ScreenName, selectedAttribute.ConvertScreenValue(cellValue), childAttribute);
+                                    string f2Value = selectedAttribute.ConvertScreenValue(cellValue);
+                                    if (selectedAttribute.FileName == "FNH")
+                                        f2Value = Math.Round((double)(float.Parse(f2Value, CultureInfo.InvariantCulture) / POINTS_IN_ONE_MM), selectedAttribute.DP).ToString(CultureInfo.InvariantCulture);
+                                    f2.Attributes.SetAttributeUsingScreenName(selectedAttribute.ScreenName, f2Value, childAttribute);
                                 }
                                 if (childAttributes0 != null)
                                 {
@@ -1445,7 +1448,7 @@ namespace LabelDesigner.UI
         {
             Pen rectPen = new Pen(SystemColors.ControlDark, 1);
             e.Graphics.DrawRectangle(rectPen, 0, 0, this.Width - 2, this.Height - 2);
-            e.Graphics.Dispose();
+            rectPen.Dispose();
         }
 
         #region Events
