@@ -846,8 +846,12 @@ namespace LabelDesigner.UI {
                         if (m_ApplicationData.SelectedFields != null && m_ApplicationData.SelectedFields.Count > 1) {
                             foreach (LabelField field in m_ApplicationData.SelectedFields) {
                                 if (field.FirstSelected == false) {
-                                    field.Attributes.SetAttributeUsingScreenName(selectedAttribute.ScreenName,
-                                                                                 selectedAttribute.ConvertScreenValue(cellValueStr), message);
+                                    string fieldValue = selectedAttribute.ConvertScreenValue(cellValueStr);
+                                    // Font height is shown in points; like the selected field (PropertyPane.OnAttributeChanged),
+                                    // the others store it in millimetres.
+                                    if (selectedAttribute.FileName == "FNH")
+                                        fieldValue = Math.Round((double)(float.Parse(fieldValue, CultureInfo.InvariantCulture) / 2.8346457F), selectedAttribute.DP).ToString(CultureInfo.InvariantCulture);
+                                    field.Attributes.SetAttributeUsingScreenName(selectedAttribute.ScreenName, fieldValue, message);
                                 }
                                 if (allChoices2 != null) {
                                     foreach (string key in allChoices2.Keys) {
