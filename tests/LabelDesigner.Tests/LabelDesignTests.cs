@@ -135,6 +135,46 @@ namespace LabelDesigner.Tests
             Assert.NotEqual(0, (int)(FieldStatus.FieldCopyCountError & design.Status));
         }
 
+        /// <summary>
+        /// A scale that prints its labels turned (orientation 90): a new design is drawn turned, 40 wide and 58 high.
+        /// </summary>
+        [Fact]
+        public void NewDesignOnAScalePrintingTurnedIsDrawnTurned()
+        {
+            XmlDocument scale = new XmlDocument();
+            scale.Load(Bin + "scales/Sample.xml");
+            ((XmlElement)scale.SelectSingleNode("/SCALE/LABEL_ATTRIBUTES/ATTRIBUTE_NUMBER[@element_name='ORIENTATION']")).SetAttribute("value", "90");
+            string file = Path.Combine(dir, "Turned.xml");
+            scale.Save(file);
+
+            LabelDesign design = NewDesign(file);
+            LabelArea area = new LabelArea();
+            area.SetApplicationData(data);
+            area.LabelDesign = design;
+            Assert.Equal(new System.Drawing.SizeF(40, 58), area.LabelSize);
+        }
+
+        /// <summary>
+        /// Comments among the entries of a field's lists in the scale file: the scale still loads and the lists hold
+        /// their entries.
+        /// </summary>
+        [Fact]
+        public void ScaleFileWithCommentsAmongListEntriesLoads()
+        {
+            string text = File.ReadAllText(Bin + "scales/Sample.xml").Replace("<ATTRIBUTE_BOOL element_name=\"BOLD\" screen_name=\"Bold\" value=\"false\" />",
+                "<ATTRIBUTE_ENUM element_name=\"ALIGN\" screen_name=\"Alignment\" value=\"0\"><!-- as the printer numbers them -->" +
+                "<ITEM value=\"0\" screen_name=\"Left\" /><ITEM value=\"1\" screen_name=\"Right\" /></ATTRIBUTE_ENUM>" +
+                "<CONDITION_ENUM element_name=\"WHEN\" screen_name=\"Printed when\" value=\"0\"><!-- always first -->" +
+                "<ITEM value=\"0\" screen_name=\"Always\" number=\"false\" /></CONDITION_ENUM>");
+            string file = Path.Combine(dir, "Commented.xml");
+            File.WriteAllText(file, text);
+
+            LabelDesign design = NewDesign(file);
+            LabelField field = design.GetFieldByType("102");
+            Assert.Equal(new[] { "LEFT", "RIGHT" }, field.Attributes.GetAttributeByFileName("ALIGN").ValueList().Cast<string>());
+            Assert.Equal(new[] { "ALWAYS" }, field.Attributes.GetAttributeByFileName("WHEN").ValueList().Cast<string>());
+        }
+
         [Fact]
         public void ReadingADesignWithUnknownStationeryFailsAndFlagsTheStationery()
         {
