@@ -866,7 +866,7 @@ NextCol:
             If IsNothing(e.Value) OrElse IsDBNull(e.Value) OrElse TypeOf e.Column.ColumnEdit IsNot RepositoryItemLookUpEditBase Then
                 e.DisplayText = Localisation.Translate.GetScreenText("undefined")
             Else
-                SetRelatedDataFilters(CType(sender, GridView), e.ListSourceRowIndex, False)
+                SetRelatedDataFilters(CType(sender, GridView), CType(sender, GridView).GetRowHandle(e.ListSourceRowIndex), False)
 
                 e.DisplayText = RunQueryForDisplayText(CType(e.Column.ColumnEdit, RepositoryItemLookUpEditBase), e.Value)
             End If
@@ -1089,6 +1089,7 @@ NextCol:
                         Dim newBindingSource As New BindingSource
                         newBindingSource.DataSource = SBindingSource.DataSource
                         SBindingSource = newBindingSource
+                        _columnEdit.DataSource = newBindingSource
                     End If
                     'Add Filter.
                     If SBindingSource.Filter <> Filter Then
@@ -1275,6 +1276,7 @@ NextCol:
             Case "KIDF" : Return True
             Case "KIDD" : Return True
             Case "KIDO" : Return True
+            Case "KIDPAY" : Return True
             Case "KIDP2" : Return True
             Case Else : Return False
         End Select
