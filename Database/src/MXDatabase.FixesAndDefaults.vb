@@ -43,7 +43,7 @@ Partial Public Class MXDatabase
                                 m_Logger.Debug("Original   = " & original)
                                 m_Logger.Debug("Converted1 = " & converted1)
                                 ' Applied to every converted format after UpConvert.
-                                converted1 = converted1.Replace("!AL", "!AR")
+                                If converted1 IsNot Nothing Then converted1 = converted1.Replace("!AL", "!AR")
                                 row.Item(sFormat) = IIf(Not converted1 Is Nothing, converted1, "")
                             End If
 
@@ -233,7 +233,7 @@ Partial Public Class MXDatabase
                 Dim NewFuncTypeRecord As New Dictionary(Of String, Object)
                 Dim MaxFNID As Integer
                 If (From r As DataRow In Table.Rows
-                        Where r.Item(FCTName).ToString = FuncType).Count = 0 Then
+                        Where r.Item(FNIDName).ToString = FuncType).Count = 0 Then
                     MaxFNID = 102
                 Else
                     MaxFNID = (From r As DataRow In Table.Rows
@@ -678,12 +678,12 @@ Partial Public Class MXDatabase
                 Case STR_GEN_SERIES
                     TempVersion = ""
                 Case STR_XS_SERIES, STR_XSM_SERIES
-                    If iVersion <= 8200 Then
+                    If iVersion <= 8000 Then
+                        TempVersion = "8.0.0.0"
+                    ElseIf iVersion <= 8200 Then
                         TempVersion = "8.2.0.0"
-                    ElseIf iVersion <= 8000 Then
-                        TempVersion = "8.0.0.0"
                     Else
-                        TempVersion = "8.0.0.0"
+                        TempVersion = "8.2.0.0"
                     End If
                 Case STR_M_SERIES
                     ' Every M series version above 4200 maps to the shared XSM/M defaults version.
