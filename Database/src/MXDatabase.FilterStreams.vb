@@ -14,7 +14,7 @@ Partial Public Class MXDatabase
 #Region "Nested type: FilterReader"
 
     ''' <summary>
-    ''' Decodes text written by FilterWriter. Symbol characters from 9216 to 9254, except 9243, are
+    ''' Decodes text written by FilterWriter. Symbol characters from 9216 to 9247, except 9243, are
     ''' shifted down by 9216 back into control characters.
     ''' </summary>
     Friend Class FilterReader
@@ -81,9 +81,9 @@ Partial Public Class MXDatabase
 
         Friend Shared Function isValid(ByVal value As Char) As Boolean
             Select Case True
-                ' Characters outside 9216 to 9254 are kept, and 9243 is kept as well, so it is
-                ' never shifted back.
-                Case AscW(value) < 9216, AscW(value) > 9254
+                ' Characters outside 9216 to 9247 are kept, and 9243 as well: it is
+                ' EditorManager's stored ABML escape, so it is never shifted back.
+                Case AscW(value) < 9216, AscW(value) > 9247
                 Case AscW(value) = 9243
                 Case Else
                     Return False
