@@ -32,6 +32,7 @@ Partial Public Class MXTable
                designDatabase = CType(Me.DataSet, MXDatabase)
 
                For Each designrow As DataRow In Rows
+                  If designrow.RowState = DataRowState.Deleted OrElse IsDBNull(designrow(GetColumnLongName("CLOBFILE"))) Then Continue For
                   designFileName = Path.Combine(designDatabase.LabelDesignLocation, CStr(designrow(GetColumnLongName("CLOBFILE"))))
                   Try
                      If File.Exists(designFileName) Then
@@ -96,6 +97,7 @@ Partial Public Class MXTable
                designDatabase = CType(Me.DataSet, MXDatabase)
 
                For Each designrow As DataRow In Rows
+                  If designrow.RowState = DataRowState.Deleted OrElse IsDBNull(designrow(GetColumnLongName("CLOB"))) Then Continue For
                   designFileName = Path.Combine(designDatabase.KeyboardDesignLocation, CStr(designrow(GetColumnLongName("CLOB"))))
                   Try
 
@@ -578,7 +580,7 @@ Partial Public Class MXTable
             Dim SValue As Object = SourceRow(MXC.ColumnName)
             Dim TValue As Object = TargetRow(MXC.ColumnName)
             ' Values are compared as strings, and a value is only written when the text differs.
-            If CStr(TValue) = CStr(SValue) = False Then
+            If Convert.ToString(TValue) = Convert.ToString(SValue) = False Then
                TargetRow(MXC.ColumnName) = SValue
             End If
          End If
