@@ -119,6 +119,7 @@ Partial Public Class MXTable
         If ShortName = STR_PLU_SHORTNAME And Not m_CostPriceManagementChangingFlag Then
             'This is a sub that handles entreating of the P0 (cost price) and P1 (retail price) and MARG fields
             m_CostPriceManagementChangingFlag = True
+            Try
             ' The cost, margin and retail cells must hold numbers here; CDec fails on DBNull.
             Dim costPrice As Decimal = CDec(e.Row(GetColumn(STR_ITEM_COSTPRICE_SHORTNAME)))
             Dim costPriceControl As DevExpress.XtraEditors.BaseEdit = GetColumn(STR_ITEM_COSTPRICE_SHORTNAME).EditingControl
@@ -167,7 +168,9 @@ Partial Public Class MXTable
 
                     End If
             End Select
-            m_CostPriceManagementChangingFlag = False
+            Finally
+                m_CostPriceManagementChangingFlag = False
+            End Try
         End If
 
     End Sub
