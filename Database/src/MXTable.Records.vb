@@ -147,6 +147,7 @@ Partial Public Class MXTable
 
             ' The flag is only raised while the editing control value is written.
             MXDatabase.IsLoadingData = True
+            Try
             Dim KeyboardCol As MXColumn = GetColumn(KeyboardIdName)
             ' With no sub-keyboards, the value becomes the default of the first column whose
             ' default prints as "0".
@@ -158,7 +159,9 @@ Partial Public Class MXTable
             Else
                 KeyboardCol.EditingControl.EditValue = SubKeyboardRows(0)(KIDCol)
             End If
+            Finally
             MXDatabase.IsLoadingData = False
+            End Try
         End If
     End Sub
 
@@ -287,9 +290,10 @@ Partial Public Class MXTable
                 End With
             End If
             ' i advances even for skipped entries, so IndexID and the array slot follow the XML
-            ' order. A skipped entry leaves its slot in Columns empty.
+            ' order. Empty slots left by skipped entries are removed before the constraint is built.
             i += 1
         Next
+        Columns = Columns.Where(Function(col) col IsNot Nothing).ToArray()
 
         If Columns.GetUpperBound(0) >= 0 Then
             ' The third argument makes this the primary key. That is what lets rows be looked up
