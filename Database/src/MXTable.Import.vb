@@ -281,6 +281,7 @@ Partial Public Class MXTable
         End If
         m_Logger.DebugFormat("{0} has {1} rows to import", SourceTable.ShortName, SourceTable.Rows.Count)
         Dim intImportCount As Integer
+        Dim boolImportOK As Boolean = True
 
         Try
             Select Case ShortName
@@ -298,15 +299,18 @@ Partial Public Class MXTable
                 Catch ex As DirectoryNotFoundException
                     m_Logger.Error(ex)
                     TableImportProblems.Add(ex.Message)
+                    boolImportOK = False
                 Catch ex As Exception
                     m_Logger.Error(ex)
                     TableImportProblems.Add(ex.ToString)
+                    boolImportOK = False
                 End Try
             Next
         Finally
             m_Logger.DebugFormat("Imported {0} records from table {1}", intImportCount, SourceTable.ShortName)
         End Try
 
+        Return boolImportOK
     End Function
 
     ''' <summary>
@@ -402,7 +406,7 @@ Partial Public Class MXTable
                     ' RejectChanges brings the row back to the state committed before the import.
                     OriginalRow.EndEdit()
                     OriginalRow.RejectChanges()
-                    Return True 'all values are identical, don't import this record
+                    Return False 'all values are identical, don't import this record
             End Select
         End If
 
