@@ -41,6 +41,10 @@ Partial Public Class MXTable
                             Dim IV44MID As String
                             Dim V50SerialNumber As String
                             V50SerialNumber = ""
+                            If Not NameValuePairs.ContainsKey("MID") Then
+                                m_Logger.Warn("Machine record does not contain MID therefore we cannot import it.")
+                                Return False
+                            End If
                             IV44MID = CStr(NameValuePairs("MID"))
 
                             If NameValuePairs.ContainsKey("SN") Then
@@ -51,8 +55,8 @@ Partial Public Class MXTable
                             End If
 
                             ' The incoming serial number becomes MID. The old MID is kept in MIDS
-                            ' only when it has no colon. A record without a MID key throws
-                            ' KeyNotFoundException on the line that reads it.
+                            ' only when it has no colon. A record without a MID key is skipped
+                            ' above.
                             NameValuePairs("MID") = V50SerialNumber
 
                             If IV44MID.Contains(":") = False Then
@@ -366,13 +370,13 @@ Partial Public Class MXTable
                                 ' characters, so the text gets longer before it gets shorter. For
                                 ' example, with a limit of 12, "Departments" and keys "5,2" start
                                 ' at 15 characters, rise to 17, and end as "Depar... 5,2". If the
-                                ' keys plus "... " alone are longer than the limit, the length
-                                ' drops below zero and Substring throws
-                                ' ArgumentOutOfRangeException.
-                                While sDescription.Length > DescriptionLength
+                                ' keys plus "... " alone are longer than the limit, the table
+                                ' name is dropped and the text is cut to the limit.
+                                While sDescription.Length > DescriptionLength AndAlso tableNameTranslatedTruncatedLength > 0
                                     tableNameTranslatedTruncatedLength -= 1
                                     sDescription = $"{TableNameTranslatedTruncated.Substring(0, tableNameTranslatedTruncatedLength)}... {String.Join(",", KeyShortNames.ToArray)}"
                                 End While
+                                If sDescription.Length > DescriptionLength Then sDescription = Globals.SafeSubstring(sDescription, 0, DescriptionLength)
 
                                 NameValuePairs(DescriptionColumnName) = sDescription
 
@@ -435,9 +439,8 @@ Partial Public Class MXTable
 
                 Catch ex As KeyNotFoundException
                     m_Logger.Error(ex)
-                    ' A missing key column is logged and replaced by 0. The search below then
-                    ' looks for a key of 0 in that position.
-                    KeyValues.Add(0I)
+                    ' A missing key column is logged and no record is deleted.
+                    Exit Sub
 
                 End Try
             Next
@@ -448,9 +451,8 @@ Partial Public Class MXTable
                 Record = Rows.Find(KeyValues.ToArray)
             End If
         Else
-            ' With no index the first row is taken. An empty table throws IndexOutOfRangeException
-            ' here.
-            Record = Rows.Item(0)
+            ' With no index the first row is taken. An empty table has nothing to delete.
+            If Rows.Count > 0 Then Record = Rows.Item(0)
         End If
 
         ' A row still in the Added state is removed outright. Any other row is only marked Deleted
@@ -591,10 +593,9 @@ Partial Public Class MXTable
             End If
 
             For Each ChildRelation As DataRelation In ChildRelations
-                ' A Dim without an initializer inside a loop keeps its value from the previous
-                ' pass in VB. Any relation that no case below matches reuses the decision made for
-                ' the previous child relation; on the first pass it is False.
-                Dim ShouldAddChildRelation As Boolean
+                ' The decision starts as False for each child relation, so any relation that no
+                ' case below matches is not copied.
+                Dim ShouldAddChildRelation As Boolean = False
                 Dim ChildTable As MXTable = DirectCast(ChildRelation.ChildTable, MXTable)
 
 
@@ -696,15 +697,18 @@ Partial Public Class MXTable
 
                 If ShouldAddChildRelation Then
                     Dim ChildRows() As DataRow = Row.GetChildRows(ChildRelation.RelationName)
-                    ' The flag is set on the child table only while its rows are copied. No
-                    ' Finally resets it, so an exception in a child copy leaves it True.
+                    ' The flag is set on the child table only while its rows are copied. A
+                    ' Finally resets it, even when a child copy throws.
                     DirectCast(ChildRelation.ChildTable, MXTable).m_CopyingFlag = True
-                    For Each ChildRow As DataRow In ChildRows
-                        'recurse down to the alternate login records and
-                        'set the appropriate index field values
-                        DirectCast(ChildRelation.ChildTable, MXTable).CopyRecord(ChildRow, NewIndexValues)
-                    Next
-                    DirectCast(ChildRelation.ChildTable, MXTable).m_CopyingFlag = False
+                    Try
+                        For Each ChildRow As DataRow In ChildRows
+                            'recurse down to the alternate login records and
+                            'set the appropriate index field values
+                            DirectCast(ChildRelation.ChildTable, MXTable).CopyRecord(ChildRow, NewIndexValues)
+                        Next
+                    Finally
+                        DirectCast(ChildRelation.ChildTable, MXTable).m_CopyingFlag = False
+                    End Try
 
 
                 End If
