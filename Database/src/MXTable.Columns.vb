@@ -344,6 +344,7 @@ Partial Public Class MXTable
                     Columns.Add(KID)
                     'Force it to be the primary key too as this is not a field in MX1
                     Index.Add(KID.ColumnName)
+                    IndexShortNames.Add(KID.ShortName)
                 End If
 
                 Dim DESC = (From Column As MXColumn In Columns
@@ -578,17 +579,17 @@ Partial Public Class MXTable
             Dim ProdText3 As String = GetColumnLongName("GPTA1")
             ' In Visual Basic a Nothing string equals "", so a field missing from this table is
             ' skipped.
-            If ProdText <> "" AndAlso Row(ProdText) IsNot "" Then
+            If ProdText <> "" AndAlso Row(ProdText).ToString() <> "" Then
                 Return TrimString(EditorManager.RemoveXMLABML(Row(ProdText), EditorManager.LineFeedReplacementEnum.CRLF))
-            ElseIf ProdText2 <> "" AndAlso Row(ProdText2) IsNot "" Then
+            ElseIf ProdText2 <> "" AndAlso Row(ProdText2).ToString() <> "" Then
                 Return TrimString(EditorManager.RemoveXMLABML(Row(ProdText2), EditorManager.LineFeedReplacementEnum.CRLF))
-            ElseIf ProdText3 <> "" AndAlso Row(ProdText3) IsNot "" Then
+            ElseIf ProdText3 <> "" AndAlso Row(ProdText3).ToString() <> "" Then
                 Return TrimString(EditorManager.RemoveXMLABML(Row(ProdText3), EditorManager.LineFeedReplacementEnum.CRLF))
             Else
                 Return ""
             End If
         Catch ex As Exception
-            ' Any failure, including a DBNull value, gives an empty preview.
+            ' Any failure gives an empty preview.
             Return ""
         End Try
     End Function
