@@ -132,7 +132,7 @@ Public Class NetworkScale
                                                           "SCALE.VERSION, STORE.BAND, SCALE.ONLINE, SCALE.PING_TIMESTAMP " & _
                                                           "FROM NETWORK INNER JOIN SCALE ON NETWORK.NETID = SCALE.NETID " & _
                                                           "INNER JOIN STORE ON NETWORK.STORE_ID = dbo.STORE.ID " & _
-                                                          "WHERE NETWORK.NETID <> 0 AND SCALE.ISC <> 2 AND NETWORK.COLLECT_TOTALS <> 0 AND NETWORK.ENABLED <> 0" & _
+                                                          "WHERE NETWORK.NETID <> 0 AND SCALE.ISC <> 2 AND NETWORK.COLLECT_TOTALS <> 0 AND NETWORK.ENABLED <> 0 " & _
                                                           "ORDER BY SCALE.NETID, SCALE.MID, SCALE.ISC"
 
     ''' <summary>
@@ -167,7 +167,7 @@ Public Class NetworkScale
                                                                        "SCALE.VERSION, STORE.BAND, SCALE.ONLINE, SCALE.PING_TIMESTAMP " & _
                                                                        "FROM NETWORK INNER JOIN SCALE ON NETWORK.NETID = SCALE.NETID " & _
                                                                        "INNER JOIN STORE ON NETWORK.STORE_ID = dbo.STORE.ID " & _
-                                                                       "WHERE NETWORK.NETID = [NETID] AND SCALE.PHYSICAL_MID = [PHYSICAL_MID]" & _
+                                                                       "WHERE NETWORK.NETID = [NETID] AND SCALE.PHYSICAL_MID = [PHYSICAL_MID] " & _
                                                                        "ORDER BY SCALE.NETID, SCALE.MID"
 
     ''' <summary>
@@ -429,7 +429,7 @@ Public Class NetworkScale
         End Get
         Set(value As Long)
             m_BandID = value
-            NotifyPropertyChanged("m_BandID")
+            NotifyPropertyChanged("BandID")
         End Set
     End Property
 
@@ -450,7 +450,7 @@ Public Class NetworkScale
         End Get
         Set(ByVal Value As String)
             m_NetworkDescripion = Value
-            NotifyPropertyChanged("NetworkDescription")
+            NotifyPropertyChanged("NetworkDescripion")
         End Set
     End Property
     Public Property NetworkType() As String
