@@ -55,7 +55,7 @@ Public Class RangeValidator
                 c2 = AscW(c)
                 bIsValid = False
                 For Each Ascii() As Decimal In m_ranges
-                    If c2 >= Ascii(0) And c2 <= Ascii(1) Then
+                    If c2 >= Ascii(0) And c2 <= Ascii(Ascii.Length - 1) Then
                         bIsValid = True
                         Exit For
                     End If
