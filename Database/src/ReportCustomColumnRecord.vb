@@ -5,9 +5,9 @@ Public Class ReportCustomColumnRecord
 
     Public Const SQL As String = "SELECT COLUMN_NAME, DATA_TYPE FROM CUSTOM_REPORT_COLUMNS ORDER BY COLUMN_NAME"
     ''' <summary>
-    ''' Same columns as SQL, limited to rows with INTERNAL = 1.
+    ''' Same columns as SQL, limited to rows where INTERNAL is not 1.
     ''' </summary>
-    Public Const SQL_USER_DEFINED As String = "SELECT COLUMN_NAME, DATA_TYPE FROM CUSTOM_REPORT_COLUMNS WHERE INTERNAL = 1 ORDER BY COLUMN_NAME"
+    Public Const SQL_USER_DEFINED As String = "SELECT COLUMN_NAME, DATA_TYPE FROM CUSTOM_REPORT_COLUMNS WHERE INTERNAL <> 1 ORDER BY COLUMN_NAME"
 
     Public Property ColumnName() As String
 
