@@ -291,10 +291,11 @@ Partial Public Class SQLCEDatabaseFunctions
                             Dim SQL As String = String.Format("DELETE FROM [{0}]", table)
                             m_Logger.Trace("Executing query " & SQL)
 
-                            Dim Comm As New SqlCommand(SQL, Conn, Trans)
-                            Comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
-                            Dim Count As Integer = Comm.ExecuteNonQuery()
-                            m_Logger.DebugFormat("Emptied {0}: {1}", table, Count)
+                            Using Comm As New SqlCommand(SQL, Conn, Trans)
+                                Comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
+                                Dim Count As Integer = Comm.ExecuteNonQuery()
+                                m_Logger.DebugFormat("Emptied {0}: {1}", table, Count)
+                            End Using
                         Else
                             m_Logger.Debug(table & " will not be emptied")
                         End If
@@ -311,6 +312,7 @@ Partial Public Class SQLCEDatabaseFunctions
 
                     ' Everything from the first delete to here commits or rolls back as one unit.
                     Trans.Commit()
+                    Return True
 
                 Catch ex As Exception
                     m_Logger.Error("Reverting to default errored!")
@@ -466,9 +468,9 @@ Partial Public Class SQLCEDatabaseFunctions
 
                 For Each Processor As DataProcessorBase In ProcessorList
                     Dim SQL As New System.Text.StringBuilder
-                    SQL.AppendLine(String.Format("ALTER TABLE [{0}] CHECK CONSTRAINT ALL", Processor.TableName))
-                    SQL.AppendLine("DELETE FROM " & Processor.TableName)
                     SQL.AppendLine(String.Format("ALTER TABLE [{0}] NOCHECK CONSTRAINT ALL", Processor.TableName))
+                    SQL.AppendLine("DELETE FROM " & Processor.TableName)
+                    SQL.AppendLine(String.Format("ALTER TABLE [{0}] CHECK CONSTRAINT ALL", Processor.TableName))
 
                     Using Comm As New SqlCommand(SQL.ToString, Conn)
                         Comm.CommandTimeout = MXSettings.App_SQLCommandTimeout
