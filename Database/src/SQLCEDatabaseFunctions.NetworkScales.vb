@@ -61,7 +61,7 @@ Partial Public Class SQLCEDatabaseFunctions
                     'For existing networks only (not first added) we override collect totals so it is not changed.
                     If IsFromScan = False Then
                         ExistingNetwork.COLLECT_TOTALS = NS.CollectTotals
-                        ExistingNetwork.ENABLED = NS.Enabled
+                        ExistingNetwork.ENABLED = If(NS.Enabled = False, 0, 1)
                     End If
                 End If
             End If
