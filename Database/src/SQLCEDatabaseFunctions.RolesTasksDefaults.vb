@@ -104,13 +104,11 @@ Partial Public Class SQLCEDatabaseFunctions
 
 #Region "ScheduledTasks methods"
     Public Shared Sub UpdateScheduledTask(ByVal ID As Long, ByVal NextExecutionDate As Date, ByVal NextExecutionTime As TimeSpan, Enabled As Boolean, Interval As ScheduledTask.Interval)
-        Dim LastExecutionTime As TimeSpan
         Using ts As TransactionScope = New TransactionScope(TransactionScopeOption.Required)
             Dim taskForUpdate As SCHEDULED_TASKS = (From w In DB1Context.SCHEDULED_TASKS
                                                     Where w.ID = ID
                                                     ).FirstOrDefault()
             If taskForUpdate IsNot Nothing Then
-                taskForUpdate.EXECUTION_TIME = LastExecutionTime
                 taskForUpdate.ENABLED = If(Enabled, 1, 0)
                 taskForUpdate.NEXT_EXECUTION_DATE = NextExecutionDate
                 taskForUpdate.NEXT_EXECUTION_TIME = NextExecutionTime
