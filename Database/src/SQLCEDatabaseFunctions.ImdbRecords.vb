@@ -52,7 +52,7 @@ Partial Class SQLCEDatabaseFunctions
 
                     End If
                 Next
-                AddUpdateDefaultRecord(DefaultsTable.ShortName, NetParamsRecord)
+                AddUpdateDefaultRecord(DefaultsTable.ShortName, DefaultRecord)
             Case "MACHDEFAULTS"
                 ' Find the scale settings
                 Dim MachRecord = Scale.MachineRecord
@@ -72,7 +72,7 @@ Partial Class SQLCEDatabaseFunctions
                         End If
                     End If
                 Next
-                AddUpdateDefaultRecord(DefaultsTable.ShortName, MachRecord)
+                AddUpdateDefaultRecord(DefaultsTable.ShortName, DefaultRecord)
             Case "SSDEFAULTS"
                 ' Find the scale settings
                 Dim ScaleRecord = Scale.ScaleSettingsRecord
@@ -92,7 +92,7 @@ Partial Class SQLCEDatabaseFunctions
                         End If
                     End If
                 Next
-                AddUpdateDefaultRecord(DefaultsTable.ShortName, ScaleRecord)
+                AddUpdateDefaultRecord(DefaultsTable.ShortName, DefaultRecord)
         End Select
 
     End Sub
