@@ -1,0 +1,29 @@
+Imports Database
+Imports Xunit
+
+Public Class MXTableEditingTests
+
+    <Fact>
+    Public Sub MarginFollowsPricesAfterTheCostCellWasCleared()
+        Dim Products As MXTable = ProjectDatabaseTests.NewDatabase(Nothing).GetProductTable()
+        Products.AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", 10}, {"DESC", "Apples"}, {"P1", 2D}})
+        Dim Row As DataRow = Products.FindRow(New Dictionary(Of String, String) From {{"Department ID", "1"}, {"PLU Number", "10"}})
+        Record.Exception(Sub() Row(Products.GetColumnLongName("CP")) = DBNull.Value)
+        Row(Products.GetColumnLongName("CP")) = 1D
+        Row(Products.GetColumnLongName("P1")) = 4D
+        Assert.Equal(75D, CDec(Row(Products.GetColumnLongName("MARG"))))
+    End Sub
+
+    <Fact>
+    Public Sub TextSymbolsSurviveSaveAndReopen()
+        Dim Filename As String = Nothing
+        Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Filename)
+        Db.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", 12}, {"DESC", "Plums ␣ Box"}})
+        Db.Save(False)
+
+        Dim Reread As MXTable = New MXDatabase(Filename, False, Db.ProjectFolder).GetProductTable()
+        Dim Plums As DataRow = Reread.FindRow(New Dictionary(Of String, String) From {{"Department ID", "1"}, {"PLU Number", "12"}})
+        Assert.Equal("Plums ␣ Box", Plums(Reread.GetColumnLongName("DESC")))
+    End Sub
+
+End Class
