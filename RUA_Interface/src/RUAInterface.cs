@@ -28,6 +28,7 @@ namespace RUA_Interface {
 		private const string STR_TftpWritePath = "tftp.write.path";
 
 		private static bool m_IsInitialised = false;
+		private static bool m_TaskManagerInitialised = false;
 
 		[DllImport("kernel32.dll", CharSet = CharSet.Auto)]
 		private static extern void SetDllDirectory(String lpPathName);
@@ -85,11 +86,14 @@ namespace RUA_Interface {
 
 
 					m_Logger.Debug("Initialising ScaleTaskManager");
-					TaskManager.Init();
-		            // The flag is set as soon as TaskManager.Init succeeds. If anything later in
-		            // this block throws, calling Init again skips the whole block, so the options
-		            // and Start are not retried.
-		            m_IsInitialised = true;
+					if (!m_TaskManagerInitialised)
+					{
+						TaskManager.Init();
+						m_TaskManagerInitialised = true;
+					}
+		            // TaskManager.Init runs once. m_IsInitialised is set only after Start succeeds,
+		            // so if anything later in this block throws, calling Init again retries the
+		            // options and Start.
 
 		            setConfigOption(STR_Xtcommandexitcodesleeptimems, XTTimeOut.ToString());
 		            setConfigOption(STR_Xmcommandexitcodesleeptimems, XMTimeOut.ToString());
@@ -122,6 +126,7 @@ namespace RUA_Interface {
 						m_Logger.DebugFormat("  Property [{0}] = {1}", key, val);
 					}
 		            TaskManager.Start();
+		            m_IsInitialised = true;
 					m_Logger.Debug("ScaleTaskManager initialised");
 				}
 			} catch (TypeInitializationException e)
@@ -145,7 +150,7 @@ namespace RUA_Interface {
 		{
 			// Nothing resets m_IsInitialised, so Init does nothing after ShutDown. Shutdown
 			// exceptions are logged, not thrown.
-			if (m_IsInitialised)
+			if (m_TaskManagerInitialised)
 			{
 				try
 				{
