@@ -245,7 +245,9 @@ namespace RUA_Interface
 
         private void pictureBox_Membrane_MouseUp(object sender, MouseEventArgs e)
         {
-            DoKeystroke(membraneKeys[GetKeyIndex(e.X, e.Y, pictureBox_Membrane.Width, pictureBox_Membrane.Height, MEMBRANE_KEYBOARD_COLUMNS, MEMBRANE_KEYBOARD_ROWS)], RELEASED);
+            Int32 x = Math.Max(0, Math.Min(e.X, pictureBox_Membrane.Width - 1));
+            Int32 y = Math.Max(0, Math.Min(e.Y, pictureBox_Membrane.Height - 1));
+            DoKeystroke(membraneKeys[GetKeyIndex(x, y, pictureBox_Membrane.Width, pictureBox_Membrane.Height, MEMBRANE_KEYBOARD_COLUMNS, MEMBRANE_KEYBOARD_ROWS)], RELEASED);
         }
 
         private void pictureBox_Tactile_MouseDown(object sender, MouseEventArgs e)
@@ -255,7 +257,9 @@ namespace RUA_Interface
 
         private void pictureBox_Tactile_MouseUp(object sender, MouseEventArgs e)
         {
-            DoKeystroke(tactileKeys[GetKeyIndex(e.X, e.Y, pictureBox_Tactile.Width, pictureBox_Tactile.Height, TACTILE_KEYBOARD_COLUMNS, TACTILE_KEYBOARD_ROWS)], RELEASED);
+            Int32 x = Math.Max(0, Math.Min(e.X, pictureBox_Tactile.Width - 1));
+            Int32 y = Math.Max(0, Math.Min(e.Y, pictureBox_Tactile.Height - 1));
+            DoKeystroke(tactileKeys[GetKeyIndex(x, y, pictureBox_Tactile.Width, pictureBox_Tactile.Height, TACTILE_KEYBOARD_COLUMNS, TACTILE_KEYBOARD_ROWS)], RELEASED);
         }
 
         private void button_Service_MouseDown(object sender, MouseEventArgs e)
