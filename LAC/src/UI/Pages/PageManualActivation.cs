@@ -278,6 +278,12 @@ namespace LAC.UI.Pages
                     catch (TargetInvocationException)
                     {
                     }
+                    catch (IOException)
+                    {
+                    }
+                    catch (UnauthorizedAccessException)
+                    {
+                    }
 
                 }
             }
