@@ -28,7 +28,7 @@ namespace DalsaRia_RCDriver
                     // The port is placeholder {5}, the last argument, although it comes second on
                     // the command line.
                     driverProcess.StartInfo = new ProcessStartInfo(Directory.GetParent(Assembly.GetExecutingAssembly().Location) + @"\DalsaRia.exe"
-                    , string.Format(CultureInfo.InvariantCulture, "-ip={0} -port={5} -language={1} -script_location={2}  -audit_location={3} -window_caption={4}", ipAddress, language, scriptLocation, auditLocation, windowCaption, port));
+                    , string.Format(CultureInfo.InvariantCulture, "-ip={0} -port={5} -language={1} -script_location=\"{2}\"  -audit_location=\"{3}\" -window_caption=\"{4}\"", ipAddress, language, scriptLocation, auditLocation, windowCaption, port));
                     driverProcess.Start();
                 });
                 // DynamicInvoke wraps anything the delegate throws in TargetInvocationException,
@@ -47,8 +47,15 @@ namespace DalsaRia_RCDriver
             if (driverProcess != null)
             {
                 // Stop the driver only while it still runs, then release the handle.
-                if (!driverProcess.HasExited)
-                    driverProcess.Kill();
+                try
+                {
+                    if (!driverProcess.HasExited)
+                        driverProcess.Kill();
+                }
+                catch (InvalidOperationException)
+                {
+                    // The process was never started or has already gone.
+                }
 
                 driverProcess.Dispose();
             }
