@@ -85,12 +85,12 @@ namespace com.dormeto.data
 			return size_mid6.CallInt(this);
 		}
 		/// <summary>
-		/// The passed array is spread into the JNI call's params arguments. The elements of the
+		/// The passed array is handed to the JNI call as its single argument. The elements of the
 		/// returned Java array are copied into a new managed array.
 		/// </summary>
 		public virtual global::java.lang.Object[] toArray(global::java.lang.Object[] arg0)
 		{
-			JObject arr = toArray_mid7.CallObject(this, (object[])arg0);
+			JObject arr = toArray_mid7.CallObject(this, (object)arg0);
 			var objArr = new JObjectArray(arr);
 			return (global::java.lang.Object[])objArr.Elements;
 		}
