@@ -55,10 +55,14 @@ namespace com.dormeto.scaleupgrader
 				NativeTaskCompleteNotification notifier = null;
 
 				// Check to see if we're actively waiting for this task to complete
-				if (g_activeNotifiers.TryGetValue(id, out notifier))
+				lock (g_activeNotifiers)
 				{
-					// Remove from our notification list *first* so we can allow re-entrant registration
-					g_activeNotifiers.Remove(id);
+					if (g_activeNotifiers.TryGetValue(id, out notifier))
+						// Remove from our notification list *first* so we can allow re-entrant registration
+						g_activeNotifiers.Remove(id);
+				}
+				if (notifier != null)
+				{
 					// Notify user
 					notifier.taskComplete(null);
 				}
@@ -77,25 +81,31 @@ namespace com.dormeto.scaleupgrader
 		}
 
 		/// <summary>
-		/// The dictionary is not locked, and Add throws if a handle id is already registered, so
+		/// Access to the dictionary is locked, and Add throws if a handle id is already registered, so
 		/// only one pending notifier may exist per task.
 		/// </summary>
 		static System.Collections.Generic.Dictionary<string, NativeTaskCompleteNotification> g_activeNotifiers = new System.Collections.Generic.Dictionary<string, NativeTaskCompleteNotification>();
 		internal void registerTaskCompleteNotification(TaskHandle handle)
 		{
-			g_activeNotifiers.Add((string)handle.toString(), this);
+			string id = (string)handle.toString();
+			lock (g_activeNotifiers)
+				g_activeNotifiers.Add(id, this);
 		}
 
 		protected NativeTaskCompleteNotification(JConstructor ctr, params object[] args) : base(ctr, args)
 		{
 			// Registers straight after construction using the Java-side requested handle. A
 			// duplicate handle makes the constructor throw.
-			g_activeNotifiers.Add((string)this.requestedHandle().toString(), this);
+			string id = (string)this.requestedHandle().toString();
+			lock (g_activeNotifiers)
+				g_activeNotifiers.Add(id, this);
 		}
 
 		public NativeTaskCompleteNotification(JObject other) : base(other)
 		{
-			g_activeNotifiers.Add((string)this.requestedHandle().toString(), this);
+			string id = (string)this.requestedHandle().toString();
+			lock (g_activeNotifiers)
+				g_activeNotifiers.Add(id, this);
 		}
 
 		public static global::Caffeine.Jni.JClass JClass
