@@ -76,11 +76,11 @@ namespace com.dormeto.scaleupgrader {
             }
         }
         /// <summary>
-        /// The string array is handed over as the whole argument list, so each element becomes one
-        /// call argument rather than being wrapped in a single array.
+        /// The string array is wrapped in a single String[] typed array and handed over as the one
+        /// call argument, rather than each element becoming a separate argument.
         /// </summary>
         public static void main(java.lang.String[] arg0) {
-            main_mid0.CallVoid((Caffeine.Jni.JObject)null, (object[])arg0);
+            main_mid0.CallVoid((Caffeine.Jni.JObject)null, new object[] { new Caffeine.Jni.JObjectArray(arg0, java.lang.String.JClass) });
         }
         public static void Start() {
             _start.CallVoid((Caffeine.Jni.JObject)null, new object[0]);
