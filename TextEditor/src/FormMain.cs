@@ -750,7 +750,7 @@ namespace TextEditor
             // initSubCodes).
             if (tn.Level == 2)
             {
-                DoDragDrop(e.Item, DragDropEffects.Move);
+                DoDragDrop(e.Item, DragDropEffects.Copy);
             }
         }
 
