@@ -327,6 +327,9 @@ namespace TextEditor.Objects
                 m_StrLine = Lines[lineEndIndex];
                 m_LineStart = lineStartIndex;
                 m_LineEnd = m_LineStart + m_StrLine.Length;
+                // A zero length resets nothing to black on white, so inverse text keeps its colours
+                // and no range left by the last edited line is cleared; only highlights are added.
+                m_LineLength = 0;
 
                 // process this line
                 ProcessLine();
