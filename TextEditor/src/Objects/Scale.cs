@@ -500,8 +500,8 @@ namespace TextEditor.Objects
                 count = tempRTB.TextLength;
                 tempRTB.Select();
                 // Centre is the default alignment that ConvertABMLToRTF assumes, so only a
-                // non-centred first line needs a leading line feed tag. Right alignment gives an
-                // empty string from getAlignedLineFeed.
+                // non-centred first line needs a leading line feed tag. Left and right alignment
+                // each give their own line feed tag from getAlignedLineFeed.
                 if (tempRTB.SelectionAlignment != HorizontalAlignment.Center)
                 {
                     abmlstring.Append(getAlignedLineFeed(tempRTB.SelectionAlignment));
@@ -827,6 +827,7 @@ namespace TextEditor.Objects
                     chPOS += shiftLength; // after the {
 
                     chPOS = processNestedSC2(chPOS, endPOS, level + 1);
+                    continue;
                 }
                 else if (isEndSubstitutionCodeElement(chPOS, out shiftLength))
                 {
@@ -834,7 +835,7 @@ namespace TextEditor.Objects
                     break;
                 }
 
-                // After a nested call, or any character that is not a marker, the position moves
+                // After any character that is not a marker, the position moves
                 // by one. At endPOS it does not, so endPOS is never passed and the while condition
                 // stops the loop.
                 if (chPOS < endPOS) // so end isn't a char to add to the string
@@ -936,6 +937,7 @@ namespace TextEditor.Objects
             {
                 case HorizontalAlignment.Left: return Constants.ABML_LINEFEED_LEFT;
                 case HorizontalAlignment.Center: return Constants.ABML_LINEFEED_CENTRALISED;
+                case HorizontalAlignment.Right: return Constants.ESC_BEGIN + Constants.ALIGN_RIGHT + Constants.ESC_END;
                 default: return "";
             }
         }
