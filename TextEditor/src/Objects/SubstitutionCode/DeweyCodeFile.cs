@@ -103,7 +103,7 @@ namespace TextEditor.Objects.SubstitutionCode
 
 					// The tail is cut at the code ID's length, so the ID is expected at the start
 					// of the value. For example "%%+05212,3%%" with "052" gives "English 12,3".
-					if (val.Contains(element.ID))
+					if (val.StartsWith(element.ID, StringComparison.Ordinal))
 					{
 						if (len == len2)
 						{
