@@ -61,7 +61,10 @@ namespace UDIDriver
         {
             // The busy check comes before validation. The null test is needed because
             // Dictionary.ContainsKey throws on a null key.
-            if (scaleAddress != null && m_runningDrivers.ContainsKey(scaleAddress)) return SendFirmwareResponse.WaitForPreviousActionToComplete;
+            lock (m_runningDrivers)
+            {
+                if (scaleAddress != null && m_runningDrivers.ContainsKey(scaleAddress)) return SendFirmwareResponse.WaitForPreviousActionToComplete;
+            }
 
             // check that the parameters were correct
             if (string.IsNullOrEmpty(scaleType)) return SendFirmwareResponse.ScaleTypeRequired;
@@ -102,13 +105,29 @@ namespace UDIDriver
                 MethodInfo mthdStart = m_drivers[scaleKey].GetMethod("Send", sendMethodTypes);
                 if (mthdStart != null)
                 {
+                    // The address is held from here until the driver call on the
+                    // background thread ends.
+                    lock (m_runningDrivers)
+                    {
+                        if (m_runningDrivers.ContainsKey(scaleAddress))
+                        {
+                            driver.Dispose();
+                            return SendFirmwareResponse.WaitForPreviousActionToComplete;
+                        }
+                        m_runningDrivers.Add(scaleAddress, driver);
+                    }
                     Action<object> action2 = (dummy) =>
                     {
-                        // The address is held only for the duration of the driver call on the
-                        // background thread.
-                        m_runningDrivers.Add(scaleAddress, driver);
-                        mthdStart.Invoke(driver, new object[] { scaleType, scaleAddress, firmwareFileName });
-                        m_runningDrivers.Remove(scaleAddress);
+                        try
+                        {
+                            mthdStart.Invoke(driver, new object[] { scaleType, scaleAddress, firmwareFileName });
+                        }
+                        catch (Exception ex)
+                        {
+                            if (ReleaseDriver(scaleAddress, driver, true)) RaiseTaskStatus(scaleAddress, (ex.InnerException ?? ex).Message, BusyStatus.CompletedWithFailure);
+                            return;
+                        }
+                        ReleaseDriver(scaleAddress, driver, false);
                     };
                     try
                     {
@@ -118,10 +137,11 @@ namespace UDIDriver
                         action2.BeginInvoke(null, null, null);
                     }
                     catch (TargetInvocationException) { return SendFirmwareResponse.InvalidDriver; }
+                    return SendFirmwareResponse.Success;
                 }
             }
 
-            return SendFirmwareResponse.Success;
+            return SendFirmwareResponse.InvalidDriver;
         }
 
         /// <summary>
@@ -134,7 +154,10 @@ namespace UDIDriver
         /// <returns>Status of the operation.</returns>
         public SendFirmwareResponse RecallFirmware(string scaleType, string scaleAddress, string firmwareFileName, int firmwareType)
         {
-            if (scaleAddress != null && m_runningDrivers.ContainsKey(scaleAddress)) return SendFirmwareResponse.WaitForPreviousActionToComplete;
+            lock (m_runningDrivers)
+            {
+                if (scaleAddress != null && m_runningDrivers.ContainsKey(scaleAddress)) return SendFirmwareResponse.WaitForPreviousActionToComplete;
+            }
 
             // check that the parameters were correct
             if (string.IsNullOrEmpty(scaleAddress)) return SendFirmwareResponse.ScaleAddressRequired;
@@ -169,21 +192,38 @@ namespace UDIDriver
                 MethodInfo mthdStart = m_drivers[scaleKey].GetMethod("Recall", recallMethodTypes);
                 if (mthdStart != null)
                 {
+                    lock (m_runningDrivers)
+                    {
+                        if (m_runningDrivers.ContainsKey(scaleAddress))
+                        {
+                            driver.Dispose();
+                            return SendFirmwareResponse.WaitForPreviousActionToComplete;
+                        }
+                        m_runningDrivers.Add(scaleAddress, driver);
+                    }
                     Action<object> action2 = (dummy) =>
                     {
-                        m_runningDrivers.Add(scaleAddress, driver);
-                        mthdStart.Invoke(driver, new object[] { scaleType, scaleAddress, firmwareFileName, firmwareType });
-                        m_runningDrivers.Remove(scaleAddress);
+                        try
+                        {
+                            mthdStart.Invoke(driver, new object[] { scaleType, scaleAddress, firmwareFileName, firmwareType });
+                        }
+                        catch (Exception ex)
+                        {
+                            if (ReleaseDriver(scaleAddress, driver, true)) RaiseTaskStatus(scaleAddress, (ex.InnerException ?? ex).Message, BusyStatus.CompletedWithFailure);
+                            return;
+                        }
+                        ReleaseDriver(scaleAddress, driver, false);
                     };
                     try
                     {
                         action2.BeginInvoke(null, null, null);
                     }
                     catch (TargetInvocationException) { return SendFirmwareResponse.InvalidDriver; }
+                    return SendFirmwareResponse.Success;
                 }
             }
 
-            return SendFirmwareResponse.Success;
+            return SendFirmwareResponse.InvalidDriver;
         }
 
         /// <summary>
@@ -195,7 +235,35 @@ namespace UDIDriver
             {
                 // True while any address still has an entry, including drivers whose call has
                 // returned but whose completion status has not yet arrived.
-                return m_runningDrivers.Count > 0;
+                lock (m_runningDrivers)
+                {
+                    return m_runningDrivers.Count > 0;
+                }
+            }
+        }
+
+        private bool ReleaseDriver(string address, IDisposable driver, bool dispose)
+        {
+            lock (m_runningDrivers)
+            {
+                IDisposable current;
+                if (!m_runningDrivers.TryGetValue(address, out current) || current != driver) return false;
+                m_runningDrivers.Remove(address);
+            }
+            if (dispose) driver.Dispose();
+            return true;
+        }
+
+        private void RaiseTaskStatus(string address, string message, BusyStatus scaleStatus)
+        {
+            EventHandler<TaskStatusEventArgs> taskStatus = TaskStatus;
+            if (taskStatus == null) return;
+            foreach (Delegate del in taskStatus.GetInvocationList())
+            {
+                EventHandler<TaskStatusEventArgs> handler = (EventHandler<TaskStatusEventArgs>)del;
+                Control ctrl = del.Target as Control;
+                if (ctrl != null && ctrl.InvokeRequired) ctrl.Invoke(handler, new object[] { this, new TaskStatusEventArgs(address, message, scaleStatus) });
+                else handler(this, new TaskStatusEventArgs(address, message, scaleStatus));
             }
         }
 
@@ -241,10 +309,13 @@ namespace UDIDriver
             // The later Remove in the background action then finds nothing.
             if (scaleStatus == BusyStatus.CompletedWithSuccess || scaleStatus == BusyStatus.CompletedWithFailure)
             {
-                if (m_runningDrivers.ContainsKey(address))
+                lock (m_runningDrivers)
                 {
-                    m_runningDrivers[address].Dispose();
-                    m_runningDrivers.Remove(address);
+                    if (m_runningDrivers.ContainsKey(address))
+                    {
+                        m_runningDrivers[address].Dispose();
+                        m_runningDrivers.Remove(address);
+                    }
                 }
             }
         }
@@ -371,6 +442,8 @@ namespace UDIDriver
         {
             if (disposing)
             {
+                lock (m_runningDrivers)
+                {
                 foreach (IDisposable driver in m_runningDrivers.Values)
                 {
                     // Each driver is disposed separately, so one throwing Dispose does not stop
@@ -387,6 +460,7 @@ namespace UDIDriver
                     catch (TargetInvocationException) { }
                 }
                 m_runningDrivers.Clear();
+                }
             }
         }
         public void Dispose()
