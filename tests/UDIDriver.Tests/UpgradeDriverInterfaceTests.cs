@@ -14,7 +14,10 @@ namespace Test_UDriver {
   public class DriverActions : IDisposable {
     public event EventHandler Status;
     public string[] GetSupportedScales() { return new[] { ""IM"" }; }
-    public void Send(string scaleType, string address, string file) { Status(this, new StatusArgs { HostAddress = address, Message = file, ScaleStatus = 2 }); }
+    public void Send(string scaleType, string address, string file) {
+      if (!file.EndsWith("".bin"")) throw new ArgumentException(""not a firmware file: "" + file);
+      Status(this, new StatusArgs { HostAddress = address, Message = file, ScaleStatus = 2 });
+    }
     public void Recall(string scaleType, string address, string file, int firmwareType) { }
     public void Dispose() { }
   }
@@ -36,6 +39,17 @@ namespace Test_UDriver {
             Assert.True(reported.WaitOne(10000));
             Assert.Equal(BusyStatus.CompletedWithSuccess, status.Status);
             Assert.Equal("127.0.0.1", status.ScaleAddress);
+
+            // a scale type with no driver starts nothing
+            Assert.Equal(SendFirmwareResponse.InvalidDriver, upgrade.SendFirmware("XX", "127.0.0.2", "firmware.bin"));
+
+            // a driver that fails without a status: the failure is reported and the scale is free again
+            reported.Reset();
+            Assert.Equal(SendFirmwareResponse.Success, upgrade.SendFirmware("im", "127.0.0.3", "firmware.txt"));
+            Assert.True(reported.WaitOne(10000));
+            Assert.Equal(BusyStatus.CompletedWithFailure, status.Status);
+            Assert.Equal("not a firmware file: firmware.txt", status.Message);
+            Assert.False(upgrade.Busy);
         }
     }
 }
