@@ -83,12 +83,14 @@ namespace TextEditor.Tests
                 Constants.SUBSTITUTIONCODE_COLOR_FORE, Constants.SUBSTITUTIONCODE_COLOR_BACK }, colours);
         }
 
-        // ABML read into the editor and written back unchanged: fonts, styles, alignment, a blank first line, a code and an
-        // allergen (the editor writes a highlighted allergen as inverse)
+        // ABML read into the editor and written back unchanged: fonts, styles, alignment (right too), a blank first line, a code
+        // (also one whose values hold another code's ID) and an allergen (the editor writes a highlighted allergen as inverse)
         [Theory]
         [InlineData("XSSERIES1252", "\u001B<FH>Fresh \u001B<FH>\u001B<Wi>bread\u001B<FH>\u001B<Wio> rolls\u001B<L>Packed %%+001%% with \u001B<I>milk\u001B<Io>")]
         [InlineData("XTRA", "\u001B<Wft;0, DejaVu Sans;>\u001B<Wf0>\u001B<Wp11>Fresh \u001B<Wm>\u001B<Wi>bread\u001B<L>\u001B<Wmo>\u001B<Wio>Sell by %%+0023,1%%")]
         [InlineData("XTRA", "Fresh bread %%+001%%")]
+        [InlineData("XSSERIES1252", "\u001B<FH>Fresh bread\u001B<R>Rolls")]
+        [InlineData("XTRA", "Sell by %%+002001,1%%")]
         [InlineData("XTRA", "\u001B<Wft;0, DejaVu Sans;>\u001B<L>\u001B<Wf0>\u001B<Wp12>\u001B<Wm>Fresh bread\u001B<C>\u001B<Wf0>\u001B<Wp18>\u001B<Wmo>Rolls")]
         public void AbmlComesBackUnchanged(string printer, string text)
         {
