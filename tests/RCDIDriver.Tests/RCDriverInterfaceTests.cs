@@ -33,6 +33,11 @@ public class RCDriverInterfaceTests
             AssertRecorded(Path.Combine(Folder, "Remote Control Drivers/vnc/tvnviewer.log"), string.Join(Environment.NewLine, "host=127.0.0.1", "port=" + port));
             AssertRecorded(Path.Combine(Folder, "Remote Control Drivers/DalsaRia.log"), string.Join(Environment.NewLine,
                 "-ip=127.0.0.1", "-port=" + port, "-language=English", "-script_location=/tmp/script", "-audit_location=/tmp/audit", "-window_caption=im_127.0.0.1"));
+            // a caption with a space, as EditorManager makes it, and a folder with one each stay one argument
+            Assert.True((bool)type.InvokeMember("Start", BindingFlags.InvokeMethod, null, remoteControl,
+                new object[] { "M", "127.0.0.1", port, "M 127.0.0.1", "/tmp/my scripts", "/tmp/audit", "English", 3 }));
+            AssertRecorded(Path.Combine(Folder, "Remote Control Drivers/DalsaRia.log"), string.Join(Environment.NewLine,
+                "-port=" + port, "-language=English", "-script_location=/tmp/my scripts", "-audit_location=/tmp/audit", "-window_caption=M 127.0.0.1"));
         }
     }
 }
