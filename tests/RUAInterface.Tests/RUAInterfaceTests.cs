@@ -1,7 +1,9 @@
 using System;
 using System.Collections.Generic;
+using System.Drawing;
 using System.IO;
 using System.Linq;
+using System.Reflection;
 using System.Threading;
 using System.Windows.Forms;
 using RUA_Interface;
@@ -69,6 +71,16 @@ namespace RUAInterface.Tests
                     Thread.Sleep(20);
                 }
                 Assert.NotNull(display.Image);
+                Assert.True(form.Visible);
+
+                // a key pressed on each keypad and released outside it (left, right, below) is released, and the window stays
+                var onMouse = new[] { "OnMouseDown", "OnMouseUp" }.Select(m => typeof(Control).GetMethod(m, BindingFlags.NonPublic | BindingFlags.Instance)).ToArray();
+                foreach (var keypad in new[] { "pictureBox_Membrane", "pictureBox_Tactile" }.Select(n => form.Controls.Find(n, true).Single()))
+                    foreach (var release in new[] { new Point(-5, 5), new Point(keypad.Width + 5, 5), new Point(5, keypad.Height + 5) })
+                    {
+                        onMouse[0].Invoke(keypad, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0) });
+                        onMouse[1].Invoke(keypad, new object[] { new MouseEventArgs(MouseButtons.Left, 1, release.X, release.Y, 0) });
+                    }
                 Assert.True(form.Visible);
             }
         }
