@@ -138,9 +138,10 @@ namespace KeyboardDesigner.BL
 
             if (obj.GetType() == typeof(TableItem))
             {
-                // Equality compares only the bit-ORed hash codes below. Different items whose id,
-                // department and PLU bits OR to the same value compare equal.
-                return GetHashCode().Equals(((TableItem)obj).GetHashCode());
+                // Equality compares the operation id, id, department and PLU number.
+                TableItem other = (TableItem)obj;
+                return m_operId == other.m_operId && ID == other.ID &&
+                       department == other.department && scalePluNumber == other.scalePluNumber;
             }
             return false;
         }
@@ -242,6 +243,9 @@ namespace KeyboardDesigner.BL
         {
             TableItem itm = new TableItem(ID);
             itm.Department = Department;
+            itm.Group = Group;
+            itm.OperationID = OperationID;
+            itm.IsSingleton = IsSingleton;
             itm.ScalePluNumber = ScalePluNumber;
             itm.Parent = Parent;
             itm.TableItemName = TableItemName;
@@ -348,7 +352,7 @@ namespace KeyboardDesigner.BL
                         switch (type)
                         {
                             case SortType.ByName:
-                                return GetField("Description").CompareTo(o.GetField("Description"));
+                                return string.Compare(GetField("Description"), o.GetField("Description"));
                             default:
                                 return scalePluNumber.CompareTo(o.scalePluNumber);
                         }
