@@ -1283,15 +1283,14 @@ namespace KeyboardDesigner.BL.KB
                     tmpKey.Letter4Points = new Point(int.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "letter_4_x", "0", out attributePresent), KDGlobal.FormatProvider),
                         int.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "letter_4_y", "0", out attributePresent), KDGlobal.FormatProvider));
 
-                    // This float.Parse uses the current culture, unlike the other parses, so a
-                    // file written with a different decimal separator may fail to read.
-                    tmpKey.LetterLine1Width = float.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_1_thickness", "1", out attributePresent));
+                    // These float.Parse calls use the same format provider as the other parses.
+                    tmpKey.LetterLine1Width = float.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_1_thickness", "1", out attributePresent), KDGlobal.FormatProvider);
 
-                    tmpKey.LetterLine2Width = float.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_2_thickness", "1", out attributePresent));
+                    tmpKey.LetterLine2Width = float.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_2_thickness", "1", out attributePresent), KDGlobal.FormatProvider);
 
-                    tmpKey.LetterLine3Width = float.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_3_thickness", "1", out attributePresent));
+                    tmpKey.LetterLine3Width = float.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_3_thickness", "1", out attributePresent), KDGlobal.FormatProvider);
 
-                    tmpKey.LetterLine4Width = float.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_4_thickness", "1", out attributePresent));
+                    tmpKey.LetterLine4Width = float.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_4_thickness", "1", out attributePresent), KDGlobal.FormatProvider);
 
                     // Letter Line Colours
                     xx = keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_1_color", "-16777216", out attributePresent);
