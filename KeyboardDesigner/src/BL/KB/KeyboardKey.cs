@@ -1263,7 +1263,7 @@ namespace KeyboardDesigner.BL.KB
 			target.Colour = Colour;
 			target.GradientColour = GradientColour;
 			target.GradientStyle = GradientStyle;
-			target.Font = Font;
+			target.Font = Font == null ? null : (Font)Font.Clone();
 			target.BorderStyle = BorderStyle;
 			target.TextColour = TextColour;
 			target.BorderColor = BorderColor;
@@ -1640,8 +1640,8 @@ namespace KeyboardDesigner.BL.KB
             if (disposing)
             {
 				// The key owns its clones of padding and operation and its font, so it disposes
-				// them. Fonts shared with other keys through CopyToDisableKey are disposed here as
-				// well.
+				// them. CopyToDisableKey gives each key its own copy of the font, so no other key
+				// uses it.
 				if (_contains != null) _contains.Dispose();
 				if (_keyPath != null) _keyPath.Dispose();
 				if (_operationData != null) _operationData.Dispose();
