@@ -172,10 +172,13 @@ namespace KeyboardDesigner.BL.KB
 					return;
 				// The cached name is cleared, and the item is bound to this operation with
 				// SetItemDescription as its lookup callback.
-				value.TableItemName = null;
-				value.SetupReference(ReferenceType.Reference2, this, new TableItem.GetTableItemValue(SetItemDescription));
+				if (value != null)
+				{
+					value.TableItemName = null;
+					value.SetupReference(ReferenceType.Reference2, this, new TableItem.GetTableItemValue(SetItemDescription));
+				}
 				_reference2 = value;
-				useCacheFor1 = false;
+				useCacheFor2 = false;
 				OnAfterPropertyChange(this, "Reference2", _reference2, _reference2);
 			}
 		}
