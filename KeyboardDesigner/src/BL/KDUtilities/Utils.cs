@@ -235,9 +235,9 @@ namespace KeyboardDesigner.BL.KDUtilities
                         }
                         catch (Exception)
                         {
+                            image = Properties.Resources.cross;
                         }
-                        // If decoding failed inside the inner try, null is returned rather than
-                        // the cross image.
+                        // If decoding failed inside the inner try, the cross image is returned.
                         return image;
                     };
                     return (Image)t.DynamicInvoke();
@@ -457,9 +457,8 @@ namespace KeyboardDesigner.BL.KDUtilities
 
             if (stream != null)
             {
-                // GetBuffer returns the whole internal buffer, which can be longer than the data
-                // written, so trailing zero bytes can end up in the encoded text.
-                builder.Append(Convert.ToBase64String(stream.GetBuffer(), Base64FormattingOptions.None));
+                // ToArray returns only the bytes written, even after the stream has been closed.
+                builder.Append(Convert.ToBase64String(stream.ToArray(), Base64FormattingOptions.None));
             }
             return builder.ToString();
         }
