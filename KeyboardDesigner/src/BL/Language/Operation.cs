@@ -25,8 +25,7 @@ namespace KeyboardDesigner.BL.Language
         /// <param name="name">Operation description/name</param>
         public Operation(int ID, string name)
         {
-            // Name holds the id as invariant text (304 becomes "304"). OperationDetails sorts by
-            // id through this string.
+            // Name holds the id as invariant text (304 becomes "304").
             _id = ID;
             Name = ID.ToString("0", KDGlobal.FormatProvider);
             _operationName = name;

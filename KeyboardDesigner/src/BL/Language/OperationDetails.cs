@@ -152,8 +152,8 @@ namespace KeyboardDesigner.BL.Language
                     return myText.CompareTo(otherText);
                 case SortType.ByOperationID:
                 default:
-                    // Ids are compared as text, so "100" sorts before "20".
-                    return Name.CompareTo(detObj.Name);
+                    // Ids are compared as numbers, so 20 sorts before 100.
+                    return OperationID.CompareTo(detObj.OperationID);
             }
         }
 
