@@ -80,7 +80,7 @@ namespace KeyboardDesigner.BL
 			{
 				// This runs on a thread-pool thread, and ShowMessageBox marshals onto the UI
 				// thread when there is an owner form.
-				KDLogger.DelayedMessageBox(op.Message, op.InnerException.Message);
+				KDLogger.DelayedMessageBox(op.Message, op.InnerException != null ? op.InnerException.Message : string.Empty);
 				KDLogger.WriteEntry("Operation loading failed");
 				return;
 			}
