@@ -119,8 +119,8 @@ namespace KeyboardDesigner
         }
 
         /// <summary>
-        /// Returns the selection only on NORMAL keyboards, then adds the current key if it is not
-        /// already selected. This way the clicked key is cleared exactly once.
+        /// Returns the selection only on NORMAL keyboards, then adds the current key unless the
+        /// selection already returned it. This way the clicked key is cleared exactly once.
         /// </summary>
         private IEnumerable<KeyboardKey> GetAllSelectedKeysWithCurrent(KeyboardKey currentKey)
         {
@@ -135,7 +135,7 @@ namespace KeyboardDesigner
             }
             if (currentKey != null && keyboard != null)
             {
-                if (!keyboard.SelectedItems.Contains(currentKey))
+                if (keyboard.KeyboardType != KDKeyboardType.NORMAL || !keyboard.SelectedItems.Contains(currentKey))
                 {
                     yield return currentKey;
                 }
@@ -278,7 +278,7 @@ namespace KeyboardDesigner
 
                         rootMenu = (KeyboardMenu)keyboard;
                         List<string> oldNodes = GetTreeViewNodes().Keys.ToList();
-                        List<string> newNodes = GetNormalizedPaths(rootMenu);
+                        List<string> newNodes = ConvertToVerbose(GetNormalizedPaths(rootMenu)).ToList();
 
                         HashSet<string> oldSet = new HashSet<string>(oldNodes);
                         oldSet.ExceptWith(newNodes);
