@@ -138,7 +138,7 @@ namespace KeyboardDesigner {
                         }
 						// This sets PLUNumber from Reference2 even when no row matched. When a row
 						// did match, it overwrites the value taken from the row.
-						if (key.ParentKeyboard.IsPropertyVisible("plu_number")) {
+						if (key.ParentKeyboard.IsPropertyVisible("PLUNumber")) {
 							key.PLUNumber = key.Operation.Reference2.ID.ToString("0", KDGlobal.FormatProvider);
                         }
                     }
@@ -605,6 +605,7 @@ namespace KeyboardDesigner {
             if (this.dockAssignment != null) {
                 foreach (var page in keyboard.Designs) {
                     foreach (var key in page) {
+						if (key.Operation == null) { continue; }
 						// Operations 305 and 308 take their text from the assignment window when
 						// it returns some. Every key except those with 305 is removed from the
 						// assignment tree.
