@@ -30,18 +30,6 @@ namespace KeyboardDesigner
         private void SaveDesign(UI.KeyboardUI.IKeyboard keyboard)
         {
             if (keyboard == null) { return; }
-            //Save menu tree
-            try {
-                TreeViewSerializer tvs = new TreeViewSerializer();
-                // The menu tree is written next to the design, to the design's FileName with
-                // ".heirarchy" appended. Any failure here is swallowed, so the design itself is
-                // still validated and saved.
-                tvs.SerializeTreeView(treeMenu.MenuTreeView, keyboard.FileName + ".heirarchy");
-            }
-            catch(Exception ex)
-            {
-                //ignore any exceptions while saving menu tree;
-            }
 
 
             // Validation comes first. When it fails on a MENU keyboard, ReturnObject is the page
@@ -174,6 +162,18 @@ namespace KeyboardDesigner
             // The wait cursor is shown only around the save itself.
             this.Cursor = Cursors.WaitCursor;
             keyboard.SaveKeyboard();
+            //Save menu tree
+            try {
+                TreeViewSerializer tvs = new TreeViewSerializer();
+                // The menu tree is written next to the design, to the design's FileName with
+                // ".heirarchy" appended. Any failure here is swallowed, so the saved design is
+                // not affected.
+                tvs.SerializeTreeView(treeMenu.MenuTreeView, keyboard.FileName + ".heirarchy");
+            }
+            catch(Exception ex)
+            {
+                //ignore any exceptions while saving menu tree;
+            }
             tabKeyboard.Invalidate(true);
             this.Cursor = Cursors.Default;
 
@@ -403,20 +403,19 @@ namespace KeyboardDesigner
 
                 #region Edit
                 LoadResult<ScaleOperation> result = ScaleOperation.LoadOperation();
-                if (result.Success)
+                if (result.Success && key.Operation != null)
                 {
                     ScaleOperation op = result.ReturnObject;
-                    // key.Operation is dereferenced here, so a key reaching this point is expected
-                    // to have an operation.
+                    // key.Operation is dereferenced here only when the key has an operation.
                     op.OperationsSupported.FindOperation(key.Operation.OperationID);
                 }
 
                 #endregion
                 bool isEqual = false;
-                // Every selected key's Operation is also dereferenced here.
+                // Every selected key's Operation is compared here, when both keys have one.
                 foreach (KeyboardKey k in key.ParentKeyboard.SelectedKeys)
                 {
-                    if (k.Operation.OperationID != key.Operation.OperationID || !k.Enabled)
+                    if ((k.Operation == null || key.Operation == null ? k.Operation != key.Operation : k.Operation.OperationID != key.Operation.OperationID) || !k.Enabled)
                     {
                         isEqual = true;
                         break;
