@@ -302,7 +302,7 @@ namespace KeyboardDesigner
                                         KeyboardDesigner.BL.KB.KeyboardKey current = keyboardDoc[i];
                                         if (!ReferenceEquals(current, _toolSelectedKey))
                                         {
-                                            if (current.Operation.OperationID == _toolSelectedKey.Operation.OperationID)
+                                            if (current.Operation != null && current.Operation.OperationID == _toolSelectedKey.Operation.OperationID)
                                             {
                                                 if (current.Operation.Reference1.ToString() == _toolSelectedKey.Operation.Reference1.ToString() && current.Operation.Reference2.ToString() == _toolSelectedKey.Operation.Reference2.ToString())
                                                 {
@@ -510,6 +510,10 @@ namespace KeyboardDesigner
                 // group are made to match the sender.
                 if (!isOpGrouped)
                 {
+                    if (key.Enabled || !isOpChanged)
+                    {
+                        KeyboardDesigner.BL.KDUtilities.Utils.SetProperty(key, e.PropertyName, e.Value);
+                    }
                     if (key.Contains.Count > 0)
                     {
                         foreach (KeyboardDesigner.BL.Item item in key.Contains)
