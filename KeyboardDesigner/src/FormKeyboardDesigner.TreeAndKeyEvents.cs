@@ -595,6 +595,10 @@ namespace KeyboardDesigner
                     // selected sub-menus is used.
                     if (editData.CurrentKey.ParentKeyboard.SelectedKeys.Count == 1)
                     {
+                        if (doc == null)
+                        {
+                            return;
+                        }
                         message = " '" + doc.Name + "'.";
                     }
                     else
@@ -603,6 +607,10 @@ namespace KeyboardDesigner
                     }
                     if (KDLogger.ShowMessageBox("ARE YOU SURE TO DELETE", message, KDMessageBoxButtons.YESNO, KDMessageBoxIcon.QUESTION, KDMessageBoxResult.NO) == KDMessageBoxResult.YES)
                     {
+                        var menuIds = editData.CurrentKey.ParentKeyboard.SelectedKeys
+                            .Where(k => k.Operation != null && k.Operation.OperationID == OperationFormat.SwitchMenu)
+                            .Select(k => k.Operation.Reference1.ID)
+                            .ToList();
                         KeyboardDocument current = GetCurrentKeyboard();
                         if (current != null)
                         {
@@ -610,7 +618,18 @@ namespace KeyboardDesigner
                             current.AfterPropertyChanged -= afterPropChangeHandler;
                         }
 
-                        menu.DeleteSubMenu(doc);
+                        if (doc != null)
+                        {
+                            menu.DeleteSubMenu(doc);
+                        }
+                        foreach (var menuId in menuIds)
+                        {
+                            KeyboardDocument itemDoc = menu.FindReferencedKeyboard(menuId);
+                            if (itemDoc != null && itemDoc != doc)
+                            {
+                                menu.DeleteSubMenu(itemDoc);
+                            }
+                        }
 
                         current = GetCurrentKeyboard();
                         if (current != null)
