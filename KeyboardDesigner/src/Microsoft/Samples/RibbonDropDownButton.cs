@@ -103,9 +103,9 @@ namespace Microsoft.Samples {
         {
             _hostForm.Hide();
             SetButtonDrawState();
-            // Bounds is in parent coordinates, while PointToClient here gives button coordinates,
-            // so the hit test uses the shown mixed frames as they stand.
-            skipNextOpen = Bounds.Contains(PointToClient(Cursor.Position));
+            // The cursor is converted into button coordinates to compare with the client
+            // rectangle.
+            skipNextOpen = ClientRectangle.Contains(PointToClient(Cursor.Position));
         }
 
         public void DropDown()
