@@ -70,8 +70,8 @@ namespace KeyboardDesigner.UI.Controls
             base.OnMouseMove(e);
 
             // Counted from the control's top edge: with ItemHeight 16 and Y 40, 40/16 = 2.5 floors
-            // to index 2.
-            int? tmpItemIndex = (int)Math.Floor(e.Y / (decimal)ItemHeight);
+            // to row 2, which is offset by TopIndex to give the item index.
+            int? tmpItemIndex = (int)Math.Floor(e.Y / (decimal)ItemHeight) + TopIndex;
             // Repaint only when the index changes, not on every move; points below the last item
             // leave HoverIndex unchanged.
             if (tmpItemIndex < Items.Count && tmpItemIndex != null && HoverIndex != tmpItemIndex)
