@@ -304,8 +304,8 @@ namespace KeyboardDesigner.UI.Controls
 			}
 
             //If lastselected item then select else select 1 item
-            newFirstNode = FindItem(OperationSelector.LastOperation.OperationId.ToString());
-            // A Functions choice carries ID 0 and matches only if some operation has key "0";
+            newFirstNode = selectedNode ?? FindItem(OperationSelector.LastOperation.OperationId.ToString());
+            // A Functions choice selects the functions node when a full load created it;
             // otherwise the fallbacks below apply.
             if (newFirstNode != null)
             {
