@@ -34,10 +34,10 @@ namespace KeyboardDesigner.UI.Controls
                     {
                         this.txtsize.Text = _selectedFont.Size.ToString("0", KDGlobal.FormatProvider);
                         this.lstFontName.SelectedItem = _selectedFont.Name;
-                        // Style also carries the Underline and Strikeout bits, so a font with
-                        // either gets an empty name here, which matches no entry in the style
+                        // Style also carries the Underline and Strikeout bits, so only the Bold
+                        // and Italic bits are used to pick the entry in the style
                         // list.
-                        this.lstFontstyle.SelectedItem = GetFontStyleName(_selectedFont.Style);
+                        this.lstFontstyle.SelectedItem = GetFontStyleName(_selectedFont.Style & (FontStyle.Bold | FontStyle.Italic));
                         // Sizes that are not in the fixed list, such as 11, stay only in the text
                         // box.
                         if (this.lstFontSize.Items.Contains(this.txtsize.Text))
@@ -240,6 +240,8 @@ namespace KeyboardDesigner.UI.Controls
         
         private void lstFontstyle_SelectedIndexChanged(object sender, EventArgs e)
         {
+            if (this.lstFontstyle.SelectedItem == null)
+                return;
             this.txtFontstyle.Text = this.lstFontstyle.SelectedItem.ToString();
             PreviewFont();
         }
