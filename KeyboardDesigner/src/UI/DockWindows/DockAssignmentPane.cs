@@ -476,7 +476,10 @@ namespace KeyboardDesigner.UI.DockWindows
                                     {
                                         m_removedItems.Add(lastKeyboard, new List<TreeItem>());
                                     }
-                                    m_removedItems[lastKeyboard].Add(bn);
+                                    if (!m_removedItems[lastKeyboard].Any(r => r.OperationID == operd.OperationID && r.ReferenceItem is TableItem && item.Name.Equals(((TableItem)r.ReferenceItem).Name)))
+                                    {
+                                        m_removedItems[lastKeyboard].Add(bn);
+                                    }
                                 }
                                 if (!ItemExists(item, operd.OperationID))
                                 {
