@@ -221,6 +221,8 @@ namespace KeyboardDesigner.UI.Forms
         {
             if (disposing)
             {
+                LanguageManager.LanguageChanged -= new EventHandler<LanguageChangedEventArgs>(LanguageManager_LanguageChanged);
+
                 if (Dialog != null)
                 {
                     panelContainer.Controls.Clear();
