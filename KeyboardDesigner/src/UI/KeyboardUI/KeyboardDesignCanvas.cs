@@ -781,7 +781,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
         private WaitCallback m_NavigationCallback;
 
         /// <summary>
-        /// Arrow navigation runs on a thread-pool thread with the key data as its argument. The
+        /// Arrow navigation runs on the UI thread with the key data as its argument. The
         /// callback delegate is cached so that one instance is reused for every key press.
         /// </summary>
         protected override void OnPreviewKeyDown(PreviewKeyDownEventArgs e)
@@ -793,7 +793,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
                 m_NavigationCallback = new WaitCallback(this.Navigate);
             }
 
-            ThreadPool.QueueUserWorkItem(m_NavigationCallback, e.KeyData);
+            m_NavigationCallback(e.KeyData);
         }
 
         /// <summary>
@@ -882,7 +882,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
                             // row. With 4 columns and 12 positions, position 2 gives -2, then 12 -
                             // (4 - 2) = 10.
                             curPos = (lastSel.Position - totalColumns) % totalPositions;
-                            if (curPos < 0)
+                            if (curPos < 1)
                             {
                                 curPos = totalPositions - (totalColumns - lastSel.Position);
                             }
@@ -900,6 +900,10 @@ namespace KeyboardDesigner.UI.KeyboardUI
                         if (layout.Set)
                         {
                             curPos = (lastSel.Position + totalColumns) % totalPositions;
+                            if (curPos == 0)
+                            {
+                                curPos = totalPositions;
+                            }
                         }
                     }
                     break;
