@@ -418,7 +418,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
                 
                 // The template key at the same position supplies the corner triangle sizes; when
                 // there is none, 20-pixel triangles are used.
-                KeyboardKey templateKey = template[key.Position.ToString(KDGlobal.FormatProvider)];
+                KeyboardKey templateKey = template != null ? template[key.Position.ToString(KDGlobal.FormatProvider)] : null;
                 
                 float borderThickness = Geometry.UnitToPixels(key.BorderWidth, overlayUnit);
                 
@@ -627,11 +627,18 @@ namespace KeyboardDesigner.UI.KeyboardUI
                                 l1btr.Width += l1btr.Width * 0.2f;
                                 l1btr.Height += l1btr.Height * 0.2f;
 
-                                zoomFont = KeyboardManager.AutoFitFontSize(g, new Font("Arial", 8f, FontStyle.Regular), l1btr, key.Letter1, false);
+                                if (zoomFont != null) { zoomFont.Dispose(); }
+                                using (Font baseFont = new Font("Arial", 8f, FontStyle.Regular))
+                                {
+                                    zoomFont = KeyboardManager.AutoFitFontSize(g, baseFont, l1btr, key.Letter1, false);
+                                }
 
                                 if (zoomFont != null)
                                 {
-                                    g.DrawString(key.Letter1, zoomFont, new SolidBrush(key.TextColour), l1btr, drawFormat);
+                                    using (SolidBrush letterBrush = new SolidBrush(key.TextColour))
+                                    {
+                                        g.DrawString(key.Letter1, zoomFont, letterBrush, l1btr, drawFormat);
+                                    }
                                 }
 
                                 // Each corner is excluded cumulatively, so the item number and key
@@ -676,10 +683,17 @@ namespace KeyboardDesigner.UI.KeyboardUI
                                 l2btr.Width += l2btr.Width * 0.2f;
                                 l2btr.Height += l2btr.Height * 0.2f;
 
-                                zoomFont = KeyboardManager.AutoFitFontSize(g, new Font("Arial", 10f, FontStyle.Regular), l2btr, key.Letter2, false);
+                                if (zoomFont != null) { zoomFont.Dispose(); }
+                                using (Font baseFont = new Font("Arial", 10f, FontStyle.Regular))
+                                {
+                                    zoomFont = KeyboardManager.AutoFitFontSize(g, baseFont, l2btr, key.Letter2, false);
+                                }
                                 if (zoomFont != null)
                                 {
-                                    g.DrawString(key.Letter2, zoomFont, new SolidBrush(key.TextColour), l2btr, drawFormat);
+                                    using (SolidBrush letterBrush = new SolidBrush(key.TextColour))
+                                    {
+                                        g.DrawString(key.Letter2, zoomFont, letterBrush, l2btr, drawFormat);
+                                    }
                                 }
 
                                 g.SetClip(lp2, CombineMode.Exclude);
@@ -722,10 +736,17 @@ namespace KeyboardDesigner.UI.KeyboardUI
                                 l3btr.Width += l3btr.Width * 0.2f;
                                 l3btr.Height += l3btr.Height * 0.2f;
 
-                                zoomFont = KeyboardManager.AutoFitFontSize(g, new Font("Arial", 8f, FontStyle.Regular), l3btr, key.Letter3, false);
+                                if (zoomFont != null) { zoomFont.Dispose(); }
+                                using (Font baseFont = new Font("Arial", 8f, FontStyle.Regular))
+                                {
+                                    zoomFont = KeyboardManager.AutoFitFontSize(g, baseFont, l3btr, key.Letter3, false);
+                                }
                                 if (zoomFont != null)
                                 {
-                                    g.DrawString(key.Letter3, zoomFont, new SolidBrush(key.TextColour), l3btr, drawFormat);
+                                    using (SolidBrush letterBrush = new SolidBrush(key.TextColour))
+                                    {
+                                        g.DrawString(key.Letter3, zoomFont, letterBrush, l3btr, drawFormat);
+                                    }
                                 }
 
                                 g.SetClip(lp3, CombineMode.Exclude);
@@ -768,10 +789,17 @@ namespace KeyboardDesigner.UI.KeyboardUI
                                 l4btr.Width += l4btr.Width * 0.2f;
                                 l4btr.Height += l4btr.Height * 0.2f;
 
-                                zoomFont = KeyboardManager.AutoFitFontSize(g, new Font("Arial", 8f, FontStyle.Regular), l4btr, key.Letter4, false);
+                                if (zoomFont != null) { zoomFont.Dispose(); }
+                                using (Font baseFont = new Font("Arial", 8f, FontStyle.Regular))
+                                {
+                                    zoomFont = KeyboardManager.AutoFitFontSize(g, baseFont, l4btr, key.Letter4, false);
+                                }
                                 if (zoomFont != null)
                                 {
-                                    g.DrawString(key.Letter4, zoomFont, new SolidBrush(key.TextColour), l4btr, drawFormat);
+                                    using (SolidBrush letterBrush = new SolidBrush(key.TextColour))
+                                    {
+                                        g.DrawString(key.Letter4, zoomFont, letterBrush, l4btr, drawFormat);
+                                    }
                                 }
 
                                 g.SetClip(lp4, CombineMode.Exclude);
@@ -790,6 +818,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
                             // along the bottom of the key.
                             drawFormat.Alignment = StringAlignment.Far;
                             drawFormat.LineAlignment = StringAlignment.Far;
+                            if (zoomFont != null) { zoomFont.Dispose(); }
                             zoomFont = new Font("Arial", getScaledFontSize(8, g.DpiX), FontStyle.Regular);
                             Font tempFont = KeyboardManager.AutoFitFontSize(g, zoomFont, 
                                 pluNumberRect, key.PLUNumber, false);
@@ -810,7 +839,10 @@ namespace KeyboardDesigner.UI.KeyboardUI
 
                             if (zoomFont != null)
                             {
-                                g.DrawString(key.PLUNumber, zoomFont, new SolidBrush(key.TextColour), pluNumberRect, drawFormat);
+                                using (SolidBrush pluBrush = new SolidBrush(key.TextColour))
+                                {
+                                    g.DrawString(key.PLUNumber, zoomFont, pluBrush, pluNumberRect, drawFormat);
+                                }
                             }
                         }                        
                         #endregion
