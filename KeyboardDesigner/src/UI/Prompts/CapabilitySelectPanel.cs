@@ -49,6 +49,8 @@ namespace KeyboardDesigner.UI.Prompts
     {
       this.InitializeComponent();
       LanguageManager.LanguageChanged += this.LanguageManager_LanguageChanged;
+      // Unsubscribed when the panel is disposed; DisposeDialog does not dispose it.
+      this.Disposed += (sender, e) => LanguageManager.LanguageChanged -= this.LanguageManager_LanguageChanged;
       // Translates once now, since the event only covers later language changes.
       this.LanguageManager_LanguageChanged(this, new LanguageChangedEventArgs(LanguageManager.CurrentLanguage));
 
