@@ -350,6 +350,10 @@ namespace KeyboardDesigner.UI.Prompts
 		/// </summary>
 		protected override void Dispose(bool disposing)
 		{
+			if (disposing)
+			{
+				LanguageManager.LanguageChanged -= this.LanguageManager_LanguageChanged;
+			}
 			if (disposing && (components != null))
 			{
 				components.Dispose();
