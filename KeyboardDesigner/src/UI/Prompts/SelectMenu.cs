@@ -219,7 +219,7 @@ namespace KeyboardDesigner.UI.Prompts
         /// </summary>
         protected override void OnShown(CustomDialog host)
         {
-            if(comboMenuSelection.Items.Count < 1) // only when there are no choices; otherwise the combo box is populated from PopulateUnassigned()
+            if(_menu != null && comboMenuSelection.Items.Count < 1) // only when there are no choices; otherwise the combo box is populated from PopulateUnassigned()
             {
                 inputCreateMenu = new CreateMenu(_menu.Capability.UsesMedia, _menu.Capability.Messages);
                 // On a valid prompt this adds the sub-menu, stores it as the selection and closes
