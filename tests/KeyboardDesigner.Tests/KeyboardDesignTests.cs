@@ -53,16 +53,29 @@ public class KeyboardDesignTests
         Assert.Equal(300, key.Operation.OperationID);
         Assert.Equal(12, key.Operation.Reference1.ID);
         Assert.Equal("", design.LookUp("4").Text);
+        // The stored thumbnail is the PNG alone, ending with its IEND chunk's CRC.
+        var xml = new System.Xml.XmlDocument();
+        xml.Load(file);
+        byte[] png = Convert.FromBase64String(xml.GetElementsByTagName("thumbnail")[0].InnerText);
+        Assert.Equal(new byte[] { 0xAE, 0x42, 0x60, 0x82 }, png.Skip(png.Length - 4));
+    }
+
+    [Fact]
+    public void OpenedDesignShowsThePluNumberOfItsPluKeys()
+    {
+        // Key 3 is PLU 345 of department 12, which the PLU table does not hold.
+        string file = SaveEditedDesign(TempFile("plu.kbd"));
+
+        var designer = new FormKeyboardDesigner(file, "English", "");
+
+        Assert.Equal("345", designer.GetCurrentKeyboard().LookUp("3").PLUNumber);
+        designer.Close();
     }
 
     /// <summary>A left click on the key in the designer's canvas, then a double click, as the user opens the key's
     /// operation dialog; the dialog gets operation and text and is confirmed with OK.</summary>
     private static void EditKeyByHand(FormKeyboardDesigner designer, string id, int operation, string text)
     {
-        KeyboardDesignCanvas canvas = AllControls(designer).OfType<KeyboardDesignCanvas>().Single();
-        var keyPath = (System.Drawing.Drawing2D.GraphicsPath)typeof(KeyboardDesignCanvas).GetMethod("GetScaledKeyPath", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(canvas, new object[] { designer.GetCurrentKeyboard().LookUp(id) });
-        RectangleF bounds = keyPath.GetBounds();
-        var click = new MouseEventArgs(MouseButtons.Left, 1, (int)(bounds.X + bounds.Width / 2), (int)(bounds.Y + bounds.Height / 2), 0);
         var watch = new Timer { Interval = 200 };
         watch.Tick += (s, e) =>
         {
@@ -75,10 +88,20 @@ public class KeyboardDesignTests
             AllControls(dialog).OfType<Button>().First(b => b.DialogResult == DialogResult.OK).PerformClick();
         };
         watch.Start();
+        typeof(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(ClickKey(designer, id), new object[] { EventArgs.Empty });
+        watch.Stop();
+    }
+
+    /// <summary>A left click on the key in the designer's canvas; returns the canvas.</summary>
+    private static KeyboardDesignCanvas ClickKey(FormKeyboardDesigner designer, string id)
+    {
+        KeyboardDesignCanvas canvas = AllControls(designer).OfType<KeyboardDesignCanvas>().Single();
+        var keyPath = (System.Drawing.Drawing2D.GraphicsPath)typeof(KeyboardDesignCanvas).GetMethod("GetScaledKeyPath", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(canvas, new object[] { designer.GetCurrentKeyboard().LookUp(id) });
+        RectangleF bounds = keyPath.GetBounds();
+        var click = new MouseEventArgs(MouseButtons.Left, 1, (int)(bounds.X + bounds.Width / 2), (int)(bounds.Y + bounds.Height / 2), 0);
         foreach (string handler in new[] { "OnMouseDown", "OnMouseUp" })
             typeof(Control).GetMethod(handler, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(canvas, new object[] { click });
-        typeof(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(canvas, new object[] { EventArgs.Empty });
-        watch.Stop();
+        return canvas;
     }
 
     private static IEnumerable<Control> AllControls(Control parent)
@@ -109,6 +132,27 @@ public class KeyboardDesignTests
             KeyboardKey key = KeyboardLoader.LoadKeyoard(file).ReturnObject.GetKeyboardToRender().LookUp("1");
             Assert.Equal("PEAR", key.Text);
             Assert.Equal(302, key.Operation.OperationID);
+            designer.Close();
+        }
+    }
+
+    [Theory]
+    [InlineData("18", Keys.Down)]
+    [InlineData("6", Keys.Up)]
+    public void ArrowKeyMovesSelectionToTheSameColumnOfTheNextRow(string from, Keys arrow)
+    {
+        using (var host = new Form { Size = new Size(1000, 700) })
+        {
+            host.Show();
+            // A new design of 4 rows of 6 keys; the last column holds keys 6, 12, 18 and 24.
+            var designer = new FormKeyboardDesigner(Capability, TempFile("arrows.kbd"), "English", "", 9, "group") { TopLevel = false, Dock = DockStyle.Fill };
+            host.Controls.Add(designer);
+            designer.Show();
+            KeyboardDesignCanvas canvas = ClickKey(designer, from);
+
+            typeof(Control).GetMethod("OnPreviewKeyDown", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(canvas, new object[] { new PreviewKeyDownEventArgs(arrow) });
+
+            Assert.Equal(new[] { "24" }, designer.GetCurrentKeyboard().SelectedKeys.Select(k => k.Name));
             designer.Close();
         }
     }
