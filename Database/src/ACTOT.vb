@@ -81,9 +81,9 @@ Public Partial Class ACTOT
             Return _ACID
         End Get
         Set(ByVal value As String)
-            ' VB string comparison treats Nothing and "" as equal. On a new instance, either value
-            ' skips this block, so ACID stays Nothing and the non-null check never runs.
-            If _ACID <> value Then
+            ' VB string comparison treats Nothing and "" as equal, so String.Equals is used. While
+            ' ACID is still Nothing, the block always runs, so the non-null check applies.
+            If _ACID Is Nothing OrElse Not String.Equals(_ACID, value) Then
                 ReportPropertyChanging("ACID")
                 _ACID = StructuralObject.SetValidValue(value, False, "ACID")
                 ReportPropertyChanged("ACID")
