@@ -365,7 +365,7 @@ Public Class TotalsExistException
     Inherits Exception
 
     ''' <summary>
-    ''' This is the only constructor. The table, row count and date range are kept as
+    ''' This is the only public constructor. The table, row count and date range are kept as
     ''' properties, so a caller can report what already exists without parsing Message.
     ''' </summary>
     Public Sub New(ByVal Message As String, ByVal TableName As String, ByVal RowCount As Integer, ByVal StartDate As Date, ByVal EndDate As Date)
@@ -383,6 +383,22 @@ Public Class TotalsExistException
     Public Property StartDate As Date
 
     Public Property EndDate As Date
+
+    Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
+        MyBase.New(info, context)
+        Me.TableName = info.GetString("TableName")
+        Me.RowCount = info.GetInt32("RowCount")
+        Me.StartDate = info.GetDateTime("StartDate")
+        Me.EndDate = info.GetDateTime("EndDate")
+    End Sub
+
+    Public Overrides Sub GetObjectData(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
+        MyBase.GetObjectData(info, context)
+        info.AddValue("TableName", Me.TableName)
+        info.AddValue("RowCount", Me.RowCount)
+        info.AddValue("StartDate", Me.StartDate)
+        info.AddValue("EndDate", Me.EndDate)
+    End Sub
 
 End Class
 
