@@ -12,6 +12,7 @@ Public Class ChangeDataManagement
     Private Const STR_INSERT_SQL As String = "INSERT INTO [CHANGES] ([INSTANCE], [TABLE_NAME], [CLOB]) VALUES (@INSTANCE, @TABLE_NAME, @CLOB)"
     Private Const STR_SELECT_SQL As String = "SELECT * FROM [CHANGES] WHERE INSTANCE = @INSTANCE"
     Private Const STR_DELETE_SQL As String = "DELETE FROM [CHANGES] WHERE INSTANCE = @INSTANCE"
+    Private Const STR_DELETE_BY_ID_SQL As String = "DELETE FROM [CHANGES] WHERE ID = @ID"
     Private Const STR_DELETE_EVERYTHING_SQL As String = "DELETE FROM [CHANGES]"
     ''' <summary>
     ''' Database id 0 means the current database, which is the LocalDB file in the connection
@@ -125,6 +126,7 @@ Public Class ChangeDataManagement
             Dim Changes = GetChangesForInstnace()
             m_Logger.TraceFormat("There are {0} changes to import", Changes.Count)
             IMDb.ImportMode = True
+            Try
             For Each Change In Changes
                 m_Logger.Debug("Processing Change with ID " & Change.Key)
                 ' Changes for tables this database does not have are skipped, but they are
@@ -166,8 +168,10 @@ Public Class ChangeDataManagement
                     End Select
                 End If
             Next
-            IMDb.ImportMode = False
-            DeleteChangesForInstance(FromImport)
+            Finally
+                IMDb.ImportMode = False
+            End Try
+            DeleteChangesByID(Changes.Keys)
         End If
     End Sub
 
@@ -236,6 +240,22 @@ Public Class ChangeDataManagement
             End Using
             CompactDatabase()
         End If
+    End Sub
+
+    Private Shared Sub DeleteChangesByID(IDs As IEnumerable(Of Long))
+        Using CN As New SqlConnection(m_ChangeDataConnection)
+            CN.Open()
+            Using TR As SqlTransaction = CN.BeginTransaction
+                For Each ID In IDs
+                    Using CM As New SqlCommand(STR_DELETE_BY_ID_SQL, CN, TR)
+                        CM.Parameters.AddWithValue("@ID", ID)
+                        CM.ExecuteNonQuery()
+                    End Using
+                Next
+                TR.Commit()
+            End Using
+        End Using
+        CompactDatabase()
     End Sub
 
     Private Shared Sub CompactDatabase()
