@@ -39,7 +39,7 @@ Public Class ChangeDataRow
                 ' _CF fails this test, so it is always sent even when unchanged. Rows with no
                 ' original version, such as newly added rows, send every column.
                 If Row.HasVersion(DataRowVersion.Original) And Col.ShortName <> "_CF" Then
-                    If CStr(Row(Col, DataRowVersion.Original)) <> CStr(Row(Col)) Then
+                    If IsDBNull(Row(Col, DataRowVersion.Original)) <> IsDBNull(Row(Col)) OrElse (Not IsDBNull(Row(Col)) AndAlso CStr(Row(Col, DataRowVersion.Original)) <> CStr(Row(Col))) Then
                         If ChangeRow Is Nothing Then
                             ChangeRow = New ChangeDataRow
                         End If
