@@ -25,7 +25,7 @@ Public Class ColumnShortNameComparer
     Public Overloads Function Equals(ByVal x As MXColumn, ByVal y As MXColumn) As Boolean Implements IEqualityComparer(Of MXColumn).Equals
         If Object.ReferenceEquals(x, y) Then Return True
         If Object.ReferenceEquals(x, Nothing) OrElse Object.ReferenceEquals(y, Nothing) Then Return False
-        Return x.ShortName.ToLowerInvariant = y.ShortName.ToLowerInvariant
+        Return If(x.ShortName Is Nothing, y.ShortName Is Nothing, y.ShortName IsNot Nothing AndAlso x.ShortName.ToLowerInvariant = y.ShortName.ToLowerInvariant)
     End Function
     Public Overloads Function GetHashCode(ByVal obj As MXColumn) As Integer Implements IEqualityComparer(Of MXColumn).GetHashCode
         If Object.ReferenceEquals(obj, Nothing) Then Return 0
