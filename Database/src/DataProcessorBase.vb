@@ -115,7 +115,7 @@ Public MustInherit Class DataProcessorBase
     ''' <param name="g">Drawing object used by Excelbase class only</param>
     ''' <param name="XML">XML writer to write export to, only required for Excel exports</param>
     ''' <param name="Trans"> DB Transaction</param>
-    ''' <returns>Export file name if export has records, null if not..</returns>
+    ''' <returns>Export file name if export has records, null if not; for an Excel export, the number of rows written.</returns>
     ''' <remarks></remarks>
     Public Function GetArchive(ByVal StartDate As Date,
                                ByVal EndDate As Date,
@@ -244,14 +244,14 @@ Public MustInherit Class DataProcessorBase
                                 ' SQL Server cannot directly convert numbers with a comma decimal separator into a number.
                                 If Field.DataType Is GetType(String) Then
                                     If Not IsDBNull(Rws(Field)) Then
-                                        Value = (String.Format("'{0}'", CType(Rws(Field), String).Replace("'", "''")))
+                                        Value = (String.Format("'{0}'", CType(Rws(Field), String).Replace("'", "''").Replace(vbCr, "' + CHAR(13) + '").Replace(vbLf, "' + CHAR(10) + '")))
                                     Else
                                         Value = "''"
                                     End If
                                 ElseIf Field.DataType Is GetType(DateTime) Then
                                     Dim dt = Rws(Field)
                                     If dt IsNot DBNull.Value Then
-                                        Value = (String.Format("'{0:yyyy/MM/dd}'", CType(Rws(Field), Date)))
+                                        Value = (String.Format(Globalization.CultureInfo.InvariantCulture, "'{0:yyyy-MM-dd HH:mm:ss.fff}'", CType(Rws(Field), Date)))
                                     Else
                                         Value = "NULL"
                                     End If
@@ -272,7 +272,11 @@ Public MustInherit Class DataProcessorBase
 
                                 Else
                                     If Not IsDBNull(Rws(Field)) Then
-                                        Value = (Rws(Field))
+                                        If TypeOf Rws(Field) Is Boolean Then
+                                            Value = If(CBool(Rws(Field)), "1", "0")
+                                        Else
+                                            Value = Convert.ToString(Rws(Field), Globalization.CultureInfo.InvariantCulture)
+                                        End If
                                     Else
                                         Value = "NULL"
 
