@@ -262,17 +262,17 @@ Public MustInherit Class DefaultDataProcessor(Of T As {EntityObject, New})
                     prop.SetValue(entityRow, fixLongs(prop, newValue), Nothing)
                 ElseIf prop.PropertyType Is nullableDecimalType OrElse prop.PropertyType Is decimalType Then
                     If Not newValue Is Nothing Then
-                        ' Summing works on nullable values, so the result is boxed back into the
-                        ' property whether or not the property type is nullable.
-                        prop.SetValue(entityRow, CType(prop.GetValue(entityRow, Nothing), Decimal?) + CDec(newValue), Nothing)
+                        ' A total that is still Nothing counts as 0. The sum is boxed back into
+                        ' the property whether or not the property type is nullable.
+                        prop.SetValue(entityRow, CType(prop.GetValue(entityRow, Nothing), Decimal?).GetValueOrDefault() + CDec(newValue), Nothing)
                     End If
                 ElseIf prop.PropertyType Is nullableLongType OrElse prop.PropertyType Is longType Then
                     If Not newValue Is Nothing Then
-                        prop.SetValue(entityRow, CType(prop.GetValue(entityRow, Nothing), Long?) + CLng(newValue), Nothing)
+                        prop.SetValue(entityRow, CType(prop.GetValue(entityRow, Nothing), Long?).GetValueOrDefault() + CLng(newValue), Nothing)
                     End If
                 ElseIf prop.PropertyType Is nullableIntType OrElse prop.PropertyType Is intType Then
                     If Not newValue Is Nothing Then
-                        prop.SetValue(entityRow, CType(prop.GetValue(entityRow, Nothing), Integer?) + CInt(newValue), Nothing)
+                        prop.SetValue(entityRow, CType(prop.GetValue(entityRow, Nothing), Integer?).GetValueOrDefault() + CInt(newValue), Nothing)
                     End If
                 Else
                     prop.SetValue(entityRow, fixLongs(prop, newValue), Nothing)
@@ -425,7 +425,7 @@ Public MustInherit Class DefaultDataProcessor(Of T As {EntityObject, New})
                 For Each prop As PropertyInfo In props
                     If prop.Name <> "COLLECT_DATE" Then
                         Dim newObject As Object = newRow.GetProperty(prop.Name)
-                        If newObject Is Nothing Then
+                        If newObject Is Nothing OrElse IsDBNull(newObject) Then
                             ' A key value the row leaves empty falls back to the column default,
                             ' so lookup and creation use the same value.
                             newObject = newRow.GetDefaultValue(prop.Name)
@@ -446,7 +446,7 @@ Public MustInherit Class DefaultDataProcessor(Of T As {EntityObject, New})
                         If excludeCols Is Nothing OrElse Not excludeCols.Contains(prop.Name) Then
                             qstring &= String.Format(" AND it.{0} = @{1} ", prop.Name, prop.Name.ToLowerInvariant)
                             Dim newObject As Object = newRow.GetProperty(prop.Name)
-                            If newObject Is Nothing Then
+                            If newObject Is Nothing OrElse IsDBNull(newObject) Then
                                 newObject = newRow.GetDefaultValue(prop.Name)
                             End If
                             params.Add(New ObjectParameter(prop.Name.ToLowerInvariant,
@@ -475,7 +475,7 @@ Public MustInherit Class DefaultDataProcessor(Of T As {EntityObject, New})
                 prop.SetValue(newNetRec, collectDate, Nothing)
             Else
                 Dim val As Object = newRow.GetProperty(prop.Name)
-                If val Is Nothing Then
+                If val Is Nothing OrElse IsDBNull(val) Then
                     val = newRow.GetDefaultValue(prop.Name)
                 End If
                 If prop.Name = "MID" Then
