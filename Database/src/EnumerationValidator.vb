@@ -23,9 +23,9 @@ Friend Class EnumerationValidator
 
         If m_range Is Nothing Then Return True
 
-        ' Unlike DateValidator, DBNull fails here. A list of Nothing is checked first and accepts
-        ' everything, DBNull included.
-        If value Is System.DBNull.Value Then
+        ' Unlike DateValidator, Nothing and DBNull fail here. A list of Nothing is checked first
+        ' and accepts everything, DBNull included.
+        If value Is Nothing OrElse value Is System.DBNull.Value Then
             ErrorBuffer = Translate.GetScreenText("A value for this field must be specified")
             Return False
         End If
