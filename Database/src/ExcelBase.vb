@@ -36,7 +36,7 @@ Public MustInherit Class ExcelBase
         getDocumentPropertiesElement = <DocumentProperties xmlns="urn:schemas-microsoft-com:office:office">
                                            <Author>Example Scales Ltd</Author>
                                            <LastAuthor>Example Scales Ltd</LastAuthor>
-                                           <Created><%= Format(Now, "yyyy-MM-dTH:mm:ssZ") %></Created>
+                                           <Created><%= Now.ToUniversalTime.ToString("yyyy-MM-dd'T'HH:mm:ss'Z'", CultureInfo.InvariantCulture) %></Created>
                                            <Company>Example Scales Ltd</Company>
                                            <Version>12.00</Version>
                                        </DocumentProperties>
@@ -295,7 +295,7 @@ Public MustInherit Class ExcelBase
         ' "TranslatedName:ShortName". Only the text after the last colon has to equal the short
         ' name, so a renamed sheet is still found.
         Dim sheet As XElement = (From wks As XElement In WorkSheets
-            Where wks.Descendants(RowName).ElementAtOrDefault(0).Elements(CellName).ElementAtOrDefault(0).Value.EndsWith(":" & TableShortName)
+            Where If(wks.Descendants(RowName).FirstOrDefault()?.Elements(CellName).FirstOrDefault()?.Value, "").EndsWith(":" & TableShortName)
             Select wks).FirstOrDefault
 
         If sheet Is Nothing Then Exit Sub
@@ -316,7 +316,7 @@ Public MustInherit Class ExcelBase
         For Each header As XElement In HeaderNames
             'each header has Fieldname:shortName
             Dim parts As String() = header.Value.Split(CChar(":"))
-            headers.Add(parts(1))
+            headers.Add(parts(parts.Length - 1))
         Next
 
         Dim rowcount As Integer = 0
@@ -579,7 +579,7 @@ Public MustInherit Class ExcelBase
     Protected Shared Function GetLongDateFormat() As String
         Dim dateFormat As String
 
-        dateFormat = CultureInfo.CurrentCulture.DateTimeFormat.FullDateTimePattern
+        dateFormat = CultureInfo.CurrentCulture.DateTimeFormat.FullDateTimePattern.Replace("tt", "AM/PM")
 
         Return dateFormat
     End Function
