@@ -8,7 +8,8 @@ Public Class LookupRecord
         ID = RDR(LookupDefinition.ColumnName)
         ' Square brackets are stripped so a quoted name such as [Desc] matches the reader's column
         ' name.
-        Description = CStr(RDR(LookupDefinition.DescriptionColumn.Replace("[", "").Replace("]", "")))
+        Dim DescriptionValue As Object = RDR(LookupDefinition.DescriptionColumn.Replace("[", "").Replace("]", ""))
+        Description = If(IsDBNull(DescriptionValue), String.Empty, CStr(DescriptionValue))
 
     End Sub
 
