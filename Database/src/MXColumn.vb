@@ -143,7 +143,7 @@ Public MustInherit Class MXColumn
 			targetObject = Me.convertValue(sourceObject)
 			Return True
 		Catch e As Exception
-			m_Logger.ErrorFormat("exception while converting from sourceObject={0} sourceType={1} to targetType={2} fieldName={3}", sourceObject, sourceObject.GetType().Name, Me.DataType, Me.ShortName)
+			m_Logger.ErrorFormat("exception while converting from sourceObject={0} sourceType={1} to targetType={2} fieldName={3}", sourceObject, If(sourceObject Is Nothing, "Nothing", sourceObject.GetType().Name), Me.DataType, Me.ShortName)
 			targetObject = Nothing
 			Return False
 		End Try
