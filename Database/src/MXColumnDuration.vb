@@ -88,7 +88,10 @@ Public Class MXColumnDuration
 
         ' Numbers are checked first because TimeSpan.Parse would read "90" as 90 days. Here
         ' "90" means 90 seconds.
-        If IsNumeric(fileValue) Then
+        Dim seconds As Double
+        If Double.TryParse(fileValue, NumberStyles.Float, CultureInfo.InvariantCulture, seconds) Then
+            value = TimeSpan.FromSeconds(seconds)
+        ElseIf IsNumeric(fileValue) Then
             value = TimeSpan.FromSeconds(CDbl(fileValue))
         ElseIf fileValue.Contains("T") Then
             value = DateTime.Parse(fileValue).TimeOfDay
@@ -101,9 +104,9 @@ Public Class MXColumnDuration
 
     Public Overrides Function setValueToXmlFile(ByVal databaseValue As Object) As String
         Dim value As TimeSpan = CType(databaseValue, TimeSpan)
-        ' TotalSeconds is written with the current culture and keeps fractions, such as
+        ' TotalSeconds is written with the invariant culture and keeps fractions, such as
         ' "90.5".
-        Return value.TotalSeconds.ToString
+        Return value.TotalSeconds.ToString(CultureInfo.InvariantCulture)
     End Function
 
     Public Overrides Function getValueFromMxApi(ByVal apiValue As String, Optional ByRef bAbmlRemoved As Boolean = False, Optional ByVal RowValues As Dictionary(Of String, String) = Nothing) As Object
