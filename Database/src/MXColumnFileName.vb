@@ -104,7 +104,8 @@ Public Class MXColumnFileName
 
     ''' <summary>
     ''' Reads the usage from the row's "MEU1" column in the same table. Returns unknown when no
-    ''' row is bound or the table has no such column, which opens the picker in all-types mode.
+    ''' row is bound, the table has no such column or its cell is DBNull, which opens the picker
+    ''' in all-types mode.
     ''' </summary>
     Private Function getMediaUsageOfCurrentRow(ByVal Editor As Control) As GalrorenCol.MediaUsageEnum
         Dim result As GalrorenCol.MediaUsageEnum = GalrorenCol.MediaUsageEnum.unknown
@@ -114,7 +115,7 @@ Public Class MXColumnFileName
                Where cols.ShortName = "MEU1"
                Select cols.ColumnName).FirstOrDefault
 
-            If mediaUsageColumn IsNot Nothing AndAlso mediaUsageColumn <> "" Then
+            If mediaUsageColumn IsNot Nothing AndAlso mediaUsageColumn <> "" AndAlso Not IsDBNull(row(mediaUsageColumn)) Then
                 result = CType(row(mediaUsageColumn), GalrorenCol.MediaUsageEnum)
             End If
         End If
