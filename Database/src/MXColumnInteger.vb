@@ -104,7 +104,7 @@ Public Class MXColumnInteger
             Dim range() As Decimal = Range1
             ' The Decimal quotient is rounded when assigned to Integer. For example, 15 / 2 =
             ' 7.5 gives a label at 8.
-            Dim middle As Integer = range(1) / 2
+            Dim middle As Integer = (range(0) + range(1)) / 2
             .Name = ShortName
             .Tag = ColumnName
             .Labels.Add(New TrackBarLabel(range(0), range(0)))
