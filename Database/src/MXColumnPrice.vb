@@ -126,12 +126,12 @@ Public Class MXColumnPrice
         Dim errorMessage As String = "[None]"
         If Not column.ValidateValue(e.NewValue, errorMessage) Then
             Dim baseEdit As BaseEdit = CType(sender, BaseEdit)
+            m_Logger.TraceFormat("Column={0} new value rejected value={1} error={2}", column.ShortName, Convert.ToString(e.NewValue), errorMessage)
             If baseEdit.InplaceType = DevExpress.XtraEditors.Controls.InplaceType.Grid Then
                 e.NewValue = e.OldValue
             Else
                 e.Cancel = True
             End If
-            m_Logger.TraceFormat("Column={0} new value rejected value={1} error={2}", column.ShortName, CStr(e.NewValue), errorMessage)
         End If
     End Sub
 
