@@ -99,18 +99,18 @@ Public Class MXColumnText
     Public Sub EnterPressed_TextEditor(sender As Object, e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             Dim obj As BaseEdit = DirectCast(sender, BaseEdit)
-            obj.EditValue = EditorManager.LaunchTextEditor(obj.Name, CStr(obj.EditValue), False, MaxLength, 0, 0, False)
+            obj.EditValue = EditorManager.LaunchTextEditor(obj.Name, Convert.ToString(obj.EditValue), False, MaxLength, 0, 0, False)
         End If
     End Sub
 
     Public Sub EditText_TextEditor(sender As Object, e As ButtonPressedEventArgs)
         Dim obj As BaseEdit = DirectCast(sender, BaseEdit)
-        obj.EditValue = EditorManager.LaunchTextEditor(obj.Name, CStr(obj.EditValue), False, MaxLength, 0, 0, False)
+        obj.EditValue = EditorManager.LaunchTextEditor(obj.Name, Convert.ToString(obj.EditValue), False, MaxLength, 0, 0, False)
     End Sub
 
     Public Sub DoubleClicked_TextEditor(sender As Object, e As System.EventArgs)
         Dim obj As BaseEdit = DirectCast(sender, BaseEdit)
-        obj.EditValue = EditorManager.LaunchTextEditor(obj.Name, CStr(obj.EditValue), False, MaxLength, 0, 0, False)
+        obj.EditValue = EditorManager.LaunchTextEditor(obj.Name, Convert.ToString(obj.EditValue), False, MaxLength, 0, 0, False)
     End Sub
     Public Shared Sub Editor_CustomDisplayText_RemoveABML(ByVal sender As Object, ByVal e As CustomDisplayTextEventArgs)
         If e.DisplayText <> "" Then
