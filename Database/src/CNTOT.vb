@@ -82,10 +82,10 @@ Partial Public Class CNTOT
             Return _CNID
         End Get
         Set(ByVal value As String)
-            ' Nothing and "" compare equal in VB. On a new instance, either value skips this
-            ' block, so CNID stays Nothing and the non-null check never runs. ORID behaves the
+            ' Nothing and "" compare equal in VB, so String.Equals is used. While CNID is still
+            ' Nothing, the block always runs, so the non-null check applies. ORID behaves the
             ' same way.
-            If _CNID <> value Then
+            If _CNID Is Nothing OrElse Not String.Equals(_CNID, value) Then
                 ReportPropertyChanging("CNID")
                 _CNID = StructuralObject.SetValidValue(value, False, "CNID")
                 ReportPropertyChanged("CNID")
@@ -235,7 +235,7 @@ Partial Public Class CNTOT
         Set(ByVal value As String)
             ' ORID belongs to the key even though it sits among the non-key columns. Its setter
             ' therefore carries the same compare guard as the other keys.
-            If _ORID <> value Then
+            If _ORID Is Nothing OrElse Not String.Equals(_ORID, value) Then
                 ReportPropertyChanging("ORID")
                 _ORID = StructuralObject.SetValidValue(value, False, "ORID")
                 ReportPropertyChanged("ORID")
