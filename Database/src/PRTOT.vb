@@ -94,11 +94,10 @@ Public Class PRTOT
             Return _ACIDC
         End Get
         Set
-            ' VB string comparison treats Nothing and "" as equal. On a new entity whose field is
-            ' still Nothing, assigning either one skips this block. The field then stays Nothing
-            ' and SetValidValue never checks it. Once a non-empty value is held, assigning Nothing
-            ' reaches SetValidValue with isNullable false, which rejects it with an exception.
-            If (_ACIDC <> Value)
+            ' VB string comparison treats Nothing and "" as equal, so String.Equals is used. While
+            ' the field is still Nothing, the block always runs: SetValidValue with isNullable
+            ' false rejects Nothing with an exception and stores "".
+            If (_ACIDC Is Nothing OrElse Not String.Equals(_ACIDC, Value))
                 ReportPropertyChanging("ACIDC")
                 _ACIDC = StructuralObject.SetValidValue(Value, false, "ACIDC")
                 ReportPropertyChanged("ACIDC")
@@ -173,9 +172,9 @@ Public Class PRTOT
             Return _PRON
         End Get
         Set
-            ' PRON has the same Nothing-equals-"" behaviour as ACIDC, so neither value gets past
-            ' this comparison while the field is still Nothing.
-            If (_PRON <> Value)
+            ' PRON uses the same comparison as ACIDC, so the block always runs while the field
+            ' is still Nothing.
+            If (_PRON Is Nothing OrElse Not String.Equals(_PRON, Value))
                 ReportPropertyChanging("PRON")
                 _PRON = StructuralObject.SetValidValue(Value, false, "PRON")
                 ReportPropertyChanged("PRON")
