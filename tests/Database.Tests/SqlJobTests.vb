@@ -1,3 +1,4 @@
+Imports System.Data.SqlClient
 Imports Database
 Imports Xunit
 
@@ -117,6 +118,22 @@ Public Class SqlJobTests
         Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Nothing)
         Db.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", 20}, {"DESC", "Plums"}})
         Assert.Equal(1, ChangeDataManagement.GenerateFullChangesFromIMDb(Db))
+        ' A cleared description is queued for the peer too.
+        Dim Queued As Func(Of Integer) =
+            Function()
+                Using CN As New SqlConnection($"Data Source={SQLCEDatabaseFunctions.ServerName};Initial Catalog=CHANGEDATA;" &
+                                              SQLCEDatabaseFunctions.GetLoginForConnectionString(True, SQLCEDatabaseFunctions.SQLUsername, SQLCEDatabaseFunctions.SQLPassword))
+                    CN.Open()
+                    Using CM As New SqlCommand("SELECT COUNT(*) FROM [CHANGES] WHERE INSTANCE = 'OTHER'", CN)
+                        Return CInt(CM.ExecuteScalar())
+                    End Using
+                End Using
+            End Function
+        Dim Products As MXTable = Db.GetProductTable()
+        Dim Plums As DataRow = Products.FindRow(New Dictionary(Of String, String) From {{"Department ID", "1"}, {"PLU Number", "20"}})
+        Dim Before As Integer = Queued()
+        Plums(Products.GetColumnLongName("DESC")) = DBNull.Value
+        Assert.Equal(Before + 1, Queued())
         ChangeDataManagement.DeleteAllChangesForAllInstances()
         MXSettings.App_IsPeer = False
     End Sub
