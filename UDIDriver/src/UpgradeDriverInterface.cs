@@ -262,6 +262,10 @@ namespace UDIDriver
             {
                 EventHandler<TaskStatusEventArgs> handler = (EventHandler<TaskStatusEventArgs>)del;
                 Control ctrl = del.Target as Control;
+                // Handlers owned by a Control that needs marshalling run through
+                // Control.Invoke. This blocks the driver's thread until the UI handler
+                // returns. Static handlers and non-control targets run directly on the raising
+                // thread.
                 if (ctrl != null && ctrl.InvokeRequired) ctrl.Invoke(handler, new object[] { this, new TaskStatusEventArgs(address, message, scaleStatus) });
                 else handler(this, new TaskStatusEventArgs(address, message, scaleStatus));
             }
@@ -283,26 +287,7 @@ namespace UDIDriver
             // becomes "3", and Enum.Parse returns the BusyStatus with value 3. A number with no
             // named member still parses.
             BusyStatus scaleStatus = (BusyStatus)Enum.Parse(typeof(BusyStatus), i.ToString(CultureInfo.InvariantCulture));
-            if (TaskStatus != null)
-            {
-                foreach (Delegate del in TaskStatus.GetInvocationList())
-                {
-                    EventHandler<TaskStatusEventArgs> handler = (EventHandler<TaskStatusEventArgs>)del;
-                    Control ctrl = del.Target as Control;
-                    // Handlers owned by a Control that needs marshalling run through
-                    // Control.Invoke. This blocks the driver's thread until the UI handler
-                    // returns. Static handlers and non-control targets run directly on the raising
-                    // thread.
-                    if (ctrl != null && ctrl.InvokeRequired)
-                    {
-                        ctrl.Invoke(handler, new object[] { this, new TaskStatusEventArgs(address, message, scaleStatus) });
-                    }
-                    else
-                    {
-                        handler(this, new TaskStatusEventArgs(address, message, scaleStatus));
-                    }
-                }
-            }
+            RaiseTaskStatus(address, message, scaleStatus);
 
             // On a completion status the driver is disposed and its address released. This can
             // happen inside the driver's own event, before its Send or Recall call has returned.
