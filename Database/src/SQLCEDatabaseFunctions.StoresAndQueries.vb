@@ -266,8 +266,14 @@ Partial Public Class SQLCEDatabaseFunctions
                     DB1Context.AddToELRs(ELR)
                 Next
                 DB1Context.SaveChanges()
-            Finally
                 ts.Complete()
+            Catch
+                For Each ELR In ELRs
+                    If ELR.EntityState <> System.Data.EntityState.Detached Then
+                        DB1Context.Detach(ELR)
+                    End If
+                Next
+                Throw
             End Try
         End Using
     End Sub
@@ -495,6 +501,10 @@ Partial Public Class SQLCEDatabaseFunctions
                         CurrentNode = DirectCast(CurrentNode.PreviousNode, XElement)
                     Else
                         CurrentNode = CurrentNode.Parent
+                    End If
+
+                    If CurrentNode Is Nothing Then
+                        Exit Do
                     End If
 
                     If CurrentNode.Name.LocalName = "Text" Then
