@@ -359,7 +359,7 @@ Public Class DatabaseDesignFile
         ' Shared flag, set for the whole edit and cleared in Finally even if the loop throws.
         MXDatabase.IsLoadingData = True
         For Each DR As DataRow In Tbl.Rows
-          If DR(ColumnName) <> "" Then
+          If Not IsDBNull(DR(ColumnName)) AndAlso DR(ColumnName) <> "" Then
             Dim FileLoc As String = CStr(DR(ColumnName))
             Dim index As Integer = FileLoc.IndexOf("\Data\Media\")
 
@@ -396,7 +396,7 @@ Public Class DatabaseDesignFile
       Tbl.Columns("CLOB").ReadOnly = False
 
       For Each DR As DataRow In Tbl.Rows
-        If DR("CLOB") <> "" Then
+        If Not IsDBNull(DR("CLOB")) AndAlso DR("CLOB") <> "" Then
           Dim FileLoc As String = CStr(DR("CLOB"))
           Dim index As Integer = FileLoc.IndexOf("\Data\Totals\")
 
