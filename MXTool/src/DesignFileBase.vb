@@ -271,7 +271,9 @@ Public MustInherit Class DesignFileBase
             Size = 28
           End If
 
-          Call TextRenderer.DrawText(g, CStr(Me.ID), New Font("Arial", Size), Point.Empty, Color.White, Color.Black)
+          Using idFont As New Font("Arial", Size)
+            Call TextRenderer.DrawText(g, CStr(Me.ID), idFont, Point.Empty, Color.White, Color.Black)
+          End Using
 
           g.DrawImage(Me.m_Thumbnail, Point.Empty)
           ' All white pixels, including the ID text drawn in white, become transparent.
@@ -323,7 +325,7 @@ Public Class DesignFileComparer
     End If
 
     'Get the hash code for the Id field.
-    Dim idHashCode As Integer = If(obj.Filename Is Nothing, 0, obj.ID.GetHashCode)
+    Dim idHashCode As Integer = obj.ID.GetHashCode
 
     Return idHashCode
 
@@ -359,7 +361,7 @@ Public Class LabelDesignFileComparer
     End If
 
     'Get the hash code for the Id field.
-    Dim idHashCode As Integer = If(obj.Filename Is Nothing, 0, obj.ID.GetHashCode)
+    Dim idHashCode As Integer = obj.ID.GetHashCode
 
     Return idHashCode
 
@@ -395,7 +397,7 @@ Public Class KeyboardDesignFileComparer
     End If
 
     'Get the hash code for the Id field.
-    Dim idHashCode As Integer = If(obj.Filename Is Nothing, 0, obj.ID.GetHashCode)
+    Dim idHashCode As Integer = obj.ID.GetHashCode
 
     Return idHashCode
 
