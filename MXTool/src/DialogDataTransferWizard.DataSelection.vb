@@ -147,9 +147,16 @@ Partial Public Class DialogDataTransferWizard
     ''' </summary>
     Private Sub GetProjectData()
         CheckedListBoxControl_Database.Items.Clear()
+        CheckedListBoxControl_OptionalData.Items.Clear()
         CheckedListBoxControl_Media.Items.Clear()
         CheckedListBoxControl_Configuration.Items.Clear()
+        For Each ctrl As Control In MXFlowLayoutPanel_Keyboards.Controls.Cast(Of Control).ToList()
+            ctrl.Dispose()
+        Next
         MXFlowLayoutPanel_Keyboards.Controls.Clear()
+        For Each ctrl As Control In MXFlowLayoutPanel_Labels.Controls.Cast(Of Control).ToList()
+            ctrl.Dispose()
+        Next
         MXFlowLayoutPanel_Labels.Controls.Clear()
 
         ' Pending changes are saved before the reload below reads from the SQL database.
