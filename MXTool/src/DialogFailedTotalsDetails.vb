@@ -51,7 +51,7 @@ Public Class DialogFailedTotalsDetails
                 If e.Value = True Then
                     e.DisplayText = Localisation.Translate.GetScreenText("Reprocessing Failure")
                 Else
-                    e.DisplayText = "Failure"
+                    e.DisplayText = Localisation.Translate.GetScreenText("Failure")
                 End If
             Case colLastProcessedTableName.FieldName
         End Select
