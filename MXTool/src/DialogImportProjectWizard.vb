@@ -10,6 +10,11 @@ Public Class DialogImportProjectWizard
     ''' </summary>
     Private ReadOnly m_ImportProblems As New Dictionary(Of String, List(Of String))
 
+    ''' <summary>
+    ''' This is set by DoMerge when its table loop stops with an exception.
+    ''' </summary>
+    Private m_MergeFailed As Boolean
+
 
     Private m_ProjectSourceFilename As String
     ''' <summary>
@@ -75,6 +80,10 @@ Public Class DialogImportProjectWizard
                     Threading.ThreadPool.QueueUserWorkItem(AddressOf DoMerge, WaitDialog)
                     WaitDialog.ShowDialog(Me.Owner)
                 End Using
+                If m_MergeFailed Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
                 ' DoMerge fills m_ImportProblems, and its contents decide whether the completion
                 ' page shows the problem list.
                 If m_ImportProblems.Count = 0 Then
@@ -162,14 +171,14 @@ Public Class DialogImportProjectWizard
             End If
             m_Logger.Debug("Selected project file is " & m_ProjectSourceFilename)
 
-            If ScaleType.ToUpperInvariant = "XT SERIES" Then
-                ScaleType = "XM SERIES"
-            End If
-
             If ProjectFunctions.IsProjectSupported(m_ProjectSourceFilename, ScaleType, VersionName, CustomerName, ProjectName) = False Then
                 m_Logger.DebugFormat("The selected project is not supported by this version of MXBusiness.{0}{0}Project type is {1} {2}", vbCrLf, ScaleType, VersionName)
                 GalleNix.ABMessageBox.ShowNoTranslate(Me, String.Format(Localisation.Translate.GetScreenText("The selected project is not supported by this version of MXBusiness.{0}{0}Project type is {1} {2}"), vbCrLf, ScaleType, VersionName), Localisation.Translate.GetScreenText("Not supported"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
+            End If
+
+            If ScaleType.ToUpperInvariant = "XT SERIES" Then
+                ScaleType = "XM SERIES"
             End If
 
             ' The chosen file must match the current project's scale type and version, apart from
@@ -233,7 +242,9 @@ Public Class DialogImportProjectWizard
     Private Sub DoMerge(State As Object)
         Dim WaitDialog As GalleNix.DialogPleaseWait
         WaitDialog = DirectCast(State, GalleNix.DialogPleaseWait)
+        m_MergeFailed = False
         Try
+            m_ImportProblems.Clear()
             For Each Item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In CheckedListBoxControl_Database.CheckedItems
                 Dim SrcTable As Database.MXTable = m_ProjectToMergeFrom.DatabaseDesigns(0).Database.Tables.Item(Item.Value)
                 Dim DestTable As Database.MXTable = Globals.CurrentProject.DatabaseDesigns(0).Database.Tables.Item(Item.Value)
@@ -258,6 +269,7 @@ Public Class DialogImportProjectWizard
                 End If
             Next
         Catch ex As Exception
+            m_MergeFailed = True
             GalleNix.Common.SetDialogVisibility(WaitDialog, False)
             m_Logger.[Error](ex)
             GalleNix.Common.ShowException(ex, Globals.Dialog_Exception, Me)
