@@ -156,6 +156,12 @@ Public Class DialogNewDesign
 
             'If copying, then the current design cannot be copied onto itself
             If m_Action = ActionEnum.Copying Then
+                If String.IsNullOrWhiteSpace(TextEdit_ID.Text) Then
+                    GalleNix.ABMessageBox.Show("An ID must be specified", "Invalid ID",
+                                      MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    e.Cancel = True
+                    Exit Sub
+                End If
                 If CDbl(TextEdit_ID.Text) = m_SourceID Then
                     GalleNix.ABMessageBox.Show("The ID entered is the same as the source design. Please provide another", "Invalid ID",
                                       MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
