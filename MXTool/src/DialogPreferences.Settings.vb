@@ -353,7 +353,7 @@ Partial Public Class DialogPreferences
             ' Without a fonts file every font starts unchecked. The HashSet makes duplicate lines
             ' harmless.
             If File.Exists(FontsFile) Then
-                Dim FontsArray = File.ReadAllLines(FontsFile, System.Text.Encoding.Default)
+                Dim FontsArray = File.ReadAllLines(FontsFile, System.Text.Encoding.UTF8)
                 F.UnionWith(FontsArray)
             End If
             For Each Font As Drawing.FontFamily In (New Drawing.Text.InstalledFontCollection).Families
