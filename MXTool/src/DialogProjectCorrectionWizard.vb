@@ -277,7 +277,7 @@ Public Class DialogProjectCorrectionWizard
     'Translation is done in CommonFunctions so headers can be translated
     Private Sub GridView_DatabaseErrors_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView_DatabaseErrors.CustomColumnDisplayText
         Try
-            Dim DataError As DatabaseError = GridView_DatabaseErrors.GetRow(e.ListSourceRowIndex)
+            Dim DataError As DatabaseError = GridView_DatabaseErrors.GetRow(GridView_DatabaseErrors.GetRowHandle(e.ListSourceRowIndex))
 
             If DataError IsNot Nothing Then
                 Select Case e.Column.FieldName
