@@ -38,7 +38,9 @@ Partial Public Class DialogUpgradeWizard
 			Catch ex As Exception
 				m_Logger.Error(ex)
 				Dialog_Exception.ShowDialog(ex, False, False)
+				Me.Cursor = Cursors.Default
 				Close()
+				Return
 			End Try
 
 			If m_adhocMode Then
@@ -297,6 +299,7 @@ Partial Public Class DialogUpgradeWizard
 
 	Private Sub ButtonEdit_Firmware_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEdit_Firmware.EditValueChanged
 		CheckedListBoxControl_Firmware.Items.Clear()
+		WizardPage1_SelectFirmware.AllowNext = False
 
 		If ButtonEdit_Firmware.Text <> "" And m_FirmwareFileName IsNot Nothing AndAlso m_FirmwareFileName.Length > 0 Then
 
@@ -387,6 +390,9 @@ Partial Public Class DialogUpgradeWizard
 			m_upgrader.RunAsync(Me)
 		Catch ex As Exception
 			m_Logger.Error("Exceptions encountered while starting upgrade", ex)
+			Me.Cursor = Cursors.Default
+			WizardPage3_UpgradeProgress.AllowCancel = True
+			WizardPage3_UpgradeProgress.AllowNext = True
 			Dialog_Exception.ShowDialog(ex, False, False)
 		End Try
 
