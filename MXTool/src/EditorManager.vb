@@ -503,6 +503,7 @@ Public Class EditorManager
         Dim designId As Integer
         Dim designFile As String
 
+        If FormDesignName IsNot Nothing Then FormDesignName.Dispose()
         FormDesignName = New DialogNewDesign
 
         FormDesignName.ShowInTaskbar = False
@@ -572,7 +573,7 @@ Public Class EditorManager
                           <DESC value=""/>
                       </ATTRIBUTES>
                       <SECTIONS>
-                          <SECTION id="0" x1="0" y1="0" x2=<%= stationeryItem.RollWidth - stationeryItem.MarginLeft - stationeryItem.MarginRight %> y2=<%= stationeryItem.LabelHeight %>/>
+                          <SECTION id="0" x1="0" y1="0" x2=<%= (stationeryItem.RollWidth - stationeryItem.MarginLeft - stationeryItem.MarginRight) * 100 %> y2=<%= stationeryItem.LabelHeight * 100 %>/>
                       </SECTIONS>
                       <FIELDS></FIELDS>
                       <thumbnail/>
@@ -754,6 +755,7 @@ Public Class EditorManager
         ' root and filters the new-design dialog.
         keyboardType = XDocument.Load(Capability).<scale>.@keyboard_type
 
+        If FormDesignName IsNot Nothing Then FormDesignName.Dispose()
         FormDesignName = New DialogNewDesign
         FormDesignName.ShowInTaskbar = False
         DR = FormDesignName.ShowDialog(CurrentProject, Globals.GetMainForm, ICapabilityFile.CapabilityType.Keyboard, DialogNewDesign.ActionEnum.CreateNew, 0, "", "", "", Nothing, keyboardType)
@@ -869,6 +871,7 @@ Public Class EditorManager
     Public Shared Sub CreateLabel(ByVal project As Project, ByVal Capability As String)
         Dim DR As DialogResult
 
+        If FormDesignName IsNot Nothing Then FormDesignName.Dispose()
         FormDesignName = New DialogNewDesign
         FormDesignName.ShowInTaskbar = False
         DR = FormDesignName.ShowDialog(CurrentProject, Globals.GetMainForm, ICapabilityFile.CapabilityType.Label, DialogNewDesign.ActionEnum.CreateNew, 0, "", "", "", Nothing, Nothing)
@@ -1236,7 +1239,9 @@ Public Class EditorManager
             ' The driver type is loaded lazily. CloseOpenEditors clears it, so the next start
             ' reloads the assembly.
             If IsNothing(RCDI_Type) Then
-                InitialiseRemoteControl(True)
+                If Not InitialiseRemoteControl(True) Then
+                    Return False
+                End If
             End If
 
             Dim RCDI_INST As Object = Activator.CreateInstance(RCDI_Type)
