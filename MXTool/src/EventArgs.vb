@@ -133,6 +133,7 @@ Public Class EmailSender
                 Throw
             Finally
                 Attachment = Nothing
+                smtpCl.Dispose()
                 smtpCl = Nothing
                 mess.Dispose()
                 mess = Nothing
@@ -218,6 +219,7 @@ Public Class EmailSender
             m_Logger.Error(ex)
             Throw
         Finally
+            smtpCl.Dispose()
             smtpCl = Nothing
             mess.Dispose()
             mess = Nothing
@@ -364,6 +366,7 @@ Public Class MRUItemManager
     Private ReadOnly m_BarButtonItems As List(Of DevExpress.XtraBars.BarButtonItem)
     Private ReadOnly m_BarLinkContainerItem As DevExpress.XtraBars.BarSubItem
     Private ReadOnly m_Filename As String
+    Private m_ClearRecent As DevExpress.XtraBars.BarButtonItem
 
     Public Sub New(Manager As DevExpress.XtraBars.BarManager, Container As DevExpress.XtraBars.BarSubItem)
         m_Filename = Globals.ApplicationDataLocation + "\MRUProjects.xml"
@@ -503,13 +506,15 @@ Public Class MRUItemManager
         Next
 
         If m_BarButtonItems.Count > 0 Then
-            Dim ClearRecent As New DevExpress.XtraBars.BarButtonItem
-            m_BarManager.Items.Add(ClearRecent)
-            m_BarLinkContainerItem.AddItem(ClearRecent).BeginGroup = True
-            ClearRecent.Caption = Localisation.Translate.GetScreenText("Clear recent projects")
-            ClearRecent.Glyph = (My.Resources.BlackCross_16x16)
+            If m_ClearRecent Is Nothing Then
+                m_ClearRecent = New DevExpress.XtraBars.BarButtonItem
+                m_BarManager.Items.Add(m_ClearRecent)
+                m_ClearRecent.Caption = Localisation.Translate.GetScreenText("Clear recent projects")
+                m_ClearRecent.Glyph = (My.Resources.BlackCross_16x16)
 
-            AddHandler ClearRecent.ItemClick, AddressOf ClearRecent_ItemClick
+                AddHandler m_ClearRecent.ItemClick, AddressOf ClearRecent_ItemClick
+            End If
+            m_BarLinkContainerItem.AddItem(m_ClearRecent).BeginGroup = True
         End If
         Save()
     End Sub
