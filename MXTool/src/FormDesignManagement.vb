@@ -287,7 +287,12 @@ Public Class FormDesignManagement
             m_Logger.Trace("refreshing design list")
             ' Clearing the panel removes every thumbnail along with its selection border, so
             ' nothing is selected after a rebuild.
+            m_SelectedThumb = Nothing
+            Dim oldThumbs As List(Of Control) = Me.MXFlowLayoutPanel_Thumbs.Controls.Cast(Of Control)().ToList()
             Me.MXFlowLayoutPanel_Thumbs.Controls.Clear()
+            For Each oldThumb As Control In oldThumbs
+                oldThumb.Dispose()
+            Next
 
             For Each design As Object In DesignFiles
                 Dim thumb As New Thumbnail
@@ -306,6 +311,7 @@ Public Class FormDesignManagement
                 If design.Type = ICapabilityFile.CapabilityType.Label Then thumb.StationeryName = design.StationeryItem.Name
                 Me.MXFlowLayoutPanel_Thumbs.Controls.Add(thumb)
             Next
+            SetUIState()
         Finally
             locked = False
         End Try
