@@ -67,11 +67,10 @@ Partial Public Class FormMain
                     fd.Title = "Select Image file for Media records"
                     If fd.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                        ' Copies into the project's Data\Media\Images folder; IO.File.Copy
-                        ' without overwrite throws if a file of that name is already there,
-                        ' and the outer Catch then ends the whole run.
+                        ' Copies into the project's Data\Media\Images folder, replacing any
+                        ' file of that name already there.
                         imagefilepath = String.Format("{0}{1}\{2}", CurrentProject.Location, "\Data\Media\Images", IO.Path.GetFileName(fd.FileName))
-                        IO.File.Copy(fd.FileName, imagefilepath)
+                        IO.File.Copy(fd.FileName, imagefilepath, True)
 
                     End If
                 End Using
@@ -121,7 +120,7 @@ Partial Public Class FormMain
                                 If keycol.Range1(1) < System.Convert.ToDecimal(10) Then
                                     rowCount = keycol.Range1(1)
                                 End If
-                            ElseIf keycol.Flags.Last.ID < 10 Then
+                            ElseIf keycol.Flags IsNot Nothing AndAlso keycol.Flags.Last.ID < 10 Then
                                 rowCount = keycol.Flags.Last.ID
                             End If
 
@@ -165,7 +164,6 @@ Partial Public Class FormMain
                                     'DWYAI table must contain valid WBIMG_C and AIT values to enable checking of aiflags and vsflags
                                     newrow(tbl.GetColumnLongName("DWC")) = visualTest.Item(index)
                                     newrow(tbl.GetColumnLongName("AIT")) = 10
-                                    Continue For
                                 Case "MEDIA"
                                     ' With no image chosen, MEDIA rows are not added, because
                                     ' they need a valid image file.
@@ -188,9 +186,9 @@ Partial Public Class FormMain
                     End If
 
                 Next
-            End If
 
-            GalleNix.ABMessageBox.Show("Done", "OK", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                GalleNix.ABMessageBox.Show("Done", "OK", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
 
         Catch ex As Exception
             m_Logger.Error(ex)
@@ -347,7 +345,10 @@ Partial Public Class FormMain
                     .CreateNoWindow = True
                 End With
                 p.Start()
-                ' The exit code and standard error are only read after the process has ended.
+                ' Standard output is read as it arrives and discarded, so the pipe never fills.
+                p.BeginOutputReadLine()
+                ' Standard error is read to its end before the wait, so its pipe never fills either.
+                Dim errors As String = p.StandardError.ReadToEnd()
                 p.WaitForExit()
                 m_Logger.DebugFormat("ExitCode ({0})", p.ExitCode)
                 ' The wait dialog is hidden while the message box is up and shown again
@@ -355,7 +356,7 @@ Partial Public Class FormMain
                 GalleNix.Common.SetDialogVisibility(WaitDialog, False)
 
                 If p.ExitCode <> 0 Then
-                    Dim message As String = Translate.GetScreenText("Import has failed due to the following reasons:") & vbCrLf & vbCrLf & p.StandardError.ReadToEnd() & vbCrLf
+                    Dim message As String = Translate.GetScreenText("Import has failed due to the following reasons:") & vbCrLf & vbCrLf & errors & vbCrLf
                     ' Exit code -1 means nothing was changed; any other nonzero code may have
                     ' left data partly changed.
                     If p.ExitCode = -1 Then
