@@ -350,7 +350,7 @@ Partial Public Class FormMain
         m_Logger.Info("Clicked Purge Deletions")
         Try
             ' Purging is offered only when at least one record is marked for deletion.
-            If CurrentProject.Database.DeletionsCount > 0 Then
+            If Not IsNothing(CurrentProject) AndAlso CurrentProject.Database.DeletionsCount > 0 Then
 
                 Const Caption As String = "Purge Deletions"
                 Dim Message As String = Translate.GetScreenText("Purging deletions will remove them from MXBusiness but not from the scale. Are you sure you want to continue?")
@@ -447,9 +447,9 @@ Partial Public Class FormMain
         m_Logger.Info("Clicked Export to MXi")
 
         Try
-            ' The scheduler state is set to False both here and in Finally, so it ends False on
-            ' every path.
-            MXSchedulerWSInterface.SetMXBusinessState(False)
+            ' The scheduler state is True only while exporting, and Finally always sets it back
+            ' to False on every path.
+            MXSchedulerWSInterface.SetMXBusinessState(True)
             PauseAutoSaveTimer()
 
             If CurrentProject.MXICategory <> String.Empty Then
