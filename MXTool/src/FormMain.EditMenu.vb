@@ -355,7 +355,9 @@ Partial Public Class FormMain
             ' is cancelled or the export throws.
             PauseAutoSaveTimer()
             If SaveFileDialog_Excel.ShowDialog() = DialogResult.OK Then
-                Database_Editor.Excel.Export(Database_Editor.Common.DB, SaveFileDialog_Excel.FileName, Me.CreateGraphics)
+                Using exportGraphics As System.Drawing.Graphics = Me.CreateGraphics
+                    Database_Editor.Excel.Export(Database_Editor.Common.DB, SaveFileDialog_Excel.FileName, exportGraphics)
+                End Using
             End If
         Catch Err
             m_Logger.Error(Err)
