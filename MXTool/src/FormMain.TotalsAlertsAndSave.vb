@@ -34,7 +34,9 @@ Partial Public Class FormMain
         Dim CompletedSuccessfully As Boolean
 
         Try
-            TmpFiles = Database.TotalsDataProcessor.ArchiveTotals(StartDate, EndDate, CurrentProject.DatabaseDesigns(0).Database, ExportType, CreateGraphics())
+            Using ExportGraphics As Graphics = CreateGraphics()
+                TmpFiles = Database.TotalsDataProcessor.ArchiveTotals(StartDate, EndDate, CurrentProject.DatabaseDesigns(0).Database, ExportType, ExportGraphics)
+            End Using
             If TmpFiles.Count > 0 Then
                 ' The wait dialog is hidden while the location is chosen so it does not cover the
                 ' chooser. It is shown again before the files are moved.
@@ -320,7 +322,12 @@ Restart:
             If BarButtonItem_Alerts.Links.Count = 0 Then Return 0
 
             'Clear the flow panel
+            Dim OldAlerts(MXFlowLayoutPanel_Alerts.Controls.Count - 1) As Control
+            MXFlowLayoutPanel_Alerts.Controls.CopyTo(OldAlerts, 0)
             MXFlowLayoutPanel_Alerts.Controls.Clear()
+            For Each OldAlert As Control In OldAlerts
+                OldAlert.Dispose()
+            Next
 
             'Get new alerts from the DB
             Dim Alerts As List(Of MXAlert) = Database.SQLCEDatabaseFunctions.GetAlerts(False)
