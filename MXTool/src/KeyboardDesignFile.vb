@@ -202,6 +202,7 @@ Public Class KeyboardDesignFile
             Reference1 = "" : LogicSendCommand = "" : LegendText = ""
             For Each Key As XElement In ListOfKeyboards
                 Reference1 = "" : LogicSendCommand = "" : LegendText = ""
+                AddToKeys = False
                 For Each Properties As XElement In Key.Elements(name_prop)
                     If Properties.@type = "behaviour" Then
                         If Properties.@name = "operation_id" And Properties.Value = "300" Then
@@ -610,7 +611,7 @@ nextKey:
                 ' add property
                 Dim newPropElement As XElement = Nothing
                 Select Case OperationCode
-                    Case 304   'KeyOpPrimary
+                    Case "304"   'KeyOpPrimary
                         ' If an existing border colour property is found, its value is
                         ' replaced. Otherwise a new one goes before any contains element.
                         If BorderColourElement IsNot Nothing Then
@@ -621,7 +622,7 @@ nextKey:
                                                                    "-13447886" _
                                                                    )
                         End If
-                    Case 305  'KeyOpSecondary
+                    Case "305"  'KeyOpSecondary
                         If BorderColourElement IsNot Nothing Then
                             BorderColourElement.Value = "-1120086"  ' red
                         Else
@@ -630,7 +631,7 @@ nextKey:
                                                                    "-1120086" _
                                                                    )
                         End If
-                    Case 308  'KeyOpsetKeyByPass
+                    Case "308"  'KeyOpsetKeyByPass
                         If BorderColourElement IsNot Nothing Then
                             BorderColourElement.Value = "-12525360"  ' purple
                         Else
