@@ -400,6 +400,7 @@ Public Class LabelDesignFile
                     End Select
                 Next
             End With
+            ConvertFieldDataSources = True
         Catch exception As Exception
             m_Logger.Error(exception)
         End Try
@@ -513,10 +514,14 @@ Public Class LabelDesignFile
                     Field.@field_type = STR_GENERIC_FIELD
                     Field.<DSR>.@value = Localisation.Translate.GetScreenText("Failed to convert substitution code")
                     Try
-                        Field.<DESC>.@value = TableName
+                        If Field.<DESC>.Any Then
+                            Field.<DESC>.@value = TableName
+                        Else
+                            Field.Add(<DESC value=<%= TableName %>/>)
+                        End If
                     Catch ex As Exception
                         'Add a description
-                        Field.AddAfterSelf(<DESC><%= TableName %></DESC>)
+                        Field.Add(<DESC value=<%= TableName %>/>)
                     End Try
 
                     ' The table reference is cleared so the generic field no longer points at a
