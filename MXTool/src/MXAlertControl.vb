@@ -203,6 +203,7 @@ Public Class MXAlertControl
             Dispose()
         Catch ex As Exception
             m_Logger.Error(ex)
+            Throw
         End Try
     End Sub
 
@@ -241,8 +242,10 @@ Public Class MXAlertControl
 
             Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Filename)
                 For Each e As Ionic.Zip.ZipEntry In zip
-                    Filename_Results = System.IO.Path.GetTempPath & e.FileName
-                    e.Extract(System.IO.Path.GetTempPath, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+                    Filename_Results = System.IO.Path.GetTempPath & System.IO.Path.GetFileName(e.FileName)
+                    Using output As New FileStream(Filename_Results, FileMode.Create)
+                        e.Extract(output)
+                    End Using
                     Exit For
                 Next
             End Using
