@@ -221,6 +221,8 @@ Public Class MXSchedulerWSInterface
             'Don't let any exceptions from reading the state get in the way of actually getting the mutex
             'As connections to the service are timing out this needs to not get in the way
 
+        Finally
+            DirectCast(ServiceProxy, ICommunicationObject).Abort()
         End Try
 
         Return StatusMessage
