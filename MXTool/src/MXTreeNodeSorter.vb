@@ -31,12 +31,19 @@ Public Class MXTreeNodeSorter
         Dim n1 As ScannedAsset = DirectCast(x, TreeNode)
         Dim n2 As ScannedAsset = DirectCast(y, TreeNode)
 
-        Dim IPAddress1 As Long = n1.Asset.ActiveIPAddress.Replace(".", "")
-        Dim IPAddress2 As Long = n2.Asset.ActiveIPAddress.Replace(".", "")
+        Dim IPAddress1 As Long = IPToLong(n1.Asset.ActiveIPAddress)
+        Dim IPAddress2 As Long = IPToLong(n2.Asset.ActiveIPAddress)
 
-        ' CInt(True) is -1 in VB, so this gives -1 when the first number is larger and 0
-        ' otherwise.
-        Return CInt(IPAddress1 > IPAddress2)
+        ' Gives a negative value, zero or a positive value, ordering the addresses ascending.
+        Return IPAddress1.CompareTo(IPAddress2)
+    End Function
+
+    Private Shared Function IPToLong(ByVal address As String) As Long
+        Dim value As Long = 0
+        For Each octet As String In address.Split("."c)
+            value = value * 256 + CLng(octet)
+        Next
+        Return value
     End Function
 
     Private Shared Function CompareTreeNodes(ByVal x, ByVal y) As Integer
