@@ -226,14 +226,16 @@ Public Class Project
 
                     Case "Label Designer"
                         Dim scale = SupportedScales.Scale.FirstOrDefault(Function(w) w.Type.ToUpperInvariant = m_Scale.ToUpperInvariant And w.Version = m_Version)
-                        Dim BasicLabelFilename = String.Format("{0}_{1}.xml", scale.TypeAlias, scale.LabelVersion)
-                        Dim locationCapPath As String = String.Format("{0}\Scales\{1}", capabilityDirectory.FullName, BasicLabelFilename)
+                        If scale IsNot Nothing Then
+                            Dim BasicLabelFilename = String.Format("{0}_{1}.xml", scale.TypeAlias, scale.LabelVersion)
+                            Dim locationCapPath As String = String.Format("{0}\Scales\{1}", capabilityDirectory.FullName, BasicLabelFilename)
 
-                        Dim installedBaseCapPath As String = String.Format("{0}\Scales\Capabilities\Label Designer\Scales\{1}",
-                                                                            Globals.ApplicationLocation, BasicLabelFilename)
-                        'make sure the basic label design is copied into the project so that the basic label in the project is not overwritten by updateCapabilityFileInProjectToLatestVersionFromInstall()
-                        If Not File.Exists(locationCapPath) Then
-                            File.Copy(installedBaseCapPath, locationCapPath)
+                            Dim installedBaseCapPath As String = String.Format("{0}\Scales\Capabilities\Label Designer\Scales\{1}",
+                                                                                Globals.ApplicationLocation, BasicLabelFilename)
+                            'make sure the basic label design is copied into the project so that the basic label in the project is not overwritten by updateCapabilityFileInProjectToLatestVersionFromInstall()
+                            If Not File.Exists(locationCapPath) Then
+                                File.Copy(installedBaseCapPath, locationCapPath)
+                            End If
                         End If
 
                         ' Only the Scales and Printers subfolders are scanned. Files directly
@@ -419,9 +421,11 @@ Public Class Project
         Try
             Project = XDocument.Load(Me.Location & "\Project.xml")
             Me.RefreshProjectFileDataHelper(Project, Me.Location)
+            Return True
 
         Catch ex As Exception
             m_Logger.Error(ex)
+            Return False
         End Try
     End Function
 
@@ -1163,7 +1167,7 @@ Public Class Project
         ' Matches names like "<a>_<bb>_<4 digits>_<c>.xml", ignoring case.
         Dim CapabilityFilenameRegex As String = "^(.*)_(..)_(\d\d\d\d)_(.*).xml$"
         Dim RegexMatchResult As Match = Regex.Match(fullCapabilityfilename, CapabilityFilenameRegex, RegexOptions.IgnoreCase)
-        If RegexMatchResult.Success Then
+        If RegexMatchResult.Success AndAlso Scale IsNot Nothing Then
             ' Keeps the name parts but swaps the 4-digit part for the scale's keyboard version and
             ' points into this project's Keyboard Designer folder. For example, "A_BB_0100_C.xml"
             ' with keyboard version 0200 becomes "<project>\Capabilities\Keyboard
@@ -1591,7 +1595,7 @@ Public Class Project
     ''' <remarks></remarks>
     Public ReadOnly Property IsProjectLocked As Boolean Implements IProject.IsProjectLocked
         Get
-            Return IO.File.Exists(Me.Location & "\Project.Lock")
+            Return IO.File.Exists(Me.Location & "\Project.xml.lock")
         End Get
     End Property
 
