@@ -96,7 +96,9 @@ Public Class ProjectFunctions
                     Return False
                 End If
 
-                CloseCurrentProject(False)
+                If Not CloseCurrentProject(False) Then
+                    Return False
+                End If
             Else
                 'Current project has already been closed so just make sure it has been set to nothing
                 CurrentProject = Nothing
@@ -552,7 +554,7 @@ Public Class ProjectFunctions
             Exit Sub
         End If
 
-        Using dlg As New DialogSelectVersion("", CurrentProject.Scale, CurrentProject.Version, DialogSelectVersion.DialogModeEnum.Converting)
+        Using dlg As New DialogSelectVersion("", ProjectToConvert.Scale, ProjectToConvert.Version, DialogSelectVersion.DialogModeEnum.Converting)
 
             If dlg.ShowDialog(owner) <> DialogResult.OK Then
                 Exit Sub
