@@ -701,7 +701,7 @@ Public Class Projects
                                     kbd.FlipMoreBarAfterConversion()
                                 End If
                                 If ((OldScale.Version.Replace(".", "") < 3300 And NewScale.Version.Replace(".", "") >= 3300) Or
-                                    (OldScale.Version.Replace(".", "") >= 3200 And NewScale.Version.Replace(".", "") < 3200)) Then
+                                    (OldScale.Version.Replace(".", "") >= 3300 And NewScale.Version.Replace(".", "") < 3300)) Then
                                     kbd.SetBackgroundImageLayoutAfterConversionTo33()
                                 End If
                                 kbd.Save()
@@ -989,7 +989,7 @@ Public Class Projects
                                 ' The path is checked before extracting, so an entry name with ..
                                 ' or a rooted path cannot put the file outside the temp folder.
                                 Dim extractedPath As String = GetPathInsideFolder(TemporaryFilename, e.FileName)
-                                e.Extract(TemporaryFilename, CType(-1, Ionic.Zip.ExtractExistingFileAction))
+                                e.Extract(TemporaryFilename, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
                                 ProjectFilename = extractedPath
                                 Exit For
                             End If
@@ -1312,9 +1312,9 @@ Public Class Projects
                     If CurrentProject Is P Then CurrentProject = Nothing
                 End If
 
-                P = Nothing
+                ScaleProjects.Delete(P, True)
 
-                ScaleProjects.Delete(ScaleProjects.ProjectList(0), True)
+                P = Nothing
             End If
         Catch ex As Exception
             m_Logger.Error(ex)
