@@ -114,13 +114,13 @@ Public Class Common
 
     Public Shared Function SaveObjectToBinaryFile(Filename As String, ByRef SomeObject As Object) As String
 
-        Try
+        Dim TempFilename As String = Nothing
 
-            If File.Exists(Filename) Then File.Delete(Filename)
+        Try
 
             Dim Formatter As IFormatter = New BinaryFormatter
 
-            Dim TempFilename As String = GetTempFileName()
+            TempFilename = GetTempFileName()
 
             Using FS As New FileStream(TempFilename, FileMode.Create)
 
@@ -130,6 +130,8 @@ Public Class Common
 
             End Using
 
+
+            If File.Exists(Filename) Then File.Delete(Filename)
 
             Using ZipFile As New Ionic.Zip.ZipFile
 
@@ -148,6 +150,7 @@ Public Class Common
             If ex.InnerException IsNot Nothing Then
                 m_Logger.Error(ex.InnerException)
             End If
+            If TempFilename IsNot Nothing AndAlso File.Exists(TempFilename) Then File.Delete(TempFilename)
 
 
             Throw
@@ -279,7 +282,9 @@ Public Class Common
 
         For Each PI As Reflection.PropertyInfo In Props
 
-            m_Logger.TraceFormat("Name: {0} Value: {1}", PI.Name, PI.GetValue(Obj, Nothing))
+            If PI.GetIndexParameters().Length = 0 Then
+                m_Logger.TraceFormat("Name: {0} Value: {1}", PI.Name, PI.GetValue(Obj, Nothing))
+            End If
 
         Next
 
@@ -519,6 +524,7 @@ Public Class Common
 
         Catch ex As UnauthorizedAccessException
             m_Logger.Warn(ex)
+            Return False
         End Try
 
 
@@ -567,6 +573,7 @@ Public Class Common
 
             IsLocked = mux.WaitOne(WaitTimeOut, False)
             If Not IsLocked Then
+                mux.Close()
                 Throw New TimeoutException
             End If
 
