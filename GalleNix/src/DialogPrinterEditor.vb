@@ -89,6 +89,8 @@ Public Class DialogPrinterEditor
             Try
                 'Remove item from printer
                 m_Printer.PrinterItems.RemoveAt(m_Printer.PrinterItems.IndexOf(CurrentItem))
+                SimpleButton_Delete.Enabled = False
+                SimpleButton_Edit.Enabled = False
                 'Refresh Grid
                 GridControl1.RefreshDataSource()
             Catch ex As Exception
@@ -104,16 +106,6 @@ Public Class DialogPrinterEditor
 
         'End edit
         drResult = Windows.Forms.DialogResult.Yes
-        ' EditMode is True when an existing item is being edited and False for an item created by
-        ' New.
-        If EditMode Then
-            CurrentItem.CancelEdit()
-        Else
-            ' This removes the uncommitted new item from the list, so nothing is left behind after
-            ' cancelling a New.
-            m_Printer.PrinterItems.CancelNew(m_Printer.PrinterItems.IndexOf(CurrentItem))
-            GridControl1.RefreshDataSource()
-        End If
 
         If CurrentItem.IsEdited() Then
             drResult = MessageBox.Show(Translate.GetScreenText("Are you sure you want to cancel your changes?"), Translate.GetScreenText("Cancel?"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
@@ -131,7 +123,22 @@ Public Class DialogPrinterEditor
                         intCount += 1
                     End If
                 Next
+            Else
+                Exit Sub
             End If
+        End If
+
+        ' EditMode is True when an existing item is being edited and False for an item created by
+        ' New.
+        If EditMode Then
+            CurrentItem.CancelEdit()
+        Else
+            ' This removes the uncommitted new item from the list, so nothing is left behind after
+            ' cancelling a New.
+            m_Printer.PrinterItems.RemoveAt(m_Printer.PrinterItems.IndexOf(CurrentItem))
+            SimpleButton_Delete.Enabled = False
+            SimpleButton_Edit.Enabled = False
+            GridControl1.RefreshDataSource()
         End If
 
         'Set button states 
