@@ -610,7 +610,7 @@ Partial Class DialogStationeryEditor
         '
         'OpenFileDialog_Import
         '
-        Me.OpenFileDialog_Import.Filter = "ALL SUPPORTED TYPES|*.BMP,*.JPG,*.JPEG,*.GIF|BITMAPS|*.BMP|JPEGS|*.JPG,*.JPEG|GIF" &
+        Me.OpenFileDialog_Import.Filter = "ALL SUPPORTED TYPES|*.BMP;*.JPG;*.JPEG;*.GIF|BITMAPS|*.BMP|JPEGS|*.JPG;*.JPEG|GIF" &
     "s|*.gif"
         Me.OpenFileDialog_Import.Title = "SELECT IMAGE"
         '
