@@ -65,6 +65,7 @@ Public Class DialogStationeryEditor
             ' The new item stays pending until Update calls EndNew or Cancel calls CancelNew.
             CurrentItem = m_Stationery.StationeryItems.AddNew()
             GridControl_Stationery.RefreshDataSource()
+            GridControl_Stationery.BindingContext(m_Stationery.StationeryItems).Position = m_Stationery.StationeryItems.IndexOf(CurrentItem)
             Edit(False)
         Catch ex As Exception
             ExceptionDialog.ShowDialog(ex, False, False)
@@ -92,29 +93,27 @@ Public Class DialogStationeryEditor
     Private Sub SimpleButton_Cancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton_Cancel.Click
         ' Cancel editing
         Dim Result As DialogResult = Windows.Forms.DialogResult.Yes
+        If CurrentItem.IsEdited() Then
+            Result = ABMessageBox.Show("Are you sure you want to cancel your changes?", "Cancel?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            If Result <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        End If
+
         If EditMode Then
             CurrentItem.CancelEdit()
+
+            ' i tracks the list position so ResetItem can redraw the reverted row.
+            Dim i As Integer
+            For Each itm As StationeryItem In m_Stationery.StationeryItems
+                If itm.Name = CurrentItem.Name Then
+                    m_Stationery.StationeryItems.ResetItem(i)
+                    Exit For
+                End If
+                i += 1
+            Next
         Else
             ' A new item that was never committed is removed from the list.
             m_Stationery.StationeryItems.CancelNew(m_Stationery.StationeryItems.IndexOf(CurrentItem))
             GridControl_Stationery.RefreshDataSource()
-        End If
-
-        If CurrentItem.IsEdited() Then
-            Result = ABMessageBox.Show("Are you sure you want to cancel your changes?", "Cancel?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-            If Result = Windows.Forms.DialogResult.Yes Then
-                CurrentItem.CancelEdit()
-
-                ' i tracks the list position so ResetItem can redraw the reverted row.
-                Dim i As Integer
-                For Each itm As StationeryItem In m_Stationery.StationeryItems
-                    If itm.Name = CurrentItem.Name Then
-                        m_Stationery.StationeryItems.ResetItem(i)
-                        Exit For
-                    End If
-                    i += 1
-                Next
-            End If
         End If
         SetControlActiveState(False)
     End Sub
