@@ -39,6 +39,10 @@ Module Globals
                             LayoutControlGroup = item
                             LayoutControlGroup.Text = Localisation.Translate.GetScreenText(LayoutControlGroup.Text)
 
+                        Case "DevExpress.XtraLayout.SimpleLabelItem"
+                            SimpleLabelItem = item
+                            SimpleLabelItem.Text = Localisation.Translate.GetScreenText(SimpleLabelItem.Text)
+
                         Case "DevExpress.XtraLayout.LayoutControlItem"
                             LayoutControlItem = item
                             LayoutControlItem.Text = Localisation.Translate.GetScreenText(LayoutControlItem.Text)
@@ -48,10 +52,6 @@ Module Globals
                                 Case "DevExpress.XtraEditors.LabelControl"
                                     LabelControl = LayoutControlItem.Control
                                     LabelControl.Text = Localisation.Translate.GetScreenText(LabelControl.Text)
-
-                                Case "DevExpress.XtraLayout.SimpleLabelItem"
-                                    SimpleLabelItem = (LayoutControlItem)
-                                    SimpleLabelItem.Text = Localisation.Translate.GetScreenText(SimpleLabelItem.Text)
 
                                 Case "DevExpress.XtraEditors.CheckEdit"
                                     CheckEdit = LayoutControlItem.Control
