@@ -15,6 +15,7 @@ Public Class MXCrypto
 	End Sub
 
 	Public Sub Dispose() Implements IDisposable.Dispose
+		TripleDes.Dispose()
 	End Sub
 
 	Private Shared Function TruncateHash(ByVal Key As String, ByVal Length As Integer) As Byte()
