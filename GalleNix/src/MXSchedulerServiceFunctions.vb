@@ -74,13 +74,15 @@ Public Class MXSchedulerServiceFunctions
 	Public Shared Function InstallSchedulerService(SchedulerLocation As String) As Boolean
 		'http://www.codeproject.com/Articles/35773/Create-Windows-Service-Installation-Package-in-CS
 
-		Run(ScPath, String.Format("create ""{0}"" start= auto binPath= ""{1}"" displayName= ""MXBusiness Scheduler ({2})""", ServiceName, ServicePath, LongInstanceName), True)
-		Run(NetPath, String.Format("start ""{0}""", ServiceName), True)
+		Dim Created As Boolean = Run(ScPath, String.Format("create ""{0}"" start= auto binPath= ""{1}"" displayName= ""MXBusiness Scheduler ({2})""", ServiceName, ServicePath, LongInstanceName), True)
+		Dim Started As Boolean = Run(NetPath, String.Format("start ""{0}""", ServiceName), True)
+		Return Created AndAlso Started
 	End Function
 
 	Public Shared Function RemoveSchedulerService(SchedulerLocation As String) As Boolean
-		Run(NetPath, String.Format("stop ""{0}""", ServiceName), True)
-		Run(ScPath, String.Format("delete ""{0}""", ServiceName), True)
+		Dim Stopped As Boolean = Run(NetPath, String.Format("stop ""{0}""", ServiceName), True)
+		Dim Deleted As Boolean = Run(ScPath, String.Format("delete ""{0}""", ServiceName), True)
+		Return Stopped AndAlso Deleted
 	End Function
 
 	Private Shared Function Run(FileName As String, Arguments As String, Elevated As Boolean) As Boolean
