@@ -180,10 +180,14 @@ Public Class MXTreeView
 
             ' The whole row is painted light blue first. The node colour then covers it from
             ' bounds, so highlighted nodes keep a 10-pixel blue strip on the left.
-            e.Graphics.FillRectangle(New SolidBrush(Color.LightBlue), New Rectangle(0, e.Bounds.Top, Me.Width, e.Bounds.Height))
+            Using blueBrush As New SolidBrush(Color.LightBlue)
+                e.Graphics.FillRectangle(blueBrush, New Rectangle(0, e.Bounds.Top, Me.Width, e.Bounds.Height))
+            End Using
 
             'Fills the appropriate node background with its designated color
-            e.Graphics.FillRectangle(New SolidBrush(node.BackColor), bounds)
+            Using backBrush As New SolidBrush(node.BackColor)
+                e.Graphics.FillRectangle(backBrush, bounds)
+            End Using
 
             'Draws a dotted line around the node if it has been selected
             If (e.State And TreeNodeStates.Focused) = TreeNodeStates.Focused Or (e.State And TreeNodeStates.Selected) = TreeNodeStates.Selected And Not e.Node.TreeView.Focused Then
