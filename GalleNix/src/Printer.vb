@@ -30,9 +30,9 @@ Public Class Printer
         If IO.Directory.Exists(m_Location) Then
             Dim dir As IO.DirectoryInfo = New IO.DirectoryInfo(m_Location)
 
-            ' Every file is parsed as printer XML whatever its extension, so one that is not
+            ' Every .xml file is parsed as printer XML, so one that is not
             ' well-formed makes the constructor throw.
-            For Each file As IO.FileInfo In dir.GetFiles()
+            For Each file As IO.FileInfo In dir.GetFiles("*.xml")
                 ' Load up every XML file as a printer item
                 m_PrinterItems.Add(New PrinterItem(file.FullName))
             Next
