@@ -79,16 +79,16 @@ Public Class PrinterItem
                                         Where CStr(deadspace.Attribute(attribute_type)) = "PSNPA"
                                         Select deadspace.Value).FirstOrDefault())
 
-        ' The Value of an empty sequence is Nothing, which CSng turns into 0, so a missing element
-        ' reads as 0.
-        m_CW = CSng(doc.Elements(name_PRINTER).Elements(attribute_CW).Value)
-        m_PW = CSng(doc.Elements(name_PRINTER).Elements(attribute_PW).Value)
-        m_PDCDL = CSng(doc.Elements(name_PRINTER).Elements(attribute_PDCDL).Value)
-        m_PDCDR = CSng(doc.Elements(name_PRINTER).Elements(attribute_PDCDR).Value)
-        m_XX = CSng(doc.Elements(name_PRINTER).Elements(attribute_XX).Value)
-        m_MLFH = CSng(doc.Elements(name_PRINTER).Elements(attribute_MLFH).Value)
-        m_HD90 = CSng(doc.Elements(name_PRINTER).Elements(attribute_HD90).Value)
-        m_ZZ = CSng(doc.Elements(name_PRINTER).Elements(attribute_ZZ).Value)
+        ' A missing element converts to a Single? of Nothing, which GetValueOrDefault turns into 0,
+        ' so a missing element reads as 0.
+        m_CW = CType(doc.Elements(name_PRINTER).Elements(attribute_CW).FirstOrDefault(), Single?).GetValueOrDefault()
+        m_PW = CType(doc.Elements(name_PRINTER).Elements(attribute_PW).FirstOrDefault(), Single?).GetValueOrDefault()
+        m_PDCDL = CType(doc.Elements(name_PRINTER).Elements(attribute_PDCDL).FirstOrDefault(), Single?).GetValueOrDefault()
+        m_PDCDR = CType(doc.Elements(name_PRINTER).Elements(attribute_PDCDR).FirstOrDefault(), Single?).GetValueOrDefault()
+        m_XX = CType(doc.Elements(name_PRINTER).Elements(attribute_XX).FirstOrDefault(), Single?).GetValueOrDefault()
+        m_MLFH = CType(doc.Elements(name_PRINTER).Elements(attribute_MLFH).FirstOrDefault(), Single?).GetValueOrDefault()
+        m_HD90 = CType(doc.Elements(name_PRINTER).Elements(attribute_HD90).FirstOrDefault(), Single?).GetValueOrDefault()
+        m_ZZ = CType(doc.Elements(name_PRINTER).Elements(attribute_ZZ).FirstOrDefault(), Single?).GetValueOrDefault()
 
     End Sub
 
