@@ -14,7 +14,7 @@ Public Class StationeryComparer
         End If
         ' In VB an empty string also equals Nothing here, so unnamed items never match anything
         ' but themselves.
-        If y.Name = Nothing Then
+        If x.Name = Nothing OrElse y.Name = Nothing Then
             Return False
         End If
         Return x.Name.ToLowerInvariant = y.Name.ToLowerInvariant()
