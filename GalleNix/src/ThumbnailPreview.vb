@@ -38,7 +38,18 @@ Public Class ThumbnailPreview
   End Sub
 
   Public Sub Clear()
+    Dim lcl_Tiles(MXFlowLayoutPanel_Thumbnails.Controls.Count - 1) As Control
+    MXFlowLayoutPanel_Thumbnails.Controls.CopyTo(lcl_Tiles, 0)
     MXFlowLayoutPanel_Thumbnails.Controls.Clear()
+    For Each lcl_Tile As Control In lcl_Tiles
+      Dim lcl_Thumbnail As Thumbnail = TryCast(lcl_Tile, Thumbnail)
+      If lcl_Thumbnail IsNot Nothing Then
+        RemoveHandler lcl_Thumbnail.MouseClick, AddressOf Thumbnail_MouseClick
+        RemoveHandler lcl_Thumbnail.MouseLeave, AddressOf Thumbnail_MouseLeave
+        RemoveHandler lcl_Thumbnail.MouseEnter, AddressOf Thumbnail_MouseEnter
+      End If
+      lcl_Tile.Dispose()
+    Next
   End Sub
 
   Private Sub Thumbnail_MouseClick(sender As Object, e As EventArgs)
