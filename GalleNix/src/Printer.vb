@@ -64,7 +64,7 @@ Friend Class PrinterComparer
         End If
 
         ' Check whether the Printers' filenames are equal.
-        Return If(IsNothing(y.Filename), False, x.Filename.ToLowerInvariant = y.Filename.ToLowerInvariant)
+        Return If(IsNothing(x.Filename) OrElse IsNothing(y.Filename), False, x.Filename.ToLowerInvariant = y.Filename.ToLowerInvariant)
     End Function
 
     ' If Equals() returns true for a pair of objects 
