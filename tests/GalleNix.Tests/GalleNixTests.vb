@@ -100,4 +100,22 @@ Public Class GalleNixTests
         Assert.False(Batch.DataTypes.Single().FixedLength)
     End Sub
 
+    <Fact>
+    Public Sub APrinterFolderLoadsItsSavedPrinterInACommaDecimalCulture()
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "Printers " & Now.Ticks)
+        IO.Directory.CreateDirectory(Folder)
+        ' Hundredths with a fraction, and a file that is no printer beside it.
+        Dim Saved As New PrinterItem With {.CW = 80.555F}
+        Saved.Save(IO.Path.Combine(Folder, "Deli.xml"))
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "readme.txt"), "Printers")
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.Equal(Saved.CW, New Printer(Folder).PrinterItems.Single().CW)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+            IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
 End Class
