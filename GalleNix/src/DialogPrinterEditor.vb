@@ -68,6 +68,7 @@ Public Class DialogPrinterEditor
             ' The item is added to the list before editing so the bound fields show it.
             CurrentItem = m_Printer.PrinterItems.AddNew()
             GridControl1.RefreshDataSource()
+            GridControl1.BindingContext(m_Printer.PrinterItems).Position = m_Printer.PrinterItems.IndexOf(CurrentItem)
             Call Edit(False)
         Catch ex As Exception
             ExceptionDialog.ShowDialog(ex, False, False)
