@@ -82,6 +82,9 @@ Public Class FirstRunTests
             ' The main window's next start finds it as the project to open.
             MXTool.Globals.ScaleProjects.GetProjects()
             Assert.Equal("First Run Project", MXTool.Globals.ScaleProjects.ProjectList.Single().ProjectName)
+            ' A creation cancelled once its project is made removes that project, and only that one.
+            MXTool.Projects.CancelProjectCreation(MXTool.Globals.ScaleProjects.Create("Cancelled", "XM Series", "9.1.0.0", False, "First Run", False, "First Run"))
+            Assert.Equal("First Run Project", MXTool.Globals.ScaleProjects.ProjectList.Single().ProjectName)
         Finally
             Watch.Dispose()
             If MXTool.Globals.CurrentProject IsNot Nothing Then MXTool.ProjectFunctions.CloseCurrentProject(True)
