@@ -473,7 +473,9 @@ Partial Public Class FormMain
         Try
             ' FileList maps the entry name inside the archive (Key) to a temporary file path
             ' (Value). The same paths are deleted in the Finally.
-            FileList = TotalsDataProcessor.ArchiveTotals(StartDate, EndDate, CurrentProject.DatabaseDesigns(0).Database, DataProcessorBase.ExportTypeEnum.Archive, CreateGraphics)
+            Using ArchiveGraphics As Graphics = CreateGraphics()
+                FileList = TotalsDataProcessor.ArchiveTotals(StartDate, EndDate, CurrentProject.DatabaseDesigns(0).Database, DataProcessorBase.ExportTypeEnum.Archive, ArchiveGraphics)
+            End Using
             ' With no totals, no zip is written and nothing is deleted. Result stays False, so the
             ' Finally shows the "no totals" message when bDisplayMsg is set.
             If (FileList.Count > 0) Then
