@@ -192,6 +192,8 @@ Public Class DesignMenuTests
         Assert.True(File.Exists(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Keyboards/Deli 2.kbd")))
         Assert.Equal("Deli.kbd", SourceFile())
         Assert.Equal(2, MainWindowHost.AllControls(Manager).OfType(Of GalleNix.Thumbnail).Count())
+        ' The list rebuilt, nothing is selected: Edit is off.
+        Assert.False(Manager.BarButtonItem_Edit.Enabled)
 
         ' Delete asks for confirmation (a panel in the manager, the main window being unseen here), then marks every selected design deleted; Undelete takes it back.
         Click(Manager.BarButtonItem_SelectAll)
