@@ -174,8 +174,7 @@ Public Class EditorManager
                 FontList.Add("URW Bookman L")
 
                 If File.Exists(FontFilename) Then
-                    ' Encoding.Default is the system ANSI code page, not UTF-8.
-                    FontList.UnionWith(File.ReadAllLines(Path.Combine(Common.CurrentDatabase.ProjectFolder, "Fonts.txt"), System.Text.Encoding.Default))
+                    FontList.UnionWith(File.ReadAllLines(Path.Combine(Common.CurrentDatabase.ProjectFolder, "Fonts.txt"), System.Text.Encoding.UTF8))
                 End If
             End If
         End If
