@@ -188,6 +188,28 @@ Public Class DesignMenuTests
         Click(Main.BarButtonItem_ManageKDE)
         Dim Manager = Document(Of MXTool.FormDesignManagement)()
         ClickThumbnail(MainWindowHost.AllControls(Manager).OfType(Of GalleNix.Thumbnail).Single())
+        ' Copy with the ID emptied: OK is refused with a message, the dialog staying open until cancelled.
+        Dim Copy As Form = Nothing
+        Dim Later As New Timer With {.Interval = 500}
+        AddHandler Later.Tick, Sub()
+                                   If Not Copy.Visible Then
+                                       Later.Stop()
+                                   ElseIf Copy.DialogResult <> DialogResult.Cancel Then
+                                       Copy.DialogResult = DialogResult.Cancel
+                                   Else
+                                       Copy.Dispose() ' left open by a close that failed
+                                   End If
+                               End Sub
+        MainWindowHost.Run(AddressOf Manager.BarButtonItem_Copy.PerformClick,
+                           Sub(f)
+                               If TypeOf f IsNot MXTool.DialogNewDesign Then Return
+                               Copy = f
+                               CType(f, MXTool.DialogNewDesign).TextEdit_ID.Text = ""
+                               f.BeginInvoke(New MethodInvoker(AddressOf CType(f, MXTool.DialogNewDesign).SimpleButton_Ok.PerformClick))
+                               Later.Start()
+                           End Sub, m_Messages, GetType(MXTool.DialogNewDesign))
+        Assert.Equal({"An ID must be specified"}, m_Messages)
+        m_Messages.Clear()
         Click(Manager.BarButtonItem_Copy, NameDesign("Deli 2"))
         Assert.True(File.Exists(Path.Combine(m_Project.Location.Replace("\", "/"), "Data/Keyboards/Deli 2.kbd")))
         Assert.Equal("Deli.kbd", SourceFile())
