@@ -924,10 +924,10 @@ Public Class EditorManager
                 db = CurrentProject.DatabaseDesigns(0).Database
                 ' The font list is filled only for XM SERIES databases at version 5030000 or above
                 ' that have a fonts file. Otherwise the designer gets an empty list. The file is
-                ' read with the system default encoding, and the SortedSet removes duplicates and
+                ' read as UTF-8, as the preferences write it, and the SortedSet removes duplicates and
                 ' sorts the names.
                 If db.ScaleType = "XM SERIES" And db.VersionNumber >= 5030000 AndAlso IO.File.Exists(CurrentProject.FontsFile) Then
-                    fonts.UnionWith(IO.File.ReadAllLines(CurrentProject.FontsFile, System.Text.Encoding.Default))
+                    fonts.UnionWith(IO.File.ReadAllLines(CurrentProject.FontsFile, System.Text.Encoding.UTF8))
                 End If
                 LDE = New LabelDesigner.LabelDesignerForm(Filename,
                                                           String.Format("{0}\{1}\Stationery.xml", project.Location, "\Data\Labels\Stationery"),
