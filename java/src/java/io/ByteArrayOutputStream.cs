@@ -76,7 +76,7 @@ namespace java.io
 
 		public virtual int size()
 		{
-			return (int)size_mid2.CallInt(this);
+			return size_mid2.CallInt(this);
 		}
 
 		public virtual void reset()

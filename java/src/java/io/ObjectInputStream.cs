@@ -118,7 +118,7 @@ namespace java.io
 
 		public virtual int readInt()
 		{
-			return (int)readInt_mid3.CallInt(this);
+			return readInt_mid3.CallInt(this);
 		}
 
 		/// <summary>
@@ -132,7 +132,7 @@ namespace java.io
 
 		public virtual char readChar()
 		{
-			return (char)readChar_mid5.CallChar(this);
+			return readChar_mid5.CallChar(this);
 		}
 
 		public virtual void readFully(byte[] arg0, int arg1, int arg2)
@@ -152,12 +152,12 @@ namespace java.io
 
 		public virtual float readFloat()
 		{
-			return (float)readFloat_mid9.CallFloat(this);
+			return readFloat_mid9.CallFloat(this);
 		}
 
 		public virtual bool readBoolean()
 		{
-			return (bool)readBoolean_mid10.CallBoolean(this);
+			return readBoolean_mid10.CallBoolean(this);
 		}
 
 		/// <summary>
@@ -165,27 +165,27 @@ namespace java.io
 		/// </summary>
 		public virtual sbyte readByte()
 		{
-			return (sbyte)readByte_mid11.CallByte(this);
+			return readByte_mid11.CallByte(this);
 		}
 
 		public virtual double readDouble()
 		{
-			return (double)readDouble_mid12.CallDouble(this);
+			return readDouble_mid12.CallDouble(this);
 		}
 
 		public virtual long readLong()
 		{
-			return (long)readLong_mid13.CallLong(this);
+			return readLong_mid13.CallLong(this);
 		}
 
 		public virtual short readShort()
 		{
-			return (short)readShort_mid14.CallShort(this);
+			return readShort_mid14.CallShort(this);
 		}
 
 		public virtual int skipBytes(int arg0)
 		{
-			return (int)skipBytes_mid15.CallInt(this, arg0);
+			return skipBytes_mid15.CallInt(this, arg0);
 		}
 
 		public virtual java.lang.Object readUnshared()
@@ -199,7 +199,7 @@ namespace java.io
 		/// </summary>
 		public virtual int readUnsignedByte()
 		{
-			return (int)readUnsignedByte_mid17.CallInt(this);
+			return readUnsignedByte_mid17.CallInt(this);
 		}
 
 		/// <summary>
@@ -207,7 +207,7 @@ namespace java.io
 		/// </summary>
 		public virtual int readUnsignedShort()
 		{
-			return (int)readUnsignedShort_mid18.CallInt(this);
+			return readUnsignedShort_mid18.CallInt(this);
 		}
 
 		public virtual void registerValidation(ObjectInputValidation arg0, int arg1)
@@ -222,7 +222,7 @@ namespace java.io
 
 		public override int available()
 		{
-			return (int)available_mid21.CallInt(this);
+			return available_mid21.CallInt(this);
 		}
 
 		/// <summary>
@@ -230,7 +230,7 @@ namespace java.io
 		/// </summary>
 		public override int read()
 		{
-			return (int)read_mid22.CallInt(this);
+			return read_mid22.CallInt(this);
 		}
 
 		/// <summary>
@@ -239,7 +239,7 @@ namespace java.io
 		/// </summary>
 		public override int read(byte[] arg0, int arg1, int arg2)
 		{
-			return (int)read_mid23.CallInt(this, arg0, arg1, arg2);
+			return read_mid23.CallInt(this, arg0, arg1, arg2);
 		}
 
 		/// <summary>
@@ -359,27 +359,27 @@ namespace java.io
 
 			public override long get(java.lang.String arg0, long arg1)
 			{
-				return (long)get_mid0.CallLong(this, arg0, arg1);
+				return get_mid0.CallLong(this, arg0, arg1);
 			}
 
 			public override int get(java.lang.String arg0, int arg1)
 			{
-				return (int)get_mid1.CallInt(this, arg0, arg1);
+				return get_mid1.CallInt(this, arg0, arg1);
 			}
 
 			public override short get(java.lang.String arg0, short arg1)
 			{
-				return (short)get_mid2.CallShort(this, arg0, arg1);
+				return get_mid2.CallShort(this, arg0, arg1);
 			}
 
 			public override float get(java.lang.String arg0, float arg1)
 			{
-				return (float)get_mid3.CallFloat(this, arg0, arg1);
+				return get_mid3.CallFloat(this, arg0, arg1);
 			}
 
 			public override double get(java.lang.String arg0, double arg1)
 			{
-				return (double)get_mid4.CallDouble(this, arg0, arg1);
+				return get_mid4.CallDouble(this, arg0, arg1);
 			}
 
 			public override java.lang.Object get(java.lang.String arg0, java.lang.Object arg1)
@@ -389,24 +389,24 @@ namespace java.io
 
 			public override bool get(java.lang.String arg0, bool arg1)
 			{
-				return (bool)get_mid6.CallBoolean(this, arg0, arg1);
+				return get_mid6.CallBoolean(this, arg0, arg1);
 			}
 
 			public override sbyte get(java.lang.String arg0, byte arg1)
 			{
 				// A default of 200 reaches Java as a signed byte; a field read back with that
 				// default returns -56.
-				return (sbyte)get_mid7.CallByte(this, arg0, arg1);
+				return get_mid7.CallByte(this, arg0, arg1);
 			}
 
 			public override char get(java.lang.String arg0, char arg1)
 			{
-				return (char)get_mid8.CallChar(this, arg0, arg1);
+				return get_mid8.CallChar(this, arg0, arg1);
 			}
 
 			public override bool defaulted(java.lang.String arg0)
 			{
-				return (bool)defaulted_mid9.CallBoolean(this, arg0);
+				return defaulted_mid9.CallBoolean(this, arg0);
 			}
 
 			public override ObjectStreamClass getObjectStreamClass()

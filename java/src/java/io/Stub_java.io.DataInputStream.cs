@@ -72,12 +72,12 @@ namespace java.io {
       }
 
       public int readInt() {
-         int retValue = (int) readInt_mid1.CallInt(this);
+         int retValue = readInt_mid1.CallInt(this);
          return retValue;
       }
 
       public char readChar() {
-         char retValue = (char) readChar_mid2.CallChar(this);
+         char retValue = readChar_mid2.CallChar(this);
          return retValue;
       }
 
@@ -105,12 +105,12 @@ namespace java.io {
       }
 
       public float readFloat() {
-         float retValue = (float) readFloat_mid7.CallFloat(this);
+         float retValue = readFloat_mid7.CallFloat(this);
          return retValue;
       }
 
       public bool readBoolean() {
-         bool retValue = (bool) readBoolean_mid8.CallBoolean(this);
+         bool retValue = readBoolean_mid8.CallBoolean(this);
          return retValue;
       }
 
@@ -119,29 +119,29 @@ namespace java.io {
       /// gives 0 to 255 as an int instead.
       /// </summary>
       public sbyte readByte() {
-         sbyte retValue = (sbyte) readByte_mid9.CallByte(this);
+         sbyte retValue = readByte_mid9.CallByte(this);
          return retValue;
       }
 
       public double readDouble() {
-         double retValue = (double) readDouble_mid10.CallDouble(this);
+         double retValue = readDouble_mid10.CallDouble(this);
          return retValue;
       }
 
       public long readLong() {
-         long retValue = (long) readLong_mid11.CallLong(this);
+         long retValue = readLong_mid11.CallLong(this);
          return retValue;
       }
 
       public short readShort() {
-         short retValue = (short) readShort_mid12.CallShort(this);
+         short retValue = readShort_mid12.CallShort(this);
          return retValue;
       }
 
       public int skipBytes(int arg0) {
          JMethod callMethod = (JMethod) skipBytes_mid13;
          DataInputStream targetObject = this;
-         int retValue = (int) callMethod.CallInt(targetObject, arg0);
+         int retValue = callMethod.CallInt(targetObject, arg0);
          return retValue;
       }
 
@@ -150,12 +150,12 @@ namespace java.io {
       /// does not fit the signed Java types.
       /// </summary>
       public int readUnsignedByte() {
-         int retValue = (int) readUnsignedByte_mid14.CallInt(this);
+         int retValue = readUnsignedByte_mid14.CallInt(this);
          return retValue;
       }
 
       public int readUnsignedShort() {
-         int retValue = (int) readUnsignedShort_mid15.CallInt(this);
+         int retValue = readUnsignedShort_mid15.CallInt(this);
          return retValue;
       }
 
@@ -166,14 +166,14 @@ namespace java.io {
       public sealed override int read(byte[] arg0) {
          JMethod callMethod = (JMethod) read_mid16;
          DataInputStream targetObject = this;
-         int retValue = (int) callMethod.CallInt(targetObject, arg0);
+         int retValue = callMethod.CallInt(targetObject, arg0);
          return retValue;
       }
 
       public sealed override int read(byte[] arg0, int arg1, int arg2) {
          JMethod callMethod = (JMethod) read_mid17;
          DataInputStream targetObject = this;
-         int retValue = (int) callMethod.CallInt(targetObject, arg0, arg1, arg2);
+         int retValue = callMethod.CallInt(targetObject, arg0, arg1, arg2);
          return retValue;
       }
    }

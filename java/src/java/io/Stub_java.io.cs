@@ -165,14 +165,14 @@ namespace java.io {
       public virtual int compareTo(java.lang.Object arg0) {
          JMethod callMethod = (JMethod) compareTo_mid0;
          File targetObject = this;
-         int retValue = (int) callMethod.CallInt(targetObject, arg0);
+         int retValue = callMethod.CallInt(targetObject, arg0);
          return retValue;
       }
 
       public virtual int compareTo(java.io.File arg0) {
          JMethod callMethod = (JMethod) compareTo_mid1;
          File targetObject = this;
-         int retValue = (int) callMethod.CallInt(targetObject, arg0);
+         int retValue = callMethod.CallInt(targetObject, arg0);
          return retValue;
       }
 
@@ -184,7 +184,7 @@ namespace java.io {
       }
 
       public virtual long length() {
-         long retValue = (long) length_mid3.CallLong(this);
+         long retValue = length_mid3.CallLong(this);
          return retValue;
       }
 
@@ -199,12 +199,12 @@ namespace java.io {
       }
 
       public virtual bool isAbsolute() {
-         bool retValue = (bool) isAbsolute_mid6.CallBoolean(this);
+         bool retValue = isAbsolute_mid6.CallBoolean(this);
          return retValue;
       }
 
       public virtual bool setReadOnly() {
-         bool retValue = (bool) setReadOnly_mid7.CallBoolean(this);
+         bool retValue = setReadOnly_mid7.CallBoolean(this);
          return retValue;
       }
 
@@ -227,12 +227,12 @@ namespace java.io {
       }
 
       public virtual bool delete() {
-         bool retValue = (bool) delete_mid10.CallBoolean(this);
+         bool retValue = delete_mid10.CallBoolean(this);
          return retValue;
       }
 
       public virtual bool exists() {
-         bool retValue = (bool) exists_mid11.CallBoolean(this);
+         bool retValue = exists_mid11.CallBoolean(this);
          return retValue;
       }
 
@@ -242,22 +242,22 @@ namespace java.io {
       }
 
       public virtual bool canExecute() {
-         bool retValue = (bool) canExecute_mid13.CallBoolean(this);
+         bool retValue = canExecute_mid13.CallBoolean(this);
          return retValue;
       }
 
       public virtual bool canRead() {
-         bool retValue = (bool) canRead_mid14.CallBoolean(this);
+         bool retValue = canRead_mid14.CallBoolean(this);
          return retValue;
       }
 
       public virtual bool canWrite() {
-         bool retValue = (bool) canWrite_mid15.CallBoolean(this);
+         bool retValue = canWrite_mid15.CallBoolean(this);
          return retValue;
       }
 
       public virtual bool createNewFile() {
-         bool retValue = (bool) createNewFile_mid16.CallBoolean(this);
+         bool retValue = createNewFile_mid16.CallBoolean(this);
          return retValue;
       }
 
@@ -294,7 +294,7 @@ namespace java.io {
       }
 
       public virtual long getFreeSpace() {
-         long retValue = (long) getFreeSpace_mid23.CallLong(this);
+         long retValue = getFreeSpace_mid23.CallLong(this);
          return retValue;
       }
 
@@ -306,27 +306,27 @@ namespace java.io {
       }
 
       public virtual long getTotalSpace() {
-         long retValue = (long) getTotalSpace_mid25.CallLong(this);
+         long retValue = getTotalSpace_mid25.CallLong(this);
          return retValue;
       }
 
       public virtual long getUsableSpace() {
-         long retValue = (long) getUsableSpace_mid26.CallLong(this);
+         long retValue = getUsableSpace_mid26.CallLong(this);
          return retValue;
       }
 
       public virtual bool isDirectory() {
-         bool retValue = (bool) isDirectory_mid27.CallBoolean(this);
+         bool retValue = isDirectory_mid27.CallBoolean(this);
          return retValue;
       }
 
       public virtual bool isFile() {
-         bool retValue = (bool) isFile_mid28.CallBoolean(this);
+         bool retValue = isFile_mid28.CallBoolean(this);
          return retValue;
       }
 
       public virtual bool isHidden() {
-         bool retValue = (bool) isHidden_mid29.CallBoolean(this);
+         bool retValue = isHidden_mid29.CallBoolean(this);
          return retValue;
       }
 
@@ -335,7 +335,7 @@ namespace java.io {
       /// error occurs.
       /// </summary>
       public virtual long lastModified() {
-         long retValue = (long) lastModified_mid30.CallLong(this);
+         long retValue = lastModified_mid30.CallLong(this);
          return retValue;
       }
 
@@ -374,33 +374,33 @@ namespace java.io {
       }
 
       public virtual bool mkdir() {
-         bool retValue = (bool) mkdir_mid35.CallBoolean(this);
+         bool retValue = mkdir_mid35.CallBoolean(this);
          return retValue;
       }
 
       public virtual bool mkdirs() {
-         bool retValue = (bool) mkdirs_mid36.CallBoolean(this);
+         bool retValue = mkdirs_mid36.CallBoolean(this);
          return retValue;
       }
 
       public virtual bool renameTo(java.io.File arg0) {
          JMethod callMethod = (JMethod) renameTo_mid37;
          File targetObject = this;
-         bool retValue = (bool) callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = callMethod.CallBoolean(targetObject, arg0);
          return retValue;
       }
 
       public virtual bool setExecutable(bool arg0) {
          JMethod callMethod = (JMethod) setExecutable_mid38;
          File targetObject = this;
-         bool retValue = (bool) callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = callMethod.CallBoolean(targetObject, arg0);
          return retValue;
       }
 
       public virtual bool setExecutable(bool arg0, bool arg1) {
          JMethod callMethod = (JMethod) setExecutable_mid39;
          File targetObject = this;
-         bool retValue = (bool) callMethod.CallBoolean(targetObject, arg0, arg1);
+         bool retValue = callMethod.CallBoolean(targetObject, arg0, arg1);
          return retValue;
       }
 
@@ -411,35 +411,35 @@ namespace java.io {
       public virtual bool setLastModified(long arg0) {
          JMethod callMethod = (JMethod) setLastModified_mid40;
          File targetObject = this;
-         bool retValue = (bool) callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = callMethod.CallBoolean(targetObject, arg0);
          return retValue;
       }
 
       public virtual bool setReadable(bool arg0, bool arg1) {
          JMethod callMethod = (JMethod) setReadable_mid41;
          File targetObject = this;
-         bool retValue = (bool) callMethod.CallBoolean(targetObject, arg0, arg1);
+         bool retValue = callMethod.CallBoolean(targetObject, arg0, arg1);
          return retValue;
       }
 
       public virtual bool setReadable(bool arg0) {
          JMethod callMethod = (JMethod) setReadable_mid42;
          File targetObject = this;
-         bool retValue = (bool) callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = callMethod.CallBoolean(targetObject, arg0);
          return retValue;
       }
 
       public virtual bool setWritable(bool arg0, bool arg1) {
          JMethod callMethod = (JMethod) setWritable_mid43;
          File targetObject = this;
-         bool retValue = (bool) callMethod.CallBoolean(targetObject, arg0, arg1);
+         bool retValue = callMethod.CallBoolean(targetObject, arg0, arg1);
          return retValue;
       }
 
       public virtual bool setWritable(bool arg0) {
          JMethod callMethod = (JMethod) setWritable_mid44;
          File targetObject = this;
-         bool retValue = (bool) callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = callMethod.CallBoolean(targetObject, arg0);
          return retValue;
       }
 
@@ -467,7 +467,7 @@ namespace java.io {
       public override bool equals(java.lang.Object arg0) {
          JMethod callMethod = (JMethod) equals_mid48;
          File targetObject = this;
-         bool retValue = (bool) callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = callMethod.CallBoolean(targetObject, arg0);
          return retValue;
       }
 
@@ -477,7 +477,7 @@ namespace java.io {
       }
 
       public override int hashCode() {
-         int retValue = (int) hashCode_mid50.CallInt(this);
+         int retValue = hashCode_mid50.CallInt(this);
          return retValue;
       }
 

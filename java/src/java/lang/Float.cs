@@ -321,7 +321,7 @@ namespace java.lang
         public static int floatToRawIntBits(float arg0)
         {
             // Unlike floatToIntBits, this keeps the exact NaN bit pattern.
-            int ret = (int)floatToRawIntBits_mid1.CallInt((Caffeine.Jni.JObject)null, arg0);
+            int ret = floatToRawIntBits_mid1.CallInt((Caffeine.Jni.JObject)null, arg0);
             return ret;
         }
 
@@ -334,7 +334,7 @@ namespace java.lang
         {
             // All NaN inputs collapse to one canonical bit pattern here, so two different NaNs
             // give the same result.
-            int ret = (int)floatToIntBits_mid2.CallInt((Caffeine.Jni.JObject)null, arg0);
+            int ret = floatToIntBits_mid2.CallInt((Caffeine.Jni.JObject)null, arg0);
             return ret;
         }
 
@@ -345,7 +345,7 @@ namespace java.lang
         public static float intBitsToFloat(int arg0)
         {
             // Any 32-bit pattern is accepted; patterns in the NaN range give a NaN.
-            float ret = (float)intBitsToFloat_mid3.CallFloat((Caffeine.Jni.JObject)null, arg0);
+            float ret = intBitsToFloat_mid3.CallFloat((Caffeine.Jni.JObject)null, arg0);
             return ret;
         }
 
@@ -357,7 +357,7 @@ namespace java.lang
         {
             // Java orders -0.0 before 0.0 and NaN above every other value, including positive
             // infinity.
-            int ret = (int)compareTo_mid4.CallInt(this, arg0);
+            int ret = compareTo_mid4.CallInt(this, arg0);
             return ret;
         }
 
@@ -369,7 +369,7 @@ namespace java.lang
         {
             // Passing an object that is not a Float makes the Java side throw a
             // ClassCastException.
-            int ret = (int)compareTo_mid5.CallInt(this, arg0);
+            int ret = compareTo_mid5.CallInt(this, arg0);
             return ret;
         }
 
@@ -411,7 +411,7 @@ namespace java.lang
         {
             // Returns negative, zero or positive, with the same ordering of NaN and -0.0 that
             // compareTo uses.
-            int ret = (int)compare_mid9.CallInt((Caffeine.Jni.JObject)null, arg0, arg1);
+            int ret = compare_mid9.CallInt((Caffeine.Jni.JObject)null, arg0, arg1);
             return ret;
         }
 
@@ -466,7 +466,7 @@ namespace java.lang
         {
             // Malformed text makes Java throw NumberFormatException; leading and trailing
             // whitespace is trimmed first.
-            float ret = (float)parseFloat_mid14.CallFloat((Caffeine.Jni.JObject)null, arg0);
+            float ret = parseFloat_mid14.CallFloat((Caffeine.Jni.JObject)null, arg0);
             return ret;
         }
 
@@ -510,7 +510,7 @@ namespace java.lang
         {
             // Java bytes are signed, so the result is held as sbyte; for example 200.7f becomes
             // 200 as an int, which is -56 as a byte.
-            sbyte ret = (sbyte)byteValue_mid18.CallByte(this);
+            sbyte ret = byteValue_mid18.CallByte(this);
             return ret;
         }
 
@@ -532,7 +532,7 @@ namespace java.lang
         {
             // Java truncates toward zero, clamps out-of-range values to the int limits and maps
             // NaN to 0.
-            int ret = (int)intValue_mid20.CallInt(this);
+            int ret = intValue_mid20.CallInt(this);
             return ret;
         }
 
@@ -552,7 +552,7 @@ namespace java.lang
 
         public override float floatValue()
         {
-            float ret = (float)floatValue_mid22.CallFloat(this);
+            float ret = floatValue_mid22.CallFloat(this);
             return ret;
         }
 
@@ -562,7 +562,7 @@ namespace java.lang
 
         public override double doubleValue()
         {
-            double ret = (double)doubleValue_mid23.CallDouble(this);
+            double ret = doubleValue_mid23.CallDouble(this);
             return ret;
         }
     }

@@ -545,7 +545,7 @@ namespace java.sql
 		/// </summary>
 		public bool isReadOnly()
 		{
-			bool res = (bool)isReadOnly_mid2.CallBoolean(this);
+			bool res = isReadOnly_mid2.CallBoolean(this);
 			return res;
 		}
 
@@ -605,7 +605,7 @@ namespace java.sql
 
 		public bool locatorsUpdateCopy()
 		{
-			bool res = (bool)locatorsUpdateCopy_mid8.CallBoolean(this);
+			bool res = locatorsUpdateCopy_mid8.CallBoolean(this);
 			return res;
 		}
 
@@ -615,37 +615,37 @@ namespace java.sql
 		/// </summary>
 		public int getResultSetHoldability()
 		{
-			int res = (int)getResultSetHoldability_mid9.CallInt(this);
+			int res = getResultSetHoldability_mid9.CallInt(this);
 			return res;
 		}
 
 		public bool allProceduresAreCallable()
 		{
-			bool res = (bool)allProceduresAreCallable_mid10.CallBoolean(this);
+			bool res = allProceduresAreCallable_mid10.CallBoolean(this);
 			return res;
 		}
 
 		public bool allTablesAreSelectable()
 		{
-			bool res = (bool)allTablesAreSelectable_mid11.CallBoolean(this);
+			bool res = allTablesAreSelectable_mid11.CallBoolean(this);
 			return res;
 		}
 
 		public bool autoCommitFailureClosesAllResultSets()
 		{
-			bool res = (bool)autoCommitFailureClosesAllResultSets_mid12.CallBoolean(this);
+			bool res = autoCommitFailureClosesAllResultSets_mid12.CallBoolean(this);
 			return res;
 		}
 
 		public bool dataDefinitionCausesTransactionCommit()
 		{
-			bool res = (bool)dataDefinitionCausesTransactionCommit_mid13.CallBoolean(this);
+			bool res = dataDefinitionCausesTransactionCommit_mid13.CallBoolean(this);
 			return res;
 		}
 
 		public bool dataDefinitionIgnoredInTransactions()
 		{
-			bool res = (bool)dataDefinitionIgnoredInTransactions_mid14.CallBoolean(this);
+			bool res = dataDefinitionIgnoredInTransactions_mid14.CallBoolean(this);
 			return res;
 		}
 
@@ -655,19 +655,19 @@ namespace java.sql
 		/// </summary>
 		public bool deletesAreDetected(int arg0)
 		{
-			bool res = (bool)deletesAreDetected_mid15.CallBoolean(this, arg0);
+			bool res = deletesAreDetected_mid15.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool doesMaxRowSizeIncludeBlobs()
 		{
-			bool res = (bool)doesMaxRowSizeIncludeBlobs_mid16.CallBoolean(this);
+			bool res = doesMaxRowSizeIncludeBlobs_mid16.CallBoolean(this);
 			return res;
 		}
 
 		public bool generatedKeyAlwaysReturned()
 		{
-			bool res = (bool)generatedKeyAlwaysReturned_mid17.CallBoolean(this);
+			bool res = generatedKeyAlwaysReturned_mid17.CallBoolean(this);
 			return res;
 		}
 
@@ -737,13 +737,13 @@ namespace java.sql
 		/// </summary>
 		public int getDatabaseMajorVersion()
 		{
-			int res = (int)getDatabaseMajorVersion_mid25.CallInt(this);
+			int res = getDatabaseMajorVersion_mid25.CallInt(this);
 			return res;
 		}
 
 		public int getDatabaseMinorVersion()
 		{
-			int res = (int)getDatabaseMinorVersion_mid26.CallInt(this);
+			int res = getDatabaseMinorVersion_mid26.CallInt(this);
 			return res;
 		}
 
@@ -767,19 +767,19 @@ namespace java.sql
 		/// </summary>
 		public int getDefaultTransactionIsolation()
 		{
-			int res = (int)getDefaultTransactionIsolation_mid29.CallInt(this);
+			int res = getDefaultTransactionIsolation_mid29.CallInt(this);
 			return res;
 		}
 
 		public int getDriverMajorVersion()
 		{
-			int res = (int)getDriverMajorVersion_mid30.CallInt(this);
+			int res = getDriverMajorVersion_mid30.CallInt(this);
 			return res;
 		}
 
 		public int getDriverMinorVersion()
 		{
-			int res = (int)getDriverMinorVersion_mid31.CallInt(this);
+			int res = getDriverMinorVersion_mid31.CallInt(this);
 			return res;
 		}
 
@@ -856,13 +856,13 @@ namespace java.sql
 		/// </summary>
 		public int getJDBCMajorVersion()
 		{
-			int res = (int)getJDBCMajorVersion_mid40.CallInt(this);
+			int res = getJDBCMajorVersion_mid40.CallInt(this);
 			return res;
 		}
 
 		public int getJDBCMinorVersion()
 		{
-			int res = (int)getJDBCMinorVersion_mid41.CallInt(this);
+			int res = getJDBCMinorVersion_mid41.CallInt(this);
 			return res;
 		}
 
@@ -872,121 +872,121 @@ namespace java.sql
 		/// </summary>
 		public int getMaxBinaryLiteralLength()
 		{
-			int res = (int)getMaxBinaryLiteralLength_mid42.CallInt(this);
+			int res = getMaxBinaryLiteralLength_mid42.CallInt(this);
 			return res;
 		}
 
 		public int getMaxCatalogNameLength()
 		{
-			int res = (int)getMaxCatalogNameLength_mid43.CallInt(this);
+			int res = getMaxCatalogNameLength_mid43.CallInt(this);
 			return res;
 		}
 
 		public int getMaxCharLiteralLength()
 		{
-			int res = (int)getMaxCharLiteralLength_mid44.CallInt(this);
+			int res = getMaxCharLiteralLength_mid44.CallInt(this);
 			return res;
 		}
 
 		public int getMaxColumnNameLength()
 		{
-			int res = (int)getMaxColumnNameLength_mid45.CallInt(this);
+			int res = getMaxColumnNameLength_mid45.CallInt(this);
 			return res;
 		}
 
 		public int getMaxColumnsInGroupBy()
 		{
-			int res = (int)getMaxColumnsInGroupBy_mid46.CallInt(this);
+			int res = getMaxColumnsInGroupBy_mid46.CallInt(this);
 			return res;
 		}
 
 		public int getMaxColumnsInIndex()
 		{
-			int res = (int)getMaxColumnsInIndex_mid47.CallInt(this);
+			int res = getMaxColumnsInIndex_mid47.CallInt(this);
 			return res;
 		}
 
 		public int getMaxColumnsInOrderBy()
 		{
-			int res = (int)getMaxColumnsInOrderBy_mid48.CallInt(this);
+			int res = getMaxColumnsInOrderBy_mid48.CallInt(this);
 			return res;
 		}
 
 		public int getMaxColumnsInSelect()
 		{
-			int res = (int)getMaxColumnsInSelect_mid49.CallInt(this);
+			int res = getMaxColumnsInSelect_mid49.CallInt(this);
 			return res;
 		}
 
 		public int getMaxColumnsInTable()
 		{
-			int res = (int)getMaxColumnsInTable_mid50.CallInt(this);
+			int res = getMaxColumnsInTable_mid50.CallInt(this);
 			return res;
 		}
 
 		public int getMaxConnections()
 		{
-			int res = (int)getMaxConnections_mid51.CallInt(this);
+			int res = getMaxConnections_mid51.CallInt(this);
 			return res;
 		}
 
 		public int getMaxCursorNameLength()
 		{
-			int res = (int)getMaxCursorNameLength_mid52.CallInt(this);
+			int res = getMaxCursorNameLength_mid52.CallInt(this);
 			return res;
 		}
 
 		public int getMaxIndexLength()
 		{
-			int res = (int)getMaxIndexLength_mid53.CallInt(this);
+			int res = getMaxIndexLength_mid53.CallInt(this);
 			return res;
 		}
 
 		public int getMaxProcedureNameLength()
 		{
-			int res = (int)getMaxProcedureNameLength_mid54.CallInt(this);
+			int res = getMaxProcedureNameLength_mid54.CallInt(this);
 			return res;
 		}
 
 		public int getMaxRowSize()
 		{
-			int res = (int)getMaxRowSize_mid55.CallInt(this);
+			int res = getMaxRowSize_mid55.CallInt(this);
 			return res;
 		}
 
 		public int getMaxSchemaNameLength()
 		{
-			int res = (int)getMaxSchemaNameLength_mid56.CallInt(this);
+			int res = getMaxSchemaNameLength_mid56.CallInt(this);
 			return res;
 		}
 
 		public int getMaxStatementLength()
 		{
-			int res = (int)getMaxStatementLength_mid57.CallInt(this);
+			int res = getMaxStatementLength_mid57.CallInt(this);
 			return res;
 		}
 
 		public int getMaxStatements()
 		{
-			int res = (int)getMaxStatements_mid58.CallInt(this);
+			int res = getMaxStatements_mid58.CallInt(this);
 			return res;
 		}
 
 		public int getMaxTableNameLength()
 		{
-			int res = (int)getMaxTableNameLength_mid59.CallInt(this);
+			int res = getMaxTableNameLength_mid59.CallInt(this);
 			return res;
 		}
 
 		public int getMaxTablesInSelect()
 		{
-			int res = (int)getMaxTablesInSelect_mid60.CallInt(this);
+			int res = getMaxTablesInSelect_mid60.CallInt(this);
 			return res;
 		}
 
 		public int getMaxUserNameLength()
 		{
-			int res = (int)getMaxUserNameLength_mid61.CallInt(this);
+			int res = getMaxUserNameLength_mid61.CallInt(this);
 			return res;
 		}
 
@@ -1056,7 +1056,7 @@ namespace java.sql
 		/// </summary>
 		public int getSQLStateType()
 		{
-			int res = (int)getSQLStateType_mid70.CallInt(this);
+			int res = getSQLStateType_mid70.CallInt(this);
 			return res;
 		}
 
@@ -1170,187 +1170,187 @@ namespace java.sql
 
 		public bool insertsAreDetected(int arg0)
 		{
-			bool res = (bool)insertsAreDetected_mid85.CallBoolean(this, arg0);
+			bool res = insertsAreDetected_mid85.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool isCatalogAtStart()
 		{
-			bool res = (bool)isCatalogAtStart_mid86.CallBoolean(this);
+			bool res = isCatalogAtStart_mid86.CallBoolean(this);
 			return res;
 		}
 
 		public bool nullPlusNonNullIsNull()
 		{
-			bool res = (bool)nullPlusNonNullIsNull_mid87.CallBoolean(this);
+			bool res = nullPlusNonNullIsNull_mid87.CallBoolean(this);
 			return res;
 		}
 
 		public bool nullsAreSortedAtEnd()
 		{
-			bool res = (bool)nullsAreSortedAtEnd_mid88.CallBoolean(this);
+			bool res = nullsAreSortedAtEnd_mid88.CallBoolean(this);
 			return res;
 		}
 
 		public bool nullsAreSortedAtStart()
 		{
-			bool res = (bool)nullsAreSortedAtStart_mid89.CallBoolean(this);
+			bool res = nullsAreSortedAtStart_mid89.CallBoolean(this);
 			return res;
 		}
 
 		public bool nullsAreSortedHigh()
 		{
-			bool res = (bool)nullsAreSortedHigh_mid90.CallBoolean(this);
+			bool res = nullsAreSortedHigh_mid90.CallBoolean(this);
 			return res;
 		}
 
 		public bool nullsAreSortedLow()
 		{
-			bool res = (bool)nullsAreSortedLow_mid91.CallBoolean(this);
+			bool res = nullsAreSortedLow_mid91.CallBoolean(this);
 			return res;
 		}
 
 		public bool othersDeletesAreVisible(int arg0)
 		{
-			bool res = (bool)othersDeletesAreVisible_mid92.CallBoolean(this, arg0);
+			bool res = othersDeletesAreVisible_mid92.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool othersInsertsAreVisible(int arg0)
 		{
-			bool res = (bool)othersInsertsAreVisible_mid93.CallBoolean(this, arg0);
+			bool res = othersInsertsAreVisible_mid93.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool othersUpdatesAreVisible(int arg0)
 		{
-			bool res = (bool)othersUpdatesAreVisible_mid94.CallBoolean(this, arg0);
+			bool res = othersUpdatesAreVisible_mid94.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool ownDeletesAreVisible(int arg0)
 		{
-			bool res = (bool)ownDeletesAreVisible_mid95.CallBoolean(this, arg0);
+			bool res = ownDeletesAreVisible_mid95.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool ownInsertsAreVisible(int arg0)
 		{
-			bool res = (bool)ownInsertsAreVisible_mid96.CallBoolean(this, arg0);
+			bool res = ownInsertsAreVisible_mid96.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool ownUpdatesAreVisible(int arg0)
 		{
-			bool res = (bool)ownUpdatesAreVisible_mid97.CallBoolean(this, arg0);
+			bool res = ownUpdatesAreVisible_mid97.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool storesLowerCaseIdentifiers()
 		{
-			bool res = (bool)storesLowerCaseIdentifiers_mid98.CallBoolean(this);
+			bool res = storesLowerCaseIdentifiers_mid98.CallBoolean(this);
 			return res;
 		}
 
 		public bool storesLowerCaseQuotedIdentifiers()
 		{
-			bool res = (bool)storesLowerCaseQuotedIdentifiers_mid99.CallBoolean(this);
+			bool res = storesLowerCaseQuotedIdentifiers_mid99.CallBoolean(this);
 			return res;
 		}
 
 		public bool storesMixedCaseIdentifiers()
 		{
-			bool res = (bool)storesMixedCaseIdentifiers_mid100.CallBoolean(this);
+			bool res = storesMixedCaseIdentifiers_mid100.CallBoolean(this);
 			return res;
 		}
 
 		public bool storesMixedCaseQuotedIdentifiers()
 		{
-			bool res = (bool)storesMixedCaseQuotedIdentifiers_mid101.CallBoolean(this);
+			bool res = storesMixedCaseQuotedIdentifiers_mid101.CallBoolean(this);
 			return res;
 		}
 
 		public bool storesUpperCaseIdentifiers()
 		{
-			bool res = (bool)storesUpperCaseIdentifiers_mid102.CallBoolean(this);
+			bool res = storesUpperCaseIdentifiers_mid102.CallBoolean(this);
 			return res;
 		}
 
 		public bool storesUpperCaseQuotedIdentifiers()
 		{
-			bool res = (bool)storesUpperCaseQuotedIdentifiers_mid103.CallBoolean(this);
+			bool res = storesUpperCaseQuotedIdentifiers_mid103.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsANSI92EntryLevelSQL()
 		{
-			bool res = (bool)supportsANSI92EntryLevelSQL_mid104.CallBoolean(this);
+			bool res = supportsANSI92EntryLevelSQL_mid104.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsANSI92FullSQL()
 		{
-			bool res = (bool)supportsANSI92FullSQL_mid105.CallBoolean(this);
+			bool res = supportsANSI92FullSQL_mid105.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsANSI92IntermediateSQL()
 		{
-			bool res = (bool)supportsANSI92IntermediateSQL_mid106.CallBoolean(this);
+			bool res = supportsANSI92IntermediateSQL_mid106.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsAlterTableWithAddColumn()
 		{
-			bool res = (bool)supportsAlterTableWithAddColumn_mid107.CallBoolean(this);
+			bool res = supportsAlterTableWithAddColumn_mid107.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsAlterTableWithDropColumn()
 		{
-			bool res = (bool)supportsAlterTableWithDropColumn_mid108.CallBoolean(this);
+			bool res = supportsAlterTableWithDropColumn_mid108.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsBatchUpdates()
 		{
-			bool res = (bool)supportsBatchUpdates_mid109.CallBoolean(this);
+			bool res = supportsBatchUpdates_mid109.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsCatalogsInDataManipulation()
 		{
-			bool res = (bool)supportsCatalogsInDataManipulation_mid110.CallBoolean(this);
+			bool res = supportsCatalogsInDataManipulation_mid110.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsCatalogsInIndexDefinitions()
 		{
-			bool res = (bool)supportsCatalogsInIndexDefinitions_mid111.CallBoolean(this);
+			bool res = supportsCatalogsInIndexDefinitions_mid111.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsCatalogsInPrivilegeDefinitions()
 		{
-			bool res = (bool)supportsCatalogsInPrivilegeDefinitions_mid112.CallBoolean(this);
+			bool res = supportsCatalogsInPrivilegeDefinitions_mid112.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsCatalogsInProcedureCalls()
 		{
-			bool res = (bool)supportsCatalogsInProcedureCalls_mid113.CallBoolean(this);
+			bool res = supportsCatalogsInProcedureCalls_mid113.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsCatalogsInTableDefinitions()
 		{
-			bool res = (bool)supportsCatalogsInTableDefinitions_mid114.CallBoolean(this);
+			bool res = supportsCatalogsInTableDefinitions_mid114.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsColumnAliasing()
 		{
-			bool res = (bool)supportsColumnAliasing_mid115.CallBoolean(this);
+			bool res = supportsColumnAliasing_mid115.CallBoolean(this);
 			return res;
 		}
 
@@ -1359,7 +1359,7 @@ namespace java.sql
 		/// </summary>
 		public bool supportsConvert()
 		{
-			bool res = (bool)supportsConvert_mid116.CallBoolean(this);
+			bool res = supportsConvert_mid116.CallBoolean(this);
 			return res;
 		}
 
@@ -1369,193 +1369,193 @@ namespace java.sql
 		/// </summary>
 		public bool supportsConvert(int arg0,int arg1)
 		{
-			bool res = (bool)supportsConvert_mid117.CallBoolean(this, arg0,arg1);
+			bool res = supportsConvert_mid117.CallBoolean(this, arg0,arg1);
 			return res;
 		}
 
 		public bool supportsCoreSQLGrammar()
 		{
-			bool res = (bool)supportsCoreSQLGrammar_mid118.CallBoolean(this);
+			bool res = supportsCoreSQLGrammar_mid118.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsCorrelatedSubqueries()
 		{
-			bool res = (bool)supportsCorrelatedSubqueries_mid119.CallBoolean(this);
+			bool res = supportsCorrelatedSubqueries_mid119.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsDataDefinitionAndDataManipulationTransactions()
 		{
-			bool res = (bool)supportsDataDefinitionAndDataManipulationTransactions_mid120.CallBoolean(this);
+			bool res = supportsDataDefinitionAndDataManipulationTransactions_mid120.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsDataManipulationTransactionsOnly()
 		{
-			bool res = (bool)supportsDataManipulationTransactionsOnly_mid121.CallBoolean(this);
+			bool res = supportsDataManipulationTransactionsOnly_mid121.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsDifferentTableCorrelationNames()
 		{
-			bool res = (bool)supportsDifferentTableCorrelationNames_mid122.CallBoolean(this);
+			bool res = supportsDifferentTableCorrelationNames_mid122.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsExpressionsInOrderBy()
 		{
-			bool res = (bool)supportsExpressionsInOrderBy_mid123.CallBoolean(this);
+			bool res = supportsExpressionsInOrderBy_mid123.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsExtendedSQLGrammar()
 		{
-			bool res = (bool)supportsExtendedSQLGrammar_mid124.CallBoolean(this);
+			bool res = supportsExtendedSQLGrammar_mid124.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsFullOuterJoins()
 		{
-			bool res = (bool)supportsFullOuterJoins_mid125.CallBoolean(this);
+			bool res = supportsFullOuterJoins_mid125.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsGetGeneratedKeys()
 		{
-			bool res = (bool)supportsGetGeneratedKeys_mid126.CallBoolean(this);
+			bool res = supportsGetGeneratedKeys_mid126.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsGroupBy()
 		{
-			bool res = (bool)supportsGroupBy_mid127.CallBoolean(this);
+			bool res = supportsGroupBy_mid127.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsGroupByBeyondSelect()
 		{
-			bool res = (bool)supportsGroupByBeyondSelect_mid128.CallBoolean(this);
+			bool res = supportsGroupByBeyondSelect_mid128.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsGroupByUnrelated()
 		{
-			bool res = (bool)supportsGroupByUnrelated_mid129.CallBoolean(this);
+			bool res = supportsGroupByUnrelated_mid129.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsIntegrityEnhancementFacility()
 		{
-			bool res = (bool)supportsIntegrityEnhancementFacility_mid130.CallBoolean(this);
+			bool res = supportsIntegrityEnhancementFacility_mid130.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsLikeEscapeClause()
 		{
-			bool res = (bool)supportsLikeEscapeClause_mid131.CallBoolean(this);
+			bool res = supportsLikeEscapeClause_mid131.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsLimitedOuterJoins()
 		{
-			bool res = (bool)supportsLimitedOuterJoins_mid132.CallBoolean(this);
+			bool res = supportsLimitedOuterJoins_mid132.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsMinimumSQLGrammar()
 		{
-			bool res = (bool)supportsMinimumSQLGrammar_mid133.CallBoolean(this);
+			bool res = supportsMinimumSQLGrammar_mid133.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsMixedCaseIdentifiers()
 		{
-			bool res = (bool)supportsMixedCaseIdentifiers_mid134.CallBoolean(this);
+			bool res = supportsMixedCaseIdentifiers_mid134.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsMixedCaseQuotedIdentifiers()
 		{
-			bool res = (bool)supportsMixedCaseQuotedIdentifiers_mid135.CallBoolean(this);
+			bool res = supportsMixedCaseQuotedIdentifiers_mid135.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsMultipleOpenResults()
 		{
-			bool res = (bool)supportsMultipleOpenResults_mid136.CallBoolean(this);
+			bool res = supportsMultipleOpenResults_mid136.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsMultipleResultSets()
 		{
-			bool res = (bool)supportsMultipleResultSets_mid137.CallBoolean(this);
+			bool res = supportsMultipleResultSets_mid137.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsMultipleTransactions()
 		{
-			bool res = (bool)supportsMultipleTransactions_mid138.CallBoolean(this);
+			bool res = supportsMultipleTransactions_mid138.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsNamedParameters()
 		{
-			bool res = (bool)supportsNamedParameters_mid139.CallBoolean(this);
+			bool res = supportsNamedParameters_mid139.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsNonNullableColumns()
 		{
-			bool res = (bool)supportsNonNullableColumns_mid140.CallBoolean(this);
+			bool res = supportsNonNullableColumns_mid140.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsOpenCursorsAcrossCommit()
 		{
-			bool res = (bool)supportsOpenCursorsAcrossCommit_mid141.CallBoolean(this);
+			bool res = supportsOpenCursorsAcrossCommit_mid141.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsOpenCursorsAcrossRollback()
 		{
-			bool res = (bool)supportsOpenCursorsAcrossRollback_mid142.CallBoolean(this);
+			bool res = supportsOpenCursorsAcrossRollback_mid142.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsOpenStatementsAcrossCommit()
 		{
-			bool res = (bool)supportsOpenStatementsAcrossCommit_mid143.CallBoolean(this);
+			bool res = supportsOpenStatementsAcrossCommit_mid143.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsOpenStatementsAcrossRollback()
 		{
-			bool res = (bool)supportsOpenStatementsAcrossRollback_mid144.CallBoolean(this);
+			bool res = supportsOpenStatementsAcrossRollback_mid144.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsOrderByUnrelated()
 		{
-			bool res = (bool)supportsOrderByUnrelated_mid145.CallBoolean(this);
+			bool res = supportsOrderByUnrelated_mid145.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsOuterJoins()
 		{
-			bool res = (bool)supportsOuterJoins_mid146.CallBoolean(this);
+			bool res = supportsOuterJoins_mid146.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsPositionedDelete()
 		{
-			bool res = (bool)supportsPositionedDelete_mid147.CallBoolean(this);
+			bool res = supportsPositionedDelete_mid147.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsPositionedUpdate()
 		{
-			bool res = (bool)supportsPositionedUpdate_mid148.CallBoolean(this);
+			bool res = supportsPositionedUpdate_mid148.CallBoolean(this);
 			return res;
 		}
 
@@ -1565,109 +1565,109 @@ namespace java.sql
 		/// </summary>
 		public bool supportsResultSetConcurrency(int arg0,int arg1)
 		{
-			bool res = (bool)supportsResultSetConcurrency_mid149.CallBoolean(this, arg0,arg1);
+			bool res = supportsResultSetConcurrency_mid149.CallBoolean(this, arg0,arg1);
 			return res;
 		}
 
 		public bool supportsResultSetHoldability(int arg0)
 		{
-			bool res = (bool)supportsResultSetHoldability_mid150.CallBoolean(this, arg0);
+			bool res = supportsResultSetHoldability_mid150.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool supportsResultSetType(int arg0)
 		{
-			bool res = (bool)supportsResultSetType_mid151.CallBoolean(this, arg0);
+			bool res = supportsResultSetType_mid151.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool supportsSavepoints()
 		{
-			bool res = (bool)supportsSavepoints_mid152.CallBoolean(this);
+			bool res = supportsSavepoints_mid152.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSchemasInDataManipulation()
 		{
-			bool res = (bool)supportsSchemasInDataManipulation_mid153.CallBoolean(this);
+			bool res = supportsSchemasInDataManipulation_mid153.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSchemasInIndexDefinitions()
 		{
-			bool res = (bool)supportsSchemasInIndexDefinitions_mid154.CallBoolean(this);
+			bool res = supportsSchemasInIndexDefinitions_mid154.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSchemasInPrivilegeDefinitions()
 		{
-			bool res = (bool)supportsSchemasInPrivilegeDefinitions_mid155.CallBoolean(this);
+			bool res = supportsSchemasInPrivilegeDefinitions_mid155.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSchemasInProcedureCalls()
 		{
-			bool res = (bool)supportsSchemasInProcedureCalls_mid156.CallBoolean(this);
+			bool res = supportsSchemasInProcedureCalls_mid156.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSchemasInTableDefinitions()
 		{
-			bool res = (bool)supportsSchemasInTableDefinitions_mid157.CallBoolean(this);
+			bool res = supportsSchemasInTableDefinitions_mid157.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSelectForUpdate()
 		{
-			bool res = (bool)supportsSelectForUpdate_mid158.CallBoolean(this);
+			bool res = supportsSelectForUpdate_mid158.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsStatementPooling()
 		{
-			bool res = (bool)supportsStatementPooling_mid159.CallBoolean(this);
+			bool res = supportsStatementPooling_mid159.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsStoredFunctionsUsingCallSyntax()
 		{
-			bool res = (bool)supportsStoredFunctionsUsingCallSyntax_mid160.CallBoolean(this);
+			bool res = supportsStoredFunctionsUsingCallSyntax_mid160.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsStoredProcedures()
 		{
-			bool res = (bool)supportsStoredProcedures_mid161.CallBoolean(this);
+			bool res = supportsStoredProcedures_mid161.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSubqueriesInComparisons()
 		{
-			bool res = (bool)supportsSubqueriesInComparisons_mid162.CallBoolean(this);
+			bool res = supportsSubqueriesInComparisons_mid162.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSubqueriesInExists()
 		{
-			bool res = (bool)supportsSubqueriesInExists_mid163.CallBoolean(this);
+			bool res = supportsSubqueriesInExists_mid163.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSubqueriesInIns()
 		{
-			bool res = (bool)supportsSubqueriesInIns_mid164.CallBoolean(this);
+			bool res = supportsSubqueriesInIns_mid164.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsSubqueriesInQuantifieds()
 		{
-			bool res = (bool)supportsSubqueriesInQuantifieds_mid165.CallBoolean(this);
+			bool res = supportsSubqueriesInQuantifieds_mid165.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsTableCorrelationNames()
 		{
-			bool res = (bool)supportsTableCorrelationNames_mid166.CallBoolean(this);
+			bool res = supportsTableCorrelationNames_mid166.CallBoolean(this);
 			return res;
 		}
 
@@ -1677,43 +1677,43 @@ namespace java.sql
 		/// </summary>
 		public bool supportsTransactionIsolationLevel(int arg0)
 		{
-			bool res = (bool)supportsTransactionIsolationLevel_mid167.CallBoolean(this, arg0);
+			bool res = supportsTransactionIsolationLevel_mid167.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool supportsTransactions()
 		{
-			bool res = (bool)supportsTransactions_mid168.CallBoolean(this);
+			bool res = supportsTransactions_mid168.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsUnion()
 		{
-			bool res = (bool)supportsUnion_mid169.CallBoolean(this);
+			bool res = supportsUnion_mid169.CallBoolean(this);
 			return res;
 		}
 
 		public bool supportsUnionAll()
 		{
-			bool res = (bool)supportsUnionAll_mid170.CallBoolean(this);
+			bool res = supportsUnionAll_mid170.CallBoolean(this);
 			return res;
 		}
 
 		public bool updatesAreDetected(int arg0)
 		{
-			bool res = (bool)updatesAreDetected_mid171.CallBoolean(this, arg0);
+			bool res = updatesAreDetected_mid171.CallBoolean(this, arg0);
 			return res;
 		}
 
 		public bool usesLocalFilePerTable()
 		{
-			bool res = (bool)usesLocalFilePerTable_mid172.CallBoolean(this);
+			bool res = usesLocalFilePerTable_mid172.CallBoolean(this);
 			return res;
 		}
 
 		public bool usesLocalFiles()
 		{
-			bool res = (bool)usesLocalFiles_mid173.CallBoolean(this);
+			bool res = usesLocalFiles_mid173.CallBoolean(this);
 			return res;
 		}
 
@@ -1734,7 +1734,7 @@ namespace java.sql
 		/// </summary>
 		public bool isWrapperFor(java.lang.Class arg0)
 		{
-			bool res = (bool)isWrapperFor_mid175.CallBoolean(this, arg0);
+			bool res = isWrapperFor_mid175.CallBoolean(this, arg0);
 			return res;
 		}
 

@@ -249,7 +249,7 @@ namespace java.util
 		public override int size()
 		{
 			// The size is the Java int count of the map at the time of the call.
-			return (int)size_mid30.CallInt(this);
+			return size_mid30.CallInt(this);
 		}
 
 		public override java.util.Set entrySet()
@@ -269,12 +269,12 @@ namespace java.util
 
 		public override bool containsKey(java.lang.Object arg0)
 		{
-			return (bool)containsKey_mid34.CallBoolean(this, arg0);
+			return containsKey_mid34.CallBoolean(this, arg0);
 		}
 
 		public override bool containsValue(java.lang.Object arg0)
 		{
-			return (bool)containsValue_mid35.CallBoolean(this, arg0);
+			return containsValue_mid35.CallBoolean(this, arg0);
 		}
 	}
 }

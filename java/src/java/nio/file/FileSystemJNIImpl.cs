@@ -54,7 +54,7 @@ namespace java.nio.file
 		/// </summary>
 		public override bool isReadOnly()
 		{
-			return (bool)isReadOnly_mid2.CallBoolean((Caffeine.Jni.JObject)this);
+			return isReadOnly_mid2.CallBoolean((Caffeine.Jni.JObject)this);
 		}
 		/// <summary>
 		/// arg1 is the varargs tail of the Java method. Pass an empty array when there is only the
@@ -66,7 +66,7 @@ namespace java.nio.file
 		}
 		public override bool isOpen()
 		{
-			return (bool)isOpen_mid4.CallBoolean((Caffeine.Jni.JObject)this);
+			return isOpen_mid4.CallBoolean((Caffeine.Jni.JObject)this);
 		}
 		public override java.lang.String getSeparator()
 		{

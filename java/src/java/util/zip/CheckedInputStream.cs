@@ -40,17 +40,17 @@ namespace java.util.zip
 
 		public override int read(byte[] arg0, int arg1, int arg2)
 		{
-			return (int)read_mid1.CallInt(this, arg0, arg1, arg2);
+			return read_mid1.CallInt(this, arg0, arg1, arg2);
 		}
 
 		public override int read()
 		{
-			return (int)read_mid2.CallInt(this);
+			return read_mid2.CallInt(this);
 		}
 
 		public override long skip(long arg0)
 		{
-			return (long)skip_mid3.CallLong(this, arg0);
+			return skip_mid3.CallLong(this, arg0);
 		}
 	}
 }

@@ -160,7 +160,7 @@ namespace javax.naming.event_
 		/// </summary>
 		public bool targetMustExist()
 		{
-			return (bool)targetMustExist_mid7.CallBoolean(this);
+			return targetMustExist_mid7.CallBoolean(this);
 		}
 
 		private static readonly Caffeine.Jni.JMethod list_mid8;

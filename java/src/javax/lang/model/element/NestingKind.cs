@@ -46,7 +46,7 @@ namespace javax.lang.model.element
 
 		public bool isNested()
 		{
-			return (bool)isNested_mid2.CallBoolean(this);
+			return isNested_mid2.CallBoolean(this);
 		}
 	}
 }

@@ -293,7 +293,7 @@ namespace org.w3c.dom.html {
 		public bool getDefer() {
 			// The cast takes the value from CallBoolean as it is. Getter and setter both work with
 			// a .NET bool.
-			bool __return_val = (bool)getDefer_mid11.CallBoolean(this);
+			bool __return_val = getDefer_mid11.CallBoolean(this);
 			return __return_val;
 		}
 
@@ -432,13 +432,13 @@ namespace org.w3c.dom.html {
 		//boolean org.w3c.dom.Element.hasAttribute(java.lang.String arg0)
 		public bool hasAttribute(java.lang.String arg0) {
 			// The Z return is read with CallBoolean, and the cast only restates the type.
-			bool __return_val = (bool)hasAttribute_mid34.CallBoolean(this, arg0);
+			bool __return_val = hasAttribute_mid34.CallBoolean(this, arg0);
 			return __return_val;
 		}
 
 		//boolean org.w3c.dom.Element.hasAttributeNS(java.lang.String arg0, java.lang.String arg1)
 		public bool hasAttributeNS(java.lang.String arg0, java.lang.String arg1) {
-			bool __return_val = (bool)hasAttributeNS_mid35.CallBoolean(this, arg0, arg1);
+			bool __return_val = hasAttributeNS_mid35.CallBoolean(this, arg0, arg1);
 			return __return_val;
 		}
 
@@ -499,7 +499,7 @@ namespace org.w3c.dom.html {
 
 		//boolean org.w3c.dom.Node.isSupported(java.lang.String arg0, java.lang.String arg1)
 		public bool isSupported(java.lang.String arg0, java.lang.String arg1) {
-			bool __return_val = (bool)isSupported_mid45.CallBoolean(this, arg0, arg1);
+			bool __return_val = isSupported_mid45.CallBoolean(this, arg0, arg1);
 			return __return_val;
 		}
 
@@ -548,7 +548,7 @@ namespace org.w3c.dom.html {
 		public short compareDocumentPosition(org.w3c.dom.Node arg0) {
 			// Keep CallShort here. Reading the S return with another Call variant would not match
 			// the descriptor.
-			short __return_val = (short)compareDocumentPosition_mid52.CallShort(this, arg0);
+			short __return_val = compareDocumentPosition_mid52.CallShort(this, arg0);
 			return __return_val;
 		}
 
@@ -603,7 +603,7 @@ namespace org.w3c.dom.html {
 
 		//short org.w3c.dom.Node.getNodeType()
 		public short getNodeType() {
-			short __return_val = (short)getNodeType_mid61.CallShort(this);
+			short __return_val = getNodeType_mid61.CallShort(this);
 			return __return_val;
 		}
 
@@ -654,13 +654,13 @@ namespace org.w3c.dom.html {
 
 		//boolean org.w3c.dom.Node.hasAttributes()
 		public bool hasAttributes() {
-			bool __return_val = (bool)hasAttributes_mid69.CallBoolean(this);
+			bool __return_val = hasAttributes_mid69.CallBoolean(this);
 			return __return_val;
 		}
 
 		//boolean org.w3c.dom.Node.hasChildNodes()
 		public bool hasChildNodes() {
-			bool __return_val = (bool)hasChildNodes_mid70.CallBoolean(this);
+			bool __return_val = hasChildNodes_mid70.CallBoolean(this);
 			return __return_val;
 		}
 
@@ -674,19 +674,19 @@ namespace org.w3c.dom.html {
 
 		//boolean org.w3c.dom.Node.isDefaultNamespace(java.lang.String arg0)
 		public bool isDefaultNamespace(java.lang.String arg0) {
-			bool __return_val = (bool)isDefaultNamespace_mid72.CallBoolean(this, arg0);
+			bool __return_val = isDefaultNamespace_mid72.CallBoolean(this, arg0);
 			return __return_val;
 		}
 
 		//boolean org.w3c.dom.Node.isEqualNode(org.w3c.dom.Node arg0)
 		public bool isEqualNode(org.w3c.dom.Node arg0) {
-			bool __return_val = (bool)isEqualNode_mid73.CallBoolean(this, arg0);
+			bool __return_val = isEqualNode_mid73.CallBoolean(this, arg0);
 			return __return_val;
 		}
 
 		//boolean org.w3c.dom.Node.isSameNode(org.w3c.dom.Node arg0)
 		public bool isSameNode(org.w3c.dom.Node arg0) {
-			bool __return_val = (bool)isSameNode_mid74.CallBoolean(this, arg0);
+			bool __return_val = isSameNode_mid74.CallBoolean(this, arg0);
 			return __return_val;
 		}
 
