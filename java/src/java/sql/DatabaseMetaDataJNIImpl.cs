@@ -524,7 +524,7 @@ namespace java.sql
 		public java.lang.String getURL()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getURL_mid0.CallObject(this));
+				new java.lang.String(getURL_mid0.CallObject(this));
 			return res;
 		}
 
@@ -535,7 +535,7 @@ namespace java.sql
 		public Connection getConnection()
 		{
 			ConnectionJNIImpl res =
-				(ConnectionJNIImpl)new ConnectionJNIImpl(getConnection_mid1.CallObject(this));
+				new ConnectionJNIImpl(getConnection_mid1.CallObject(this));
 			return res;
 		}
 
@@ -557,7 +557,7 @@ namespace java.sql
 		public ResultSet getAttributes(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,java.lang.String arg3)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getAttributes_mid3.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
+				new ResultSetJNIImpl(getAttributes_mid3.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
 			return res;
 		}
 
@@ -568,7 +568,7 @@ namespace java.sql
 		public ResultSet getTypeInfo()
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getTypeInfo_mid4.CallObject(this));
+				new ResultSetJNIImpl(getTypeInfo_mid4.CallObject(this));
 			return res;
 		}
 
@@ -579,7 +579,7 @@ namespace java.sql
 		public ResultSet getColumns(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,java.lang.String arg3)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getColumns_mid5.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
+				new ResultSetJNIImpl(getColumns_mid5.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
 			return res;
 		}
 
@@ -589,7 +589,7 @@ namespace java.sql
 		public ResultSet getTables(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,java.lang.String[] arg3)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getTables_mid6.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
+				new ResultSetJNIImpl(getTables_mid6.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
 			return res;
 		}
 
@@ -599,7 +599,7 @@ namespace java.sql
 		public java.lang.String getDriverName()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getDriverName_mid7.CallObject(this));
+				new java.lang.String(getDriverName_mid7.CallObject(this));
 			return res;
 		}
 
@@ -678,21 +678,21 @@ namespace java.sql
 		public ResultSet getBestRowIdentifier(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,int arg3,bool arg4)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getBestRowIdentifier_mid18.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3,(object)arg4));
+				new ResultSetJNIImpl(getBestRowIdentifier_mid18.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3,(object)arg4));
 			return res;
 		}
 
 		public java.lang.String getCatalogSeparator()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getCatalogSeparator_mid19.CallObject(this));
+				new java.lang.String(getCatalogSeparator_mid19.CallObject(this));
 			return res;
 		}
 
 		public java.lang.String getCatalogTerm()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getCatalogTerm_mid20.CallObject(this));
+				new java.lang.String(getCatalogTerm_mid20.CallObject(this));
 			return res;
 		}
 
@@ -702,21 +702,21 @@ namespace java.sql
 		public ResultSet getCatalogs()
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getCatalogs_mid21.CallObject(this));
+				new ResultSetJNIImpl(getCatalogs_mid21.CallObject(this));
 			return res;
 		}
 
 		public ResultSet getClientInfoProperties()
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getClientInfoProperties_mid22.CallObject(this));
+				new ResultSetJNIImpl(getClientInfoProperties_mid22.CallObject(this));
 			return res;
 		}
 
 		public ResultSet getColumnPrivileges(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,java.lang.String arg3)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getColumnPrivileges_mid23.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
+				new ResultSetJNIImpl(getColumnPrivileges_mid23.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
 			return res;
 		}
 
@@ -727,7 +727,7 @@ namespace java.sql
 		public ResultSet getCrossReference(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,java.lang.String arg3,java.lang.String arg4,java.lang.String arg5)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getCrossReference_mid24.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3,(object)arg4,(object)arg5));
+				new ResultSetJNIImpl(getCrossReference_mid24.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3,(object)arg4,(object)arg5));
 			return res;
 		}
 
@@ -750,14 +750,14 @@ namespace java.sql
 		public java.lang.String getDatabaseProductName()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getDatabaseProductName_mid27.CallObject(this));
+				new java.lang.String(getDatabaseProductName_mid27.CallObject(this));
 			return res;
 		}
 
 		public java.lang.String getDatabaseProductVersion()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getDatabaseProductVersion_mid28.CallObject(this));
+				new java.lang.String(getDatabaseProductVersion_mid28.CallObject(this));
 			return res;
 		}
 
@@ -786,7 +786,7 @@ namespace java.sql
 		public java.lang.String getDriverVersion()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getDriverVersion_mid32.CallObject(this));
+				new java.lang.String(getDriverVersion_mid32.CallObject(this));
 			return res;
 		}
 
@@ -797,14 +797,14 @@ namespace java.sql
 		public ResultSet getExportedKeys(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getExportedKeys_mid33.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
+				new ResultSetJNIImpl(getExportedKeys_mid33.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
 			return res;
 		}
 
 		public java.lang.String getExtraNameCharacters()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getExtraNameCharacters_mid34.CallObject(this));
+				new java.lang.String(getExtraNameCharacters_mid34.CallObject(this));
 			return res;
 		}
 
@@ -814,28 +814,28 @@ namespace java.sql
 		public ResultSet getFunctionColumns(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,java.lang.String arg3)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getFunctionColumns_mid35.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
+				new ResultSetJNIImpl(getFunctionColumns_mid35.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
 			return res;
 		}
 
 		public ResultSet getFunctions(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getFunctions_mid36.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
+				new ResultSetJNIImpl(getFunctions_mid36.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
 			return res;
 		}
 
 		public java.lang.String getIdentifierQuoteString()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getIdentifierQuoteString_mid37.CallObject(this));
+				new java.lang.String(getIdentifierQuoteString_mid37.CallObject(this));
 			return res;
 		}
 
 		public ResultSet getImportedKeys(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getImportedKeys_mid38.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
+				new ResultSetJNIImpl(getImportedKeys_mid38.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
 			return res;
 		}
 
@@ -846,7 +846,7 @@ namespace java.sql
 		public ResultSet getIndexInfo(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,bool arg3,bool arg4)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getIndexInfo_mid39.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3,(object)arg4));
+				new ResultSetJNIImpl(getIndexInfo_mid39.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3,(object)arg4));
 			return res;
 		}
 
@@ -993,42 +993,42 @@ namespace java.sql
 		public java.lang.String getNumericFunctions()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getNumericFunctions_mid62.CallObject(this));
+				new java.lang.String(getNumericFunctions_mid62.CallObject(this));
 			return res;
 		}
 
 		public ResultSet getPrimaryKeys(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getPrimaryKeys_mid63.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
+				new ResultSetJNIImpl(getPrimaryKeys_mid63.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
 			return res;
 		}
 
 		public ResultSet getProcedureColumns(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,java.lang.String arg3)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getProcedureColumns_mid64.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
+				new ResultSetJNIImpl(getProcedureColumns_mid64.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
 			return res;
 		}
 
 		public java.lang.String getProcedureTerm()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getProcedureTerm_mid65.CallObject(this));
+				new java.lang.String(getProcedureTerm_mid65.CallObject(this));
 			return res;
 		}
 
 		public ResultSet getProcedures(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getProcedures_mid66.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
+				new ResultSetJNIImpl(getProcedures_mid66.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
 			return res;
 		}
 
 		public ResultSet getPseudoColumns(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,java.lang.String arg3)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getPseudoColumns_mid67.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
+				new ResultSetJNIImpl(getPseudoColumns_mid67.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
 			return res;
 		}
 
@@ -1039,14 +1039,14 @@ namespace java.sql
 		public RowIdLifetime getRowIdLifetime()
 		{
 			RowIdLifetime res =
-				(RowIdLifetime)new RowIdLifetime(getRowIdLifetime_mid68.CallObject(this));
+				new RowIdLifetime(getRowIdLifetime_mid68.CallObject(this));
 			return res;
 		}
 
 		public java.lang.String getSQLKeywords()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getSQLKeywords_mid69.CallObject(this));
+				new java.lang.String(getSQLKeywords_mid69.CallObject(this));
 			return res;
 		}
 
@@ -1063,7 +1063,7 @@ namespace java.sql
 		public java.lang.String getSchemaTerm()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getSchemaTerm_mid71.CallObject(this));
+				new java.lang.String(getSchemaTerm_mid71.CallObject(this));
 			return res;
 		}
 
@@ -1074,7 +1074,7 @@ namespace java.sql
 		public ResultSet getSchemas()
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getSchemas_mid72.CallObject(this));
+				new ResultSetJNIImpl(getSchemas_mid72.CallObject(this));
 			return res;
 		}
 
@@ -1084,63 +1084,63 @@ namespace java.sql
 		public ResultSet getSchemas(java.lang.String arg0,java.lang.String arg1)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getSchemas_mid73.CallObject(this, (object)arg0,(object)arg1));
+				new ResultSetJNIImpl(getSchemas_mid73.CallObject(this, (object)arg0,(object)arg1));
 			return res;
 		}
 
 		public java.lang.String getSearchStringEscape()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getSearchStringEscape_mid74.CallObject(this));
+				new java.lang.String(getSearchStringEscape_mid74.CallObject(this));
 			return res;
 		}
 
 		public java.lang.String getStringFunctions()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getStringFunctions_mid75.CallObject(this));
+				new java.lang.String(getStringFunctions_mid75.CallObject(this));
 			return res;
 		}
 
 		public ResultSet getSuperTables(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getSuperTables_mid76.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
+				new ResultSetJNIImpl(getSuperTables_mid76.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
 			return res;
 		}
 
 		public ResultSet getSuperTypes(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getSuperTypes_mid77.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
+				new ResultSetJNIImpl(getSuperTypes_mid77.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
 			return res;
 		}
 
 		public java.lang.String getSystemFunctions()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getSystemFunctions_mid78.CallObject(this));
+				new java.lang.String(getSystemFunctions_mid78.CallObject(this));
 			return res;
 		}
 
 		public ResultSet getTablePrivileges(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getTablePrivileges_mid79.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
+				new ResultSetJNIImpl(getTablePrivileges_mid79.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
 			return res;
 		}
 
 		public ResultSet getTableTypes()
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getTableTypes_mid80.CallObject(this));
+				new ResultSetJNIImpl(getTableTypes_mid80.CallObject(this));
 			return res;
 		}
 
 		public java.lang.String getTimeDateFunctions()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getTimeDateFunctions_mid81.CallObject(this));
+				new java.lang.String(getTimeDateFunctions_mid81.CallObject(this));
 			return res;
 		}
 
@@ -1150,21 +1150,21 @@ namespace java.sql
 		public ResultSet getUDTs(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2,int[] arg3)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getUDTs_mid82.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
+				new ResultSetJNIImpl(getUDTs_mid82.CallObject(this, (object)arg0,(object)arg1,(object)arg2,(object)arg3));
 			return res;
 		}
 
 		public java.lang.String getUserName()
 		{
 			java.lang.String res =
-				(java.lang.String)new java.lang.String(getUserName_mid83.CallObject(this));
+				new java.lang.String(getUserName_mid83.CallObject(this));
 			return res;
 		}
 
 		public ResultSet getVersionColumns(java.lang.String arg0,java.lang.String arg1,java.lang.String arg2)
 		{
 			ResultSetJNIImpl res =
-				(ResultSetJNIImpl)new ResultSetJNIImpl(getVersionColumns_mid84.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
+				new ResultSetJNIImpl(getVersionColumns_mid84.CallObject(this, (object)arg0,(object)arg1,(object)arg2));
 			return res;
 		}
 
@@ -1724,7 +1724,7 @@ namespace java.sql
 		public java.lang.Object unwrap(java.lang.Class arg0)
 		{
 			java.lang.Object res =
-				(java.lang.Object)new java.lang.Object(unwrap_mid174.CallObject(this, (object)arg0));
+				new java.lang.Object(unwrap_mid174.CallObject(this, (object)arg0));
 			return res;
 		}
 

@@ -209,11 +209,11 @@ namespace javax.naming.event_
 		/// </summary>
 		public java.lang.Object lookup(Name arg0)
 		{
-			return (java.lang.Object) new java.lang.Object(lookup_mid13.CallObject(this, arg0));
+			return new java.lang.Object(lookup_mid13.CallObject(this, arg0));
 		}
 		public java.lang.Object lookup(java.lang.String arg0)
 		{
-			return (java.lang.Object) new java.lang.Object(lookup_mid14.CallObject(this, arg0));
+			return new java.lang.Object(lookup_mid14.CallObject(this, arg0));
 		}
 
 		private static readonly Caffeine.Jni.JMethod bind_mid15;
@@ -257,7 +257,7 @@ namespace javax.naming.event_
 		/// </summary>
 		public java.lang.Object addToEnvironment(java.lang.String arg0, java.lang.Object arg1)
 		{
-			return (java.lang.Object) new java.lang.Object(addToEnvironment_mid21.CallObject(this, arg0, arg1));
+			return new java.lang.Object(addToEnvironment_mid21.CallObject(this, arg0, arg1));
 		}
 
 		private static readonly Caffeine.Jni.JMethod composeName_mid22;
@@ -273,7 +273,7 @@ namespace javax.naming.event_
 		}
 		public java.lang.String composeName(java.lang.String arg0, java.lang.String arg1)
 		{
-			return (java.lang.String) new java.lang.String(composeName_mid23.CallObject(this, arg0, arg1));
+			return new java.lang.String(composeName_mid23.CallObject(this, arg0, arg1));
 		}
 
 		private static readonly Caffeine.Jni.JMethod createSubcontext_mid24;
@@ -309,13 +309,13 @@ namespace javax.naming.event_
 		/// </summary>
 		public java.util.Hashtable getEnvironment()
 		{
-			return (java.util.Hashtable) new java.util.Hashtable(getEnvironment_mid28.CallObject(this));
+			return new java.util.Hashtable(getEnvironment_mid28.CallObject(this));
 		}
 
 		private static readonly Caffeine.Jni.JMethod getNameInNamespace_mid29;
 		public java.lang.String getNameInNamespace()
 		{
-			return (java.lang.String) new java.lang.String(getNameInNamespace_mid29.CallObject(this));
+			return new java.lang.String(getNameInNamespace_mid29.CallObject(this));
 		}
 
 		private static readonly Caffeine.Jni.JMethod getNameParser_mid30;
@@ -344,17 +344,17 @@ namespace javax.naming.event_
 		private static readonly Caffeine.Jni.JMethod lookupLink_mid35;
 		public java.lang.Object lookupLink(java.lang.String arg0)
 		{
-			return (java.lang.Object) new java.lang.Object(lookupLink_mid34.CallObject(this, arg0));
+			return new java.lang.Object(lookupLink_mid34.CallObject(this, arg0));
 		}
 		public java.lang.Object lookupLink(Name arg0)
 		{
-			return (java.lang.Object) new java.lang.Object(lookupLink_mid35.CallObject(this, arg0));
+			return new java.lang.Object(lookupLink_mid35.CallObject(this, arg0));
 		}
 
 		private static readonly Caffeine.Jni.JMethod removeFromEnvironment_mid36;
 		public java.lang.Object removeFromEnvironment(java.lang.String arg0)
 		{
-			return (java.lang.Object) new java.lang.Object(removeFromEnvironment_mid36.CallObject(this, arg0));
+			return new java.lang.Object(removeFromEnvironment_mid36.CallObject(this, arg0));
 		}
 
 		private static readonly Caffeine.Jni.JMethod rebind_mid37;

@@ -77,7 +77,7 @@ namespace javax.lang.model.element
         {
             // Elements with no type parameters give an empty Java list; the list wrapper is
             // created on every call.
-            java.util.ListJNIImpl cs_retVar = (java.util.ListJNIImpl)new java.util.ListJNIImpl(getTypeParameters_mid0.CallObject(this));
+            java.util.ListJNIImpl cs_retVar = new java.util.ListJNIImpl(getTypeParameters_mid0.CallObject(this));
             return cs_retVar;
         }
 
@@ -101,7 +101,7 @@ namespace javax.lang.model.element
         //@Override
         public new java.util.Set getModifiers()
         {
-            java.util.SetJNIImpl cs_retVar = (java.util.SetJNIImpl)new java.util.SetJNIImpl(getModifiers_mid3.CallObject(this));
+            java.util.SetJNIImpl cs_retVar = new java.util.SetJNIImpl(getModifiers_mid3.CallObject(this));
             return cs_retVar;
         }
 
@@ -118,14 +118,14 @@ namespace javax.lang.model.element
         //@Override
         public new Name getSimpleName()
         {
-            NameJNIImpl cs_retVar = (NameJNIImpl)new NameJNIImpl(getSimpleName_mid5.CallObject(this));
+            NameJNIImpl cs_retVar = new NameJNIImpl(getSimpleName_mid5.CallObject(this));
             return cs_retVar;
         }
 
         //@Override
         public new javax.lang.model.type.TypeMirror asType()
         {
-            javax.lang.model.type.TypeMirrorJNIImpl cs_retVar = (javax.lang.model.type.TypeMirrorJNIImpl)new javax.lang.model.type.TypeMirrorJNIImpl(asType_mid6.CallObject(this));
+            javax.lang.model.type.TypeMirrorJNIImpl cs_retVar = new javax.lang.model.type.TypeMirrorJNIImpl(asType_mid6.CallObject(this));
             return cs_retVar;
         }
 
@@ -133,7 +133,7 @@ namespace javax.lang.model.element
         public new java.lang.Object accept(ElementVisitor arg0, java.lang.Object arg1)
         {
             // The visitor result is wrapped as a bare Object regardless of its Java class.
-            java.lang.Object cs_retVar = (java.lang.Object)new java.lang.Object(accept_mid7.CallObject(this, arg0, arg1));
+            java.lang.Object cs_retVar = new java.lang.Object(accept_mid7.CallObject(this, arg0, arg1));
             return cs_retVar;
         }
 
@@ -141,21 +141,21 @@ namespace javax.lang.model.element
         public new ElementKind getKind()
         {
             // A fresh wrapper each call; compare kinds with equals.
-            ElementKind cs_retVar = (ElementKind)new ElementKind(getKind_mid8.CallObject(this));
+            ElementKind cs_retVar = new ElementKind(getKind_mid8.CallObject(this));
             return cs_retVar;
         }
 
         //@Override
         public new java.util.List getAnnotationMirrors()
         {
-            java.util.ListJNIImpl cs_retVar = (java.util.ListJNIImpl)new java.util.ListJNIImpl(getAnnotationMirrors_mid9.CallObject(this));
+            java.util.ListJNIImpl cs_retVar = new java.util.ListJNIImpl(getAnnotationMirrors_mid9.CallObject(this));
             return cs_retVar;
         }
 
         //@Override
         public new java.util.List getEnclosedElements()
         {
-            java.util.ListJNIImpl cs_retVar = (java.util.ListJNIImpl)new java.util.ListJNIImpl(getEnclosedElements_mid10.CallObject(this));
+            java.util.ListJNIImpl cs_retVar = new java.util.ListJNIImpl(getEnclosedElements_mid10.CallObject(this));
             return cs_retVar;
         }
 
@@ -163,7 +163,7 @@ namespace javax.lang.model.element
         public new Element getEnclosingElement()
         {
             // May wrap a null reference when the element has no enclosing element.
-            ElementJNIImpl cs_retVar = (ElementJNIImpl)new ElementJNIImpl(getEnclosingElement_mid11.CallObject(this));
+            ElementJNIImpl cs_retVar = new ElementJNIImpl(getEnclosingElement_mid11.CallObject(this));
             return cs_retVar;
         }
     }

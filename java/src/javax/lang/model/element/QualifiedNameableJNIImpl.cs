@@ -78,7 +78,7 @@ namespace javax.lang.model.element
         {
             // The result is always wrapped, so a null Java return becomes a wrapper around a null
             // reference rather than a .NET null.
-            NameJNIImpl cs_retVar = (NameJNIImpl)new NameJNIImpl(getQualifiedName_mid0.CallObject(this));
+            NameJNIImpl cs_retVar = new NameJNIImpl(getQualifiedName_mid0.CallObject(this));
             return cs_retVar;
         }
 
@@ -102,7 +102,7 @@ namespace javax.lang.model.element
         //@Override
         public new java.util.Set getModifiers()
         {
-            java.util.SetJNIImpl cs_retVar = (java.util.SetJNIImpl)new java.util.SetJNIImpl(getModifiers_mid3.CallObject(this));
+            java.util.SetJNIImpl cs_retVar = new java.util.SetJNIImpl(getModifiers_mid3.CallObject(this));
             return cs_retVar;
         }
 
@@ -119,14 +119,14 @@ namespace javax.lang.model.element
         //@Override
         public new Name getSimpleName()
         {
-            NameJNIImpl cs_retVar = (NameJNIImpl)new NameJNIImpl(getSimpleName_mid5.CallObject(this));
+            NameJNIImpl cs_retVar = new NameJNIImpl(getSimpleName_mid5.CallObject(this));
             return cs_retVar;
         }
 
         //@Override
         public new javax.lang.model.type.TypeMirror asType()
         {
-            javax.lang.model.type.TypeMirrorJNIImpl cs_retVar = (javax.lang.model.type.TypeMirrorJNIImpl)new javax.lang.model.type.TypeMirrorJNIImpl(asType_mid6.CallObject(this));
+            javax.lang.model.type.TypeMirrorJNIImpl cs_retVar = new javax.lang.model.type.TypeMirrorJNIImpl(asType_mid6.CallObject(this));
             return cs_retVar;
         }
 
@@ -135,7 +135,7 @@ namespace javax.lang.model.element
         {
             // Whatever the visitor returns is wrapped as a plain Object, losing its Java type on
             // the .NET side.
-            java.lang.Object cs_retVar = (java.lang.Object)new java.lang.Object(accept_mid7.CallObject(this, arg0, arg1));
+            java.lang.Object cs_retVar = new java.lang.Object(accept_mid7.CallObject(this, arg0, arg1));
             return cs_retVar;
         }
 
@@ -144,21 +144,21 @@ namespace javax.lang.model.element
         {
             // The enum constant is wrapped as a new ElementKind each call, so compare kinds with
             // equals, not by reference.
-            ElementKind cs_retVar = (ElementKind)new ElementKind(getKind_mid8.CallObject(this));
+            ElementKind cs_retVar = new ElementKind(getKind_mid8.CallObject(this));
             return cs_retVar;
         }
 
         //@Override
         public new java.util.List getAnnotationMirrors()
         {
-            java.util.ListJNIImpl cs_retVar = (java.util.ListJNIImpl)new java.util.ListJNIImpl(getAnnotationMirrors_mid9.CallObject(this));
+            java.util.ListJNIImpl cs_retVar = new java.util.ListJNIImpl(getAnnotationMirrors_mid9.CallObject(this));
             return cs_retVar;
         }
 
         //@Override
         public new java.util.List getEnclosedElements()
         {
-            java.util.ListJNIImpl cs_retVar = (java.util.ListJNIImpl)new java.util.ListJNIImpl(getEnclosedElements_mid10.CallObject(this));
+            java.util.ListJNIImpl cs_retVar = new java.util.ListJNIImpl(getEnclosedElements_mid10.CallObject(this));
             return cs_retVar;
         }
 
