@@ -37,15 +37,11 @@ namespace java.io {
       /// Only the low 8 bits of the int are written, so 0x1FF is written as 0xFF.
       /// </summary>
       public override void write(int arg0) {
-         JMethod callMethod = (JMethod) write_mid0;
-         BufferedOutputStream targetObject = this;
-         callMethod.CallVoid(targetObject, arg0);
+         write_mid0.CallVoid(this, arg0);
       }
 
       public override void write(byte[] arg0, int arg1, int arg2) {
-         JMethod callMethod = (JMethod) write_mid1;
-         BufferedOutputStream targetObject = this;
-         callMethod.CallVoid(targetObject, arg0, arg1, arg2);
+         write_mid1.CallVoid(this, arg0, arg1, arg2);
       }
 
       /// <summary>

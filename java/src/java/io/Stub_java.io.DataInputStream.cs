@@ -82,20 +82,15 @@ namespace java.io {
       }
 
       public void readFully(byte[] arg0, int arg1, int arg2) {
-         JMethod callMethod = (JMethod) readFully_mid3;
-         DataInputStream targetObject = this;
-         callMethod.CallVoid(targetObject, arg0, arg1, arg2);
+         readFully_mid3.CallVoid(this, arg0, arg1, arg2);
       }
 
       public void readFully(byte[] arg0) {
-         JMethod callMethod = (JMethod) readFully_mid4;
-         DataInputStream targetObject = this;
-         callMethod.CallVoid(targetObject, arg0);
+         readFully_mid4.CallVoid(this, arg0);
       }
 
       public static java.lang.String readUTF(java.io.DataInput arg0) {
-         JMethod callMethod = (JMethod) readUTF_mid5;
-         java.lang.String retValue = new java.lang.String(callMethod.CallObject(null, arg0));
+         java.lang.String retValue = new java.lang.String(readUTF_mid5.CallObject(null, arg0));
          return retValue;
       }
 
@@ -139,9 +134,7 @@ namespace java.io {
       }
 
       public int skipBytes(int arg0) {
-         JMethod callMethod = (JMethod) skipBytes_mid13;
-         DataInputStream targetObject = this;
-         int retValue = callMethod.CallInt(targetObject, arg0);
+         int retValue = skipBytes_mid13.CallInt(this, arg0);
          return retValue;
       }
 
@@ -164,16 +157,12 @@ namespace java.io {
       /// rather than throwing.
       /// </summary>
       public sealed override int read(byte[] arg0) {
-         JMethod callMethod = (JMethod) read_mid16;
-         DataInputStream targetObject = this;
-         int retValue = callMethod.CallInt(targetObject, arg0);
+         int retValue = read_mid16.CallInt(this, arg0);
          return retValue;
       }
 
       public sealed override int read(byte[] arg0, int arg1, int arg2) {
-         JMethod callMethod = (JMethod) read_mid17;
-         DataInputStream targetObject = this;
-         int retValue = callMethod.CallInt(targetObject, arg0, arg1, arg2);
+         int retValue = read_mid17.CallInt(this, arg0, arg1, arg2);
          return retValue;
       }
    }

@@ -163,16 +163,12 @@ namespace java.io {
       public new static JClass JClass {get {return clazz;}}
 
       public virtual int compareTo(java.lang.Object arg0) {
-         JMethod callMethod = (JMethod) compareTo_mid0;
-         File targetObject = this;
-         int retValue = callMethod.CallInt(targetObject, arg0);
+         int retValue = compareTo_mid0.CallInt(this, arg0);
          return retValue;
       }
 
       public virtual int compareTo(java.io.File arg0) {
-         JMethod callMethod = (JMethod) compareTo_mid1;
-         File targetObject = this;
-         int retValue = callMethod.CallInt(targetObject, arg0);
+         int retValue = compareTo_mid1.CallInt(this, arg0);
          return retValue;
       }
 
@@ -217,10 +213,8 @@ namespace java.io {
       }
 
       public virtual java.lang.String[] list(java.io.FilenameFilter arg0) {
-         JMethod callMethod = (JMethod) list_mid9;
-         File targetObject = this;
          java.lang.String[] retValue;
-         JObject @return = callMethod.CallObject(targetObject, arg0);
+         JObject @return = list_mid9.CallObject(this, arg0);
          JObjectArray array = new JObjectArray(@return);
          retValue = (java.lang.String[]) array.Elements;
          return retValue;
@@ -262,15 +256,13 @@ namespace java.io {
       }
 
       public static java.io.File createTempFile(java.lang.String arg0, java.lang.String arg1, File arg2) {
-         JMethod callMethod = (JMethod) createTempFile_mid17;
          // The null first argument marks a static call, since createTempFile has no receiver.
-         File retValue = new File(callMethod.CallObject(null, arg0, arg1, arg2));
+         File retValue = new File(createTempFile_mid17.CallObject(null, arg0, arg1, arg2));
          return retValue;
       }
 
       public static java.io.File createTempFile(java.lang.String arg0, java.lang.String arg1) {
-         JMethod callMethod = (JMethod) createTempFile_mid18;
-         File retValue = new File(callMethod.CallObject(null, arg0, arg1));
+         File retValue = new File(createTempFile_mid18.CallObject(null, arg0, arg1));
          return retValue;
       }
 
@@ -340,10 +332,8 @@ namespace java.io {
       }
 
       public virtual java.io.File[] listFiles(java.io.FilenameFilter arg0) {
-         JMethod callMethod = (JMethod) listFiles_mid31;
-         File targetObject = this;
          File[] retValue;
-         JObject @return = callMethod.CallObject(targetObject, arg0);
+         JObject @return = listFiles_mid31.CallObject(this, arg0);
          JObjectArray array = new JObjectArray(@return);
          retValue = (File[]) array.Elements;
          return retValue;
@@ -356,10 +346,8 @@ namespace java.io {
       }
 
       public virtual java.io.File[] listFiles(java.io.FileFilter arg0) {
-         JMethod callMethod = (JMethod) listFiles_mid33;
-         File targetObject = this;
          File[] retValue;
-         JObject @return = callMethod.CallObject(targetObject, arg0);
+         JObject @return = listFiles_mid33.CallObject(this, arg0);
          JObjectArray array = new JObjectArray(@return);
          retValue = (File[]) array.Elements;
          return retValue;
@@ -384,23 +372,17 @@ namespace java.io {
       }
 
       public virtual bool renameTo(java.io.File arg0) {
-         JMethod callMethod = (JMethod) renameTo_mid37;
-         File targetObject = this;
-         bool retValue = callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = renameTo_mid37.CallBoolean(this, arg0);
          return retValue;
       }
 
       public virtual bool setExecutable(bool arg0) {
-         JMethod callMethod = (JMethod) setExecutable_mid38;
-         File targetObject = this;
-         bool retValue = callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = setExecutable_mid38.CallBoolean(this, arg0);
          return retValue;
       }
 
       public virtual bool setExecutable(bool arg0, bool arg1) {
-         JMethod callMethod = (JMethod) setExecutable_mid39;
-         File targetObject = this;
-         bool retValue = callMethod.CallBoolean(targetObject, arg0, arg1);
+         bool retValue = setExecutable_mid39.CallBoolean(this, arg0, arg1);
          return retValue;
       }
 
@@ -409,37 +391,27 @@ namespace java.io {
       /// exception.
       /// </summary>
       public virtual bool setLastModified(long arg0) {
-         JMethod callMethod = (JMethod) setLastModified_mid40;
-         File targetObject = this;
-         bool retValue = callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = setLastModified_mid40.CallBoolean(this, arg0);
          return retValue;
       }
 
       public virtual bool setReadable(bool arg0, bool arg1) {
-         JMethod callMethod = (JMethod) setReadable_mid41;
-         File targetObject = this;
-         bool retValue = callMethod.CallBoolean(targetObject, arg0, arg1);
+         bool retValue = setReadable_mid41.CallBoolean(this, arg0, arg1);
          return retValue;
       }
 
       public virtual bool setReadable(bool arg0) {
-         JMethod callMethod = (JMethod) setReadable_mid42;
-         File targetObject = this;
-         bool retValue = callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = setReadable_mid42.CallBoolean(this, arg0);
          return retValue;
       }
 
       public virtual bool setWritable(bool arg0, bool arg1) {
-         JMethod callMethod = (JMethod) setWritable_mid43;
-         File targetObject = this;
-         bool retValue = callMethod.CallBoolean(targetObject, arg0, arg1);
+         bool retValue = setWritable_mid43.CallBoolean(this, arg0, arg1);
          return retValue;
       }
 
       public virtual bool setWritable(bool arg0) {
-         JMethod callMethod = (JMethod) setWritable_mid44;
-         File targetObject = this;
-         bool retValue = callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = setWritable_mid44.CallBoolean(this, arg0);
          return retValue;
       }
 
@@ -465,9 +437,7 @@ namespace java.io {
       /// uses Java's File semantics instead of reference identity.
       /// </summary>
       public override bool equals(java.lang.Object arg0) {
-         JMethod callMethod = (JMethod) equals_mid48;
-         File targetObject = this;
-         bool retValue = callMethod.CallBoolean(targetObject, arg0);
+         bool retValue = equals_mid48.CallBoolean(this, arg0);
          return retValue;
       }
 
