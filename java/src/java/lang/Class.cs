@@ -203,32 +203,28 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /// </summary>
         public Int32 getModifiers()
         {
-            JMethod mid = getModifiers_mid4;
-            Int32 resultInt32 = mid.CallInt(this);
+            Int32 resultInt32 = getModifiers_mid4.CallInt(this);
         
             return resultInt32;
         }
         
         public bool isInterface()
         {
-            JMethod mid = isInterface_mid5;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = isInterface_mid5.CallBoolean(this);
         
             return resultBoolean;
         }
         
         public bool isArray()
         {
-            JMethod mid = isArray_mid6;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = isArray_mid6.CallBoolean(this);
         
             return resultBoolean;
         }
         
         public bool isPrimitive()
         {
-            JMethod mid = isPrimitive_mid7;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = isPrimitive_mid7.CallBoolean(this);
         
             return resultBoolean;
         }
@@ -239,8 +235,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /// </summary>
         public Class getSuperclass()
         {
-            JMethod mid = getSuperclass_mid8;
-            Class resultObject =  new Class(mid.CallObject(this));
+            Class resultObject =  new Class(getSuperclass_mid8.CallObject(this));
         
             return resultObject;
         }
@@ -251,16 +246,14 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /// </summary>
         public Class getComponentType()
         {
-            JMethod mid = getComponentType_mid9;
-            Class resultObject =  new Class(mid.CallObject(this));
+            Class resultObject =  new Class(getComponentType_mid9.CallObject(this));
         
             return resultObject;
         }
         
         public String getName()
         {
-            JMethod mid = getName_mid10;
-            String resultObject =  new String(mid.CallObject(this));
+            String resultObject =  new String(getName_mid10.CallObject(this));
         
             return resultObject;
         }
@@ -299,8 +292,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         
         public bool desiredAssertionStatus()
         {
-            JMethod mid = desiredAssertionStatus_mid13;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = desiredAssertionStatus_mid13.CallBoolean(this);
         
             return resultBoolean;
         }
@@ -340,8 +332,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         
         public String getCanonicalName()
         {
-            JMethod mid = getCanonicalName_mid16;
-            String resultObject =  new String(mid.CallObject(this));
+            String resultObject =  new String(getCanonicalName_mid16.CallObject(this));
         
             return resultObject;
         }
@@ -359,8 +350,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/Class */
         public Class[] getClasses()
         {
-            JMethod mid = getClasses_mid18;
-        	JObject jBaseReturnClass = mid.CallObject(this);
+        	JObject jBaseReturnClass = getClasses_mid18.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnClass);
         	// As in getAnnotations, this cast works only if Elements already holds a Class[].
         	Class[] ot = (Class[])(object)jBaseReturn.Elements;
@@ -380,8 +370,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Constructor */
         public java.lang.reflect.Constructor[] getConstructors()
         {
-            JMethod mid = getConstructors_mid20;
-        	JObject jBaseReturnConstructor = mid.CallObject(this);
+        	JObject jBaseReturnConstructor = getConstructors_mid20.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnConstructor);
         	java.lang.reflect.Constructor[] ot = (java.lang.reflect.Constructor[])(object)jBaseReturn.Elements;
             return ot;
@@ -390,8 +379,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/annotation/Annotation */
         public java.lang.annotation.Annotation[] getDeclaredAnnotations()
         {
-            JMethod mid = getDeclaredAnnotations_mid21;
-        	JObject jBaseReturnAnnotation = mid.CallObject(this);
+        	JObject jBaseReturnAnnotation = getDeclaredAnnotations_mid21.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnAnnotation);
         	java.lang.annotation.Annotation[] ot = (java.lang.annotation.AnnotationJNIImpl[])(object)jBaseReturn.Elements;
             return ot;
@@ -400,8 +388,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/Class */
         public Class[] getDeclaredClasses()
         {
-            JMethod mid = getDeclaredClasses_mid22;
-        	JObject jBaseReturnClass = mid.CallObject(this);
+        	JObject jBaseReturnClass = getDeclaredClasses_mid22.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnClass);
         	Class[] ot = (Class[])(object)jBaseReturn.Elements;
             return ot;
@@ -419,8 +406,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Constructor */
         public java.lang.reflect.Constructor[] getDeclaredConstructors()
         {
-            JMethod mid = getDeclaredConstructors_mid24;
-        	JObject jBaseReturnConstructor = mid.CallObject(this);
+        	JObject jBaseReturnConstructor = getDeclaredConstructors_mid24.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnConstructor);
         	java.lang.reflect.Constructor[] ot = (java.lang.reflect.Constructor[])(object)jBaseReturn.Elements;
             return ot;
@@ -443,8 +429,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Field */
         public java.lang.reflect.Field[] getDeclaredFields()
         {
-            JMethod mid = getDeclaredFields_mid26;
-        	JObject jBaseReturnField = mid.CallObject(this);
+        	JObject jBaseReturnField = getDeclaredFields_mid26.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnField);
         	java.lang.reflect.Field[] ot = (java.lang.reflect.Field[])(object)jBaseReturn.Elements;
             return ot;
@@ -472,8 +457,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Method */
         public java.lang.reflect.Method[] getDeclaredMethods()
         {
-            JMethod mid = getDeclaredMethods_mid28;
-        	JObject jBaseReturnMethod = mid.CallObject(this);
+        	JObject jBaseReturnMethod = getDeclaredMethods_mid28.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnMethod);
         	java.lang.reflect.Method[] ot = (java.lang.reflect.Method[])(object)jBaseReturn.Elements;
             return ot;
@@ -481,40 +465,35 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         
         public Class getDeclaringClass()
         {
-            JMethod mid = getDeclaringClass_mid29;
-            Class resultObject =  new Class(mid.CallObject(this));
+            Class resultObject =  new Class(getDeclaringClass_mid29.CallObject(this));
         
             return resultObject;
         }
         
         public Class getEnclosingClass()
         {
-            JMethod mid = getEnclosingClass_mid30;
-            Class resultObject =  new Class(mid.CallObject(this));
+            Class resultObject =  new Class(getEnclosingClass_mid30.CallObject(this));
         
             return resultObject;
         }
         
         public java.lang.reflect.Constructor getEnclosingConstructor()
         {
-            JMethod mid = getEnclosingConstructor_mid31;
-            java.lang.reflect.Constructor resultObject =  new java.lang.reflect.Constructor(mid.CallObject(this));
+            java.lang.reflect.Constructor resultObject =  new java.lang.reflect.Constructor(getEnclosingConstructor_mid31.CallObject(this));
         
             return resultObject;
         }
         
         public java.lang.reflect.Method getEnclosingMethod()
         {
-            JMethod mid = getEnclosingMethod_mid32;
-            java.lang.reflect.Method resultObject =  new java.lang.reflect.Method(mid.CallObject(this));
+            java.lang.reflect.Method resultObject =  new java.lang.reflect.Method(getEnclosingMethod_mid32.CallObject(this));
         
             return resultObject;
         }
         
         public Object[] getEnumConstants()
         {
-            JMethod mid = getEnumConstants_mid33;
-        	JObject jBaseReturnObject = mid.CallObject(this);
+        	JObject jBaseReturnObject = getEnumConstants_mid33.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnObject);
         	// Java returns null for non-enum classes. JObjectArray then receives that null, and
         	// how it reacts is up to JObjectArray.
@@ -539,8 +518,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Field */
         public java.lang.reflect.Field[] getFields()
         {
-            JMethod mid = getFields_mid35;
-        	JObject jBaseReturnField = mid.CallObject(this);
+        	JObject jBaseReturnField = getFields_mid35.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnField);
         	java.lang.reflect.Field[] ot = (java.lang.reflect.Field[])(object)jBaseReturn.Elements;
             return ot;
@@ -549,8 +527,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Type */
         public java.lang.reflect.Type[] getGenericInterfaces()
         {
-            JMethod mid = getGenericInterfaces_mid36;
-        	JObject jBaseReturnType = mid.CallObject(this);
+        	JObject jBaseReturnType = getGenericInterfaces_mid36.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnType);
         	// Type is an interface, so elements must already be TypeJNIImpl for this array cast to
         	// succeed.
@@ -570,8 +547,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/Class */
         public Class[] getInterfaces()
         {
-            JMethod mid = getInterfaces_mid38;
-        	JObject jBaseReturnClass = mid.CallObject(this);
+        	JObject jBaseReturnClass = getInterfaces_mid38.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnClass);
         	Class[] ot = (Class[])(object)jBaseReturn.Elements;
             return ot;
@@ -599,8 +575,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Method */
         public java.lang.reflect.Method[] getMethods()
         {
-            JMethod mid = getMethods_mid40;
-        	JObject jBaseReturnMethod = mid.CallObject(this);
+        	JObject jBaseReturnMethod = getMethods_mid40.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnMethod);
         	java.lang.reflect.Method[] ot = (java.lang.reflect.Method[])(object)jBaseReturn.Elements;
             return ot;
@@ -608,16 +583,14 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         
         public Package getPackage()
         {
-            JMethod mid = getPackage_mid41;
-            Package resultObject =  new Package(mid.CallObject(this));
+            Package resultObject =  new Package(getPackage_mid41.CallObject(this));
         
             return resultObject;
         }
         
         public java.security.ProtectionDomain getProtectionDomain()
         {
-            JMethod mid = getProtectionDomain_mid42;
-            java.security.ProtectionDomain resultObject =  new java.security.ProtectionDomain(mid.CallObject(this));
+            java.security.ProtectionDomain resultObject =  new java.security.ProtectionDomain(getProtectionDomain_mid42.CallObject(this));
         
             return resultObject;
         }
@@ -658,8 +631,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /// </summary>
         public Object[] getSigners()
         {
-            JMethod mid = getSigners_mid45;
-        	JObject jBaseReturnObject = mid.CallObject(this);
+        	JObject jBaseReturnObject = getSigners_mid45.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnObject);
         	Object[] ot = (Object[])(object)jBaseReturn.Elements;
             return ot;
@@ -667,8 +639,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         
         public String getSimpleName()
         {
-            JMethod mid = getSimpleName_mid46;
-            String resultObject =  new String(mid.CallObject(this));
+            String resultObject =  new String(getSimpleName_mid46.CallObject(this));
         
             return resultObject;
         }
@@ -676,8 +647,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/TypeVariable */
         public java.lang.reflect.TypeVariable[] getTypeParameters()
         {
-            JMethod mid = getTypeParameters_mid47;
-        	JObject jBaseReturnTypeVariable = mid.CallObject(this);
+        	JObject jBaseReturnTypeVariable = getTypeParameters_mid47.CallObject(this);
             JObjectArray jBaseReturn = new JObjectArray(jBaseReturnTypeVariable);
         	// TypeVariable is an interface, so elements must be TypeVariableJNIImpl.
         	java.lang.reflect.TypeVariable[] ot = (java.lang.reflect.TypeVariableJNIImpl[])(object)jBaseReturn.Elements;
@@ -686,8 +656,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         
         public bool isAnnotation()
         {
-            JMethod mid = isAnnotation_mid48;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = isAnnotation_mid48.CallBoolean(this);
         
             return resultBoolean;
         }
@@ -708,40 +677,35 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         
         public bool isAnonymousClass()
         {
-            JMethod mid = isAnonymousClass_mid50;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = isAnonymousClass_mid50.CallBoolean(this);
         
             return resultBoolean;
         }
         
         public bool isEnum()
         {
-            JMethod mid = isEnum_mid51;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = isEnum_mid51.CallBoolean(this);
         
             return resultBoolean;
         }
         
         public bool isLocalClass()
         {
-            JMethod mid = isLocalClass_mid52;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = isLocalClass_mid52.CallBoolean(this);
         
             return resultBoolean;
         }
         
         public bool isMemberClass()
         {
-            JMethod mid = isMemberClass_mid53;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = isMemberClass_mid53.CallBoolean(this);
         
             return resultBoolean;
         }
         
         public bool isSynthetic()
         {
-            JMethod mid = isSynthetic_mid54;
-            bool resultBoolean = mid.CallBoolean(this);
+            bool resultBoolean = isSynthetic_mid54.CallBoolean(this);
         
             return resultBoolean;
         }
@@ -752,8 +716,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /// </summary>
         public Object newInstance()
         {
-            JMethod mid = newInstance_mid55;
-            Object resultObject =  new Object(mid.CallObject(this));
+            Object resultObject =  new Object(newInstance_mid55.CallObject(this));
         
             return resultObject;
         }
@@ -763,8 +726,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /// </summary>
         public override String toString()
         {
-            JMethod mid = toString_mid56;
-            String resultObject =  new String(mid.CallObject(this));
+            String resultObject =  new String(toString_mid56.CallObject(this));
         
             return resultObject;
         }

@@ -136,26 +136,22 @@ namespace java.lang
 		/// </summary>
 		public virtual void checkPackageAccess(String arg0)
 		{
-			JMethod mid = checkPackageAccess_mid0;
-			mid.CallVoid(this, arg0);
+			checkPackageAccess_mid0.CallVoid(this, arg0);
 		}
 
 		public virtual void checkMemberAccess(Class arg0, int arg1)
 		{
-			JMethod mid = checkMemberAccess_mid1;
-			mid.CallVoid(this, arg0, arg1);
+			checkMemberAccess_mid1.CallVoid(this, arg0, arg1);
 		}
 
 		public virtual void checkPermission(java.security.Permission arg0, Object arg1)
 		{
-			JMethod mid = checkPermission_mid2;
-			mid.CallVoid(this, arg0, arg1);
+			checkPermission_mid2.CallVoid(this, arg0, arg1);
 		}
 
 		public virtual void checkPermission(java.security.Permission arg0)
 		{
-			JMethod mid = checkPermission_mid3;
-			mid.CallVoid(this, arg0);
+			checkPermission_mid3.CallVoid(this, arg0);
 		}
 
 		public virtual void checkCreateClassLoader()
@@ -170,8 +166,7 @@ namespace java.lang
 
 		public virtual void checkPropertyAccess(String arg0)
 		{
-			JMethod mid = checkPropertyAccess_mid6;
-			mid.CallVoid(this, arg0);
+			checkPropertyAccess_mid6.CallVoid(this, arg0);
 		}
 
 		/// <summary>
@@ -185,80 +180,67 @@ namespace java.lang
 
 		public virtual void checkAccess(ThreadGroup arg0)
 		{
-			JMethod mid = checkAccess_mid8;
-			mid.CallVoid(this, arg0);
+			checkAccess_mid8.CallVoid(this, arg0);
 		}
 
 		public virtual void checkAccess(Thread arg0)
 		{
-			JMethod mid = checkAccess_mid9;
-			mid.CallVoid(this, arg0);
+			checkAccess_mid9.CallVoid(this, arg0);
 		}
 
 		public virtual void checkExit(int arg0)
 		{
-			JMethod mid = checkExit_mid10;
-			mid.CallVoid(this, arg0);
+			checkExit_mid10.CallVoid(this, arg0);
 		}
 
 		public virtual void checkLink(String arg0)
 		{
-			JMethod mid = checkLink_mid11;
-			mid.CallVoid(this, arg0);
+			checkLink_mid11.CallVoid(this, arg0);
 		}
 
 		public virtual void checkRead(String arg0)
 		{
-			JMethod mid = checkRead_mid12;
-			mid.CallVoid(this, arg0);
+			checkRead_mid12.CallVoid(this, arg0);
 		}
 
 		public virtual void checkRead(String arg0, Object arg1)
 		{
-			JMethod mid = checkRead_mid13;
-			mid.CallVoid(this, arg0, arg1);
+			checkRead_mid13.CallVoid(this, arg0, arg1);
 		}
 
 		public virtual void checkRead(java.io.FileDescriptor arg0)
 		{
-			JMethod mid = checkRead_mid14;
-			mid.CallVoid(this, arg0);
+			checkRead_mid14.CallVoid(this, arg0);
 		}
 
 		public virtual void checkWrite(java.io.FileDescriptor arg0)
 		{
-			JMethod mid = checkWrite_mid15;
-			mid.CallVoid(this, arg0);
+			checkWrite_mid15.CallVoid(this, arg0);
 		}
 
 		public virtual void checkWrite(String arg0)
 		{
-			JMethod mid = checkWrite_mid16;
-			mid.CallVoid(this, arg0);
+			checkWrite_mid16.CallVoid(this, arg0);
 		}
 
 		public virtual void checkDelete(String arg0)
 		{
-			JMethod mid = checkDelete_mid17;
-			mid.CallVoid(this, arg0);
+			checkDelete_mid17.CallVoid(this, arg0);
 		}
 
 		public virtual void checkExec(String arg0)
 		{
-			JMethod mid = checkExec_mid18;
-			mid.CallVoid(this, arg0);
+			checkExec_mid18.CallVoid(this, arg0);
 		}
 
 		public virtual void checkConnect(String arg0, int arg1)
 		{
-			JMethod mid = checkConnect_mid19;
-			mid.CallVoid(this, arg0, arg1);
+			checkConnect_mid19.CallVoid(this, arg0, arg1);
 		}
 
 		public virtual void checkConnect(String arg0, int arg1, Object arg2)
 		{
-			JMethod mid = checkConnect_mid20;
-			mid.CallVoid(this, arg0, arg1, arg2);
+			checkConnect_mid20.CallVoid(this, arg0, arg1, arg2);
 		}
 
 		public virtual void checkSetFactory()
@@ -268,14 +250,12 @@ namespace java.lang
 
 		public virtual void checkAccept(String arg0, int arg1)
 		{
-			JMethod mid = checkAccept_mid22;
-			mid.CallVoid(this, arg0, arg1);
+			checkAccept_mid22.CallVoid(this, arg0, arg1);
 		}
 
 		public virtual void checkListen(int arg0)
 		{
-			JMethod mid = checkListen_mid23;
-			mid.CallVoid(this, arg0);
+			checkListen_mid23.CallVoid(this, arg0);
 		}
 
 		public virtual void checkAwtEventQueueAccess()
@@ -289,15 +269,13 @@ namespace java.lang
 		/// </summary>
 		public virtual bool checkTopLevelWindow(Object arg0)
 		{
-			JMethod mid = checkTopLevelWindow_mid25;
-			bool _result = mid.CallBoolean(this, arg0);
+			bool _result = checkTopLevelWindow_mid25.CallBoolean(this, arg0);
 			return _result;
 		}
 
 		public virtual void checkSecurityAccess(String arg0)
 		{
-			JMethod mid = checkSecurityAccess_mid26;
-			mid.CallVoid(this, arg0);
+			checkSecurityAccess_mid26.CallVoid(this, arg0);
 		}
 
 		public virtual void checkSystemClipboardAccess()
@@ -307,14 +285,12 @@ namespace java.lang
 
 		public virtual void checkMulticast(java.net.InetAddress arg0, byte arg1)
 		{
-			JMethod mid = checkMulticast_mid28;
-			mid.CallVoid(this, arg0, arg1);
+			checkMulticast_mid28.CallVoid(this, arg0, arg1);
 		}
 
 		public virtual void checkMulticast(java.net.InetAddress arg0)
 		{
-			JMethod mid = checkMulticast_mid29;
-			mid.CallVoid(this, arg0);
+			checkMulticast_mid29.CallVoid(this, arg0);
 		}
 
 		public virtual void checkPrintJobAccess()
@@ -324,8 +300,7 @@ namespace java.lang
 
 		public virtual void checkPackageDefinition(String arg0)
 		{
-			JMethod mid = checkPackageDefinition_mid31;
-			mid.CallVoid(this, arg0);
+			checkPackageDefinition_mid31.CallVoid(this, arg0);
 		}
 
 		public virtual bool getInCheck()

@@ -163,22 +163,19 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static double abs(double arg0)
     {
-        var __self = abs_mid0;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = abs_mid0.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static float abs(float arg0)
     {
-        var __self = abs_mid1;
-        var __retVal = __self.CallFloat(null, arg0);
+        var __retVal = abs_mid1.CallFloat(null, arg0);
         return __retVal;
     }
 
     public static long abs(long arg0)
     {
-        var __self = abs_mid2;
-        var __retVal = __self.CallLong(null, arg0);
+        var __retVal = abs_mid2.CallLong(null, arg0);
         return __retVal;
     }
 
@@ -188,29 +185,25 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static int abs(int arg0)
     {
-        var __self = abs_mid3;
-        var __retVal = __self.CallInt(null, arg0);
+        var __retVal = abs_mid3.CallInt(null, arg0);
         return __retVal;
     }
 
     public static double sin(double arg0)
     {
-        var __self = sin_mid4;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = sin_mid4.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double cos(double arg0)
     {
-        var __self = cos_mid5;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = cos_mid5.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double tan(double arg0)
     {
-        var __self = tan_mid6;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = tan_mid6.CallDouble(null, arg0);
         return __retVal;
     }
 
@@ -219,43 +212,37 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static double atan2(double arg0, double arg1)
     {
-        var __self = atan2_mid7;
-        var __retVal = __self.CallDouble(null, arg0, arg1);
+        var __retVal = atan2_mid7.CallDouble(null, arg0, arg1);
         return __retVal;
     }
 
     public static double sqrt(double arg0)
     {
-        var __self = sqrt_mid8;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = sqrt_mid8.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double log(double arg0)
     {
-        var __self = log_mid9;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = log_mid9.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double log10(double arg0)
     {
-        var __self = log10_mid10;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = log10_mid10.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double pow(double arg0, double arg1)
     {
-        var __self = pow_mid11;
-        var __retVal = __self.CallDouble(null, arg0, arg1);
+        var __retVal = pow_mid11.CallDouble(null, arg0, arg1);
         return __retVal;
     }
 
     public static double exp(double arg0)
     {
-        var __self = exp_mid12;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = exp_mid12.CallDouble(null, arg0);
         return __retVal;
     }
 
@@ -264,57 +251,49 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static double min(double arg0, double arg1)
     {
-        var __self = min_mid13;
-        var __retVal = __self.CallDouble(null, arg0, arg1);
+        var __retVal = min_mid13.CallDouble(null, arg0, arg1);
         return __retVal;
     }
 
     public static float min(float arg0, float arg1)
     {
-        var __self = min_mid14;
-        var __retVal = __self.CallFloat(null, arg0, arg1);
+        var __retVal = min_mid14.CallFloat(null, arg0, arg1);
         return __retVal;
     }
 
     public static long min(long arg0, long arg1)
     {
-        var __self = min_mid15;
-        var __retVal = __self.CallLong(null, arg0, arg1);
+        var __retVal = min_mid15.CallLong(null, arg0, arg1);
         return __retVal;
     }
 
     public static int min(int arg0, int arg1)
     {
-        var __self = min_mid16;
-        var __retVal = __self.CallInt(null, arg0, arg1);
+        var __retVal = min_mid16.CallInt(null, arg0, arg1);
         return __retVal;
     }
 
     public static long max(long arg0, long arg1)
     {
-        var __self = max_mid17;
-        var __retVal = __self.CallLong(null, arg0, arg1);
+        var __retVal = max_mid17.CallLong(null, arg0, arg1);
         return __retVal;
     }
 
     public static double max(double arg0, double arg1)
     {
-        var __self = max_mid18;
-        var __retVal = __self.CallDouble(null, arg0, arg1);
+        var __retVal = max_mid18.CallDouble(null, arg0, arg1);
         return __retVal;
     }
 
     public static float max(float arg0, float arg1)
     {
-        var __self = max_mid19;
-        var __retVal = __self.CallFloat(null, arg0, arg1);
+        var __retVal = max_mid19.CallFloat(null, arg0, arg1);
         return __retVal;
     }
 
     public static int max(int arg0, int arg1)
     {
-        var __self = max_mid20;
-        var __retVal = __self.CallInt(null, arg0, arg1);
+        var __retVal = max_mid20.CallInt(null, arg0, arg1);
         return __retVal;
     }
 
@@ -323,15 +302,13 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static double scalb(double arg0, int arg1)
     {
-        var __self = scalb_mid21;
-        var __retVal = __self.CallDouble(null, arg0, arg1);
+        var __retVal = scalb_mid21.CallDouble(null, arg0, arg1);
         return __retVal;
     }
 
     public static float scalb(float arg0, int arg1)
     {
-        var __self = scalb_mid22;
-        var __retVal = __self.CallFloat(null, arg0, arg1);
+        var __retVal = scalb_mid22.CallFloat(null, arg0, arg1);
         return __retVal;
     }
 
@@ -340,29 +317,25 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static int getExponent(double arg0)
     {
-        var __self = getExponent_mid23;
-        var __retVal = __self.CallInt(null, arg0);
+        var __retVal = getExponent_mid23.CallInt(null, arg0);
         return __retVal;
     }
 
     public static int getExponent(float arg0)
     {
-        var __self = getExponent_mid24;
-        var __retVal = __self.CallInt(null, arg0);
+        var __retVal = getExponent_mid24.CallInt(null, arg0);
         return __retVal;
     }
 
     public static double signum(double arg0)
     {
-        var __self = signum_mid25;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = signum_mid25.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static float signum(float arg0)
     {
-        var __self = signum_mid26;
-        var __retVal = __self.CallFloat(null, arg0);
+        var __retVal = signum_mid26.CallFloat(null, arg0);
         return __retVal;
     }
 
@@ -372,92 +345,79 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static double IEEEremainder(double arg0, double arg1)
     {
-        var __self = IEEEremainder_mid27;
-        var __retVal = __self.CallDouble(null, arg0, arg1);
+        var __retVal = IEEEremainder_mid27.CallDouble(null, arg0, arg1);
         return __retVal;
     }
 
     public static double acos(double arg0)
     {
-        var __self = acos_mid28;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = acos_mid28.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double asin(double arg0)
     {
-        var __self = asin_mid29;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = asin_mid29.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double atan(double arg0)
     {
-        var __self = atan_mid30;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = atan_mid30.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double cbrt(double arg0)
     {
-        var __self = cbrt_mid31;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = cbrt_mid31.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double ceil(double arg0)
     {
-        var __self = ceil_mid32;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = ceil_mid32.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double copySign(double arg0, double arg1)
     {
-        var __self = copySign_mid33;
-        var __retVal = __self.CallDouble(null, arg0, arg1);
+        var __retVal = copySign_mid33.CallDouble(null, arg0, arg1);
         return __retVal;
     }
 
     public static float copySign(float arg0, float arg1)
     {
-        var __self = copySign_mid34;
-        var __retVal = __self.CallFloat(null, arg0, arg1);
+        var __retVal = copySign_mid34.CallFloat(null, arg0, arg1);
         return __retVal;
     }
 
     public static double cosh(double arg0)
     {
-        var __self = cosh_mid35;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = cosh_mid35.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double expm1(double arg0)
     {
-        var __self = expm1_mid36;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = expm1_mid36.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double floor(double arg0)
     {
-        var __self = floor_mid37;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = floor_mid37.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double hypot(double arg0, double arg1)
     {
-        var __self = hypot_mid38;
-        var __retVal = __self.CallDouble(null, arg0, arg1);
+        var __retVal = hypot_mid38.CallDouble(null, arg0, arg1);
         return __retVal;
     }
 
     public static double log1p(double arg0)
     {
-        var __self = log1p_mid39;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = log1p_mid39.CallDouble(null, arg0);
         return __retVal;
     }
 
@@ -467,29 +427,25 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static float nextAfter(float arg0, double arg1)
     {
-        var __self = nextAfter_mid40;
-        var __retVal = __self.CallFloat(null, arg0, arg1);
+        var __retVal = nextAfter_mid40.CallFloat(null, arg0, arg1);
         return __retVal;
     }
 
     public static double nextAfter(double arg0, double arg1)
     {
-        var __self = nextAfter_mid41;
-        var __retVal = __self.CallDouble(null, arg0, arg1);
+        var __retVal = nextAfter_mid41.CallDouble(null, arg0, arg1);
         return __retVal;
     }
 
     public static double nextUp(double arg0)
     {
-        var __self = nextUp_mid42;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = nextUp_mid42.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static float nextUp(float arg0)
     {
-        var __self = nextUp_mid43;
-        var __retVal = __self.CallFloat(null, arg0);
+        var __retVal = nextUp_mid43.CallFloat(null, arg0);
         return __retVal;
     }
 
@@ -498,8 +454,7 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static double random()
     {
-        var __self = random_mid44;
-        var __retVal = __self.CallDouble(null);
+        var __retVal = random_mid44.CallDouble(null);
         return __retVal;
     }
 
@@ -508,15 +463,13 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static double rint(double arg0)
     {
-        var __self = rint_mid45;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = rint_mid45.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static int round(float arg0)
     {
-        var __self = round_mid46;
-        var __retVal = __self.CallInt(null, arg0);
+        var __retVal = round_mid46.CallInt(null, arg0);
         return __retVal;
     }
 
@@ -526,36 +479,31 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static long round(double arg0)
     {
-        var __self = round_mid47;
-        var __retVal = __self.CallLong(null, arg0);
+        var __retVal = round_mid47.CallLong(null, arg0);
         return __retVal;
     }
 
     public static double sinh(double arg0)
     {
-        var __self = sinh_mid48;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = sinh_mid48.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double tanh(double arg0)
     {
-        var __self = tanh_mid49;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = tanh_mid49.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double toDegrees(double arg0)
     {
-        var __self = toDegrees_mid50;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = toDegrees_mid50.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static double toRadians(double arg0)
     {
-        var __self = toRadians_mid51;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = toRadians_mid51.CallDouble(null, arg0);
         return __retVal;
     }
 
@@ -564,15 +512,13 @@ public sealed class StrictMath: Object {
     /// </summary>
     public static double ulp(double arg0)
     {
-        var __self = ulp_mid52;
-        var __retVal = __self.CallDouble(null, arg0);
+        var __retVal = ulp_mid52.CallDouble(null, arg0);
         return __retVal;
     }
 
     public static float ulp(float arg0)
     {
-        var __self = ulp_mid53;
-        var __retVal = __self.CallFloat(null, arg0);
+        var __retVal = ulp_mid53.CallFloat(null, arg0);
         return __retVal;
     }
 }

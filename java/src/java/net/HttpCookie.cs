@@ -81,9 +81,7 @@ namespace java.net
 		}
 
 		public void setValue(String arg0) {
-			JMethod method = setValue_mid3;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setValue_mid3.CallVoid(this, arg0);
 		}
 
 		public String getPath() {
@@ -96,8 +94,7 @@ namespace java.net
 		/// returned Java list is wrapped as a List.
 		/// </summary>
 		public static List parse(String arg0) {
-			JMethod method = parse_mid5;
-			var result = new ListJNIImpl(method.CallObject(null, arg0));
+			var result = new ListJNIImpl(parse_mid5.CallObject(null, arg0));
 			return result;
 		}
 
@@ -107,15 +104,11 @@ namespace java.net
 		}
 
 		public void setComment(String arg0) {
-			JMethod method = setComment_mid7;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setComment_mid7.CallVoid(this, arg0);
 		}
 
 		public void setVersion(int arg0) {
-			JMethod method = setVersion_mid8;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setVersion_mid8.CallVoid(this, arg0);
 		}
 
 		public int getVersion() {
@@ -134,9 +127,7 @@ namespace java.net
 		}
 
 		public void setPath(String arg0) {
-			JMethod method = setPath_mid12;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setPath_mid12.CallVoid(this, arg0);
 		}
 
 		public String getPortlist() {
@@ -150,15 +141,11 @@ namespace java.net
 		}
 
 		public void setDomain(String arg0) {
-			JMethod method = setDomain_mid15;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setDomain_mid15.CallVoid(this, arg0);
 		}
 
 		public void setPortlist(String arg0) {
-			JMethod method = setPortlist_mid16;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setPortlist_mid16.CallVoid(this, arg0);
 		}
 
 		/// <summary>
@@ -166,8 +153,7 @@ namespace java.net
 		/// instance.
 		/// </summary>
 		public static bool domainMatches(String arg0, String arg1) {
-			JMethod method = domainMatches_mid17;
-			bool result = method.CallBoolean(null, arg0, arg1);
+			bool result = domainMatches_mid17.CallBoolean(null, arg0, arg1);
 			return result;
 		}
 
@@ -198,21 +184,15 @@ namespace java.net
 		}
 
 		public void setCommentURL(String arg0) {
-			JMethod method = setCommentURL_mid22;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setCommentURL_mid22.CallVoid(this, arg0);
 		}
 
 		public void setDiscard(bool arg0) {
-			JMethod method = setDiscard_mid23;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setDiscard_mid23.CallVoid(this, arg0);
 		}
 
 		public void setHttpOnly(bool arg0) {
-			JMethod method = setHttpOnly_mid24;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setHttpOnly_mid24.CallVoid(this, arg0);
 		}
 
 		/// <summary>
@@ -220,15 +200,11 @@ namespace java.net
 		/// once.
 		/// </summary>
 		public void setMaxAge(long arg0) {
-			JMethod method = setMaxAge_mid25;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setMaxAge_mid25.CallVoid(this, arg0);
 		}
 
 		public void setSecure(bool arg0) {
-			JMethod method = setSecure_mid26;
-			var obj = this;
-			method.CallVoid(obj, arg0);
+			setSecure_mid26.CallVoid(this, arg0);
 		}
 
 		/// <summary>
@@ -236,9 +212,7 @@ namespace java.net
 		/// stay consistent.
 		/// </summary>
 		public override bool equals(Object arg0) {
-			JMethod method = equals_mid27;
-			var obj = this;
-			bool result = method.CallBoolean(obj, arg0);
+			bool result = equals_mid27.CallBoolean(this, arg0);
 			return result;
 		}
 

@@ -94,16 +94,12 @@ namespace java.nio
 		/// of the remaining elements.
 		/// </summary>
 		public virtual int compareTo(java.lang.Object arg0) {
-			JMethod method = compareTo_mid9;
-			LongBuffer obj = this;
-			int result = method.CallInt(obj, arg0);
+			int result = compareTo_mid9.CallInt(this, arg0);
 			return result;
 		}
 
 		public virtual int compareTo(LongBuffer arg0) {
-			JMethod method = compareTo_mid10;
-			LongBuffer obj = this;
-			int result = method.CallInt(obj, arg0);
+			int result = compareTo_mid10.CallInt(this, arg0);
 			return result;
 		}
 
@@ -134,9 +130,7 @@ namespace java.nio
 		public abstract LongBuffer slice();
 
 		public override bool equals(java.lang.Object arg0) {
-			JMethod method = equals_mid19;
-			LongBuffer obj = this;
-			bool result = method.CallBoolean(obj, arg0);
+			bool result = equals_mid19.CallBoolean(this, arg0);
 			return result;
 		}
 

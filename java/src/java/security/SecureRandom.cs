@@ -87,8 +87,7 @@ namespace java.security
         /// </summary>
         public virtual void setSeed(byte[] arg0)
         {
-            SecureRandom local = this;
-            setSeed_mid3.CallVoid(local, arg0);
+            setSeed_mid3.CallVoid(this, arg0);
         }
         public virtual java.lang.String getAlgorithm()
         {
@@ -106,8 +105,7 @@ namespace java.security
         /// </summary>
         public virtual byte[] generateSeed(int arg0)
         {
-            SecureRandom local = this;
-            JObject localJ0 = generateSeed_mid6.CallObject(local, arg0);
+            JObject localJ0 = generateSeed_mid6.CallObject(this, arg0);
             JByteArray retVal = new JByteArray(localJ0);
             return ((byte[])(retVal.Elements));
         }
@@ -122,16 +120,14 @@ namespace java.security
         }
         public override void setSeed(long arg0)
         {
-            SecureRandom local = this;
-            setSeed_mid8.CallVoid(local, arg0);
+            setSeed_mid8.CallVoid(this, arg0);
         }
         /// <summary>
         /// arg0 goes to the JVM for filling.
         /// </summary>
         public override void nextBytes(byte[] arg0)
         {
-            SecureRandom local = this;
-            nextBytes_mid9.CallVoid(local, arg0);
+            nextBytes_mid9.CallVoid(this, arg0);
         }
     }
 }

@@ -54,8 +54,7 @@ namespace java.sql
         /// </summary>
         public byte[] getBytes(long arg0, int arg1)
         {
-            BlobJNIImpl local = this;
-            JObject localJ0 = getBytes_mid0.CallObject(local, arg0, arg1);
+            JObject localJ0 = getBytes_mid0.CallObject(this, arg0, arg1);
             JByteArray retVal = new JByteArray(localJ0);
             // Elements yields the array contents on the managed side, so writing to the result
             // does not change the Blob.
@@ -89,8 +88,7 @@ namespace java.sql
         /// </summary>
         public void truncate(long arg0)
         {
-            BlobJNIImpl local = this;
-            truncate_mid4.CallVoid(local, arg0);
+            truncate_mid4.CallVoid(this, arg0);
         }
         /// <summary>
         /// Writes arg3 bytes taken from arg1 starting at arg2, beginning at Blob position arg0, and

@@ -128,9 +128,7 @@ namespace java.sql
         /// </summary>
         public void free()
         {
-            var _method = free_mid7;
-            var _self = this;
-            _method.CallVoid(_self);
+            free_mid7.CallVoid(this);
         }
         /// <summary>
         /// The stream comes back wrapped as InputStreamJNIImpl over the Java InputStream.

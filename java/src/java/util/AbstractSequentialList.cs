@@ -53,8 +53,7 @@ namespace java.util
         /// </summary>
         public override void add(int arg0, java.lang.Object arg1)
         {
-            AbstractSequentialList local = this;
-            add_mid0.CallVoid(local, arg0, arg1);
+            add_mid0.CallVoid(this, arg0, arg1);
         }
         public override java.lang.Object remove(int arg0)
         {

@@ -166,9 +166,7 @@ namespace java.util
         }
         public void clear()
         {
-            var _method = clear_mid8;
-            var _self = this;
-            _method.CallVoid(_self);
+            clear_mid8.CallVoid(this);
         }
         public bool contains(java.lang.Object arg0)
         {

@@ -49,8 +49,7 @@ namespace java.util
         /// </summary>
         public static ServiceLoader load(java.lang.Class arg0)
         {
-            JMethod m = load_mid1;
-            ServiceLoader __ret = new ServiceLoader(m.CallObject(null, arg0));
+            ServiceLoader __ret = new ServiceLoader(load_mid1.CallObject(null, arg0));
             return __ret;
         }
         /// <summary>
@@ -59,14 +58,12 @@ namespace java.util
         /// </summary>
         public static ServiceLoader load(java.lang.Class arg0, java.lang.ClassLoader arg1)
         {
-            JMethod m = load_mid2;
-            ServiceLoader __ret = new ServiceLoader(m.CallObject(null, arg0, arg1));
+            ServiceLoader __ret = new ServiceLoader(load_mid2.CallObject(null, arg0, arg1));
             return __ret;
         }
         public static ServiceLoader loadInstalled(java.lang.Class arg0)
         {
-            JMethod m = loadInstalled_mid3;
-            ServiceLoader __ret = new ServiceLoader(m.CallObject(null, arg0));
+            ServiceLoader __ret = new ServiceLoader(loadInstalled_mid3.CallObject(null, arg0));
             return __ret;
         }
         /// <summary>

@@ -46,9 +46,7 @@ namespace javax.jws {
       /// The String result is wrapped again on every call; nothing is cached.
       /// </summary>
       public java.lang.String name() {
-              var __m   = WebResultJNIImpl.name_mid0;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = WebResultJNIImpl.name_mid0.CallObject(this);
               var __r   = new java.lang.String(__r0);
               return __r;
       }
@@ -57,24 +55,18 @@ namespace javax.jws {
       /// header is read as a Java boolean and returned as a .NET bool directly.
       /// </summary>
       public bool header() {
-              var __m   = WebResultJNIImpl.header_mid1;
-              var __c   = this;
-              var __r   = __m.CallBoolean(__c);
+              var __r   = WebResultJNIImpl.header_mid1.CallBoolean(this);
               return __r;
       }
 
       public java.lang.String targetNamespace() {
-              var __m   = WebResultJNIImpl.targetNamespace_mid2;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = WebResultJNIImpl.targetNamespace_mid2.CallObject(this);
               var __r   = new java.lang.String(__r0);
               return __r;
       }
 
       public java.lang.String partName() {
-              var __m   = WebResultJNIImpl.partName_mid3;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = WebResultJNIImpl.partName_mid3.CallObject(this);
               var __r   = new java.lang.String(__r0);
               return __r;
       }
@@ -89,17 +81,13 @@ namespace javax.jws {
       }
 
       public java.lang.String toString() {
-              var __m   = WebResultJNIImpl.toString_mid5;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = WebResultJNIImpl.toString_mid5.CallObject(this);
               var __r   = new java.lang.String(__r0);
               return __r;
       }
 
       public int hashCode() {
-              var __m   = WebResultJNIImpl.hashCode_mid6;
-              var __c   = this;
-              var __r   = __m.CallInt(__c);
+              var __r   = WebResultJNIImpl.hashCode_mid6.CallInt(this);
               return __r;
       }
 
@@ -108,9 +96,7 @@ namespace javax.jws {
       /// java.lang.Class.
       /// </summary>
       public java.lang.Class annotationType() {
-              var __m   = WebResultJNIImpl.annotationType_mid7;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = WebResultJNIImpl.annotationType_mid7.CallObject(this);
               var __r   = new java.lang.Class(__r0);
               return __r;
       }

@@ -134,9 +134,7 @@ namespace javax.naming {
       /// it as a CompositeName.
       /// </summary>
       public virtual java.lang.Object clone() {
-              var __m   = CompositeName.clone_mid4;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = CompositeName.clone_mid4.CallObject(this);
               var __r   = new java.lang.Object(__r0);
               return __r;
       }
@@ -160,16 +158,12 @@ namespace javax.naming {
       }
 
       public virtual bool isEmpty() {
-              var __m   = CompositeName.isEmpty_mid7;
-              var __c   = this;
-              var __r   = __m.CallBoolean(__c);
+              var __r   = CompositeName.isEmpty_mid7.CallBoolean(this);
               return __r;
       }
 
       public virtual int size() {
-              var __m   = CompositeName.size_mid8;
-              var __c   = this;
-              var __r   = __m.CallInt(__c);
+              var __r   = CompositeName.size_mid8.CallInt(this);
               return __r;
       }
 
@@ -221,9 +215,7 @@ namespace javax.naming {
       /// for each element.
       /// </summary>
       public virtual java.util.Enumeration getAll() {
-              var __m   = CompositeName.getAll_mid13;
-              var __c   = this;
-              global::Caffeine.Jni.JObject __r = __m.CallObject(__c);
+              global::Caffeine.Jni.JObject __r = CompositeName.getAll_mid13.CallObject(this);
               var __t = new java.util.EnumerationJNIImpl(__r);
               return __t;
       }
@@ -252,17 +244,13 @@ namespace javax.naming {
       }
 
       public override java.lang.String toString() {
-              var __m   = CompositeName.toString_mid16;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = CompositeName.toString_mid16.CallObject(this);
               var __r   = new java.lang.String(__r0);
               return __r;
       }
 
       public override int hashCode() {
-              var __m   = CompositeName.hashCode_mid17;
-              var __c   = this;
-              var __r   = __m.CallInt(__c);
+              var __r   = CompositeName.hashCode_mid17.CallInt(this);
               return __r;
       }
 

@@ -278,8 +278,7 @@ namespace java.nio.file
         public static void delete(java.nio.file.Path arg0)
         {
 
-            JMethod method = delete_mid6;
-            method.CallVoid(null, new object[] { arg0 });
+            delete_mid6.CallVoid(null, new object[] { arg0 });
         }
 
         /// <summary>

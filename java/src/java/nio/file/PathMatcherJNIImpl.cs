@@ -36,8 +36,7 @@ namespace java.nio.file
 		/// </summary>
 		public bool matches(Path arg0)
 		{
-			JMethod mid = matches_mid0;
-			bool _result = mid.CallBoolean(this, arg0);
+			bool _result = matches_mid0.CallBoolean(this, arg0);
 			return _result;
 		}
 	}

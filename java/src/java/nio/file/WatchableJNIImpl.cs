@@ -37,15 +37,13 @@ namespace java.nio.file
 		/// </summary>
 		public WatchKey register(WatchService arg0, WatchEvent_Kind[] arg1, WatchEvent_Modifier[] arg2)
 		{
-			JMethod mid = register_mid0;
-			WatchKeyJNIImpl _result = new WatchKeyJNIImpl(mid.CallObject(this, arg0, arg1, arg2));
+			WatchKeyJNIImpl _result = new WatchKeyJNIImpl(register_mid0.CallObject(this, arg0, arg1, arg2));
 			return _result;
 		}
 
 		public WatchKey register(WatchService arg0, WatchEvent_Kind[] arg1)
 		{
-			JMethod mid = register_mid1;
-			WatchKeyJNIImpl _result = new WatchKeyJNIImpl(mid.CallObject(this, arg0, arg1));
+			WatchKeyJNIImpl _result = new WatchKeyJNIImpl(register_mid1.CallObject(this, arg0, arg1));
 			return _result;
 		}
 	}

@@ -63,8 +63,7 @@ namespace java.rmi.activation
 		/// </summary>
 		public override bool equals(java.lang.Object arg0)
 		{
-			JMethod mid = equals_mid1;
-			bool _result = mid.CallBoolean(this, arg0);
+			bool _result = equals_mid1.CallBoolean(this, arg0);
 			return _result;
 		}
 

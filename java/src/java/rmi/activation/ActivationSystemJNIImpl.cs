@@ -61,15 +61,13 @@ namespace java.rmi.activation
 
 		public ActivationID registerObject(ActivationDesc arg0)
 		{
-			JMethod mid = registerObject_mid1;
-			ActivationID _result = new ActivationID(mid.CallObject(this, arg0));
+			ActivationID _result = new ActivationID(registerObject_mid1.CallObject(this, arg0));
 			return _result;
 		}
 
 		public void unregisterObject(ActivationID arg0)
 		{
-			JMethod mid = unregisterObject_mid2;
-			mid.CallVoid(this, arg0);
+			unregisterObject_mid2.CallVoid(this, arg0);
 		}
 
 		/// <summary>
@@ -78,29 +76,25 @@ namespace java.rmi.activation
 		/// </summary>
 		public ActivationMonitor activeGroup(ActivationGroupID arg0, ActivationInstantiator arg1, long arg2)
 		{
-			JMethod mid = activeGroup_mid3;
-			ActivationMonitorJNIImpl _result = new ActivationMonitorJNIImpl(mid.CallObject(this, arg0, arg1, arg2));
+			ActivationMonitorJNIImpl _result = new ActivationMonitorJNIImpl(activeGroup_mid3.CallObject(this, arg0, arg1, arg2));
 			return _result;
 		}
 
 		public ActivationDesc getActivationDesc(ActivationID arg0)
 		{
-			JMethod mid = getActivationDesc_mid4;
-			ActivationDesc _result = new ActivationDesc(mid.CallObject(this, arg0));
+			ActivationDesc _result = new ActivationDesc(getActivationDesc_mid4.CallObject(this, arg0));
 			return _result;
 		}
 
 		public ActivationGroupDesc getActivationGroupDesc(ActivationGroupID arg0)
 		{
-			JMethod mid = getActivationGroupDesc_mid5;
-			ActivationGroupDesc _result = new ActivationGroupDesc(mid.CallObject(this, arg0));
+			ActivationGroupDesc _result = new ActivationGroupDesc(getActivationGroupDesc_mid5.CallObject(this, arg0));
 			return _result;
 		}
 
 		public ActivationGroupID registerGroup(ActivationGroupDesc arg0)
 		{
-			JMethod mid = registerGroup_mid6;
-			ActivationGroupID _result = new ActivationGroupID(mid.CallObject(this, arg0));
+			ActivationGroupID _result = new ActivationGroupID(registerGroup_mid6.CallObject(this, arg0));
 			return _result;
 		}
 
@@ -109,22 +103,19 @@ namespace java.rmi.activation
 		/// </summary>
 		public ActivationDesc setActivationDesc(ActivationID arg0, ActivationDesc arg1)
 		{
-			JMethod mid = setActivationDesc_mid7;
-			ActivationDesc _result = new ActivationDesc(mid.CallObject(this, arg0, arg1));
+			ActivationDesc _result = new ActivationDesc(setActivationDesc_mid7.CallObject(this, arg0, arg1));
 			return _result;
 		}
 
 		public ActivationGroupDesc setActivationGroupDesc(ActivationGroupID arg0, ActivationGroupDesc arg1)
 		{
-			JMethod mid = setActivationGroupDesc_mid8;
-			ActivationGroupDesc _result = new ActivationGroupDesc(mid.CallObject(this, arg0, arg1));
+			ActivationGroupDesc _result = new ActivationGroupDesc(setActivationGroupDesc_mid8.CallObject(this, arg0, arg1));
 			return _result;
 		}
 
 		public void unregisterGroup(ActivationGroupID arg0)
 		{
-			JMethod mid = unregisterGroup_mid9;
-			mid.CallVoid(this, arg0);
+			unregisterGroup_mid9.CallVoid(this, arg0);
 		}
 	}
 }

@@ -36,8 +36,7 @@ namespace java.rmi.activation
 		/// </summary>
 		public MarshalledObject activate(ActivationID arg0, bool arg1)
 		{
-			JMethod mid = activate_mid0;
-			MarshalledObject _result = new MarshalledObject(mid.CallObject(this, arg0, arg1));
+			MarshalledObject _result = new MarshalledObject(activate_mid0.CallObject(this, arg0, arg1));
 			return _result;
 		}
 	}

@@ -83,9 +83,7 @@ namespace java.util.concurrent
         {
             // The argument is passed straight through as the single Object parameter of
             // "(Ljava/lang/Object;)Z". The Java boolean comes back as a C# bool.
-            Caffeine.Jni.JMethod mid = add_mid0;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallBoolean(self, arg0);
+            return add_mid0.CallBoolean(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#remove(java.lang.Object)">the official Android API</a>.</summary> */
         public bool remove(java.lang.Object arg0)
@@ -93,18 +91,14 @@ namespace java.util.concurrent
             // This overload removes a given element. The parameterless remove() binds to
             // remove_mid11 instead, and the two must stay distinct because their signatures
             // differ.
-            Caffeine.Jni.JMethod mid = remove_mid1;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallBoolean(self, arg0);
+            return remove_mid1.CallBoolean(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#put(E)">the official Android API</a>.</summary> */
         public void put(java.lang.Object arg0)
         {
             // put has a void return ("V"), so CallVoid is used. Any blocking happens inside the VM
             // call, which holds the calling thread until it returns.
-            Caffeine.Jni.JMethod mid = put_mid2;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            mid.CallVoid(self, arg0);
+            put_mid2.CallVoid(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#contains(java.lang.Object)">the official Android API</a>.</summary> */
         public bool contains(java.lang.Object arg0)
@@ -129,17 +123,13 @@ namespace java.util.concurrent
         {
             // This binds to the one-argument offer. The timed overload uses offer_mid6, and
             // picking the wrong handle would mismatch the argument count.
-            Caffeine.Jni.JMethod mid = offer_mid5;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallBoolean(self, arg0);
+            return offer_mid5.CallBoolean(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#offer(E, long, java.util.concurrent.TimeUnit)">the official Android API</a>.</summary> */
         public bool offer(java.lang.Object arg0, long arg1, java.util.concurrent.TimeUnit arg2)
         {
             // Arguments go in signature order: element, long timeout, TimeUnit.
-            Caffeine.Jni.JMethod mid = offer_mid6;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallBoolean(self, arg0, arg1, arg2);
+            return offer_mid6.CallBoolean(this, arg0, arg1, arg2);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#take()">the official Android API</a>.</summary> */
         public java.lang.Object take()
@@ -151,17 +141,13 @@ namespace java.util.concurrent
         public int drainTo(java.util.Collection arg0)
         {
             // The returned int is the count reported by the VM for this call.
-            Caffeine.Jni.JMethod mid = drainTo_mid8;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallInt(self, arg0);
+            return drainTo_mid8.CallInt(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#drainTo(java.util.Collection, int)">the official Android API</a>.</summary> */
         public int drainTo(java.util.Collection arg0, int arg1)
         {
             // The int limit is the second argument, matching "(Ljava/util/Collection;I)I".
-            Caffeine.Jni.JMethod mid = drainTo_mid9;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallInt(self, arg0, arg1);
+            return drainTo_mid9.CallInt(this, arg0, arg1);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#remainingCapacity()">the official Android API</a>.</summary> */
         public int remainingCapacity()
@@ -199,9 +185,7 @@ namespace java.util.concurrent
         public bool equals(java.lang.Object arg0)
         {
             // This is Java equality evaluated in the VM, not C# Equals. The two can disagree.
-            Caffeine.Jni.JMethod mid = equals_mid15;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallBoolean(self, arg0);
+            return equals_mid15.CallBoolean(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#hashCode()">the official Android API</a>.</summary> */
         public int hashCode()
@@ -252,9 +236,7 @@ namespace java.util.concurrent
         public bool addAll(java.util.Collection arg0)
         {
             // The argument must be a Collection wrapper, matching "(Ljava/util/Collection;)Z".
-            Caffeine.Jni.JMethod mid = addAll_mid22;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallBoolean(self, arg0);
+            return addAll_mid22.CallBoolean(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#iterator()">the official Android API</a>.</summary> */
         public java.util.Iterator iterator()
@@ -267,25 +249,19 @@ namespace java.util.concurrent
         public bool containsAll(java.util.Collection arg0)
         {
             // This forwards the collection, and the VM performs the membership checks.
-            Caffeine.Jni.JMethod mid = containsAll_mid24;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallBoolean(self, arg0);
+            return containsAll_mid24.CallBoolean(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#removeAll(java.util.Collection)">the official Android API</a>.</summary> */
         public bool removeAll(java.util.Collection arg0)
         {
             // As with removeAll, the bool reports whether the VM-side queue changed.
-            Caffeine.Jni.JMethod mid = removeAll_mid25;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallBoolean(self, arg0);
+            return removeAll_mid25.CallBoolean(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#retainAll(java.util.Collection)">the official Android API</a>.</summary> */
         public bool retainAll(java.util.Collection arg0)
         {
             // The bool reports whether the VM-side queue changed.
-            Caffeine.Jni.JMethod mid = retainAll_mid26;
-            java.util.concurrent.BlockingQueueJNIImpl self = this;
-            return mid.CallBoolean(self, arg0);
+            return retainAll_mid26.CallBoolean(this, arg0);
         }
     }
 }

@@ -200,8 +200,7 @@ namespace java.util.concurrent
         }
         public void execute(java.lang.Runnable arg0)
         {
-            ScheduledExecutorServiceJNIImpl local = this;
-            execute_mid16.CallVoid(local, arg0);
+            execute_mid16.CallVoid(this, arg0);
         }
     }
 }

@@ -24,9 +24,7 @@ namespace java.util.logging
 
         public bool isLoggable(LogRecord arg0)
         {
-            JMethod m = isLoggable_mid0;
-            FilterJNIImpl temp = this;
-            bool __ret = m.CallBoolean(temp, arg0);
+            bool __ret = isLoggable_mid0.CallBoolean(this, arg0);
             return __ret;
         }
     }

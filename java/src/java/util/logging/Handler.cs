@@ -80,15 +80,11 @@ namespace java.util.logging
         /// </summary>
         public virtual void setErrorManager(ErrorManager arg0)
         {
-            JMethod m = setErrorManager_mid5;
-            Handler temp = this;
-            m.CallVoid(temp, arg0);
+            setErrorManager_mid5.CallVoid(this, arg0);
         }
         public virtual void setFormatter(Formatter arg0)
         {
-            JMethod m = setFormatter_mid6;
-            Handler temp = this;
-            m.CallVoid(temp, arg0);
+            setFormatter_mid6.CallVoid(this, arg0);
         }
         /// <summary>
         /// Virtual so subclasses such as StreamHandler can route the check through their own method
@@ -96,9 +92,7 @@ namespace java.util.logging
         /// </summary>
         public virtual bool isLoggable(LogRecord arg0)
         {
-            JMethod m = isLoggable_mid7;
-            Handler temp = this;
-            bool __ret = m.CallBoolean(temp, arg0);
+            bool __ret = isLoggable_mid7.CallBoolean(this, arg0);
             return __ret;
         }
         /// <summary>
@@ -120,24 +114,18 @@ namespace java.util.logging
         }
         public virtual void setFilter(Filter arg0)
         {
-            JMethod m = setFilter_mid11;
-            Handler temp = this;
-            m.CallVoid(temp, arg0);
+            setFilter_mid11.CallVoid(this, arg0);
         }
         public virtual void setLevel(Level arg0)
         {
-            JMethod m = setLevel_mid12;
-            Handler temp = this;
-            m.CallVoid(temp, arg0);
+            setLevel_mid12.CallVoid(this, arg0);
         }
         /// <summary>
         /// Virtual so a subclass can bind the call to its own Java override.
         /// </summary>
         public virtual void setEncoding(java.lang.String arg0)
         {
-            JMethod m = setEncoding_mid13;
-            Handler temp = this;
-            m.CallVoid(temp, arg0);
+            setEncoding_mid13.CallVoid(this, arg0);
         }
     }
 }

@@ -52,9 +52,7 @@ namespace java.util.logging
         /// </summary>
         public virtual java.lang.String getProperty(java.lang.String arg0)
         {
-            JMethod m = getProperty_mid0;
-            LogManager temp = this;
-            java.lang.String __ret = new java.lang.String(m.CallObject(temp, arg0));
+            java.lang.String __ret = new java.lang.String(getProperty_mid0.CallObject(this, arg0));
             return __ret;
         }
         /// <summary>
@@ -67,9 +65,7 @@ namespace java.util.logging
         }
         public virtual Logger getLogger(java.lang.String arg0)
         {
-            JMethod m = getLogger_mid2;
-            LogManager temp = this;
-            Logger __ret = new Logger(m.CallObject(temp, arg0));
+            Logger __ret = new Logger(getLogger_mid2.CallObject(this, arg0));
             return __ret;
         }
         /// <summary>
@@ -85,9 +81,7 @@ namespace java.util.logging
         /// </summary>
         public virtual bool addLogger(Logger arg0)
         {
-            JMethod m = addLogger_mid4;
-            LogManager temp = this;
-            bool __ret = m.CallBoolean(temp, arg0);
+            bool __ret = addLogger_mid4.CallBoolean(this, arg0);
             return __ret;
         }
         /// <summary>
@@ -115,9 +109,7 @@ namespace java.util.logging
         /// </summary>
         public virtual void readConfiguration(java.io.InputStream arg0)
         {
-            JMethod m = readConfiguration_mid8;
-            LogManager temp = this;
-            m.CallVoid(temp, arg0);
+            readConfiguration_mid8.CallVoid(this, arg0);
         }
         /// <summary>
         /// Each call wraps the Java manager reference in a new .NET LogManager object.
@@ -133,15 +125,11 @@ namespace java.util.logging
         /// </summary>
         public virtual void addPropertyChangeListener(java.beans.PropertyChangeListener arg0)
         {
-            JMethod m = addPropertyChangeListener_mid10;
-            LogManager temp = this;
-            m.CallVoid(temp, arg0);
+            addPropertyChangeListener_mid10.CallVoid(this, arg0);
         }
         public virtual void removePropertyChangeListener(java.beans.PropertyChangeListener arg0)
         {
-            JMethod m = removePropertyChangeListener_mid11;
-            LogManager temp = this;
-            m.CallVoid(temp, arg0);
+            removePropertyChangeListener_mid11.CallVoid(this, arg0);
         }
     }
 }

@@ -61,25 +61,19 @@ namespace java.util.logging
         }
         public override bool isLoggable(LogRecord arg0)
         {
-            JMethod m = isLoggable_mid2;
-            StreamHandler temp = this;
-            bool __ret = m.CallBoolean(temp, arg0);
+            bool __ret = isLoggable_mid2.CallBoolean(this, arg0);
             return __ret;
         }
         public override void publish(LogRecord arg0)
         {
-            JMethod m = publish_mid3;
-            StreamHandler temp = this;
-            m.CallVoid(temp, arg0);
+            publish_mid3.CallVoid(this, arg0);
         }
         /// <summary>
         /// Overrides the base setter so the call goes through the StreamHandler method handle.
         /// </summary>
         public override void setEncoding(java.lang.String arg0)
         {
-            JMethod m = setEncoding_mid4;
-            StreamHandler temp = this;
-            m.CallVoid(temp, arg0);
+            setEncoding_mid4.CallVoid(this, arg0);
         }
     }
 }

@@ -76,8 +76,7 @@ namespace java.util.regex
         }
         public static Pattern compile(java.lang.String arg0)
         {
-            JMethod m = compile_mid1;
-            Pattern __ret = new Pattern(m.CallObject(null, arg0));
+            Pattern __ret = new Pattern(compile_mid1.CallObject(null, arg0));
             return __ret;
         }
         /// <summary>
@@ -85,15 +84,12 @@ namespace java.util.regex
         /// </summary>
         public static Pattern compile(java.lang.String arg0, int arg1)
         {
-            JMethod m = compile_mid2;
-            Pattern __ret = new Pattern(m.CallObject(null, arg0, arg1));
+            Pattern __ret = new Pattern(compile_mid2.CallObject(null, arg0, arg1));
             return __ret;
         }
         public Matcher matcher(java.lang.CharSequence arg0)
         {
-            JMethod m = matcher_mid3;
-            Pattern temp = this;
-            Matcher __ret = new Matcher(m.CallObject(temp, arg0));
+            Matcher __ret = new Matcher(matcher_mid3.CallObject(this, arg0));
             return __ret;
         }
         /// <summary>
@@ -102,8 +98,7 @@ namespace java.util.regex
         /// </summary>
         public static bool matches(java.lang.String arg0, java.lang.CharSequence arg1)
         {
-            JMethod m = matches_mid4;
-            bool __ret = m.CallBoolean(null, arg0, arg1);
+            bool __ret = matches_mid4.CallBoolean(null, arg0, arg1);
             return __ret;
         }
         /// <summary>
@@ -112,9 +107,7 @@ namespace java.util.regex
         /// </summary>
         public java.lang.String[] split(java.lang.CharSequence arg0, int arg1)
         {
-            JMethod m = split_mid5;
-            Pattern temp = this;
-            JObject __ret0 = m.CallObject(temp, arg0, arg1);
+            JObject __ret0 = split_mid5.CallObject(this, arg0, arg1);
             JObjectArray __ret = new JObjectArray(__ret0);
             return (java.lang.String[])__ret.Elements;
         }
@@ -124,9 +117,7 @@ namespace java.util.regex
         /// </summary>
         public java.lang.String[] split(java.lang.CharSequence arg0)
         {
-            JMethod m = split_mid6;
-            Pattern temp = this;
-            JObject __ret0 = m.CallObject(temp, arg0);
+            JObject __ret0 = split_mid6.CallObject(this, arg0);
             JObjectArray __ret = new JObjectArray(__ret0);
             return (java.lang.String[])__ret.Elements;
         }
@@ -136,8 +127,7 @@ namespace java.util.regex
         /// </summary>
         public static java.lang.String quote(java.lang.String arg0)
         {
-            JMethod m = quote_mid7;
-            java.lang.String __ret = new java.lang.String(m.CallObject(null, arg0));
+            java.lang.String __ret = new java.lang.String(quote_mid7.CallObject(null, arg0));
             return __ret;
         }
         public java.lang.String pattern()

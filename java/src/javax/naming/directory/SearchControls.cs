@@ -87,16 +87,12 @@ namespace javax.naming.directory {
       /// The Java count limit is a long (J), unlike the time limit, which is an int.
       /// </summary>
       public virtual long getCountLimit() {
-              var __m   = SearchControls.getCountLimit_mid0;
-              var __c   = this;
-              var __r   = __m.CallLong(__c);
+              var __r   = SearchControls.getCountLimit_mid0.CallLong(this);
               return __r;
       }
 
       public virtual bool getDerefLinkFlag() {
-              var __m   = SearchControls.getDerefLinkFlag_mid1;
-              var __c   = this;
-              var __r   = __m.CallBoolean(__c);
+              var __r   = SearchControls.getDerefLinkFlag_mid1.CallBoolean(this);
               return __r;
       }
 
@@ -105,32 +101,24 @@ namespace javax.naming.directory {
       /// then cast to a .NET array of String wrappers.
       /// </summary>
       public virtual java.lang.String[] getReturningAttributes() {
-              var __m   = SearchControls.getReturningAttributes_mid2;
-              var __c   = this;
-              global::Caffeine.Jni.JObject __r = __m.CallObject(__c);
+              global::Caffeine.Jni.JObject __r = SearchControls.getReturningAttributes_mid2.CallObject(this);
               var __u   = new global::Caffeine.Jni.JObjectArray(__r);
               var __t   = (java.lang.String[])__u.Elements;
               return __t;
       }
 
       public virtual bool getReturningObjFlag() {
-              var __m   = SearchControls.getReturningObjFlag_mid3;
-              var __c   = this;
-              var __r   = __m.CallBoolean(__c);
+              var __r   = SearchControls.getReturningObjFlag_mid3.CallBoolean(this);
               return __r;
       }
 
       public virtual int getSearchScope() {
-              var __m   = SearchControls.getSearchScope_mid4;
-              var __c   = this;
-              var __r   = __m.CallInt(__c);
+              var __r   = SearchControls.getSearchScope_mid4.CallInt(this);
               return __r;
       }
 
       public virtual int getTimeLimit() {
-              var __m   = SearchControls.getTimeLimit_mid5;
-              var __c   = this;
-              var __r   = __m.CallInt(__c);
+              var __r   = SearchControls.getTimeLimit_mid5.CallInt(this);
               return __r;
       }
 

@@ -138,15 +138,13 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.Attribute  createAttribute(java.lang.String arg0, java.lang.String arg1, java.lang.String arg2, java.lang.String arg3)
 		{
-			JMethod _m = createAttribute_mid3;
-			javax.xml.stream.events.AttributeJNIImpl _real = new javax.xml.stream.events.AttributeJNIImpl(_m.CallObject(this, arg0, arg1, arg2, arg3));
+			javax.xml.stream.events.AttributeJNIImpl _real = new javax.xml.stream.events.AttributeJNIImpl(createAttribute_mid3.CallObject(this, arg0, arg1, arg2, arg3));
 			return _real;
 		}
 		
 		public override javax.xml.stream.events.Attribute  createAttribute(java.lang.String arg0, java.lang.String arg1)
 		{
-			JMethod _m = createAttribute_mid4;
-			javax.xml.stream.events.AttributeJNIImpl _real = new javax.xml.stream.events.AttributeJNIImpl(_m.CallObject(this, arg0, arg1));
+			javax.xml.stream.events.AttributeJNIImpl _real = new javax.xml.stream.events.AttributeJNIImpl(createAttribute_mid4.CallObject(this, arg0, arg1));
 			return _real;
 		}
 		
@@ -156,15 +154,13 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.Attribute  createAttribute(javax.xml.nameSpace.QName arg0, java.lang.String arg1)
 		{
-			JMethod _m = createAttribute_mid5;
-			javax.xml.stream.events.AttributeJNIImpl _real = new javax.xml.stream.events.AttributeJNIImpl(_m.CallObject(this, arg0, arg1));
+			javax.xml.stream.events.AttributeJNIImpl _real = new javax.xml.stream.events.AttributeJNIImpl(createAttribute_mid5.CallObject(this, arg0, arg1));
 			return _real;
 		}
 		
 		public override javax.xml.stream.events.Comment  createComment(java.lang.String arg0)
 		{
-			JMethod _m = createComment_mid6;
-			javax.xml.stream.events.CommentJNIImpl _real = new javax.xml.stream.events.CommentJNIImpl(_m.CallObject(this, arg0));
+			javax.xml.stream.events.CommentJNIImpl _real = new javax.xml.stream.events.CommentJNIImpl(createComment_mid6.CallObject(this, arg0));
 			return _real;
 		}
 		
@@ -174,15 +170,13 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.EntityReference  createEntityReference(java.lang.String arg0, javax.xml.stream.events.EntityDeclaration arg1)
 		{
-			JMethod _m = createEntityReference_mid7;
-			javax.xml.stream.events.EntityReferenceJNIImpl _real = new javax.xml.stream.events.EntityReferenceJNIImpl(_m.CallObject(this, arg0, arg1));
+			javax.xml.stream.events.EntityReferenceJNIImpl _real = new javax.xml.stream.events.EntityReferenceJNIImpl(createEntityReference_mid7.CallObject(this, arg0, arg1));
 			return _real;
 		}
 		
 		public override javax.xml.stream.events.ProcessingInstruction  createProcessingInstruction(java.lang.String arg0, java.lang.String arg1)
 		{
-			JMethod _m = createProcessingInstruction_mid8;
-			javax.xml.stream.events.ProcessingInstructionJNIImpl _real = new javax.xml.stream.events.ProcessingInstructionJNIImpl(_m.CallObject(this, arg0, arg1));
+			javax.xml.stream.events.ProcessingInstructionJNIImpl _real = new javax.xml.stream.events.ProcessingInstructionJNIImpl(createProcessingInstruction_mid8.CallObject(this, arg0, arg1));
 			return _real;
 		}
 		
@@ -193,15 +187,13 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.Characters  createCData(java.lang.String arg0)
 		{
-			JMethod _m = createCData_mid9;
-			javax.xml.stream.events.CharactersJNIImpl _real = new javax.xml.stream.events.CharactersJNIImpl(_m.CallObject(this, arg0));
+			javax.xml.stream.events.CharactersJNIImpl _real = new javax.xml.stream.events.CharactersJNIImpl(createCData_mid9.CallObject(this, arg0));
 			return _real;
 		}
 		
 		public override javax.xml.stream.events.Characters  createCharacters(java.lang.String arg0)
 		{
-			JMethod _m = createCharacters_mid10;
-			javax.xml.stream.events.CharactersJNIImpl _real = new javax.xml.stream.events.CharactersJNIImpl(_m.CallObject(this, arg0));
+			javax.xml.stream.events.CharactersJNIImpl _real = new javax.xml.stream.events.CharactersJNIImpl(createCharacters_mid10.CallObject(this, arg0));
 			return _real;
 		}
 		
@@ -216,8 +208,7 @@ namespace javax.xml.stream
 		
 		public override javax.xml.stream.events.EndElement  createEndElement(java.lang.String arg0, java.lang.String arg1, java.lang.String arg2)
 		{
-			JMethod _m = createEndElement_mid12;
-			javax.xml.stream.events.EndElementJNIImpl _real = new javax.xml.stream.events.EndElementJNIImpl(_m.CallObject(this, arg0, arg1, arg2));
+			javax.xml.stream.events.EndElementJNIImpl _real = new javax.xml.stream.events.EndElementJNIImpl(createEndElement_mid12.CallObject(this, arg0, arg1, arg2));
 			return _real;
 		}
 		
@@ -227,8 +218,7 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.EndElement  createEndElement(javax.xml.nameSpace.QName arg0, java.util.Iterator arg1)
 		{
-			JMethod _m = createEndElement_mid13;
-			javax.xml.stream.events.EndElementJNIImpl _real = new javax.xml.stream.events.EndElementJNIImpl(_m.CallObject(this, arg0, arg1));
+			javax.xml.stream.events.EndElementJNIImpl _real = new javax.xml.stream.events.EndElementJNIImpl(createEndElement_mid13.CallObject(this, arg0, arg1));
 			return _real;
 		}
 		
@@ -238,15 +228,13 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.EndElement  createEndElement(java.lang.String arg0, java.lang.String arg1, java.lang.String arg2, java.util.Iterator arg3)
 		{
-			JMethod _m = createEndElement_mid14;
-			javax.xml.stream.events.EndElementJNIImpl _real = new javax.xml.stream.events.EndElementJNIImpl(_m.CallObject(this, arg0, arg1, arg2, arg3));
+			javax.xml.stream.events.EndElementJNIImpl _real = new javax.xml.stream.events.EndElementJNIImpl(createEndElement_mid14.CallObject(this, arg0, arg1, arg2, arg3));
 			return _real;
 		}
 		
 		public override javax.xml.stream.events.Namespace  createNamespace(java.lang.String arg0, java.lang.String arg1)
 		{
-			JMethod _m = createNamespace_mid15;
-			javax.xml.stream.events.NamespaceJNIImpl _real = new javax.xml.stream.events.NamespaceJNIImpl(_m.CallObject(this, arg0, arg1));
+			javax.xml.stream.events.NamespaceJNIImpl _real = new javax.xml.stream.events.NamespaceJNIImpl(createNamespace_mid15.CallObject(this, arg0, arg1));
 			return _real;
 		}
 		
@@ -256,8 +244,7 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.Namespace  createNamespace(java.lang.String arg0)
 		{
-			JMethod _m = createNamespace_mid16;
-			javax.xml.stream.events.NamespaceJNIImpl _real = new javax.xml.stream.events.NamespaceJNIImpl(_m.CallObject(this, arg0));
+			javax.xml.stream.events.NamespaceJNIImpl _real = new javax.xml.stream.events.NamespaceJNIImpl(createNamespace_mid16.CallObject(this, arg0));
 			return _real;
 		}
 		
@@ -266,8 +253,7 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.StartDocument  createStartDocument(java.lang.String arg0, java.lang.String arg1)
 		{
-			JMethod _m = createStartDocument_mid17;
-			javax.xml.stream.events.StartDocumentJNIImpl _real = new javax.xml.stream.events.StartDocumentJNIImpl(_m.CallObject(this, arg0, arg1));
+			javax.xml.stream.events.StartDocumentJNIImpl _real = new javax.xml.stream.events.StartDocumentJNIImpl(createStartDocument_mid17.CallObject(this, arg0, arg1));
 			return _real;
 		}
 		
@@ -279,8 +265,7 @@ namespace javax.xml.stream
 		
 		public override javax.xml.stream.events.StartDocument  createStartDocument(java.lang.String arg0)
 		{
-			JMethod _m = createStartDocument_mid19;
-			javax.xml.stream.events.StartDocumentJNIImpl _real = new javax.xml.stream.events.StartDocumentJNIImpl(_m.CallObject(this, arg0));
+			javax.xml.stream.events.StartDocumentJNIImpl _real = new javax.xml.stream.events.StartDocumentJNIImpl(createStartDocument_mid19.CallObject(this, arg0));
 			return _real;
 		}
 		
@@ -290,8 +275,7 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.StartDocument  createStartDocument(java.lang.String arg0, java.lang.String arg1, bool arg2)
 		{
-			JMethod _m = createStartDocument_mid20;
-			javax.xml.stream.events.StartDocumentJNIImpl _real = new javax.xml.stream.events.StartDocumentJNIImpl(_m.CallObject(this, arg0, arg1, arg2));
+			javax.xml.stream.events.StartDocumentJNIImpl _real = new javax.xml.stream.events.StartDocumentJNIImpl(createStartDocument_mid20.CallObject(this, arg0, arg1, arg2));
 			return _real;
 		}
 		
@@ -301,15 +285,13 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.StartElement  createStartElement(java.lang.String arg0, java.lang.String arg1, java.lang.String arg2, java.util.Iterator arg3, java.util.Iterator arg4, javax.xml.nameSpace.NamespaceContext arg5)
 		{
-			JMethod _m = createStartElement_mid21;
-			javax.xml.stream.events.StartElementJNIImpl _real = new javax.xml.stream.events.StartElementJNIImpl(_m.CallObject(this, arg0, arg1, arg2, arg3, arg4, arg5));
+			javax.xml.stream.events.StartElementJNIImpl _real = new javax.xml.stream.events.StartElementJNIImpl(createStartElement_mid21.CallObject(this, arg0, arg1, arg2, arg3, arg4, arg5));
 			return _real;
 		}
 		
 		public override javax.xml.stream.events.StartElement  createStartElement(java.lang.String arg0, java.lang.String arg1, java.lang.String arg2)
 		{
-			JMethod _m = createStartElement_mid22;
-			javax.xml.stream.events.StartElementJNIImpl _real = new javax.xml.stream.events.StartElementJNIImpl(_m.CallObject(this, arg0, arg1, arg2));
+			javax.xml.stream.events.StartElementJNIImpl _real = new javax.xml.stream.events.StartElementJNIImpl(createStartElement_mid22.CallObject(this, arg0, arg1, arg2));
 			return _real;
 		}
 		
@@ -319,15 +301,13 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.StartElement  createStartElement(javax.xml.nameSpace.QName arg0, java.util.Iterator arg1, java.util.Iterator arg2)
 		{
-			JMethod _m = createStartElement_mid23;
-			javax.xml.stream.events.StartElementJNIImpl _real = new javax.xml.stream.events.StartElementJNIImpl(_m.CallObject(this, arg0, arg1, arg2));
+			javax.xml.stream.events.StartElementJNIImpl _real = new javax.xml.stream.events.StartElementJNIImpl(createStartElement_mid23.CallObject(this, arg0, arg1, arg2));
 			return _real;
 		}
 		
 		public override javax.xml.stream.events.StartElement  createStartElement(java.lang.String arg0, java.lang.String arg1, java.lang.String arg2, java.util.Iterator arg3, java.util.Iterator arg4)
 		{
-			JMethod _m = createStartElement_mid24;
-			javax.xml.stream.events.StartElementJNIImpl _real = new javax.xml.stream.events.StartElementJNIImpl(_m.CallObject(this, arg0, arg1, arg2, arg3, arg4));
+			javax.xml.stream.events.StartElementJNIImpl _real = new javax.xml.stream.events.StartElementJNIImpl(createStartElement_mid24.CallObject(this, arg0, arg1, arg2, arg3, arg4));
 			return _real;
 		}
 		
@@ -336,22 +316,19 @@ namespace javax.xml.stream
 		/// </summary>
 		public override javax.xml.stream.events.DTD  createDTD(java.lang.String arg0)
 		{
-			JMethod _m = createDTD_mid25;
-			javax.xml.stream.events.DTDJNIImpl _real = new javax.xml.stream.events.DTDJNIImpl(_m.CallObject(this, arg0));
+			javax.xml.stream.events.DTDJNIImpl _real = new javax.xml.stream.events.DTDJNIImpl(createDTD_mid25.CallObject(this, arg0));
 			return _real;
 		}
 		
 		public override javax.xml.stream.events.Characters  createIgnorableSpace(java.lang.String arg0)
 		{
-			JMethod _m = createIgnorableSpace_mid26;
-			javax.xml.stream.events.CharactersJNIImpl _real = new javax.xml.stream.events.CharactersJNIImpl(_m.CallObject(this, arg0));
+			javax.xml.stream.events.CharactersJNIImpl _real = new javax.xml.stream.events.CharactersJNIImpl(createIgnorableSpace_mid26.CallObject(this, arg0));
 			return _real;
 		}
 		
 		public override javax.xml.stream.events.Characters  createSpace(java.lang.String arg0)
 		{
-			JMethod _m = createSpace_mid27;
-			javax.xml.stream.events.CharactersJNIImpl _real = new javax.xml.stream.events.CharactersJNIImpl(_m.CallObject(this, arg0));
+			javax.xml.stream.events.CharactersJNIImpl _real = new javax.xml.stream.events.CharactersJNIImpl(createSpace_mid27.CallObject(this, arg0));
 			return _real;
 		}
 	}

@@ -68,17 +68,13 @@ namespace java.util.concurrent.atomic
         public int get(int arg0)
         {
             // arg0 is the element index. Range checks happen inside the VM, not in this wrapper.
-            Caffeine.Jni.JMethod mid = get_mid0;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallInt(self, arg0);
+            return get_mid0.CallInt(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#getAndSet(int, int)">the official Android API</a>.</summary> */
         public int getAndSet(int arg0, int arg1)
         {
             // Arguments are (index, new value), and the old value is returned.
-            Caffeine.Jni.JMethod mid = getAndSet_mid1;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallInt(self, arg0, arg1);
+            return getAndSet_mid1.CallInt(this, arg0, arg1);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#length()">the official Android API</a>.</summary> */
         public int length()
@@ -90,26 +86,20 @@ namespace java.util.concurrent.atomic
         public void set(int arg0, int arg1)
         {
             // Arguments are (index, value), in the order of the "(II)V" signature.
-            Caffeine.Jni.JMethod mid = set_mid3;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            mid.CallVoid(self, arg0, arg1);
+            set_mid3.CallVoid(this, arg0, arg1);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#lazySet(int, int)">the official Android API</a>.</summary> */
         public void lazySet(int arg0, int arg1)
         {
             // Same argument order as set. Only the method handle differs.
-            Caffeine.Jni.JMethod mid = lazySet_mid4;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            mid.CallVoid(self, arg0, arg1);
+            lazySet_mid4.CallVoid(this, arg0, arg1);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#getAndAdd(int, int)">the official Android API</a>.</summary> */
         public int getAndAdd(int arg0, int arg1)
         {
             // Arguments are (index, delta), and the value from before the add is returned. For
             // example, with 5 stored, getAndAdd(i, 3) returns 5 and leaves 8.
-            Caffeine.Jni.JMethod mid = getAndAdd_mid5;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallInt(self, arg0, arg1);
+            return getAndAdd_mid5.CallInt(this, arg0, arg1);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#addAndGet(int, int)">the official Android API</a>.</summary> */
         public int addAndGet(int arg0, int arg1)
@@ -117,58 +107,44 @@ namespace java.util.concurrent.atomic
             // Same arguments as getAndAdd, but the value after the add is returned: 5 plus 3 gives
             // 8. Overflow wraps as Java int arithmetic does, so adding 1 to 2147483647 yields
             // -2147483648.
-            Caffeine.Jni.JMethod mid = addAndGet_mid6;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallInt(self, arg0, arg1);
+            return addAndGet_mid6.CallInt(this, arg0, arg1);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#compareAndSet(int, int, int)">the official Android API</a>.</summary> */
         public bool compareAndSet(int arg0, int arg1, int arg2)
         {
             // Arguments are (index, expected, new), and the order must match "(III)Z". Swapping
             // expected and new silently changes the meaning.
-            Caffeine.Jni.JMethod mid = compareAndSet_mid7;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallBoolean(self, arg0, arg1, arg2);
+            return compareAndSet_mid7.CallBoolean(this, arg0, arg1, arg2);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#decrementAndGet(int)">the official Android API</a>.</summary> */
         public int decrementAndGet(int arg0)
         {
             // This returns the value after subtracting 1: 5 gives 4.
-            Caffeine.Jni.JMethod mid = decrementAndGet_mid8;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallInt(self, arg0);
+            return decrementAndGet_mid8.CallInt(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#getAndDecrement(int)">the official Android API</a>.</summary> */
         public int getAndDecrement(int arg0)
         {
             // This returns the value before subtracting 1: 5 gives 5 and stores 4.
-            Caffeine.Jni.JMethod mid = getAndDecrement_mid9;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallInt(self, arg0);
+            return getAndDecrement_mid9.CallInt(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#getAndIncrement(int)">the official Android API</a>.</summary> */
         public int getAndIncrement(int arg0)
         {
             // This returns the value before adding 1: 5 gives 5 and stores 6.
-            Caffeine.Jni.JMethod mid = getAndIncrement_mid10;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallInt(self, arg0);
+            return getAndIncrement_mid10.CallInt(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#incrementAndGet(int)">the official Android API</a>.</summary> */
         public int incrementAndGet(int arg0)
         {
             // This returns the value after adding 1: 5 gives 6.
-            Caffeine.Jni.JMethod mid = incrementAndGet_mid11;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallInt(self, arg0);
+            return incrementAndGet_mid11.CallInt(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#weakCompareAndSet(int, int, int)">the official Android API</a>.</summary> */
         public bool weakCompareAndSet(int arg0, int arg1, int arg2)
         {
             // This takes the same (index, expected, new) order as compareAndSet.
-            Caffeine.Jni.JMethod mid = weakCompareAndSet_mid12;
-            java.util.concurrent.atomic.AtomicIntegerArray self = this;
-            return mid.CallBoolean(self, arg0, arg1, arg2);
+            return weakCompareAndSet_mid12.CallBoolean(this, arg0, arg1, arg2);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/atomic/AtomicIntegerArray.html#toString()">the official Android API</a>.</summary> */
         public override java.lang.String toString()

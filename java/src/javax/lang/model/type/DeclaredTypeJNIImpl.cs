@@ -47,9 +47,7 @@ namespace javax.lang.model.@type {
       /// when Java returns a more specific element.
       /// </summary>
       public javax.lang.model.element.Element asElement() {
-              var __m   = DeclaredTypeJNIImpl.asElement_mid0;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = DeclaredTypeJNIImpl.asElement_mid0.CallObject(this);
               var __r   = new javax.lang.model.element.ElementJNIImpl(__r0);
               return __r;
       }
@@ -58,9 +56,7 @@ namespace javax.lang.model.@type {
       /// The enclosing type is wrapped as a generic TypeMirror whatever its concrete Java kind.
       /// </summary>
       public javax.lang.model.type.TypeMirror getEnclosingType() {
-              var __m   = DeclaredTypeJNIImpl.getEnclosingType_mid1;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = DeclaredTypeJNIImpl.getEnclosingType_mid1.CallObject(this);
               var __r   = new javax.lang.model.type.TypeMirrorJNIImpl(__r0);
               return __r;
       }
@@ -69,9 +65,7 @@ namespace javax.lang.model.@type {
       /// The list is a live wrapper over the Java List; reading it calls into Java each time.
       /// </summary>
       public java.util.List getTypeArguments() {
-              var __m   = DeclaredTypeJNIImpl.getTypeArguments_mid2;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = DeclaredTypeJNIImpl.getTypeArguments_mid2.CallObject(this);
               var __r   = new java.util.ListJNIImpl(__r0);
               return __r;
       }
@@ -86,17 +80,13 @@ namespace javax.lang.model.@type {
       }
 
       public java.lang.String toString() {
-              var __m   = DeclaredTypeJNIImpl.toString_mid4;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = DeclaredTypeJNIImpl.toString_mid4.CallObject(this);
               var __r   = new java.lang.String(__r0);
               return __r;
       }
 
       public int hashCode() {
-              var __m   = DeclaredTypeJNIImpl.hashCode_mid5;
-              var __c   = this;
-              var __r   = __m.CallInt(__c);
+              var __r   = DeclaredTypeJNIImpl.hashCode_mid5.CallInt(this);
               return __r;
       }
 
@@ -115,9 +105,7 @@ namespace javax.lang.model.@type {
       }
 
       public javax.lang.model.type.TypeKind getKind() {
-              var __m   = DeclaredTypeJNIImpl.getKind_mid7;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = DeclaredTypeJNIImpl.getKind_mid7.CallObject(this);
               var __r   = new javax.lang.model.type.TypeKind(__r0);
               return __r;
       }

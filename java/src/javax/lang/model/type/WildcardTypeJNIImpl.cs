@@ -45,17 +45,13 @@ namespace javax.lang.model.@type {
       /// wrapper does not check for a missing bound.
       /// </summary>
       public javax.lang.model.type.TypeMirror getExtendsBound() {
-              var __m   = WildcardTypeJNIImpl.getExtendsBound_mid0;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = WildcardTypeJNIImpl.getExtendsBound_mid0.CallObject(this);
               var __r   = new javax.lang.model.type.TypeMirrorJNIImpl(__r0);
               return __r;
       }
 
       public javax.lang.model.type.TypeMirror getSuperBound() {
-              var __m   = WildcardTypeJNIImpl.getSuperBound_mid1;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = WildcardTypeJNIImpl.getSuperBound_mid1.CallObject(this);
               var __r   = new javax.lang.model.type.TypeMirrorJNIImpl(__r0);
               return __r;
       }
@@ -73,17 +69,13 @@ namespace javax.lang.model.@type {
       }
 
       public java.lang.String toString() {
-              var __m   = WildcardTypeJNIImpl.toString_mid3;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = WildcardTypeJNIImpl.toString_mid3.CallObject(this);
               var __r   = new java.lang.String(__r0);
               return __r;
       }
 
       public int hashCode() {
-              var __m   = WildcardTypeJNIImpl.hashCode_mid4;
-              var __c   = this;
-              var __r   = __m.CallInt(__c);
+              var __r   = WildcardTypeJNIImpl.hashCode_mid4.CallInt(this);
               return __r;
       }
 
@@ -107,9 +99,7 @@ namespace javax.lang.model.@type {
       /// are not the same .NET object.
       /// </summary>
       public javax.lang.model.type.TypeKind getKind() {
-              var __m   = WildcardTypeJNIImpl.getKind_mid6;
-              var __c   = this;
-              var __r0  = __m.CallObject(__c);
+              var __r0  = WildcardTypeJNIImpl.getKind_mid6.CallObject(this);
               var __r   = new javax.lang.model.type.TypeKind(__r0);
               return __r;
       }
