@@ -49,8 +49,7 @@ namespace com.dormeto.data
         /// </summary>
         public static ActionType valueOf(java.lang.String arg0)
         {
-            JMethod jniMethod = valueOf_mid1;
-            return new ActionType(jniMethod.CallObject(null, arg0));
+            return new ActionType(valueOf_mid1.CallObject(null, arg0));
         }
     }
 }

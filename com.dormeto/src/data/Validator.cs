@@ -74,8 +74,7 @@ namespace com.dormeto.data
         /// </summary>
         public static bool validateNoThrow(java.lang.String arg0, java.lang.String arg1, com.dormeto.mxi.ws.router.Instruction arg2)
         {
-            JMethod jniMethod = validateNoThrow_mid4;
-            return jniMethod.CallBoolean(null, arg0, arg1, arg2);
+            return validateNoThrow_mid4.CallBoolean(null, arg0, arg1, arg2);
         }
 
         /// <summary>
@@ -83,8 +82,7 @@ namespace com.dormeto.data
         /// </summary>
         public static bool isValidationMarker(java.lang.String arg0)
         {
-            JMethod jniMethod = isValidationMarker_mid5;
-            return jniMethod.CallBoolean(null, arg0);
+            return isValidationMarker_mid5.CallBoolean(null, arg0);
         }
 
         /// <summary>
@@ -92,8 +90,7 @@ namespace com.dormeto.data
         /// </summary>
         public static bool validateResponseNoThrow(java.lang.String arg0, java.lang.String arg1, com.dormeto.mxi.ws.router.Instruction arg2, com.dormeto.mxi.ws.router.ResponseBatch arg3)
         {
-            JMethod jniMethod = validateResponseNoThrow_mid6;
-            return jniMethod.CallBoolean(null, arg0, arg1, arg2, arg3);
+            return validateResponseNoThrow_mid6.CallBoolean(null, arg0, arg1, arg2, arg3);
         }
     }
 }

@@ -49,8 +49,7 @@ namespace com.dormeto.scaledriver
         /// </summary>
         public static IScaleDriver createDriver(java.lang.String arg0, java.lang.String port, MachineType arg1, DriverType arg2)
         {
-            JMethod jniMethod = createDriver_mid0;
-            return new IScaleDriverJNIImpl(jniMethod.CallObject(null, arg0, port, arg1, arg2));
+            return new IScaleDriverJNIImpl(createDriver_mid0.CallObject(null, arg0, port, arg1, arg2));
         }
 
         /// <summary>

@@ -65,8 +65,7 @@ namespace com.dormeto.scaledriver
 
         public static DriverType valueOf(java.lang.String arg0)
         {
-            JMethod jniMethod = valueOf_mid1;
-            return new DriverType(jniMethod.CallObject(null, arg0));
+            return new DriverType(valueOf_mid1.CallObject(null, arg0));
         }
 
         /// <summary>
@@ -77,8 +76,7 @@ namespace com.dormeto.scaledriver
         {
             try
             {
-                JMethod jniMethod = valueOfNoThrow_mid2;
-                return new DriverType(jniMethod.CallObject(null, arg0));
+                return new DriverType(valueOfNoThrow_mid2.CallObject(null, arg0));
             }
             catch (System.NullReferenceException)
             {

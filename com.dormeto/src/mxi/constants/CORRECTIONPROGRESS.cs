@@ -105,8 +105,7 @@ namespace com.dormeto.mxi.constants
 
             public static CORRECTIONPROGRESS.CorrectionProgressEnum valueOf(java.lang.String arg0)
             {
-                JMethod jniMethod = valueOf_mid1;
-                return new CORRECTIONPROGRESS.CorrectionProgressEnum(jniMethod.CallObject(null, arg0));
+                return new CORRECTIONPROGRESS.CorrectionProgressEnum(valueOf_mid1.CallObject(null, arg0));
             }
 
             /// <summary>
@@ -115,8 +114,7 @@ namespace com.dormeto.mxi.constants
             /// </summary>
             public static CORRECTIONPROGRESS.CorrectionProgressEnum getEnumByCode(int arg0)
             {
-                JMethod jniMethod = getEnumByCode_mid2;
-                return new CORRECTIONPROGRESS.CorrectionProgressEnum(jniMethod.CallObject(null, arg0));
+                return new CORRECTIONPROGRESS.CorrectionProgressEnum(getEnumByCode_mid2.CallObject(null, arg0));
             }
 
             public int getCode()
