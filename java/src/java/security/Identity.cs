@@ -54,7 +54,7 @@ namespace java.security
         public virtual global::java.lang.String toString(bool arg0)
         {
             global::java.lang.String jresult = new global::java.lang.String(toString_mid0.CallObject(this, (object)arg0));
-            return (global::java.lang.String)jresult;
+            return jresult;
         }
         /// <summary>
         /// Not virtual, so subclasses cannot intercept the name lookup.
@@ -62,7 +62,7 @@ namespace java.security
         public global::java.lang.String getName()
         {
             global::java.lang.String jresult = new global::java.lang.String(getName_mid1.CallObject(this));
-            return (global::java.lang.String)jresult;
+            return jresult;
         }
         public virtual PublicKey getPublicKey()
         {
@@ -78,7 +78,7 @@ namespace java.security
         public virtual global::java.lang.String getInfo()
         {
             global::java.lang.String jresult = new global::java.lang.String(getInfo_mid4.CallObject(this));
-            return (global::java.lang.String)jresult;
+            return jresult;
         }
         public IdentityScope getScope()
         {
@@ -120,7 +120,7 @@ namespace java.security
         public override global::java.lang.String toString()
         {
             global::java.lang.String jresult = new global::java.lang.String(toString_mid11.CallObject(this));
-            return (global::java.lang.String)jresult;
+            return jresult;
         }
         /// <summary>
         /// Hash code comes from Java so that it agrees with the Java equals.
@@ -177,7 +177,7 @@ namespace java.security
         public override global::java.lang.String toString()
         {
             global::java.lang.String jresult = new global::java.lang.String(toString_mid2.CallObject(this));
-            return (global::java.lang.String)jresult;
+            return jresult;
         }
     }
 }

@@ -121,14 +121,14 @@ namespace java.security
             // Returns the Java result of checking whether the permission is granted to the given
             // protection domain.
             bool __return = implies_mid5.CallBoolean(this, arg0, arg1);
-            return ((bool)__return);
+            return __return;
         }
 
         private static readonly Caffeine.Jni.JMethod getType_mid6;
         public virtual java.lang.String getType()
         {
             java.lang.String __return = new java.lang.String(getType_mid6.CallObject(this));
-            return ((java.lang.String)__return);
+            return __return;
         }
 
         private static readonly Caffeine.Jni.JMethod getParameters_mid7;
@@ -211,7 +211,7 @@ namespace java.security
         {
             // Wraps the returned Java URI in a new .NET object on every call.
             java.net.URI __return = new java.net.URI(getURI_mid0.CallObject(this));
-            return ((java.net.URI)__return);
+            return __return;
         }
     }
 }

@@ -28,7 +28,7 @@ namespace java.security
         public global::java.lang.Object run()
         {
             global::java.lang.Object jresult = new global::java.lang.Object(run_mid0.CallObject(this));
-            return (global::java.lang.Object)jresult;
+            return jresult;
         }
     }
 }

@@ -46,7 +46,7 @@ namespace java.security
         public CodeSource getCodeSource()
         {
             CodeSource jresult = new CodeSource(getCodeSource_mid1.CallObject(this));
-            return (CodeSource)jresult;
+            return jresult;
         }
         public PermissionCollection getPermissions()
         {
@@ -72,7 +72,7 @@ namespace java.security
         public override global::java.lang.String toString()
         {
             global::java.lang.String jresult = new global::java.lang.String(toString_mid5.CallObject(this));
-            return (global::java.lang.String)jresult;
+            return jresult;
         }
     }
 }

@@ -64,7 +64,7 @@ namespace java.sql
         public long position(java.sql.Clob arg0, long arg1)
         {
             long __return = position_mid1.CallLong(this, arg0, arg1);
-            return ((long)__return);
+            return __return;
         }
 
         private static readonly Caffeine.Jni.JMethod position_mid2;
@@ -138,7 +138,7 @@ namespace java.sql
         public int setString(long arg0, java.lang.String arg1)
         {
             int __return = setString_mid10.CallInt(this, arg0, arg1);
-            return ((int)__return);
+            return __return;
         }
 
         private static readonly Caffeine.Jni.JMethod setString_mid11;
@@ -149,7 +149,7 @@ namespace java.sql
         public int setString(long arg0, java.lang.String arg1, int arg2, int arg3)
         {
             int __return = setString_mid11.CallInt(this, arg0, arg1, arg2, arg3);
-            return ((int)__return);
+            return __return;
         }
 
         private static readonly Caffeine.Jni.JMethod getSubString_mid12;
@@ -159,7 +159,7 @@ namespace java.sql
         public java.lang.String getSubString(long arg0, int arg1)
         {
             java.lang.String __return = new java.lang.String(getSubString_mid12.CallObject(this, arg0, arg1));
-            return ((java.lang.String)__return);
+            return __return;
         }
     } /* JAVA: java.sql.Clob */
 }

@@ -37,7 +37,7 @@ namespace java.security.interfaces
         public global::java.math.BigInteger getX()
         {
             global::java.math.BigInteger jresult = new global::java.math.BigInteger(getX_mid0.CallObject(this));
-            return (global::java.math.BigInteger)jresult;
+            return jresult;
         }
         public DSAParams getParams()
         {
@@ -57,12 +57,12 @@ namespace java.security.interfaces
         public global::java.lang.String getAlgorithm()
         {
             global::java.lang.String jresult = new global::java.lang.String(getAlgorithm_mid3.CallObject(this));
-            return (global::java.lang.String)jresult;
+            return jresult;
         }
         public global::java.lang.String getFormat()
         {
             global::java.lang.String jresult = new global::java.lang.String(getFormat_mid4.CallObject(this));
-            return (global::java.lang.String)jresult;
+            return jresult;
         }
     }
 }

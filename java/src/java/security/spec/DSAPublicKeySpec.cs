@@ -38,22 +38,22 @@ namespace java.security.spec
         public virtual global::java.math.BigInteger getY()
         {
             global::java.math.BigInteger jresult = new global::java.math.BigInteger(getY_mid0.CallObject(this));
-            return (global::java.math.BigInteger)jresult;
+            return jresult;
         }
         public virtual global::java.math.BigInteger getG()
         {
             global::java.math.BigInteger jresult = new global::java.math.BigInteger(getG_mid1.CallObject(this));
-            return (global::java.math.BigInteger)jresult;
+            return jresult;
         }
         public virtual global::java.math.BigInteger getP()
         {
             global::java.math.BigInteger jresult = new global::java.math.BigInteger(getP_mid2.CallObject(this));
-            return (global::java.math.BigInteger)jresult;
+            return jresult;
         }
         public virtual global::java.math.BigInteger getQ()
         {
             global::java.math.BigInteger jresult = new global::java.math.BigInteger(getQ_mid3.CallObject(this));
-            return (global::java.math.BigInteger)jresult;
+            return jresult;
         }
     }
 }

@@ -44,7 +44,7 @@ namespace java.security.spec
         public sealed override global::java.lang.String getFormat()
         {
             global::java.lang.String jresult = new global::java.lang.String(getFormat_mid1.CallObject(this));
-            return (global::java.lang.String)jresult;
+            return jresult;
         }
     }
 }
