@@ -85,7 +85,7 @@ namespace java.util
 		{
 			// The raw result is cast to JObject so it can be wrapped as an Iterator, and each call
 			// gives a new wrapper around a new Java iterator.
-			return new IteratorJNIImpl((JObject)(iterator_mid5.CallObject(this)));
+			return new IteratorJNIImpl(iterator_mid5.CallObject(this));
 		}
 
 		private static readonly JMethod pop_mid6 = clazz.GetMethod("pop", "()Ljava/lang/Object;");
@@ -136,7 +136,7 @@ namespace java.util
 		{
 			// The order of traversal is decided on the Java side. This wrapper only changes the
 			// type of the object it hands back.
-			return new IteratorJNIImpl((JObject)(descendingIterator_mid12.CallObject(this)));
+			return new IteratorJNIImpl(descendingIterator_mid12.CallObject(this));
 		}
 
 		private static readonly JMethod element_mid13 = clazz.GetMethod("element", "()Ljava/lang/Object;");
@@ -279,7 +279,7 @@ namespace java.util
 		{
 			// The returned Java array is wrapped as a JObjectArray and its Elements are cast to
 			// java.lang.Object[]. The cast holds only if Elements produces an array of that type.
-			return (java.lang.Object[])((new JObjectArray((JObject)(toArray_mid31.CallObject(this))))).Elements;
+			return (java.lang.Object[])((new JObjectArray(toArray_mid31.CallObject(this)))).Elements;
 		}
 
 		private static readonly JMethod toArray_mid32 = clazz.GetMethod("toArray", "([Ljava/lang/Object;)[Ljava/lang/Object;");
@@ -288,7 +288,7 @@ namespace java.util
 		{
 			// The caller's array is passed in as one argument inside a new array, so the native
 			// call receives it as a single array argument.
-			return (java.lang.Object[])((new JObjectArray((JObject)(toArray_mid32.CallObject(this, new object[]{arg0}))))).Elements;
+			return (java.lang.Object[])((new JObjectArray(toArray_mid32.CallObject(this, new object[]{arg0})))).Elements;
 		}
 
 		private static readonly JMethod addAll_mid33 = clazz.GetMethod("addAll", "(Ljava/util/Collection;)Z");

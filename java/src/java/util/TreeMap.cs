@@ -85,160 +85,160 @@ namespace java.util
 		{
 			// Each result is wrapped in a fresh C# object around the returned Java reference. Two
 			// wrappers for the same Java object are still distinct C# instances.
-			return new java.lang.Object((Caffeine.Jni.JObject)clone_mid0.CallObject(this));
+			return new java.lang.Object(clone_mid0.CallObject(this));
 		}
 
 		public virtual Map_Entry firstEntry()
 		{
 			// The entry is wrapped even when the Java call yields no entry, as it does for an
 			// empty map. Callers get a wrapper, not a C# null.
-			return new Map_EntryJNIImpl((Caffeine.Jni.JObject)firstEntry_mid1.CallObject(this));
+			return new Map_EntryJNIImpl(firstEntry_mid1.CallObject(this));
 		}
 
 		public virtual java.util.Comparator comparator()
 		{
 			// The result is always wrapped, even when the Java map uses natural ordering and
 			// returns no comparator.
-			return new ComparatorJNIImpl((Caffeine.Jni.JObject)comparator_mid2.CallObject(this));
+			return new ComparatorJNIImpl(comparator_mid2.CallObject(this));
 		}
 
 		public virtual java.lang.Object firstKey()
 		{
 			// The Java firstKey and lastKey calls raise an exception on an empty map. They do not
 			// return a value in that case.
-			return new java.lang.Object((Caffeine.Jni.JObject)firstKey_mid3.CallObject(this));
+			return new java.lang.Object(firstKey_mid3.CallObject(this));
 		}
 
 		public virtual java.util.NavigableMap headMap(java.lang.Object arg0, bool arg1)
 		{
 			// The bool argument sets whether the boundary key itself is included in the view.
-			return new NavigableMapJNIImpl((Caffeine.Jni.JObject)headMap_mid4.CallObject(this, arg0, arg1));
+			return new NavigableMapJNIImpl(headMap_mid4.CallObject(this, arg0, arg1));
 		}
 
 		public virtual java.util.SortedMap headMap(java.lang.Object arg0)
 		{
-			return new SortedMapJNIImpl((Caffeine.Jni.JObject)headMap_mid5.CallObject(this, arg0));
+			return new SortedMapJNIImpl(headMap_mid5.CallObject(this, arg0));
 		}
 
 		public virtual java.lang.Object lastKey()
 		{
-			return new java.lang.Object((Caffeine.Jni.JObject)lastKey_mid6.CallObject(this));
+			return new java.lang.Object(lastKey_mid6.CallObject(this));
 		}
 
 		public virtual java.util.SortedMap subMap(java.lang.Object arg0, java.lang.Object arg1)
 		{
-			return new SortedMapJNIImpl((Caffeine.Jni.JObject)subMap_mid7.CallObject(this, arg0, arg1));
+			return new SortedMapJNIImpl(subMap_mid7.CallObject(this, arg0, arg1));
 		}
 
 		public virtual java.util.NavigableMap subMap(java.lang.Object arg0, bool arg1, java.lang.Object arg2, bool arg3)
 		{
-			return new NavigableMapJNIImpl((Caffeine.Jni.JObject)subMap_mid8.CallObject(this, arg0, arg1, arg2, arg3));
+			return new NavigableMapJNIImpl(subMap_mid8.CallObject(this, arg0, arg1, arg2, arg3));
 		}
 
 		public virtual java.util.SortedMap tailMap(java.lang.Object arg0)
 		{
-			return new SortedMapJNIImpl((Caffeine.Jni.JObject)tailMap_mid9.CallObject(this, arg0));
+			return new SortedMapJNIImpl(tailMap_mid9.CallObject(this, arg0));
 		}
 
 		public virtual java.util.NavigableMap tailMap(java.lang.Object arg0, bool arg1)
 		{
-			return new NavigableMapJNIImpl((Caffeine.Jni.JObject)tailMap_mid10.CallObject(this, arg0, arg1));
+			return new NavigableMapJNIImpl(tailMap_mid10.CallObject(this, arg0, arg1));
 		}
 
 		public virtual Map_Entry ceilingEntry(java.lang.Object arg0)
 		{
-			return new Map_EntryJNIImpl((Caffeine.Jni.JObject)ceilingEntry_mid11.CallObject(this, arg0));
+			return new Map_EntryJNIImpl(ceilingEntry_mid11.CallObject(this, arg0));
 		}
 
 		public virtual java.lang.Object ceilingKey(java.lang.Object arg0)
 		{
-			return new java.lang.Object((Caffeine.Jni.JObject)ceilingKey_mid12.CallObject(this, arg0));
+			return new java.lang.Object(ceilingKey_mid12.CallObject(this, arg0));
 		}
 
 		public virtual java.util.NavigableSet descendingKeySet()
 		{
 			// The views returned here and by keySet, values and entrySet are backed by the same
 			// Java map. Changes show through in both directions.
-			return new NavigableSetJNIImpl((Caffeine.Jni.JObject)descendingKeySet_mid13.CallObject(this));
+			return new NavigableSetJNIImpl(descendingKeySet_mid13.CallObject(this));
 		}
 
 		public virtual java.util.NavigableMap descendingMap()
 		{
-			return new NavigableMapJNIImpl((Caffeine.Jni.JObject)descendingMap_mid14.CallObject(this));
+			return new NavigableMapJNIImpl(descendingMap_mid14.CallObject(this));
 		}
 
 		public virtual Map_Entry floorEntry(java.lang.Object arg0)
 		{
-			return new Map_EntryJNIImpl((Caffeine.Jni.JObject)floorEntry_mid15.CallObject(this, arg0));
+			return new Map_EntryJNIImpl(floorEntry_mid15.CallObject(this, arg0));
 		}
 
 		public virtual java.lang.Object floorKey(java.lang.Object arg0)
 		{
-			return new java.lang.Object((Caffeine.Jni.JObject)floorKey_mid16.CallObject(this, arg0));
+			return new java.lang.Object(floorKey_mid16.CallObject(this, arg0));
 		}
 
 		public virtual Map_Entry higherEntry(java.lang.Object arg0)
 		{
-			return new Map_EntryJNIImpl((Caffeine.Jni.JObject)higherEntry_mid17.CallObject(this, arg0));
+			return new Map_EntryJNIImpl(higherEntry_mid17.CallObject(this, arg0));
 		}
 
 		public virtual java.lang.Object higherKey(java.lang.Object arg0)
 		{
-			return new java.lang.Object((Caffeine.Jni.JObject)higherKey_mid18.CallObject(this, arg0));
+			return new java.lang.Object(higherKey_mid18.CallObject(this, arg0));
 		}
 
 		public virtual Map_Entry lastEntry()
 		{
-			return new Map_EntryJNIImpl((Caffeine.Jni.JObject)lastEntry_mid19.CallObject(this));
+			return new Map_EntryJNIImpl(lastEntry_mid19.CallObject(this));
 		}
 
 		public virtual Map_Entry lowerEntry(java.lang.Object arg0)
 		{
-			return new Map_EntryJNIImpl((Caffeine.Jni.JObject)lowerEntry_mid20.CallObject(this, arg0));
+			return new Map_EntryJNIImpl(lowerEntry_mid20.CallObject(this, arg0));
 		}
 
 		public virtual java.lang.Object lowerKey(java.lang.Object arg0)
 		{
-			return new java.lang.Object((Caffeine.Jni.JObject)lowerKey_mid21.CallObject(this, arg0));
+			return new java.lang.Object(lowerKey_mid21.CallObject(this, arg0));
 		}
 
 		public virtual java.util.NavigableSet navigableKeySet()
 		{
-			return new NavigableSetJNIImpl((Caffeine.Jni.JObject)navigableKeySet_mid22.CallObject(this));
+			return new NavigableSetJNIImpl(navigableKeySet_mid22.CallObject(this));
 		}
 
 		public virtual Map_Entry pollFirstEntry()
 		{
 			// The Java poll methods remove the entry as well as return it. On an empty map they
 			// return no entry, but it is still wrapped.
-			return new Map_EntryJNIImpl((Caffeine.Jni.JObject)pollFirstEntry_mid23.CallObject(this));
+			return new Map_EntryJNIImpl(pollFirstEntry_mid23.CallObject(this));
 		}
 
 		public virtual Map_Entry pollLastEntry()
 		{
-			return new Map_EntryJNIImpl((Caffeine.Jni.JObject)pollLastEntry_mid24.CallObject(this));
+			return new Map_EntryJNIImpl(pollLastEntry_mid24.CallObject(this));
 		}
 
 		public override java.lang.Object remove(java.lang.Object arg0)
 		{
 			// remove, get and put return the previous or found Java value wrapped in a new object,
 			// even when the Java result is no value.
-			return new java.lang.Object((Caffeine.Jni.JObject)remove_mid25.CallObject(this, arg0));
+			return new java.lang.Object(remove_mid25.CallObject(this, arg0));
 		}
 
 		public override java.lang.Object get(java.lang.Object arg0)
 		{
-			return new java.lang.Object((Caffeine.Jni.JObject)get_mid26.CallObject(this, arg0));
+			return new java.lang.Object(get_mid26.CallObject(this, arg0));
 		}
 
 		public override java.lang.Object put(java.lang.Object arg0, java.lang.Object arg1)
 		{
-			return new java.lang.Object((Caffeine.Jni.JObject)put_mid27.CallObject(this, arg0, arg1));
+			return new java.lang.Object(put_mid27.CallObject(this, arg0, arg1));
 		}
 
 		public override java.util.Collection values()
 		{
-			return new CollectionJNIImpl((Caffeine.Jni.JObject)values_mid28.CallObject(this));
+			return new CollectionJNIImpl(values_mid28.CallObject(this));
 		}
 
 		public override void clear()
@@ -254,7 +254,7 @@ namespace java.util
 
 		public override java.util.Set entrySet()
 		{
-			return new SetJNIImpl((Caffeine.Jni.JObject)entrySet_mid31.CallObject(this));
+			return new SetJNIImpl(entrySet_mid31.CallObject(this));
 		}
 
 		public override void putAll(java.util.Map arg0)
@@ -264,7 +264,7 @@ namespace java.util
 
 		public override java.util.Set keySet()
 		{
-			return new SetJNIImpl((Caffeine.Jni.JObject)keySet_mid33.CallObject(this));
+			return new SetJNIImpl(keySet_mid33.CallObject(this));
 		}
 
 		public override bool containsKey(java.lang.Object arg0)

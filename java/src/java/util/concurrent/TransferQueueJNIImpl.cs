@@ -229,7 +229,7 @@ namespace java.util.concurrent
 
 		public java.lang.Object[] toArray()
 		{
-			return (java.lang.Object[])((new JObjectArray((JObject)(toArray_mid25.CallObject(this))))).Elements;
+			return (java.lang.Object[])((new JObjectArray(toArray_mid25.CallObject(this)))).Elements;
 		}
 
 		private static readonly JMethod toArray_mid26 = clazz.GetMethod("toArray", "([Ljava/lang/Object;)[Ljava/lang/Object;");
@@ -237,7 +237,7 @@ namespace java.util.concurrent
 		public java.lang.Object[] toArray(java.lang.Object[] arg0)
 		{
 			// The caller's array is passed as the single array argument that the signature expects.
-			return (java.lang.Object[])((new JObjectArray((JObject)(toArray_mid26.CallObject(this, new object[]{arg0}))))).Elements;
+			return (java.lang.Object[])((new JObjectArray(toArray_mid26.CallObject(this, new object[]{arg0})))).Elements;
 		}
 
 		private static readonly JMethod addAll_mid27 = clazz.GetMethod("addAll", "(Ljava/util/Collection;)Z");
@@ -251,7 +251,7 @@ namespace java.util.concurrent
 
 		public Iterator iterator()
 		{
-			return new IteratorJNIImpl((JObject)(iterator_mid28.CallObject(this)));
+			return new IteratorJNIImpl(iterator_mid28.CallObject(this));
 		}
 
 		private static readonly JMethod containsAll_mid29 = clazz.GetMethod("containsAll", "(Ljava/util/Collection;)Z");

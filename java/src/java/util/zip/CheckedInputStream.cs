@@ -35,7 +35,7 @@ namespace java.util.zip
 		{
 			// Wraps the Java checksum object the stream updates. Values read from it change as
 			// more bytes are read.
-			return new ChecksumJNIImpl((Caffeine.Jni.JObject)getChecksum_mid0.CallObject(this));
+			return new ChecksumJNIImpl(getChecksum_mid0.CallObject(this));
 		}
 
 		public override int read(byte[] arg0, int arg1, int arg2)

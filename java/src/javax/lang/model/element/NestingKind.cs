@@ -41,7 +41,7 @@ namespace javax.lang.model.element
 		{
 			// The returned reference is wrapped as is. A name that matches no constant fails
 			// inside the Java valueOf call.
-			return new NestingKind((Caffeine.Jni.JObject)valueOf_mid1.CallObject(null, arg0));
+			return new NestingKind(valueOf_mid1.CallObject(null, arg0));
 		}
 
 		public bool isNested()
