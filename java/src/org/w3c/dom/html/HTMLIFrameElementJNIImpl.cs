@@ -484,13 +484,13 @@ namespace org.w3c.dom.html
         public bool hasAttribute(java.lang.String arg0)
         {
             var tmp = hasAttribute_mid41.CallBoolean(this, new object[] { arg0 });
-            return (bool)tmp;
+            return tmp;
         }
 
         public bool hasAttributeNS(java.lang.String arg0, java.lang.String arg1)
         {
             var tmp = hasAttributeNS_mid42.CallBoolean(this, new object[] { arg0, arg1 });
-            return (bool)tmp;
+            return tmp;
         }
 
         public void removeAttributeNS(java.lang.String arg0, java.lang.String arg1)
@@ -559,7 +559,7 @@ namespace org.w3c.dom.html
         public bool isSupported(java.lang.String arg0, java.lang.String arg1)
         {
             var tmp = isSupported_mid52.CallBoolean(this, new object[] { arg0, arg1 });
-            return (bool)tmp;
+            return tmp;
         }
 
         public NamedNodeMap getAttributes()
@@ -617,7 +617,7 @@ namespace org.w3c.dom.html
         {
             // The cast is a no-op kept for symmetry with the other getters.
             var tmp = compareDocumentPosition_mid59.CallShort(this, new object[] { arg0 });
-            return (short)tmp;
+            return tmp;
         }
 
         public java.lang.String getBaseURI()
@@ -682,7 +682,7 @@ namespace org.w3c.dom.html
         public short getNodeType()
         {
             var tmp = getNodeType_mid68.CallShort(this);
-            return (short)tmp;
+            return tmp;
         }
 
         public java.lang.String getNodeValue()
@@ -738,13 +738,13 @@ namespace org.w3c.dom.html
         public bool hasAttributes()
         {
             var tmp = hasAttributes_mid76.CallBoolean(this);
-            return (bool)tmp;
+            return tmp;
         }
 
         public bool hasChildNodes()
         {
             var tmp = hasChildNodes_mid77.CallBoolean(this);
-            return (bool)tmp;
+            return tmp;
         }
 
         /// <summary>
@@ -759,7 +759,7 @@ namespace org.w3c.dom.html
         public bool isDefaultNamespace(java.lang.String arg0)
         {
             var tmp = isDefaultNamespace_mid79.CallBoolean(this, new object[] { arg0 });
-            return (bool)tmp;
+            return tmp;
         }
 
         /// <summary>
@@ -770,13 +770,13 @@ namespace org.w3c.dom.html
         public bool isEqualNode(Node arg0)
         {
             var tmp = isEqualNode_mid80.CallBoolean(this, new object[] { arg0 });
-            return (bool)tmp;
+            return tmp;
         }
 
         public bool isSameNode(Node arg0)
         {
             var tmp = isSameNode_mid81.CallBoolean(this, new object[] { arg0 });
-            return (bool)tmp;
+            return tmp;
         }
 
         public java.lang.String lookupNamespaceURI(java.lang.String arg0)
