@@ -100,7 +100,7 @@ namespace java.lang {
       var array = new JObjectArray(jo);
       var arr = new StackTraceElement[array.Length];
       // Elements are read out once before the loop so each index does not fetch the array again.
-      var elems = (JObject[])array.Elements;
+      var elems = array.Elements;
       for (int i = 0; i < array.Length; i++) {
         var elem = elems[i];
         arr[i] = new StackTraceElement(elem);
@@ -122,7 +122,7 @@ namespace java.lang {
       var jo = getSuppressed_mid11.CallObject(this);
       var array = new JObjectArray(jo);
       var arr = new Throwable[array.Length];
-      var elems = (JObject[])array.Elements;
+      var elems = array.Elements;
       for (int i = 0; i < array.Length; i++) {
         arr[i] = new Throwable(elems[i]);
       }

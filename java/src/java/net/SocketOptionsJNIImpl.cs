@@ -49,20 +49,20 @@ namespace java.net {
         /// are not fetched from the JVM, and each must match the matching Java field exactly.
         /// </summary>
         static SocketOptionsJNIImpl() {
-            TCP_NODELAY = ((int)(1));
-            SO_BINDADDR = ((int)(15));
-            SO_REUSEADDR = ((int)(4));
-            SO_BROADCAST = ((int)(32));
-            IP_MULTICAST_IF = ((int)(16));
-            IP_MULTICAST_IF2 = ((int)(31));
-            IP_MULTICAST_LOOP = ((int)(18));
-            IP_TOS = ((int)(3));
-            SO_LINGER = ((int)(128));
-            SO_TIMEOUT = ((int)(4102));
-            SO_SNDBUF = ((int)(4097));
-            SO_RCVBUF = ((int)(4098));
-            SO_KEEPALIVE = ((int)(8));
-            SO_OOBINLINE = ((int)(4099));
+            TCP_NODELAY = 1;
+            SO_BINDADDR = 15;
+            SO_REUSEADDR = 4;
+            SO_BROADCAST = 32;
+            IP_MULTICAST_IF = 16;
+            IP_MULTICAST_IF2 = 31;
+            IP_MULTICAST_LOOP = 18;
+            IP_TOS = 3;
+            SO_LINGER = 128;
+            SO_TIMEOUT = 4102;
+            SO_SNDBUF = 4097;
+            SO_RCVBUF = 4098;
+            SO_KEEPALIVE = 8;
+            SO_OOBINLINE = 4099;
             // If the class or either method descriptor cannot be resolved, the type initializer
             // fails, and every later use of this type fails with it.
             clazz = Caffeine.Jni.JClass.ForName("java/net/SocketOptions");

@@ -46,7 +46,7 @@ namespace java.util
 
 		public bool add(java.lang.Object arg0)
 		{
-			return (bool)(add_mid0.CallBoolean(this, new object[]{arg0}));
+			return add_mid0.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod remove_mid1 = clazz.GetMethod("remove", "()Ljava/lang/Object;");
@@ -62,21 +62,21 @@ namespace java.util
 
 		public bool remove(java.lang.Object arg0)
 		{
-			return (bool)(remove_mid2.CallBoolean(this, new object[]{arg0}));
+			return remove_mid2.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod contains_mid3 = clazz.GetMethod("contains", "(Ljava/lang/Object;)Z");
 
 		public bool contains(java.lang.Object arg0)
 		{
-			return (bool)(contains_mid3.CallBoolean(this, new object[]{arg0}));
+			return contains_mid3.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod size_mid4 = clazz.GetMethod("size", "()I");
 
 		public int size()
 		{
-			return (int)(size_mid4.CallInt(this));
+			return size_mid4.CallInt(this);
 		}
 
 		private static readonly JMethod iterator_mid5 = clazz.GetMethod("iterator", "()Ljava/util/Iterator;");
@@ -164,21 +164,21 @@ namespace java.util
 
 		public bool offer(java.lang.Object arg0)
 		{
-			return (bool)(offer_mid16.CallBoolean(this, new object[]{arg0}));
+			return offer_mid16.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod offerFirst_mid17 = clazz.GetMethod("offerFirst", "(Ljava/lang/Object;)Z");
 
 		public bool offerFirst(java.lang.Object arg0)
 		{
-			return (bool)(offerFirst_mid17.CallBoolean(this, new object[]{arg0}));
+			return offerFirst_mid17.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod offerLast_mid18 = clazz.GetMethod("offerLast", "(Ljava/lang/Object;)Z");
 
 		public bool offerLast(java.lang.Object arg0)
 		{
-			return (bool)(offerLast_mid18.CallBoolean(this, new object[]{arg0}));
+			return offerLast_mid18.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod peekFirst_mid19 = clazz.GetMethod("peekFirst", "()Ljava/lang/Object;");
@@ -220,7 +220,7 @@ namespace java.util
 
 		public bool removeFirstOccurrence(java.lang.Object arg0)
 		{
-			return (bool)(removeFirstOccurrence_mid24.CallBoolean(this, new object[]{arg0}));
+			return removeFirstOccurrence_mid24.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod removeLast_mid25 = clazz.GetMethod("removeLast", "()Ljava/lang/Object;");
@@ -234,7 +234,7 @@ namespace java.util
 
 		public bool removeLastOccurrence(java.lang.Object arg0)
 		{
-			return (bool)(removeLastOccurrence_mid26.CallBoolean(this, new object[]{arg0}));
+			return removeLastOccurrence_mid26.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod equals_mid27 = clazz.GetMethod("equals", "(Ljava/lang/Object;)Z");
@@ -245,7 +245,7 @@ namespace java.util
 		/// </summary>
 		public bool equals(java.lang.Object arg0)
 		{
-			return (bool)(equals_mid27.CallBoolean(this, new object[]{arg0}));
+			return equals_mid27.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod hashCode_mid28 = clazz.GetMethod("hashCode", "()I");
@@ -256,7 +256,7 @@ namespace java.util
 		/// </summary>
 		public int hashCode()
 		{
-			return (int)(hashCode_mid28.CallInt(this));
+			return hashCode_mid28.CallInt(this);
 		}
 
 		private static readonly JMethod clear_mid29 = clazz.GetMethod("clear", "()V");
@@ -270,7 +270,7 @@ namespace java.util
 
 		public bool isEmpty()
 		{
-			return (bool)(isEmpty_mid30.CallBoolean(this));
+			return isEmpty_mid30.CallBoolean(this);
 		}
 
 		private static readonly JMethod toArray_mid31 = clazz.GetMethod("toArray", "()[Ljava/lang/Object;");
@@ -295,28 +295,28 @@ namespace java.util
 
 		public bool addAll(Collection arg0)
 		{
-			return (bool)(addAll_mid33.CallBoolean(this, new object[]{arg0}));
+			return addAll_mid33.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod containsAll_mid34 = clazz.GetMethod("containsAll", "(Ljava/util/Collection;)Z");
 
 		public bool containsAll(Collection arg0)
 		{
-			return (bool)(containsAll_mid34.CallBoolean(this, new object[]{arg0}));
+			return containsAll_mid34.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod removeAll_mid35 = clazz.GetMethod("removeAll", "(Ljava/util/Collection;)Z");
 
 		public bool removeAll(Collection arg0)
 		{
-			return (bool)(removeAll_mid35.CallBoolean(this, new object[]{arg0}));
+			return removeAll_mid35.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod retainAll_mid36 = clazz.GetMethod("retainAll", "(Ljava/util/Collection;)Z");
 
 		public bool retainAll(Collection arg0)
 		{
-			return (bool)(retainAll_mid36.CallBoolean(this, new object[]{arg0}));
+			return retainAll_mid36.CallBoolean(this, new object[]{arg0});
 		}
 	}
 }

@@ -123,21 +123,21 @@ namespace java.util
             /// here would bind values to the wrong Java parameters without any error.
             /// </summary>
             public SimpleTimeZone(int arg0, java.lang.String arg1, int arg2, int arg3, int arg4, int arg5, int arg6, int arg7, int arg8, int arg9, int arg10, int arg11, int arg12)
-                : base(ctor0, (int)arg0, arg1, (int)arg2, (int)arg3, (int)arg4, (int)arg5, (int)arg6, (int)arg7, (int)arg8, (int)arg9, (int)arg10, (int)arg11, (int)arg12) {
+                : base(ctor0, arg0, arg1, arg2, arg3, arg4, arg5, arg6, arg7, arg8, arg9, arg10, arg11, arg12) {
 
 
             }
 
             
             public SimpleTimeZone(int arg0, java.lang.String arg1, int arg2, int arg3, int arg4, int arg5, int arg6, int arg7, int arg8, int arg9, int arg10)
-                : base(ctor1, (int)arg0, arg1, (int)arg2, (int)arg3, (int)arg4, (int)arg5, (int)arg6, (int)arg7, (int)arg8, (int)arg9, (int)arg10) {
+                : base(ctor1, arg0, arg1, arg2, arg3, arg4, arg5, arg6, arg7, arg8, arg9, arg10) {
 
 
             }
 
             
             public SimpleTimeZone(int arg0, java.lang.String arg1, int arg2, int arg3, int arg4, int arg5, int arg6, int arg7, int arg8, int arg9)
-                : base(ctor2, (int)arg0, arg1, (int)arg2, (int)arg3, (int)arg4, (int)arg5, (int)arg6, (int)arg7, (int)arg8, (int)arg9) {
+                : base(ctor2, arg0, arg1, arg2, arg3, arg4, arg5, arg6, arg7, arg8, arg9) {
 
 
             }
@@ -147,7 +147,7 @@ namespace java.util
             /// Creates a zone with no daylight-saving rule, only a raw offset and an id.
             /// </summary>
             public SimpleTimeZone(int arg0, java.lang.String arg1)
-                : base(ctor3, (int)arg0, arg1) {
+                : base(ctor3, arg0, arg1) {
 
 
             }
@@ -175,7 +175,7 @@ namespace java.util
     
             public virtual void setDSTSavings(int arg0) {
 
-               setDSTSavings_mid0.CallVoid(this, (int)arg0);
+               setDSTSavings_mid0.CallVoid(this, arg0);
 
 
 
@@ -186,7 +186,7 @@ namespace java.util
             /// </summary>
             public virtual void setEndRule(int arg0, int arg1, int arg2, int arg3, bool arg4) {
 
-               setEndRule_mid1.CallVoid(this, (int)arg0, (int)arg1, (int)arg2, (int)arg3, (bool)arg4);
+               setEndRule_mid1.CallVoid(this, arg0, arg1, arg2, arg3, arg4);
 
 
 
@@ -194,7 +194,7 @@ namespace java.util
     
             public virtual void setEndRule(int arg0, int arg1, int arg2, int arg3) {
 
-               setEndRule_mid2.CallVoid(this, (int)arg0, (int)arg1, (int)arg2, (int)arg3);
+               setEndRule_mid2.CallVoid(this, arg0, arg1, arg2, arg3);
 
 
 
@@ -202,7 +202,7 @@ namespace java.util
     
             public virtual void setEndRule(int arg0, int arg1, int arg2) {
 
-               setEndRule_mid3.CallVoid(this, (int)arg0, (int)arg1, (int)arg2);
+               setEndRule_mid3.CallVoid(this, arg0, arg1, arg2);
     
     
 
@@ -210,7 +210,7 @@ namespace java.util
     
             public virtual void setStartRule(int arg0, int arg1, int arg2, int arg3, bool arg4) {
 
-               setStartRule_mid4.CallVoid(this, (int)arg0, (int)arg1, (int)arg2, (int)arg3, (bool)arg4);
+               setStartRule_mid4.CallVoid(this, arg0, arg1, arg2, arg3, arg4);
 
 
 
@@ -218,7 +218,7 @@ namespace java.util
     
             public virtual void setStartRule(int arg0, int arg1, int arg2) {
 
-               setStartRule_mid5.CallVoid(this, (int)arg0, (int)arg1, (int)arg2);
+               setStartRule_mid5.CallVoid(this, arg0, arg1, arg2);
 
     
 
@@ -226,7 +226,7 @@ namespace java.util
     
             public virtual void setStartRule(int arg0, int arg1, int arg2, int arg3) {
 
-               setStartRule_mid6.CallVoid(this, (int)arg0, (int)arg1, (int)arg2, (int)arg3);
+               setStartRule_mid6.CallVoid(this, arg0, arg1, arg2, arg3);
 
 
 
@@ -234,7 +234,7 @@ namespace java.util
     
             public virtual void setStartYear(int arg0) {
 
-               setStartYear_mid7.CallVoid(this, (int)arg0);
+               setStartYear_mid7.CallVoid(this, arg0);
 
 
 
@@ -291,7 +291,7 @@ namespace java.util
                 
                 
                 return
-                    getOffset_mid12.CallInt(this, (int)arg0, (int)arg1, (int)arg2, (int)arg3, (int)arg4, (int)arg5);
+                    getOffset_mid12.CallInt(this, arg0, arg1, arg2, arg3, arg4, arg5);
 
 
 
@@ -303,7 +303,7 @@ namespace java.util
                 
                 // The cast to long keeps the argument matching the J descriptor.
                 return
-                    getOffset_mid13.CallInt(this, (long)arg0);
+                    getOffset_mid13.CallInt(this, arg0);
 
 
 
@@ -372,7 +372,7 @@ namespace java.util
         
             public override void setRawOffset(int arg0) {
 
-               setRawOffset_mid19.CallVoid(this, (int)arg0);
+               setRawOffset_mid19.CallVoid(this, arg0);
 
 
 

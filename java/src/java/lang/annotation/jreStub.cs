@@ -58,7 +58,7 @@ namespace java.lang.annotation {
 		{
 			// The result comes from Java equals, so equality follows Java annotation rules, not C#
 			// reference or Equals semantics.
-			return (bool)(equals_mid1.CallBoolean (this, arg0));
+			return equals_mid1.CallBoolean (this, arg0);
 		}
 		///<summary>
 		///<para>Returns a string representation of this annotation. The details of the representation are implementation-dependent. </para>
@@ -84,7 +84,7 @@ namespace java.lang.annotation {
 		{
 			// The value is the Java hash code, which is unrelated to the managed GetHashCode of
 			// this wrapper.
-			return (int)(hashCode_mid3.CallInt (this));
+			return hashCode_mid3.CallInt (this);
 		}
 		///<summary>
 		///<para>Returns the annotation type of this annotation.</para>
@@ -285,7 +285,7 @@ namespace java.io {
 		{
 			// The count includes bytes still in the pushback buffer as well as bytes from the
 			// underlying stream.
-			return (int)(available_mid6.CallInt (this));
+			return available_mid6.CallInt (this);
 		}
 		///<summary>
 		///<para>Reads the next byte of data from this input stream. The value byte is returned as an <code>int</code> in the range <code>0</code> to <code>255</code>. If no byte is available because the end of the stream has been reached, the value <code>-1</code> is returned. This method will block until input data is available, the end of the stream is detected, or an exception is thrown. </para>
@@ -300,7 +300,7 @@ namespace java.io {
 		{
 			// Returns 0 to 255 for a byte and -1 at end of stream, so the result must be checked
 			// before it is cast to byte.
-			return (int)(read_mid7.CallInt (this));
+			return read_mid7.CallInt (this);
 		}
 		///<java-name>
 		///read
@@ -309,7 +309,7 @@ namespace java.io {
 		{
 			// Fills arg0 starting at offset arg1 with up to arg2 bytes. The return value is the
 			// number of bytes actually read, or -1 at end of stream.
-			return (int)(read_mid8.CallInt (this, arg0, arg1, arg2));
+			return read_mid8.CallInt (this, arg0, arg1, arg2);
 		}
 		///<summary>
 		///<para>Skips <code>n</code> bytes of input from this input stream. Fewer bytes might be skipped if the end of the input stream is reached. </para>
@@ -327,7 +327,7 @@ namespace java.io {
 		{
 			// May skip fewer bytes than asked for, so the return value must be used rather than
 			// arg0.
-			return (long)(skip_mid9.CallLong (this, arg0));
+			return skip_mid9.CallLong (this, arg0);
 		}
 		///<summary>
 		///<para>Tests if this input stream supports the <code>mark</code> and <code>reset</code> methods, which it does not.</para>
@@ -341,7 +341,7 @@ namespace java.io {
 		public override bool markSupported()
 		{
 			// Asked of Java on every call, not cached on the managed side.
-			return (bool)(markSupported_mid10.CallBoolean (this));
+			return markSupported_mid10.CallBoolean (this);
 		}
 	}
 	
@@ -771,7 +771,7 @@ namespace org.xml.sax.helpers {
 		public virtual bool getFeature(java.lang.String arg0)
 		{
 			// Like setFeature, this checks only the namespace features.
-			return (bool)(getFeature_mid21.CallBoolean (this, arg0));
+			return getFeature_mid21.CallBoolean (this, arg0);
 		}
 	}
 }

@@ -12,7 +12,7 @@ namespace java.security.interfaces
         /// Matches the Java interface constant; changing it would break the stated serial
         /// compatibility.
         /// </summary>
-        public static readonly long serialVersionUID = (long)7776497482533790279L;
+        public static readonly long serialVersionUID = 7776497482533790279L;
         /// <summary>
         /// Methods are resolved on the interface, so calls dispatch to whatever concrete key class
         /// the Java object has.

@@ -44,21 +44,21 @@ namespace java.util.concurrent
 
 		public int getWaitingConsumerCount()
 		{
-			return (int)(getWaitingConsumerCount_mid1.CallInt(this));
+			return getWaitingConsumerCount_mid1.CallInt(this);
 		}
 
 		private static readonly JMethod hasWaitingConsumer_mid2 = clazz.GetMethod("hasWaitingConsumer", "()Z");
 
 		public bool hasWaitingConsumer()
 		{
-			return (bool)(hasWaitingConsumer_mid2.CallBoolean(this));
+			return hasWaitingConsumer_mid2.CallBoolean(this);
 		}
 
 		private static readonly JMethod tryTransfer_mid3 = clazz.GetMethod("tryTransfer", "(Ljava/lang/Object;)Z");
 
 		public bool tryTransfer(java.lang.Object arg0)
 		{
-			return (bool)(tryTransfer_mid3.CallBoolean(this, new object[]{arg0}));
+			return tryTransfer_mid3.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod tryTransfer_mid4 = clazz.GetMethod("tryTransfer", "(Ljava/lang/Object;JLjava/util/concurrent/TimeUnit;)Z");
@@ -70,21 +70,21 @@ namespace java.util.concurrent
 		/// </summary>
 		public bool tryTransfer(java.lang.Object arg0, long arg1, TimeUnit arg2)
 		{
-			return (bool)(tryTransfer_mid4.CallBoolean(this, new object[]{arg0, arg1, arg2}));
+			return tryTransfer_mid4.CallBoolean(this, new object[]{arg0, arg1, arg2});
 		}
 
 		private static readonly JMethod add_mid5 = clazz.GetMethod("add", "(Ljava/lang/Object;)Z");
 
 		public bool add(java.lang.Object arg0)
 		{
-			return (bool)(add_mid5.CallBoolean(this, new object[]{arg0}));
+			return add_mid5.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod remove_mid6 = clazz.GetMethod("remove", "(Ljava/lang/Object;)Z");
 
 		public bool remove(java.lang.Object arg0)
 		{
-			return (bool)(remove_mid6.CallBoolean(this, new object[]{arg0}));
+			return remove_mid6.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod put_mid7 = clazz.GetMethod("put", "(Ljava/lang/Object;)V");
@@ -102,7 +102,7 @@ namespace java.util.concurrent
 
 		public bool contains(java.lang.Object arg0)
 		{
-			return (bool)(contains_mid8.CallBoolean(this, new object[]{arg0}));
+			return contains_mid8.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod poll_mid9 = clazz.GetMethod("poll", "(JLjava/util/concurrent/TimeUnit;)Ljava/lang/Object;");
@@ -118,7 +118,7 @@ namespace java.util.concurrent
 
 		public bool offer(java.lang.Object arg0)
 		{
-			return (bool)(offer_mid10.CallBoolean(this, new object[]{arg0}));
+			return offer_mid10.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod offer_mid11 = clazz.GetMethod("offer", "(Ljava/lang/Object;JLjava/util/concurrent/TimeUnit;)Z");
@@ -127,7 +127,7 @@ namespace java.util.concurrent
 		{
 			// There are two overloads of offer, and each is tied to its own signature. This one
 			// passes the element, the timeout and the unit in the order the signature gives.
-			return (bool)(offer_mid11.CallBoolean(this, new object[]{arg0, arg1, arg2}));
+			return offer_mid11.CallBoolean(this, new object[]{arg0, arg1, arg2});
 		}
 
 		private static readonly JMethod take_mid12 = clazz.GetMethod("take", "()Ljava/lang/Object;");
@@ -143,7 +143,7 @@ namespace java.util.concurrent
 
 		public int drainTo(Collection arg0)
 		{
-			return (int)(drainTo_mid13.CallInt(this, new object[]{arg0}));
+			return drainTo_mid13.CallInt(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod drainTo_mid14 = clazz.GetMethod("drainTo", "(Ljava/util/Collection;I)I");
@@ -152,14 +152,14 @@ namespace java.util.concurrent
 		{
 			// The int is boxed and passed as the Java int parameter, which sets the most elements
 			// to move. The result is the count the Java side actually moved.
-			return (int)(drainTo_mid14.CallInt(this, new object[]{arg0, arg1}));
+			return drainTo_mid14.CallInt(this, new object[]{arg0, arg1});
 		}
 
 		private static readonly JMethod remainingCapacity_mid15 = clazz.GetMethod("remainingCapacity", "()I");
 
 		public int remainingCapacity()
 		{
-			return (int)(remainingCapacity_mid15.CallInt(this));
+			return remainingCapacity_mid15.CallInt(this);
 		}
 
 		private static readonly JMethod remove_mid16 = clazz.GetMethod("remove", "()Ljava/lang/Object;");
@@ -194,14 +194,14 @@ namespace java.util.concurrent
 
 		public bool equals(java.lang.Object arg0)
 		{
-			return (bool)(equals_mid20.CallBoolean(this, new object[]{arg0}));
+			return equals_mid20.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod hashCode_mid21 = clazz.GetMethod("hashCode", "()I");
 
 		public int hashCode()
 		{
-			return (int)(hashCode_mid21.CallInt(this));
+			return hashCode_mid21.CallInt(this);
 		}
 
 		private static readonly JMethod clear_mid22 = clazz.GetMethod("clear", "()V");
@@ -215,14 +215,14 @@ namespace java.util.concurrent
 
 		public bool isEmpty()
 		{
-			return (bool)(isEmpty_mid23.CallBoolean(this));
+			return isEmpty_mid23.CallBoolean(this);
 		}
 
 		private static readonly JMethod size_mid24 = clazz.GetMethod("size", "()I");
 
 		public int size()
 		{
-			return (int)(size_mid24.CallInt(this));
+			return size_mid24.CallInt(this);
 		}
 
 		private static readonly JMethod toArray_mid25 = clazz.GetMethod("toArray", "()[Ljava/lang/Object;");
@@ -244,7 +244,7 @@ namespace java.util.concurrent
 
 		public bool addAll(Collection arg0)
 		{
-			return (bool)(addAll_mid27.CallBoolean(this, new object[]{arg0}));
+			return addAll_mid27.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod iterator_mid28 = clazz.GetMethod("iterator", "()Ljava/util/Iterator;");
@@ -258,21 +258,21 @@ namespace java.util.concurrent
 
 		public bool containsAll(Collection arg0)
 		{
-			return (bool)(containsAll_mid29.CallBoolean(this, new object[]{arg0}));
+			return containsAll_mid29.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod removeAll_mid30 = clazz.GetMethod("removeAll", "(Ljava/util/Collection;)Z");
 
 		public bool removeAll(Collection arg0)
 		{
-			return (bool)(removeAll_mid30.CallBoolean(this, new object[]{arg0}));
+			return removeAll_mid30.CallBoolean(this, new object[]{arg0});
 		}
 
 		private static readonly JMethod retainAll_mid31 = clazz.GetMethod("retainAll", "(Ljava/util/Collection;)Z");
 
 		public bool retainAll(Collection arg0)
 		{
-			return (bool)(retainAll_mid31.CallBoolean(this, new object[]{arg0}));
+			return retainAll_mid31.CallBoolean(this, new object[]{arg0});
 		}
 	}
 }

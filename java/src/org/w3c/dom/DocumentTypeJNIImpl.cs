@@ -205,7 +205,7 @@ public sealed class DocumentTypeJNIImpl : java.lang.Object, DocumentType, Node {
 
   public Node cloneNode(bool arg0) {
     // The bool is passed as a JNI boolean, matching the (Z) descriptor.
-    NodeJNIImpl __result = new NodeJNIImpl(cloneNode_mid13.CallObject(this,(bool)arg0));
+    NodeJNIImpl __result = new NodeJNIImpl(cloneNode_mid13.CallObject(this,arg0));
     return __result;
   }
 

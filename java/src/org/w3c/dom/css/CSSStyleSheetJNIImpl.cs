@@ -53,7 +53,7 @@ public sealed class CSSStyleSheetJNIImpl : java.lang.Object, CSSStyleSheet, Styl
   }
 
   public void deleteRule(int arg0) {
-    deleteRule_mid0.CallVoid(this,(int)arg0);
+    deleteRule_mid0.CallVoid(this,arg0);
   }
 
   public CSSRuleList getCssRules() {
@@ -69,7 +69,7 @@ public sealed class CSSStyleSheetJNIImpl : java.lang.Object, CSSStyleSheet, Styl
   public int insertRule(java.lang.String arg0,int arg1) {
     // Index checking is left to the Java implementation; any Java-side failure comes from the call
     // itself, not from this wrapper.
-    int __result = insertRule_mid3.CallInt(this,(JObject)arg0,(int)arg1);
+    int __result = insertRule_mid3.CallInt(this,(JObject)arg0,arg1);
     return __result;
   }
 
@@ -109,7 +109,7 @@ public sealed class CSSStyleSheetJNIImpl : java.lang.Object, CSSStyleSheet, Styl
   }
 
   public void setDisabled(bool arg0) {
-    setDisabled_mid11.CallVoid(this,(bool)arg0);
+    setDisabled_mid11.CallVoid(this,arg0);
   }
 }
 }

@@ -203,7 +203,7 @@ namespace org.w3c.dom.html
 		{
 			// The "as JObject" cast yields null rather than throwing if CallObject returns some
 			// other type; that null is then passed on to the wrapper constructor.
-			java.lang.String __result = new java.lang.String((getAlign_mid0.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getAlign_mid0.CallObject(this));
 			return (__result);
 		}
 		
@@ -218,13 +218,13 @@ namespace org.w3c.dom.html
 		
 		public java.lang.String getId()
 		{
-			java.lang.String __result = new java.lang.String((getId_mid2.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getId_mid2.CallObject(this));
 			return (__result);
 		}
 		
 		public java.lang.String getClassName()
 		{
-			java.lang.String __result = new java.lang.String((getClassName_mid3.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getClassName_mid3.CallObject(this));
 			return (__result);
 		}
 		
@@ -235,7 +235,7 @@ namespace org.w3c.dom.html
 		
 		public java.lang.String getTitle()
 		{
-			java.lang.String __result = new java.lang.String((getTitle_mid5.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getTitle_mid5.CallObject(this));
 			return (__result);
 		}
 		
@@ -261,19 +261,19 @@ namespace org.w3c.dom.html
 		
 		public java.lang.String getDir()
 		{
-			java.lang.String __result = new java.lang.String((getDir_mid10.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getDir_mid10.CallObject(this));
 			return (__result);
 		}
 		
 		public java.lang.String getLang()
 		{
-			java.lang.String __result = new java.lang.String((getLang_mid11.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getLang_mid11.CallObject(this));
 			return (__result);
 		}
 		
 		public java.lang.String getAttribute(java.lang.String arg0)
 		{
-			java.lang.String __result = new java.lang.String((getAttribute_mid12.CallObject(this, arg0) as JObject));
+			java.lang.String __result = new java.lang.String(getAttribute_mid12.CallObject(this, arg0));
 			return (__result);
 		}
 		
@@ -289,7 +289,7 @@ namespace org.w3c.dom.html
 		
 		public java.lang.String getAttributeNS(java.lang.String arg0, java.lang.String arg1)
 		{
-			java.lang.String __result = new java.lang.String((getAttributeNS_mid15.CallObject(this, arg0, arg1) as JObject));
+			java.lang.String __result = new java.lang.String(getAttributeNS_mid15.CallObject(this, arg0, arg1));
 			return (__result);
 		}
 		
@@ -299,37 +299,37 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public org.w3c.dom.Attr getAttributeNode(java.lang.String arg0)
 		{
-			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl((getAttributeNode_mid16.CallObject(this, arg0) as JObject));
+			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl(getAttributeNode_mid16.CallObject(this, arg0));
 			return (__result);
 		}
 		
 		public org.w3c.dom.Attr getAttributeNodeNS(java.lang.String arg0, java.lang.String arg1)
 		{
-			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl((getAttributeNodeNS_mid17.CallObject(this, arg0, arg1) as JObject));
+			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl(getAttributeNodeNS_mid17.CallObject(this, arg0, arg1));
 			return (__result);
 		}
 		
 		public org.w3c.dom.NodeList getElementsByTagName(java.lang.String arg0)
 		{
-			org.w3c.dom.NodeListJNIImpl __result = new org.w3c.dom.NodeListJNIImpl((getElementsByTagName_mid18.CallObject(this, arg0) as JObject));
+			org.w3c.dom.NodeListJNIImpl __result = new org.w3c.dom.NodeListJNIImpl(getElementsByTagName_mid18.CallObject(this, arg0));
 			return (__result);
 		}
 		
 		public org.w3c.dom.NodeList getElementsByTagNameNS(java.lang.String arg0, java.lang.String arg1)
 		{
-			org.w3c.dom.NodeListJNIImpl __result = new org.w3c.dom.NodeListJNIImpl((getElementsByTagNameNS_mid19.CallObject(this, arg0, arg1) as JObject));
+			org.w3c.dom.NodeListJNIImpl __result = new org.w3c.dom.NodeListJNIImpl(getElementsByTagNameNS_mid19.CallObject(this, arg0, arg1));
 			return (__result);
 		}
 		
 		public org.w3c.dom.TypeInfo getSchemaTypeInfo()
 		{
-			org.w3c.dom.TypeInfoJNIImpl __result = new org.w3c.dom.TypeInfoJNIImpl((getSchemaTypeInfo_mid20.CallObject(this) as JObject));
+			org.w3c.dom.TypeInfoJNIImpl __result = new org.w3c.dom.TypeInfoJNIImpl(getSchemaTypeInfo_mid20.CallObject(this));
 			return (__result);
 		}
 		
 		public java.lang.String getTagName()
 		{
-			java.lang.String __result = new java.lang.String((getTagName_mid21.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getTagName_mid21.CallObject(this));
 			return (__result);
 		}
 		
@@ -358,7 +358,7 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public org.w3c.dom.Attr removeAttributeNode(org.w3c.dom.Attr arg0)
 		{
-			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl((removeAttributeNode_mid25.CallObject(this, arg0) as JObject));
+			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl(removeAttributeNode_mid25.CallObject(this, arg0));
 			return (__result);
 		}
 		
@@ -369,13 +369,13 @@ namespace org.w3c.dom.html
 		
 		public org.w3c.dom.Attr setAttributeNode(org.w3c.dom.Attr arg0)
 		{
-			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl((setAttributeNode_mid27.CallObject(this, arg0) as JObject));
+			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl(setAttributeNode_mid27.CallObject(this, arg0));
 			return (__result);
 		}
 		
 		public org.w3c.dom.Attr setAttributeNodeNS(org.w3c.dom.Attr arg0)
 		{
-			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl((setAttributeNodeNS_mid28.CallObject(this, arg0) as JObject));
+			org.w3c.dom.AttrJNIImpl __result = new org.w3c.dom.AttrJNIImpl(setAttributeNodeNS_mid28.CallObject(this, arg0));
 			return (__result);
 		}
 		
@@ -409,7 +409,7 @@ namespace org.w3c.dom.html
 		
 		public org.w3c.dom.NamedNodeMap getAttributes()
 		{
-			org.w3c.dom.NamedNodeMapJNIImpl __result = new org.w3c.dom.NamedNodeMapJNIImpl((getAttributes_mid34.CallObject(this) as JObject));
+			org.w3c.dom.NamedNodeMapJNIImpl __result = new org.w3c.dom.NamedNodeMapJNIImpl(getAttributes_mid34.CallObject(this));
 			return (__result);
 		}
 		
@@ -420,13 +420,13 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public org.w3c.dom.Node removeChild(org.w3c.dom.Node arg0)
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((removeChild_mid35.CallObject(this, arg0) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(removeChild_mid35.CallObject(this, arg0));
 			return (__result);
 		}
 		
 		public java.lang.String getLocalName()
 		{
-			java.lang.String __result = new java.lang.String((getLocalName_mid36.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getLocalName_mid36.CallObject(this));
 			return (__result);
 		}
 		
@@ -436,7 +436,7 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public org.w3c.dom.Node appendChild(org.w3c.dom.Node arg0)
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((appendChild_mid37.CallObject(this, arg0) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(appendChild_mid37.CallObject(this, arg0));
 			return (__result);
 		}
 		
@@ -451,7 +451,7 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public org.w3c.dom.Node cloneNode(bool arg0)
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((cloneNode_mid39.CallObject(this, arg0) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(cloneNode_mid39.CallObject(this, arg0));
 			return (__result);
 		}
 		
@@ -462,13 +462,13 @@ namespace org.w3c.dom.html
 		
 		public java.lang.String getBaseURI()
 		{
-			java.lang.String __result = new java.lang.String((getBaseURI_mid41.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getBaseURI_mid41.CallObject(this));
 			return (__result);
 		}
 		
 		public org.w3c.dom.NodeList getChildNodes()
 		{
-			org.w3c.dom.NodeListJNIImpl __result = new org.w3c.dom.NodeListJNIImpl((getChildNodes_mid42.CallObject(this) as JObject));
+			org.w3c.dom.NodeListJNIImpl __result = new org.w3c.dom.NodeListJNIImpl(getChildNodes_mid42.CallObject(this));
 			return (__result);
 		}
 		
@@ -478,37 +478,37 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public java.lang.Object getFeature(java.lang.String arg0, java.lang.String arg1)
 		{
-			java.lang.Object __result = new java.lang.Object((getFeature_mid43.CallObject(this, arg0, arg1) as JObject));
+			java.lang.Object __result = new java.lang.Object(getFeature_mid43.CallObject(this, arg0, arg1));
 			return (__result);
 		}
 		
 		public org.w3c.dom.Node getFirstChild()
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((getFirstChild_mid44.CallObject(this) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(getFirstChild_mid44.CallObject(this));
 			return (__result);
 		}
 		
 		public org.w3c.dom.Node getLastChild()
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((getLastChild_mid45.CallObject(this) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(getLastChild_mid45.CallObject(this));
 			return (__result);
 		}
 		
 		public java.lang.String getNamespaceURI()
 		{
-			java.lang.String __result = new java.lang.String((getNamespaceURI_mid46.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getNamespaceURI_mid46.CallObject(this));
 			return (__result);
 		}
 		
 		public org.w3c.dom.Node getNextSibling()
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((getNextSibling_mid47.CallObject(this) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(getNextSibling_mid47.CallObject(this));
 			return (__result);
 		}
 		
 		public java.lang.String getNodeName()
 		{
-			java.lang.String __result = new java.lang.String((getNodeName_mid48.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getNodeName_mid48.CallObject(this));
 			return (__result);
 		}
 		
@@ -522,7 +522,7 @@ namespace org.w3c.dom.html
 		
 		public java.lang.String getNodeValue()
 		{
-			java.lang.String __result = new java.lang.String((getNodeValue_mid50.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getNodeValue_mid50.CallObject(this));
 			return (__result);
 		}
 		
@@ -532,37 +532,37 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public org.w3c.dom.Document getOwnerDocument()
 		{
-			org.w3c.dom.DocumentJNIImpl __result = new org.w3c.dom.DocumentJNIImpl((getOwnerDocument_mid51.CallObject(this) as JObject));
+			org.w3c.dom.DocumentJNIImpl __result = new org.w3c.dom.DocumentJNIImpl(getOwnerDocument_mid51.CallObject(this));
 			return (__result);
 		}
 		
 		public org.w3c.dom.Node getParentNode()
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((getParentNode_mid52.CallObject(this) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(getParentNode_mid52.CallObject(this));
 			return (__result);
 		}
 		
 		public java.lang.String getPrefix()
 		{
-			java.lang.String __result = new java.lang.String((getPrefix_mid53.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getPrefix_mid53.CallObject(this));
 			return (__result);
 		}
 		
 		public org.w3c.dom.Node getPreviousSibling()
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((getPreviousSibling_mid54.CallObject(this) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(getPreviousSibling_mid54.CallObject(this));
 			return (__result);
 		}
 		
 		public java.lang.String getTextContent()
 		{
-			java.lang.String __result = new java.lang.String((getTextContent_mid55.CallObject(this) as JObject));
+			java.lang.String __result = new java.lang.String(getTextContent_mid55.CallObject(this));
 			return (__result);
 		}
 		
 		public java.lang.Object getUserData(java.lang.String arg0)
 		{
-			java.lang.Object __result = new java.lang.Object((getUserData_mid56.CallObject(this, arg0) as JObject));
+			java.lang.Object __result = new java.lang.Object(getUserData_mid56.CallObject(this, arg0));
 			return (__result);
 		}
 		
@@ -582,7 +582,7 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public org.w3c.dom.Node insertBefore(org.w3c.dom.Node arg0, org.w3c.dom.Node arg1)
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((insertBefore_mid59.CallObject(this, arg0, arg1) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(insertBefore_mid59.CallObject(this, arg0, arg1));
 			return (__result);
 		}
 		
@@ -603,13 +603,13 @@ namespace org.w3c.dom.html
 		
 		public java.lang.String lookupNamespaceURI(java.lang.String arg0)
 		{
-			java.lang.String __result = new java.lang.String((lookupNamespaceURI_mid63.CallObject(this, arg0) as JObject));
+			java.lang.String __result = new java.lang.String(lookupNamespaceURI_mid63.CallObject(this, arg0));
 			return (__result);
 		}
 		
 		public java.lang.String lookupPrefix(java.lang.String arg0)
 		{
-			java.lang.String __result = new java.lang.String((lookupPrefix_mid64.CallObject(this, arg0) as JObject));
+			java.lang.String __result = new java.lang.String(lookupPrefix_mid64.CallObject(this, arg0));
 			return (__result);
 		}
 		
@@ -619,7 +619,7 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public org.w3c.dom.Node replaceChild(org.w3c.dom.Node arg0, org.w3c.dom.Node arg1)
 		{
-			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl((replaceChild_mid65.CallObject(this, arg0, arg1) as JObject));
+			org.w3c.dom.NodeJNIImpl __result = new org.w3c.dom.NodeJNIImpl(replaceChild_mid65.CallObject(this, arg0, arg1));
 			return (__result);
 		}
 		
@@ -639,7 +639,7 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public java.lang.Object setUserData(java.lang.String arg0, java.lang.Object arg1, org.w3c.dom.UserDataHandler arg2)
 		{
-			java.lang.Object __result = new java.lang.Object((setUserData_mid68.CallObject(this, arg0, arg1, arg2) as JObject));
+			java.lang.Object __result = new java.lang.Object(setUserData_mid68.CallObject(this, arg0, arg1, arg2));
 			return (__result);
 		}
 	}
