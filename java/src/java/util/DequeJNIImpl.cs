@@ -83,7 +83,7 @@ namespace java.util
 
 		public Iterator iterator()
 		{
-			// The raw result is cast to JObject so it can be wrapped as an Iterator, and each call
+			// The raw result is wrapped as an Iterator, and each call
 			// gives a new wrapper around a new Java iterator.
 			return new IteratorJNIImpl(iterator_mid5.CallObject(this));
 		}

@@ -301,7 +301,7 @@ namespace java.util
             public override int getOffset(long arg0) {
                 
                 
-                // The cast to long keeps the argument matching the J descriptor.
+                // The long argument matches the J descriptor.
                 return
                     getOffset_mid13.CallInt(this, arg0);
 

@@ -50,7 +50,7 @@ namespace java.nio.file
 			close_mid1.CallVoid((Caffeine.Jni.JObject)this);
 		}
 		/// <summary>
-		/// CallBoolean already yields the JNI boolean. The cast only converts it to the C# bool.
+		/// CallBoolean already yields the JNI boolean as a C# bool.
 		/// </summary>
 		public override bool isReadOnly()
 		{

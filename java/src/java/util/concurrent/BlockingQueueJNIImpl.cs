@@ -103,8 +103,6 @@ namespace java.util.concurrent
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#contains(java.lang.Object)">the official Android API</a>.</summary> */
         public bool contains(java.lang.Object arg0)
         {
-            // This calls the handle directly instead of copying it to locals first, but it behaves
-            // the same as the longer form.
             return contains_mid3.CallBoolean(this, arg0);
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#poll(long, java.util.concurrent.TimeUnit)">the official Android API</a>.</summary> */

@@ -156,7 +156,7 @@ namespace javax.naming.event_
 
 		private static readonly Caffeine.Jni.JMethod targetMustExist_mid7;
 		/// <summary>
-		/// CallBoolean already returns the Java boolean, so the cast only makes the type explicit.
+		/// CallBoolean already returns the Java boolean as a C# bool.
 		/// </summary>
 		public bool targetMustExist()
 		{

@@ -197,9 +197,6 @@ namespace javax.xml.stream
 			return _real;
 		}
 		
-		/// <summary>
-		/// Has no arguments, so the static handle is called directly without a local alias.
-		/// </summary>
 		public override javax.xml.stream.events.EndDocument  createEndDocument()
 		{
 			javax.xml.stream.events.EndDocumentJNIImpl _real = new javax.xml.stream.events.EndDocumentJNIImpl(createEndDocument_mid11.CallObject(this));

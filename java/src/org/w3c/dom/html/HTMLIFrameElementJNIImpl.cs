@@ -615,7 +615,6 @@ namespace org.w3c.dom.html
         /// </summary>
         public short compareDocumentPosition(Node arg0)
         {
-            // The cast is a no-op kept for symmetry with the other getters.
             var tmp = compareDocumentPosition_mid59.CallShort(this, new object[] { arg0 });
             return tmp;
         }

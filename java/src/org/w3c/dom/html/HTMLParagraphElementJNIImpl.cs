@@ -201,8 +201,6 @@ namespace org.w3c.dom.html
 		/// </summary>
 		public java.lang.String getAlign()
 		{
-			// The "as JObject" cast yields null rather than throwing if CallObject returns some
-			// other type; that null is then passed on to the wrapper constructor.
 			java.lang.String __result = new java.lang.String(getAlign_mid0.CallObject(this));
 			return (__result);
 		}

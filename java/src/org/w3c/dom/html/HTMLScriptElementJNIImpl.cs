@@ -291,8 +291,7 @@ namespace org.w3c.dom.html {
 
 		//boolean org.w3c.dom.html.HTMLScriptElement.getDefer()
 		public bool getDefer() {
-			// The cast takes the value from CallBoolean as it is. Getter and setter both work with
-			// a .NET bool.
+			// Getter and setter both work with a .NET bool.
 			bool __return_val = getDefer_mid11.CallBoolean(this);
 			return __return_val;
 		}
@@ -431,7 +430,7 @@ namespace org.w3c.dom.html {
 
 		//boolean org.w3c.dom.Element.hasAttribute(java.lang.String arg0)
 		public bool hasAttribute(java.lang.String arg0) {
-			// The Z return is read with CallBoolean, and the cast only restates the type.
+			// The Z return is read with CallBoolean.
 			bool __return_val = hasAttribute_mid34.CallBoolean(this, arg0);
 			return __return_val;
 		}
