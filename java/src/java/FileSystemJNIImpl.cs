@@ -94,8 +94,7 @@ namespace java {
             public override String[] list(File arg0) {
                 // Java returns null for a directory that cannot be read; that reference goes
                 // straight to JObjectArray.
-                JObject res = list_mid6.CallObject(this, new object[]{ arg0 });
-                JObjectArray arr = new JObjectArray(res);
+                JObjectArray arr = new JObjectArray(list_mid6.CallObject(this, new object[]{ arg0 }));
                 return (String[])arr.Elements;
             }
             public override String resolve(String arg0, String arg1) {
@@ -152,8 +151,7 @@ namespace java {
             }
             public override File[] listRoots() {
                 // The array of roots is wrapped the same way as list and cast to File[].
-                JObject res = listRoots_mid22.CallObject(this, new object[]{  });
-                JObjectArray arr = new JObjectArray(res);
+                JObjectArray arr = new JObjectArray(listRoots_mid22.CallObject(this, new object[]{  }));
                 return (File[])arr.Elements;
             }
             public override int prefixLength(String arg0) {

@@ -262,8 +262,7 @@ namespace java
                 /// </summary>
                 public static java.util.Formatter.BigDecimalLayoutForm[] values()
                 {
-                    JObject _ret0 = values_mid0.CallObject((JObject) null);
-                    JObjectArray _ret1 = new JObjectArray(_ret0);
+                    JObjectArray _ret1 = new JObjectArray(values_mid0.CallObject((JObject) null));
                     return (java.util.Formatter.BigDecimalLayoutForm[]) _ret1.Elements;
                 }
                 

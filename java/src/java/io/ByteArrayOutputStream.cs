@@ -90,8 +90,7 @@ namespace java.io
 		/// </summary>
 		public virtual byte[] toByteArray()
 		{
-			JObject obj = toByteArray_mid4.CallObject(this);
-			var tmp = new Caffeine.Jni.JByteArray(obj);
+			var tmp = new Caffeine.Jni.JByteArray(toByteArray_mid4.CallObject(this));
 			// The double cast through object is needed because the type of Elements is not byte[]
 			// at compile time.
 			return (byte[]) (object) ((Caffeine.Jni.JArray) tmp).Elements;

@@ -92,8 +92,7 @@ namespace java.io {
         /// </summary>
         public virtual char[] toCharArray() {
             char[] __ret;
-            Caffeine.Jni.JObject tmp0 = toCharArray_mid1.CallObject(this);
-            __ret = (char[])(object)new Caffeine.Jni.JCharArray(tmp0).Elements;
+            __ret = (char[])(object)new Caffeine.Jni.JCharArray(toCharArray_mid1.CallObject(this)).Elements;
             return __ret;
         }
 

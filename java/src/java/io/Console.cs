@@ -99,8 +99,7 @@ namespace java.io
 		/// </summary>
 		public char[] readPassword(java.lang.String arg0, java.lang.Object[] arg1)
 		{
-			var ret0 = readPassword_mid7.CallObject(this, arg0, arg1);
-			var ret = new JCharArray(ret0);
+			var ret = new JCharArray(readPassword_mid7.CallObject(this, arg0, arg1));
 			return (char[]) ret.Elements;
 		}
 
@@ -109,8 +108,7 @@ namespace java.io
 		/// </summary>
 		public char[] readPassword()
 		{
-			var ret0 = readPassword_mid8.CallObject(this);
-			var ret = new JCharArray(ret0);
+			var ret = new JCharArray(readPassword_mid8.CallObject(this));
 			return (char[]) ret.Elements;
 		}
 	}

@@ -60,8 +60,7 @@ namespace java.io
 		/// </summary>
 		public virtual ObjectStreamField[] getFields()
 		{
-			var ret0 = getFields_mid2.CallObject(this);
-			var ret = new JObjectArray(ret0);
+			var ret = new JObjectArray(getFields_mid2.CallObject(this));
 			return (ObjectStreamField[]) ret.Elements;
 		}
 

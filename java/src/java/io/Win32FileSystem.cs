@@ -238,8 +238,7 @@ namespace java.io
         /// </summary>
         override public File[] listRoots()
         {
-            JObject arg0 = listRoots_mid21.CallObject(this);
-            return (File[])((JArray)new JObjectArray(arg0)).Elements;
+            return (File[])((JArray)new JObjectArray(listRoots_mid21.CallObject(this))).Elements;
         }
 
         /// <summary>

@@ -80,8 +80,7 @@ namespace java.io
         /// </summary>
         override public String[] list(File arg0)
         {
-            JObject arg1 = list_mid3.CallObject(this, arg0);
-            return (String[])((JArray)new JObjectArray(arg1)).Elements;
+            return (String[])((JArray)new JObjectArray(list_mid3.CallObject(this, arg0))).Elements;
         }
 
         override public bool createDirectory(File arg0)

@@ -321,8 +321,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
             JMethod mid = getAnnotations_mid15;
         	// The returned reference is a Java array. It is wrapped as JObjectArray to get at its
         	// elements.
-        	JObject jBaseReturnAnnotation = mid.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnAnnotation);
+            JObjectArray jBaseReturn = new JObjectArray(mid.CallObject(this));
         	// The double cast through object compiles against any array type. It only succeeds at
         	// runtime if Elements really holds an AnnotationJNIImpl[], and otherwise throws
         	// InvalidCastException.
@@ -350,8 +349,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/Class */
         public Class[] getClasses()
         {
-        	JObject jBaseReturnClass = getClasses_mid18.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnClass);
+            JObjectArray jBaseReturn = new JObjectArray(getClasses_mid18.CallObject(this));
         	// As in getAnnotations, this cast works only if Elements already holds a Class[].
         	Class[] ot = (Class[])(object)jBaseReturn.Elements;
             return ot;
@@ -370,8 +368,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Constructor */
         public java.lang.reflect.Constructor[] getConstructors()
         {
-        	JObject jBaseReturnConstructor = getConstructors_mid20.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnConstructor);
+            JObjectArray jBaseReturn = new JObjectArray(getConstructors_mid20.CallObject(this));
         	java.lang.reflect.Constructor[] ot = (java.lang.reflect.Constructor[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -379,8 +376,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/annotation/Annotation */
         public java.lang.annotation.Annotation[] getDeclaredAnnotations()
         {
-        	JObject jBaseReturnAnnotation = getDeclaredAnnotations_mid21.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnAnnotation);
+            JObjectArray jBaseReturn = new JObjectArray(getDeclaredAnnotations_mid21.CallObject(this));
         	java.lang.annotation.Annotation[] ot = (java.lang.annotation.AnnotationJNIImpl[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -388,8 +384,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/Class */
         public Class[] getDeclaredClasses()
         {
-        	JObject jBaseReturnClass = getDeclaredClasses_mid22.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnClass);
+            JObjectArray jBaseReturn = new JObjectArray(getDeclaredClasses_mid22.CallObject(this));
         	Class[] ot = (Class[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -406,8 +401,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Constructor */
         public java.lang.reflect.Constructor[] getDeclaredConstructors()
         {
-        	JObject jBaseReturnConstructor = getDeclaredConstructors_mid24.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnConstructor);
+            JObjectArray jBaseReturn = new JObjectArray(getDeclaredConstructors_mid24.CallObject(this));
         	java.lang.reflect.Constructor[] ot = (java.lang.reflect.Constructor[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -429,8 +423,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Field */
         public java.lang.reflect.Field[] getDeclaredFields()
         {
-        	JObject jBaseReturnField = getDeclaredFields_mid26.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnField);
+            JObjectArray jBaseReturn = new JObjectArray(getDeclaredFields_mid26.CallObject(this));
         	java.lang.reflect.Field[] ot = (java.lang.reflect.Field[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -457,8 +450,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Method */
         public java.lang.reflect.Method[] getDeclaredMethods()
         {
-        	JObject jBaseReturnMethod = getDeclaredMethods_mid28.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnMethod);
+            JObjectArray jBaseReturn = new JObjectArray(getDeclaredMethods_mid28.CallObject(this));
         	java.lang.reflect.Method[] ot = (java.lang.reflect.Method[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -493,8 +485,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         
         public Object[] getEnumConstants()
         {
-        	JObject jBaseReturnObject = getEnumConstants_mid33.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnObject);
+            JObjectArray jBaseReturn = new JObjectArray(getEnumConstants_mid33.CallObject(this));
         	// Java returns null for non-enum classes. JObjectArray then receives that null, and
         	// how it reacts is up to JObjectArray.
         	Object[] ot = (Object[])(object)jBaseReturn.Elements;
@@ -518,8 +509,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Field */
         public java.lang.reflect.Field[] getFields()
         {
-        	JObject jBaseReturnField = getFields_mid35.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnField);
+            JObjectArray jBaseReturn = new JObjectArray(getFields_mid35.CallObject(this));
         	java.lang.reflect.Field[] ot = (java.lang.reflect.Field[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -527,8 +517,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Type */
         public java.lang.reflect.Type[] getGenericInterfaces()
         {
-        	JObject jBaseReturnType = getGenericInterfaces_mid36.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnType);
+            JObjectArray jBaseReturn = new JObjectArray(getGenericInterfaces_mid36.CallObject(this));
         	// Type is an interface, so elements must already be TypeJNIImpl for this array cast to
         	// succeed.
         	java.lang.reflect.Type[] ot = (java.lang.reflect.TypeJNIImpl[])(object)jBaseReturn.Elements;
@@ -547,8 +536,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/Class */
         public Class[] getInterfaces()
         {
-        	JObject jBaseReturnClass = getInterfaces_mid38.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnClass);
+            JObjectArray jBaseReturn = new JObjectArray(getInterfaces_mid38.CallObject(this));
         	Class[] ot = (Class[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -575,8 +563,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/Method */
         public java.lang.reflect.Method[] getMethods()
         {
-        	JObject jBaseReturnMethod = getMethods_mid40.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnMethod);
+            JObjectArray jBaseReturn = new JObjectArray(getMethods_mid40.CallObject(this));
         	java.lang.reflect.Method[] ot = (java.lang.reflect.Method[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -631,8 +618,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /// </summary>
         public Object[] getSigners()
         {
-        	JObject jBaseReturnObject = getSigners_mid45.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnObject);
+            JObjectArray jBaseReturn = new JObjectArray(getSigners_mid45.CallObject(this));
         	Object[] ot = (Object[])(object)jBaseReturn.Elements;
             return ot;
         }
@@ -647,8 +633,7 @@ isLocalClass_mid52, isMemberClass_mid53, isSynthetic_mid54, newInstance_mid55, t
         /* java/lang/reflect/TypeVariable */
         public java.lang.reflect.TypeVariable[] getTypeParameters()
         {
-        	JObject jBaseReturnTypeVariable = getTypeParameters_mid47.CallObject(this);
-            JObjectArray jBaseReturn = new JObjectArray(jBaseReturnTypeVariable);
+            JObjectArray jBaseReturn = new JObjectArray(getTypeParameters_mid47.CallObject(this));
         	// TypeVariable is an interface, so elements must be TypeVariableJNIImpl.
         	java.lang.reflect.TypeVariable[] ot = (java.lang.reflect.TypeVariableJNIImpl[])(object)jBaseReturn.Elements;
             return ot;

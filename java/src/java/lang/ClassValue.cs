@@ -66,8 +66,7 @@ namespace java.lang
         {
             // The value comes back typed as Object and is wrapped as a plain java.lang.Object, so
             // callers must convert it themselves.
-            var __return_val = get_mid1.CallObject(this, arg0);
-            java.lang.Object __result_ret = new java.lang.Object(__return_val);
+            java.lang.Object __result_ret = new java.lang.Object(get_mid1.CallObject(this, arg0));
             return __result_ret;
         }
         

@@ -86,8 +86,7 @@ namespace java.lang {
         /// wrapper must produce elements of that type or the cast throws.
         /// </summary>
         public virtual java.lang.annotation.Annotation[] getAnnotations() {
-            Caffeine.Jni.JObject __return_val = getAnnotations_mid2.CallObject(this);
-            Caffeine.Jni.JObjectArray __return_array = new Caffeine.Jni.JObjectArray(__return_val);
+            Caffeine.Jni.JObjectArray __return_array = new Caffeine.Jni.JObjectArray(getAnnotations_mid2.CallObject(this));
             return ((java.lang.annotation.AnnotationJNIImpl[])(__return_array.Elements));
         }
         
@@ -98,8 +97,7 @@ namespace java.lang {
         /// annotations only.
         /// </summary>
         public virtual java.lang.annotation.Annotation[] getDeclaredAnnotations() {
-            Caffeine.Jni.JObject __return_val = getDeclaredAnnotations_mid3.CallObject(this);
-            Caffeine.Jni.JObjectArray __return_array = new Caffeine.Jni.JObjectArray(__return_val);
+            Caffeine.Jni.JObjectArray __return_array = new Caffeine.Jni.JObjectArray(getDeclaredAnnotations_mid3.CallObject(this));
             return ((java.lang.annotation.AnnotationJNIImpl[])(__return_array.Elements));
         }
         
@@ -130,8 +128,7 @@ namespace java.lang {
         /// relies on the array wrapper building Package instances.
         /// </summary>
         public static java.lang.Package[] getPackages() {
-            Caffeine.Jni.JObject __return_val = getPackages_mid6.CallObject(null);
-            Caffeine.Jni.JObjectArray __return_array = new Caffeine.Jni.JObjectArray(__return_val);
+            Caffeine.Jni.JObjectArray __return_array = new Caffeine.Jni.JObjectArray(getPackages_mid6.CallObject(null));
             return ((java.lang.Package[])(__return_array.Elements));
         }
         

@@ -414,16 +414,14 @@ public sealed class String : Object, java.io.Serializable, Comparable, CharSeque
 	/// The returned Java array is copied into a .NET byte array.
 	/// </summary>
 	public byte[] getBytes() {
-		JObject result = getBytes_mid30.CallObject(this, new object[0]);
-		return (byte[])new JByteArray(result).Elements;
+		return (byte[])new JByteArray(getBytes_mid30.CallObject(this, new object[0])).Elements;
 	}
 
 	/// <summary>
 	/// arg0 names a charset. Java rejects an unknown name with an UnsupportedEncodingException.
 	/// </summary>
 	public byte[] getBytes(String arg0) {
-		JObject result = getBytes_mid31.CallObject(this, new object[] { arg0 });
-		return (byte[])new JByteArray(result).Elements;
+		return (byte[])new JByteArray(getBytes_mid31.CallObject(this, new object[] { arg0 })).Elements;
 	}
 
 	/// <summary>
@@ -435,8 +433,7 @@ public sealed class String : Object, java.io.Serializable, Comparable, CharSeque
 	}
 
 	public byte[] getBytes(java.nio.charset.Charset arg0) {
-		JObject result = getBytes_mid33.CallObject(this, new object[] { arg0 });
-		return (byte[])new JByteArray(result).Elements;
+		return (byte[])new JByteArray(getBytes_mid33.CallObject(this, new object[] { arg0 })).Elements;
 	}
 
 	/// <summary>
@@ -538,8 +535,7 @@ public sealed class String : Object, java.io.Serializable, Comparable, CharSeque
 	/// elements.
 	/// </summary>
 	public String[] split(String arg0) {
-		JObject result = split_mid50.CallObject(this, new object[] { arg0 });
-		return (String[])new JObjectArray(result).Elements;
+		return (String[])new JObjectArray(split_mid50.CallObject(this, new object[] { arg0 })).Elements;
 	}
 
 	/// <summary>
@@ -547,8 +543,7 @@ public sealed class String : Object, java.io.Serializable, Comparable, CharSeque
 	/// behaves like the one-argument overload.
 	/// </summary>
 	public String[] split(String arg0, int arg1) {
-		JObject result = split_mid51.CallObject(this, new object[] { arg0, arg1 });
-		return (String[])new JObjectArray(result).Elements;
+		return (String[])new JObjectArray(split_mid51.CallObject(this, new object[] { arg0, arg1 })).Elements;
 	}
 
 	public bool startsWith(String arg0) {
@@ -580,8 +575,7 @@ public sealed class String : Object, java.io.Serializable, Comparable, CharSeque
 	}
 
 	public char[] toCharArray() {
-		JObject result = toCharArray_mid57.CallObject(this, new object[0]);
-		return (char[])new JCharArray(result).Elements;
+		return (char[])new JCharArray(toCharArray_mid57.CallObject(this, new object[0])).Elements;
 	}
 
 	/// <summary>

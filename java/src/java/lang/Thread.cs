@@ -154,8 +154,7 @@ namespace java.lang {
 			// The returned array reference is wrapped and its Elements are cast to
 			// StackTraceElement[]. The cast only holds if JObjectArray produces elements of that
 			// type.
-			var __jarr = getStackTrace_mid5.CallObject(this);
-			var __r_arr = new Caffeine.Jni.JObjectArray(__jarr);
+			var __r_arr = new Caffeine.Jni.JObjectArray(getStackTrace_mid5.CallObject(this));
 			return (StackTraceElement[]) __r_arr.Elements;
 		}
 
@@ -355,8 +354,7 @@ namespace java.lang {
 			public static Caffeine.Jni.JClass JClass { get { return clazz; } }
 
 			public static Thread.State[] values() {
-				var __jarr = values_mid0.CallObject(null);
-				var __r_arr = new Caffeine.Jni.JObjectArray(__jarr);
+				var __r_arr = new Caffeine.Jni.JObjectArray(values_mid0.CallObject(null));
 				return (Thread.State[]) __r_arr.Elements;
 			}
 

@@ -96,8 +96,7 @@ namespace java.lang {
       // The Java array is copied element by element into new managed wrappers; for example, a
       // trace of 3 frames gives an array of 3 StackTraceElement objects, and an empty trace gives
       // an empty array.
-      var jo = getStackTrace_mid8.CallObject(this);
-      var array = new JObjectArray(jo);
+      var array = new JObjectArray(getStackTrace_mid8.CallObject(this));
       var arr = new StackTraceElement[array.Length];
       // Elements are read out once before the loop so each index does not fetch the array again.
       var elems = array.Elements;
@@ -119,8 +118,7 @@ namespace java.lang {
     public Throwable[] getSuppressed() {
       // Suppressed throwables are copied the same way, each wrapped as the base Throwable type
       // regardless of its Java class.
-      var jo = getSuppressed_mid11.CallObject(this);
-      var array = new JObjectArray(jo);
+      var array = new JObjectArray(getSuppressed_mid11.CallObject(this));
       var arr = new Throwable[array.Length];
       var elems = array.Elements;
       for (int i = 0; i < array.Length; i++) {

@@ -115,8 +115,7 @@ namespace java.net
             public static Authenticator.RequestorType[] values()
             {
                 JMethod mid = values_mid0; /* cached */
-                JObject temp = mid.CallObject(null);
-                JObjectArray array = new JObjectArray(temp);
+                JObjectArray array = new JObjectArray(mid.CallObject(null));
                 return (Authenticator.RequestorType[])array.Elements;
             }
 

@@ -128,8 +128,7 @@ namespace java.net {
         public byte[] getData() {
             // The Java byte[] comes back as a generic object reference and is rewrapped as a byte
             // array before its elements are read.
-            Caffeine.Jni.JObject a = getData_mid5.CallObject((Caffeine.Jni.JObject)this, new object[0]);
-            Caffeine.Jni.JByteArray b = new Caffeine.Jni.JByteArray(a);
+            Caffeine.Jni.JByteArray b = new Caffeine.Jni.JByteArray(getData_mid5.CallObject((Caffeine.Jni.JObject)this, new object[0]));
             // Elements gives the .NET view of the Java array; whether later writes reach the
             // packet's Java buffer depends on how JByteArray copies, so call setData to push
             // changes.

@@ -54,8 +54,7 @@ namespace java.net {
 		/// InetAddress[], so they must already be of that element type.
 		/// </summary>
 		public virtual InetAddress[] lookupAllHostAddr(java.lang.String arg0) {
-			JObject jobj=lookupAllHostAddr_mid4.CallObject(this,arg0);
-			JObjectArray jbarr=new JObjectArray(jobj);
+			JObjectArray jbarr=new JObjectArray(lookupAllHostAddr_mid4.CallObject(this,arg0));
 			return(InetAddress[])jbarr.Elements;
 		}
 		public virtual InetAddress loopbackAddress() {

@@ -112,8 +112,7 @@ namespace java.net {
 		/// The Java byte[] is copied out through JByteArray.Elements and cast to a .NET byte array.
 		/// </summary>
 		public override byte[] getAddress() {
-			JObject jobj=getAddress_mid7.CallObject(this);
-			JByteArray jbarr=new JByteArray(jobj);
+			JByteArray jbarr=new JByteArray(getAddress_mid7.CallObject(this));
 			return(byte[])jbarr.Elements;
 		}
 		public override java.lang.String getHostAddress() {

@@ -105,8 +105,7 @@ namespace java.net
 
       public static Proxy.Type[] values()
       {
-        JObject __jobject = values_mid0.CallObject(null);
-        JObjectArray __jarray = new JObjectArray(__jobject);
+        JObjectArray __jarray = new JObjectArray(values_mid0.CallObject(null));
         // The array cast relies on Elements yielding Proxy.Type wrappers for the Java array.
         return (Proxy.Type[])((JArray)__jarray).Elements;
       }

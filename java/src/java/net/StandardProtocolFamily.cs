@@ -40,8 +40,7 @@ namespace java.net
         /// The cast assumes JObjectArray yields StandardProtocolFamily elements.
         /// </summary>
         public static global::java.net.StandardProtocolFamily[] values(){
-            JObject returnValue = values_mid0.CallObject((JObject) null, new object[] {});
-            JObjectArray wrappedretval = new JObjectArray(returnValue);
+            JObjectArray wrappedretval = new JObjectArray(values_mid0.CallObject((JObject) null, new object[] {}));
             return (global::java.net.StandardProtocolFamily[]) wrappedretval.Elements;
         }
         

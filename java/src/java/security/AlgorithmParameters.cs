@@ -64,14 +64,12 @@ public class AlgorithmParameters : java.lang.Object {
 	/// from the Java one.
 	/// </summary>
 	public byte[] getEncoded() {
-		var jbytearray = getEncoded_mid6.CallObject(this);
-		var ret = new JByteArray(jbytearray);
+		var ret = new JByteArray(getEncoded_mid6.CallObject(this));
 		return (byte[])ret.Elements;
 	}
 
 	public byte[] getEncoded(java.lang.String arg0) {
-		var jbytearray = getEncoded_mid7.CallObject(this, arg0);
-		var ret = new JByteArray(jbytearray);
+		var ret = new JByteArray(getEncoded_mid7.CallObject(this, arg0));
 		return (byte[])ret.Elements;
 	}
 

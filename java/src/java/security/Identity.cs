@@ -97,8 +97,7 @@ namespace java.security
         /// </summary>
         public virtual Certificate[] certificates()
         {
-            JObject jresult = certificates_mid7.CallObject(this);
-            JObjectArray jarr = new JObjectArray(jresult);
+            JObjectArray jarr = new JObjectArray(certificates_mid7.CallObject(this));
             return (CertificateJNIImpl[])jarr.Elements;
         }
         public virtual void removeCertificate(Certificate arg0)

@@ -31,16 +31,14 @@ namespace java.security {
 		/// returns.
 		/// </summary>
 		public PrivateKey getPrivate() {
-				var rval1 = getPrivate_mid0.CallObject(this);
-				var rval = new PrivateKeyJNIImpl(rval1);
+				var rval = new PrivateKeyJNIImpl(getPrivate_mid0.CallObject(this));
 				return rval;
 		}
 		/// <summary>
 		/// Wrapped as PublicKeyJNIImpl for the same reason as getPrivate.
 		/// </summary>
 		public PublicKey getPublic() {
-				var rval1 = getPublic_mid1.CallObject(this);
-				var rval = new PublicKeyJNIImpl(rval1);
+				var rval = new PublicKeyJNIImpl(getPublic_mid1.CallObject(this));
 				return rval;
 		}
 	} // java.security.KeyPair

@@ -83,8 +83,7 @@ namespace java.security
         /// </summary>
         public virtual byte[] digest (byte[] arg0)
         {
-            var ret = digest_mid8.CallObject(this, arg0);
-            var arr = new JByteArray(ret);
+            var arr = new JByteArray(digest_mid8.CallObject(this, arg0));
             return (byte[])arr.Elements;
         }
         /// <summary>
@@ -102,8 +101,7 @@ namespace java.security
         /// </summary>
         public virtual byte[] digest ()
         {
-            var ret = digest_mid10.CallObject(this);
-            var arr = new JByteArray(ret);
+            var arr = new JByteArray(digest_mid10.CallObject(this));
             return (byte[])arr.Elements;
         }
         public java.lang.String getAlgorithm ()

@@ -31,8 +31,7 @@ namespace java.security {
 		/// the result do not reach the key in the JVM.
 		/// </summary>
 		public byte[] getEncoded() {
-				var rval1 = getEncoded_mid0.CallObject(this);
-				var a = new JByteArray(rval1);
+				var a = new JByteArray(getEncoded_mid0.CallObject(this));
 				byte[] rval = ((byte[])(object)a.Elements);
 				return rval;
 		}

@@ -57,8 +57,7 @@ namespace java.security
         {
             // Principals come back as a Java array converted through JObjectArray into
             // implementation wrappers.
-            JObject jresult = getPrincipals_mid3.CallObject(this);
-            JObjectArray jarr = new JObjectArray(jresult);
+            JObjectArray jarr = new JObjectArray(getPrincipals_mid3.CallObject(this));
             return (PrincipalJNIImpl[])jarr.Elements;
         }
         /// <summary>

@@ -105,8 +105,7 @@ namespace java.security
         /// </summary>
         public virtual byte[] generateSeed(int arg0)
         {
-            JObject localJ0 = generateSeed_mid6.CallObject(this, arg0);
-            JByteArray retVal = new JByteArray(localJ0);
+            JByteArray retVal = new JByteArray(generateSeed_mid6.CallObject(this, arg0));
             return ((byte[])(retVal.Elements));
         }
         /// <summary>
@@ -114,8 +113,7 @@ namespace java.security
         /// </summary>
         public static byte[] getSeed(int arg0)
         {
-            JObject localJ0 = getSeed_mid7.CallObject((JObject)null, arg0);
-            JByteArray retVal = new JByteArray(localJ0);
+            JByteArray retVal = new JByteArray(getSeed_mid7.CallObject((JObject)null, arg0));
             return ((byte[])(retVal.Elements));
         }
         public override void setSeed(long arg0)

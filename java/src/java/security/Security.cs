@@ -93,8 +93,7 @@ namespace java.security
 
 		public static java.security.Provider[] getProviders()
         {
-			var rtrnObj = getProviders_mid8.CallObject(null);
-			JObjectArray returnArray = new JObjectArray(rtrnObj);
+			JObjectArray returnArray = new JObjectArray(getProviders_mid8.CallObject(null));
 			return (java.security.ProviderJNIImpl[])returnArray.Elements;
         }
 

@@ -190,8 +190,7 @@ namespace java.security {
         /// the Java object for the next signature.
         /// </summary>
         public byte[] sign() {
-            var __presult = sign_mid13.CallObject(this);
-            var __array = new JByteArray(__presult);
+            var __array = new JByteArray(sign_mid13.CallObject(this));
             var __result = (byte[])(object)__array.Elements;
             return __result;
         }
@@ -292,8 +291,7 @@ namespace java.security {
         /// The encoded bytes are copied into a .NET array; their layout is named by getFormat.
         /// </summary>
         public byte[] getEncoded() {
-            var __presult = getEncoded_mid0.CallObject(this);
-            var __array = new JByteArray(__presult);
+            var __array = new JByteArray(getEncoded_mid0.CallObject(this));
             var __result = (byte[])(object)__array.Elements;
             return __result;
         }

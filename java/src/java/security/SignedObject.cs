@@ -67,8 +67,7 @@ namespace java.security {
         /// </summary>
         public byte[] getSignature() {
             unchecked {
-                JObject obj = getSignature_mid1.CallObject(this);
-                JByteArray jByteArray = new JByteArray(obj);
+                JByteArray jByteArray = new JByteArray(getSignature_mid1.CallObject(this));
                 return ((byte[])(jByteArray.Elements));
             }
         }

@@ -61,8 +61,7 @@ public sealed class UnresolvedPermission : Permission, java.io.Serializable {
 	/// CertificateJNIImpl array type before being returned as the Certificate interface array.
 	/// </summary>
 	public java.security.cert.Certificate[] getUnresolvedCerts() {
-		var array = getUnresolvedCerts_mid1.CallObject(this);
-		var ret = new JObjectArray(array);
+		var ret = new JObjectArray(getUnresolvedCerts_mid1.CallObject(this));
 		// The cast assumes Elements already yields CertificateJNIImpl instances; any other element
 		// type throws InvalidCastException here.
 		return (java.security.cert.CertificateJNIImpl[])ret.Elements;

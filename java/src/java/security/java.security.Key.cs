@@ -33,8 +33,7 @@ namespace java.security
 		/// </summary>
 		public byte[] getEncoded()
 		{
-			var obj = getEncoded_mid0.CallObject((global::Caffeine.Jni.JObject)this);
-			var arr = new global::Caffeine.Jni.JByteArray(obj);
+			var arr = new global::Caffeine.Jni.JByteArray(getEncoded_mid0.CallObject((global::Caffeine.Jni.JObject)this));
 			return (byte[])arr.Elements;
 		}
 

@@ -54,8 +54,7 @@ namespace java.sql
         /// </summary>
         public byte[] getBytes(long arg0, int arg1)
         {
-            JObject localJ0 = getBytes_mid0.CallObject(this, arg0, arg1);
-            JByteArray retVal = new JByteArray(localJ0);
+            JByteArray retVal = new JByteArray(getBytes_mid0.CallObject(this, arg0, arg1));
             // Elements yields the array contents on the managed side, so writing to the result
             // does not change the Blob.
             return ((byte[])(retVal.Elements));

@@ -627,15 +627,13 @@ namespace java.sql {
 		{
 			// If the Java method returns null, that null handle is what gets wrapped here, so the
 			// conversion that follows depends on how JByteArray treats it.
-			Caffeine.Jni.JObject __temp = getBytes_mid20.CallObject((Caffeine.Jni.JObject)this, arg0);
-			Caffeine.Jni.JByteArray __ret = new Caffeine.Jni.JByteArray(__temp);
+			Caffeine.Jni.JByteArray __ret = new Caffeine.Jni.JByteArray(getBytes_mid20.CallObject((Caffeine.Jni.JObject)this, arg0));
 			return (byte[]) ((Caffeine.Jni.JArray) __ret).Elements;
 		}
 		
 		public byte[] getBytes(int arg0)
 		{
-			Caffeine.Jni.JObject __temp = getBytes_mid21.CallObject((Caffeine.Jni.JObject)this, arg0);
-			Caffeine.Jni.JByteArray __ret = new Caffeine.Jni.JByteArray(__temp);
+			Caffeine.Jni.JByteArray __ret = new Caffeine.Jni.JByteArray(getBytes_mid21.CallObject((Caffeine.Jni.JObject)this, arg0));
 			return (byte[]) ((Caffeine.Jni.JArray) __ret).Elements;
 		}
 		
@@ -1686,8 +1684,7 @@ namespace java.sql {
 		/// </summary>
 		public int[] executeBatch()
 		{
-			Caffeine.Jni.JObject __temp = executeBatch_mid198.CallObject((Caffeine.Jni.JObject)this);
-			Caffeine.Jni.JIntArray __ret = new Caffeine.Jni.JIntArray(__temp);
+			Caffeine.Jni.JIntArray __ret = new Caffeine.Jni.JIntArray(executeBatch_mid198.CallObject((Caffeine.Jni.JObject)this));
 			return (int[]) ((Caffeine.Jni.JArray) __ret).Elements;
 		}
 		

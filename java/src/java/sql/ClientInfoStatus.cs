@@ -42,8 +42,7 @@ namespace java.sql
         /// </summary>
         public static ClientInfoStatus[] values()
         {
-            JObject arg = values_mid0.CallObject(null);
-            var jarray = new JObjectArray(arg);
+            var jarray = new JObjectArray(values_mid0.CallObject(null));
             return (ClientInfoStatus[])jarray.Elements;
         }
 

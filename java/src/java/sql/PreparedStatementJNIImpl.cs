@@ -693,8 +693,7 @@ namespace java.sql
 		/// </summary>
 		public int[] executeBatch()
 		{
-			var __objArray = executeBatch_mid85.CallObject(this);
-			var __result = new JIntArray(__objArray);
+			var __result = new JIntArray(executeBatch_mid85.CallObject(this));
 			return (int[]) __result.Elements;
 		}
 

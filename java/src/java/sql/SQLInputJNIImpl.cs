@@ -114,8 +114,7 @@ namespace java.sql {
 		{
 			// The descriptor "()[B" makes the result a Java byte array. It is wrapped before its
 			// elements are copied out.
-			JObject _RETval = readBytes_mid2.CallObject(this);
-			JByteArray RETarr = new JByteArray(_RETval);
+			JByteArray RETarr = new JByteArray(readBytes_mid2.CallObject(this));
 			// The double cast through object reinterprets the elements as byte[]. Java bytes are
 			// signed, so values above 127 keep their bit pattern, for example -1 becomes 255.
 			return (byte[]) (object) ((JArray) RETarr).Elements;

@@ -73,8 +73,7 @@ namespace java.text
         /// </summary>
         public virtual java.lang.Object[] getFormats()
         {
-            var __jni_value = getFormats_mid2.CallObject(thisJO);
-            var __jni_value_array = new JObjectArray(__jni_value);
+            var __jni_value_array = new JObjectArray(getFormats_mid2.CallObject(thisJO));
             return (java.lang.Object[])(object)__jni_value_array.Elements;
         }
 
@@ -85,8 +84,7 @@ namespace java.text
 
         public virtual java.lang.String toPattern()
         {
-            var __jni_value = toPattern_mid4.CallObject(thisJO);
-            var __jni_value_conv = new java.lang.String(__jni_value);
+            var __jni_value_conv = new java.lang.String(toPattern_mid4.CallObject(thisJO));
             return __jni_value_conv;
         }
 
@@ -96,8 +94,7 @@ namespace java.text
         /// </summary>
         public virtual double[] getLimits()
         {
-            var __jni_value = getLimits_mid5.CallObject(thisJO);
-            var __jni_value_array = new JDoubleArray(__jni_value);
+            var __jni_value_array = new JDoubleArray(getLimits_mid5.CallObject(thisJO));
             return (double[])(object)__jni_value_array.Elements;
         }
 
@@ -130,15 +127,13 @@ namespace java.text
 
         public override java.lang.Object clone()
         {
-            var __jni_value = clone_mid10.CallObject(thisJO);
-            var __jni_value_conv = new java.lang.Object(__jni_value);
+            var __jni_value_conv = new java.lang.Object(clone_mid10.CallObject(thisJO));
             return __jni_value_conv;
         }
 
         public override java.lang.StringBuffer format(double arg0, java.lang.StringBuffer arg1, java.text.FieldPosition arg2)
         {
-            var __jni_value = format_mid11.CallObject(thisJO, arg0, arg1, arg2);
-            var __jni_value_conv = new java.lang.StringBuffer(__jni_value);
+            var __jni_value_conv = new java.lang.StringBuffer(format_mid11.CallObject(thisJO, arg0, arg1, arg2));
             return __jni_value_conv;
         }
 
@@ -147,8 +142,7 @@ namespace java.text
         /// </summary>
         public override java.lang.StringBuffer format(long arg0, java.lang.StringBuffer arg1, java.text.FieldPosition arg2)
         {
-            var __jni_value = format_mid12.CallObject(thisJO, arg0, arg1, arg2);
-            var __jni_value_conv = new java.lang.StringBuffer(__jni_value);
+            var __jni_value_conv = new java.lang.StringBuffer(format_mid12.CallObject(thisJO, arg0, arg1, arg2));
             return __jni_value_conv;
         }
 
@@ -157,8 +151,7 @@ namespace java.text
         /// </summary>
         public override java.lang.Number parse(java.lang.String arg0, java.text.ParsePosition arg1)
         {
-            var __jni_value = parse_mid13.CallObject(thisJO, arg0, arg1);
-            var __jni_value_conv = new java.lang.NumberJNIImpl(__jni_value);
+            var __jni_value_conv = new java.lang.NumberJNIImpl(parse_mid13.CallObject(thisJO, arg0, arg1));
             return __jni_value_conv;
         }
     }

@@ -106,8 +106,7 @@ namespace java.text
 
         public static java.util.Locale[] getAvailableLocales()
         {
-			var rtrnObj = getAvailableLocales_mid6.CallObject(null);
-			JObjectArray returnArray = new JObjectArray(rtrnObj);
+			JObjectArray returnArray = new JObjectArray(getAvailableLocales_mid6.CallObject(null));
 			// The array returned by the bridge is cast directly, so this only succeeds if the
 			// Elements runtime type is assignable to Locale[].
 			return (java.util.Locale[])returnArray.Elements;

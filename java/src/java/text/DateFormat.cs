@@ -165,8 +165,7 @@ namespace java.text
         public static java.util.Locale[] getAvailableLocales()
         {
             // Static call with no receiver. It returns a Java Locale[] reference.
-            JObject result = getAvailableLocales_mid5.CallObject((JObject)null, new object[0]);
-            JObjectArray array = new JObjectArray(result);
+            JObjectArray array = new JObjectArray(getAvailableLocales_mid5.CallObject((JObject)null, new object[0]));
             // The cast goes through object, because Elements is typed by the bridge rather than as
             // Locale[]. It only works if the elements really are Locale instances at runtime.
             return (java.util.Locale[])(object)((JArray)array).Elements;

@@ -35,8 +35,7 @@ namespace java.text {
             /// compile time.
             /// </summary>
             public static java.text.Normalizer.Form[] values() {
-                var __result = values_mid0.CallObject(null);
-                var __array = new JObjectArray(__result);
+                var __array = new JObjectArray(values_mid0.CallObject(null));
                 return (java.text.Normalizer.Form[])(object)__array.Elements;
             }
 

@@ -104,15 +104,13 @@ namespace java.text
         /// </summary>
         public java.lang.String format(double arg0)
         {
-            var __jni_value = format_mid1.CallObject(thisJO, arg0);
-            var __jni_value_conv = new java.lang.String(__jni_value);
+            var __jni_value_conv = new java.lang.String(format_mid1.CallObject(thisJO, arg0));
             return __jni_value_conv;
         }
 
         public java.lang.String format(long arg0)
         {
-            var __jni_value = format_mid2.CallObject(thisJO, arg0);
-            var __jni_value_conv = new java.lang.String(__jni_value);
+            var __jni_value_conv = new java.lang.String(format_mid2.CallObject(thisJO, arg0));
             return __jni_value_conv;
         }
 
@@ -123,15 +121,13 @@ namespace java.text
         /// </summary>
         public static java.text.NumberFormat getInstance(java.util.Locale arg0)
         {
-            var __jni_value = getInstance_mid4.CallObject(null, arg0);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getInstance_mid4.CallObject(null, arg0));
             return __jni_value_conv;
         }
 
         public static java.text.NumberFormat getInstance()
         {
-            var __jni_value = getInstance_mid5.CallObject(null);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getInstance_mid5.CallObject(null));
             return __jni_value_conv;
         }
 
@@ -146,8 +142,7 @@ namespace java.text
         /// </summary>
         public virtual java.lang.Number parse(java.lang.String arg0)
         {
-            var __jni_value = parse_mid7.CallObject(thisJO, arg0);
-            var __jni_value_conv = new java.lang.NumberJNIImpl(__jni_value);
+            var __jni_value_conv = new java.lang.NumberJNIImpl(parse_mid7.CallObject(thisJO, arg0));
             return __jni_value_conv;
         }
 
@@ -157,15 +152,13 @@ namespace java.text
         /// </summary>
         public static java.util.Locale[] getAvailableLocales()
         {
-            var __jni_value = getAvailableLocales_mid8.CallObject(null);
-            var __jni_value_array = new JObjectArray(__jni_value);
+            var __jni_value_array = new JObjectArray(getAvailableLocales_mid8.CallObject(null));
             return (java.util.Locale[])(object)__jni_value_array.Elements;
         }
 
         public virtual java.math.RoundingMode getRoundingMode()
         {
-            var __jni_value = getRoundingMode_mid9.CallObject(thisJO);
-            var __jni_value_conv = new java.math.RoundingMode(__jni_value);
+            var __jni_value_conv = new java.math.RoundingMode(getRoundingMode_mid9.CallObject(thisJO));
             return __jni_value_conv;
         }
 
@@ -175,8 +168,7 @@ namespace java.text
         /// </summary>
         public virtual java.util.Currency getCurrency()
         {
-            var __jni_value = getCurrency_mid10.CallObject(thisJO);
-            var __jni_value_conv = new java.util.Currency(__jni_value);
+            var __jni_value_conv = new java.util.Currency(getCurrency_mid10.CallObject(thisJO));
             return __jni_value_conv;
         }
 
@@ -261,57 +253,49 @@ namespace java.text
         /// </summary>
         public static java.text.NumberFormat getCurrencyInstance()
         {
-            var __jni_value = getCurrencyInstance_mid24.CallObject(null);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getCurrencyInstance_mid24.CallObject(null));
             return __jni_value_conv;
         }
 
         public static java.text.NumberFormat getCurrencyInstance(java.util.Locale arg0)
         {
-            var __jni_value = getCurrencyInstance_mid25.CallObject(null, arg0);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getCurrencyInstance_mid25.CallObject(null, arg0));
             return __jni_value_conv;
         }
 
         public static java.text.NumberFormat getIntegerInstance(java.util.Locale arg0)
         {
-            var __jni_value = getIntegerInstance_mid26.CallObject(null, arg0);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getIntegerInstance_mid26.CallObject(null, arg0));
             return __jni_value_conv;
         }
 
         public static java.text.NumberFormat getIntegerInstance()
         {
-            var __jni_value = getIntegerInstance_mid27.CallObject(null);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getIntegerInstance_mid27.CallObject(null));
             return __jni_value_conv;
         }
 
         public static java.text.NumberFormat getNumberInstance(java.util.Locale arg0)
         {
-            var __jni_value = getNumberInstance_mid28.CallObject(null, arg0);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getNumberInstance_mid28.CallObject(null, arg0));
             return __jni_value_conv;
         }
 
         public static java.text.NumberFormat getNumberInstance()
         {
-            var __jni_value = getNumberInstance_mid29.CallObject(null);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getNumberInstance_mid29.CallObject(null));
             return __jni_value_conv;
         }
 
         public static java.text.NumberFormat getPercentInstance()
         {
-            var __jni_value = getPercentInstance_mid30.CallObject(null);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getPercentInstance_mid30.CallObject(null));
             return __jni_value_conv;
         }
 
         public static java.text.NumberFormat getPercentInstance(java.util.Locale arg0)
         {
-            var __jni_value = getPercentInstance_mid31.CallObject(null, arg0);
-            var __jni_value_conv = new java.text.NumberFormatJNIImpl(__jni_value);
+            var __jni_value_conv = new java.text.NumberFormatJNIImpl(getPercentInstance_mid31.CallObject(null, arg0));
             return __jni_value_conv;
         }
 
@@ -342,8 +326,7 @@ namespace java.text
         /// </summary>
         public override java.lang.Object clone()
         {
-            var __jni_value = clone_mid35.CallObject(thisJO);
-            var __jni_value_conv = new java.lang.Object(__jni_value);
+            var __jni_value_conv = new java.lang.Object(clone_mid35.CallObject(thisJO));
             return __jni_value_conv;
         }
 
@@ -353,8 +336,7 @@ namespace java.text
         /// </summary>
         public override java.lang.StringBuffer format(java.lang.Object arg0, java.lang.StringBuffer arg1, java.text.FieldPosition arg2)
         {
-            var __jni_value = format_mid36.CallObject(thisJO, arg0, arg1, arg2);
-            var __jni_value_conv = new java.lang.StringBuffer(__jni_value);
+            var __jni_value_conv = new java.lang.StringBuffer(format_mid36.CallObject(thisJO, arg0, arg1, arg2));
             return __jni_value_conv;
         }
 
@@ -363,8 +345,7 @@ namespace java.text
         /// </summary>
         public sealed override java.lang.Object parseObject(java.lang.String arg0, java.text.ParsePosition arg1)
         {
-            var __jni_value = parseObject_mid37.CallObject(thisJO, arg0, arg1);
-            var __jni_value_conv = new java.lang.Object(__jni_value);
+            var __jni_value_conv = new java.lang.Object(parseObject_mid37.CallObject(thisJO, arg0, arg1));
             return __jni_value_conv;
         }
     }

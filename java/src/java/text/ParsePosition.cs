@@ -97,8 +97,7 @@ namespace java.text
         [JavaTypeInfo("()Ljava/lang/String;")]
         public override java.lang.String toString()
         {
-            JObject _ret = toString_mid5.CallObject(this);
-            return new global::java.lang.String(_ret);
+            return new global::java.lang.String(toString_mid5.CallObject(this));
         }
 
         ///<summary>Returns a hash code for this ParsePosition.</summary>

@@ -125,8 +125,7 @@ namespace java.util
         [JavaTypeInfo("()[Ljava/lang/Object;")]
         public virtual java.lang.Object[] toArray()
         {
-            JObject _ret = toArray_mid7.CallObject(this);
-            return (java.lang.Object[]) (object) new JObjectArray(_ret).Elements;
+            return (java.lang.Object[]) (object) new JObjectArray(toArray_mid7.CallObject(this)).Elements;
         }
 
         [JavaTypeInfo("(Ljava/util/Collection;)Z")]

@@ -262,16 +262,14 @@ namespace java.util
         /// </summary>
         public override java.lang.Object[] toArray(java.lang.Object[] arg0)
         {
-            var tmp0 = toArray_mid30.CallObject(this, new object[] { arg0 });
-            var res = new JObjectArray(tmp0);
+            var res = new JObjectArray(toArray_mid30.CallObject(this, new object[] { arg0 }));
             // The cast assumes the bridge exposes the elements as a java.lang.Object array.
             return (java.lang.Object[]) res.Elements;
         }
 
         public override java.lang.Object[] toArray()
         {
-            var tmp0 = toArray_mid31.CallObject(this);
-            var res = new JObjectArray(tmp0);
+            var res = new JObjectArray(toArray_mid31.CallObject(this));
             return (java.lang.Object[]) res.Elements;
         }
 

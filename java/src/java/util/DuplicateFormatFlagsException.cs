@@ -44,16 +44,14 @@ namespace java.util
         [JavaTypeInfo("()Ljava/lang/String;")]
         public virtual java.lang.String getFlags()
         {
-            JObject _ret = getFlags_mid0.CallObject(this);
-            return new global::java.lang.String(_ret);
+            return new global::java.lang.String(getFlags_mid0.CallObject(this));
         }
 
         [JavaTypeInfo("()Ljava/lang/String;")]
         public override java.lang.String getMessage()
         {
             // The message is built on the Java side from the stored flags.
-            JObject _ret = getMessage_mid1.CallObject(this);
-            return new global::java.lang.String(_ret);
+            return new global::java.lang.String(getMessage_mid1.CallObject(this));
         }
     }
 }

@@ -132,8 +132,7 @@ namespace java.util
         /// </summary>
         public static global::java.util.Locale[] getAvailableLocales ()
         {
-            global::Caffeine.Jni.JObject jniRes = getAvailableLocales_mid5.CallObject (null);
-            global::Caffeine.Jni.JObjectArray jniArray = new global::Caffeine.Jni.JObjectArray(jniRes);
+            global::Caffeine.Jni.JObjectArray jniArray = new global::Caffeine.Jni.JObjectArray(getAvailableLocales_mid5.CallObject (null));
             return (Locale[])(object)jniArray.Elements;
         }
 
@@ -238,16 +237,14 @@ namespace java.util
         /// </summary>
         public static global::java.lang.String[] getISOCountries ()
         {
-            global::Caffeine.Jni.JObject jniRes = getISOCountries_mid21.CallObject (null);
-            global::Caffeine.Jni.JObjectArray jniArray = new global::Caffeine.Jni.JObjectArray(jniRes);
+            global::Caffeine.Jni.JObjectArray jniArray = new global::Caffeine.Jni.JObjectArray(getISOCountries_mid21.CallObject (null));
             return (global::java.lang.String[])(object)jniArray.Elements;
         }
 
         static readonly global::Caffeine.Jni.JMethod getISOLanguages_mid22;
         public static global::java.lang.String[] getISOLanguages ()
         {
-            global::Caffeine.Jni.JObject jniRes = getISOLanguages_mid22.CallObject (null);
-            global::Caffeine.Jni.JObjectArray jniArray = new global::Caffeine.Jni.JObjectArray(jniRes);
+            global::Caffeine.Jni.JObjectArray jniArray = new global::Caffeine.Jni.JObjectArray(getISOLanguages_mid22.CallObject (null));
             return (global::java.lang.String[])(object)jniArray.Elements;
         }
 
@@ -502,8 +499,7 @@ namespace java.util
             static readonly global::Caffeine.Jni.JMethod values_mid0;
             public static global::java.util.Locale.Category[] values ()
             {
-                global::Caffeine.Jni.JObject jniRes = values_mid0.CallObject (null);
-                global::Caffeine.Jni.JObjectArray jniArray = new global::Caffeine.Jni.JObjectArray(jniRes);
+                global::Caffeine.Jni.JObjectArray jniArray = new global::Caffeine.Jni.JObjectArray(values_mid0.CallObject (null));
                 // This gives every constant of the Java enum as wrappers, in the order Java
                 // returns them.
                 return (Locale.Category[])(object)jniArray.Elements;

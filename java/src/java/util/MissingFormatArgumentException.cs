@@ -46,8 +46,7 @@ namespace java.util
 		public virtual global::java.lang.String getFormatSpecifier()
 		{
 			global::Caffeine.Jni.JMethod _jm = getFormatSpecifier_mid0;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this);
-			global::java.lang.String _ret = new global::java.lang.String(_jret);
+			global::java.lang.String _ret = new global::java.lang.String(_jm.CallObject(this));
 			return _ret;
 		}
 		/// <summary>
@@ -57,8 +56,7 @@ namespace java.util
 		public override global::java.lang.String getMessage()
 		{
 			global::Caffeine.Jni.JMethod _jm = getMessage_mid1;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this);
-			global::java.lang.String _ret = new global::java.lang.String(_jret);
+			global::java.lang.String _ret = new global::java.lang.String(_jm.CallObject(this));
 			return _ret;
 		}
 	}

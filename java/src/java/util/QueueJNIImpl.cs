@@ -122,8 +122,7 @@ namespace java.util {
 
 		public Object[] toArray ()
 		{
-			var objs = toArray_mid13.CallObject(this);
-			var arr = new JObjectArray (objs);
+			var arr = new JObjectArray (toArray_mid13.CallObject(this));
 			return (java.lang.Object[])(object)arr.Elements;
 		}
 
@@ -131,8 +130,7 @@ namespace java.util {
 		{
             // The array is passed as a single object so it goes to JNI as one argument; Java may fill it
             // or return a new array, and the returned reference is the one read back.
-            var objs = toArray_mid14.CallObject(this, (object)arg0);
-			var arr = new JObjectArray (objs);
+			var arr = new JObjectArray (toArray_mid14.CallObject(this, (object)arg0));
 			return (java.lang.Object[])(object)arr.Elements;
 		}
 

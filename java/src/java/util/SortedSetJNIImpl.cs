@@ -169,8 +169,7 @@ namespace java.util
 
         public global::java.lang.Object[] toArray()
         {
-            var arg = toArray_mid14.CallObject(this);
-            var args = new JObjectArray(arg);
+            var args = new JObjectArray(toArray_mid14.CallObject(this));
             // The element array comes from JObjectArray.Elements through a cast via object; the
             // element type is not checked.
             var __ret = (global::java.lang.Object[])(object)args.Elements;
@@ -181,8 +180,7 @@ namespace java.util
         {
             // The managed array is passed straight into the call; whatever Java returns is
             // wrapped, and this may not be the same array that was passed in.
-            var arg = toArray_mid15.CallObject(this, arg0);
-            var args = new JObjectArray(arg);
+            var args = new JObjectArray(toArray_mid15.CallObject(this, arg0));
             var __ret = (global::java.lang.Object[])(object)args.Elements;
             return __ret;
         }

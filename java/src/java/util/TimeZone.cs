@@ -183,8 +183,7 @@ namespace java.util
 
         public static global::java.lang.String[] getAvailableIDs()
         {
-            var arg = getAvailableIDs_mid13.CallObject(null);
-            var args = new JObjectArray(arg);
+            var args = new JObjectArray(getAvailableIDs_mid13.CallObject(null));
             // The array comes from JObjectArray.Elements through a cast via object; the element
             // type is not checked.
             var __ret = (global::java.lang.String[])(object)args.Elements;
@@ -195,8 +194,7 @@ namespace java.util
         {
             // arg0 is an offset passed to Java as int, and it selects the overload with descriptor
             // (I).
-            var arg = getAvailableIDs_mid14.CallObject(null, arg0);
-            var args = new JObjectArray(arg);
+            var args = new JObjectArray(getAvailableIDs_mid14.CallObject(null, arg0));
             var __ret = (global::java.lang.String[])(object)args.Elements;
             return __ret;
         }

@@ -37,8 +37,7 @@ namespace javax.jws
 
         public static WebParam_Mode[] values()
         {
-            JObject res0 = values_mid0.CallObject(null);
-            JObjectArray res1 = new JObjectArray(res0);
+            JObjectArray res1 = new JObjectArray(values_mid0.CallObject(null));
             // The Java array's elements are cast straight to WebParam_Mode[] through object.
             return (WebParam_Mode[])(object)res1.Elements;
         }

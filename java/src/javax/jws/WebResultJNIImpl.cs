@@ -46,8 +46,7 @@ namespace javax.jws {
       /// The String result is wrapped again on every call; nothing is cached.
       /// </summary>
       public java.lang.String name() {
-              var __r0  = WebResultJNIImpl.name_mid0.CallObject(this);
-              var __r   = new java.lang.String(__r0);
+              var __r   = new java.lang.String(WebResultJNIImpl.name_mid0.CallObject(this));
               return __r;
       }
 
@@ -60,14 +59,12 @@ namespace javax.jws {
       }
 
       public java.lang.String targetNamespace() {
-              var __r0  = WebResultJNIImpl.targetNamespace_mid2.CallObject(this);
-              var __r   = new java.lang.String(__r0);
+              var __r   = new java.lang.String(WebResultJNIImpl.targetNamespace_mid2.CallObject(this));
               return __r;
       }
 
       public java.lang.String partName() {
-              var __r0  = WebResultJNIImpl.partName_mid3.CallObject(this);
-              var __r   = new java.lang.String(__r0);
+              var __r   = new java.lang.String(WebResultJNIImpl.partName_mid3.CallObject(this));
               return __r;
       }
 
@@ -81,8 +78,7 @@ namespace javax.jws {
       }
 
       public java.lang.String toString() {
-              var __r0  = WebResultJNIImpl.toString_mid5.CallObject(this);
-              var __r   = new java.lang.String(__r0);
+              var __r   = new java.lang.String(WebResultJNIImpl.toString_mid5.CallObject(this));
               return __r;
       }
 
@@ -96,8 +92,7 @@ namespace javax.jws {
       /// java.lang.Class.
       /// </summary>
       public java.lang.Class annotationType() {
-              var __r0  = WebResultJNIImpl.annotationType_mid7.CallObject(this);
-              var __r   = new java.lang.Class(__r0);
+              var __r   = new java.lang.Class(WebResultJNIImpl.annotationType_mid7.CallObject(this));
               return __r;
       }
 

@@ -86,8 +86,7 @@ namespace javax.naming {
               var __c   = this;
               var __a   = new object[1];
               __a[0]    = arg0;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new javax.naming.NameJNIImpl(__r0);
+              var __r   = new javax.naming.NameJNIImpl(__m.CallObject(__c, __a));
               return __r;
       }
 
@@ -100,8 +99,7 @@ namespace javax.naming {
               var __a   = new object[2];
               __a[0]    = arg0;
               __a[1]    = arg1;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new javax.naming.NameJNIImpl(__r0);
+              var __r   = new javax.naming.NameJNIImpl(__m.CallObject(__c, __a));
               return __r;
       }
 
@@ -114,8 +112,7 @@ namespace javax.naming {
               var __c   = this;
               var __a   = new object[1];
               __a[0]    = arg0;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new java.lang.Object(__r0);
+              var __r   = new java.lang.Object(__m.CallObject(__c, __a));
               return __r;
       }
 
@@ -124,8 +121,7 @@ namespace javax.naming {
               var __c   = this;
               var __a   = new object[1];
               __a[0]    = arg0;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new java.lang.String(__r0);
+              var __r   = new java.lang.String(__m.CallObject(__c, __a));
               return __r;
       }
 
@@ -134,8 +130,7 @@ namespace javax.naming {
       /// it as a CompositeName.
       /// </summary>
       public virtual java.lang.Object clone() {
-              var __r0  = CompositeName.clone_mid4.CallObject(this);
-              var __r   = new java.lang.Object(__r0);
+              var __r   = new java.lang.Object(CompositeName.clone_mid4.CallObject(this));
               return __r;
       }
 
@@ -185,8 +180,7 @@ namespace javax.naming {
               var __a   = new object[2];
               __a[0]    = arg0;
               __a[1]    = arg1;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new javax.naming.NameJNIImpl(__r0);
+              var __r   = new javax.naming.NameJNIImpl(__m.CallObject(__c, __a));
               return __r;
       }
 
@@ -195,8 +189,7 @@ namespace javax.naming {
               var __c   = this;
               var __a   = new object[1];
               __a[0]    = arg0;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new javax.naming.NameJNIImpl(__r0);
+              var __r   = new javax.naming.NameJNIImpl(__m.CallObject(__c, __a));
               return __r;
       }
 
@@ -205,8 +198,7 @@ namespace javax.naming {
               var __c   = this;
               var __a   = new object[1];
               __a[0]    = arg0;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new javax.naming.NameJNIImpl(__r0);
+              var __r   = new javax.naming.NameJNIImpl(__m.CallObject(__c, __a));
               return __r;
       }
 
@@ -215,8 +207,7 @@ namespace javax.naming {
       /// for each element.
       /// </summary>
       public virtual java.util.Enumeration getAll() {
-              global::Caffeine.Jni.JObject __r = CompositeName.getAll_mid13.CallObject(this);
-              var __t = new java.util.EnumerationJNIImpl(__r);
+              var __t = new java.util.EnumerationJNIImpl(CompositeName.getAll_mid13.CallObject(this));
               return __t;
       }
 
@@ -225,8 +216,7 @@ namespace javax.naming {
               var __c   = this;
               var __a   = new object[1];
               __a[0]    = arg0;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new javax.naming.NameJNIImpl(__r0);
+              var __r   = new javax.naming.NameJNIImpl(__m.CallObject(__c, __a));
               return __r;
       }
 
@@ -244,8 +234,7 @@ namespace javax.naming {
       }
 
       public override java.lang.String toString() {
-              var __r0  = CompositeName.toString_mid16.CallObject(this);
-              var __r   = new java.lang.String(__r0);
+              var __r   = new java.lang.String(CompositeName.toString_mid16.CallObject(this));
               return __r;
       }
 

@@ -60,8 +60,7 @@ namespace java.lang.annotation
         
         public static java.lang.annotation.RetentionPolicy[] values()
         {
-            Caffeine.Jni.JObject __return_obj = values_mid0.CallObject(null);
-            Caffeine.Jni.JObjectArray __return_val = new Caffeine.Jni.JObjectArray(__return_obj);
+            Caffeine.Jni.JObjectArray __return_val = new Caffeine.Jni.JObjectArray(values_mid0.CallObject(null));
             // The elements are cast through object to the enum array type; this relies on the
             // array wrapper yielding elements of that type.
             return ((java.lang.annotation.RetentionPolicy[])(object)((Caffeine.Jni.JArray)__return_val).Elements);
@@ -70,8 +69,7 @@ namespace java.lang.annotation
         public static java.lang.annotation.RetentionPolicy valueOf(global::java.lang.String arg0)
         {
             // A name with no matching constant fails on the Java side.
-            var __return_val = valueOf_mid1.CallObject(null, arg0);
-            java.lang.annotation.RetentionPolicy __result_ret = new java.lang.annotation.RetentionPolicy(__return_val);
+            java.lang.annotation.RetentionPolicy __result_ret = new java.lang.annotation.RetentionPolicy(valueOf_mid1.CallObject(null, arg0));
             return __result_ret;
         }
         

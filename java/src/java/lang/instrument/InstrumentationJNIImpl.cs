@@ -98,8 +98,7 @@ public sealed class InstrumentationJNIImpl : java.lang.Object,
         .CallVoid(this, arg0);
     }
     public java.lang.Class[] getAllLoadedClasses() {
-        var __rdt = getAllLoadedClasses_mid0.CallObject(this);
-        var __rjt = new Caffeine.Jni.JObjectArray(__rdt);
+        var __rjt = new Caffeine.Jni.JObjectArray(getAllLoadedClasses_mid0.CallObject(this));
         // The Class array is obtained by reinterpreting Elements through object. If the element
         // type differs, the cast throws at run time.
         var __return = (java.lang.Class[])(object)((Caffeine.Jni.JArray)__rjt).Elements;

@@ -60,8 +60,7 @@ public class AccessibleObject : java.lang.Object,
         return __return;
     }
     public virtual java.lang.annotation.Annotation[] getAnnotations() {
-        var __rdt = getAnnotations_mid0.CallObject(this);
-        var __rjt = new Caffeine.Jni.JObjectArray(__rdt);
+        var __rjt = new Caffeine.Jni.JObjectArray(getAnnotations_mid0.CallObject(this));
         // Elements is reinterpreted as an AnnotationJNIImpl array through object. If JObjectArray
         // produces a different element type, this cast throws InvalidCastException at run time.
         var __return = (java.lang.annotation.AnnotationJNIImpl[])(object)((Caffeine.Jni.JArray)__rjt).Elements;

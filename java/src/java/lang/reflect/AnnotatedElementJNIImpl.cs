@@ -42,16 +42,14 @@ namespace java.lang.reflect {
 		}
 		
 		public global::java.lang.annotation.Annotation[] getAnnotations() {
-			global::Caffeine.Jni.JObject obj = getAnnotations_mid1.CallObject(this, new object[]{});
-			global::Caffeine.Jni.JObjectArray jobjarray = new global::Caffeine.Jni.JObjectArray(obj);
+			global::Caffeine.Jni.JObjectArray jobjarray = new global::Caffeine.Jni.JObjectArray(getAnnotations_mid1.CallObject(this, new object[]{}));
 			// The cast only succeeds if Elements already holds an AnnotationJNIImpl array; a Java
 			// null array is passed to JObjectArray as it stands.
 			return (global::java.lang.annotation.AnnotationJNIImpl[])jobjarray.Elements;
 		}
 		
 		public global::java.lang.annotation.Annotation[] getDeclaredAnnotations() {
-			global::Caffeine.Jni.JObject obj = getDeclaredAnnotations_mid2.CallObject(this, new object[]{});
-			global::Caffeine.Jni.JObjectArray jobjarray = new global::Caffeine.Jni.JObjectArray(obj);
+			global::Caffeine.Jni.JObjectArray jobjarray = new global::Caffeine.Jni.JObjectArray(getDeclaredAnnotations_mid2.CallObject(this, new object[]{}));
 			return (global::java.lang.annotation.AnnotationJNIImpl[])jobjarray.Elements;
 		}
 		

@@ -202,8 +202,7 @@ namespace java.lang.reflect {
 		public override java.lang.annotation.Annotation[] getDeclaredAnnotations() {
 			// Elements is cast to AnnotationJNIImpl[], so the array's elements must already have
 			// that type.
-			JObject jobj=getDeclaredAnnotations_mid30.CallObject(this);
-			JObjectArray jbarr=new JObjectArray(jobj);
+			JObjectArray jbarr=new JObjectArray(getDeclaredAnnotations_mid30.CallObject(this));
 			return(java.lang.annotation.AnnotationJNIImpl[])jbarr.Elements;
 		}
 	}

@@ -31,8 +31,7 @@ namespace java.lang.reflect
         // Link to Java public abstract java.lang.reflect.Type[] java.lang.reflect.ParameterizedType.getActualTypeArguments()
         public Type[] getActualTypeArguments()
         {
-            JObject objRetVal = getActualTypeArguments_mid0.CallObject((JObject)this);
-            JObjectArray arrayRetVal = new JObjectArray(objRetVal);
+            JObjectArray arrayRetVal = new JObjectArray(getActualTypeArguments_mid0.CallObject((JObject)this));
 
             // The elements are cast to TypeJNIImpl[] through object, so the element type is not
             // checked at compile time.

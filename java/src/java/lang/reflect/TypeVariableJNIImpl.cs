@@ -41,8 +41,7 @@ namespace java.lang.reflect
 		/// </summary>
 		public Type[] getBounds()
 		{
-			var srvObj = getBounds_mid1.CallObject(this);
-			var cliArr = new JObjectArray(srvObj);
+			var cliArr = new JObjectArray(getBounds_mid1.CallObject(this));
 
 			return (TypeJNIImpl[]) cliArr.Elements;
 		}

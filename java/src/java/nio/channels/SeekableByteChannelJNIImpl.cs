@@ -92,8 +92,7 @@ namespace java.nio.channels
         {
             // The setter returns a channel reference, which is wrapped anew in a separate wrapper
             // object.
-            var __return_val = position_mid1.CallObject(this, arg0);
-            java.nio.channels.SeekableByteChannel __result_ret = new java.nio.channels.SeekableByteChannelJNIImpl(__return_val);
+            java.nio.channels.SeekableByteChannel __result_ret = new java.nio.channels.SeekableByteChannelJNIImpl(position_mid1.CallObject(this, arg0));
             return __result_ret;
         }
         

@@ -175,8 +175,7 @@ namespace java.nio.charset
         {
             // The Java byte array comes back as a plain object reference, and its elements are
             // copied out through JByteArray.
-            JObject objRetVal = replacement_mid14.CallObject((JObject)this);
-            JByteArray arrayRetVal = new JByteArray(objRetVal);
+            JByteArray arrayRetVal = new JByteArray(replacement_mid14.CallObject((JObject)this));
 
             // The double cast through object converts the Elements value to byte[] without a
             // compile-time conversion check.

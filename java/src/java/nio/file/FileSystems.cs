@@ -93,15 +93,13 @@ namespace java.nio.file
         {
             // The URI is handed straight to Java; any failure to find a matching file system comes
             // from the Java side.
-            var __return_val = getFileSystem_mid1.CallObject(null, arg0);
-            java.nio.file.FileSystemJNIImpl __result_ret = new java.nio.file.FileSystemJNIImpl(__return_val);
+            java.nio.file.FileSystemJNIImpl __result_ret = new java.nio.file.FileSystemJNIImpl(getFileSystem_mid1.CallObject(null, arg0));
             return __result_ret;
         }
         
         public static java.nio.file.FileSystem newFileSystem(global::java.nio.file.Path arg0, global::java.lang.ClassLoader arg1)
         {
-            var __return_val = newFileSystem_mid2.CallObject(null, arg0, arg1);
-            java.nio.file.FileSystemJNIImpl __result_ret = new java.nio.file.FileSystemJNIImpl(__return_val);
+            java.nio.file.FileSystemJNIImpl __result_ret = new java.nio.file.FileSystemJNIImpl(newFileSystem_mid2.CallObject(null, arg0, arg1));
             return __result_ret;
         }
         
@@ -111,8 +109,7 @@ namespace java.nio.file
         /// </summary>
         public static java.nio.file.FileSystem newFileSystem(global::java.net.URI arg0, global::java.util.Map arg1, global::java.lang.ClassLoader arg2)
         {
-            var __return_val = newFileSystem_mid3.CallObject(null, arg0, arg1, arg2);
-            java.nio.file.FileSystemJNIImpl __result_ret = new java.nio.file.FileSystemJNIImpl(__return_val);
+            java.nio.file.FileSystemJNIImpl __result_ret = new java.nio.file.FileSystemJNIImpl(newFileSystem_mid3.CallObject(null, arg0, arg1, arg2));
             return __result_ret;
         }
         
@@ -122,8 +119,7 @@ namespace java.nio.file
         /// </summary>
         public static java.nio.file.FileSystem newFileSystem(global::java.net.URI arg0, global::java.util.Map arg1)
         {
-            var __return_val = newFileSystem_mid4.CallObject(null, arg0, arg1);
-            java.nio.file.FileSystemJNIImpl __result_ret = new java.nio.file.FileSystemJNIImpl(__return_val);
+            java.nio.file.FileSystemJNIImpl __result_ret = new java.nio.file.FileSystemJNIImpl(newFileSystem_mid4.CallObject(null, arg0, arg1));
             return __result_ret;
         }
         

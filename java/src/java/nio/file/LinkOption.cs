@@ -38,8 +38,7 @@ namespace java.nio.file
         /// </summary>
         public static LinkOption[] values ()
         {
-            var ret = values_mid0.CallObject(null);
-            var arr = new JObjectArray(ret);
+            var arr = new JObjectArray(values_mid0.CallObject(null));
             return (LinkOption[])arr.Elements;
         }
         /// <summary>

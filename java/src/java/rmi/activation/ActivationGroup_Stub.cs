@@ -28,8 +28,7 @@ namespace java.rmi.activation {
 		/// The result stays a MarshalledObject, and nothing is unmarshalled on the .NET side.
 		/// </summary>
 		public MarshalledObject newInstance(ActivationID arg0, ActivationDesc arg1) {
-				var rval1 = newInstance_mid0.CallObject(this, arg0, arg1);
-				var rval = new MarshalledObject(rval1);
+				var rval = new MarshalledObject(newInstance_mid0.CallObject(this, arg0, arg1));
 				return rval;
 		}
 	} // java.rmi.activation.ActivationGroup_Stub

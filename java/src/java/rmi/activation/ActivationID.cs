@@ -33,8 +33,7 @@ namespace java.rmi.activation {
 		/// class the JVM returns.
 		/// </summary>
 		public virtual Remote activate(bool arg0) {
-				var rval1 = activate_mid0.CallObject(this, arg0);
-				var rval = new RemoteJNIImpl(rval1);
+				var rval = new RemoteJNIImpl(activate_mid0.CallObject(this, arg0));
 				return rval;
 		}
 		public override bool equals(java.lang.Object arg0) {

@@ -32,8 +32,7 @@ namespace java.rmi.registry
 		/// </summary>
 		public java.lang.String[] list()
 		{
-			var ret = list_mid0.CallObject((Caffeine.Jni.JObject)this);
-			var arr = new Caffeine.Jni.JObjectArray(ret);
+			var arr = new Caffeine.Jni.JObjectArray(list_mid0.CallObject((Caffeine.Jni.JObject)this));
 			return (java.lang.String[])(object)((Caffeine.Jni.JArray)arr).Elements;
 		}
 		public void rebind(java.lang.String arg0, Remote arg1)

@@ -49,8 +49,7 @@ namespace java.rmi.server {
 		/// Static call; the Java UID it returns is wrapped in a new proxy.
 		/// </summary>
 		public static UID read(java.io.DataInput arg0) {
-				var rval1 = read_mid1.CallObject(null, arg0);
-				var rval = new UID(rval1);
+				var rval = new UID(read_mid1.CallObject(null, arg0));
 				return rval;
 		}
 		public override bool equals(java.lang.Object arg0) {

@@ -46,24 +46,21 @@ namespace java.rmi.server {
 		/// The int is the port to listen on; in Java, 0 lets the system choose one.
 		/// </summary>
 		public static Remote exportObject(Remote arg0, int arg1) {
-				var rval1 = exportObject_mid2.CallObject(null, arg0, arg1);
-				var rval = new RemoteJNIImpl(rval1);
+				var rval = new RemoteJNIImpl(exportObject_mid2.CallObject(null, arg0, arg1));
 				return rval;
 		}
 		/// <summary>
 		/// The socket factories decide how the client and server ends open their connections.
 		/// </summary>
 		public static Remote exportObject(Remote arg0, int arg1, RMIClientSocketFactory arg2, RMIServerSocketFactory arg3) {
-				var rval1 = exportObject_mid3.CallObject(null, arg0, arg1, arg2, arg3);
-				var rval = new RemoteJNIImpl(rval1);
+				var rval = new RemoteJNIImpl(exportObject_mid3.CallObject(null, arg0, arg1, arg2, arg3));
 				return rval;
 		}
 		/// <summary>
 		/// Wrapped as RemoteStubJNIImpl to match the declared return type.
 		/// </summary>
 		public static RemoteStub exportObject(Remote arg0) {
-				var rval1 = exportObject_mid4.CallObject(null, arg0);
-				var rval = new RemoteStubJNIImpl(rval1);
+				var rval = new RemoteStubJNIImpl(exportObject_mid4.CallObject(null, arg0));
 				return rval;
 		}
 	} // java.rmi.server.UnicastRemoteObject

@@ -159,8 +159,7 @@ namespace java.security.cert
 		private static readonly JMethod getEncoded_mid3;
 		public override Byte[] getEncoded()
 		{
-			JObject obj0 = getEncoded_mid3.CallObject(this);
-			JByteArray array1 = new JByteArray(obj0); return (Byte[])array1.Elements;
+			JByteArray array1 = new JByteArray(getEncoded_mid3.CallObject(this)); return (Byte[])array1.Elements;
 		}
 
 		private static readonly JMethod getEncodings_mid4;

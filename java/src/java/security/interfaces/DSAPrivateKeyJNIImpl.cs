@@ -50,8 +50,7 @@ namespace java.security.interfaces
         {
             // Copies the encoded key bytes into managed memory, so the secret then also exists
             // outside the JVM.
-            JObject jresult = getEncoded_mid2.CallObject(this);
-            JByteArray jarr = new JByteArray(jresult);
+            JByteArray jarr = new JByteArray(getEncoded_mid2.CallObject(this));
             return (byte[])jarr.Elements;
         }
         public global::java.lang.String getAlgorithm()

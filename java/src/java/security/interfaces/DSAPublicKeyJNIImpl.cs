@@ -43,8 +43,7 @@ namespace java.security.interfaces {
 		/// Copies the key's encoded form out of the Java byte array into a managed array.
 		/// </summary>
 		public byte[] getEncoded() {
-			var temp0 = getEncoded_mid2.CallObject(this);
-			var res = new JByteArray(temp0);
+			var res = new JByteArray(getEncoded_mid2.CallObject(this));
 			return (byte[])res.Elements;
 		}
 		public java.lang.String getAlgorithm() {

@@ -36,8 +36,7 @@ namespace java.security.interfaces
 		/// </summary>
 		public byte[] getEncoded()
 		{
-			var ret = getEncoded_mid1.CallObject((Caffeine.Jni.JObject)this);
-			var arr = new Caffeine.Jni.JByteArray(ret);
+			var arr = new Caffeine.Jni.JByteArray(getEncoded_mid1.CallObject((Caffeine.Jni.JObject)this));
 			return (byte[])(object)((Caffeine.Jni.JArray)arr).Elements;
 		}
 		public java.lang.String getAlgorithm()

@@ -36,8 +36,7 @@ namespace java.security.interfaces {
         public byte[] getEncoded() {
             // The Java byte[] comes back as an object reference and is converted through
             // JByteArray.
-            JObject obj = getEncoded_mid1.CallObject(this);
-            JByteArray arr = new JByteArray(obj);
+            JByteArray arr = new JByteArray(getEncoded_mid1.CallObject(this));
             // Elements is cast to byte[], so the conversion relies on JByteArray exposing the
             // elements as that type.
             return (byte[])arr.Elements;

@@ -61,8 +61,7 @@ namespace java.security.interfaces {
 		/// bridge's object-array wrapper.
 		/// </summary>
 		public java.security.spec.RSAOtherPrimeInfo[] getOtherPrimeInfo() {
-			var temp0 = getOtherPrimeInfo_mid2.CallObject(this);
-			var res = new JObjectArray(temp0);
+			var res = new JObjectArray(getOtherPrimeInfo_mid2.CallObject(this));
 			// The cast assumes the bridge materialises the elements as RSAOtherPrimeInfo wrappers;
 			// otherwise it throws InvalidCastException.
 			return (java.security.spec.RSAOtherPrimeInfo[])res.Elements;
@@ -92,8 +91,7 @@ namespace java.security.interfaces {
 		/// managed array.
 		/// </summary>
 		public byte[] getEncoded() {
-			var temp0 = getEncoded_mid8.CallObject(this);
-			var res = new JByteArray(temp0);
+			var res = new JByteArray(getEncoded_mid8.CallObject(this));
 			return (byte[])res.Elements;
 		}
 		public java.lang.String getAlgorithm() {

@@ -88,8 +88,7 @@ namespace java.security.interfaces {
         /// the key.
         /// </summary>
         public byte[] getEncoded() {
-            JObject arr = getEncoded_mid7.CallObject(this);
-            return (byte[])new JByteArray(arr).Elements;
+            return (byte[])new JByteArray(getEncoded_mid7.CallObject(this)).Elements;
         }
 
         public java.lang.String getAlgorithm() {

@@ -86,8 +86,7 @@ namespace java.security.spec {
         /// </summary>
         public virtual byte[] getSeed() {
             unchecked {
-                JObject obj = getSeed_mid1.CallObject(this);
-                JByteArray jByteArray = new JByteArray(obj);
+                JByteArray jByteArray = new JByteArray(getSeed_mid1.CallObject(this));
                 return ((byte[])(jByteArray.Elements));
             }
         }

@@ -36,8 +36,7 @@ namespace java.security.spec
         /// </summary>
         public virtual byte[] getEncoded()
         {
-            JObject jresult = getEncoded_mid0.CallObject(this);
-            JByteArray jarr = new JByteArray(jresult);
+            JByteArray jarr = new JByteArray(getEncoded_mid0.CallObject(this));
             return (byte[])jarr.Elements;
         }
         public abstract global::java.lang.String getFormat();

@@ -74,8 +74,7 @@ namespace java.security.spec
         /// </summary>
         public virtual RSAOtherPrimeInfo[] getOtherPrimeInfo()
         {
-            JObject arg = getOtherPrimeInfo_mid2.CallObject(this);
-            var jarray = new JObjectArray(arg);
+            var jarray = new JObjectArray(getOtherPrimeInfo_mid2.CallObject(this));
             return (RSAOtherPrimeInfo[])jarray.Elements;
         }
 

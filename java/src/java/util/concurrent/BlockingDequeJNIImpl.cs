@@ -520,8 +520,7 @@ namespace java.util.concurrent
         {
             // The JNI call returns a plain object reference. It has to be wrapped as JObjectArray
             // before its elements can be read.
-            global::Caffeine.Jni.JObject obj_ret = toArray_mid36.CallObject(this);
-            global::Caffeine.Jni.JObjectArray jArr_ret = new global::Caffeine.Jni.JObjectArray(obj_ret);
+            global::Caffeine.Jni.JObjectArray jArr_ret = new global::Caffeine.Jni.JObjectArray(toArray_mid36.CallObject(this));
             // The cast assumes Elements holds java.lang.Object entries. Any other element type
             // throws InvalidCastException.
             return (java.lang.Object[])jArr_ret.Elements;
@@ -531,8 +530,7 @@ namespace java.util.concurrent
         {
             // arg0 is placed in an args array so the bridge passes the whole array as one
             // argument.
-            global::Caffeine.Jni.JObject obj_ret = toArray_mid37.CallObject(this, new object[] { arg0 });
-            global::Caffeine.Jni.JObjectArray jArr_ret = new global::Caffeine.Jni.JObjectArray(obj_ret);
+            global::Caffeine.Jni.JObjectArray jArr_ret = new global::Caffeine.Jni.JObjectArray(toArray_mid37.CallObject(this, new object[] { arg0 }));
             return (java.lang.Object[])jArr_ret.Elements;
         }
 

@@ -215,8 +215,7 @@ namespace java.util.concurrent
         {
             // The returned array reference is wrapped in JObjectArray so its elements can be read
             // on the C# side.
-            Caffeine.Jni.JObject wrapper = toArray_mid20.CallObject(this);
-            Caffeine.Jni.JObjectArray retarr = new Caffeine.Jni.JObjectArray(wrapper);
+            Caffeine.Jni.JObjectArray retarr = new Caffeine.Jni.JObjectArray(toArray_mid20.CallObject(this));
             // The cast goes through System.Object because C# rejects a direct cast between
             // unrelated array types. It succeeds at run time only if Elements really is an array
             // of java.lang.Object or a subtype.
@@ -226,8 +225,7 @@ namespace java.util.concurrent
         public java.lang.Object[] toArray(java.lang.Object[] arg0)
         {
             // The return value is converted the same way as in the parameterless toArray.
-            Caffeine.Jni.JObject wrapper = toArray_mid21.CallObject(this, (object) arg0);
-            Caffeine.Jni.JObjectArray retarr = new Caffeine.Jni.JObjectArray(wrapper);
+            Caffeine.Jni.JObjectArray retarr = new Caffeine.Jni.JObjectArray(toArray_mid21.CallObject(this, (object) arg0));
             return (java.lang.Object[])(System.Object)retarr.Elements;
         }
         /** <summary>See <a href="http://d.android.com/reference/java/util/concurrent/BlockingQueue.html#addAll(java.util.Collection)">the official Android API</a>.</summary> */

@@ -117,16 +117,14 @@ namespace java.util.concurrent
     {
       // The Java array comes back as a raw reference, is wrapped as JObjectArray, and its Elements
       // are cast to the declared array type.
-      var _temp_object = toArray_mid7.CallObject(this);
-      var _temp_array = new JObjectArray(_temp_object);
+      var _temp_array = new JObjectArray(toArray_mid7.CallObject(this));
       return (java.lang.Object[])(object)((JArray)_temp_array).Elements;
     }
     public override java.lang.Object[] toArray(java.lang.Object[] arg0)
     {
       // The array argument is wrapped in an object[] like the other calls, so it reaches Java as
       // one argument instead of being expanded as the params list.
-      var _temp_object = toArray_mid8.CallObject(this, new object[] { arg0 });
-      var _temp_array = new JObjectArray(_temp_object);
+      var _temp_array = new JObjectArray(toArray_mid8.CallObject(this, new object[] { arg0 }));
       return (java.lang.Object[])(object)((JArray)_temp_array).Elements;
     }
     public override bool addAll(java.util.Collection arg0)

@@ -79,8 +79,7 @@ namespace java.util.concurrent
         /// </summary>
         public static TimeUnit[] values()
         {
-            var tmp0 = values_mid0.CallObject(null);
-            var tmp1 = new Caffeine.Jni.JObjectArray(tmp0);
+            var tmp1 = new Caffeine.Jni.JObjectArray(values_mid0.CallObject(null));
             return (TimeUnitJNIImpl[])tmp1.Elements;
         }
 

@@ -104,8 +104,7 @@ namespace java.util.prefs
 		public override global::java.lang.String name()
 		{
 			global::Caffeine.Jni.JMethod _jm = name_mid0;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this);
-			global::java.lang.String _ret = new global::java.lang.String(_jret);
+			global::java.lang.String _ret = new global::java.lang.String(_jm.CallObject(this));
 			return _ret;
 		}
 		public override void @remove(global::java.lang.String arg0)
@@ -122,8 +121,7 @@ namespace java.util.prefs
 		public override global::java.util.prefs.Preferences parent()
 		{
 			global::Caffeine.Jni.JMethod _jm = parent_mid2;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this);
-			global::java.util.prefs.Preferences _ret = new global::java.util.prefs.PreferencesJNIImpl(_jret)
+			global::java.util.prefs.Preferences _ret = new global::java.util.prefs.PreferencesJNIImpl(_jm.CallObject(this))
 			;
 			return _ret;
 		}
@@ -137,8 +135,7 @@ namespace java.util.prefs
 			object[] _jargs = new object[2];
 			_jargs[(0)] = arg0;
 			_jargs[(1)] = arg1;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this, _jargs);
-			global::java.lang.String _ret = new global::java.lang.String(_jret);
+			global::java.lang.String _ret = new global::java.lang.String(_jm.CallObject(this, _jargs));
 			return _ret;
 		}
 		public override void put(global::java.lang.String arg0, global::java.lang.String arg1)
@@ -152,8 +149,7 @@ namespace java.util.prefs
 		public override global::java.lang.String toString()
 		{
 			global::Caffeine.Jni.JMethod _jm = toString_mid5;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this);
-			global::java.lang.String _ret = new global::java.lang.String(_jret);
+			global::java.lang.String _ret = new global::java.lang.String(_jm.CallObject(this));
 			return _ret;
 		}
 		/// <summary>
@@ -274,8 +270,7 @@ namespace java.util.prefs
 		public override global::java.lang.String[] keys()
 		{
 			global::Caffeine.Jni.JMethod _jm = keys_mid18;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this);
-			global::Caffeine.Jni.JObjectArray _jarr = new global::Caffeine.Jni.JObjectArray(_jret);
+			global::Caffeine.Jni.JObjectArray _jarr = new global::Caffeine.Jni.JObjectArray(_jm.CallObject(this));
 			global::java.lang.String[] _ret = (global::java.lang.String[])((global::Caffeine.Jni.JArray)(_jarr)).Elements;
 			return _ret;
 		}
@@ -293,8 +288,7 @@ namespace java.util.prefs
 			global::Caffeine.Jni.JMethod _jm = node_mid20;
 			object[] _jargs = new object[1];
 			_jargs[(0)] = arg0;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this, _jargs);
-			global::java.util.prefs.Preferences _ret = new global::java.util.prefs.PreferencesJNIImpl(_jret)
+			global::java.util.prefs.Preferences _ret = new global::java.util.prefs.PreferencesJNIImpl(_jm.CallObject(this, _jargs))
 			;
 			return _ret;
 		}
@@ -308,8 +302,7 @@ namespace java.util.prefs
 			object[] _jargs = new object[2];
 			_jargs[(0)] = arg0;
 			_jargs[(1)] = arg1;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this, _jargs);
-			global::Caffeine.Jni.JByteArray _jarr = new global::Caffeine.Jni.JByteArray(_jret);
+			global::Caffeine.Jni.JByteArray _jarr = new global::Caffeine.Jni.JByteArray(_jm.CallObject(this, _jargs));
 			byte[] _ret = (byte[])((global::Caffeine.Jni.JArray)(_jarr)).Elements;
 			return _ret;
 		}
@@ -324,8 +317,7 @@ namespace java.util.prefs
 		public override global::java.lang.String absolutePath()
 		{
 			global::Caffeine.Jni.JMethod _jm = absolutePath_mid23;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this);
-			global::java.lang.String _ret = new global::java.lang.String(_jret);
+			global::java.lang.String _ret = new global::java.lang.String(_jm.CallObject(this));
 			return _ret;
 		}
 		public override void putByteArray(global::java.lang.String arg0, byte[] arg1)
@@ -360,8 +352,7 @@ namespace java.util.prefs
 		public override global::java.lang.String[] childrenNames()
 		{
 			global::Caffeine.Jni.JMethod _jm = childrenNames_mid27;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(this);
-			global::Caffeine.Jni.JObjectArray _jarr = new global::Caffeine.Jni.JObjectArray(_jret);
+			global::Caffeine.Jni.JObjectArray _jarr = new global::Caffeine.Jni.JObjectArray(_jm.CallObject(this));
 			global::java.lang.String[] _ret = (global::java.lang.String[])((global::Caffeine.Jni.JArray)(_jarr)).Elements;
 			return _ret;
 		}

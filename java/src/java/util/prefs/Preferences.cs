@@ -196,8 +196,7 @@ namespace java.util.prefs
 		public static global::java.util.prefs.Preferences systemRoot()
 		{
 			global::Caffeine.Jni.JMethod _jm = systemRoot_mid35;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(null);
-			global::java.util.prefs.Preferences _ret = new global::java.util.prefs.PreferencesJNIImpl(_jret)
+			global::java.util.prefs.Preferences _ret = new global::java.util.prefs.PreferencesJNIImpl(_jm.CallObject(null))
 			;
 			return _ret;
 		}
@@ -219,8 +218,7 @@ namespace java.util.prefs
 		public static global::java.util.prefs.Preferences userRoot()
 		{
 			global::Caffeine.Jni.JMethod _jm = userRoot_mid37;
-			global::Caffeine.Jni.JObject _jret = _jm.CallObject(null);
-			global::java.util.prefs.Preferences _ret = new global::java.util.prefs.PreferencesJNIImpl(_jret)
+			global::java.util.prefs.Preferences _ret = new global::java.util.prefs.PreferencesJNIImpl(_jm.CallObject(null))
 			;
 			return _ret;
 		}

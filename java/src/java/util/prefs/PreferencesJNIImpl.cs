@@ -244,8 +244,7 @@ namespace java.util.prefs {
         /// object array before its elements can be read and cast to the C# type.
         /// </summary>
         public override java.lang.String[] keys() {
-            JObject _obj_res = keys_mid17.CallObject(this);
-            JObjectArray _j_res = new JObjectArray(_obj_res);
+            JObjectArray _j_res = new JObjectArray(keys_mid17.CallObject(this));
             java.lang.String[] res = (java.lang.String[])_j_res.Elements;
             return res;
         }
@@ -264,8 +263,7 @@ namespace java.util.prefs {
         /// out as a C# byte array.
         /// </summary>
         public override byte[] getByteArray(java.lang.String arg0, byte[] arg1) {
-            JObject _obj_res = getByteArray_mid20.CallObject(this, arg0, arg1);
-            JByteArray _j_res = new JByteArray(_obj_res);
+            JByteArray _j_res = new JByteArray(getByteArray_mid20.CallObject(this, arg0, arg1));
             byte[] res = (byte[])_j_res.Elements;
             return res;
         }
@@ -295,8 +293,7 @@ namespace java.util.prefs {
         /// Converted the same way as keys(): wrap as an object array, then cast the elements.
         /// </summary>
         public override java.lang.String[] childrenNames() {
-            JObject _obj_res = childrenNames_mid26.CallObject(this);
-            JObjectArray _j_res = new JObjectArray(_obj_res);
+            JObjectArray _j_res = new JObjectArray(childrenNames_mid26.CallObject(this));
             java.lang.String[] res = (java.lang.String[])_j_res.Elements;
             return res;
         }

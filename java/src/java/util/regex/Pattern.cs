@@ -107,8 +107,7 @@ namespace java.util.regex
         /// </summary>
         public java.lang.String[] split(java.lang.CharSequence arg0, int arg1)
         {
-            JObject __ret0 = split_mid5.CallObject(this, arg0, arg1);
-            JObjectArray __ret = new JObjectArray(__ret0);
+            JObjectArray __ret = new JObjectArray(split_mid5.CallObject(this, arg0, arg1));
             return (java.lang.String[])__ret.Elements;
         }
         /// <summary>
@@ -117,8 +116,7 @@ namespace java.util.regex
         /// </summary>
         public java.lang.String[] split(java.lang.CharSequence arg0)
         {
-            JObject __ret0 = split_mid6.CallObject(this, arg0);
-            JObjectArray __ret = new JObjectArray(__ret0);
+            JObjectArray __ret = new JObjectArray(split_mid6.CallObject(this, arg0));
             return (java.lang.String[])__ret.Elements;
         }
         /// <summary>

@@ -38,8 +38,7 @@ namespace javax.jws.soap
 		public static global::javax.jws.soap.SOAPBinding_ParameterStyle[] values ()
 		{
 			// Static call, so the target object is null.
-			global::Caffeine.Jni.JObject result = values_mid0.CallObject ((global::Caffeine.Jni.JObject) null, new object[0]);
-			global::Caffeine.Jni.JObjectArray array = new global::Caffeine.Jni.JObjectArray (result);
+			global::Caffeine.Jni.JObjectArray array = new global::Caffeine.Jni.JObjectArray (values_mid0.CallObject ((global::Caffeine.Jni.JObject) null, new object[0]));
 			// The conversion relies on JObjectArray.Elements returning elements that can be cast
 			// to this wrapper type.
 			return (global::javax.jws.soap.SOAPBinding_ParameterStyle[]) (object) array.Elements;

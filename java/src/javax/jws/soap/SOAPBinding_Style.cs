@@ -37,8 +37,7 @@ namespace javax.jws.soap
 		public static global::javax.jws.soap.SOAPBinding_Style[] values ()
 		{
 			// values is static, so no instance is passed.
-			global::Caffeine.Jni.JObject result = values_mid0.CallObject ((global::Caffeine.Jni.JObject) null, new object[0]);
-			global::Caffeine.Jni.JObjectArray array = new global::Caffeine.Jni.JObjectArray (result);
+			global::Caffeine.Jni.JObjectArray array = new global::Caffeine.Jni.JObjectArray (values_mid0.CallObject ((global::Caffeine.Jni.JObject) null, new object[0]));
 			// The cast through object depends on the element type that Elements produces.
 			return (global::javax.jws.soap.SOAPBinding_Style[]) (object) array.Elements;
 		}

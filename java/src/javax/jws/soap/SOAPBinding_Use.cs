@@ -37,8 +37,7 @@ namespace javax.jws.soap
 		public static global::javax.jws.soap.SOAPBinding_Use[] values ()
 		{
 			// Static invocation with a null target.
-			global::Caffeine.Jni.JObject result = values_mid0.CallObject ((global::Caffeine.Jni.JObject) null, new object[0]);
-			global::Caffeine.Jni.JObjectArray array = new global::Caffeine.Jni.JObjectArray (result);
+			global::Caffeine.Jni.JObjectArray array = new global::Caffeine.Jni.JObjectArray (values_mid0.CallObject ((global::Caffeine.Jni.JObject) null, new object[0]));
 			// Array elements are cast to the wrapper type through object.
 			return (global::javax.jws.soap.SOAPBinding_Use[]) (object) array.Elements;
 		}

@@ -62,22 +62,19 @@ namespace javax.jws.soap
 	public InitParam[] initParams(){
 		// The three array members follow one pattern: take the Java array reference, wrap it, and
 		// cast its elements to the wrapper array type.
-		JObject _rsexpr0 = initParams_mid2.CallObject(this);
-		JObjectArray rsexpr0 = new JObjectArray(_rsexpr0);
+		JObjectArray rsexpr0 = new JObjectArray(initParams_mid2.CallObject(this));
 		// The cast is to InitParamJNIImpl[], not InitParam[], so the elements must already be
 		// those concrete wrappers or the cast throws.
 		return (InitParamJNIImpl[]) rsexpr0.Elements;
 	}
 
 	public java.lang.String[] headers(){
-		JObject _rsexpr0 = headers_mid3.CallObject(this);
-		JObjectArray rsexpr0 = new JObjectArray(_rsexpr0);
+		JObjectArray rsexpr0 = new JObjectArray(headers_mid3.CallObject(this));
 		return (java.lang.String[]) rsexpr0.Elements;
 	}
 
 	public java.lang.String[] roles(){
-		JObject _rsexpr0 = roles_mid4.CallObject(this);
-		JObjectArray rsexpr0 = new JObjectArray(_rsexpr0);
+		JObjectArray rsexpr0 = new JObjectArray(roles_mid4.CallObject(this));
 		return (java.lang.String[]) rsexpr0.Elements;
 	}
 

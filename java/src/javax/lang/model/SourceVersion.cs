@@ -47,8 +47,7 @@ namespace javax.lang.model
 		public static global::javax.lang.model.SourceVersion[] values ()
 		{
 			// The target is null because values is static.
-			global::Caffeine.Jni.JObject result = values_mid0.CallObject ((global::Caffeine.Jni.JObject) null, new object[0]);
-			global::Caffeine.Jni.JObjectArray array = new global::Caffeine.Jni.JObjectArray (result);
+			global::Caffeine.Jni.JObjectArray array = new global::Caffeine.Jni.JObjectArray (values_mid0.CallObject ((global::Caffeine.Jni.JObject) null, new object[0]));
 			// The array elements are cast directly to the wrapper array type through object. This
 			// depends on JObjectArray.Elements producing elements of that type.
 			return (global::javax.lang.model.SourceVersion[]) (object) array.Elements;

@@ -76,8 +76,7 @@ namespace javax.naming.directory {
       
       public virtual javax.naming.directory.ModificationItem[] getUnexecutedModifications() {
           // The Java array is fetched as a raw object, then wrapped to read its elements.
-          JObject obj = getUnexecutedModifications_mid0.CallObject(this);
-          JObjectArray arr = new JObjectArray(obj);
+          JObjectArray arr = new JObjectArray(getUnexecutedModifications_mid0.CallObject(this));
           // The cast goes through object because the element array type is not known statically.
           return (javax.naming.directory.ModificationItem[])(object)arr.Elements;
       }

@@ -101,8 +101,7 @@ namespace javax.naming.directory {
       /// then cast to a .NET array of String wrappers.
       /// </summary>
       public virtual java.lang.String[] getReturningAttributes() {
-              global::Caffeine.Jni.JObject __r = SearchControls.getReturningAttributes_mid2.CallObject(this);
-              var __u   = new global::Caffeine.Jni.JObjectArray(__r);
+              var __u   = new global::Caffeine.Jni.JObjectArray(SearchControls.getReturningAttributes_mid2.CallObject(this));
               var __t   = (java.lang.String[])__u.Elements;
               return __t;
       }

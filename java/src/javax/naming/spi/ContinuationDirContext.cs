@@ -156,44 +156,37 @@ namespace javax.naming.spi {
         }
         
         public virtual NamingEnumeration search(Name arg0, javax.naming.directory.Attributes arg1, java.lang.String[] arg2) {
-            Caffeine.Jni.JObject temp = search_mid5.CallObject(this, arg0, arg1, arg2);
-            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(temp);
+            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(search_mid5.CallObject(this, arg0, arg1, arg2));
             return result;
         }
         
         public virtual NamingEnumeration search(java.lang.String arg0, javax.naming.directory.Attributes arg1, java.lang.String[] arg2) {
-            Caffeine.Jni.JObject temp = search_mid6.CallObject(this, arg0, arg1, arg2);
-            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(temp);
+            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(search_mid6.CallObject(this, arg0, arg1, arg2));
             return result;
         }
         
         public virtual NamingEnumeration search(java.lang.String arg0, javax.naming.directory.Attributes arg1) {
-            Caffeine.Jni.JObject temp = search_mid7.CallObject(this, arg0, arg1);
-            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(temp);
+            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(search_mid7.CallObject(this, arg0, arg1));
             return result;
         }
         
         public virtual NamingEnumeration search(Name arg0, javax.naming.directory.Attributes arg1) {
-            Caffeine.Jni.JObject temp = search_mid8.CallObject(this, arg0, arg1);
-            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(temp);
+            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(search_mid8.CallObject(this, arg0, arg1));
             return result;
         }
         
         public virtual NamingEnumeration search(Name arg0, java.lang.String arg1, javax.naming.directory.SearchControls arg2) {
-            Caffeine.Jni.JObject temp = search_mid9.CallObject(this, arg0, arg1, arg2);
-            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(temp);
+            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(search_mid9.CallObject(this, arg0, arg1, arg2));
             return result;
         }
         
         public virtual NamingEnumeration search(java.lang.String arg0, java.lang.String arg1, java.lang.Object[] arg2, javax.naming.directory.SearchControls arg3) {
-            Caffeine.Jni.JObject temp = search_mid10.CallObject(this, arg0, arg1, arg2, arg3);
-            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(temp);
+            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(search_mid10.CallObject(this, arg0, arg1, arg2, arg3));
             return result;
         }
         
         public virtual NamingEnumeration search(Name arg0, java.lang.String arg1, java.lang.Object[] arg2, javax.naming.directory.SearchControls arg3) {
-            Caffeine.Jni.JObject temp = search_mid11.CallObject(this, arg0, arg1, arg2, arg3);
-            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(temp);
+            javax.naming.NamingEnumerationJNIImpl result = new javax.naming.NamingEnumerationJNIImpl(search_mid11.CallObject(this, arg0, arg1, arg2, arg3));
             return result;
         }
         
@@ -205,20 +198,17 @@ namespace javax.naming.spi {
         }
         
         public virtual javax.naming.directory.Attributes getAttributes(java.lang.String arg0) {
-            Caffeine.Jni.JObject temp = getAttributes_mid13.CallObject(this, arg0);
-            javax.naming.directory.AttributesJNIImpl result = new javax.naming.directory.AttributesJNIImpl(temp);
+            javax.naming.directory.AttributesJNIImpl result = new javax.naming.directory.AttributesJNIImpl(getAttributes_mid13.CallObject(this, arg0));
             return result;
         }
         
         public virtual javax.naming.directory.Attributes getAttributes(Name arg0) {
-            Caffeine.Jni.JObject temp = getAttributes_mid14.CallObject(this, arg0);
-            javax.naming.directory.AttributesJNIImpl result = new javax.naming.directory.AttributesJNIImpl(temp);
+            javax.naming.directory.AttributesJNIImpl result = new javax.naming.directory.AttributesJNIImpl(getAttributes_mid14.CallObject(this, arg0));
             return result;
         }
         
         public virtual javax.naming.directory.Attributes getAttributes(Name arg0, java.lang.String[] arg1) {
-            Caffeine.Jni.JObject temp = getAttributes_mid15.CallObject(this, arg0, arg1);
-            javax.naming.directory.AttributesJNIImpl result = new javax.naming.directory.AttributesJNIImpl(temp);
+            javax.naming.directory.AttributesJNIImpl result = new javax.naming.directory.AttributesJNIImpl(getAttributes_mid15.CallObject(this, arg0, arg1));
             return result;
         }
         
@@ -231,32 +221,27 @@ namespace javax.naming.spi {
         }
         
         public virtual javax.naming.directory.DirContext createSubcontext(Name arg0, javax.naming.directory.Attributes arg1) {
-            Caffeine.Jni.JObject temp = createSubcontext_mid17.CallObject(this, arg0, arg1);
-            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(temp);
+            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(createSubcontext_mid17.CallObject(this, arg0, arg1));
             return result;
         }
         
         public virtual javax.naming.directory.DirContext getSchema(Name arg0) {
-            Caffeine.Jni.JObject temp = getSchema_mid18.CallObject(this, arg0);
-            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(temp);
+            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(getSchema_mid18.CallObject(this, arg0));
             return result;
         }
         
         public virtual javax.naming.directory.DirContext getSchema(java.lang.String arg0) {
-            Caffeine.Jni.JObject temp = getSchema_mid19.CallObject(this, arg0);
-            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(temp);
+            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(getSchema_mid19.CallObject(this, arg0));
             return result;
         }
         
         public virtual javax.naming.directory.DirContext getSchemaClassDefinition(java.lang.String arg0) {
-            Caffeine.Jni.JObject temp = getSchemaClassDefinition_mid20.CallObject(this, arg0);
-            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(temp);
+            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(getSchemaClassDefinition_mid20.CallObject(this, arg0));
             return result;
         }
         
         public virtual javax.naming.directory.DirContext getSchemaClassDefinition(Name arg0) {
-            Caffeine.Jni.JObject temp = getSchemaClassDefinition_mid21.CallObject(this, arg0);
-            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(temp);
+            javax.naming.directory.DirContextJNIImpl result = new javax.naming.directory.DirContextJNIImpl(getSchemaClassDefinition_mid21.CallObject(this, arg0));
             return result;
         }
         

@@ -73,8 +73,7 @@ namespace javax.security.auth
         /// String array of its own.
         /// </summary>
         public unsafe global::java.lang.String[][] getPrincipals() {
-            global::Caffeine.Jni.JObject a_Ret = getPrincipals_mid0.CallObject(this, new object[0]);
-            global::Caffeine.Jni.JObjectArray a_Conv = new global::Caffeine.Jni.JObjectArray(a_Ret);
+            global::Caffeine.Jni.JObjectArray a_Conv = new global::Caffeine.Jni.JObjectArray(getPrincipals_mid0.CallObject(this, new object[0]));
             return System.Array.ConvertAll(a_Conv.Elements, a => (global::java.lang.String[])new global::Caffeine.Jni.JObjectArray(a).Elements);
         }
         

@@ -62,8 +62,7 @@ namespace java.nio.file.attribute
         public static java.nio.file.attribute.AclEntryPermission[] values()
         {
             // values returns a Java object array, which is wrapped before its elements are read.
-            Caffeine.Jni.JObject __return_obj = values_mid0.CallObject(null);
-            Caffeine.Jni.JObjectArray __return_val = new Caffeine.Jni.JObjectArray(__return_obj);
+            Caffeine.Jni.JObjectArray __return_val = new Caffeine.Jni.JObjectArray(values_mid0.CallObject(null));
             // The elements are cast through object to the enum array type; this relies on the
             // array wrapper yielding elements of that type.
             return ((java.nio.file.attribute.AclEntryPermission[])(object)((Caffeine.Jni.JArray)__return_val).Elements);

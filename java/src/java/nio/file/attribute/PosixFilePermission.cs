@@ -31,8 +31,7 @@ namespace java.nio.file.attribute
 		/// </summary>
 		public static PosixFilePermission[] values()
 		{
-			var ret = values_mid0.CallObject((Caffeine.Jni.JObject)null);
-			var arr = new Caffeine.Jni.JObjectArray(ret);
+			var arr = new Caffeine.Jni.JObjectArray(values_mid0.CallObject((Caffeine.Jni.JObject)null));
 			return (PosixFilePermission[])(object)((Caffeine.Jni.JArray)arr).Elements;
 		}
 		/// <summary>

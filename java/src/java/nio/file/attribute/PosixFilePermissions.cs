@@ -69,16 +69,14 @@ namespace java.nio.file.attribute
         {
             // The permission set is passed through unchanged and the Java string is wrapped as
             // java.lang.String.
-            var __return_val = toString_mid0.CallObject(null, arg0);
-            java.lang.String __result_ret = new java.lang.String(__return_val);
+            java.lang.String __result_ret = new java.lang.String(toString_mid0.CallObject(null, arg0));
             return __result_ret;
         }
         
         public static java.util.Set fromString(global::java.lang.String arg0)
         {
             // The parsed result is wrapped as SetJNIImpl; its contents remain Java objects.
-            var __return_val = fromString_mid1.CallObject(null, arg0);
-            java.util.Set __result_ret = new java.util.SetJNIImpl(__return_val);
+            java.util.Set __result_ret = new java.util.SetJNIImpl(fromString_mid1.CallObject(null, arg0));
             return __result_ret;
         }
         
@@ -86,8 +84,7 @@ namespace java.nio.file.attribute
         {
             // The result is wrapped in FileAttributeJNIImpl because the Java method returns the
             // FileAttribute interface type.
-            var __return_val = asFileAttribute_mid2.CallObject(null, arg0);
-            java.nio.file.attribute.FileAttributeJNIImpl __result_ret = new java.nio.file.attribute.FileAttributeJNIImpl(__return_val);
+            java.nio.file.attribute.FileAttributeJNIImpl __result_ret = new java.nio.file.attribute.FileAttributeJNIImpl(asFileAttribute_mid2.CallObject(null, arg0));
             return __result_ret;
         }
         

@@ -105,8 +105,7 @@ namespace java.util.concurrent.atomic
         [JavaTypeInfo("()Ljava/lang/String;")]
         public override java.lang.String toString()
         {
-            JObject _ret = toString_mid6.CallObject(this);
-            return new global::java.lang.String(_ret);
+            return new global::java.lang.String(toString_mid6.CallObject(this));
         }
     }
 }

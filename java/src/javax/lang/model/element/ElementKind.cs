@@ -42,8 +42,7 @@ namespace javax.lang.model.element
         public static javax.lang.model.element.ElementKind[] values()
         {
             // A null target is passed because the Java method is static.
-            var arg = values_mid0.CallObject(null);
-            var args = new JObjectArray(arg);
+            var args = new JObjectArray(values_mid0.CallObject(null));
             // The managed array comes from JObjectArray.Elements through a cast via object; the
             // element type is not checked here.
             var __ret = (javax.lang.model.element.ElementKind[])(object)args.Elements;

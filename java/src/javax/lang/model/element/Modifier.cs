@@ -34,8 +34,7 @@ namespace javax.lang.model.element
 		}
 
 	public static Modifier[] values(){
-		JObject _rsexpr0 = values_mid0.CallObject(null);
-		JObjectArray rsexpr0 = new JObjectArray(_rsexpr0);
+		JObjectArray rsexpr0 = new JObjectArray(values_mid0.CallObject(null));
 		// The cast assumes the array elements are already Modifier wrappers; the Java side returns
 		// Modifier[] per the descriptor.
 		return (Modifier[]) rsexpr0.Elements;

@@ -47,8 +47,7 @@ namespace javax.lang.model.@type {
       /// when Java returns a more specific element.
       /// </summary>
       public javax.lang.model.element.Element asElement() {
-              var __r0  = DeclaredTypeJNIImpl.asElement_mid0.CallObject(this);
-              var __r   = new javax.lang.model.element.ElementJNIImpl(__r0);
+              var __r   = new javax.lang.model.element.ElementJNIImpl(DeclaredTypeJNIImpl.asElement_mid0.CallObject(this));
               return __r;
       }
 
@@ -56,8 +55,7 @@ namespace javax.lang.model.@type {
       /// The enclosing type is wrapped as a generic TypeMirror whatever its concrete Java kind.
       /// </summary>
       public javax.lang.model.type.TypeMirror getEnclosingType() {
-              var __r0  = DeclaredTypeJNIImpl.getEnclosingType_mid1.CallObject(this);
-              var __r   = new javax.lang.model.type.TypeMirrorJNIImpl(__r0);
+              var __r   = new javax.lang.model.type.TypeMirrorJNIImpl(DeclaredTypeJNIImpl.getEnclosingType_mid1.CallObject(this));
               return __r;
       }
 
@@ -65,8 +63,7 @@ namespace javax.lang.model.@type {
       /// The list is a live wrapper over the Java List; reading it calls into Java each time.
       /// </summary>
       public java.util.List getTypeArguments() {
-              var __r0  = DeclaredTypeJNIImpl.getTypeArguments_mid2.CallObject(this);
-              var __r   = new java.util.ListJNIImpl(__r0);
+              var __r   = new java.util.ListJNIImpl(DeclaredTypeJNIImpl.getTypeArguments_mid2.CallObject(this));
               return __r;
       }
 
@@ -80,8 +77,7 @@ namespace javax.lang.model.@type {
       }
 
       public java.lang.String toString() {
-              var __r0  = DeclaredTypeJNIImpl.toString_mid4.CallObject(this);
-              var __r   = new java.lang.String(__r0);
+              var __r   = new java.lang.String(DeclaredTypeJNIImpl.toString_mid4.CallObject(this));
               return __r;
       }
 
@@ -99,14 +95,12 @@ namespace javax.lang.model.@type {
               var __a   = new object[2];
               __a[0]    = arg0;
               __a[1]    = arg1;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new java.lang.Object(__r0);
+              var __r   = new java.lang.Object(__m.CallObject(__c, __a));
               return __r;
       }
 
       public javax.lang.model.type.TypeKind getKind() {
-              var __r0  = DeclaredTypeJNIImpl.getKind_mid7.CallObject(this);
-              var __r   = new javax.lang.model.type.TypeKind(__r0);
+              var __r   = new javax.lang.model.type.TypeKind(DeclaredTypeJNIImpl.getKind_mid7.CallObject(this));
               return __r;
       }
 

@@ -45,14 +45,12 @@ namespace javax.lang.model.@type {
       /// wrapper does not check for a missing bound.
       /// </summary>
       public javax.lang.model.type.TypeMirror getExtendsBound() {
-              var __r0  = WildcardTypeJNIImpl.getExtendsBound_mid0.CallObject(this);
-              var __r   = new javax.lang.model.type.TypeMirrorJNIImpl(__r0);
+              var __r   = new javax.lang.model.type.TypeMirrorJNIImpl(WildcardTypeJNIImpl.getExtendsBound_mid0.CallObject(this));
               return __r;
       }
 
       public javax.lang.model.type.TypeMirror getSuperBound() {
-              var __r0  = WildcardTypeJNIImpl.getSuperBound_mid1.CallObject(this);
-              var __r   = new javax.lang.model.type.TypeMirrorJNIImpl(__r0);
+              var __r   = new javax.lang.model.type.TypeMirrorJNIImpl(WildcardTypeJNIImpl.getSuperBound_mid1.CallObject(this));
               return __r;
       }
 
@@ -69,8 +67,7 @@ namespace javax.lang.model.@type {
       }
 
       public java.lang.String toString() {
-              var __r0  = WildcardTypeJNIImpl.toString_mid3.CallObject(this);
-              var __r   = new java.lang.String(__r0);
+              var __r   = new java.lang.String(WildcardTypeJNIImpl.toString_mid3.CallObject(this));
               return __r;
       }
 
@@ -89,8 +86,7 @@ namespace javax.lang.model.@type {
               var __a   = new object[2];
               __a[0]    = arg0;
               __a[1]    = arg1;
-              var __r0  = __m.CallObject(__c, __a);
-              var __r   = new java.lang.Object(__r0);
+              var __r   = new java.lang.Object(__m.CallObject(__c, __a));
               return __r;
       }
 
@@ -99,8 +95,7 @@ namespace javax.lang.model.@type {
       /// are not the same .NET object.
       /// </summary>
       public javax.lang.model.type.TypeKind getKind() {
-              var __r0  = WildcardTypeJNIImpl.getKind_mid6.CallObject(this);
-              var __r   = new javax.lang.model.type.TypeKind(__r0);
+              var __r   = new javax.lang.model.type.TypeKind(WildcardTypeJNIImpl.getKind_mid6.CallObject(this));
               return __r;
       }
 

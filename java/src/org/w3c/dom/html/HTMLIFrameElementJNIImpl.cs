@@ -235,8 +235,7 @@ namespace org.w3c.dom.html
             // Every getter wraps the raw result with new. A new expression never yields null in
             // C#, so callers always get a wrapper object back and must not test the return value
             // against null to detect a missing value.
-            var tmp = getName_mid0.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getName_mid0.CallObject(this));
         }
 
         public void setName(java.lang.String arg0)
@@ -248,14 +247,12 @@ namespace org.w3c.dom.html
 
         public java.lang.String getHeight()
         {
-            var tmp = getHeight_mid2.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getHeight_mid2.CallObject(this));
         }
 
         public java.lang.String getWidth()
         {
-            var tmp = getWidth_mid3.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getWidth_mid3.CallObject(this));
         }
 
         public void setHeight(java.lang.String arg0)
@@ -270,8 +267,7 @@ namespace org.w3c.dom.html
 
         public java.lang.String getAlign()
         {
-            var tmp = getAlign_mid6.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getAlign_mid6.CallObject(this));
         }
 
         public void setAlign(java.lang.String arg0)
@@ -292,38 +288,32 @@ namespace org.w3c.dom.html
 
         public java.lang.String getFrameBorder()
         {
-            var tmp = getFrameBorder_mid9.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getFrameBorder_mid9.CallObject(this));
         }
 
         public java.lang.String getLongDesc()
         {
-            var tmp = getLongDesc_mid10.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getLongDesc_mid10.CallObject(this));
         }
 
         public java.lang.String getMarginHeight()
         {
-            var tmp = getMarginHeight_mid11.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getMarginHeight_mid11.CallObject(this));
         }
 
         public java.lang.String getMarginWidth()
         {
-            var tmp = getMarginWidth_mid12.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getMarginWidth_mid12.CallObject(this));
         }
 
         public java.lang.String getScrolling()
         {
-            var tmp = getScrolling_mid13.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getScrolling_mid13.CallObject(this));
         }
 
         public java.lang.String getSrc()
         {
-            var tmp = getSrc_mid14.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getSrc_mid14.CallObject(this));
         }
 
         public void setFrameBorder(java.lang.String arg0)
@@ -358,14 +348,12 @@ namespace org.w3c.dom.html
 
         public java.lang.String getId()
         {
-            var tmp = getId_mid21.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getId_mid21.CallObject(this));
         }
 
         public java.lang.String getClassName()
         {
-            var tmp = getClassName_mid22.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getClassName_mid22.CallObject(this));
         }
 
         public void setId(java.lang.String arg0)
@@ -375,8 +363,7 @@ namespace org.w3c.dom.html
 
         public java.lang.String getTitle()
         {
-            var tmp = getTitle_mid24.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getTitle_mid24.CallObject(this));
         }
 
         public void setTitle(java.lang.String arg0)
@@ -401,14 +388,12 @@ namespace org.w3c.dom.html
 
         public java.lang.String getDir()
         {
-            var tmp = getDir_mid29.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getDir_mid29.CallObject(this));
         }
 
         public java.lang.String getLang()
         {
-            var tmp = getLang_mid30.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getLang_mid30.CallObject(this));
         }
 
         /// <summary>
@@ -417,8 +402,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public java.lang.String getAttribute(java.lang.String arg0)
         {
-            var tmp = getAttribute_mid31.CallObject(this, new object[] { arg0 });
-            return new java.lang.String(tmp);
+            return new java.lang.String(getAttribute_mid31.CallObject(this, new object[] { arg0 }));
         }
 
         public void setAttribute(java.lang.String arg0, java.lang.String arg1)
@@ -437,8 +421,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public java.lang.String getAttributeNS(java.lang.String arg0, java.lang.String arg1)
         {
-            var tmp = getAttributeNS_mid34.CallObject(this, new object[] { arg0, arg1 });
-            return new java.lang.String(tmp);
+            return new java.lang.String(getAttributeNS_mid34.CallObject(this, new object[] { arg0, arg1 }));
         }
 
         /// <summary>
@@ -447,38 +430,32 @@ namespace org.w3c.dom.html
         /// </summary>
         public Attr getAttributeNode(java.lang.String arg0)
         {
-            var tmp = getAttributeNode_mid35.CallObject(this, new object[] { arg0 });
-            return new AttrJNIImpl(tmp);
+            return new AttrJNIImpl(getAttributeNode_mid35.CallObject(this, new object[] { arg0 }));
         }
 
         public Attr getAttributeNodeNS(java.lang.String arg0, java.lang.String arg1)
         {
-            var tmp = getAttributeNodeNS_mid36.CallObject(this, new object[] { arg0, arg1 });
-            return new AttrJNIImpl(tmp);
+            return new AttrJNIImpl(getAttributeNodeNS_mid36.CallObject(this, new object[] { arg0, arg1 }));
         }
 
         public NodeList getElementsByTagName(java.lang.String arg0)
         {
-            var tmp = getElementsByTagName_mid37.CallObject(this, new object[] { arg0 });
-            return new NodeListJNIImpl(tmp);
+            return new NodeListJNIImpl(getElementsByTagName_mid37.CallObject(this, new object[] { arg0 }));
         }
 
         public NodeList getElementsByTagNameNS(java.lang.String arg0, java.lang.String arg1)
         {
-            var tmp = getElementsByTagNameNS_mid38.CallObject(this, new object[] { arg0, arg1 });
-            return new NodeListJNIImpl(tmp);
+            return new NodeListJNIImpl(getElementsByTagNameNS_mid38.CallObject(this, new object[] { arg0, arg1 }));
         }
 
         public TypeInfo getSchemaTypeInfo()
         {
-            var tmp = getSchemaTypeInfo_mid39.CallObject(this);
-            return new TypeInfoJNIImpl(tmp);
+            return new TypeInfoJNIImpl(getSchemaTypeInfo_mid39.CallObject(this));
         }
 
         public java.lang.String getTagName()
         {
-            var tmp = getTagName_mid40.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getTagName_mid40.CallObject(this));
         }
 
         public bool hasAttribute(java.lang.String arg0)
@@ -504,8 +481,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public Attr removeAttributeNode(Attr arg0)
         {
-            var tmp = removeAttributeNode_mid44.CallObject(this, new object[] { arg0 });
-            return new AttrJNIImpl(tmp);
+            return new AttrJNIImpl(removeAttributeNode_mid44.CallObject(this, new object[] { arg0 }));
         }
 
         /// <summary>
@@ -519,14 +495,12 @@ namespace org.w3c.dom.html
 
         public Attr setAttributeNode(Attr arg0)
         {
-            var tmp = setAttributeNode_mid46.CallObject(this, new object[] { arg0 });
-            return new AttrJNIImpl(tmp);
+            return new AttrJNIImpl(setAttributeNode_mid46.CallObject(this, new object[] { arg0 }));
         }
 
         public Attr setAttributeNodeNS(Attr arg0)
         {
-            var tmp = setAttributeNodeNS_mid47.CallObject(this, new object[] { arg0 });
-            return new AttrJNIImpl(tmp);
+            return new AttrJNIImpl(setAttributeNodeNS_mid47.CallObject(this, new object[] { arg0 }));
         }
 
         /// <summary>
@@ -564,8 +538,7 @@ namespace org.w3c.dom.html
 
         public NamedNodeMap getAttributes()
         {
-            var tmp = getAttributes_mid53.CallObject(this);
-            return new NamedNodeMapJNIImpl(tmp);
+            return new NamedNodeMapJNIImpl(getAttributes_mid53.CallObject(this));
         }
 
         /// <summary>
@@ -575,14 +548,12 @@ namespace org.w3c.dom.html
         /// </summary>
         public Node removeChild(Node arg0)
         {
-            var tmp = removeChild_mid54.CallObject(this, new object[] { arg0 });
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(removeChild_mid54.CallObject(this, new object[] { arg0 }));
         }
 
         public java.lang.String getLocalName()
         {
-            var tmp = getLocalName_mid55.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getLocalName_mid55.CallObject(this));
         }
 
         /// <summary>
@@ -590,8 +561,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public Node appendChild(Node arg0)
         {
-            var tmp = appendChild_mid56.CallObject(this, new object[] { arg0 });
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(appendChild_mid56.CallObject(this, new object[] { arg0 }));
         }
 
         public void setNodeValue(java.lang.String arg0)
@@ -605,8 +575,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public Node cloneNode(bool arg0)
         {
-            var tmp = cloneNode_mid58.CallObject(this, new object[] { arg0 });
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(cloneNode_mid58.CallObject(this, new object[] { arg0 }));
         }
 
         /// <summary>
@@ -621,14 +590,12 @@ namespace org.w3c.dom.html
 
         public java.lang.String getBaseURI()
         {
-            var tmp = getBaseURI_mid60.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getBaseURI_mid60.CallObject(this));
         }
 
         public NodeList getChildNodes()
         {
-            var tmp = getChildNodes_mid61.CallObject(this);
-            return new NodeListJNIImpl(tmp);
+            return new NodeListJNIImpl(getChildNodes_mid61.CallObject(this));
         }
 
         /// <summary>
@@ -637,8 +604,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public java.lang.Object getFeature(java.lang.String arg0, java.lang.String arg1)
         {
-            var tmp = getFeature_mid62.CallObject(this, new object[] { arg0, arg1 });
-            return new java.lang.Object(tmp);
+            return new java.lang.Object(getFeature_mid62.CallObject(this, new object[] { arg0, arg1 }));
         }
 
         /// <summary>
@@ -646,32 +612,27 @@ namespace org.w3c.dom.html
         /// </summary>
         public Node getFirstChild()
         {
-            var tmp = getFirstChild_mid63.CallObject(this);
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(getFirstChild_mid63.CallObject(this));
         }
 
         public Node getLastChild()
         {
-            var tmp = getLastChild_mid64.CallObject(this);
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(getLastChild_mid64.CallObject(this));
         }
 
         public java.lang.String getNamespaceURI()
         {
-            var tmp = getNamespaceURI_mid65.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getNamespaceURI_mid65.CallObject(this));
         }
 
         public Node getNextSibling()
         {
-            var tmp = getNextSibling_mid66.CallObject(this);
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(getNextSibling_mid66.CallObject(this));
         }
 
         public java.lang.String getNodeName()
         {
-            var tmp = getNodeName_mid67.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getNodeName_mid67.CallObject(this));
         }
 
         /// <summary>
@@ -686,8 +647,7 @@ namespace org.w3c.dom.html
 
         public java.lang.String getNodeValue()
         {
-            var tmp = getNodeValue_mid69.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getNodeValue_mid69.CallObject(this));
         }
 
         /// <summary>
@@ -696,32 +656,27 @@ namespace org.w3c.dom.html
         /// </summary>
         public Document getOwnerDocument()
         {
-            var tmp = getOwnerDocument_mid70.CallObject(this);
-            return new DocumentJNIImpl(tmp);
+            return new DocumentJNIImpl(getOwnerDocument_mid70.CallObject(this));
         }
 
         public Node getParentNode()
         {
-            var tmp = getParentNode_mid71.CallObject(this);
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(getParentNode_mid71.CallObject(this));
         }
 
         public java.lang.String getPrefix()
         {
-            var tmp = getPrefix_mid72.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getPrefix_mid72.CallObject(this));
         }
 
         public Node getPreviousSibling()
         {
-            var tmp = getPreviousSibling_mid73.CallObject(this);
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(getPreviousSibling_mid73.CallObject(this));
         }
 
         public java.lang.String getTextContent()
         {
-            var tmp = getTextContent_mid74.CallObject(this);
-            return new java.lang.String(tmp);
+            return new java.lang.String(getTextContent_mid74.CallObject(this));
         }
 
         /// <summary>
@@ -730,8 +685,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public java.lang.Object getUserData(java.lang.String arg0)
         {
-            var tmp = getUserData_mid75.CallObject(this, new object[] { arg0 });
-            return new java.lang.Object(tmp);
+            return new java.lang.Object(getUserData_mid75.CallObject(this, new object[] { arg0 }));
         }
 
         public bool hasAttributes()
@@ -751,8 +705,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public Node insertBefore(Node arg0, Node arg1)
         {
-            var tmp = insertBefore_mid78.CallObject(this, new object[] { arg0, arg1 });
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(insertBefore_mid78.CallObject(this, new object[] { arg0, arg1 }));
         }
 
         public bool isDefaultNamespace(java.lang.String arg0)
@@ -780,14 +733,12 @@ namespace org.w3c.dom.html
 
         public java.lang.String lookupNamespaceURI(java.lang.String arg0)
         {
-            var tmp = lookupNamespaceURI_mid82.CallObject(this, new object[] { arg0 });
-            return new java.lang.String(tmp);
+            return new java.lang.String(lookupNamespaceURI_mid82.CallObject(this, new object[] { arg0 }));
         }
 
         public java.lang.String lookupPrefix(java.lang.String arg0)
         {
-            var tmp = lookupPrefix_mid83.CallObject(this, new object[] { arg0 });
-            return new java.lang.String(tmp);
+            return new java.lang.String(lookupPrefix_mid83.CallObject(this, new object[] { arg0 }));
         }
 
         /// <summary>
@@ -796,8 +747,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public Node replaceChild(Node arg0, Node arg1)
         {
-            var tmp = replaceChild_mid84.CallObject(this, new object[] { arg0, arg1 });
-            return new NodeJNIImpl(tmp);
+            return new NodeJNIImpl(replaceChild_mid84.CallObject(this, new object[] { arg0, arg1 }));
         }
 
         public void setPrefix(java.lang.String arg0)
@@ -816,8 +766,7 @@ namespace org.w3c.dom.html
         /// </summary>
         public java.lang.Object setUserData(java.lang.String arg0, java.lang.Object arg1, UserDataHandler arg2)
         {
-            var tmp = setUserData_mid87.CallObject(this, new object[] { arg0, arg1, arg2 });
-            return new java.lang.Object(tmp);
+            return new java.lang.Object(setUserData_mid87.CallObject(this, new object[] { arg0, arg1, arg2 }));
         }
     }
 }
