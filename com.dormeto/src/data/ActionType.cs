@@ -38,8 +38,7 @@ namespace com.dormeto.data
         /// </summary>
         public static ActionType[] values()
         {
-            JObject jniRet = values_mid0.CallObject(null);
-            JObjectArray ret = new JObjectArray(jniRet);
+            JObjectArray ret = new JObjectArray(values_mid0.CallObject(null));
             return (ActionType[]) ret.Elements;
         }
 

@@ -90,8 +90,7 @@ namespace com.dormeto.data
 		/// </summary>
 		public virtual global::java.lang.Object[] toArray(global::java.lang.Object[] arg0)
 		{
-			JObject arr = toArray_mid7.CallObject(this, (object)arg0);
-			var objArr = new JObjectArray(arr);
+			var objArr = new JObjectArray(toArray_mid7.CallObject(this, (object)arg0));
 			return (global::java.lang.Object[])objArr.Elements;
 		}
 		/// <summary>
@@ -99,8 +98,7 @@ namespace com.dormeto.data
 		/// </summary>
 		public virtual global::java.lang.Object[] toArray()
 		{
-			JObject arr = toArray_mid8.CallObject(this);
-			var objArr = new JObjectArray(arr);
+			var objArr = new JObjectArray(toArray_mid8.CallObject(this));
 			return (global::java.lang.Object[])objArr.Elements;
 		}
 		public virtual bool addAll(global::java.util.Collection arg0)

@@ -58,8 +58,7 @@ namespace com.dormeto.scaledriver
         /// </summary>
         public static DriverType[] values()
         {
-            JObject jniRet = values_mid0.CallObject(null);
-            JObjectArray ret = new JObjectArray(jniRet);
+            JObjectArray ret = new JObjectArray(values_mid0.CallObject(null));
             return (DriverType[]) ret.Elements;
         }
 

@@ -40,8 +40,7 @@ namespace com.dormeto.scaledriver {
 		/// The Java array elements are cast straight to the wrapper array type.
 		/// </summary>
 		public static MachineType[] values () {
-			var __jobject =  values_mid0.CallObject (null);
-			var __array = new Caffeine.Jni.JObjectArray(__jobject);
+			var __array = new Caffeine.Jni.JObjectArray(values_mid0.CallObject (null));
 			return (MachineType[]) (object) __array.Elements;
 		}
 

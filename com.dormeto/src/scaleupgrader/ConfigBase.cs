@@ -45,8 +45,7 @@ namespace com.dormeto.scaleupgrader {
       }
       public java.lang.String getProperty ()
       {
-        var _rc = getProperty_mid1.CallObject (this);
-        return new java.lang.String (_rc);
+        return new java.lang.String (getProperty_mid1.CallObject (this));
       }
     } // com.dormeto.scaleupgrader.ConfigBase.PropertyItemJNIImpl
     public interface PropertyItem {
@@ -62,8 +61,7 @@ namespace com.dormeto.scaleupgrader {
     }
     public static java.lang.String getProperty (java.lang.String arg0)
     {
-      var _rc = getProperty_mid1.CallObject (null, new object[] { arg0 });
-      return new java.lang.String (_rc);
+      return new java.lang.String (getProperty_mid1.CallObject (null, new object[] { arg0 }));
     }
     public static void loadFromBundleCarryOnIfFileMissing (java.lang.String arg0)
     {
@@ -89,8 +87,7 @@ namespace com.dormeto.scaleupgrader {
     /// </summary>
     public static string[] getPropertyList ()
     {
-      var _rc = getPropertyList_mid5.CallObject (null);
-      var _rcd = new JObjectArray (_rc);
+      var _rcd = new JObjectArray (getPropertyList_mid5.CallObject (null));
       var _src = _rcd.Elements;
       var _tgt = new string [_src.Length];
       for (int i=0; i < _src.Length; ++i) {

@@ -26,8 +26,7 @@ namespace com.dormeto.scaleupgrader {
     }
     public static global::com.dormeto.scaleupgrader.MachineType[] values ()
     {
-      var _rc = values_mid0.CallObject (null);
-      var _rcd = new JObjectArray (_rc);
+      var _rcd = new JObjectArray (values_mid0.CallObject (null));
       return (global::com.dormeto.scaleupgrader.MachineType[]) _rcd.Elements;
     }
     /// <summary>
@@ -35,16 +34,14 @@ namespace com.dormeto.scaleupgrader {
     /// </summary>
     public static global::com.dormeto.scaleupgrader.MachineType valueOf (java.lang.String arg0)
     {
-      var _rc = valueOf_mid1.CallObject (null, new object[] { arg0 });
-      return new com.dormeto.scaleupgrader.MachineType (_rc);
+      return new com.dormeto.scaleupgrader.MachineType (valueOf_mid1.CallObject (null, new object[] { arg0 }));
     }
     /// <summary>
     /// Use this for input that may not be valid, since it avoids the exception that valueOf raises.
     /// </summary>
     public static global::com.dormeto.scaleupgrader.MachineType valueOfNoThrow (java.lang.String arg0)
     {
-      var _rc = valueOfNoThrow_mid2.CallObject (null, new object[] { arg0 });
-      return new com.dormeto.scaleupgrader.MachineType (_rc);
+      return new com.dormeto.scaleupgrader.MachineType (valueOfNoThrow_mid2.CallObject (null, new object[] { arg0 }));
     }
   } // MachineType
 } //namespace

@@ -21,13 +21,11 @@ namespace com.dormeto.scaleupgrader {
     /// </summary>
     public virtual global::com.dormeto.scaleupgrader.ITask.TASK_STATE getState ()
     {
-      var _rc = getState_mid0.CallObject (this);
-      return new com.dormeto.scaleupgrader.ITask.TASK_STATE (_rc);
+      return new com.dormeto.scaleupgrader.ITask.TASK_STATE (getState_mid0.CallObject (this));
     }
     public virtual java.lang.String getErrorCode ()
     {
-      var _rc = getErrorCode_mid1.CallObject (this);
-      return new java.lang.String (_rc);
+      return new java.lang.String (getErrorCode_mid1.CallObject (this));
     }
     /// <summary>
     /// The percentage is returned as the Java int, with no range check on this side.

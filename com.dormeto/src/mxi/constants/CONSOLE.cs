@@ -136,8 +136,7 @@ namespace com.dormeto.mxi.constants
 			{
 				// Static JNI methods are called with a null target. The managed array holds one
 				// wrapper for each Java enum constant.
-				JObject arr = values_mid0.CallObject(null);
-				var objArr = new JObjectArray(arr);
+				var objArr = new JObjectArray(values_mid0.CallObject(null));
 				return (global::com.dormeto.mxi.constants.CONSOLE.ScaleActiveStatusEnum[])objArr.Elements;
 			}
 			public static global::com.dormeto.mxi.constants.CONSOLE.ScaleActiveStatusEnum valueOf(global::java.lang.String arg0)

@@ -98,8 +98,7 @@ namespace com.dormeto.mxi.constants
             /// </summary>
             public static CORRECTIONPROGRESS.CorrectionProgressEnum[] values()
             {
-                JObject jniRet = values_mid0.CallObject(null);
-                JObjectArray ret = new JObjectArray(jniRet);
+                JObjectArray ret = new JObjectArray(values_mid0.CallObject(null));
                 return (CORRECTIONPROGRESS.CorrectionProgressEnum[]) ret.Elements;
             }
 

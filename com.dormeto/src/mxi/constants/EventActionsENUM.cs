@@ -28,21 +28,18 @@ namespace com.dormeto.mxi.constants {
     /// </summary>
     public static global::com.dormeto.mxi.constants.EventActionsENUM get (int arg0)
     {
-      var _rc = get_mid0.CallObject (null, new object[] { arg0 });
-      return new com.dormeto.mxi.constants.EventActionsENUM (_rc);
+      return new com.dormeto.mxi.constants.EventActionsENUM (get_mid0.CallObject (null, new object[] { arg0 }));
     }
     public static global::com.dormeto.mxi.constants.EventActionsENUM[] values ()
     {
       // The Java side returns a fresh array on each call, so callers should cache the result
       // rather than call this in a loop.
-      var _rc = values_mid1.CallObject (null);
-      var _rcd = new JObjectArray (_rc);
+      var _rcd = new JObjectArray (values_mid1.CallObject (null));
       return (global::com.dormeto.mxi.constants.EventActionsENUM[]) _rcd.Elements;
     }
     public static global::com.dormeto.mxi.constants.EventActionsENUM valueOf (java.lang.String arg0)
     {
-      var _rc = valueOf_mid2.CallObject (null, new object[] { arg0 });
-      return new com.dormeto.mxi.constants.EventActionsENUM (_rc);
+      return new com.dormeto.mxi.constants.EventActionsENUM (valueOf_mid2.CallObject (null, new object[] { arg0 }));
     }
     /// <summary>
     /// The code is the value that crosses the wire, so it stays stable even if the constants are
@@ -55,8 +52,7 @@ namespace com.dormeto.mxi.constants {
     }
     public java.lang.String getText ()
     {
-      var _rc = getText_mid4.CallObject (this);
-      return new java.lang.String (_rc);
+      return new java.lang.String (getText_mid4.CallObject (this));
     }
   } // EventActionsENUM
 } //namespace

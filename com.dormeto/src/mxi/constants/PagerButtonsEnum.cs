@@ -19,8 +19,7 @@ namespace com.dormeto.mxi.constants {
 		private static readonly Caffeine.Jni.JMethod valueOf_mid1;
 
 		public static PagerButtonsEnum[] values () {
-			var __jobject =  values_mid0.CallObject (null);
-			var __array = new Caffeine.Jni.JObjectArray(__jobject);
+			var __array = new Caffeine.Jni.JObjectArray(values_mid0.CallObject (null));
 			return (PagerButtonsEnum[]) (object) __array.Elements;
 		}
 

@@ -30,8 +30,7 @@ namespace com.dormeto.mxi.constants {
         /// on the JNI layer producing elements of this type.
         /// </summary>
         public static RouterBatchErrorCodeEnum[] values() {
-            Caffeine.Jni.JObject result = values_mid0.CallObject((Caffeine.Jni.JObject)null, new object[0]);
-            Caffeine.Jni.JObjectArray array = new Caffeine.Jni.JObjectArray(result);
+            Caffeine.Jni.JObjectArray array = new Caffeine.Jni.JObjectArray(values_mid0.CallObject((Caffeine.Jni.JObject)null, new object[0]));
             return (RouterBatchErrorCodeEnum[])(object)((Caffeine.Jni.JArray)array).Elements;
         }
         public static RouterBatchErrorCodeEnum valueOf(java.lang.String arg0) {

@@ -39,8 +39,7 @@ namespace com.dormeto.mxi.ws.router
             // Passes the managed byte array as the second argument to match the
             // "(Ljava/lang/String;[B)[B" signature; the returned byte array is read back the same
             // way as in getCachedSerialisedForm.
-            JObject result = setCachedSerialisedForm_mid1.CallObject((JObject)this, new object[] { arg0, arg1 });
-            return (byte[])((JArray)new JByteArray(result)).Elements;
+            return (byte[])((JArray)new JByteArray(setCachedSerialisedForm_mid1.CallObject((JObject)this, new object[] { arg0, arg1 }))).Elements;
         }
         public override bool equals(java.lang.Object arg0)
         {

@@ -43,8 +43,7 @@ namespace com.dormeto.mxi.ws.router {
     /// </summary>
     public override java.lang.String getValueString ()
     {
-      var _rc = getValueString_mid3.CallObject (this);
-      return new java.lang.String (_rc);
+      return new java.lang.String (getValueString_mid3.CallObject (this));
     }
   } // ValueLong
 } //namespace

@@ -23,19 +23,16 @@ namespace mxi.bridge.memory.constants {
     /// </summary>
     public static global::mxi.bridge.memory.constants.BatchTypeENUM get (int arg0)
     {
-      var _rc = get_mid0.CallObject (null, new object[] { arg0 });
-      return new mxi.bridge.memory.constants.BatchTypeENUM (_rc);
+      return new mxi.bridge.memory.constants.BatchTypeENUM (get_mid0.CallObject (null, new object[] { arg0 }));
     }
     public static global::mxi.bridge.memory.constants.BatchTypeENUM[] values ()
     {
-      var _rc = values_mid1.CallObject (null);
-      var _rcd = new JObjectArray (_rc);
+      var _rcd = new JObjectArray (values_mid1.CallObject (null));
       return (global::mxi.bridge.memory.constants.BatchTypeENUM[]) _rcd.Elements;
     }
     public static global::mxi.bridge.memory.constants.BatchTypeENUM valueOf (java.lang.String arg0)
     {
-      var _rc = valueOf_mid2.CallObject (null, new object[] { arg0 });
-      return new mxi.bridge.memory.constants.BatchTypeENUM (_rc);
+      return new mxi.bridge.memory.constants.BatchTypeENUM (valueOf_mid2.CallObject (null, new object[] { arg0 }));
     }
     public int getCode ()
     {
