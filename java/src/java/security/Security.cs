@@ -77,8 +77,7 @@ namespace java.security
 
 		public static java.security.Provider[] getProviders(java.lang.String arg0)
         {
-			var rtrnObj = getProviders_mid6.CallObject(null, arg0);
-			JObjectArray returnArray = new JObjectArray(rtrnObj);
+			JObjectArray returnArray = new JObjectArray(getProviders_mid6.CallObject(null, arg0));
 			// This cast requires the bridge to produce a ProviderJNIImpl[] at runtime; a plain
 			// object[] would throw InvalidCastException here.
 			return (java.security.ProviderJNIImpl[])returnArray.Elements;
@@ -86,8 +85,7 @@ namespace java.security
 
 		public static java.security.Provider[] getProviders(java.util.Map arg0)
         {
-			var rtrnObj = getProviders_mid7.CallObject(null, arg0);
-			JObjectArray returnArray = new JObjectArray(rtrnObj);
+			JObjectArray returnArray = new JObjectArray(getProviders_mid7.CallObject(null, arg0));
 			return (java.security.ProviderJNIImpl[])returnArray.Elements;
         }
 

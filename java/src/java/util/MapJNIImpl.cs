@@ -54,8 +54,7 @@ namespace java.util {
         /// is wrapped rather than returned as a C# null.
         /// </summary>
         public new global::java.lang.@Object remove(global::java.lang.@Object arg0) {
-            JObject ret = global::java.util.MapJNIImpl.remove_mid0.CallObject(this, arg0);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::java.util.MapJNIImpl.remove_mid0.CallObject(this, arg0));
             return __ret;
         }
         /// <summary>
@@ -63,16 +62,14 @@ namespace java.util {
         /// containsKey is also checked.
         /// </summary>
         public new global::java.lang.@Object get(global::java.lang.@Object arg0) {
-            JObject ret = global::java.util.MapJNIImpl.get_mid1.CallObject(this, arg0);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::java.util.MapJNIImpl.get_mid1.CallObject(this, arg0));
             return __ret;
         }
         /// <summary>
         /// Returns the previous value for the key, if any.
         /// </summary>
         public new global::java.lang.@Object put(global::java.lang.@Object arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::java.util.MapJNIImpl.put_mid2.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::java.util.MapJNIImpl.put_mid2.CallObject(this, arg0, arg1));
             return __ret;
         }
         public new bool equals(global::java.lang.@Object arg0) {
@@ -83,8 +80,7 @@ namespace java.util {
         /// Returns a collection wrapper around the reference that Java returns.
         /// </summary>
         public new global::java.util.Collection values() {
-            JObject ret = global::java.util.MapJNIImpl.values_mid4.CallObject(this);
-            global::java.util.CollectionJNIImpl __ret = new global::java.util.CollectionJNIImpl(ret);
+            global::java.util.CollectionJNIImpl __ret = new global::java.util.CollectionJNIImpl(global::java.util.MapJNIImpl.values_mid4.CallObject(this));
             return __ret;
         }
         public new int hashCode() {
@@ -107,8 +103,7 @@ namespace java.util {
         /// Map_EntryJNIImpl.
         /// </summary>
         public new global::java.util.Set entrySet() {
-            JObject ret = global::java.util.MapJNIImpl.entrySet_mid9.CallObject(this);
-            global::java.util.SetJNIImpl __ret = new global::java.util.SetJNIImpl(ret);
+            global::java.util.SetJNIImpl __ret = new global::java.util.SetJNIImpl(global::java.util.MapJNIImpl.entrySet_mid9.CallObject(this));
             return __ret;
         }
         /// <summary>
@@ -121,8 +116,7 @@ namespace java.util {
         /// SetJNIImpl wraps the key set reference returned by Java.
         /// </summary>
         public new global::java.util.Set keySet() {
-            JObject ret = global::java.util.MapJNIImpl.keySet_mid11.CallObject(this);
-            global::java.util.SetJNIImpl __ret = new global::java.util.SetJNIImpl(ret);
+            global::java.util.SetJNIImpl __ret = new global::java.util.SetJNIImpl(global::java.util.MapJNIImpl.keySet_mid11.CallObject(this));
             return __ret;
         }
         /// <summary>

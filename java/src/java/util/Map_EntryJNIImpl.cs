@@ -41,13 +41,11 @@ namespace java.util {
         /// type.
         /// </summary>
         public new global::java.lang.@Object getValue() {
-            JObject ret = global::java.util.Map_EntryJNIImpl.getValue_mid2.CallObject(this);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::java.util.Map_EntryJNIImpl.getValue_mid2.CallObject(this));
             return __ret;
         }
         public new global::java.lang.@Object getKey() {
-            JObject ret = global::java.util.Map_EntryJNIImpl.getKey_mid3.CallObject(this);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::java.util.Map_EntryJNIImpl.getKey_mid3.CallObject(this));
             return __ret;
         }
         /// <summary>
@@ -55,8 +53,7 @@ namespace java.util {
         /// backing map depends on the Java implementation.
         /// </summary>
         public new global::java.lang.@Object setValue(global::java.lang.@Object arg0) {
-            JObject ret = global::java.util.Map_EntryJNIImpl.setValue_mid4.CallObject(this, arg0);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::java.util.Map_EntryJNIImpl.setValue_mid4.CallObject(this, arg0));
             return __ret;
         }
     }

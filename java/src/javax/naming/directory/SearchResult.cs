@@ -65,8 +65,7 @@ namespace javax.naming.directory {
         /// Overrides the base toString so the Java object's own string form is returned.
         /// </summary>
         public override global::java.lang.@String toString() {
-            JObject ret = global::javax.naming.directory.SearchResult.toString_mid2.CallObject(this);
-            global::java.lang.@String __ret = new global::java.lang.@String(ret);
+            global::java.lang.@String __ret = new global::java.lang.@String(global::javax.naming.directory.SearchResult.toString_mid2.CallObject(this));
             return __ret;
         }
     }

@@ -54,8 +54,7 @@ namespace javax.lang.model.type {
         /// through to Java unchanged.
         /// </summary>
         public new global::java.lang.@Object visit(global::javax.lang.model.type.TypeMirror arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visit_mid0.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visit_mid0.CallObject(this, arg0, arg1));
             return __ret;
         }
         /// <summary>
@@ -63,16 +62,14 @@ namespace javax.lang.model.type {
         /// parameter.
         /// </summary>
         public new global::java.lang.@Object visit(global::javax.lang.model.type.TypeMirror arg0) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visit_mid1.CallObject(this, arg0);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visit_mid1.CallObject(this, arg0));
             return __ret;
         }
         /// <summary>
         /// Called for type kinds that the other visit methods do not cover.
         /// </summary>
         public new global::java.lang.@Object visitUnknown(global::javax.lang.model.type.TypeMirror arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitUnknown_mid2.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitUnknown_mid2.CallObject(this, arg0, arg1));
             return __ret;
         }
         /// <summary>
@@ -80,51 +77,42 @@ namespace javax.lang.model.type {
         /// mismatch surfaces only when the call is made.
         /// </summary>
         public new global::java.lang.@Object visitArray(global::javax.lang.model.type.ArrayType arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitArray_mid3.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitArray_mid3.CallObject(this, arg0, arg1));
             return __ret;
         }
         public new global::java.lang.@Object visitExecutable(global::javax.lang.model.type.ExecutableType arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitExecutable_mid4.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitExecutable_mid4.CallObject(this, arg0, arg1));
             return __ret;
         }
         public new global::java.lang.@Object visitDeclared(global::javax.lang.model.type.DeclaredType arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitDeclared_mid5.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitDeclared_mid5.CallObject(this, arg0, arg1));
             return __ret;
         }
         public new global::java.lang.@Object visitError(global::javax.lang.model.type.ErrorType arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitError_mid6.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitError_mid6.CallObject(this, arg0, arg1));
             return __ret;
         }
         public new global::java.lang.@Object visitNoType(global::javax.lang.model.type.NoType arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitNoType_mid7.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitNoType_mid7.CallObject(this, arg0, arg1));
             return __ret;
         }
         public new global::java.lang.@Object visitNull(global::javax.lang.model.type.NullType arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitNull_mid8.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitNull_mid8.CallObject(this, arg0, arg1));
             return __ret;
         }
         public new global::java.lang.@Object visitPrimitive(global::javax.lang.model.type.PrimitiveType arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitPrimitive_mid9.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitPrimitive_mid9.CallObject(this, arg0, arg1));
             return __ret;
         }
         public new global::java.lang.@Object visitTypeVariable(global::javax.lang.model.type.TypeVariable arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitTypeVariable_mid10.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitTypeVariable_mid10.CallObject(this, arg0, arg1));
             return __ret;
         }
         /// <summary>
         /// Accepts the UnionType interface, so a UnionTypeJNIImpl can be passed in.
         /// </summary>
         public new global::java.lang.@Object visitUnion(global::javax.lang.model.type.UnionType arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitUnion_mid11.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitUnion_mid11.CallObject(this, arg0, arg1));
             return __ret;
         }
         /// <summary>
@@ -132,8 +120,7 @@ namespace javax.lang.model.type {
         /// callers must convert it to any narrower type themselves.
         /// </summary>
         public new global::java.lang.@Object visitWildcard(global::javax.lang.model.type.WildcardType arg0, global::java.lang.@Object arg1) {
-            JObject ret = global::javax.lang.model.type.TypeVisitorJNIImpl.visitWildcard_mid12.CallObject(this, arg0, arg1);
-            global::java.lang.@Object __ret = new global::java.lang.@Object(ret);
+            global::java.lang.@Object __ret = new global::java.lang.@Object(global::javax.lang.model.type.TypeVisitorJNIImpl.visitWildcard_mid12.CallObject(this, arg0, arg1));
             return __ret;
         }
     }

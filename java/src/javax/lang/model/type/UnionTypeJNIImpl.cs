@@ -46,8 +46,7 @@ namespace javax.lang.model.type {
             return ret;
         }
         public new global::java.lang.@String toString() {
-            JObject ret = global::javax.lang.model.type.UnionTypeJNIImpl.toString_mid2.CallObject(this);
-            global::java.lang.@String __ret = new global::java.lang.@String(ret);
+            global::java.lang.@String __ret = new global::java.lang.@String(global::javax.lang.model.type.UnionTypeJNIImpl.toString_mid2.CallObject(this));
             return __ret;
         }
         public new int hashCode() {
@@ -62,8 +61,7 @@ namespace javax.lang.model.type {
             return __ret;
         }
         public new global::javax.lang.model.type.TypeKind getKind() {
-            JObject ret = global::javax.lang.model.type.UnionTypeJNIImpl.getKind_mid5.CallObject(this);
-            global::javax.lang.model.type.TypeKind __ret = new global::javax.lang.model.type.TypeKind(ret);
+            global::javax.lang.model.type.TypeKind __ret = new global::javax.lang.model.type.TypeKind(global::javax.lang.model.type.UnionTypeJNIImpl.getKind_mid5.CallObject(this));
             return __ret;
         }
     }

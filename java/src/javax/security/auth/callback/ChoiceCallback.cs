@@ -56,21 +56,18 @@ namespace javax.security.auth.callback {
             global::javax.security.auth.callback.ChoiceCallback.setSelectedIndex_mid0.CallVoid(this, arg0);
         }
         public virtual global::java.lang.@String[] getChoices() {
-            JObject ret = global::javax.security.auth.callback.ChoiceCallback.getChoices_mid1.CallObject(this);
-            JObjectArray __ret = new JObjectArray(ret);
+            JObjectArray __ret = new JObjectArray(global::javax.security.auth.callback.ChoiceCallback.getChoices_mid1.CallObject(this));
             // The cast relies on the JObjectArray elements being java.lang.String wrappers, as the
             // method descriptor declares.
             return (global::java.lang.@String[])__ret.Elements;
         }
         public virtual int[] getSelectedIndexes() {
-            JObject ret = global::javax.security.auth.callback.ChoiceCallback.getSelectedIndexes_mid2.CallObject(this);
-            JIntArray __ret = new JIntArray(ret);
+            JIntArray __ret = new JIntArray(global::javax.security.auth.callback.ChoiceCallback.getSelectedIndexes_mid2.CallObject(this));
             // Returns the elements of the Java int array as a managed int array.
             return (int[])__ret.Elements;
         }
         public virtual global::java.lang.@String getPrompt() {
-            JObject ret = global::javax.security.auth.callback.ChoiceCallback.getPrompt_mid3.CallObject(this);
-            global::java.lang.@String __ret = new global::java.lang.@String(ret);
+            global::java.lang.@String __ret = new global::java.lang.@String(global::javax.security.auth.callback.ChoiceCallback.getPrompt_mid3.CallObject(this));
             return __ret;
         }
         public virtual bool allowMultipleSelections() {
