@@ -170,8 +170,7 @@ namespace org.w3c.dom.html {
 			setNodeValue_mid50 = clazz.GetMethod("setNodeValue",  "(Ljava/lang/String;)V");
 			cloneNode_mid51 = clazz.GetMethod("cloneNode",  "(Z)Lorg/w3c/dom/Node;");
 			// The return code S is a Java short, so compareDocumentPosition reads it with
-			// CallShort and casts it to a .NET short. Both are 16-bit signed values, so the cast
-			// keeps every value.
+			// CallShort as a .NET short. Both are 16-bit signed values, so every value is kept.
 			compareDocumentPosition_mid52 = clazz.GetMethod("compareDocumentPosition",  "(Lorg/w3c/dom/Node;)S");
 			getBaseURI_mid53 = clazz.GetMethod("getBaseURI",  "()Ljava/lang/String;");
 			getChildNodes_mid54 = clazz.GetMethod("getChildNodes",  "()Lorg/w3c/dom/NodeList;");
