@@ -335,7 +335,7 @@ namespace LabelDesigner
 		{
 			// Raised again with this design area as the sender, so subscribers never see the label
 			// area.
-			OnFieldChanged((FieldSelectedEventArgs) e);
+			OnFieldChanged(e);
 		}
 
 		private void labelArea_PointerMoved(object sender, MouseEventArgs e)

@@ -116,7 +116,7 @@ namespace LabelDesigner
                 do
                 {
                     assumed = handler;
-                    EventHandler newHandler = (EventHandler)System.Delegate.Combine((System.Delegate)assumed, (System.Delegate)value);
+                    EventHandler newHandler = (EventHandler)System.Delegate.Combine(assumed, value);
                     handler = System.Threading.Interlocked.CompareExchange<EventHandler>(ref dc, newHandler, assumed);
                 } while (handler != assumed);
             }
@@ -131,7 +131,7 @@ namespace LabelDesigner
                 do
                 {
                     assumed = handler;
-                    EventHandler newHandler = (EventHandler)System.Delegate.Remove((System.Delegate)assumed, (System.Delegate)value);
+                    EventHandler newHandler = (EventHandler)System.Delegate.Remove(assumed, value);
                     handler = System.Threading.Interlocked.CompareExchange<EventHandler>(ref dc, newHandler, assumed);
                 } while (handler != assumed);
             }

@@ -46,7 +46,7 @@ namespace LabelDesigner
 			int itemCount = (int)info.GetValue("count", typeof(int));
 			for (int i = 0; i < itemCount; i++) 
 			{
-				object key = (object)info.GetValue("key" + i.ToString("0", System.Globalization.CultureInfo.InvariantCulture), typeof(object));
+				object key = info.GetValue("key" + i.ToString("0", System.Globalization.CultureInfo.InvariantCulture), typeof(object));
 				this.Add(key, info.GetValue("value" + i.ToString("0", System.Globalization.CultureInfo.InvariantCulture), typeof(object)));
 			}
 
@@ -141,8 +141,8 @@ namespace LabelDesigner
 			int itemCount = 0;
 			foreach (DictionaryEntry de in this) 
 			{
-				info.AddValue("key" + itemCount.ToString("0", System.Globalization.CultureInfo.InvariantCulture), (object)de.Key);
-				info.AddValue("value" + itemCount.ToString("0", System.Globalization.CultureInfo.InvariantCulture), (object)de.Value);
+				info.AddValue("key" + itemCount.ToString("0", System.Globalization.CultureInfo.InvariantCulture), de.Key);
+				info.AddValue("value" + itemCount.ToString("0", System.Globalization.CultureInfo.InvariantCulture), de.Value);
 				itemCount++;
 			}
 			

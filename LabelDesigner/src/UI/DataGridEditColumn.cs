@@ -40,7 +40,7 @@ namespace LabelDesigner.UI {
         private FieldAttributes selectedAttribute;
         private FieldAttributes tempSelectedAttribute;
         private ApplicationData m_ApplicationData;
-        private static readonly string escapeCharacter = ((char)'\x1B').ToString();
+        private static readonly string escapeCharacter = '\x1B'.ToString();
         #endregion
 
         #region Properties
@@ -253,7 +253,7 @@ namespace LabelDesigner.UI {
                 // current screen value.
                 if (ColumnComboBox.SelectedIndex < 0 && TextBox.Text != "" && TextBox.Text != null)
                 {
-                    SetColumnValueAtRow(_source, _rowNum, (object)selectedAttribute.RetrieveScreenValue());
+                    SetColumnValueAtRow(_source, _rowNum, selectedAttribute.RetrieveScreenValue());
                 }
                 ColumnButtonEdit.Visible = true;
                 ColumnButtonEdit.BringToFront();
@@ -490,7 +490,7 @@ namespace LabelDesigner.UI {
                             // cell as it was.
                             if (dsimpleEdit.ShowDialog() == DialogResult.OK) {
                                 TextBox.Text = dsimpleEdit.UserText;
-                                SetColumnValueAtRow(_source, _rowNum, (object)dsimpleEdit.UserText);
+                                SetColumnValueAtRow(_source, _rowNum, dsimpleEdit.UserText);
                             }
                         }
                     
@@ -525,7 +525,7 @@ namespace LabelDesigner.UI {
                         
                         // Passed to validation, which sets error for FixedString, so the attribute
                         // keeps its old value.
-                        SetColumnValueAtRow(_source, _rowNum, (object)text);
+                        SetColumnValueAtRow(_source, _rowNum, text);
 
                         ColumnButtonEdit.EditValue = text;
                     }
@@ -893,7 +893,7 @@ namespace LabelDesigner.UI {
                         LooseFocus();
                     }
                     else {
-                        base.SetColumnValueAtRow(source, rowNum, (object)cellValueStr);
+                        base.SetColumnValueAtRow(source, rowNum, cellValueStr);
                         if (TouchMode == true && m_ApplicationData.MPMode == false) {
                             if (selectedAttribute.AttributeType != FieldAttributeType.FixedString ||
                                 selectedAttribute.AttributeType != FieldAttributeType.SingleLineFixedString) {
@@ -903,7 +903,7 @@ namespace LabelDesigner.UI {
                     }
                 }
                 else {      
-                    base.SetColumnValueAtRow(source, rowNum, (object)cellValueStr);
+                    base.SetColumnValueAtRow(source, rowNum, cellValueStr);
 
                 }
                 
@@ -918,7 +918,7 @@ namespace LabelDesigner.UI {
 
             }
             catch (TargetInvocationException ex) {
-                CustomMessageBox.Show((string)ex.InnerException.Message, m_ApplicationData.LanguageResource.GetString("Input Error"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, m_ApplicationData.MBOption);
+                CustomMessageBox.Show(ex.InnerException.Message, m_ApplicationData.LanguageResource.GetString("Input Error"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, m_ApplicationData.MBOption);
             }
             // Cleared after every call so the key handler and the next Edit do not act on a stale
             // attribute.

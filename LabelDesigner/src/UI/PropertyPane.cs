@@ -930,7 +930,7 @@ namespace LabelDesigner.UI
 
                             if (touchMode)
                             {
-                                ArrayList rawValueList = (ArrayList)selectedAttribute.ValueList();
+                                ArrayList rawValueList = selectedAttribute.ValueList();
                                 attributeValue = selectedAttribute.RetrieveScreenValue();
                                 m_TouchControls.ShowCombo(rawValueList, m_ApplicationData.LanguageResource.GetString(selectedAttribute.ScreenName), attributeValue);
 
