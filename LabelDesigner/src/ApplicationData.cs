@@ -855,8 +855,7 @@ namespace LabelDesigner
         {
             get
             {
-                float val = (float)((decimal)zoom * 100M);
-                return val;
+                return (float)((decimal)zoom * 100M);
             }
             set
             {

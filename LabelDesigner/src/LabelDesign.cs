@@ -375,8 +375,7 @@ namespace LabelDesigner
       {
         labelBitmap.Save(ms, format);
         byte[] imageBytes = ms.ToArray();
-        string base64String = Convert.ToBase64String(imageBytes);
-        return base64String;
+        return Convert.ToBase64String(imageBytes);
       }
     }
 
@@ -388,8 +387,7 @@ namespace LabelDesigner
       // from the start.
       MemoryStream ms = new MemoryStream(imageBytes, 0, imageBytes.Length);
       ms.Write(imageBytes, 0, imageBytes.Length);
-      Image image = Image.FromStream(ms, true);
-      return image;
+      return Image.FromStream(ms, true);
     }
 
     private void GenerateConversionReport(string conversionReportName, string targetScaleName, Dictionary<string, List<ConversionData>> conversionDictionery, List<string> FieldsNotAvailableList)

@@ -495,8 +495,7 @@ namespace LabelDesigner
             };
             try
             {
-                bool compatilbility = (bool)isCompatible.DynamicInvoke();
-                return compatilbility;
+                return (bool)isCompatible.DynamicInvoke();
             }
             catch (XmlProcessingException en)
             {

@@ -1575,8 +1575,7 @@ namespace LabelDesigner
         {
             get
             {
-                float position = this.location.X;
-                return position;
+                return this.location.X;
             }
             set
             {
@@ -1615,8 +1614,7 @@ namespace LabelDesigner
         {
             get
             {
-                float position = this.location.Y;
-                return position;
+                return this.location.Y;
             }
             set
             {
@@ -1655,8 +1653,7 @@ namespace LabelDesigner
             // The end X is X plus Width, so for a line it is the X of the end point.
             get
             {
-                float position = this.location.X + this.location.Width;
-                return position;
+                return this.location.X + this.location.Width;
             }
             set
             {
@@ -1684,8 +1681,7 @@ namespace LabelDesigner
         {
             get
             {
-                float position = location.Y + this.location.Height;
-                return position;
+                return location.Y + this.location.Height;
             }
             set
             {

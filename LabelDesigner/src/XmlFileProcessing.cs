@@ -130,8 +130,7 @@ namespace LabelDesigner
             // file name in front
             try
             {
-                XmlNodeList nodesSelection = xmlDoc.SelectNodes(nodes);
-                return nodesSelection;
+                return xmlDoc.SelectNodes(nodes);
             }
             catch (XmlException xmlexception)
             {
@@ -158,8 +157,7 @@ namespace LabelDesigner
 
             try
             {
-                XmlNode node = xmlDoc.SelectSingleNode(selectNode);
-                return node;
+                return xmlDoc.SelectSingleNode(selectNode);
             }
             catch (XmlException xmlexception)
             {
