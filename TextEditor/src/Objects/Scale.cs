@@ -466,8 +466,7 @@ namespace TextEditor.Objects
         {
             if (isNOFont(cf))
                 return "";
-            String sPointSize = Constants.ESC_BEGIN + PointSizeTag + cf.Size + Constants.ESC_END;
-            return sPointSize;
+            return Constants.ESC_BEGIN + PointSizeTag + cf.Size + Constants.ESC_END;
         }
 
         #endregion//rtf to abml plugin
@@ -1192,8 +1191,7 @@ namespace TextEditor.Objects
             // that is not in the table emits no font tag.
             int fontnumber = (XtraFontTableIndex.First(x => x.Value == fontname).Key);
             UsedFonts.Add(fontnumber);
-            String xtraFont = Constants.ESC_BEGIN + FontNumberTag + fontnumber.ToString() + Constants.ESC_END;
-            return xtraFont;
+            return Constants.ESC_BEGIN + FontNumberTag + fontnumber.ToString() + Constants.ESC_END;
         }
 
         protected static Boolean isXtraFontChanged(Font previousFont, Font currentFont)
