@@ -523,16 +523,16 @@ namespace TextEditor
 
             Font formFont;
 
-            GardevanFont af = (GardevanFont)toolStripComboFontName.ComboBox.SelectedItem;
+            GardevanFont gardevanFont = (GardevanFont)toolStripComboFontName.ComboBox.SelectedItem;
 
             //Only MSeries fonts have specific sizes, ULTRA font does not have specific size
-            if (af.isMseriesFont)
+            if (gardevanFont.isMseriesFont)
             {
                 // Combo events are off while the size is set, so the size handler does not run on
                 // the selection.
                 toolStripComboFontSize.Enabled = false;
                 DisableComboEvents();
-                toolStripComboFontSize.ComboBox.SelectedItem = Objects.Scale.getNearestPointSize(af.font.Size);
+                toolStripComboFontSize.ComboBox.SelectedItem = Objects.Scale.getNearestPointSize(gardevanFont.font.Size);
                 EnableComboEvents();
             }
             else
@@ -581,7 +581,7 @@ namespace TextEditor
                         fontStyle = FontStyle.Regular;
                     }
 
-                    Font fontNew = Objects.Scale.NewFontAndStyleMerge(af, fontSize, fontStyle);
+                    Font fontNew = Objects.Scale.NewFontAndStyleMerge(gardevanFont, fontSize, fontStyle);
                     //Need to set Font style based on gardevan Font properties and the original font
 
                     selRTB.SelectionFont = fontNew;

@@ -538,9 +538,9 @@ namespace TextEditor.Objects
                     // M-series fonts carry size and bold in the font ID, so only the single font
                     // tag is emitted for them. Other fonts emit a font number, a point size and a
                     // bold tag separately.
-                    GardevanFont av = getGardevanFontFromRtf(currentFont);
+                    GardevanFont gardevanFont = getGardevanFontFromRtf(currentFont);
 
-                    if (av != null && av.isMseriesFont == true)
+                    if (gardevanFont != null && gardevanFont.isMseriesFont == true)
                     {
                         if (isMSeriesFontChanged(previousFont, currentFont))
                             abmlstring.Append(getMSeriesFont(currentFont));
@@ -943,11 +943,11 @@ namespace TextEditor.Objects
 
         protected Font getRtfFontFromABML(String fontLetter)
         {
-            foreach (GardevanFont af in gardevanComboBoxFonts)
+            foreach (GardevanFont gardevanFont in gardevanComboBoxFonts)
             {
-                if (af.ID.Equals(fontLetter))
+                if (gardevanFont.ID.Equals(fontLetter))
                 {
-                    return af.font;
+                    return gardevanFont.font;
                 }
             }
             return null;
@@ -1016,20 +1016,20 @@ namespace TextEditor.Objects
 
         public GardevanFont getGardevanFontFromRtf(Font cf)
         {
-            foreach (GardevanFont av in gardevanComboBoxFonts)
+            foreach (GardevanFont gardevanFont in gardevanComboBoxFonts)
             {
-                if (av.isMseriesFont == true)
+                if (gardevanFont.isMseriesFont == true)
                 {
-                    if (av.font.Name.Equals(cf.Name))
+                    if (gardevanFont.font.Name.Equals(cf.Name))
                     {
-                        if (av.font.Size.Equals(cf.Size))
+                        if (gardevanFont.font.Size.Equals(cf.Size))
                         {
                             // ANDing with Bold|Regular keeps only the bold bit, since Regular is
                             // 0. Italic, underline and strikeout can then be added on top of an
                             // M-series font and it still matches.
-                            if (av.font.Style == (cf.Style & (FontStyle.Bold | FontStyle.Regular)))
+                            if (gardevanFont.font.Style == (cf.Style & (FontStyle.Bold | FontStyle.Regular)))
                             {
-                                return av;
+                                return gardevanFont;
                             }                            
                         }
                     }
@@ -1037,12 +1037,12 @@ namespace TextEditor.Objects
             }
             
             // Other fonts are matched by name only. Size and style are emitted as separate tags.
-            foreach (GardevanFont av in gardevanComboBoxFonts)
+            foreach (GardevanFont gardevanFont in gardevanComboBoxFonts)
             {
-                if (av.isMseriesFont == false)
+                if (gardevanFont.isMseriesFont == false)
                 {
-                    if (av.font.Name.Equals(cf.Name))
-                        return av;
+                    if (gardevanFont.font.Name.Equals(cf.Name))
+                        return gardevanFont;
                 }
             }
             return null;
@@ -1053,20 +1053,20 @@ namespace TextEditor.Objects
         /// and strikeout from the current style. For other fonts the requested size and style are
         /// used as given.
         /// </summary>
-        public static Font NewFontAndStyleMerge(GardevanFont av, float newFontSize, FontStyle currentStyle)
+        public static Font NewFontAndStyleMerge(GardevanFont gardevanFont, float newFontSize, FontStyle currentStyle)
         {
             Font fontToReturn;
-            if (av.isMseriesFont == true)
+            if (gardevanFont.isMseriesFont == true)
             {
-                FontStyle s = av.font.Style;
+                FontStyle s = gardevanFont.font.Style;
                 s |= (currentStyle & FontStyle.Strikeout);
                 s |= (currentStyle & FontStyle.Underline);
                 s |= (currentStyle & FontStyle.Italic);
-                fontToReturn = new Font(av.font.FontFamily, av.font.Size, s);
+                fontToReturn = new Font(gardevanFont.font.FontFamily, gardevanFont.font.Size, s);
             }
             else
             {
-                fontToReturn = new Font(av.font.FontFamily, newFontSize, currentStyle);
+                fontToReturn = new Font(gardevanFont.font.FontFamily, newFontSize, currentStyle);
             }
             return fontToReturn;
         }
@@ -1101,10 +1101,10 @@ namespace TextEditor.Objects
 
         protected String getMSeriesFont(Font cf)
         {
-            GardevanFont av = getGardevanFontFromRtf(cf);
-            if (av != null)
+            GardevanFont gardevanFont = getGardevanFontFromRtf(cf);
+            if (gardevanFont != null)
             {
-                return Constants.ESC_BEGIN + Constants.FONT_BEGIN + av.ID + Constants.ESC_END;
+                return Constants.ESC_BEGIN + Constants.FONT_BEGIN + gardevanFont.ID + Constants.ESC_END;
             }
             return "";
         }
@@ -1144,13 +1144,13 @@ namespace TextEditor.Objects
         /// </summary>
         protected Boolean isMSeriesFont(string abmlstring)
         {
-            foreach (GardevanFont af in gardevanComboBoxFonts)
+            foreach (GardevanFont gardevanFont in gardevanComboBoxFonts)
             {
-                String trial = af.ID;
+                String trial = gardevanFont.ID;
                 if ((trial == null) || (trial.Length == 0))
                     return false;
                 var text = @"F" + trial;
-                if ((af.isMseriesFont == true) && (abmlstring.Length != text.Length))
+                if ((gardevanFont.isMseriesFont == true) && (abmlstring.Length != text.Length))
                     return false;
                 if (abmlstring.Equals(text))
                     return true;
@@ -1168,9 +1168,9 @@ namespace TextEditor.Objects
             // adding any extra custom glyph fonts
             if (m_AdditonalFonts != null)
             {
-                foreach (string af in m_AdditonalFonts)
+                foreach (string additionalFont in m_AdditonalFonts)
                 {
-                    XtraFontTableIndex.Add(index, af);
+                    XtraFontTableIndex.Add(index, additionalFont);
                     index++;
                 }
             }
