@@ -527,9 +527,9 @@ namespace LabelDesigner.UI
                         // The root's scale_name is matched against the scale attribute on the
                         // PRINTER root of each printer file. An empty scale_name leaves the
                         // printer list empty.
-                        string sclNmbr = root.GetAttribute("scale_name", "");
+                        string scaleName = root.GetAttribute("scale_name", "");
                         printerComboBox.Items.Clear();
-                        if (sclNmbr != null)
+                        if (scaleName != null)
                         {
                             string[] files = System.IO.Directory.GetFiles(m_ApplicationData.DataPath + m_ApplicationData.PrinterCapDir, "*.xml");
                             string filename = "";
@@ -537,11 +537,11 @@ namespace LabelDesigner.UI
                             {
                                 System.Xml.XPath.XPathDocument xPathDoc = new System.Xml.XPath.XPathDocument(t);
                                 nav = xPathDoc.CreateNavigator();
-                                if (String.IsNullOrEmpty(sclNmbr))
+                                if (String.IsNullOrEmpty(scaleName))
                                 {
                                     return;
                                 }
-                                expr = nav.Compile("/PRINTER[@scale=" + ToXPathLiteral(sclNmbr) + "]");
+                                expr = nav.Compile("/PRINTER[@scale=" + ToXPathLiteral(scaleName) + "]");
                                 iterator = nav.Select(expr);
                                 if (iterator.Count > 0)
                                 {
