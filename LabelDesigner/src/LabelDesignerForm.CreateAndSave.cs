@@ -674,8 +674,8 @@ namespace LabelDesigner
             undoToolStripButton.Enabled = false;
 
             // Listeners are told the design's current file name.
-            if (dc != null)
-                dc.Invoke(this, new EventArgsFilename(m_ApplicationData.LabelDesign.DesignFileName));
+            if (designSaved != null)
+                designSaved.Invoke(this, new EventArgsFilename(m_ApplicationData.LabelDesign.DesignFileName));
         }
 
         /// <summary>

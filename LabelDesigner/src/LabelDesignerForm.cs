@@ -76,7 +76,7 @@ namespace LabelDesigner
         private static bool _maximize;
 
         private bool menuHidden;
-        private EventHandler dc;
+        private EventHandler designSaved;
         private string openFileName = "";
         private string newDesignFileName = "";
         private string newDesignName = "";
@@ -105,19 +105,19 @@ namespace LabelDesigner
         public event EventHandler DesignSaved
         {
             // This is a lock-free subscribe. Combine with the delegate that was read, then publish
-            // only if dc has not changed in the meantime. If another thread swapped dc,
+            // only if designSaved has not changed in the meantime. If another thread swapped designSaved,
             // CompareExchange returns the newer value and the loop retries against it, so no
             // concurrent subscription is lost.
             add
             {
-                EventHandler handler = dc;
+                EventHandler handler = designSaved;
                 EventHandler assumed;
 
                 do
                 {
                     assumed = handler;
                     EventHandler newHandler = (EventHandler)System.Delegate.Combine(assumed, value);
-                    handler = System.Threading.Interlocked.CompareExchange<EventHandler>(ref dc, newHandler, assumed);
+                    handler = System.Threading.Interlocked.CompareExchange<EventHandler>(ref designSaved, newHandler, assumed);
                 } while (handler != assumed);
             }
             // This mirrors add. Removing a handler that was never added leaves the delegate
@@ -125,14 +125,14 @@ namespace LabelDesigner
             // value that was assumed.
             remove
             {
-                EventHandler handler = dc;
+                EventHandler handler = designSaved;
                 EventHandler assumed;
 
                 do
                 {
                     assumed = handler;
                     EventHandler newHandler = (EventHandler)System.Delegate.Remove(assumed, value);
-                    handler = System.Threading.Interlocked.CompareExchange<EventHandler>(ref dc, newHandler, assumed);
+                    handler = System.Threading.Interlocked.CompareExchange<EventHandler>(ref designSaved, newHandler, assumed);
                 } while (handler != assumed);
             }
         }
