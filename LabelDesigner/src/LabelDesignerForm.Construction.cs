@@ -562,11 +562,11 @@ namespace LabelDesigner
                 IntPtr handle = NativeMethods.FindWindow("Shell_TrayWnd", "");
                 if (taskbarStatus)
                 {
-                    NativeMethods.ShowWindow(handle, 1);
+                    NativeMethods.ShowWindow(handle, SW_SHOW);
                 }
                 else
                 {
-                    NativeMethods.ShowWindow(handle, 0);
+                    NativeMethods.ShowWindow(handle, SW_HIDE);
                 }
             }
 

@@ -594,7 +594,7 @@ namespace LabelDesigner
                         IntPtr hwnd = NativeMethods.FindWindow("Shell_TrayWnd", "");
                         taskbarStatus = NativeMethods.IsWindowVisible(hwnd);
                         // In Win32 ShowWindow, 0 hides the window.
-                        NativeMethods.ShowWindow(hwnd, 0);
+                        NativeMethods.ShowWindow(hwnd, SW_HIDE);
                     }
                 }
                 tempkeyvalue = false;
@@ -673,11 +673,11 @@ namespace LabelDesigner
                 IntPtr hwnd = NativeMethods.FindWindow("Shell_TrayWnd", "");
                 if (taskbarStatus == true)
                 {
-                    NativeMethods.ShowWindow(hwnd, 1);
+                    NativeMethods.ShowWindow(hwnd, SW_SHOW);
                 }
                 else
                 {
-                    NativeMethods.ShowWindow(hwnd, 0);
+                    NativeMethods.ShowWindow(hwnd, SW_HIDE);
                 }
             }
         }
