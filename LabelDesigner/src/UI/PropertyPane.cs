@@ -35,7 +35,7 @@ namespace LabelDesigner.UI
         private bool conditionNumber;
         private ParameterForm selectTypeInputForm;
 
-        private EventHandler<AttributeChangedEventArgs> dm;
+        private EventHandler<AttributeChangedEventArgs> attributeChanged;
         private DataGridEditColumn dp;
         private DataGridColumnStyle dt;
         private Button showHidebutton;
@@ -57,9 +57,9 @@ namespace LabelDesigner.UI
 				EventHandler<AttributeChangedEventArgs> orig, value2;
 				do
 				{
-					orig = dm;
+					orig = attributeChanged;
 					value2 = (EventHandler<AttributeChangedEventArgs>) Delegate.Combine(orig, value);
-				} while (orig != System.Threading.Interlocked.CompareExchange<EventHandler<AttributeChangedEventArgs>>(ref dm, value2, orig));
+				} while (orig != System.Threading.Interlocked.CompareExchange<EventHandler<AttributeChangedEventArgs>>(ref attributeChanged, value2, orig));
 			}
 			remove
 			{
@@ -68,9 +68,9 @@ namespace LabelDesigner.UI
 				EventHandler<AttributeChangedEventArgs> orig, value2;
 				do
 				{
-					orig = dm;
+					orig = attributeChanged;
 					value2 = (EventHandler<AttributeChangedEventArgs>) Delegate.Remove(orig, value);
-				} while (orig != System.Threading.Interlocked.CompareExchange<EventHandler<AttributeChangedEventArgs>>(ref dm, value2, orig));
+				} while (orig != System.Threading.Interlocked.CompareExchange<EventHandler<AttributeChangedEventArgs>>(ref attributeChanged, value2, orig));
 			}
 		}
 
@@ -1675,7 +1675,7 @@ namespace LabelDesigner.UI
         /// </summary>
         public virtual void OnAttributeChanged(AttributeChangedEventArgs e)
 		{
-			if (this.dm != null)
+			if (this.attributeChanged != null)
 			{
                 if (e.Attribute.FileName == "X1" ||
                     e.Attribute.FileName == "X2" ||
@@ -1690,7 +1690,7 @@ namespace LabelDesigner.UI
                     // DP 2, 14 pt becomes 4.94 (14 / 2.8346).
                     e.Attribute.Value = Math.Round((double)(float.Parse(e.Attribute.Value, CultureInfo.InvariantCulture) / POINTS_IN_ONE_MM), e.Attribute.DP).ToString(CultureInfo.InvariantCulture);
                 }
-                this.dm(this, e);
+                this.attributeChanged(this, e);
 			}
         }
         #endregion Properties
