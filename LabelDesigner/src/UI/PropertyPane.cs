@@ -892,12 +892,12 @@ namespace LabelDesigner.UI
         /// </summary>
         private void CellSelectionChanged()
         {
-            MethodInvoker mi3 = null;
+            MethodInvoker selectionChange = null;
             try
             {
-                if (mi3 == null)
+                if (selectionChange == null)
                 {
-                    mi3 = delegate
+                    selectionChange = delegate
                     {
                         string childAttribute = "";
                         // Clicks on the label column move to the value column. Setting CurrentCell
@@ -1066,7 +1066,7 @@ namespace LabelDesigner.UI
                         }
                     };
                 }
-                mi3.DynamicInvoke(new object[] { });
+                selectionChange.DynamicInvoke(new object[] { });
             }
             catch (System.Reflection.TargetInvocationException e1)
             {
@@ -1091,7 +1091,7 @@ namespace LabelDesigner.UI
             OrderedKeyCollection nextDownList;
             AttributeStruct AttribStruct0;
             OrderedKeyCollection childAttributes0;
-            MethodInvoker mi6 = null;
+            MethodInvoker validateNumber = null;
          
             {
                 bool error = false;
@@ -1102,13 +1102,13 @@ namespace LabelDesigner.UI
                 {
                     try
                     {
-                        if (mi6 == null)
+                        if (validateNumber == null)
                         {
                             // Parsing inside the delegate means a FormatException arrives as a
                             // TargetInvocationException and only marks the edit as an error. For
                             // example, with Min 0 and Max 100, "120" shows the maximum message and
                             // is rejected, while "abc" is rejected with no message.
-                            mi6 = delegate
+                            validateNumber = delegate
                             {       
                                 tempCellValue = float.Parse(cellValue, CultureInfo.InvariantCulture);
                                 if ((tempCellValue < selectedAttribute.Minimum))
@@ -1124,7 +1124,7 @@ namespace LabelDesigner.UI
                                 }
                             };
                         }
-                        mi6.DynamicInvoke(new object[] { });
+                        validateNumber.DynamicInvoke(new object[] { });
                     }
                     catch (System.Reflection.TargetInvocationException)
                     {
@@ -1470,12 +1470,12 @@ namespace LabelDesigner.UI
         /// </summary>
         private void dataGrid1_MouseDown(object sender, MouseEventArgs e)
         {
-            MethodInvoker mi3 = null;
+            MethodInvoker getRow = null;
             try
             {
-                if (mi3 == null)
+                if (getRow == null)
                 {
-                    mi3 = delegate
+                    getRow = delegate
                     {
                         hti = dataGrid1.HitTest(e.X, e.Y);
                         if (hti.Type == DataGrid.HitTestType.Cell)
@@ -1512,7 +1512,7 @@ namespace LabelDesigner.UI
                         }
                     };
                 }
-                mi3.DynamicInvoke(new object[] { });
+                getRow.DynamicInvoke(new object[] { });
             }
             catch (System.Reflection.TargetInvocationException e1)
             {
