@@ -265,8 +265,7 @@ namespace TextEditor.Objects
         /// </summary>
         protected void setRTFSubstitutionCodeDescription(string description, bool highlight)
         {
-            int straPOS = RTFText.Text.Length;
-            RTFText.SelectionStart = straPOS;
+            RTFText.SelectionStart = RTFText.Text.Length;
             RTFText.SelectionLength = 0;
 
             Color foreColour = RTFText.SelectionColor;
@@ -894,8 +893,7 @@ namespace TextEditor.Objects
             Font ChosenFont = RTFText.SelectionFont;
             FontStyle originalStyle = RTFText.SelectionFont.Style;
 
-            int cursor = RTFText.Text.Length;
-            RTFText.SelectionStart = cursor;
+            RTFText.SelectionStart = RTFText.Text.Length;
             RTFText.SelectionLength = 0;
 
             if (status)
@@ -910,8 +908,7 @@ namespace TextEditor.Objects
         /// </summary>
         protected void SetRTFInverse(bool status)
         {
-            int cursor = RTFText.Text.Length;
-            RTFText.SelectionStart = cursor;
+            RTFText.SelectionStart = RTFText.Text.Length;
             RTFText.SelectionLength = 0;
 
             if (status == true)
@@ -1124,8 +1121,7 @@ namespace TextEditor.Objects
             Match match = regFontId.Match(abmlformat);
             if (match.Success)
             {
-                int cursor = RTFText.Text.Length;
-                RTFText.SelectionStart = cursor;
+                RTFText.SelectionStart = RTFText.Text.Length;
                 RTFText.SelectionLength = 0;
                 String FontNumber = match.Groups[1].ToString();
                 Font xtraFont = getRtfFontFromABML(FontNumber);
@@ -1209,8 +1205,7 @@ namespace TextEditor.Objects
 
         protected void SetRTFFontFamily(String abmlformat)
         {
-            int cursor = RTFText.Text.Length;
-            RTFText.SelectionStart = cursor;
+            RTFText.SelectionStart = RTFText.Text.Length;
             RTFText.SelectionLength = 0;
 
             // This takes the first run of 1 to 3 digits. For example, "Wf12" gives 12. The current
