@@ -843,8 +843,7 @@ namespace TextEditor
         {
             if (e.Button == MouseButtons.Left)
             {
-                TreeNode selectedNode = treeView_SubCodes.SelectedNode;
-                InsertSubCodeIntoText(selectedNode);
+                InsertSubCodeIntoText(treeView_SubCodes.SelectedNode);
             }
         }
 

@@ -805,8 +805,7 @@ namespace TextEditor.Objects
                 RTFText.AppendText(text);
                 return;
             }
-            String abmlformat = match.Groups[1].Value;
-            parseABMLFormat(abmlformat);
+            parseABMLFormat(match.Groups[1].Value);
         }
 
         /// <summary>
@@ -1123,8 +1122,7 @@ namespace TextEditor.Objects
             {
                 RTFText.SelectionStart = RTFText.Text.Length;
                 RTFText.SelectionLength = 0;
-                String FontNumber = match.Groups[1].ToString();
-                Font xtraFont = getRtfFontFromABML(FontNumber);
+                Font xtraFont = getRtfFontFromABML(match.Groups[1].ToString());
                 // getRtfFontFromABML returns null for an unknown ID, and the Font constructor then
                 // throws.
                 RTFText.SelectionFont = new Font(xtraFont.FontFamily, xtraFont.Size, xtraFont.Style);
