@@ -49,13 +49,13 @@ namespace LabelDesigner
 
             MethodInvoker m = null;
 
-            // The wrapper carries the names and capabilities that cldw.Method uses to build the
+            // The wrapper carries the names and capabilities that cldw.ShowNewDesign uses to build the
             // design. The capabilities start as null and are filled in below.
             CreateLabelDesignWrapper cldw = new CreateLabelDesignWrapper();
             cldw.labelDesignName = labelDesignName;
             cldw.designName = designName;
             cldw.label_ID = label_ID;
-            cldw.ht = this;
+            cldw.form = this;
             cldw.index = 0;
             cldw.printerCap = null;
             cldw.scaleCap = null;
@@ -245,9 +245,9 @@ namespace LabelDesigner
             {
                 if (m == null)
                 {
-                    m = new MethodInvoker(cldw.Method);
+                    m = new MethodInvoker(cldw.ShowNewDesign);
                 }
-                // DynamicInvoke wraps any exception thrown inside cldw.Method in a
+                // DynamicInvoke wraps any exception thrown inside cldw.ShowNewDesign in a
                 // TargetInvocationException. That is why the catch below reads InnerException
                 // rather than catching the real exception types.
                 m.DynamicInvoke();

@@ -105,19 +105,19 @@ namespace LabelDesigner
             public string labelDesignName;
             public string designName;
             public string label_ID;
-            public LabelDesignerForm ht;
+            public LabelDesignerForm form;
             public int index;
             public PrinterCapability printerCap;
             public ScaleCapability scaleCap;
 
-            public void Method()
+            public void ShowNewDesign()
             {
-                ApplicationData data = ht.m_ApplicationData;
+                ApplicationData data = form.m_ApplicationData;
                 LabelDesign design = new LabelDesign(label_ID, scaleCap, printerCap, data.LabelStationery, data);
                 design.LabelName = designName;
                 design.DesignFileName = labelDesignName;
-                ht.ShowDesign(design);
-                ht.LabelChanged = true;
+                form.ShowDesign(design);
+                form.LabelChanged = true;
             }
         }
 
