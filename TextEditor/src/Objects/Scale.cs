@@ -598,10 +598,10 @@ namespace TextEditor.Objects
             // character at a time until the closing brace or until the colours no longer match.
             if (isInSubstitutionCodeArea(tempRTB.SelectionColor, tempRTB.SelectionBackColor, tempRTB.Text, tempRTB.SelectionStart, tempRTB.SelectionLength))
             {
-                String ScHashValue = "";
+                String description = "";
                 while (isInSubstitutionCodeArea(tempRTB.SelectionColor, tempRTB.SelectionBackColor, tempRTB.Text, tempRTB.SelectionStart, tempRTB.SelectionLength))
                 {
-                    ScHashValue += ch;
+                    description += ch;
                     offset = offset + 1;
 
                     tempRTB.Select(offset, 1);
@@ -615,9 +615,9 @@ namespace TextEditor.Objects
                 }
 
                 // Braces are removed before the lookup so that "{Date}" is matched as "Date".
-                ScHashValue = ScHashValue.Replace("{","").Replace("}","");
+                description = description.Replace("{","").Replace("}","");
 
-                string id = deweyCode.findIDForDescription(ScHashValue);
+                string id = deweyCode.findIDForDescription(description);
                 if (id != null)
                 {
                     if (id.Trim().Length > 0)
@@ -632,8 +632,8 @@ namespace TextEditor.Objects
                 else
                 {
                     // A description with no ID is written back as its raw text, without braces.
-                    m_Logger.DebugFormat("Found a custom sub code string {0}", ScHashValue);
-                    abmlstring.Append(ScHashValue); // have a block of sc values parse it
+                    m_Logger.DebugFormat("Found a custom sub code string {0}", description);
+                    abmlstring.Append(description); // have a block of sc values parse it
                 }
             }
             else

@@ -42,10 +42,10 @@ namespace TextEditor.Objects.Scales
         {
           localRTF.Select(index, 1);
 
-          string Read1 = localRTF.SelectedText;
+          string ch = localRTF.SelectedText;
           // ParseOutSubCode takes index by ref and is the only thing that advances it, so each
           // call must move index forward or the loop never ends.
-          ParseOutSubCode(ref index, sb, localRTF, ref Read1, this.deweyCode);
+          ParseOutSubCode(ref index, sb, localRTF, ref ch, this.deweyCode);
 
         }
 
