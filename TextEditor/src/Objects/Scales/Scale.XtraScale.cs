@@ -161,9 +161,9 @@ namespace TextEditor.Objects.Scales
            // The set of known IDs is rebuilt for every entry; an entry is kept only if its name is
            // a known font ID.
            HashSet<string> availableFonts = new HashSet<string>();
-           foreach (GardevanFont aveFont in gardevanComboBoxFonts)
+           foreach (GardevanFont gardevanFont in gardevanComboBoxFonts)
            {
-             availableFonts.Add(aveFont.ID);
+             availableFonts.Add(gardevanFont.ID);
            }
 
            // If an index appears twice, the first entry wins and later duplicates are ignored.
