@@ -700,7 +700,7 @@ namespace LabelDesigner
     public static LabelDesign ReadXmlDocument(XmlDocument xmlDoc, ApplicationData applicationData, bool converting)
     {
       var labelDesign = new LabelDesign(applicationData);
-      var labelDev = new TraceLog("LabelDesign");
+      var trace = new TraceLog("LabelDesign");
       var fieldCounter = new Hashtable();
 
       labelDesign.fields.Clear();
@@ -761,7 +761,7 @@ namespace LabelDesigner
 
           if (nodes.Attributes["trace_image"] == null)
           {
-            labelDev.WriteWarning(applicationData.LanguageResource.GetString("trace_image attribute missing"));
+            trace.WriteWarning(applicationData.LanguageResource.GetString("trace_image attribute missing"));
           }
 
           // Stationery comes, in order of preference, from the loaded application stationery, then
@@ -967,7 +967,7 @@ namespace LabelDesigner
               // Nodes with no field_type, or a type this scale does not know, are skipped and
               // recorded by type. When field_type is absent, the element name is recorded instead.
               labelDesign.invalidFields.Add(string.IsNullOrEmpty(fieldTypeValue) ? node.Name : fieldTypeValue);
-              labelDev.WriteError(string.Format("ReadLabelDesign Invalid field {0} not added to design", string.IsNullOrEmpty(fieldTypeValue) ? node.Name : fieldTypeValue));
+              trace.WriteError(string.Format("ReadLabelDesign Invalid field {0} not added to design", string.IsNullOrEmpty(fieldTypeValue) ? node.Name : fieldTypeValue));
             }
           } //End for Reading FIELD nodes
 
@@ -986,7 +986,7 @@ namespace LabelDesigner
       catch (XmlProcessingException ex)
       {
         labelDesign.ClearDoc();
-        labelDev.WriteError("ReadLabelDesign " + ex);
+        trace.WriteError("ReadLabelDesign " + ex);
 
         // FileName is only the part after the last backslash. It is still empty here, because
         // ReadLabelDesign sets FileName only after this method returns.
@@ -999,7 +999,7 @@ namespace LabelDesigner
         labelDesign.ClearDoc();
         string arg = vex.Message;
         string moremsg = "";
-        labelDev.WriteError("ReadLabelDesign " + vex);
+        trace.WriteError("ReadLabelDesign " + vex);
 
         // Long validation messages are cut at the first newline at or after character 455, and the
         // user is pointed to the log. A message longer than 455 characters with no newline after
@@ -1018,14 +1018,14 @@ namespace LabelDesigner
       catch (XmlException ex)
       {
         labelDesign.ClearDoc();
-        labelDev.WriteError("ReadLabelDesign " + ex);
+        trace.WriteError("ReadLabelDesign " + ex);
         throw new XmlProcessingException(String.Format("{0} {1}",
           new object[] {applicationData.LanguageResource.GetString("Loading Design failed"), ex.Message}), ex);
       }
       catch (Exception ex)
       {
         labelDesign.ClearDoc();
-        labelDev.WriteError("ReadLabelDesign " + ex);
+        trace.WriteError("ReadLabelDesign " + ex);
 
         throw new XmlProcessingException(String.Format("{0} \n{1}", new object[] { applicationData.LanguageResource.GetString("Loading Design failed"), ex.Message }), ex);
       }
