@@ -294,17 +294,17 @@ namespace TextEditor.Objects
             // pattern syntax. Each call appends to the existing pattern.
             for (int i = 0; i < Settings.Allergens.Count; i++)
             {
-                string v = Settings.Allergens[i];
+                string allergen = Settings.Allergens[i];
                 // Add Boundaries around words
                 if (i == (Settings.Allergens.Count - 1))
                 {
-                    m_StrKeywords += string.Format(@"\b{0}\b", v);
+                    m_StrKeywords += string.Format(@"\b{0}\b", allergen);
                 }
                 else
                 {
                     // The "|" separator goes after every name except the last, so the pattern does
                     // not end in an empty alternative that would match everywhere.
-                    m_StrKeywords += string.Format(@"\b{0}\b|", v);
+                    m_StrKeywords += string.Format(@"\b{0}\b|", allergen);
                 }
             }
         }
