@@ -605,7 +605,7 @@ namespace KeyboardDesigner
 				RefreshToolbar(e.SelectedKey);
 			}
 			else
-				RefreshToolbar((KeyboardKey)null);
+				RefreshToolbar(null);
 
             CheckToolbars();
             

@@ -234,7 +234,7 @@ namespace KeyboardDesigner
             if (tabKeyboard.PageCount < 1) 
             {
                 tabKeyboard_PageChanged(this, new KeyboardTabPageEventArgs(null));
-                UpdateToolbarButtons((KeyboardDocument)null);
+                UpdateToolbarButtons(null);
                 FillToolbar(null);
             }
             CheckToolbars();

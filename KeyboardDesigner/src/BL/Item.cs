@@ -527,7 +527,7 @@ namespace KeyboardDesigner.BL
                 KDLogger.WriteEntry("An item with id '" + itemName + "' already exists in table '" + Name + "', using previous one.");
                 // On a duplicate, the new item is disposed and the existing one with the same name
                 // is returned.
-                return LookUp(itemName, StringComparison.CurrentCulture) as Item;
+                return LookUp(itemName, StringComparison.CurrentCulture);
             } //ignore duplicates
 
             return itm;

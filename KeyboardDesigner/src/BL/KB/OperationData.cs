@@ -53,13 +53,11 @@ namespace KeyboardDesigner.BL.KB
 			if (obj == null)
 				return false;
 
-			OperationData other = obj as OperationData;
-
-			if (OperationID != other.OperationID)
+			if (OperationID != obj.OperationID)
 				return false;
-			if (!Reference1.Equals(other.Reference1))
+			if (!Reference1.Equals(obj.Reference1))
 				return false;
-			if (!Reference2.Equals(other.Reference2))
+			if (!Reference2.Equals(obj.Reference2))
 				return false;
 
 			return true;

@@ -180,7 +180,7 @@ namespace KeyboardDesigner.BL.KB
             {
                 allProperties.AddRange(collection);
             }
-            return allProperties.GetEnumerator() as IEnumerator;
+            return allProperties.GetEnumerator();
         }
 
         #endregion

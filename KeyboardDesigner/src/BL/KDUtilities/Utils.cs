@@ -281,7 +281,7 @@ namespace KeyboardDesigner.BL.KDUtilities
             }
             // On cancel the result carries a null file name and a translated message instead of a
             // path.
-            return new LoadResult<string>(false, (String)null, LanguageManager.GetScreenText("NO FILE SELECTED"));
+            return new LoadResult<string>(false, null, LanguageManager.GetScreenText("NO FILE SELECTED"));
         }
 
         private static readonly BufferedLoader<Color, Image> _colorIconCache = new BufferedLoader<Color, Image>();
@@ -475,11 +475,11 @@ namespace KeyboardDesigner.BL.KDUtilities
             // Null and empty input are rejected before decoding, each with its own message.
             if(data == null)
             {
-                return new LoadResult<Image>(false, (Image)null, "NULL STRING");
+                return new LoadResult<Image>(false, null, "NULL STRING");
             }
             if(data.Length < 1)
             {
-                return new LoadResult<Image>(false, (Image)null, "EMPTY STRING");
+                return new LoadResult<Image>(false, null, "EMPTY STRING");
             }
             try
             {
@@ -498,12 +498,12 @@ namespace KeyboardDesigner.BL.KDUtilities
                         }
                         catch (ArgumentException e)
                         {
-                            return new LoadResult<Image>(false, (Image)null, "INVALID BASE64 ENCODED IMAGE", e);
+                            return new LoadResult<Image>(false, null, "INVALID BASE64 ENCODED IMAGE", e);
                         }
                     }
                     else
                     {
-                        return new LoadResult<Image>(false, (Image)null, "EMPTY BASE64 STRING");
+                        return new LoadResult<Image>(false, null, "EMPTY BASE64 STRING");
                     }
                 };
                 // A malformed base 64 string throws FormatException inside the delegate, which
@@ -512,7 +512,7 @@ namespace KeyboardDesigner.BL.KDUtilities
             }
             catch (TargetInvocationException) { }
 
-            return new LoadResult<Image>(false, (Image)null, "INVALID BASE64 STRING");
+            return new LoadResult<Image>(false, null, "INVALID BASE64 STRING");
         }
 
         /// <summary>

@@ -224,7 +224,7 @@ namespace KeyboardDesigner.UI.Controls
                 {
                     newLimit = size;
                 }
-                this.lblpreview.Font = new Font(txtFontname.Text, (float)(int)newLimit,
+                this.lblpreview.Font = new Font(txtFontname.Text, (int)newLimit,
                     getStyle(txtFontstyle.Text) | (this.chkStrikeOut.Checked ? FontStyle.Strikeout : 0) | (this.chkUnderline.Checked ? FontStyle.Underline : 0));
             }
             catch (ArgumentException)

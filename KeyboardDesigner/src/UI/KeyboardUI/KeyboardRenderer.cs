@@ -184,7 +184,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
                         {
                             if (outlinePen != null)
                             {
-                                ((IDisposable)outlinePen).Dispose();
+                                outlinePen.Dispose();
                             }
                         }
                     }
