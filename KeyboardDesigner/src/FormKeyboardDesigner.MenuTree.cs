@@ -354,9 +354,7 @@ namespace KeyboardDesigner
             var relativePaths = new List<string>();
             SortPaths(allPaths, absolutePaths, relativePaths);
             var normalized = ReintegrateRelativePaths(absolutePaths, relativePaths);
-            var normalized2 = TrimRecursion(normalized);
-
-            return normalized2;
+            return TrimRecursion(normalized);
         }
 
         /// <summary>

@@ -440,8 +440,7 @@ namespace KeyboardDesigner {
         private IKeyboard NewKeyboard(string capabilityFile, string designName, long referenceID, string dynamicKeyboardType) {
             m_createOpenKeyboard = true;
             try {
-                var cap = capabilityFile;
-                var newKeyboard = KeyboardLoader.CreateNewKeyboard(cap, designName, referenceID, dynamicKeyboardType);
+                var newKeyboard = KeyboardLoader.CreateNewKeyboard(capabilityFile, designName, referenceID, dynamicKeyboardType);
                 OperationSelector.LastOperation = OperationSelector.LastOperationClass.NoOperation;
                 if (newKeyboard == null) return null;
                 KeyboardMenu keyboard;

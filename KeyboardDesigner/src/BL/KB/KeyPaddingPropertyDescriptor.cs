@@ -80,8 +80,7 @@ namespace KeyboardDesigner.BL.KB
 
                 // A new collection is built on every read, so a change to the configuration takes
                 // effect the next time the grid asks.
-                var ac = new AttributeCollection(acList.ToArray());
-                return ac;
+                return new AttributeCollection(acList.ToArray());
             }
         }
 

@@ -96,9 +96,7 @@ namespace KeyboardDesigner.BL.KB
 		/// <returns>Returns Clonde object.</returns>
 		public override object Clone()
 		{
-			Object result = base.Clone();
-
-			return result;
+			return base.Clone();
 		}
 
 		[Browsable(false)]

@@ -71,8 +71,7 @@ namespace KeyboardDesigner.BL.KB
 					else
 						pdAtt.Add(att);
 				}
-				AttributeCollection result = new AttributeCollection(pdAtt.ToArray());
-				return result;
+				return new AttributeCollection(pdAtt.ToArray());
 			}
 		}
 

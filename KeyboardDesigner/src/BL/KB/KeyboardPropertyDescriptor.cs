@@ -151,8 +151,7 @@ namespace KeyboardDesigner.BL.KB
                     }
                 }
 
-                AttributeCollection newColl = new AttributeCollection(newAttributes.ToArray());
-                return newColl;
+                return new AttributeCollection(newAttributes.ToArray());
             }
         }
 

@@ -207,8 +207,7 @@ namespace KeyboardDesigner.BL.KDUtilities
 
         public virtual object Clone()
         {
-            object retVal = CloneHelper.DeepCloneObject(this);
-            return retVal;
+            return CloneHelper.DeepCloneObject(this);
         }
 
         #endregion

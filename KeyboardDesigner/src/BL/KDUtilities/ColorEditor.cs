@@ -106,8 +106,7 @@ namespace KeyboardDesigner.BL.KDUtilities
 			editorService.DropDownControl(ctl);
 			// If the drop-down closes without a change, the colour set just above comes back
 			// unchanged.
-			object color = ctl.Color;
-			return color;
+			return ctl.Color;
 		}
 
 		/// <summary>

@@ -46,8 +46,7 @@ namespace KeyboardDesigner.BL.Language
             {
                 // Resource ids are matched ignoring case under the current culture. An unknown
                 // type returns null.
-                Translation tr = _translations[type].LookUp(resID, StringComparison.CurrentCultureIgnoreCase);
-                return tr;
+                return _translations[type].LookUp(resID, StringComparison.CurrentCultureIgnoreCase);
             }
             return null;
         }
