@@ -42,7 +42,7 @@ namespace KeyboardDesigner.UI.Controls
             {
                 // Only a zero return is counted as success. On any other result the flag stays
                 // unchanged.
-                int noError = (int) NativeMethods.SendMessage(Handle, 0x0B, IntPtr.Zero, IntPtr.Zero);
+                int noError = (int) NativeMethods.SendMessage(Handle, NativeMethods.WM_SETREDRAW, IntPtr.Zero, IntPtr.Zero);
                 if (noError == 0)
                 {
                     isPaintSuspanded = true;
@@ -58,7 +58,7 @@ namespace KeyboardDesigner.UI.Controls
             }
             if (isPaintSuspanded)
             {
-                int noError = (int) NativeMethods.SendMessage(Handle, 0x0B, new IntPtr(1), IntPtr.Zero);
+                int noError = (int) NativeMethods.SendMessage(Handle, NativeMethods.WM_SETREDRAW, new IntPtr(1), IntPtr.Zero);
                 if (noError == 0)
                 {
                     isPaintSuspanded = false;

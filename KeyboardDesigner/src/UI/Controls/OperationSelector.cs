@@ -534,7 +534,7 @@ namespace KeyboardDesigner.UI.Controls
             }
             if (! isPaintSuspanded)
             {
-                int result = (int)NativeMethods.SendMessage(this.Handle, 0x0B, (IntPtr)0, (IntPtr)0);
+                int result = (int)NativeMethods.SendMessage(this.Handle, NativeMethods.WM_SETREDRAW, (IntPtr)0, (IntPtr)0);
                 if (result == 0)
                 {
                     isPaintSuspanded = true;
@@ -549,7 +549,7 @@ namespace KeyboardDesigner.UI.Controls
             }
             if (isPaintSuspanded)
             {
-                int result = (int)NativeMethods.SendMessage(this.Handle, 0x0B, (IntPtr)1, (IntPtr)0);
+                int result = (int)NativeMethods.SendMessage(this.Handle, NativeMethods.WM_SETREDRAW, (IntPtr)1, (IntPtr)0);
                 if (result == 0)
                 {
                     isPaintSuspanded = false;
