@@ -105,20 +105,20 @@ namespace KeyboardDesigner.BL.KB
 			get { return m_UniqueId; }
 		}
 
-		static System.EventHandler bg;
+		static System.EventHandler operationChanged;
 
         /// <summary>
         /// Event to fire when operation of key changes.
         /// </summary>
 		public static event EventHandler OperationChanged
 		{
-			// Lock-free subscribe. It combines the handler into a snapshot of bg and swaps it in
-			// with CompareExchange. If another thread changed bg in between, the loop retries with
+			// Lock-free subscribe. It combines the handler into a snapshot of operationChanged and swaps it in
+			// with CompareExchange. If another thread changed operationChanged in between, the loop retries with
 			// the fresh value, so no concurrent subscription is lost.
-			add { EventHandler handler = bg; EventHandler handler2; do { handler2 = handler; EventHandler handler3 = (EventHandler)System.Delegate.Combine(handler2, value); handler = System.Threading.Interlocked.CompareExchange(ref bg, handler3, handler2); } while ((object)handler != (object)handler2); }
+			add { EventHandler current = operationChanged; EventHandler snapshot; do { snapshot = current; EventHandler updated = (EventHandler)System.Delegate.Combine(snapshot, value); current = System.Threading.Interlocked.CompareExchange(ref operationChanged, updated, snapshot); } while ((object)current != (object)snapshot); }
 			// This mirrors add. The removal is retried until the swap succeeds against an
-			// unchanged snapshot of bg.
-			remove { EventHandler handler = bg; EventHandler handler2; do { handler2 = handler; EventHandler handler3 = (EventHandler)System.Delegate.Remove(handler2, value); handler = System.Threading.Interlocked.CompareExchange(ref bg, handler3, handler2); } while ((object)handler != (object)handler2); }
+			// unchanged snapshot of operationChanged.
+			remove { EventHandler current = operationChanged; EventHandler snapshot; do { snapshot = current; EventHandler updated = (EventHandler)System.Delegate.Remove(snapshot, value); current = System.Threading.Interlocked.CompareExchange(ref operationChanged, updated, snapshot); } while ((object)current != (object)snapshot); }
 		}
 
         /// <summary>
@@ -888,8 +888,8 @@ namespace KeyboardDesigner.BL.KB
 
 					// OperationChanged is raised even when the change was cancelled, because it
 					// sits in the finally block.
-					if (bg != null)
-						bg(this, EventArgs.Empty);
+					if (operationChanged != null)
+						operationChanged(this, EventArgs.Empty);
 				}
 			}
 		}
