@@ -133,15 +133,15 @@ namespace KeyboardDesigner.UI.Controls
 							// This centres the text block on the keyboard. For a zoomed size of
 							// 200x150, x = 14.5 and y = 39.5 + 150 = 189.5, just under its bottom
 							// edge.
-							float single = (229f - sizeF.Width) / 2f;
-							float single1 = (229f - sizeF.Height) / 2f + sizeF.Height;
+							float textLeft = (229f - sizeF.Width) / 2f;
+							float textTop = (229f - sizeF.Height) / 2f + sizeF.Height;
 							Rectangle rectangle = new Rectangle(0, 0, 229, 229);
 							graphics.DrawImage(image, rectangle, rectangle, GraphicsUnit.Pixel);
 							image.Dispose();
-							Font font = new Font("Arial", 8f, FontStyle.Bold);
-							Font font1 = new Font("Arial", 8f);
-							float width = graphics.MeasureString(keyboardToRender.NameString, font).Width;
-							graphics.DrawString(this.selKeyboard.NameString, font, Brushes.Black, single, single1);
+							Font boldFont = new Font("Arial", 8f, FontStyle.Bold);
+							Font regularFont = new Font("Arial", 8f);
+							float width = graphics.MeasureString(keyboardToRender.NameString, boldFont).Width;
+							graphics.DrawString(this.selKeyboard.NameString, boldFont, Brushes.Black, textLeft, textTop);
 							StringFormat stringFormat = new StringFormat();
 							stringFormat.Alignment = StringAlignment.Near;
 							stringFormat.LineAlignment = StringAlignment.Far;
@@ -149,13 +149,13 @@ namespace KeyboardDesigner.UI.Controls
 							stringFormat.FormatFlags = StringFormatFlags.NoClip;
 							// The keyboard name starts 4 pixels after the bold name and gets the
 							// rest of the keyboard width, trimmed with an ellipsis.
-							graphics.DrawString(this.selKeyboard.KeyboardName, font1, Brushes.Black, new RectangleF(single + width + 4f, single1, sizeF.Width - (width + 4f), 14f), stringFormat);
+							graphics.DrawString(this.selKeyboard.KeyboardName, regularFont, Brushes.Black, new RectangleF(textLeft + width + 4f, textTop, sizeF.Width - (width + 4f), 14f), stringFormat);
 							stringFormat.Dispose();
-							width = graphics.MeasureString(this.selKeyboard.ReferenceString, font).Width;
-							graphics.DrawString(this.selKeyboard.ReferenceString, font, Brushes.Black, single, single1 + 12f);
-							graphics.DrawString(this.selKeyboard.ID.ToString("0", KDGlobal.FormatProvider), font1, Brushes.Black, single + width + 4f, single1 + 12f);
-							font.Dispose();
-							font1.Dispose();
+							width = graphics.MeasureString(this.selKeyboard.ReferenceString, boldFont).Width;
+							graphics.DrawString(this.selKeyboard.ReferenceString, boldFont, Brushes.Black, textLeft, textTop + 12f);
+							graphics.DrawString(this.selKeyboard.ID.ToString("0", KDGlobal.FormatProvider), regularFont, Brushes.Black, textLeft + width + 4f, textTop + 12f);
+							boldFont.Dispose();
+							regularFont.Dispose();
 						}
 						this.lblPreview.Text = string.Empty;
 						this.lblPreview.Image = bitmap;
