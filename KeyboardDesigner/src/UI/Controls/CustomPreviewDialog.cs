@@ -165,8 +165,7 @@ namespace KeyboardDesigner.UI.Controls
 						// With no image to show, the same four values are shown as two lines of
 						// label text instead.
 						this.lblPreview.TextAlign = ContentAlignment.BottomLeft;
-						Label str = this.lblPreview;
-						str.Text = string.Concat(new string[] { this.selKeyboard.NameString, " ", this.selKeyboard.KeyboardName, "\n", this.selKeyboard.ReferenceString, " ", this.selKeyboard.ID.ToString("0", KDGlobal.FormatProvider) });
+						this.lblPreview.Text = string.Concat(new string[] { this.selKeyboard.NameString, " ", this.selKeyboard.KeyboardName, "\n", this.selKeyboard.ReferenceString, " ", this.selKeyboard.ID.ToString("0", KDGlobal.FormatProvider) });
 					}
 				}
 				else
