@@ -1111,97 +1111,97 @@ namespace KeyboardDesigner.BL.KB
 
                     #region Appearance
 
-                    string xx = string.Empty;
+                    string propertyValue = string.Empty;
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "media_id", string.Empty, out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "media_id", string.Empty, out attributePresent);
                     // For styles every property is applied, with the defaults filling any gaps.
                     // For keys only properties present in the node overwrite the values the key
                     // already has, such as those copied from its style.
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.MediaId = xx;
+                        tmpKey.MediaId = propertyValue;
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "background_image", string.Empty, out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "background_image", string.Empty, out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.BackgroundImage = xx;
+                        tmpKey.BackgroundImage = propertyValue;
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "layout", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "layout", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.BackgroundImageLayout = (KeyBackImageLayout)Enum.Parse(typeof(KeyBackImageLayout), xx);
+                        tmpKey.BackgroundImageLayout = (KeyBackImageLayout)Enum.Parse(typeof(KeyBackImageLayout), propertyValue);
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "colour1", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "colour1", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.Colour = Utils.GetNamedColorFromArgb(int.Parse(xx, KDGlobal.FormatProvider));
+                        tmpKey.Colour = Utils.GetNamedColorFromArgb(int.Parse(propertyValue, KDGlobal.FormatProvider));
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "colour2", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "colour2", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.GradientColour = Utils.GetNamedColorFromArgb(int.Parse(xx, KDGlobal.FormatProvider));
+                        tmpKey.GradientColour = Utils.GetNamedColorFromArgb(int.Parse(propertyValue, KDGlobal.FormatProvider));
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "gradient_style", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "appearance", "gradient_style", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.GradientStyle = (KeyGradientStyle)Enum.Parse(typeof(KeyGradientStyle), xx);
+                        tmpKey.GradientStyle = (KeyGradientStyle)Enum.Parse(typeof(KeyGradientStyle), propertyValue);
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "border", "style", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "border", "style", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.BorderStyle = (KeyBorderStyle)Enum.Parse(typeof(KeyBorderStyle), xx);
+                        tmpKey.BorderStyle = (KeyBorderStyle)Enum.Parse(typeof(KeyBorderStyle), propertyValue);
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "border", "thickness", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "border", "thickness", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.BorderWidth = int.Parse(xx, KDGlobal.FormatProvider);
+                        tmpKey.BorderWidth = int.Parse(propertyValue, KDGlobal.FormatProvider);
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "border", "radius", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "border", "radius", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.CornerRadius = int.Parse(xx, KDGlobal.FormatProvider);
+                        tmpKey.CornerRadius = int.Parse(propertyValue, KDGlobal.FormatProvider);
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "border", "colour", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "border", "colour", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.BorderColor = Utils.GetNamedColorFromArgb(int.Parse(xx, KDGlobal.FormatProvider));
+                        tmpKey.BorderColor = Utils.GetNamedColorFromArgb(int.Parse(propertyValue, KDGlobal.FormatProvider));
                     }
 
                     #endregion
 
                     #region Behaviour
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "behaviour", "enabled", "false", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "behaviour", "enabled", "false", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.Enabled = xx.Equals("true", StringComparison.OrdinalIgnoreCase);
+                        tmpKey.Enabled = propertyValue.Equals("true", StringComparison.OrdinalIgnoreCase);
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "behaviour", "operation_id", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "behaviour", "operation_id", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.Operation = new OperationData(int.Parse(xx, KDGlobal.FormatProvider));
+                        tmpKey.Operation = new OperationData(int.Parse(propertyValue, KDGlobal.FormatProvider));
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "behaviour", "reference_1", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "behaviour", "reference_1", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.Operation.Reference1 = new TableItem(long.Parse(xx, KDGlobal.FormatProvider));
+                        tmpKey.Operation.Reference1 = new TableItem(long.Parse(propertyValue, KDGlobal.FormatProvider));
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "behaviour", "reference_2", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "behaviour", "reference_2", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.Operation.Reference2 = new TableItem(long.Parse(xx, KDGlobal.FormatProvider));
+                        tmpKey.Operation.Reference2 = new TableItem(long.Parse(propertyValue, KDGlobal.FormatProvider));
                     }
 
                     #endregion
@@ -1257,10 +1257,10 @@ namespace KeyboardDesigner.BL.KB
                         }
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "font", "colour", "0", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "font", "colour", "0", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.TextColour = Utils.GetNamedColorFromArgb(int.Parse(xx, KDGlobal.FormatProvider));
+                        tmpKey.TextColour = Utils.GetNamedColorFromArgb(int.Parse(propertyValue, KDGlobal.FormatProvider));
                     }
 
                     #endregion
@@ -1293,75 +1293,75 @@ namespace KeyboardDesigner.BL.KB
                     tmpKey.LetterLine4Width = float.Parse(keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_4_thickness", "1", out attributePresent), KDGlobal.FormatProvider);
 
                     // Letter Line Colours
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_1_color", "-16777216", out attributePresent);
-                    tmpKey.LetterLine1Color = Utils.GetNamedColorFromArgb(int.Parse(xx, KDGlobal.FormatProvider));
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_1_color", "-16777216", out attributePresent);
+                    tmpKey.LetterLine1Color = Utils.GetNamedColorFromArgb(int.Parse(propertyValue, KDGlobal.FormatProvider));
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_2_color", "-16777216", out attributePresent);
-                    tmpKey.LetterLine2Color = Utils.GetNamedColorFromArgb(int.Parse(xx, KDGlobal.FormatProvider));
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_2_color", "-16777216", out attributePresent);
+                    tmpKey.LetterLine2Color = Utils.GetNamedColorFromArgb(int.Parse(propertyValue, KDGlobal.FormatProvider));
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_3_color", "-16777216", out attributePresent);
-                    tmpKey.LetterLine3Color = Utils.GetNamedColorFromArgb(int.Parse(xx, KDGlobal.FormatProvider));
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_3_color", "-16777216", out attributePresent);
+                    tmpKey.LetterLine3Color = Utils.GetNamedColorFromArgb(int.Parse(propertyValue, KDGlobal.FormatProvider));
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_4_color", "-16777216", out attributePresent);
-                    tmpKey.LetterLine4Color = Utils.GetNamedColorFromArgb(int.Parse(xx, KDGlobal.FormatProvider));
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "letter_lines", "line_4_color", "-16777216", out attributePresent);
+                    tmpKey.LetterLine4Color = Utils.GetNamedColorFromArgb(int.Parse(propertyValue, KDGlobal.FormatProvider));
 
                     #endregion
 
                     #region Sound
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "sound", "filename", string.Empty, out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "sound", "filename", string.Empty, out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.Sound = xx;
+                        tmpKey.Sound = propertyValue;
                     }
 
                     #endregion
 
                     #region Text
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "text", "main_text", string.Empty, out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "text", "main_text", string.Empty, out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.Text = xx;
+                        tmpKey.Text = propertyValue;
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "text", "alignment", "4", out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "text", "alignment", "4", out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.TextAlignment = (KeyTextAlignment)Enum.Parse(typeof(KeyTextAlignment), xx);
+                        tmpKey.TextAlignment = (KeyTextAlignment)Enum.Parse(typeof(KeyTextAlignment), propertyValue);
                     }
 
-                    xx = keyboard.Properties.GetPropertyValueFromNode(node, "text", "plu_number", string.Empty, out attributePresent);
+                    propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "text", "plu_number", string.Empty, out attributePresent);
                     if (isStyle || attributePresent)
                     {
-                        tmpKey.PLUNumber = xx;
+                        tmpKey.PLUNumber = propertyValue;
                     }
 
                     // Only in designs
                     if (tmpObj.FileName == tmpObj.Capability.FileName)
                     {
-                        xx = keyboard.Properties.GetPropertyValueFromNode(node, "text", "letter_1", string.Empty, out attributePresent);
+                        propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "text", "letter_1", string.Empty, out attributePresent);
                         if (isStyle || attributePresent)
                         {
-                            tmpKey.Letter1 = xx;
+                            tmpKey.Letter1 = propertyValue;
                         }
 
-                        xx = keyboard.Properties.GetPropertyValueFromNode(node, "text", "letter_2", string.Empty, out attributePresent);
+                        propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "text", "letter_2", string.Empty, out attributePresent);
                         if (isStyle || attributePresent)
                         {
-                            tmpKey.Letter2 = xx;
+                            tmpKey.Letter2 = propertyValue;
                         }
 
-                        xx = keyboard.Properties.GetPropertyValueFromNode(node, "text", "letter_3", string.Empty, out attributePresent);
+                        propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "text", "letter_3", string.Empty, out attributePresent);
                         if (isStyle || attributePresent)
                         {
-                            tmpKey.Letter3 = xx;
+                            tmpKey.Letter3 = propertyValue;
                         }
 
-                        xx = keyboard.Properties.GetPropertyValueFromNode(node, "text", "letter_4", string.Empty, out attributePresent);
+                        propertyValue = keyboard.Properties.GetPropertyValueFromNode(node, "text", "letter_4", string.Empty, out attributePresent);
                         if (isStyle || attributePresent)
                         {
-                            tmpKey.Letter4 = xx;
+                            tmpKey.Letter4 = propertyValue;
                         }
                     }
 
@@ -2422,19 +2422,19 @@ namespace KeyboardDesigner.BL.KB
                 return true;
             }
 
-            bool strRet = false;
+            bool visible = false;
 
             foreach (KeyValuePair<string, string> kvp in strip.ItemNames)
             {
                 if (this.Properties.IsPropertyVisible(kvp.Key, kvp.Value))
                 {
-                    strRet = true;
+                    visible = true;
                     break;
                 }
             }
-            this.m_stripVisibility.Add(strip, strRet);
+            this.m_stripVisibility.Add(strip, visible);
 
-            return strRet;
+            return visible;
         }
 
         #region Constructor

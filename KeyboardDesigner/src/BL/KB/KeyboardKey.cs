@@ -995,13 +995,13 @@ namespace KeyboardDesigner.BL.KB
 		{
 			// The defaults come from the template key with the same position. Without a matching
 			// template key nothing changes.
-			KeyboardDesigner.BL.KB.KeyboardTemplate _cParentGrpKeys = ParentKeyboard.Template;
+			KeyboardDesigner.BL.KB.KeyboardTemplate template = ParentKeyboard.Template;
 
-			if (_cParentGrpKeys != null)
+			if (template != null)
 			{
-				KeyboardKey _cCopy = _cParentGrpKeys[Position.ToString(KDGlobal.FormatProvider)];
-				if (_cCopy != null)
-					_cCopy.CopyFullData(this);
+				KeyboardKey templateKey = template[Position.ToString(KDGlobal.FormatProvider)];
+				if (templateKey != null)
+					templateKey.CopyFullData(this);
 			}
 		}
 
@@ -1416,7 +1416,7 @@ namespace KeyboardDesigner.BL.KB
 					// For a merged key only the outer boundary of the combined point cloud is
 					// used. A single key uses its points in their stored order.
 					PointF[] keyPoints = Contains.Count > 0 ? Geometry.GetBoundryPoints(points.ToPointArray()) : points.ToPointArray();
-					float rR, rGR;
+					float prevDistance, nextDistance;
 
 					// Rounding needs at least a triangle. Each corner p2 is replaced by a Bezier
 					// curve between points on its two edges.
@@ -1434,14 +1434,14 @@ namespace KeyboardDesigner.BL.KB
 							// control points sit nearer the corner, at the endpoint distance
 							// divided by 2.54.
 							maxHalf = Geometry.GetMaxHalf(p2, p1, radius) * 0.8f;
-							rR = maxHalf;
-							PointF prevLeft = Geometry.PointOnLine(p2, p1, rR);
-							PointF prevRight = Geometry.PointOnLine(p2, p1, rR / 2.54f);
+							prevDistance = maxHalf;
+							PointF prevLeft = Geometry.PointOnLine(p2, p1, prevDistance);
+							PointF prevRight = Geometry.PointOnLine(p2, p1, prevDistance / 2.54f);
 
 							maxHalf = Geometry.GetMaxHalf(p2, p3, radius) * 0.8f;
-							rGR = maxHalf;
-							PointF nextRight = Geometry.PointOnLine(p2, p3, rGR / 2.54f);
-							PointF nextLeft = Geometry.PointOnLine(p2, p3, rGR);
+							nextDistance = maxHalf;
+							PointF nextRight = Geometry.PointOnLine(p2, p3, nextDistance / 2.54f);
+							PointF nextLeft = Geometry.PointOnLine(p2, p3, nextDistance);
 
 							_keyPath.AddBezier(prevLeft, prevRight, nextRight, nextLeft);
 						}
@@ -1472,8 +1472,8 @@ namespace KeyboardDesigner.BL.KB
 							_keyPath.FillMode = FillMode.Winding;
 							if (Contains.Count > 0)
 							{
-								float rRad = Geometry.UnitToPixels(rect.Width / 2.0f, capability.OverlayUnit), rrad = Geometry.UnitToPixels(rect.Height / 2.0f, capability.OverlayUnit);
-								_keyPath.AddPath(RenderEngine.CreateRoundRectPath(rect, rRad, rrad, false), false);
+								float radiusX = Geometry.UnitToPixels(rect.Width / 2.0f, capability.OverlayUnit), radiusY = Geometry.UnitToPixels(rect.Height / 2.0f, capability.OverlayUnit);
+								_keyPath.AddPath(RenderEngine.CreateRoundRectPath(rect, radiusX, radiusY, false), false);
 							}
 							else
 							{

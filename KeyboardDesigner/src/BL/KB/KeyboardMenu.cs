@@ -631,10 +631,10 @@ namespace KeyboardDesigner.BL.KB
                         {
                             // The sentinel default tells a missing filename attribute apart from
                             // any real value, and image elements without a filename are skipped.
-                            string fileName2 = XMLUtils.GetAttributeValue(imgNode, "filename", "!#@(");
-                            if (!fileName2.Equals("!#@(", StringComparison.CurrentCultureIgnoreCase))
+                            string imageFileName = XMLUtils.GetAttributeValue(imgNode, "filename", "!#@(");
+                            if (!imageFileName.Equals("!#@(", StringComparison.CurrentCultureIgnoreCase))
                             {
-                                Utils.LoadImage(fileName2, XMLUtils.GetNodeValue(imgNode, string.Empty));
+                                Utils.LoadImage(imageFileName, XMLUtils.GetNodeValue(imgNode, string.Empty));
                             }
                         }
                     }
