@@ -404,11 +404,11 @@ namespace KeyboardDesigner
             var recursivePaths = new List<string>();
             // Parents are visited from the most frequently referenced ID down, so widely shared
             // menus are placed first and later grafts can end in them.
-            var paths = GetMostCommonPathElements(relativePaths);
-            PrintToDebug("SORTED", paths);
+            var parentIds = GetMostCommonPathElements(relativePaths);
+            PrintToDebug("SORTED", parentIds);
 
             normalizedPaths.UnionWith(absolutePaths);
-            foreach (var parent in paths)
+            foreach (var parent in parentIds)
             {
                 foreach (var path in relativePaths)
                 {
@@ -440,9 +440,9 @@ namespace KeyboardDesigner
             PrintToDebug("NORM", normalizedPaths.ToList());
             PrintToDebug("RECUR", recursivePaths);
 
-            var paths2 = GetMostCommonPathElements(recursivePaths);
-            PrintToDebug("SORTED2", paths2);
-            foreach (var parent in paths2)
+            var retryParentIds = GetMostCommonPathElements(recursivePaths);
+            PrintToDebug("SORTED2", retryParentIds);
+            foreach (var parent in retryParentIds)
             {
                 foreach (var path in recursivePaths)
                 {
@@ -541,12 +541,12 @@ namespace KeyboardDesigner
         private void PrintToDebug(string message, string path)
         {
             var nameId = new StringBuilder();
-            var menu2 = (KeyboardMenu)GetCurrentIKeyboard();
+            var menu = (KeyboardMenu)GetCurrentIKeyboard();
             var ids = path.Trim().Split(' ');
 
             foreach (var id in ids)
             {
-                nameId.Append("'" + menu2.FindReferencedKeyboard(Int32.Parse(id)).KeyboardName + "(" + id + ")' ");
+                nameId.Append("'" + menu.FindReferencedKeyboard(Int32.Parse(id)).KeyboardName + "(" + id + ")' ");
             }
         }
 

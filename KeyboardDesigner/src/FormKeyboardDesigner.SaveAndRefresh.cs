@@ -744,11 +744,11 @@ namespace KeyboardDesigner
             if (!activeDoc.Equals(this))
             {
                 //activeDoc is not For current ui 
-                bool b = treeMenu.IsActivated && treeMenu.Visible;
+                bool treeInUse = treeMenu.IsActivated && treeMenu.Visible;
                 // The tree stays visible when it is active or under the mouse, so clicking into it
                 // does not hide it.
-                b = b || MouseInForm(treeMenu);
-                if (b)
+                treeInUse = treeInUse || MouseInForm(treeMenu);
+                if (treeInUse)
                 {
                     return;
                 }

@@ -127,9 +127,9 @@ namespace KeyboardDesigner.UI.Controls
             }
 
 			RectangleF bounds = e.Bounds;
-			StringFormat str = RenderEngine.StringFormat;
-			str.Alignment = this._alignMent;
-			str.LineAlignment = StringAlignment.Center;
+			StringFormat stringFormat = RenderEngine.StringFormat;
+			stringFormat.Alignment = this._alignMent;
+			stringFormat.LineAlignment = StringAlignment.Center;
 
             FontStyle fntStyle = FontStyle.Regular;
 			Brush backColor = new SolidBrush(Color.White);
@@ -162,7 +162,7 @@ namespace KeyboardDesigner.UI.Controls
 			}
 
 			e.Graphics.FillRectangle(backColor, bounds);
-            e.Graphics.DrawString(e.Node.Text, new Font(this.Font, fntStyle), foreColor, bounds, str);
+            e.Graphics.DrawString(e.Node.Text, new Font(this.Font, fntStyle), foreColor, bounds, stringFormat);
 
 			foreColor.Dispose();
 			backColor.Dispose();

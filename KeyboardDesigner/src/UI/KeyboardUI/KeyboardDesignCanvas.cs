@@ -680,11 +680,11 @@ namespace KeyboardDesigner.UI.KeyboardUI
                 ThreadPool.QueueUserWorkItem(new WaitCallback((param0) =>
                 {
                     waiting = true;
-                    var w = false;
+                    var lockWasTaken = false;
 
                     try
                     {
-                        Monitor.Enter(syncObj, ref w);
+                        Monitor.Enter(syncObj, ref lockWasTaken);
                         try
                         {
                             // The 200 ms delay applies only when no tooltip is already up, so
@@ -758,7 +758,7 @@ namespace KeyboardDesigner.UI.KeyboardUI
                     }
                     finally
                     {
-                        if (w)
+                        if (lockWasTaken)
                         {
                             Monitor.Exit(syncObj);
                         }
