@@ -887,9 +887,9 @@ namespace KeyboardDesigner.UI.DockWindows
                     {
                         if(departmen.ReferenceItem.ID == item.Department)
                         {
-                            foreach (TreeItem subMenu in departmen.Nodes)
+                            foreach (TreeItem pluNode in departmen.Nodes)
                             {
-                                TableItem tableItem = subMenu.ReferenceItem as TableItem;
+                                TableItem tableItem = pluNode.ReferenceItem as TableItem;
                                 if (tableItem != null)
                                 {
                                     if (item.ScalePluNumber == tableItem.ScalePluNumber)
@@ -1048,14 +1048,14 @@ namespace KeyboardDesigner.UI.DockWindows
         /// </summary>
         void treeReferences_ItemDrag(object sender, ItemDragEventArgs e)
         {
-            TreeItem tb = e.Item as TreeItem;
-            if (tb != null)
+            TreeItem draggedItem = e.Item as TreeItem;
+            if (draggedItem != null)
             {
                 // Only leaf nodes can be dragged. DoDragDrop returns once the drag has ended.
-                if (tb.Nodes.Count == 0)
+                if (draggedItem.Nodes.Count == 0)
                 {
-                    base.DoDragDrop(tb, DragDropEffects.Move);
-                    RemoveFromTree(tb);
+                    base.DoDragDrop(draggedItem, DragDropEffects.Move);
+                    RemoveFromTree(draggedItem);
                 }
             }
         }
