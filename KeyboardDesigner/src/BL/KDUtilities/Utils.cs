@@ -660,30 +660,30 @@ namespace KeyboardDesigner.BL.KDUtilities
             String osname = String.Empty;
             try
             {
-                Microsoft.Win32.RegistryKey rk1 = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Windows NT");
-                if (rk1 != null)
+                Microsoft.Win32.RegistryKey windowsNtKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Windows NT");
+                if (windowsNtKey != null)
                 {
-                    foreach (String skname in rk1.GetSubKeyNames())
+                    foreach (String skname in windowsNtKey.GetSubKeyNames())
                     {
                         if (skname.Equals("CurrentVersion"))
                         {
-                            Microsoft.Win32.RegistryKey rk2 = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Windows NT\\" + skname);
-                            if (rk2 != null)
+                            Microsoft.Win32.RegistryKey currentVersionKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Windows NT\\" + skname);
+                            if (currentVersionKey != null)
                             {
                                 if (nameversion.Equals("osname"))
                                 {
-                                    Object o = rk2.GetValue("ProductName");
+                                    Object o = currentVersionKey.GetValue("ProductName");
                                     // A missing ProductName value gives null here, and the
                                     // NullReferenceException is not among the caught types.
                                     osname = o.ToString();
                                 }
                                 if (nameversion.Equals("version"))
                                 {
-                                    Object o1 = rk2.GetValue("CurrentVersion");
-                                    Object o2 = rk2.GetValue("CurrentBuildNumber");
+                                    Object versionValue = currentVersionKey.GetValue("CurrentVersion");
+                                    Object buildValue = currentVersionKey.GetValue("CurrentBuildNumber");
                                     // e.g. a CurrentVersion of 6.1 and a build of 7601 give
                                     // "6.1.7601".
-                                    osname = o1 + "." + o2;
+                                    osname = versionValue + "." + buildValue;
                                 }
                             }
                         }
