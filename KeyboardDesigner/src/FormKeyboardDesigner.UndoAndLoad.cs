@@ -255,16 +255,16 @@ namespace KeyboardDesigner {
             };
             var curData = new UndoRedoData("Temp", newAction);
             
-            UndoRedoData tmp = null;
+            UndoRedoData step = null;
             switch (eventType) {
                 case UndoRedoEvent.UNDO:
-                    tmp = manager.Undo(curData);
+                    step = manager.Undo(curData);
 				    break;
                 case UndoRedoEvent.REDO:
-                    tmp = manager.Redo(curData);
+                    step = manager.Redo(curData);
 					break;
             }
-            if (tmp == null) {return;}
+            if (step == null) {return;}
             
             EventHandler<ObjectPropertyChangedEventArgs> handler = (sender1, e1) => {
                 curData.AddProperty(sender1, e1.PropertyName, e1.OldValue);
@@ -273,23 +273,23 @@ namespace KeyboardDesigner {
             // this handler. That gives the opposite stack the old values it needs. The handler is
             // taken off again after the switch, so it sees only changes made by this replay.
             keyboard.PropertyChanged += handler;
-            switch (tmp.Action) {
+            switch (step.Action) {
                 case UndoRedoAction.PropertyChanged:
-                    foreach (var obj in tmp.Objects.Keys) {
-                        foreach (var prop in tmp.Objects[obj]) {
+                    foreach (var obj in step.Objects.Keys) {
+                        foreach (var prop in step.Objects[obj]) {
                             UndoProperty(keyboard, obj, prop.Key, prop.Value, false);
                         }
                     }
                     break;
                 case UndoRedoAction.KeyAdded:
-                    foreach (var o in tmp.Objects.Keys) {
+                    foreach (var o in step.Objects.Keys) {
                         // The KEY entries on the keyboard document are the names of keys that were
                         // added. They are looked up by name, detached and removed. The removed key
                         // object itself, not just its name, is stored in curData, so the opposite
                         // step can clone it back in.
                         if (o.GetType() == typeof(KeyboardDocument)) {
                             KeyboardDocument designKeyboard = (KeyboardDocument) o;
-                            foreach (var prop in tmp.Objects[o]) {
+                            foreach (var prop in step.Objects[o]) {
                                 if (prop.Key.StartsWith("KEY", StringComparison.Ordinal)) {
 									var name = (string)prop.Value;
                                     var key = designKeyboard[name];
@@ -310,9 +310,9 @@ namespace KeyboardDesigner {
                         }
                     }
 
-                    foreach (var o in tmp.Objects.Keys) {
+                    foreach (var o in step.Objects.Keys) {
                         if (o.GetType() != typeof(KeyboardDocument)) {
-                            foreach (var prop in tmp.Objects[o]) {
+                            foreach (var prop in step.Objects[o]) {
                                 if (o.GetType() == typeof(KeyboardKey)) {
                                     // Recorded keys may be stale snapshots, so the live key is
                                     // found by UniqueID and the value is written to that instance
@@ -337,7 +337,7 @@ namespace KeyboardDesigner {
                      
                      // Only the first KeyboardDocument entry is kept as the target for recreating
                      // keys. Any later document entries are skipped.
-                     foreach (var o in tmp.Objects.Keys) {
+                     foreach (var o in step.Objects.Keys) {
                         if (o.GetType() == typeof(KeyboardDocument)) {
                             if (recreateKeyboard == null) {
                                 recreateKeyboard = (KeyboardDocument) o;
@@ -345,7 +345,7 @@ namespace KeyboardDesigner {
                             continue;
                         }
                         
-                        foreach (var prop in tmp.Objects[o]) {
+                        foreach (var prop in step.Objects[o]) {
                             if (o.GetType() == typeof(KeyboardKey)) {
                                 keyRemovedStack.Push(new KeyValuePair<object, KeyValuePair<string, object>>(keyboard.FindByUniqueID(((KeyboardKey) o).UniqueID), prop));
                             }
@@ -362,7 +362,7 @@ namespace KeyboardDesigner {
                     } 
                     
                     if (recreateKeyboard != null) {
-                        foreach (var prop in tmp.Objects[recreateKeyboard]) {
+                        foreach (var prop in step.Objects[recreateKeyboard]) {
                             if (prop.Key.StartsWith("KEY", StringComparison.Ordinal)) {
                                 var key = (KeyboardKey)prop.Value;
                                 // The stored key is cloned before it is added. This way the object
@@ -387,7 +387,7 @@ namespace KeyboardDesigner {
                     break;
             }
             keyboard.PropertyChanged -= handler;
-            tmp.Dispose();
+            step.Dispose();
         }
         private static void UndoProperty(AbstractCollection<KeyboardKey> keyboard, object obj, string property, object value , bool absoluteKey) {
 			PropertyInfo pi = Utils.GetProperty(obj, property);

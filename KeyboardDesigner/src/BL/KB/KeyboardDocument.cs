@@ -1936,32 +1936,32 @@ namespace KeyboardDesigner.BL.KB
         {
             // The clone is always named "template". The capability file is copied directly, so the
             // clone loads its own capability lazily. Zoom listeners are shared rather than moved.
-            KeyboardDocument tmp = new KeyboardDocument("template");
-            tmp._capabilityFile = this._capabilityFile;
-            tmp.BackgroundImage = this.BackgroundImage;
-            tmp.BackgroundImageLayout = this.BackgroundImageLayout;
-            tmp.CurrentZoom = this.CurrentZoom;
-            tmp.KeyboardKeyLayout = this.KeyboardKeyLayout;
-            tmp.KeyboardDescription = this.KeyboardDescription;
-            tmp.KeyboardReference = this.KeyboardReference;
-            tmp.Thumbnail = this.Thumbnail;
-            tmp.BackgroundImage = this.BackgroundImage;
-            tmp.KeyboardDescription = this.KeyboardDescription;
-            tmp.KeyboardReference = this.KeyboardReference;
+            KeyboardDocument clone = new KeyboardDocument("template");
+            clone._capabilityFile = this._capabilityFile;
+            clone.BackgroundImage = this.BackgroundImage;
+            clone.BackgroundImageLayout = this.BackgroundImageLayout;
+            clone.CurrentZoom = this.CurrentZoom;
+            clone.KeyboardKeyLayout = this.KeyboardKeyLayout;
+            clone.KeyboardDescription = this.KeyboardDescription;
+            clone.KeyboardReference = this.KeyboardReference;
+            clone.Thumbnail = this.Thumbnail;
+            clone.BackgroundImage = this.BackgroundImage;
+            clone.KeyboardDescription = this.KeyboardDescription;
+            clone.KeyboardReference = this.KeyboardReference;
             if (this.Capability != null)
             {
-                tmp.Type = this.Capability.KeyboardTypeString;
+                clone.Type = this.Capability.KeyboardTypeString;
             }
-            tmp.MenuImage = this.MenuImage;
-            tmp.GroupingAllowed = this.GroupingAllowed;
-            tmp.Properties = this.Properties;
+            clone.MenuImage = this.MenuImage;
+            clone.GroupingAllowed = this.GroupingAllowed;
+            clone.Properties = this.Properties;
 
-            tmp.zoomChangeHandler = this.zoomChangeHandler;
+            clone.zoomChangeHandler = this.zoomChangeHandler;
 
             // Self-service layouts are cloned without keys.
             if (this.AutoLayout == KeyboardLayoutType.SelfService)
             {
-                return tmp;
+                return clone;
             }
 
             for (int i = 0; i < this.Count; i++)
@@ -1977,14 +1977,14 @@ namespace KeyboardDesigner.BL.KB
                 KeyboardKey key = this[i];
                 try
                 {
-                    key.CopyFullData(tmp.AddKey(key.Position, false));
+                    key.CopyFullData(clone.AddKey(key.Position, false));
                 }
                 catch (KDException)
                 {
                 }
             }
 
-            return tmp;
+            return clone;
         }
         #endregion
 
