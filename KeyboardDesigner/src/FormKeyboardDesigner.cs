@@ -401,8 +401,8 @@ namespace KeyboardDesigner
 
             if (tabKeyboard.PageCount > 0)
             {
-                List<TreeItem> result1 = new List<TreeItem>();
-                List<TreeItem> result2 = new List<TreeItem>();
+                List<TreeItem> itemsToAdd = new List<TreeItem>();
+                List<TreeItem> obsoleteItems = new List<TreeItem>();
 
                 if (dockAssignment != null)
                 {
@@ -426,19 +426,19 @@ namespace KeyboardDesigner
                                 // not changed while it is being enumerated.
                                 if (item.UpdateItem())
                                 {
-                                    result1.Add(item);
+                                    itemsToAdd.Add(item);
                                 }
                                 else
                                 {
-                                    result2.Add(item);
+                                    obsoleteItems.Add(item);
                                 }
                             }
                         }
                     }
 
-                    result1.ForEach(item => dockAssignment.AddToTree(item));
+                    itemsToAdd.ForEach(item => dockAssignment.AddToTree(item));
 
-                    result2.ForEach(item => dockAssignment.RemoveObsolate(item));
+                    obsoleteItems.ForEach(item => dockAssignment.RemoveObsolate(item));
 
                     List<TreeItemHelper> references = new List<TreeItemHelper>();
 
