@@ -1370,20 +1370,19 @@ namespace KeyboardDesigner.UI.KeyboardUI
 
         /// <summary>
         /// Builds a rectangle between the facing edges of the two keys, widened by half a key, so
-        /// that intersecting it selects both keys and everything between them. The variable names
-        /// do not match the edges they hold.
+        /// that intersecting it selects both keys and everything between them.
         /// </summary>
         public static List<KeyboardKey> FindKeysByBoundryKeys(KeyboardKey k1, KeyboardKey k2)
         {
             int left = (k1.CurrentBounds.Right >= k2.CurrentBounds.Right) ? k2.CurrentBounds.Right : k1.CurrentBounds.Right;
-            int bottom = (k1.CurrentBounds.Bottom >= k2.CurrentBounds.Bottom) ? k2.CurrentBounds.Bottom : k1.CurrentBounds.Bottom;
+            int top = (k1.CurrentBounds.Bottom >= k2.CurrentBounds.Bottom) ? k2.CurrentBounds.Bottom : k1.CurrentBounds.Bottom;
             int right = (k1.CurrentBounds.Left <= k2.CurrentBounds.Left) ? k2.CurrentBounds.Left : k1.CurrentBounds.Left;
-            int top = (k1.CurrentBounds.Top <= k2.CurrentBounds.Top) ? k2.CurrentBounds.Top : k1.CurrentBounds.Top;
+            int bottom = (k1.CurrentBounds.Top <= k2.CurrentBounds.Top) ? k2.CurrentBounds.Top : k1.CurrentBounds.Top;
             left -= k1.CurrentBounds.Width / 2;
-            bottom -= k1.CurrentBounds.Height / 2;
+            top -= k1.CurrentBounds.Height / 2;
             right += k2.CurrentBounds.Width / 2;
-            top += k2.CurrentBounds.Height / 2;
-            Rectangle keyBounds = Rectangle.FromLTRB(left, bottom, right, top);
+            bottom += k2.CurrentBounds.Height / 2;
+            Rectangle keyBounds = Rectangle.FromLTRB(left, top, right, bottom);
 
             return FindKeysByRectangle(k1.ParentKeyboard, keyBounds);
         }
