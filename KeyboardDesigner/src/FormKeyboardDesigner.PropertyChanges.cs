@@ -408,25 +408,25 @@ namespace KeyboardDesigner
                 if (sender.GetType() == typeof(KeyboardDesigner.BL.KB.KeyboardKey))
                 {
                     KeyboardDesigner.BL.KB.KeyboardKey key = (KeyboardDesigner.BL.KB.KeyboardKey)sender;
-                    KeyboardDesigner.BL.KB.KeyboardDocument doc1 = key.ParentKeyboard;
+                    KeyboardDesigner.BL.KB.KeyboardDocument keyDocument = key.ParentKeyboard;
                     try
                     {
-                        doc1.PropertyChanged -= this.propChangeHandler;
-                        doc1.AfterPropertyChanged -= this.afterPropChangeHandler;
-                        doc1.PropertyChanged += undohandler;
+                        keyDocument.PropertyChanged -= this.propChangeHandler;
+                        keyDocument.AfterPropertyChanged -= this.afterPropChangeHandler;
+                        keyDocument.PropertyChanged += undohandler;
 
-                        this.ApplyPropertyToKey(doc1, key, e, undo);
+                        this.ApplyPropertyToKey(keyDocument, key, e, undo);
                     }
                     finally
                     {
                         // All three subscriptions are removed before the two form handlers are
                         // added back. This leaves exactly one subscription each, even if
                         // ApplyPropertyToKey threw before it finished.
-                        doc1.PropertyChanged -= undohandler;
-                        doc1.PropertyChanged -= this.propChangeHandler;
-                        doc1.AfterPropertyChanged -= this.afterPropChangeHandler;
-                        doc1.PropertyChanged += this.propChangeHandler;
-                        doc1.AfterPropertyChanged += this.afterPropChangeHandler;
+                        keyDocument.PropertyChanged -= undohandler;
+                        keyDocument.PropertyChanged -= this.propChangeHandler;
+                        keyDocument.AfterPropertyChanged -= this.afterPropChangeHandler;
+                        keyDocument.PropertyChanged += this.propChangeHandler;
+                        keyDocument.AfterPropertyChanged += this.afterPropChangeHandler;
                     }
                 }
             }

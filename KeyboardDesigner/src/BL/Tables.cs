@@ -340,7 +340,7 @@ namespace KeyboardDesigner.BL
                     {
                         foreach (XmlNode itemNode in itemList)
                         {
-                            Exception ex2 = null;
+                            Exception parseException = null;
                             try
                             {
                                 try
@@ -404,17 +404,17 @@ namespace KeyboardDesigner.BL
                                 // A KDException is dropped without a log entry, while parse errors
                                 // from these three exception types are logged and the loop
                                 // continues with the next item.
-                                ex2 = ex;
+                                parseException = ex;
                             }
                             catch (OverflowException ex)
                             {
-                                ex2 = ex;
+                                parseException = ex;
                             }
                             catch (FormatException ex)
                             {
-                                ex2 = ex;
+                                parseException = ex;
                             }
-                            if (ex2 != null)
+                            if (parseException != null)
                             {
 
                                 KDLogger.WriteEntry(

@@ -203,20 +203,20 @@ namespace KeyboardDesigner.BL.KB
         {
             if (obj == null)
                 return false;
-            KeyLayout l2 = obj as KeyLayout;
-            if (l2 == null)
+            KeyLayout other = obj as KeyLayout;
+            if (other == null)
                 return false;
 
             // DefaultColumns and DefaultRows are left out, so layouts that differ only in their
             // defaults compare equal.
-            return  l2.Columns == this.Columns &&
-                l2.Height == this.Height &&
-                l2.HorizontalGap == this.HorizontalGap &&
-                l2.Set == this.Set &&
-                l2.Keyshape == this.Keyshape &&
-                l2.Rows == this.Rows &&
-                l2.VerticalGap == this.VerticalGap &&
-                l2.Width == this.Width;
+            return  other.Columns == this.Columns &&
+                other.Height == this.Height &&
+                other.HorizontalGap == this.HorizontalGap &&
+                other.Set == this.Set &&
+                other.Keyshape == this.Keyshape &&
+                other.Rows == this.Rows &&
+                other.VerticalGap == this.VerticalGap &&
+                other.Width == this.Width;
         }
 
         public override int GetHashCode()
