@@ -392,7 +392,7 @@ Restart:
         AddHandler parent.Controls(1).LocationChanged, AddressOf FormLocationChanged
         parent.Controls.Add(Me.m_PopupAlertButton)
         Me.m_PopupAlertButton.Height = parent.Controls(1).Height
-        Me.m_PopupAlertButton.Width = CInt((parent.Controls(0).Width - 25))
+        Me.m_PopupAlertButton.Width = parent.Controls(0).Width - 25
         Me.m_PopupAlertButton.AllowFocus = False
     End Sub
 
@@ -401,7 +401,7 @@ Restart:
         Dim loc As Point = ctl.Location
         ' The button sits 3 pixels right of the tracked control: at x = 10 with width 80, the
         ' button goes to x = 93.
-        loc.Offset(CInt((ctl.Width + 3)), 0)
+        loc.Offset(ctl.Width + 3, 0)
         Me.m_PopupAlertButton.Location = loc
     End Sub
 

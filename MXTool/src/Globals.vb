@@ -99,20 +99,20 @@ Module Globals
                     Select Case ctrl.GetType.ToString
                         Case "DevExpress.XtraLayout.LayoutControlGroup"
                             Dim GRP As DevExpress.XtraLayout.LayoutControlGroup = CType(ctrl, DevExpress.XtraLayout.LayoutControlGroup)
-                            GRP.Text = CType(Localisation.Translate.GetScreenText(GRP.Text), String) 'Set the NEW text
+                            GRP.Text = Localisation.Translate.GetScreenText(GRP.Text) 'Set the NEW text
                         Case "DevExpress.XtraLayout.LayoutControlItem"
                             Dim itm As DevExpress.XtraLayout.LayoutControlItem = CType(ctrl, DevExpress.XtraLayout.LayoutControlItem)
-                            itm.Text = CType(Localisation.Translate.GetScreenText(itm.Text), String) 'Set the NEW text
+                            itm.Text = Localisation.Translate.GetScreenText(itm.Text) 'Set the NEW text
                             Select Case itm.Control.GetType.ToString
                                 Case "DevExpress.XtraEditors.LabelControl"
                                     Dim lbl As DevExpress.XtraEditors.LabelControl = CType(itm.Control, DevExpress.XtraEditors.LabelControl)
-                                    lbl.Text = CType(Localisation.Translate.GetScreenText(lbl.Text), String) 'Set the NEW text
+                                    lbl.Text = Localisation.Translate.GetScreenText(lbl.Text) 'Set the NEW text
                                 Case "DevExpress.XtraEditors.CheckEdit"
                                     Dim chk As DevExpress.XtraEditors.CheckEdit = CType(itm.Control, DevExpress.XtraEditors.CheckEdit)
-                                    chk.Text = CType(Localisation.Translate.GetScreenText(chk.Text), String) 'Set the NEW text
+                                    chk.Text = Localisation.Translate.GetScreenText(chk.Text) 'Set the NEW text
                                 Case "DevExpress.XtraEditors.SimpleButton"
                                     Dim btn As DevExpress.XtraEditors.SimpleButton = CType(itm.Control, DevExpress.XtraEditors.SimpleButton)
-                                    btn.Text = CType(Localisation.Translate.GetScreenText(btn.Text), String) 'Set the NEW text
+                                    btn.Text = Localisation.Translate.GetScreenText(btn.Text) 'Set the NEW text
                                 Case "DevExpress.XtraEditors.ComboBoxEdit"
                                     Dim cbo As DevExpress.XtraEditors.ComboBoxEdit = CType(itm.Control, DevExpress.XtraEditors.ComboBoxEdit)
                                     ' Only these four combo boxes have their list items
@@ -130,7 +130,7 @@ Module Globals
                                 Case "DevExpress.XtraTab.XtraTabControl"
                                     Dim tab As DevExpress.XtraTab.XtraTabControl = CType(itm.Control, DevExpress.XtraTab.XtraTabControl)
                                     For Each t As DevExpress.XtraTab.XtraTabPage In tab.TabPages
-                                        t.Text = CType(Localisation.Translate.GetScreenText(t.Text), String) 'Set the NEW text
+                                        t.Text = Localisation.Translate.GetScreenText(t.Text) 'Set the NEW text
                                         For Each ctr In t.Controls
                                             ' Each control on a tab page is recursed into, but
                                             ' only layout controls among them are translated.
@@ -143,12 +143,12 @@ Module Globals
                                     ' translated. The grid must have at least one view.
                                     Dim View As DevExpress.XtraGrid.Views.Grid.GridView = CType(gridContr.Views(0), DevExpress.XtraGrid.Views.Grid.GridView)
                                     For Each c As DevExpress.XtraGrid.Columns.GridColumn In View.Columns
-                                        c.Caption = CType(Localisation.Translate.GetScreenText(c.Caption), String) 'Set the NEW text
+                                        c.Caption = Localisation.Translate.GetScreenText(c.Caption) 'Set the NEW text
                                     Next
                             End Select
                         Case "DevExpress.XtraLayout.SimpleLabelItem"
                             Dim itm As DevExpress.XtraLayout.SimpleLabelItem = CType(ctrl, DevExpress.XtraLayout.SimpleLabelItem)
-                            itm.Text = CType(Localisation.Translate.GetScreenText(itm.Text), String)  'Set the NEW text
+                            itm.Text = Localisation.Translate.GetScreenText(itm.Text)  'Set the NEW text
                     End Select
                 Next
         End Select
