@@ -37,9 +37,7 @@ Public Class Common
 
                 Dim MD5Checksum() As Byte = MD5.ComputeHash(CType(FStream, IO.Stream))
 
-                Dim s As String = ByteArrayToString(MD5Checksum)
-
-                Return s
+                Return ByteArrayToString(MD5Checksum)
 
             End Using
 
@@ -226,9 +224,7 @@ Public Class Common
 
                 Dim formatter As BinaryFormatter = New BinaryFormatter
 
-                Dim RetVal As Object = formatter.Deserialize(mStream)
-
-                Return RetVal
+                Return formatter.Deserialize(mStream)
 
             End Using
 
