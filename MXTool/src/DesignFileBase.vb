@@ -325,9 +325,7 @@ Public Class DesignFileComparer
     End If
 
     'Get the hash code for the Id field.
-    Dim idHashCode As Integer = obj.ID.GetHashCode
-
-    Return idHashCode
+    Return obj.ID.GetHashCode
 
   End Function
 
@@ -361,9 +359,7 @@ Public Class LabelDesignFileComparer
     End If
 
     'Get the hash code for the Id field.
-    Dim idHashCode As Integer = obj.ID.GetHashCode
-
-    Return idHashCode
+    Return obj.ID.GetHashCode
 
   End Function
 
@@ -397,9 +393,7 @@ Public Class KeyboardDesignFileComparer
     End If
 
     'Get the hash code for the Id field.
-    Dim idHashCode As Integer = obj.ID.GetHashCode
-
-    Return idHashCode
+    Return obj.ID.GetHashCode
 
   End Function
 

@@ -101,8 +101,7 @@ Partial Public Class FormMain
 
         Try
             PopupControlContainer_Alerts.Height = DockPanel_Main.Height
-            Dim BackColour As Control = PopupControlContainer_Alerts.Parent
-            CreateButtonOnPopupContainer(BackColour)
+            CreateButtonOnPopupContainer(PopupControlContainer_Alerts.Parent)
         Catch ex As Exception
             m_Logger.Error(ex)
         End Try
@@ -398,8 +397,7 @@ Partial Public Class FormMain
         Try
             ' The Finally clears the flag again even if the import fails.
             MXDatabase.IsLoadingData = True
-            Dim ProjectDatabase As MXDatabase = CurrentProject.Database
-            ChangeDataManagement.ImportChanges(ProjectDatabase, False)
+            ChangeDataManagement.ImportChanges(CurrentProject.Database, False)
 
         Catch ex As Exception
             'Execute on the UI thread passing the function, dialog and exception to be shown

@@ -429,8 +429,7 @@ nextKey:
                         newElement.Add(New XAttribute(name_type, "text"))
                         newElement.Add(New XAttribute(name_name, "main_text"))
                         newElement.Add(sKey)
-                        Dim newPropElement1 As XElement = newElement
-                        Key.Add(newPropElement1)
+                        Key.Add(newElement)
                     Else
                         For Each Prop As XElement In Key.Elements(name_property)
                             ' Only empty captions are replaced, so existing text is kept.

@@ -1408,9 +1408,7 @@ Public Class Projects
         Private Shared Sub DoConvertProject(sender As Object, e As DoWorkEventArgs)
             Dim bw As BackgroundWorker = CType(sender, BackgroundWorker)
             Dim params As ConvertParams = DirectCast(e.Argument, ConvertParams)
-            Dim result As ConversionBase.conversionResult = ConvertProjectInternal(bw, params.ProjectToConvert, params.TargetScaleType, params.TargetVersion)
-
-            e.Result = result
+            e.Result = ConvertProjectInternal(bw, params.ProjectToConvert, params.TargetScaleType, params.TargetVersion)
         End Sub
 
         Private Sub ConvertProgressChanged(sender As Object, e As ProgressChangedEventArgs)
