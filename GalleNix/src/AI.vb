@@ -16,21 +16,21 @@ Public Class AI
 
         ' An id such as "01(n)" becomes ID "01" with suffix "n". Suffix "n" sets decimal places,
         ' "s" sets the sequence number, and any other suffix is ignored.
-        Dim s() = AIXML.@id.Replace(")", "").Split("(")
+        Dim idParts() = AIXML.@id.Replace(")", "").Split("(")
 
-        m_ID = s(0)
-        If s.Length > 1 Then
-            If s(1) = "n" Then
+        m_ID = idParts(0)
+        If idParts.Length > 1 Then
+            If idParts(1) = "n" Then
                 m_DecimalPlaces = 0
-            ElseIf s(1) = "s" Then
+            ElseIf idParts(1) = "s" Then
                 m_SeqenceNumber = 0
             End If
         End If
 
         ' Segment 0 is skipped, so "x+n6+an..20" yields two data types: n6 and an..20.
-        Dim dT() = AIXML.@data_type.Split("+")
-        For x = 1 To dT.Length - 1
-            m_DataTypes.Add(New AIDataType(dT(x)))
+        Dim dataTypeParts() = AIXML.@data_type.Split("+")
+        For x = 1 To dataTypeParts.Length - 1
+            m_DataTypes.Add(New AIDataType(dataTypeParts(x)))
         Next
 
         m_DataTitle = AIXML.@data_title

@@ -9,19 +9,19 @@ Public Class AIDataType
     ''' fails.
     ''' </summary>
     Sub New(DataTypeString As String)
-        Dim m As String = ""
+        Dim lengthText As String = ""
         If DataTypeString.StartsWith("n") Then
             m_Type = DataTypeEnum.Numeric
-            m = DataTypeString.Substring(1)
+            lengthText = DataTypeString.Substring(1)
         ElseIf DataTypeString.StartsWith("an") Then
             m_Type = DataTypeEnum.AlphaNumeric
-            m = DataTypeString.Substring(2)
+            lengthText = DataTypeString.Substring(2)
         End If
-        If m.Contains(".") Then
-            m = m.Replace(".", "")
+        If lengthText.Contains(".") Then
+            lengthText = lengthText.Replace(".", "")
             m_FixedLength = False
         End If
-        m_Length = m
+        m_Length = lengthText
     End Sub
 
 

@@ -2,12 +2,12 @@ Public Class WindowControl
 
     Public Shared Sub SetTranslucent(ByRef Handle As Integer, ByRef nTrans As Short)
 
-        Dim Trans As Integer
+        Dim ExStyle As Integer
 
         ' The layered bit is added without clearing other extended styles.
-        Trans = NativeMethods.GetWindowLong(Handle, NativeMethods.GWL_EXSTYLE)
+        ExStyle = NativeMethods.GetWindowLong(Handle, NativeMethods.GWL_EXSTYLE)
 
-        NativeMethods.SetWindowLong(Handle, NativeMethods.GWL_EXSTYLE, Trans Or NativeMethods.WS_EX_LAYERED)
+        NativeMethods.SetWindowLong(Handle, NativeMethods.GWL_EXSTYLE, ExStyle Or NativeMethods.WS_EX_LAYERED)
 
         ' With LWA_ALPHA only nTrans matters. CByte throws outside 0 to 255.
         NativeMethods.SetLayeredWindowAttributes(Handle, RGB(255, 255, 255), CByte(nTrans), NativeMethods.LWA_ALPHA)
