@@ -76,9 +76,6 @@ Friend Class PrinterComparer
         If Object.ReferenceEquals(obj, Nothing) Then Return 0
 
         'Get hash code for the filename if it is not null.
-        Dim hashPrinterName = If(obj.Filename Is Nothing, 0, obj.Filename.ToLowerInvariant().GetHashCode())
-
-        ' hash for the printer.
-        Return hashPrinterName
+        Return If(obj.Filename Is Nothing, 0, obj.Filename.ToLowerInvariant().GetHashCode())
     End Function
 End Class

@@ -178,7 +178,7 @@ Public Class StationeryItem
     Public ReadOnly Property ToXElement As XElement
         Get
             ' Writes raw hundredths, which the XElement constructor reads back without scaling.
-            Dim rv As XElement = <STATIONERY continous=<%= Continous.ToString.ToLowerInvariant %> name=<%= Name %>>
+            Return <STATIONERY continous=<%= Continous.ToString.ToLowerInvariant %> name=<%= Name %>>
                                      <ROLL_WIDTH><%= m_ROLL_WIDTH %></ROLL_WIDTH>
                                      <LABEL_HEIGHT><%= m_LABEL_HEIGHT %></LABEL_HEIGHT>
                                      <MARGIN_LEFT><%= m_MARGIN_LEFT %></MARGIN_LEFT>
@@ -186,8 +186,6 @@ Public Class StationeryItem
                                      <GAP><%= m_GAP %></GAP>
                                      <IMAGE><%= Image %></IMAGE>
                                  </STATIONERY>
-
-            Return rv
         End Get
     End Property
     Public Sub New(Item As XElement)
