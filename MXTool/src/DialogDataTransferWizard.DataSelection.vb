@@ -94,14 +94,14 @@ Partial Public Class DialogDataTransferWizard
         If CheckedListBoxControl_DataTypes.Items.Item(STR_DATA_TYPE_DATABASE).CheckState = CheckState.Checked Then
             ' database
             For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In CheckedListBoxControl_Database.CheckedItems
-                TreeView_Review.Nodes(0).Nodes.Add(CStr(item.Value), CStr(item.Value), 5, 5)
+                TreeView_Review.Nodes(0).Nodes.Add(CStr(item.Value), CStr(item.Value), CInt(Images.Target), CInt(Images.Target))
             Next
         End If
 
         ' Optional data is listed regardless of the Database check, matching
         ' GetListOfSelectedTableNames.
         For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In CheckedListBoxControl_OptionalData.CheckedItems
-            TreeView_Review.Nodes(5).Nodes.Add(CStr(item.Value), CStr(item.Value), 5, 5)
+            TreeView_Review.Nodes(5).Nodes.Add(CStr(item.Value), CStr(item.Value), CInt(Images.Target), CInt(Images.Target))
         Next
 
         If CheckedListBoxControl_DataTypes.Items.Item(STR_DATA_TYPE_CONFIGURATION).CheckState = CheckState.Checked Then
@@ -110,7 +110,7 @@ Partial Public Class DialogDataTransferWizard
                 ' Configuration entries appear in the review only when receiving, although the
                 ' name list includes checked configuration tables in every mode.
                 If m_CommunicationType = CommunicationTypeEnum.Receive Or m_CommunicationType = CommunicationTypeEnum.ReceiveAutomatic Then
-                    TreeView_Review.Nodes(1).Nodes.Add(CStr(item.Value), CStr(item.Value), 5, 5)
+                    TreeView_Review.Nodes(1).Nodes.Add(CStr(item.Value), CStr(item.Value), CInt(Images.Target), CInt(Images.Target))
                 End If
             Next
         End If
@@ -121,7 +121,7 @@ Partial Public Class DialogDataTransferWizard
                 ' A thumbnail counts as selected when its border is FixedSingle; GetDesigns gives
                 ' every thumbnail that border, so all designs start selected.
                 If ctrl.BorderStyle = BorderStyle.FixedSingle Then _
-                    TreeView_Review.Nodes(3).Nodes.Add(IO.Path.GetFileNameWithoutExtension(ctrl.Filename), IO.Path.GetFileNameWithoutExtension(ctrl.Filename), 5, 5)
+                    TreeView_Review.Nodes(3).Nodes.Add(IO.Path.GetFileNameWithoutExtension(ctrl.Filename), IO.Path.GetFileNameWithoutExtension(ctrl.Filename), CInt(Images.Target), CInt(Images.Target))
             Next
         End If
 
@@ -129,14 +129,14 @@ Partial Public Class DialogDataTransferWizard
             ' label designs
             For Each ctrl In MXFlowLayoutPanel_Labels.Controls
                 If DirectCast(ctrl, GalleNix.Thumbnail).BorderStyle = BorderStyle.FixedSingle Then _
-                 TreeView_Review.Nodes(4).Nodes.Add(IO.Path.GetFileNameWithoutExtension(CStr(ctrl.Filename)), IO.Path.GetFileNameWithoutExtension(CStr(ctrl.Filename)), 5, 5)
+                 TreeView_Review.Nodes(4).Nodes.Add(IO.Path.GetFileNameWithoutExtension(CStr(ctrl.Filename)), IO.Path.GetFileNameWithoutExtension(CStr(ctrl.Filename)), CInt(Images.Target), CInt(Images.Target))
             Next
         End If
 
         If CheckedListBoxControl_DataTypes.Items.Item(STR_DATA_TYPE_MEDIA).CheckState = CheckState.Checked Then
             ' media
             For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In CheckedListBoxControl_Media.CheckedItems
-                TreeView_Review.Nodes(2).Nodes.Add(CStr(item.Value), CStr(item.Value), 5, 5)
+                TreeView_Review.Nodes(2).Nodes.Add(CStr(item.Value), CStr(item.Value), CInt(Images.Target), CInt(Images.Target))
             Next
         End If
     End Sub

@@ -107,9 +107,8 @@ Partial Public Class DialogDataTransferWizard
     ''' </summary>
     Private m_ProcessingState As ProcessingStateEnum = DialogDataTransferWizard.ProcessingStateEnum.BatchGenerationPending
     ''' <summary>
-    ''' The job state starts as whatever JobStateEnum member has the value 0, not a member chosen by
-    ''' name.
+    ''' The job state starts as Unprocessed.
     ''' </summary>
-    Private m_JobState As JobManager.JobProcessor.JobStateEnum = CType(0, JobManager.JobProcessor.JobStateEnum)
+    Private m_JobState As JobManager.JobProcessor.JobStateEnum = JobManager.JobProcessor.JobStateEnum.Unprocessed
 
 End Class
