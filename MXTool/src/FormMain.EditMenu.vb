@@ -377,7 +377,7 @@ Partial Public Class FormMain
     Private Sub BarButtonItem_ExcelImport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem_ExcelImport.ItemClick
         m_Logger.Info("Clicked Excel Import")
 
-        Dim messageBox As String
+        Dim ConfirmMessage As String
         Dim Err As Exception
 
         Try
@@ -385,9 +385,9 @@ Partial Public Class FormMain
             ' Autosave is paused before the confirmation and restarted in Finally, so it resumes
             ' on every path out of this handler.
             PauseAutoSaveTimer()
-            messageBox = Translate.GetScreenText("Are you sure you want to proceed?")
+            ConfirmMessage = Translate.GetScreenText("Are you sure you want to proceed?")
             ' The last argument is True for every logged-in user whose ID is not "admin".
-            Using DialogConfirmAdminAction As New DialogConfirmAdminAction(Translate.GetScreenText("Confirm Import"), messageBox, False, LoggedInUserRights.UserID <> "admin")
+            Using DialogConfirmAdminAction As New DialogConfirmAdminAction(Translate.GetScreenText("Confirm Import"), ConfirmMessage, False, LoggedInUserRights.UserID <> "admin")
                 If DialogConfirmAdminAction.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     ' The open file dialog displays the open file dialog box.
                     If OpenFileDialog_Excel.ShowDialog = DialogResult.OK Then

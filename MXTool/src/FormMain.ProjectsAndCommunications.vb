@@ -502,10 +502,10 @@ Partial Public Class FormMain
                     oZipFile.Password = STR_JETBLUE
 
                     For Each kvp As KeyValuePair(Of String, String) In FileList
-                        Dim jetblueFile As String = kvp.Value
+                        Dim totalsFile As String = kvp.Value
                         ' An empty directory name puts the file at the archive root. The next line
                         ' renames the entry to the Key.
-                        Dim ZippedEntry As ZipEntry = oZipFile.AddFile(jetblueFile, "")
+                        Dim ZippedEntry As ZipEntry = oZipFile.AddFile(totalsFile, "")
                         ZippedEntry.FileName = kvp.Key
                     Next
                     oZipFile.AddEntry(STR_META_DATA, xmlMetaData.ToString)
@@ -551,10 +551,10 @@ Partial Public Class FormMain
             GalleNix.Common.CloseDialog(Progress_Dialog)
             If bDisplayMsg Then
                 If Result Then
-                    Dim result1 As DialogResult = GalleNix.Common.ShowMessage(
+                    Dim Answer As DialogResult = GalleNix.Common.ShowMessage(
                         String.Format(Translate.GetScreenText("Totals archived to {0}. Do you want to open a Windows Explorer window to the file?"), ReturnFileName), Translate.GetScreenText("Archive Totals"), MessageBoxButtons.YesNo,
                         MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
-                    If result1 = DialogResult.Yes Then
+                    If Answer = DialogResult.Yes Then
                         ShowInExplorer(ReturnFileName, True)
                     End If
                 Else

@@ -504,11 +504,11 @@ Restart:
                 End If
             Else
                 m_Logger.Debug("Performing Save action")
-                Dim Success As String = DoBackup(True, True, False, True, False)
-                If Success <> "" Then
+                Dim BackupFileName As String = DoBackup(True, True, False, True, False)
+                If BackupFileName <> "" Then
                     ' After a successful save, the backup path is remembered as the last opened
                     ' project.
-                    MXSettings.App_LastOpenedProjectFilename = Success
+                    MXSettings.App_LastOpenedProjectFilename = BackupFileName
                     MXSettings.SaveSettings()
                     Return True
                 End If

@@ -823,25 +823,25 @@ Public Class Project
                     Dim LoopKeys = menuIDs.<keys>.<key>
                     For Each keyEntry In LoopKeys
                         'Fix any reference to a menu that has been renumbered
-                        Dim PropMenu1 = CType(keyEntry.XPathEvaluate("property[@name='operation_id']"), IEnumerable).Cast(Of XElement).FirstOrDefault()
+                        Dim PropOperationID = CType(keyEntry.XPathEvaluate("property[@name='operation_id']"), IEnumerable).Cast(Of XElement).FirstOrDefault()
                         Dim PropRef1 = CType(keyEntry.XPathEvaluate("property[@name='reference_1']"), IEnumerable).Cast(Of XElement).FirstOrDefault()
                         Dim TempPropRef = CType(keyEntry.XPathEvaluate("property[@name='reference_66']"), IEnumerable).Cast(Of XElement).FirstOrDefault() 'shortcut menu
 
                         ' Keys with operation_id 304 carry a menu number in reference_1. They are
                         ' remapped, or cleared to 0 when the number is 0, missing, or not one of
                         ' this design's menus.
-                        If PropMenu1 IsNot Nothing AndAlso PropMenu1.Value = "304" Then
+                        If PropOperationID IsNot Nothing AndAlso PropOperationID.Value = "304" Then
                             If PropRef1 IsNot Nothing AndAlso Not PropRef1.Value = "0" Then 'some DIC shortcut keys have a menu item accessible on a different hard key
                                 'Now change the menu number here
                                 If ReplaceReferences.ContainsKey(PropRef1.Value) Then
                                     PropRef1.Value = ReplaceReferences(PropRef1.Value)
                                 Else
                                     'Key programmed on this page referencing a hidden menu so remove the key
-                                    PropMenu1.Value = "0"
+                                    PropOperationID.Value = "0"
                                     PropRef1.Value = "0"
                                 End If
                             Else
-                                PropMenu1.Value = "0"
+                                PropOperationID.Value = "0"
                                 PropRef1.Value = "0"
                             End If
                         End If
@@ -1468,12 +1468,12 @@ Public Class Project
 
                         ' Scale checks read Globals.CurrentProject, not this instance.
                         If Globals.CurrentProject.Scale.ToUpperInvariant = "XSM SERIES" Then
-                            Dim GetDeviceType As String
-                            GetDeviceType = ImportedKeyboard.GetCalculatedScaleType
+                            Dim DeviceType As String
+                            DeviceType = ImportedKeyboard.GetCalculatedScaleType
                             ' For XSM the device type without " SERIES" prefixes the name, e.g.
                             ' "<type> Design 3".
-                            GetDeviceType = GetDeviceType.Replace(" SERIES", "")
-                            ImportedKeyboard.SetDesignName(GetDeviceType & " " & Translate.GetScreenText("Design") & " " & ImportedKeyboard.ID)
+                            DeviceType = DeviceType.Replace(" SERIES", "")
+                            ImportedKeyboard.SetDesignName(DeviceType & " " & Translate.GetScreenText("Design") & " " & ImportedKeyboard.ID)
                         Else
                             ImportedKeyboard.SetDesignName(Translate.GetScreenText("Design") & " " & ImportedKeyboard.ID)
                         End If

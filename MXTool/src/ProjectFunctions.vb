@@ -191,7 +191,7 @@ Public Class ProjectFunctions
         Dim PreviousProject As Project = CurrentProject
         Dim ProjectType As String = ""
         Dim ProjectVersion As String = ""
-        Dim Convert As Boolean = False
+        Dim ConvertDuringImport As Boolean = False
         Dim RestoreSQLData As Boolean = True
 
         Try
@@ -218,7 +218,7 @@ Public Class ProjectFunctions
                         If DlgScaleVersion.ShowDialog(owner) <> DialogResult.OK Then
                             Return False
                         Else
-                            Convert = True
+                            ConvertDuringImport = True
 
                             'Swap the imported project details with what has been selcted be converted to
                             ProjectType = DlgScaleVersion.ScaleType
@@ -283,7 +283,7 @@ Public Class ProjectFunctions
                 state.Add(FilenameToImport)
                 state.Add(ProjectType)
                 state.Add(ProjectVersion)
-                state.Add(Convert)
+                state.Add(ConvertDuringImport)
                 state.Add(RestoreSQLData)
                 state.Add(dlg)
 

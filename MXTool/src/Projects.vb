@@ -804,7 +804,7 @@ Public Class Projects
                     ' This is the label's capability path with the old alias and label version
                     ' swapped for the new ones. It must exist among the copied files, or the label
                     ' is dropped below.
-                    Dim ld31Filename As String =
+                    Dim newScaleCapabilityFilename As String =
                         LD.ScaleCapabilityFile.Replace(
                             String.Format("{0}_{1}", OldScale.TypeAlias, OldScale.LabelVersion),
                             String.Format("{0}_{1}", NewScale.TypeAlias, NewScale.LabelVersion)
@@ -813,7 +813,7 @@ Public Class Projects
                     ' so all label files will refer to same prnt cap file. If that is the case,
                     ' we use printer capabliity file object of first printer we find.
                     If printerCapNameToHelpLabelConversion = "" Then printerCapNameToHelpLabelConversion = LD.PrinterCapabilityFile
-                    If System.IO.File.Exists(ld31Filename) Then
+                    If System.IO.File.Exists(newScaleCapabilityFilename) Then
 
                         'Copy the stationery file over if it isn't there
                         If LD.CheckStationeryExists(ProjectToConvert.StationeryFile) Then
@@ -828,7 +828,7 @@ Public Class Projects
                             Dim newLabelFileName As String = LD.Filename & ".converted"
 
                             Dim reportFileName As String = String.Format("{0}\{1}.creport.html", ProjectToConvert.Location, IO.Path.GetFileName(LD.Filename))
-                            EditorManager.ConvertLabel(LD.Filename, newLabelFileName, ld31Filename, printerCapNameToHelpLabelConversion, reportFileName,
+                            EditorManager.ConvertLabel(LD.Filename, newLabelFileName, newScaleCapabilityFilename, printerCapNameToHelpLabelConversion, reportFileName,
                                                        $"{ProjectToConvert.Location}\{Directory_Stationery}")
                             'Add to the list of new files
                             FilesToRename.Add(newLabelFileName)
