@@ -55,7 +55,7 @@ Public Class CapabilityFile
 
         Try
 
-            Dim j As XDocument = XDocument.Load(Filename)
+            Dim CapabilityDocument As XDocument = XDocument.Load(Filename)
             'Scale Type = 0
             'Screen Type = 1
             'Pin Type = 2
@@ -69,11 +69,11 @@ Public Class CapabilityFile
                     ' When no matching element exists, the VB XML Value extension returns
                     ' Nothing. Nothing compares equal to "" below, so Thumbnail stays unset
                     ' and no error is raised.
-                    ThumbnailAttributeValue = j.Elements(ScaleElementName).Elements(ThumbnailAttributeName).Value
+                    ThumbnailAttributeValue = CapabilityDocument.Elements(ScaleElementName).Elements(ThumbnailAttributeName).Value
 
                 Case Database.ICapabilityFile.CapabilityType.Screen
                     'Some older projects have MXscreens pointing to MXl setup files. SO these don't have images so lets avoid an error here.
-                    ThumbnailAttributeValue = j.Elements(ScreenElementName).Elements(ScreenAttributeName).Value
+                    ThumbnailAttributeValue = CapabilityDocument.Elements(ScreenElementName).Elements(ScreenAttributeName).Value
 
             End Select
 

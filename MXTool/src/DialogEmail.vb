@@ -35,10 +35,10 @@ Public Class DialogEmail
 
     Private Sub TextEdit_To_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextEdit_To.KeyPress
 
-        Dim Chars As Char = e.KeyChar
-        Dim CharStr As String = Chars.ToString
+        Dim TypedChar As Char = e.KeyChar
+        Dim TypedText As String = TypedChar.ToString
 
-        Select Case CharStr
+        Select Case TypedText
             ' Typed spaces are dropped; all other keys pass.
             Case " "
                 e.Handled = True

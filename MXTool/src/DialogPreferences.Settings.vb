@@ -184,13 +184,13 @@ Partial Public Class DialogPreferences
     Private Sub LoadCountries()
         ' Each subfolder of DefaultDataLocation is a country, except "Default". Sorting gives a
         ' fixed order shared by m_Countries and the combo.
-        Dim E As New List(Of String)(IO.Directory.EnumerateDirectories(DefaultDataLocation))
-        E.Sort()
-        For Each D In E
-            Dim N = New IO.DirectoryInfo(D).Name
-            If N <> "Default" Then
-                m_Countries.Add(N)
-                ComboBoxEdit_Country.Properties.Items.Add(Translate.GetScreenText(N))
+        Dim CountryFolders As New List(Of String)(IO.Directory.EnumerateDirectories(DefaultDataLocation))
+        CountryFolders.Sort()
+        For Each Folder In CountryFolders
+            Dim Country = New IO.DirectoryInfo(Folder).Name
+            If Country <> "Default" Then
+                m_Countries.Add(Country)
+                ComboBoxEdit_Country.Properties.Items.Add(Translate.GetScreenText(Country))
             End If
         Next
         ComboBoxEdit_Country.SelectedIndex = MXSettings.SelectDefaultCountryIndex(m_Countries)
@@ -329,45 +329,45 @@ Partial Public Class DialogPreferences
 
             ' Names in this set never appear in the grid, so they are never written to the fonts
             ' file.
-            Dim E As New HashSet(Of String)
-            E.Add("Amatic SC")
-            E.Add("Arial")
-            E.Add("Carlito")
-            E.Add("Courier New")
-            E.Add("DejaVu Sans")
-            E.Add("DejaVu Sans Mono")
-            E.Add("DejaVu Serif")
-            E.Add("DejaVu Serif Condensed")
-            E.Add("Droid Sans")
-            E.Add("FreeMono")
-            E.Add("Gnuolane Free")
-            E.Add("Lucida Sans")
-            E.Add("Steelfish")
-            E.Add("Tahoma")
-            E.Add("Times New Roman")
-            E.Add("URW Bookman L")
+            Dim ExcludedFonts As New HashSet(Of String)
+            ExcludedFonts.Add("Amatic SC")
+            ExcludedFonts.Add("Arial")
+            ExcludedFonts.Add("Carlito")
+            ExcludedFonts.Add("Courier New")
+            ExcludedFonts.Add("DejaVu Sans")
+            ExcludedFonts.Add("DejaVu Sans Mono")
+            ExcludedFonts.Add("DejaVu Serif")
+            ExcludedFonts.Add("DejaVu Serif Condensed")
+            ExcludedFonts.Add("Droid Sans")
+            ExcludedFonts.Add("FreeMono")
+            ExcludedFonts.Add("Gnuolane Free")
+            ExcludedFonts.Add("Lucida Sans")
+            ExcludedFonts.Add("Steelfish")
+            ExcludedFonts.Add("Tahoma")
+            ExcludedFonts.Add("Times New Roman")
+            ExcludedFonts.Add("URW Bookman L")
 
-            Dim X As New List(Of AdditionalFont)
-            Dim F As New HashSet(Of String)
+            Dim FontRows As New List(Of AdditionalFont)
+            Dim EnabledFonts As New HashSet(Of String)
             Dim FontsFile = CurrentProject.FontsFile
             ' Without a fonts file every font starts unchecked. The HashSet makes duplicate lines
             ' harmless.
             If File.Exists(FontsFile) Then
                 Dim FontsArray = File.ReadAllLines(FontsFile, System.Text.Encoding.UTF8)
-                F.UnionWith(FontsArray)
+                EnabledFonts.UnionWith(FontsArray)
             End If
             For Each Font As Drawing.FontFamily In (New Drawing.Text.InstalledFontCollection).Families
                 ' Families with an empty name are skipped.
                 If Font.Name.Length > 0 Then
-                    If Not E.Contains(Font.Name) Then
-                        Dim M As New AdditionalFont(Font.Name)
-                        M.Enabled = F.Contains(Font.Name)
-                        X.Add(M)
+                    If Not ExcludedFonts.Contains(Font.Name) Then
+                        Dim FontRow As New AdditionalFont(Font.Name)
+                        FontRow.Enabled = EnabledFonts.Contains(Font.Name)
+                        FontRows.Add(FontRow)
                     End If
                 End If
             Next
 
-            GridControl_Fonts.DataSource = X
+            GridControl_Fonts.DataSource = FontRows
 
             For Each Column As GridColumn In GridView_Fonts.Columns
                 Column.Caption = Translate.GetScreenText(Column.FieldName)
@@ -382,13 +382,13 @@ Partial Public Class DialogPreferences
 
     Private Sub SaveAdditionalFonts()
         If CurrentProject.Database.ScaleType = "XM SERIES" And CurrentProject.Database.VersionNumber >= 5030000 Then
-            Dim F = CType(GridControl_Fonts.DataSource, List(Of AdditionalFont))
-            Dim S = From A In F
+            Dim FontRows = CType(GridControl_Fonts.DataSource, List(Of AdditionalFont))
+            Dim EnabledNames = From A In FontRows
                     Where A.Enabled = True
                     Select A.Name
             ' This overwrites the file with only the checked names. If nothing is checked, the
             ' file is written empty.
-            File.WriteAllLines(CurrentProject.FontsFile, S.ToArray)
+            File.WriteAllLines(CurrentProject.FontsFile, EnabledNames.ToArray)
         End If
     End Sub
 End Class

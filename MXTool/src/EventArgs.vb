@@ -525,9 +525,9 @@ Public Class MXBindingList(Of T)
     Inherits System.ComponentModel.BindingList(Of T)
 
     Protected Overrides Sub InsertItem(index As Integer, item As T)
-        Dim BaseT As String = item.GetType().ToString()
+        Dim ItemTypeName As String = item.GetType().ToString()
 
-        If BaseT = "MXTool.DesignFile" Then
+        If ItemTypeName = "MXTool.DesignFile" Then
             If Not Me.Contains(item, New DesignFileComparer) Then
                 MyBase.InsertItem(index, item)
             End If
@@ -540,9 +540,9 @@ Public Class MXBindingList(Of T)
 
     Protected Overrides Sub RemoveItem(index As Integer)
         Dim CurItem As Object = Nothing
-        Dim CurrentType = Me(index)
-        Dim BaseT As String = CurrentType.GetType().ToString()
-        If BaseT = "MXTool.DesignFile" Then
+        Dim ItemToRemove = Me(index)
+        Dim ItemTypeName As String = ItemToRemove.GetType().ToString()
+        If ItemTypeName = "MXTool.DesignFile" Then
             CurItem = DirectCast(DirectCast(Me(index), System.Object), DesignFileBase)
             If TypeOf (CurItem) Is DesignFileBase Then
                 System.IO.File.Delete(DirectCast(CurItem, DesignFileBase).Filename)

@@ -421,7 +421,7 @@ Public Class LabelDesignFile
 
         ' Per field results are combined with andConversionResult, starting from 0.
         ConvertFieldToXM31Format = 0
-        Dim AL As List(Of String) = New List(Of String)
+        Dim FieldProblems As List(Of String) = New List(Of String)
         Dim LabelID As Integer = 0
         Try
             With getDesignFile()
@@ -429,7 +429,7 @@ Public Class LabelDesignFile
                 ' Try if that key is already present.
                 LabelID = CInt(.<SCALE_LABEL>.@label_id)
                 For Each Field In .<SCALE_LABEL>.<FIELDS>.<FIELD>
-                    ConvertFieldToXM31Format = ConversionBase.andConversionResult(ConvertFieldToXM31Format, ConvertDSRSubstitutionCode(ConvertUp, AL, Field))
+                    ConvertFieldToXM31Format = ConversionBase.andConversionResult(ConvertFieldToXM31Format, ConvertDSRSubstitutionCode(ConvertUp, FieldProblems, Field))
                     ' Each call shifts the font height by 35, so a design must be converted only
                     ' once per direction. E.g. 120 becomes 85 going up and back to 120 going down.
                     ConvertFieldFontHeight(ConvertUp, Field)
@@ -456,8 +456,8 @@ Public Class LabelDesignFile
             ConvertFieldToXM31Format = ConversionBase.andConversionResult(ConvertFieldToXM31Format, ConversionBase.conversionResult.ErrorDuringConversion)
         End Try
         ' Problems found before an exception are still recorded.
-        If AL.Count > 0 Then
-            ConversionProblems.Add(("Label " & LabelID), AL)
+        If FieldProblems.Count > 0 Then
+            ConversionProblems.Add(("Label " & LabelID), FieldProblems)
         End If
     End Function
 
@@ -467,7 +467,7 @@ Public Class LabelDesignFile
     Private Const INT_FONT_HEIGHT_DELTA As Integer = 35
 
     Private Shared Function ConvertDSRSubstitutionCode(
-            ConvertUp As Boolean, ByRef AL As List(Of String), ByRef Field As XElement
+            ConvertUp As Boolean, ByRef FieldProblems As List(Of String), ByRef Field As XElement
             ) _
         As ConversionBase.conversionResult
 
@@ -507,7 +507,7 @@ Public Class LabelDesignFile
                     Dim RefX() As String = TableName.Split(","c)
                     ' TableName must hold at least three comma separated parts. The message puts
                     ' the second part first, e.g. "A,B,C" gives "B (A, C)".
-                    AL.Add(String.Format("{0} ({1}, {2}){3}{4}Old Data source: {5}{3}",
+                    FieldProblems.Add(String.Format("{0} ({1}, {2}){3}{4}Old Data source: {5}{3}",
                                             RefX(1), RefX(0), RefX(2), vbNewLine, vbTab, oldDSR))
                     ' The field becomes a generic field and its DSR becomes a translated failure
                     ' message, so the problem shows on the label.
