@@ -623,8 +623,8 @@ Public Class Project
                     End If
                 Next
 
-                For Each filename1 In filesToRemove
-                    _Project.RemoveEntry(filename1)
+                For Each entryName In filesToRemove
+                    _Project.RemoveEntry(entryName)
                 Next
 
 
