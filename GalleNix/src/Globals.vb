@@ -16,7 +16,6 @@ Module Globals
     ''' </summary>
     Friend Sub GetScreenTextsRecurse(ControlContainer As Object)
 
-        Dim e As Object
         Dim LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
         Dim LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
         Dim LabelControl As DevExpress.XtraEditors.LabelControl
@@ -29,9 +28,7 @@ Module Globals
         ' Containers of any other type are ignored without error.
         Select Case ControlContainer.GetType.ToString
             Case "DevExpress.XtraLayout.LayoutControl", "DevExpress.XtraLayout.LayoutControlGroup"
-                e = ControlContainer
-
-                For Each item In e.Items
+                For Each item In ControlContainer.Items
 
                     Select Case (item.GetType.ToString)
 
