@@ -333,7 +333,7 @@ Public MustInherit Class MXColumnWithLookup
                     TargetTableAndColumn = refTable.Columns(refTable.GetColumnLongName("SEC"))
                     LookupNameColumn = Nothing
                 Case "MSG"
-                    'support for message Category 'UT 48872
+                    'support for message Category
                     TargetTableAndColumn = refTable.Columns(refTable.GetColumnLongName("STRID"))
                 Case "DKYB_SK"
                     TargetTableAndColumn = refTable.Columns(refTable.GetColumnLongName("KID_SK"))
@@ -466,7 +466,7 @@ Public MustInherit Class MXColumnWithLookup
                     Case "KDIDU"
                         KBTypeValue = GalrorenCol.KBType.UserDefinedFunction
                     Case "KDIDP2"
-                        KBTypeValue = GalrorenCol.KBType.Parked 'UT 48858
+                        KBTypeValue = GalrorenCol.KBType.Parked
                 End Select
 
                 Dim LookUpcolKBType As New DataView(m_ReferenceTable)
@@ -614,7 +614,7 @@ NextCol:
                 End If
 
             Else
-                AddHandler .CustomDisplayText, AddressOf Editor_CustomDisplayTextOneColumn ' UT 40000
+                AddHandler .CustomDisplayText, AddressOf Editor_CustomDisplayTextOneColumn
             End If
 
             AddHandler .GetNotInListValue, AddressOf Editor_GetNotInListValue

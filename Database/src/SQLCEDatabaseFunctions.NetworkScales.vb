@@ -145,15 +145,15 @@ Partial Public Class SQLCEDatabaseFunctions
             ExistingScale.SERIAL_NUMBER = NS.SerialNumber
             ExistingScale.MAC_ADDRESS = NS.MACAddress
             ExistingScale.ONLINE = If(NS.Online = False, 0, 1)
-            ' IMS-778 - need to update ping timestamp regardless as last heard is tracking every data transfer to scale.
+            ' need to update ping timestamp regardless as last heard is tracking every data transfer to scale.
             ExistingScale.PING_TIMESTAMP = NS.PingTimeStamp
-            ' IMS-859 - only update address is not scanning or if the scale has changed address.
+            ' only update address is not scanning or if the scale has changed address.
             If IsFromScan = False Or NS.IsAddressReallocated Then
                 ExistingScale.IPAD = NS.ScaleAddress
                 ExistingScale.PORT = NS.ScalePort
             End If
 
-            'service/remote port added 15.1.3 IMS-816
+            'service/remote port added 15.1.3
             If NS.ServicePort <> 0 Then
                 ExistingScale.SERVICE_PORT = NS.ServicePort
             Else
@@ -170,7 +170,7 @@ Partial Public Class SQLCEDatabaseFunctions
                 End If
             End If
 
-            'transaction listener added 15.1.3 - IMS-834
+            'transaction listener added 15.1.3
             If NS.TransactionPort <> 0 Then
                 ExistingScale.TRANSACTION_PORT = NS.TransactionPort
             Else
@@ -190,7 +190,7 @@ Partial Public Class SQLCEDatabaseFunctions
     ''' To augment service/remote port to scale table
     ''' for the sake of backward compatibility
     ''' </summary>
-    ''' <remarks>Added in v15.1.3 see IMS-816, IMS-834</remarks>
+    ''' <remarks>Added in v15.1.3</remarks>
     Public Shared Sub AugmentMissingPorts()
         ' The type name is built from the platform, so platform "XM" becomes "XM SERIES". Only
         ' ports still at 0 are filled. The changes stay pending in the context until
