@@ -302,7 +302,7 @@ Public MustInherit Class MXColumnWithLookup
         ' standalone editor. Nothing is returned when there is no reference table or it has no
         ' index columns; createEditingControl then returns no control.
         bAddBindingChangeEvent = False
-        Dim refTable As MXTable = CType(ReferenceTable(), MXTable)
+        Dim refTable As MXTable = ReferenceTable()
         If IsNothing(refTable) Then
             Return Nothing
         End If

@@ -195,7 +195,7 @@ Partial Public Class MXTable
 
             Dim idColumnLongName As String
 
-            Dim previewUseCol As MXColumn = DirectCast(Me.Columns.Cast(Of MXColumn).Where(Function(col) col.ShortName = "MEU1").Select(Function(col) col).FirstOrDefault, MXColumn)
+            Dim previewUseCol As MXColumn = Me.Columns.Cast(Of MXColumn).Where(Function(col) col.ShortName = "MEU1").Select(Function(col) col).FirstOrDefault
             ' This returns Nothing, not an empty dictionary, so callers must check for Nothing.
             If previewUseCol Is Nothing Then
                Return Nothing
@@ -278,7 +278,7 @@ Partial Public Class MXTable
                               ' reused for every later media row.
                               If mediaTypeColumnSearched = False Then
                                  mediaTypeColumnSearched = True
-                                 mediaTypeColumn = DirectCast(childTable.Columns.Cast(Of MXColumn).Where(Function(x) x.ShortName = GalrorenCol.STR_MEDIA_LINK_USAGE_SHORTNAME).FirstOrDefault, MXColumn)
+                                 mediaTypeColumn = childTable.Columns.Cast(Of MXColumn).Where(Function(x) x.ShortName = GalrorenCol.STR_MEDIA_LINK_USAGE_SHORTNAME).FirstOrDefault
                               End If
 
                               If mediaTypeColumn IsNot Nothing Then

@@ -182,16 +182,16 @@ Partial Public Class MXTable
             If e.Row.RowState = DataRowState.Detached Then Exit Sub
             For Each c As MXColumn In Me.Columns
                 Dim errstr As String = "[None]"
-                If c.ValidateValue(e.Row(CType(c, DataColumn)), errstr) = False Then
+                If c.ValidateValue(e.Row(c), errstr) = False Then
                     If TypeOf (c) Is MXColumnText Then
-                        m_Logger.WarnFormat("Field {0} in {1} has an invalid value of {2} which exceeds the maximum length", c.ShortName, c.Table.TableName, e.Row(CType(c, DataColumn)))
-                        If e.Row(CType(c, DataColumn)).ToString.Length > c.MaxLength Then
-                            e.Row(CType(c, DataColumn)) = e.Row(CType(c, DataColumn)).ToString.Substring(0, c.MaxLength)
+                        m_Logger.WarnFormat("Field {0} in {1} has an invalid value of {2} which exceeds the maximum length", c.ShortName, c.Table.TableName, e.Row(c))
+                        If e.Row(c).ToString.Length > c.MaxLength Then
+                            e.Row(c) = e.Row(c).ToString.Substring(0, c.MaxLength)
                         End If
                     Else
-                        m_Logger.DebugFormat("Field {0} in {1} has an invalid value of {2}", c.ShortName, c.Table.TableName, e.Row(CType(c, DataColumn)))
+                        m_Logger.DebugFormat("Field {0} in {1} has an invalid value of {2}", c.ShortName, c.Table.TableName, e.Row(c))
                         m_Logger.Debug("Validation error was - " & errstr)
-                        e.Row.SetColumnError(CType(c, DataColumn), errstr)
+                        e.Row.SetColumnError(c, errstr)
                     End If
 
                 End If

@@ -270,7 +270,7 @@ Partial Public Class SQLCEDatabaseFunctions
                             ' The MMGID long name from the qualifying group table is used on the
                             ' product items table. Both tables must use the same long name. The
                             ' same rule applies to DID, PLU and DESC in the lookups below.
-                            Dim PIIGRows As List(Of DataRow) = (From r As DataRow In CType(dbProductItemsTable.Rows, IEnumerable).Cast(Of DataRow) Where CType(r(dbIMDB_MMGID), Integer) = IMDB_MMGID Select r).ToList()
+                            Dim PIIGRows As List(Of DataRow) = (From r As DataRow In dbProductItemsTable.Rows.Cast(Of DataRow) Where CType(r(dbIMDB_MMGID), Integer) = IMDB_MMGID Select r).ToList()
 
                             Context.AddToIMDB_MMG(IMDB_MMG)
 
@@ -289,11 +289,11 @@ Partial Public Class SQLCEDatabaseFunctions
                                 For Each dr As DataRelation In dbProductItemsTable.ParentRelations
 
                                     If dr.ParentTable Is dbProductTable Then
-                                        IMDB_DeptDesc = (From r As DataRow In CType(dbdeptTable.Rows, IEnumerable).Cast(Of DataRow) Where CType(r(dbIMDB_DID), Integer) = IMDB_DID Select r(dbIMDB_DESC)).FirstOrDefault
+                                        IMDB_DeptDesc = (From r As DataRow In dbdeptTable.Rows.Cast(Of DataRow) Where CType(r(dbIMDB_DID), Integer) = IMDB_DID Select r(dbIMDB_DESC)).FirstOrDefault
                                         ' A missing department gives its number and the translated
                                         ' data text, for example DID 12 gives "12: Undefined".
                                         If IMDB_DeptDesc Is Nothing Then IMDB_DeptDesc = String.Format("{0}: {1}", IMDB_DID, Localisation.Translate.GetDataText("Undefined"))
-                                        IMDB_DYT = (From r As DataRow In CType(dbProductTable.Rows, IEnumerable).Cast(Of DataRow) Where CType(r(dbIMDB_DID), Integer) = IMDB_DID AndAlso CType(r(dbIMDB_PLU), Int64) = IMDB_PLU Select r(dbIMDB_DYT)).FirstOrDefault
+                                        IMDB_DYT = (From r As DataRow In dbProductTable.Rows.Cast(Of DataRow) Where CType(r(dbIMDB_DID), Integer) = IMDB_DID AndAlso CType(r(dbIMDB_PLU), Int64) = IMDB_PLU Select r(dbIMDB_DYT)).FirstOrDefault
                                         ' Both a missing product and an empty DYT fall back to the
                                         ' screen text, not the data text used for departments.
                                         If String.IsNullOrEmpty(IMDB_DYT) Then IMDB_DYT = Localisation.Translate.GetScreenText("Undefined")
@@ -382,7 +382,7 @@ Partial Public Class SQLCEDatabaseFunctions
                             ' The offers table's TPID long name is also used on the time period
                             ' table, so both must match. With no period, TP_DESC becomes the
                             ' translated "None".
-                            Dim TP_DESC As String = (From TPT As DataRow In CType(dbTimePeriods.Rows, IEnumerable).Cast(Of DataRow) Where CType(TPT(dbIMDB_TPID), Integer) = TPID Select CType(TPT(dbTPIDIMDB_MMTPT), String)).FirstOrDefault
+                            Dim TP_DESC As String = (From TPT As DataRow In dbTimePeriods.Rows.Cast(Of DataRow) Where CType(TPT(dbIMDB_TPID), Integer) = TPID Select CType(TPT(dbTPIDIMDB_MMTPT), String)).FirstOrDefault
 
                             .DESC = CType(row(dbIMDB_DESC), String)
                             .MOV = CType(row(dbIMDB_MOV), Decimal)
@@ -404,12 +404,12 @@ Partial Public Class SQLCEDatabaseFunctions
                         Dim MMGID5 As Integer = CType(row(dbIMDB_MMGID5), Integer)
                         Dim MMGID6 As Integer = CType(row(dbIMDB_MMGID6), Integer)
 
-                        QGMMGIDS.Add(1, (From DR As DataRow In CType(dbQualifyingGroups.Rows, IEnumerable).Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID1).FirstOrDefault)
-                        QGMMGIDS.Add(2, (From DR As DataRow In CType(dbQualifyingGroups.Rows, IEnumerable).Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID2).FirstOrDefault)
-                        QGMMGIDS.Add(3, (From DR As DataRow In CType(dbQualifyingGroups.Rows, IEnumerable).Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID3).FirstOrDefault)
-                        QGMMGIDS.Add(4, (From DR As DataRow In CType(dbQualifyingGroups.Rows, IEnumerable).Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID4).FirstOrDefault)
-                        QGMMGIDS.Add(5, (From DR As DataRow In CType(dbQualifyingGroups.Rows, IEnumerable).Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID5).FirstOrDefault)
-                        QGMMGIDS.Add(6, (From DR As DataRow In CType(dbQualifyingGroups.Rows, IEnumerable).Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID6).FirstOrDefault)
+                        QGMMGIDS.Add(1, (From DR As DataRow In dbQualifyingGroups.Rows.Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID1).FirstOrDefault)
+                        QGMMGIDS.Add(2, (From DR As DataRow In dbQualifyingGroups.Rows.Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID2).FirstOrDefault)
+                        QGMMGIDS.Add(3, (From DR As DataRow In dbQualifyingGroups.Rows.Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID3).FirstOrDefault)
+                        QGMMGIDS.Add(4, (From DR As DataRow In dbQualifyingGroups.Rows.Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID4).FirstOrDefault)
+                        QGMMGIDS.Add(5, (From DR As DataRow In dbQualifyingGroups.Rows.Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID5).FirstOrDefault)
+                        QGMMGIDS.Add(6, (From DR As DataRow In dbQualifyingGroups.Rows.Cast(Of DataRow)() Where CType(DR(dbIMDB_MMGMMGID), Integer) = MMGID6).FirstOrDefault)
 
                         For Each kvp As KeyValuePair(Of Integer, DataRow) In QGMMGIDS
                             If kvp.Value IsNot Nothing Then

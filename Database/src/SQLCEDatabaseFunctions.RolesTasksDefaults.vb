@@ -139,12 +139,12 @@ Partial Public Class SQLCEDatabaseFunctions
             ' Joins the date part of NEXT_EXECUTION_DATE with the time part of
             ' NEXT_EXECUTION_TIME. For example, a 14:30:05.750 time gives that day at 14:30:05, so
             ' fractional seconds are dropped.
-            Dim ScheduledDateAndTime As Date = New Date(CType(Task.NEXT_EXECUTION_DATE, Date).Year,
-              CType(Task.NEXT_EXECUTION_DATE, Date).Month,
-              CType(Task.NEXT_EXECUTION_DATE, Date).Day,
-              CType(Task.NEXT_EXECUTION_TIME, TimeSpan).Hours,
-              CType(Task.NEXT_EXECUTION_TIME, TimeSpan).Minutes,
-              CType(Task.NEXT_EXECUTION_TIME, TimeSpan).Seconds)
+            Dim ScheduledDateAndTime As Date = New Date(Task.NEXT_EXECUTION_DATE.Year,
+              Task.NEXT_EXECUTION_DATE.Month,
+              Task.NEXT_EXECUTION_DATE.Day,
+              Task.NEXT_EXECUTION_TIME.Hours,
+              Task.NEXT_EXECUTION_TIME.Minutes,
+              Task.NEXT_EXECUTION_TIME.Seconds)
 
             ' Only strictly earlier than now counts as due, so a task set for this exact second
             ' waits for a later call.
