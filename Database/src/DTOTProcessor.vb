@@ -15,8 +15,7 @@ Public Class DTOTProcessor
         Dim parents As New List(Of EntityObject)
         ' The merge path takes the department from the source row's DID instead of an import
         ' column.
-        Dim deptRecord As DEPT = CType(CheckAndAddParentRecord(New List(Of String)({SourceRow.DID.ToString}), Nothing), DEPT)
-        parents.Add(deptRecord)
+        parents.Add(CType(CheckAndAddParentRecord(New List(Of String)({SourceRow.DID.ToString}), Nothing), DEPT))
         Return parents
     End Function
 

@@ -220,8 +220,7 @@ Public Class PAYMENT_TYPE_SALESProcessor
 
     Public Overrides Function MergeRecords(ByVal NetworkID As Long, ByVal NetworkRecord As NETWORK) As Boolean
         ' Moves every payment type sales row of the merged network to the surviving network.
-        Dim sourceRowId = NetworkID
-        Dim existingRows = (From w In DB1Context.PAYMENT_TYPE_SALES Where CType(w.NETID, Long) = sourceRowId).ToList
+        Dim existingRows = (From w In DB1Context.PAYMENT_TYPE_SALES Where CType(w.NETID, Long) = NetworkID).ToList
         For Each ptSales In existingRows
             ptSales.NETID = CType(NetworkRecord.NETID, Integer?)
         Next

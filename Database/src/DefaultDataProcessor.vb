@@ -104,8 +104,7 @@ Public MustInherit Class DefaultDataProcessor(Of T As {EntityObject, New})
 
         Dim oq As ObjectQuery(Of T) = getObjectQuery(Of T)(DB1Context)
         ' Every row of the source network, with no filter on collection date.
-        Dim delRows As List(Of T) = oq.Where("it.NETID = @netid", params.ToArray).ToList
-        Return delRows
+        Return oq.Where("it.NETID = @netid", params.ToArray).ToList
 
     End Function
 

@@ -120,8 +120,7 @@ Public Class PLUTOTProcessor
     Protected Overrides Function createParent(SourceRow As PLUTOT) As List(Of EntityObject)
         Dim toReturn As New List(Of EntityObject)
 
-        Dim plu As PLU = CType(CheckAndAddParentRecord(New List(Of String)({SourceRow.DID.ToString, SourceRow.PLU.ToString}), Nothing), PLU)
-        toReturn.Add(plu)
+        toReturn.Add(CType(CheckAndAddParentRecord(New List(Of String)({SourceRow.DID.ToString, SourceRow.PLU.ToString}), Nothing), PLU))
 
         Return toReturn
     End Function

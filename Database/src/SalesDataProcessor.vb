@@ -66,13 +66,11 @@ Public MustInherit Class SalesDataProcessor(Of T As {EntityObject, New})
         Dim toReturn As New List(Of EntityObject)
         Dim SourceRowAccessor As IPropertyAccessor = New EntityObjectPropertyAccessor(SourceRow)
 
-        Dim o As OPR = CType(CheckAndAddParentRecord(New List(Of String)({SourceRowAccessor.GetProperty("OPID").ToString}), Nothing), OPR)
-        toReturn.Add(o)
+        toReturn.Add(CType(CheckAndAddParentRecord(New List(Of String)({SourceRowAccessor.GetProperty("OPID").ToString}), Nothing), OPR))
         ' Only OTOTSALES and OTOT also return the payment record as a parent.
         Select Case TableName
             Case "OTOTSALES", "OTOT"
-                Dim payTypeSales As PAYMENT_TYPE_SALES = CType(SourceRowAccessor.GetProperty("PAYMENT_TYPE_SALES"), PAYMENT_TYPE_SALES)
-                toReturn.Add(payTypeSales)
+                toReturn.Add(CType(SourceRowAccessor.GetProperty("PAYMENT_TYPE_SALES"), PAYMENT_TYPE_SALES))
         End Select
 
         Return toReturn

@@ -77,8 +77,7 @@ Public Class TAXTOTProcessor
         Dim toReturn As New List(Of EntityObject)
 
         'Create the tax record
-        Dim taxRecord As TAX = CType(CheckAndAddParentRecord(New List(Of String)({SourceRow.TXID.ToString}), Nothing), TAX)
-        toReturn.Add(taxRecord)
+        toReturn.Add(CType(CheckAndAddParentRecord(New List(Of String)({SourceRow.TXID.ToString}), Nothing), TAX))
 
         Return toReturn
     End Function
