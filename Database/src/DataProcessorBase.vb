@@ -234,7 +234,7 @@ Public MustInherit Class DataProcessorBase
                             BackupFileStream.Write(identityOn, 0, identityOn.Count)
                         End If
 
-                        For Each Rws As DataRow In TotalsTable.Rows
+                        For Each Row As DataRow In TotalsTable.Rows
 
                             SQLText = New Text.StringBuilder
                             SQLText.Append("VALUES (")
@@ -243,39 +243,39 @@ Public MustInherit Class DataProcessorBase
                                 Dim Value As Object
                                 ' SQL Server cannot directly convert numbers with a comma decimal separator into a number.
                                 If Field.DataType Is GetType(String) Then
-                                    If Not IsDBNull(Rws(Field)) Then
-                                        Value = (String.Format("'{0}'", CType(Rws(Field), String).Replace("'", "''").Replace(vbCr, "' + CHAR(13) + '").Replace(vbLf, "' + CHAR(10) + '")))
+                                    If Not IsDBNull(Row(Field)) Then
+                                        Value = (String.Format("'{0}'", CType(Row(Field), String).Replace("'", "''").Replace(vbCr, "' + CHAR(13) + '").Replace(vbLf, "' + CHAR(10) + '")))
                                     Else
                                         Value = "''"
                                     End If
                                 ElseIf Field.DataType Is GetType(DateTime) Then
-                                    Dim dt = Rws(Field)
+                                    Dim dt = Row(Field)
                                     If dt IsNot DBNull.Value Then
-                                        Value = (String.Format(Globalization.CultureInfo.InvariantCulture, "'{0:yyyy-MM-dd HH:mm:ss.fff}'", CType(Rws(Field), Date)))
+                                        Value = (String.Format(Globalization.CultureInfo.InvariantCulture, "'{0:yyyy-MM-dd HH:mm:ss.fff}'", CType(Row(Field), Date)))
                                     Else
                                         Value = "NULL"
                                     End If
 
                                 ElseIf Field.DataType Is GetType(Byte()) Then
-                                    If Not IsDBNull(Rws(Field)) Then
-                                        Value = "0x" & BitConverter.ToString(CType(Rws(Field), Byte())).Replace("-", "")
+                                    If Not IsDBNull(Row(Field)) Then
+                                        Value = "0x" & BitConverter.ToString(CType(Row(Field), Byte())).Replace("-", "")
                                     Else
                                         Value = "NULL"
                                     End If
                                 ElseIf Field.DataType Is GetType(Decimal) Then
-                                    If Not IsDBNull(Rws(Field)) Then
-                                        Dim NumberAsString As String = CType(Rws(Field), Decimal).ToString
+                                    If Not IsDBNull(Row(Field)) Then
+                                        Dim NumberAsString As String = CType(Row(Field), Decimal).ToString
                                         Value = NumberAsString.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")
                                     Else
                                         Value = "NULL"
                                     End If
 
                                 Else
-                                    If Not IsDBNull(Rws(Field)) Then
-                                        If TypeOf Rws(Field) Is Boolean Then
-                                            Value = If(CBool(Rws(Field)), "1", "0")
+                                    If Not IsDBNull(Row(Field)) Then
+                                        If TypeOf Row(Field) Is Boolean Then
+                                            Value = If(CBool(Row(Field)), "1", "0")
                                         Else
-                                            Value = Convert.ToString(Rws(Field), Globalization.CultureInfo.InvariantCulture)
+                                            Value = Convert.ToString(Row(Field), Globalization.CultureInfo.InvariantCulture)
                                         End If
                                     Else
                                         Value = "NULL"
@@ -363,13 +363,13 @@ Public MustInherit Class DataProcessorBase
 
                         BackupFileStream.Write(Header, 0, Header.Count)
 
-                        For Each Rws As DataRow In TotalsTable.Rows
+                        For Each Row As DataRow In TotalsTable.Rows
                             SQLText = New System.Text.StringBuilder
 
                             ' convert numbers to Invariant Culture decimal separator for CSV files as Excel uses Current Culture
                             For Each column As MXColumn In fields
 
-                                Dim Value As Object = Rws(column)
+                                Dim Value As Object = Row(column)
                                 If Value IsNot Nothing AndAlso Not IsDBNull(Value) Then
                                     SQLText.Append(column.setValueToXmlFile(Value))
                                 End If

@@ -51,11 +51,11 @@ Public Class RangeValidator
             ' Every character code must fall inside some range: {48,57} accepts "123" but rejects
             ' "12a". An empty string leaves bIsValid False and fails.
             For Each c As Char In str
-                Dim c2 As Integer
-                c2 = AscW(c)
+                Dim charCode As Integer
+                charCode = AscW(c)
                 bIsValid = False
                 For Each Ascii() As Decimal In m_ranges
-                    If c2 >= Ascii(0) And c2 <= Ascii(Ascii.Length - 1) Then
+                    If charCode >= Ascii(0) And charCode <= Ascii(Ascii.Length - 1) Then
                         bIsValid = True
                         Exit For
                     End If

@@ -96,17 +96,17 @@ Public Class TotalsDataProcessor
 
         Dim Result As New Dictionary(Of String, String)
 
-        Dim l As List(Of DataProcessorBase) = DataProcessorFactory.GetAllProcessors()
+        Dim Processors As List(Of DataProcessorBase) = DataProcessorFactory.GetAllProcessors()
 
         ' Open the current database
-        Using c1 As New SqlConnection(ConnectionStringDataDB)
-            c1.Open()
+        Using Conn As New SqlConnection(ConnectionStringDataDB)
+            Conn.Open()
 
             ' Start a serializable transaction
-            Using t1 As SqlTransaction = c1.BeginTransaction(IsolationLevel.Serializable)
+            Using Trans As SqlTransaction = Conn.BeginTransaction(IsolationLevel.Serializable)
                 If ExportType = DataProcessorBase.ExportTypeEnum.Archive Or ExportType = DataProcessorBase.ExportTypeEnum.ExportCSV Then
-                    For Each p In l
-                        Dim f As String = p.GetArchive(StartDate, EndDate, IMDb, c1, ExportType, Nothing, Nothing, t1)
+                    For Each p In Processors
+                        Dim f As String = p.GetArchive(StartDate, EndDate, IMDb, Conn, ExportType, Nothing, Nothing, Trans)
                         ' A processor that returns Nothing is left out of the result.
                         If f IsNot Nothing Then
                             ' Each key is "RestoreOrderID TableName". Dictionary.Add throws if two
@@ -125,7 +125,7 @@ Public Class TotalsDataProcessor
 
                             ' The summary sheet lists only tables that have rows in the range,
                             ' sorted by description, and each sheet name gets the suffix "-P2".
-                            For Each p In l.OrderBy(Function(Processor As DataProcessorBase) Processor.TableDescription).Where(Function(Processor As DataProcessorBase) Processor.GetRowCount(StartDate, EndDate, c1, t1) > 0)
+                            For Each p In Processors.OrderBy(Function(Processor As DataProcessorBase) Processor.TableDescription).Where(Function(Processor As DataProcessorBase) Processor.GetRowCount(StartDate, EndDate, Conn, Trans) > 0)
                                 Tables.Add(New KeyValuePair(Of String, String)(p.TableName & "-P2", p.TableDescription))
                             Next
 
@@ -135,10 +135,10 @@ Public Class TotalsDataProcessor
 
                             ExcelBase.writeOpeningElementsAndSummaryWorksheet(XmlWriter, ListName, SheetName, DateRange, Tables)
 
-                            For Each p As DataProcessorBase In l
+                            For Each p As DataProcessorBase In Processors
                                 ' Each processor's result must convert to an integer. The total
                                 ' then decides below whether the spreadsheet is kept.
-                                SomethingExported += CInt(p.GetArchive(StartDate, EndDate, IMDb, c1, ExportType, g, XmlWriter, t1))
+                                SomethingExported += CInt(p.GetArchive(StartDate, EndDate, IMDb, Conn, ExportType, g, XmlWriter, Trans))
                             Next
 
                             .WriteEndElement()
@@ -159,7 +159,7 @@ Public Class TotalsDataProcessor
                 End If
                 ' The serializable transaction keeps the range stable until every processor has
                 ' finished reading.
-                t1.Commit()
+                Trans.Commit()
             End Using
         End Using
 
@@ -179,11 +179,11 @@ Public Class TotalsDataProcessor
         m_Logger.Debug("Restoring totals")
 
         ' Open the current database
-        Using c1 As New SqlConnection(ConnectionStringDataDB)
-            c1.Open()
+        Using Conn As New SqlConnection(ConnectionStringDataDB)
+            Conn.Open()
 
             ' Start a serializable transaction
-            Dim t1 As SqlTransaction = c1.BeginTransaction(IsolationLevel.Serializable)
+            Dim Trans As SqlTransaction = Conn.BeginTransaction(IsolationLevel.Serializable)
 
             PAYMENT_TYPE_SALESProcessor.PopulatePaymentTypeTable(IMDb)
 
@@ -193,10 +193,10 @@ Public Class TotalsDataProcessor
 
                 ' The count is taken inside the serializable transaction, so rows cannot enter the
                 ' range between this check and the restore.
-                Dim Count As Integer = p.GetRowCount(StartDate, EndDate, c1, t1)
+                Dim Count As Integer = p.GetRowCount(StartDate, EndDate, Conn, Trans)
 
                 If Count = 0 Then
-                    If Not p.RestoreArchive(kvp.Value, c1, t1) Then
+                    If Not p.RestoreArchive(kvp.Value, Conn, Trans) Then
                         Result = False
                         Exit For
                     End If
@@ -209,7 +209,7 @@ Public Class TotalsDataProcessor
             ' A transaction that is never committed is rolled back when the connection is
             ' disposed.
             If Result Then
-                t1.Commit()
+                Trans.Commit()
             End If
         End Using
 
@@ -225,16 +225,16 @@ Public Class TotalsDataProcessor
 
         m_Logger.Debug("Deleting totals")
 
-        Using c1 As New SqlConnection(ConnectionStringDataDB)
-            c1.Open()
+        Using Conn As New SqlConnection(ConnectionStringDataDB)
+            Conn.Open()
 
             ' Start a serializable transaction
-            Dim t1 As SqlTransaction = c1.BeginTransaction(IsolationLevel.Serializable)
+            Dim Trans As SqlTransaction = Conn.BeginTransaction(IsolationLevel.Serializable)
 
-            Dim l As List(Of DataProcessorBase) = DataProcessorFactory.GetAllProcessors()
+            Dim Processors As List(Of DataProcessorBase) = DataProcessorFactory.GetAllProcessors()
 
-            For Each p As DataProcessorBase In l
-                If Not p.DeleteTotals(StartDate, EndDate, c1, t1) Then
+            For Each p As DataProcessorBase In Processors
+                If Not p.DeleteTotals(StartDate, EndDate, Conn, Trans) Then
                     Result = False
                     Exit For
                 End If
@@ -242,7 +242,7 @@ Public Class TotalsDataProcessor
             Next
 
             If Result Then
-                t1.Commit()
+                Trans.Commit()
             End If
         End Using
 
@@ -261,13 +261,13 @@ Public Class TotalsDataProcessor
         Dim MinDate As Date = Now.Date
         Dim MaxDate As Date = Now.Date
 
-        Using c1 As New SqlConnection(ConnectionStringDataDB)
-            c1.Open()
+        Using Conn As New SqlConnection(ConnectionStringDataDB)
+            Conn.Open()
 
-            Dim l As List(Of DataProcessorBase) = DataProcessorFactory.GetAllProcessors()
+            Dim Processors As List(Of DataProcessorBase) = DataProcessorFactory.GetAllProcessors()
 
-            For Each p As DataProcessorBase In l
-                Dim r As List(Of Date) = p.GetMinMaxDates(c1)
+            For Each p As DataProcessorBase In Processors
+                Dim r As List(Of Date) = p.GetMinMaxDates(Conn)
 
                 ' An empty list means the table holds no totals. Otherwise r(0) is its earliest
                 ' date and r(1) its latest.
