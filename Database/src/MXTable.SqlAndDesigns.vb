@@ -212,7 +212,7 @@ Partial Public Class MXTable
 			End If
 		Else
 			row = NewRow
-			NewChangeFlag = 1
+			NewChangeFlag = GalrorenCol.INT_CF_CHANGED
 		End If
 
 		Dim DesignIDChanged As Boolean = (NewChangeFlag <> -1)
