@@ -103,8 +103,7 @@ Partial Public Class MXTable
                     ElseIf c.IsKeyboardIdField Then
                         ' A change of keyboard ID flags related data through the matching keyboard
                         ' design ID column.
-                        Dim c1 As MXColumn = GetColumn(c.GetKeyboardDesignIDFieldName)
-                        SetRelatedDataToChanged(e.Row, c1)
+                        SetRelatedDataToChanged(e.Row, GetColumn(c.GetKeyboardDesignIDFieldName))
                     End If
                 End If
 
