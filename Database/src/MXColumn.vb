@@ -1005,7 +1005,7 @@ Public MustInherit Class MXColumn
 	''' Dropping these references on dispose keeps the column from holding its cached controls,
 	''' validator and tables alive.
 	''' </summary>
-	Protected Overridable Sub disp(sender As Object, e As System.EventArgs) Handles Me.Disposed
+	Protected Overridable Sub MXColumn_Disposed(sender As Object, e As System.EventArgs) Handles Me.Disposed
 		m_Ranges = Nothing
 		m_Validator = Nothing
 		m_RepositoryItem = Nothing

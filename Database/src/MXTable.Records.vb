@@ -182,7 +182,7 @@ Partial Public Class MXTable
         m_newRow = Nothing
     End Sub
 
-    Protected Overridable Sub disp(sender As Object, e As EventArgs) Handles Me.Disposed
+    Protected Overridable Sub MXTable_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         m_newRow = Nothing
     End Sub
 
