@@ -926,7 +926,7 @@ Public MustInherit Class MXColumn
 	''' unchanged. m_MaxLength is -1 when no max_length was given.
 	''' </summary>
 	Public Sub SetSpinEditRange(spinEdit As SpinEdit)
-		Dim range() As Decimal = Me.Range1
+		Dim range() As Decimal = Me.FirstRange
 		If Not range Is Nothing AndAlso Not spinEdit Is Nothing Then
 			spinEdit.Properties.MinValue = range(0)
 			spinEdit.Properties.MaxValue = range(1)
@@ -937,7 +937,7 @@ Public MustInherit Class MXColumn
 	''' <summary>
 	''' Returns Nothing when no range was parsed, as with enumeration or length-only validation.
 	''' </summary>
-	Public ReadOnly Property Range1() As Decimal()
+	Public ReadOnly Property FirstRange() As Decimal()
 		Get
 			If m_Ranges Is Nothing OrElse m_Ranges.Count < 1 Then
 				Return Nothing

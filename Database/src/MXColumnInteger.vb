@@ -99,9 +99,9 @@ Public Class MXColumnInteger
 
     Private Sub setupTackbarProperties(ByVal trackBarProperties As RepositoryItemTrackBar)
         With trackBarProperties
-            ' Range1 needs at least two elements. For example, range {0, 100} gives labels 0,
+            ' FirstRange needs at least two elements. For example, range {0, 100} gives labels 0,
             ' 50 and 100, and the slider is limited to 0–100.
-            Dim range() As Decimal = Range1
+            Dim range() As Decimal = FirstRange
             ' The Decimal quotient is rounded when assigned to Integer. For example, 15 / 2 =
             ' 7.5 gives a label at 8.
             Dim middle As Integer = (range(0) + range(1)) / 2

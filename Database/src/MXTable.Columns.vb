@@ -547,8 +547,8 @@ Partial Public Class MXTable
 
         ' We can only determine the next available key value if the keycol is stored in a numeric field type
         ' First obtain the defined range for the key field
-        Dim RangeMin As Long = Convert.ToInt64(PKey.Range1(0))
-        Dim RangeMax As Long = Convert.ToInt64(PKey.Range1(1))
+        Dim RangeMin As Long = Convert.ToInt64(PKey.FirstRange(0))
+        Dim RangeMax As Long = Convert.ToInt64(PKey.FirstRange(1))
         ' Get all the current key values for this database and sort them increasing from top
         Dim KeyList = (From ThisRow As DataRow In Rows
                    Order By ThisRow(PKey.ColumnName) Select ThisRow(PKey.ColumnName)).ToList

@@ -97,7 +97,7 @@ namespace Driver_Adapter
 						.Cast<MXColumn>()
 						.Where(cols => Table.Index.Contains(cols.ColumnName))
 						.OrderBy(cols => cols.IndexID)
-						.Select(cols => new FromFieldsType(cols.ColumnName, cols.ShortName, cols.Range1, cols.Flags));
+						.Select(cols => new FromFieldsType(cols.ColumnName, cols.ShortName, cols.FirstRange, cols.Flags));
 
 			m_Table = Table;
 

@@ -573,7 +573,7 @@ namespace JobManager
 
                             var oridColName = databaseTable.GetColumnLongName("ORID");
                             var descColName = databaseTable.GetColumnLongName("DESC");
-                            var orRange = databaseTable.GetColumn("ORID").Range1;
+                            var orRange = databaseTable.GetColumn("ORID").FirstRange;
 
                             //Convert.ToInt32 uses round rather than floor, which is ideal for this case given the decimals are just float errors and we want ints
                             for (int orRoleCount = Convert.ToInt32(orRange[0]); orRoleCount <= Convert.ToInt32(orRange[1]); orRoleCount++)

@@ -114,11 +114,11 @@ Partial Public Class FormMain
                         Dim rowCount As Integer = 10
 
                         If typesNotRequiringFlags.Contains(keycol.DataType) Then
-                            If keycol.Range1 IsNot Nothing Then
-                                ' Example: if the second Range1 value is 5, only 5 rows are
+                            If keycol.FirstRange IsNot Nothing Then
+                                ' Example: if the second value of FirstRange is 5, only 5 rows are
                                 ' created; a value of 10 or more keeps 10.
-                                If keycol.Range1(1) < System.Convert.ToDecimal(10) Then
-                                    rowCount = keycol.Range1(1)
+                                If keycol.FirstRange(1) < System.Convert.ToDecimal(10) Then
+                                    rowCount = keycol.FirstRange(1)
                                 End If
                             ElseIf keycol.Flags IsNot Nothing AndAlso keycol.Flags.Last.ID < 10 Then
                                 rowCount = keycol.Flags.Last.ID
@@ -129,7 +129,7 @@ Partial Public Class FormMain
                         For index As Integer = 1 To rowCount
 
                             Dim newrow As DataRow = tbl.NewRow
-                            Select Case (keycol.Range1 IsNot Nothing)
+                            Select Case (keycol.FirstRange IsNot Nothing)
                                 Case True
                                     newrow(keycol.ColumnName) = index
 
