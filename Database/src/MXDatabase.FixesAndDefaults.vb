@@ -226,7 +226,7 @@ Partial Public Class MXDatabase
         ' Nothing is added unless the FCT column has flags.
         If Not Col Is Nothing AndAlso (From c As MXFlag In Col.Flags).Count > 0 Then
             'Now check for the existence of a function 102
-            Const FuncType As Integer = 102
+            Const FuncType As Integer = GalrorenCol.INT_FUNCTION_102
             Dim FuncTypeRows As List(Of DataRow) = (From r As DataRow In Table.Rows
                         Where r.Item(FCTName).ToString = FuncType).ToList
             If FuncTypeRows.Count = 0 Then
@@ -234,7 +234,7 @@ Partial Public Class MXDatabase
                 Dim MaxFNID As Integer
                 If (From r As DataRow In Table.Rows
                         Where r.Item(FNIDName).ToString = FuncType).Count = 0 Then
-                    MaxFNID = 102
+                    MaxFNID = FuncType
                 Else
                     MaxFNID = (From r As DataRow In Table.Rows
                         Order By r.Item(FNIDName)

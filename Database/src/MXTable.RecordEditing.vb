@@ -132,7 +132,7 @@ Partial Public Class MXTable
                             ' record is left as it is.
                             AlternateLoginRow = (From R As DataRow In Rows.Cast(Of DataRow)()
                                         Where Not R.HasErrors AndAlso
-                                        CInt(R(nameOfFCTRowInSourceDataBase)) = 102
+                                        CInt(R(nameOfFCTRowInSourceDataBase)) = GalrorenCol.INT_FUNCTION_102
                                         Select R).FirstOrDefault
 
                             If AlternateLoginRow IsNot Nothing Then
