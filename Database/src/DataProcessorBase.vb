@@ -1113,10 +1113,9 @@ Public MustInherit Class DataProcessorBase
 
         Dim es As EntityContainer = context.MetadataWorkspace.GetEntityContainer(context.DefaultContainerName, DataSpace.CSpace)
 
-        Dim setName As String = (From meta In es.BaseEntitySets _
+        Return (From meta In es.BaseEntitySets _
                                         Where meta.ElementType.Name = typeName _
                                         Select meta.Name).First()
-        Return setName
     End Function
 
     Protected Shared Function getObjectQuery(Of TT)(ByVal context As ObjectContext) As ObjectQuery(Of TT)

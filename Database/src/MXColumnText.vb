@@ -79,9 +79,7 @@ Public Class MXColumnText
         bAbmlRemoved = False
         ' Unlike the base class, API values are converted from ABML here, yet bAbmlRemoved is
         ' still reported as False.
-        Dim retVal As Object = EditorManager.ConvertFromABML(apiValue)
-
-        Return retVal
+        Return EditorManager.ConvertFromABML(apiValue)
     End Function
 
     Public Overrides Function setValueToMxApi(ByVal databaseValue As Object, ByRef bIsBlob As Boolean, ByRef bAddField As Boolean) As String
