@@ -31,12 +31,12 @@ Friend Class LengthValidator
 
     Public Function getRestrictionText() As String Implements IValidator.getRestrictionText
         ' For example, 20 chained to an EnumerationValidator gives "20 (Enum)".
-        Dim Temp As String = CStr(maxLength)
+        Dim Restriction As String = CStr(maxLength)
         If m_nextValidator IsNot Nothing Then
-            Temp &= " (" & m_nextValidator.getRestrictionText & ")"
+            Restriction &= " (" & m_nextValidator.getRestrictionText & ")"
         End If
 
 
-        Return Temp
+        Return Restriction
     End Function
 End Class

@@ -329,14 +329,14 @@ Partial Public Class MXTable
 
         'Determine the Index column and make sure key is unique
         If Index.Count > 0 Then
-            Dim IDAC As New Dictionary(Of String, String)
+            Dim KeyValues As New Dictionary(Of String, String)
             For Each strCol As String In Index
-                IDAC.Add(strCol, CStr(RowToImport(strCol)))
+                KeyValues.Add(strCol, CStr(RowToImport(strCol)))
             Next
             ' The key values are joined with semicolons for logging. For example, 1 and 100 give
             ' 1;100.
-            ID = String.Join(";", IDAC.Values.ToArray())
-            OriginalRow = FindRow(IDAC)
+            ID = String.Join(";", KeyValues.Values.ToArray())
+            OriginalRow = FindRow(KeyValues)
         ElseIf Index.Count = 0 And Rows.Count > 0 Then
             'Single record table
             OriginalRow = Rows(0)

@@ -20,17 +20,17 @@ Partial Public Class SQLCEDatabaseFunctions
         If ScaleRecord.MACHINE_RECORD Is Nothing Then Return
 
         'Next that serial number on to the Machine Record
-        Dim MRS As IMDbDataRow = GalleNix.Common.DeserializeObject(ScaleRecord.MACHINE_RECORD)
-        If MRS Is Nothing Then Return
+        Dim MachineRow As IMDbDataRow = GalleNix.Common.DeserializeObject(ScaleRecord.MACHINE_RECORD)
+        If MachineRow Is Nothing Then Return
 
         'Find the first entry which can hold a serial number (will be S104 in netCS scales)
-        Dim SerialRow As IMDbColumn = MRS.Columns.Where(Function(x) x.ColumnType = IMDbColumn.ColumnTypeEnum.String And x.IsWritable).FirstOrDefault
+        Dim SerialRow As IMDbColumn = MachineRow.Columns.Where(Function(x) x.ColumnType = IMDbColumn.ColumnTypeEnum.String And x.IsWritable).FirstOrDefault
 
         If SerialRow IsNot Nothing Then
             'Store the serial number here
             SerialRow.Value = SerialNumber
             'Put the modified machine record back in the scale record
-            ScaleRecord.MACHINE_RECORD = GalleNix.Common.SerializeObject(MRS)
+            ScaleRecord.MACHINE_RECORD = GalleNix.Common.SerializeObject(MachineRow)
         End If
 
     End Sub
