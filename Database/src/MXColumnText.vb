@@ -47,7 +47,7 @@ Public Class MXColumnText
         If m_bUsesAbmlTextEditor Then
             Dim editor As New MultiLineButtonEdit
             SetUiPropertiesText(editor.Properties)
-            CType(editor, MultiLineButtonEdit).Properties.MaxLength = m_maxLength
+            editor.Properties.MaxLength = m_maxLength
             Return editor
         Else
             Return MyBase.createEditingControl()
