@@ -200,8 +200,8 @@ namespace RUA_Interface
                 // do not build up on large maps.
                 while (iterator.hasNext())
                 {
-                    java.util.Map_EntryJNIImpl kvp = new java.util.Map_EntryJNIImpl((Caffeine.Jni.JObject)iterator.next());
-                    java.lang.String key = new java.lang.String((Caffeine.Jni.JObject)kvp.getKey());
+                    java.util.Map_EntryJNIImpl kvp = new java.util.Map_EntryJNIImpl(iterator.next());
+                    java.lang.String key = new java.lang.String(kvp.getKey());
                     string value = null;
                     // The switch matches the Java simple class name exactly. ValueBinary becomes
                     // Base64, and every other type is read through
@@ -210,14 +210,14 @@ namespace RUA_Interface
                     switch (valueClassSimpleName)
                     {
                         case "ValueBinary":
-                            com.dormeto.mxi.ws.router.ValueBinary vb = new com.dormeto.mxi.ws.router.ValueBinary((Caffeine.Jni.JObject)kvp.getValue());
+                            com.dormeto.mxi.ws.router.ValueBinary vb = new com.dormeto.mxi.ws.router.ValueBinary(kvp.getValue());
                             byte[] bytes = vb.getValue();
                             // Example: bytes 0x01 0x02 0x03 become "AQID".
                             value = System.Convert.ToBase64String(bytes);
                             vb.Dispose();
                             break;
                         default:
-                            com.dormeto.mxi.ws.router.ValueAnySimpleType va = new com.dormeto.mxi.ws.router.ValueAnySimpleType((Caffeine.Jni.JObject)kvp.getValue());
+                            com.dormeto.mxi.ws.router.ValueAnySimpleType va = new com.dormeto.mxi.ws.router.ValueAnySimpleType(kvp.getValue());
                             value = va.getValueString();
                             va.Dispose();
                             break;
@@ -245,10 +245,10 @@ namespace RUA_Interface
         {
             try
             {
-                com.dormeto.scaledriver.MachineType machineType = (com.dormeto.scaledriver.MachineType)com.dormeto.scaledriver.MachineType.valueOf(sMachineType);
+                com.dormeto.scaledriver.MachineType machineType = com.dormeto.scaledriver.MachineType.valueOf(sMachineType);
                 // The wrapper member name goes to valueOf unchanged, so DriverType_Wrapper names
                 // must match the Java DriverType constants exactly.
-                com.dormeto.scaledriver.DriverType dType = (com.dormeto.scaledriver.DriverType)com.dormeto.scaledriver.DriverType.valueOf(driverType.ToString());
+                com.dormeto.scaledriver.DriverType dType = com.dormeto.scaledriver.DriverType.valueOf(driverType.ToString());
                 com.dormeto.scaledriver.IScaleDriver driver = com.dormeto.scaledriver.DriverFactory.createDriver(hostname, port.ToString(), machineType, dType);
                 return new IDriver(driver);
             }
