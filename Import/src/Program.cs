@@ -713,11 +713,11 @@ namespace Import
                 {
                   ChangeDataRow cdr = new ChangeDataRow();
 
-                  ((IMDbDataRow) cdr).TableName = record.Table;
+                  cdr.TableName = record.Table;
 
                   foreach (var field in record.Fields)
                   {
-                    ((IMDbDataRow) cdr).Columns.Add(new ChangeDataColumn(null, field.Value, field.Key));
+                    cdr.Columns.Add(new ChangeDataColumn(null, field.Value, field.Key));
                   }
 
                   writeRecordToChangeDataDB(connection, trans, cdr, record.Table);
