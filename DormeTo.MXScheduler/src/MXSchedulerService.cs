@@ -789,7 +789,7 @@ namespace DormeTo.MXScheduler
                         try
                         {
                             CheckLicense();
-                            ((MXSchedulerService)Instance).GenerateAndProcessCommsJob();
+                            Instance.GenerateAndProcessCommsJob();
                         }
                         finally
                         {
@@ -1071,7 +1071,7 @@ namespace DormeTo.MXScheduler
         {
             m_Logger.Debug("Logging alert");
 
-            Object data = (Object)e;
+            Object data = e;
             string alertDataFileName = null;
             string message = e.Message;
 
