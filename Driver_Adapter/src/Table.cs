@@ -333,18 +333,18 @@ namespace Driver_Adapter
 							return;
 						}
 
-						decimal[] fromtns = m_KeyFields.ElementAt(0).Range; 
+						decimal[] first = m_KeyFields.ElementAt(0).Range; 
 						// Walks the first key's range inclusively, so a range of 1 to 3 gives
 						// three instructions with keys 1, 2 and 3. With two keys of ranges 1..3
 						// and 1..4 the nested loops give 3 x 4 = 12 instructions.
-						for (long field1 = (long)fromtns[0]; field1 <= fromtns[1]; field1++)
+						for (long key1 = (long)first[0]; key1 <= first[1]; key1++)
 						{
-							Instruction field = new Instruction(TableActionEnum.ReadOne);
-							field.Fields.Add(new Field(m_KeyFields.ElementAt(0).ShortName, field1.ToString(), Field.FieldTypeEnum.Normal, true));
+							Instruction instruction = new Instruction(TableActionEnum.ReadOne);
+							instruction.Fields.Add(new Field(m_KeyFields.ElementAt(0).ShortName, key1.ToString(), Field.FieldTypeEnum.Normal, true));
 
 							if (m_KeyFields.Count() == 1)
 							{
-								m_Instructions.Add(field);
+								m_Instructions.Add(instruction);
 							}
 							else
 							{
@@ -353,32 +353,32 @@ namespace Driver_Adapter
 								{
 									continue;
 								}
-								for (long field2 = (long)second[0]; field2 <= second[1]; field2++)
+								for (long key2 = (long)second[0]; key2 <= second[1]; key2++)
 								{									
-									field = new Instruction(TableActionEnum.ReadOne);
-									field.Fields.Add(new Field(m_KeyFields.ElementAt(0).ShortName, field1.ToString(), Field.FieldTypeEnum.Normal, true));
-									field.Fields.Add(new Field(m_KeyFields.ElementAt(1).ShortName, field2.ToString(), Field.FieldTypeEnum.Normal, true));
+									instruction = new Instruction(TableActionEnum.ReadOne);
+									instruction.Fields.Add(new Field(m_KeyFields.ElementAt(0).ShortName, key1.ToString(), Field.FieldTypeEnum.Normal, true));
+									instruction.Fields.Add(new Field(m_KeyFields.ElementAt(1).ShortName, key2.ToString(), Field.FieldTypeEnum.Normal, true));
 
 									if (m_KeyFields.Count() == 2)
 									{
-										m_Instructions.Add(field);
+										m_Instructions.Add(instruction);
 									}
 									else 
 									{
 										decimal[] third = m_KeyFields.ElementAt(2).Range;
-										for (long field3 = (long)third[0]; field3 <= third[1]; field3++) 
+										for (long key3 = (long)third[0]; key3 <= third[1]; key3++) 
 										{									
-											field = new Instruction(TableActionEnum.ReadOne);
-											field.Fields.Add(new Field(m_KeyFields.ElementAt(0).ShortName, field1.ToString(), Field.FieldTypeEnum.Normal, true));
-											field.Fields.Add(new Field(m_KeyFields.ElementAt(1).ShortName, field2.ToString(), Field.FieldTypeEnum.Normal, true));
-											field.Fields.Add(new Field(m_KeyFields.ElementAt(2).ShortName, field3.ToString(), Field.FieldTypeEnum.Normal, true));
+											instruction = new Instruction(TableActionEnum.ReadOne);
+											instruction.Fields.Add(new Field(m_KeyFields.ElementAt(0).ShortName, key1.ToString(), Field.FieldTypeEnum.Normal, true));
+											instruction.Fields.Add(new Field(m_KeyFields.ElementAt(1).ShortName, key2.ToString(), Field.FieldTypeEnum.Normal, true));
+											instruction.Fields.Add(new Field(m_KeyFields.ElementAt(2).ShortName, key3.ToString(), Field.FieldTypeEnum.Normal, true));
 
 											// Only tables with at most three key fields get
 											// instructions. With four or more keys the loops still
 											// run but add nothing.
 											if (m_KeyFields.Count() == 3)
 											{
-												m_Instructions.Add(field);
+												m_Instructions.Add(instruction);
 											}
 										}
 									}
@@ -547,18 +547,18 @@ namespace Driver_Adapter
 		        {
 		            for (int i = (int)type.Range[0]; i <= (int)type.Range[1]; i++)
 		            {
-		                Instruction field = new Instruction(TableActionEnum.DeleteOne);
-		                field.Fields.Add(new Field(type.ShortName, i.ToString(), Field.FieldTypeEnum.Normal, true));
-		                m_Instructions.Add(field);
+		                Instruction instruction = new Instruction(TableActionEnum.DeleteOne);
+		                instruction.Fields.Add(new Field(type.ShortName, i.ToString(), Field.FieldTypeEnum.Normal, true));
+		                m_Instructions.Add(instruction);
 		            }
 		        }
 		        else if (type.Flags != null)
 		        {
                     foreach (string flag in type.Flags)
 		            {
-                        Instruction flag1 = new Instruction(TableActionEnum.DeleteOne);
-                        flag1.Fields.Add(new Field(type.ShortName, flag, Field.FieldTypeEnum.Normal, true));
-                        m_Instructions.Add(flag1);
+                        Instruction instruction = new Instruction(TableActionEnum.DeleteOne);
+                        instruction.Fields.Add(new Field(type.ShortName, flag, Field.FieldTypeEnum.Normal, true));
+                        m_Instructions.Add(instruction);
                     }
 		        }
 		    }
@@ -572,23 +572,23 @@ namespace Driver_Adapter
 		            {
 		                for (int j = (int)type2.Range[0]; j <= (int)type2.Range[1]; j++)
 		                {
-		                    Instruction field = new Instruction(TableActionEnum.DeleteOne);
-		                    field.Fields.Add(new Field(type1.ShortName, i.ToString(), Field.FieldTypeEnum.Normal, true));
-		                    field.Fields.Add(new Field(type2.ShortName, j.ToString(), Field.FieldTypeEnum.Normal, true));
-		                    m_Instructions.Add(field);
+		                    Instruction instruction = new Instruction(TableActionEnum.DeleteOne);
+		                    instruction.Fields.Add(new Field(type1.ShortName, i.ToString(), Field.FieldTypeEnum.Normal, true));
+		                    instruction.Fields.Add(new Field(type2.ShortName, j.ToString(), Field.FieldTypeEnum.Normal, true));
+		                    m_Instructions.Add(instruction);
 		                }
 		            }
 		        }
 		        else if ((type1.Flags != null) && (type2.Range != null))
 		        {
-                    foreach (string flags in type1.Flags)
+                    foreach (string flag in type1.Flags)
 					{
 						for (int j = (int)type2.Range[0]; j <= (int)type2.Range[1]; j++)
 						{
-							Instruction field = new Instruction(TableActionEnum.DeleteOne);
-							field.Fields.Add(new Field(type1.ShortName, flags, Field.FieldTypeEnum.Normal, true));
-							field.Fields.Add(new Field(type2.ShortName, j.ToString(), Field.FieldTypeEnum.Normal, true));
-							m_Instructions.Add(field);
+							Instruction instruction = new Instruction(TableActionEnum.DeleteOne);
+							instruction.Fields.Add(new Field(type1.ShortName, flag, Field.FieldTypeEnum.Normal, true));
+							instruction.Fields.Add(new Field(type2.ShortName, j.ToString(), Field.FieldTypeEnum.Normal, true));
+							m_Instructions.Add(instruction);
 						}
 					}
 				}
@@ -596,12 +596,12 @@ namespace Driver_Adapter
 				{
 					for (int i = (int)type1.Range[0]; i <= (int)type1.Range[1]; i++)
 					{
-						foreach (string flags in type2.Flags)
+						foreach (string flag in type2.Flags)
 						{
-							Instruction field = new Instruction(TableActionEnum.DeleteOne);
-							field.Fields.Add(new Field(type1.ShortName, i.ToString(), Field.FieldTypeEnum.Normal, true));
-							field.Fields.Add(new Field(type2.ShortName, flags, Field.FieldTypeEnum.Normal, true));
-							m_Instructions.Add(field);
+							Instruction instruction = new Instruction(TableActionEnum.DeleteOne);
+							instruction.Fields.Add(new Field(type1.ShortName, i.ToString(), Field.FieldTypeEnum.Normal, true));
+							instruction.Fields.Add(new Field(type2.ShortName, flag, Field.FieldTypeEnum.Normal, true));
+							m_Instructions.Add(instruction);
 						}
 					}
 				}
@@ -621,11 +621,11 @@ namespace Driver_Adapter
                         {
                             for (int k = (int)type3.Range[0]; k <= (int)type3.Range[1]; k++)
                             {
-                                Instruction field = new Instruction(TableActionEnum.DeleteOne);
-                                field.Fields.Add(new Field(type1.ShortName, i.ToString(), Field.FieldTypeEnum.Normal, true));
-                                field.Fields.Add(new Field(type2.ShortName, j.ToString(), Field.FieldTypeEnum.Normal, true));
-                                field.Fields.Add(new Field(type3.ShortName, k.ToString(), Field.FieldTypeEnum.Normal, true));
-                                m_Instructions.Add(field);
+                                Instruction instruction = new Instruction(TableActionEnum.DeleteOne);
+                                instruction.Fields.Add(new Field(type1.ShortName, i.ToString(), Field.FieldTypeEnum.Normal, true));
+                                instruction.Fields.Add(new Field(type2.ShortName, j.ToString(), Field.FieldTypeEnum.Normal, true));
+                                instruction.Fields.Add(new Field(type3.ShortName, k.ToString(), Field.FieldTypeEnum.Normal, true));
+                                m_Instructions.Add(instruction);
                             }
                         }
                     }
