@@ -115,19 +115,19 @@ namespace Asset_Scanner
         /// </summary>
         internal static Asset CreateDummyScale(Scanner.ScaleTypeEnum ScaleType, string IPAddress, string Version, int HostPort)
         {
-            var Mp = new Asset();
+            var asset = new Asset();
 
-            Mp.ID = "";
-            Mp.ActiveIPAddress = IPAddress;
-            Mp.Port = 999999;
-            Mp.HostPort = HostPort == 0 ? 3001 : HostPort;
-            Mp.Version = Version;
-            Mp.ProtocolVersion = Version;
-            Mp.Role = Database.NetworkScale.ScaleUsageEnum.ECR;
-            Mp.Type = ScaleType;
-            Mp.CommsScaleType = Mp.Type;
+            asset.ID = "";
+            asset.ActiveIPAddress = IPAddress;
+            asset.Port = 999999;
+            asset.HostPort = HostPort == 0 ? 3001 : HostPort;
+            asset.Version = Version;
+            asset.ProtocolVersion = Version;
+            asset.Role = Database.NetworkScale.ScaleUsageEnum.ECR;
+            asset.Type = ScaleType;
+            asset.CommsScaleType = asset.Type;
 
-            return Mp;
+            return asset;
         }
         #endregion
         private static readonly ILog m_Logger = LogManager.GetLogger(typeof(MPSeries));

@@ -245,15 +245,15 @@ namespace Asset_Scanner
                 Init();
 
                 // Create the scanners for the requested scale types
-                List<ScaleScannerBase> iss = new List<ScaleScannerBase>();
+                List<ScaleScannerBase> scanners = new List<ScaleScannerBase>();
 
                 // Get the IP address of the device doing the scan
                 IPHostEntry CurrentComputerHost = Dns.GetHostEntry( Dns.GetHostName() );
                 // One scanner is created per IPv4 address per scale family, so a PC with several
                 // NICs sends from each of them. IPv6 addresses are skipped.
-                foreach( var ipo in CurrentComputerHost.AddressList )
+                foreach( var localAddress in CurrentComputerHost.AddressList )
                 {
-                    if( ipo.AddressFamily == AddressFamily.InterNetwork )
+                    if( localAddress.AddressFamily == AddressFamily.InterNetwork )
                     {
                         switch( ScaleType )
                         {
@@ -261,25 +261,25 @@ namespace Asset_Scanner
                             case ScaleTypeEnum.IM:
                             case ScaleTypeEnum.M:
                             case ScaleTypeEnum.XS:
-                                iss.Add( new MSeries( ipo ) );
+                                scanners.Add( new MSeries( localAddress ) );
                                 break;
 
                             case ScaleTypeEnum.MP:
-                                iss.Add( new MPSeries( ipo ) );
+                                scanners.Add( new MPSeries( localAddress ) );
                                 break;
 
                             case ScaleTypeEnum.XM:
-                                iss.Add( new XMSeries( ipo ) );
+                                scanners.Add( new XMSeries( localAddress ) );
                                 break;
 
                             case ScaleTypeEnum.XT:
-                                iss.Add( new XMSeries( ipo ) );
+                                scanners.Add( new XMSeries( localAddress ) );
                                 break;
 
                             default:
-                                iss.Add( new XMSeries( ipo ) );
-                                iss.Add( new MSeries( ipo ) );
-                                iss.Add( new MPSeries( ipo ) );
+                                scanners.Add( new XMSeries( localAddress ) );
+                                scanners.Add( new MSeries( localAddress ) );
+                                scanners.Add( new MPSeries( localAddress ) );
                                 break;
                         }
                     }
@@ -288,12 +288,12 @@ namespace Asset_Scanner
                 m_Logger.Debug( DateTime.Now + " starting to scan for scales." );
 
                 // Register for the ScaleDetected event.
-                foreach( var iScale in iss )
+                foreach( var scanner in scanners )
                 {
                     // The handler is attached before StartListen, so a reply to the first send
                     // cannot arrive unhandled.
-                    iScale.ScaleDetected += new ScaleScannerBase.ScaleDetectedEventHandler( this.Scanner_ScaleDetected );
-                    iScale.StartListen();
+                    scanner.ScaleDetected += new ScaleScannerBase.ScaleDetectedEventHandler( this.Scanner_ScaleDetected );
+                    scanner.StartListen();
                 }
 
                 IPAddress addr = null;
@@ -324,9 +324,9 @@ namespace Asset_Scanner
                     {
                         bool scaleDetected = false;
                         // Perform the send to the appropriate scale type.
-                        foreach( var iScale in iss )
+                        foreach( var scanner in scanners )
                         {
-                            iScale.SendScan( addr );
+                            scanner.SendScan( addr );
                         }
 
                         //incase we are in the middle of processing the message
@@ -366,13 +366,13 @@ namespace Asset_Scanner
                 }
 
                 // Stop the listening process of the scale scanners
-                foreach( var iScale in iss )
+                foreach( var scanner in scanners )
                 {
                     // Listening stops only after the waits, so replies arriving later are dropped.
-                    iScale.StopListen();
+                    scanner.StopListen();
                 }
 
-                iss = null;
+                scanners = null;
 
                 Application.DoEvents();
             }
