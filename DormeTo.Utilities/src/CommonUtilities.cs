@@ -725,16 +725,16 @@ namespace DormeTo.Utilities
                             {
                                 if (data.Equals("osname"))
                                 {
-                                    var tmpOSNV = regValueKey.GetValue("ProductName");
+                                    var productName = regValueKey.GetValue("ProductName");
                                     // If ProductName is absent, GetValue returns null and ToString
                                     // throws a NullReferenceException, which is not caught here.
-                                    osnameverion = tmpOSNV.ToString();
+                                    osnameverion = productName.ToString();
                                 }
                                 if (data.Equals("version"))
                                 {
-                                    var tmpOSNV = regValueKey.GetValue("CurrentVersion");
-                                    var tmpOSNV1 = regValueKey.GetValue("CurrentBuildNumber");
-                                    osnameverion = tmpOSNV + "." + tmpOSNV1;
+                                    var currentVersion = regValueKey.GetValue("CurrentVersion");
+                                    var currentBuildNumber = regValueKey.GetValue("CurrentBuildNumber");
+                                    osnameverion = currentVersion + "." + currentBuildNumber;
                                 }
                             }
                         }
@@ -1010,19 +1010,19 @@ namespace DormeTo.Utilities
             string currentAssembly = assemblyName.Split(",".ToCharArray())[0];
 
             //Get all the assemblies that are loaded in.
-            Assembly[] asses = AppDomain.CurrentDomain.GetAssemblies();
+            Assembly[] assemblies = AppDomain.CurrentDomain.GetAssemblies();
 
             //iterate through all the assemblies to, so the first one that contains that type is used
-            foreach (Assembly ass in asses)
+            foreach (Assembly assembly in assemblies)
             {
-                if (ass.FullName != null)
+                if (assembly.FullName != null)
                     //FullName can be null.
-                    if (ass.FullName.Split(",".ToCharArray())[0] == currentAssembly)
+                    if (assembly.FullName.Split(",".ToCharArray())[0] == currentAssembly)
                     {
                         // If the matched assembly lacks the type, Type.GetType searches the usual
                         // locations. With no match at all, null is returned and the formatter
                         // falls back to its default binding.
-                        typeToDeserialize = ass.GetType(typeName) ?? Type.GetType(typeName);
+                        typeToDeserialize = assembly.GetType(typeName) ?? Type.GetType(typeName);
                         break;
                     }
             }
