@@ -104,8 +104,8 @@ namespace RUA_Interface {
 		            // The Java side gets forward slashes. GetTempPath ends with a separator, so
 		            // this value ends in '/'.
 		            setConfigOption(STR_LogFilesPath, Path.GetTempPath().Replace("\\", "/")); // where is the log file going to go?
-		            String xxx = executionFolder + "\\Drivers\\MXAPI";
-		            String drifacePath = xxx.Replace("\\", "/");
+		            String mxApiFolder = executionFolder + "\\Drivers\\MXAPI";
+		            String drifacePath = mxApiFolder.Replace("\\", "/");
 		            setConfigOption(STR_DrifacePath, drifacePath); // where are the Driface XT and XM programs?
 		            // With a null tftpPath, neither TFTP option is set and no directories are
 		            // created. CreateDirectory does nothing if a directory already exists.
@@ -264,17 +264,17 @@ namespace RUA_Interface {
 				// which is (a) annoying and (b) not accurate.
 
 				// 1. Scale the value down by a factor of ten.
-                int val1 = Convert.ToInt32(m_percentComplete / 10f);
+                int scaledPercent = Convert.ToInt32(m_percentComplete / 10f);
 
 				// 2. The arithmetic is messed up now, so we need to shrink it at the top end.				
-				int val2 = val1;
+				int percent = scaledPercent;
 				// Every pass lowers any value above 100, so the loop always ends with a result of
 				// 100 or less. Negative input is returned after scaling and nothing else.
-				while (val2 > 100)
+				while (percent > 100)
 				{
-					val2 = Convert.ToInt32(val2 * 3 / 4);
+					percent = Convert.ToInt32(percent * 3 / 4);
 				}
-                return val2;
+                return percent;
             }
 
             public String getErrorCode()
