@@ -205,10 +205,10 @@ namespace JobManager
 
         private static void DoReleasePortNumber (object portNo)
         {
-            var int_portNumber = (int)portNo;
+            var portNumber = (int)portNo;
             lock (g_releaseTimers)
-                g_releaseTimers.Remove (int_portNumber);
-            DriverFactory.ReleasePortNumber (int_portNumber);
+                g_releaseTimers.Remove (portNumber);
+            DriverFactory.ReleasePortNumber (portNumber);
         }
     }
 }

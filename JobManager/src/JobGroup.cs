@@ -396,9 +396,9 @@ namespace JobManager
 
         private void _WorkerCompleted(object sender, RunWorkerCompletedEventArgs e)
         {
-            JobGroupItem isender = (JobGroupItem)sender;
-            isender.ProgressChanged -= new ProgressChangedEventHandler(_WorkerProgressChanged);
-            isender.Completed -= new RunWorkerCompletedEventHandler(_WorkerCompleted);
+            JobGroupItem item = (JobGroupItem)sender;
+            item.ProgressChanged -= new ProgressChangedEventHandler(_WorkerProgressChanged);
+            item.Completed -= new RunWorkerCompletedEventHandler(_WorkerCompleted);
 
             try
             {
@@ -775,9 +775,9 @@ namespace JobManager
                 throw new InvalidCastException("Job " + name + " result was not of expected type (ConvertProjectResults) type=" + result.GetType().FullName);
             }
 
-            var result1 = (ConvertProjectResults)result;
+            var convertResults = (ConvertProjectResults)result;
             Driver_Adapter.Driver.CommunicationsStatusEnum resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Pending;
-            switch (result1.state)
+            switch (convertResults.state)
             {
                 case Database_Editor.ConversionBase.conversionResult.PASS:
                     resultErrorCodes = Driver_Adapter.Driver.CommunicationsStatusEnum.Ok;

@@ -92,8 +92,8 @@ namespace JobManager
                         m_Logger.Error("unexpected result type. Type=" + (result.Result == null ? "null" : result.Result.GetType().FullName));
                         return false;
                     }
-                    JobProcessor.JobStateEnum c = (JobProcessor.JobStateEnum) result.Result;
-                    return (JobProcessor.JobStateEnum.ProcessedOk == c);
+                    JobProcessor.JobStateEnum state = (JobProcessor.JobStateEnum) result.Result;
+                    return (JobProcessor.JobStateEnum.ProcessedOk == state);
                 }
             }
 
