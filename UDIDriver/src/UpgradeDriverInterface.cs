@@ -282,11 +282,11 @@ namespace UDIDriver
             pInfo = e.GetType().GetProperty("Message");
             string message = (string)pInfo.GetValue(e, null);
             pInfo = e.GetType().GetProperty("ScaleStatus");
-            int i = (int)pInfo.GetValue(e, null);
+            int scaleStatusValue = (int)pInfo.GetValue(e, null);
             // The int is converted through its invariant string. For example, ScaleStatus 3
             // becomes "3", and Enum.Parse returns the BusyStatus with value 3. A number with no
             // named member still parses.
-            BusyStatus scaleStatus = (BusyStatus)Enum.Parse(typeof(BusyStatus), i.ToString(CultureInfo.InvariantCulture));
+            BusyStatus scaleStatus = (BusyStatus)Enum.Parse(typeof(BusyStatus), scaleStatusValue.ToString(CultureInfo.InvariantCulture));
             RaiseTaskStatus(address, message, scaleStatus);
 
             // On a completion status the driver is disposed and its address released. This can
