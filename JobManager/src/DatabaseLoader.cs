@@ -133,9 +133,9 @@ namespace JobManager
             // Starts at 0 rather than null, so when no MID field arrives the ID is still written
             // against machine 0.
             int? machineID = 0;
-            int d, k;
-            d = 0;
-            k = 0;
+            int importedDesignId, designType;
+            importedDesignId = 0;
+            designType = 0;
             Dictionary<string, object> colValues = new Dictionary<string, object>();
             foreach (ResponseField Field in ResponseRecord.PayloadFields)
             {
@@ -146,9 +146,9 @@ namespace JobManager
                         {
                             throw new ApplicationException(string.Format(Translate.GetScreenText("Driver created temporary file '{0}' but the application could not locate it."), Field.Value));
                         }
-                        // k and d are filled in by ReplaceDesign and then used to choose the MACH
+                        // designType and importedDesignId are filled in by ReplaceDesign and then used to choose the MACH
                         // column.
-                        project.ReplaceDesign(Field.Value, type, ref k, ref d);
+                        project.ReplaceDesign(Field.Value, type, ref designType, ref importedDesignId);
                         //for keys we need to return the DKYB column value and NOT the DKYB.KDIDD value like we do for legends
                         if (type == ICapabilityFile.CapabilityType.Keyboard && networkID > 0 && machineID.HasValue)
                         {
@@ -158,18 +158,18 @@ namespace JobManager
                                 case "M SERIES":
                                 case "XSM SERIES":
                                     // For these series the returned ID always goes to KDIDD.
-                                    colValues.Add("KDIDD",d);
+                                    colValues.Add("KDIDD",importedDesignId);
                                     break;
                                 case "XS SERIES":
-                                    // For XS SERIES, k selects the target column; any value other
+                                    // For XS SERIES, designType selects the target column; any value other
                                     // than 54 or 55 writes nothing.
-                                    if (k == 54)
+                                    if (designType == 54)
                                     {
-                                        colValues.Add("KDIDD",d);
+                                        colValues.Add("KDIDD",importedDesignId);
                                     }
-                                    else if (k == 55)
+                                    else if (designType == 55)
                                     {
-                                        colValues.Add("KDIDTK", d);
+                                        colValues.Add("KDIDTK", importedDesignId);
                                     }
                                     break;
                             }
