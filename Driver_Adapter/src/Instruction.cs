@@ -690,7 +690,7 @@ namespace Driver_Adapter
 					int menuType = Convert.ToInt32(designFile.Descendants("menu").Attributes("type").First().Value);
 					int keyId = Convert.ToInt32(keyElement.Attribute("id").Value);
 
-					if (menuType == 54 && keyId > 58)
+					if (menuType == (int)GalrorenCol.KeyboardTypeEnum.XSSeries58Key && keyId > 58)
 					{
 						keysToRemove.Add(keyElement);
 					}
@@ -754,27 +754,27 @@ namespace Driver_Adapter
 			// Menu types not listed here keep their existing id.
 			switch (keyboardTypeInDesign)
 			{
-				case 60:
+				case (int)GalrorenCol.KeyboardTypeEnum.XMMain:
 					designFile.Descendants("menu").Attributes("id").First().Value = "1";
 					break;
 
-				case 61:
+				case (int)GalrorenCol.KeyboardTypeEnum.XMMoreBar:
 					designFile.Descendants("menu").Attributes("id").First().Value = "2";
 					break;
 
-				case 62:
+				case (int)GalrorenCol.KeyboardTypeEnum.XMFixed:
 					designFile.Descendants("menu").Attributes("id").First().Value = "4";
 					break;
 
-				case 63:
+				case (int)GalrorenCol.KeyboardTypeEnum.XMPayment:
 					designFile.Descendants("menu").Attributes("id").First().Value = "6";
 					break;
 
-				case 64:
+				case (int)GalrorenCol.KeyboardTypeEnum.XMUserFunctions:
 					designFile.Descendants("menu").Attributes("id").First().Value = "3";
 					break;
 
-				case 65:
+				case (int)GalrorenCol.KeyboardTypeEnum.XMOperators:
 					designFile.Descendants("menu").Attributes("id").First().Value = "5";
 					break;
 			}

@@ -205,7 +205,7 @@ namespace Driver_Adapter
 							// Each routing type maps to a fixed code: 60 to "1", 61 to "2", 62 to
 							// "4", 63 to "6", 64 to "3", 65 to "5". DeleteUnassignedKeyboards uses
 							// the same code for each column.
-							case 60:
+							case (int)GalrorenCol.KeyboardTypeEnum.XMMain:
 								if (Convert.ToInt32(m_NetworkScale.MachineRecord.GetColumn("KDIDP").Value) != routingKeyboardId)
                                 {
                                     continue;
@@ -214,7 +214,7 @@ namespace Driver_Adapter
 						        i.Fields.Add(new Field(type.ShortName, "1", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
-						    case 61:
+						    case (int)GalrorenCol.KeyboardTypeEnum.XMMoreBar:
 								if (Convert.ToInt32(m_NetworkScale.MachineRecord.GetColumn("KDIDF").Value) != routingKeyboardId) 
                                 {
                                     continue;
@@ -223,7 +223,7 @@ namespace Driver_Adapter
 						        i.Fields.Add(new Field(type.ShortName, "2", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
-						    case 62:
+						    case (int)GalrorenCol.KeyboardTypeEnum.XMFixed:
 								if (Convert.ToInt32(m_NetworkScale.MachineRecord.GetColumn("KDIDD").Value) != routingKeyboardId) 
                                 {
                                     continue;
@@ -232,7 +232,7 @@ namespace Driver_Adapter
 						        i.Fields.Add(new Field(type.ShortName, "4", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
-						    case 63:
+						    case (int)GalrorenCol.KeyboardTypeEnum.XMPayment:
 								if (Convert.ToInt32(m_NetworkScale.MachineRecord.GetColumn("KDIDPAY").Value) != routingKeyboardId)
                                 {
                                     continue;
@@ -241,7 +241,7 @@ namespace Driver_Adapter
 						        i.Fields.Add(new Field(type.ShortName, "6", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
-						    case 64:
+						    case (int)GalrorenCol.KeyboardTypeEnum.XMUserFunctions:
 								if (Convert.ToInt32(m_NetworkScale.MachineRecord.GetColumn("KDIDU").Value) != routingKeyboardId) 
                                 {
                                     continue;
@@ -250,7 +250,7 @@ namespace Driver_Adapter
 								i.Fields.Add(new Field(type.ShortName, "3", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
-						    case 65:
+						    case (int)GalrorenCol.KeyboardTypeEnum.XMOperators:
 								if (Convert.ToInt32(m_NetworkScale.MachineRecord.GetColumn("KDIDO").Value) != routingKeyboardId)
                                 {
                                     continue;
@@ -1007,7 +1007,7 @@ namespace Driver_Adapter
 					break;
 				case "MM":
                     // Band 999999 applies to every band.
-                    if (Convert.ToInt32(Row["Band ID"]) != 999999 &&
+                    if (Convert.ToInt32(Row["Band ID"]) != GalrorenCol.ALL_BANDS_ID &&
 							Convert.ToInt32(Row["Band ID"]) != scaleCommsParameters.BandID)
 					{
 						result = true;
