@@ -163,11 +163,11 @@ namespace JobManager
                                 case "XS SERIES":
                                     // For XS SERIES, designType selects the target column; any value other
                                     // than 54 or 55 writes nothing.
-                                    if (designType == 54)
+                                    if (designType == (int)GalrorenCol.KeyboardTypeEnum.XSSeries58Key)
                                     {
                                         colValues.Add("KDIDD",importedDesignId);
                                     }
-                                    else if (designType == 55)
+                                    else if (designType == (int)GalrorenCol.KeyboardTypeEnum.XSSeriesTK)
                                     {
                                         colValues.Add("KDIDTK", importedDesignId);
                                     }

@@ -1170,7 +1170,7 @@ namespace JobManager
 
                         switch (keyboardType)
                         {
-                            case 60:
+                            case (int)GalrorenCol.KeyboardTypeEnum.XMMain:
                                 // Keyboard types 60 to 65 each match their own machine column. Any
                                 // other type is dropped. Only type 64 tolerates a missing column;
                                 // for the others, a missing column throws.
@@ -1179,32 +1179,32 @@ namespace JobManager
                                     usedKeyboards.Add(row);
                                 }
                                 break;
-                            case 61:
+                            case (int)GalrorenCol.KeyboardTypeEnum.XMMoreBar:
                                 if (Convert.ToInt32(networkScale.MachineRecord.GetColumn("KDIDF").Value) == keyboardId)
                                 {
                                     usedKeyboards.Add(row);
                                 }
                                 break;
-                            case 62:
+                            case (int)GalrorenCol.KeyboardTypeEnum.XMFixed:
                                 if (Convert.ToInt32(networkScale.MachineRecord.GetColumn("KDIDD").Value) == keyboardId)
                                 {
                                     usedKeyboards.Add(row);
                                 }
                                 break;
-                            case 63:
+                            case (int)GalrorenCol.KeyboardTypeEnum.XMPayment:
                                 if (Convert.ToInt32(networkScale.MachineRecord.GetColumn("KDIDPAY").Value) == keyboardId)
                                 {
                                     usedKeyboards.Add(row);
                                 }
                                 break;
-                            case 64:
+                            case (int)GalrorenCol.KeyboardTypeEnum.XMUserFunctions:
                                 IMDbColumn column = networkScale.MachineRecord.GetColumn("KDIDU");
                                 if (column == null || Convert.ToInt32(column.Value) == keyboardId)
                                 {
                                     usedKeyboards.Add(row);
                                 }
                                 break;
-                            case 65:
+                            case (int)GalrorenCol.KeyboardTypeEnum.XMOperators:
                                 if (Convert.ToInt32(networkScale.MachineRecord.GetColumn("KDIDO").Value) == keyboardId)
                                 {
                                     usedKeyboards.Add(row);
@@ -1694,7 +1694,7 @@ namespace JobManager
                         {
                             // On SendChanges, rows whose _CF flag is 0 are skipped. The cast needs
                             // _CF to be stored as a long.
-                            if (!(communicationsType == CommunicationsTypeEnum.SendChanges && (long)row["_CF"] == 0))
+                            if (!(communicationsType == CommunicationsTypeEnum.SendChanges && (long)row["_CF"] == (int)ChangeFlags.Unchanged))
                             {
                                 m_Logger.DebugFormat("{1} {0} is assigned to the scale and will be sent", sourceTable.TableName, row[sourceRecordKeyLongName]);
 
