@@ -187,7 +187,7 @@ namespace Driver_Adapter
             }
 			if (m_KeyFields.Count() > 0)
 			{
-				Instruction i = new Instruction(TableActionEnum.DeleteOne);
+				Instruction instruction = new Instruction(TableActionEnum.DeleteOne);
 				foreach (FromFieldsType type in this.m_KeyFields)
 				{
 					// On these network types a keyboard key is not stored in the row. It comes
@@ -211,7 +211,7 @@ namespace Driver_Adapter
                                     continue;
                                 }
 
-						        i.Fields.Add(new Field(type.ShortName, "1", Field.FieldTypeEnum.Normal, true));
+						        instruction.Fields.Add(new Field(type.ShortName, "1", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
 						    case (int)GalrorenCol.KeyboardTypeEnum.XMMoreBar:
@@ -220,7 +220,7 @@ namespace Driver_Adapter
                                     continue;
                                 }
 
-						        i.Fields.Add(new Field(type.ShortName, "2", Field.FieldTypeEnum.Normal, true));
+						        instruction.Fields.Add(new Field(type.ShortName, "2", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
 						    case (int)GalrorenCol.KeyboardTypeEnum.XMFixed:
@@ -229,7 +229,7 @@ namespace Driver_Adapter
                                     continue;
                                 }
 
-						        i.Fields.Add(new Field(type.ShortName, "4", Field.FieldTypeEnum.Normal, true));
+						        instruction.Fields.Add(new Field(type.ShortName, "4", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
 						    case (int)GalrorenCol.KeyboardTypeEnum.XMPayment:
@@ -238,7 +238,7 @@ namespace Driver_Adapter
                                     continue;
                                 }
 
-						        i.Fields.Add(new Field(type.ShortName, "6", Field.FieldTypeEnum.Normal, true));
+						        instruction.Fields.Add(new Field(type.ShortName, "6", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
 						    case (int)GalrorenCol.KeyboardTypeEnum.XMUserFunctions:
@@ -247,7 +247,7 @@ namespace Driver_Adapter
                                     continue;
                                 }
 						        
-								i.Fields.Add(new Field(type.ShortName, "3", Field.FieldTypeEnum.Normal, true));
+								instruction.Fields.Add(new Field(type.ShortName, "3", Field.FieldTypeEnum.Normal, true));
 						        continue;
 
 						    case (int)GalrorenCol.KeyboardTypeEnum.XMOperators:
@@ -256,7 +256,7 @@ namespace Driver_Adapter
                                     continue;
                                 }
 
-						        i.Fields.Add(new Field(type.ShortName, "5", Field.FieldTypeEnum.Normal, true));
+						        instruction.Fields.Add(new Field(type.ShortName, "5", Field.FieldTypeEnum.Normal, true));
 						        continue;
 							default:
 								continue;
@@ -277,12 +277,12 @@ namespace Driver_Adapter
 							version = DataRowVersion.Original;
 						}
 
-						i.Fields.Add(new Field(type.ShortName, Row[type.ColumnName, version].ToString(), Field.FieldTypeEnum.Normal, true));
+						instruction.Fields.Add(new Field(type.ShortName, Row[type.ColumnName, version].ToString(), Field.FieldTypeEnum.Normal, true));
 					}
 				}
-				if (i.Fields.Count > 0)
+				if (instruction.Fields.Count > 0)
 				{
-					m_Instructions.Add(i);
+					m_Instructions.Add(instruction);
 				}
 			}
 		}
@@ -297,16 +297,16 @@ namespace Driver_Adapter
 			}
 
 			//Title Scale has a problem with reading from the link libraries when the read has no metadata. Hence adding the dummy fields.
-			Instruction i = new Instruction(TableActionEnum.Read);
-			i.Fields.Add(new Field("MX Dummy Field", "", Field.FieldTypeEnum.Normal, false));
+			Instruction instruction = new Instruction(TableActionEnum.Read);
+			instruction.Fields.Add(new Field("MX Dummy Field", "", Field.FieldTypeEnum.Normal, false));
 
 			// Make sure the scale is spooled.
 			if (m_ShortName == "MEDIA")
 			{
-			    i.Fields.Add(new Field(STR_READ_MEDIA_SHORT_NAME, STR_READ_MEDIA_VALUE, Field.FieldTypeEnum.Normal, false));
+			    instruction.Fields.Add(new Field(STR_READ_MEDIA_SHORT_NAME, STR_READ_MEDIA_VALUE, Field.FieldTypeEnum.Normal, false));
 			}
 
-            m_Instructions.Add(i);
+            m_Instructions.Add(instruction);
         }
 	    
 		private void AddReadOneInstructions(ScaleCommsParameters scaleCommsParameters)
@@ -445,9 +445,9 @@ namespace Driver_Adapter
 					{
 						if (m_Table.TableActions.Contains(new MXAction(0,STR_TABLE_DELETE_ACTION), new ActionComparer()))
 						{
-							Instruction i = new Instruction(TableActionEnum.Delete);
-							i.Fields.Add(new Field("MX Dummy Field", "", Field.FieldTypeEnum.Normal, false));
-							this.m_Instructions.Add(i);
+							Instruction instruction = new Instruction(TableActionEnum.Delete);
+							instruction.Fields.Add(new Field("MX Dummy Field", "", Field.FieldTypeEnum.Normal, false));
+							this.m_Instructions.Add(instruction);
 						}
 						else if (m_Table.TableActions.Contains(new MXAction(0,STR_TABLE_DELETE_ONE_ACTION), new ActionComparer()))
 						{
