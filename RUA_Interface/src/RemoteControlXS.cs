@@ -126,11 +126,11 @@ namespace RUA_Interface
             metaData.Add(new Driver_Adapter.Field("TABLE_ID", "DISPLAY_BITMAP"));
             metaData.Add(new Driver_Adapter.Field("ACTION_ID", "READ"));
 
-            Driver_Adapter.Instruction i = new Driver_Adapter.Instruction(Table.TableActionEnum.Read);
+            Driver_Adapter.Instruction instruction = new Driver_Adapter.Instruction(Table.TableActionEnum.Read);
 
             // A timeout of -1 waits for the mutex indefinitely. The result is stored in the field
             // and read on the UI thread in RunWorkerCompleted.
-            displayResponse = SendAndReceive(metaData, i, -1);
+            displayResponse = SendAndReceive(metaData, instruction, -1);
         }
 
         private void backgroundWorker_RunWorkerCompleted(object sender, RunWorkerCompletedEventArgs e)
@@ -213,7 +213,7 @@ namespace RUA_Interface
             return (width + 7) / 8;
         }
        
-        private Response SendAndReceive(ICollection<Driver_Adapter.Field> metadata, Instruction i, Int32 millisecondsTimeout)
+        private Response SendAndReceive(ICollection<Driver_Adapter.Field> metadata, Instruction instruction, Int32 millisecondsTimeout)
         {
             Response response = null;
 
@@ -223,7 +223,7 @@ namespace RUA_Interface
             {
                 try
                 {
-                    response = m_driver.sendAndReceive(metadata, i);
+                    response = m_driver.sendAndReceive(metadata, instruction);
                 }
                 catch (Exception ex)
                 {
@@ -285,25 +285,25 @@ namespace RUA_Interface
         private void DoKeystroke(int scanCode, string keyState)
         {
             ICollection<Driver_Adapter.Field> metaData = new List<Driver_Adapter.Field>();
-            Driver_Adapter.Instruction i = new Driver_Adapter.Instruction(Table.TableActionEnum.Read);
+            Driver_Adapter.Instruction instruction = new Driver_Adapter.Instruction(Table.TableActionEnum.Read);
             if (scanCode == SERVICE_SCANCODE)
             {
                 metaData.Add(new Driver_Adapter.Field("TABLE_ID", "ACTION_SERVICE_SWITCH"));
                 metaData.Add(new Driver_Adapter.Field("ACTION_ID", "WRITE"));
-                i.Fields.Add(new Driver_Adapter.Field("value", "ON"));
+                instruction.Fields.Add(new Driver_Adapter.Field("value", "ON"));
             }
             else
             {
                 metaData.Add(new Driver_Adapter.Field("TABLE_ID", "KEYSTROKE"));
                 metaData.Add(new Driver_Adapter.Field("ACTION_ID", "WRITE"));
-                i.Fields.Add(new Driver_Adapter.Field("scanCode", scanCode.ToString()));
-                i.Fields.Add(new Driver_Adapter.Field("keyState", keyState));
+                instruction.Fields.Add(new Driver_Adapter.Field("scanCode", scanCode.ToString()));
+                instruction.Fields.Add(new Driver_Adapter.Field("keyState", keyState));
           
             }
 
             // Waits at most 2 s for the poll to free the driver. Any failure or timeout closes the
             // window.
-            Response response = SendAndReceive(metaData, i, 2000);
+            Response response = SendAndReceive(metaData, instruction, 2000);
             if (response == null)
             {
                 Close();
