@@ -198,19 +198,19 @@ namespace Asset_Scanner
         /// </summary>
         internal static Asset CreateDummyScale(Scanner.ScaleTypeEnum ScaleType, string IPAddress, string Version, int HostPort)
         {
-            var m = new Asset();
+            var asset = new Asset();
 
-            m.ID = "";
-            m.ActiveIPAddress = IPAddress;
-            m.Port = 999999;
-            m.HostPort = HostPort == 0 ? 3001 : HostPort;
-            m.Version = Version;
-            m.ProtocolVersion = Version;
-            m.Role = Database.NetworkScale.ScaleUsageEnum.ECR;
-            m.Type = ScaleType;
-            m.CommsScaleType = m.Type;
+            asset.ID = "";
+            asset.ActiveIPAddress = IPAddress;
+            asset.Port = 999999;
+            asset.HostPort = HostPort == 0 ? 3001 : HostPort;
+            asset.Version = Version;
+            asset.ProtocolVersion = Version;
+            asset.Role = Database.NetworkScale.ScaleUsageEnum.ECR;
+            asset.Type = ScaleType;
+            asset.CommsScaleType = asset.Type;
 
-            return m;
+            return asset;
         }
 
         #endregion
