@@ -281,13 +281,13 @@ namespace JobManager
                 #region code that starts one ore multiple background threads and waits for completion
                 foreach (JobGroupItem job in m_JobList)
                 {
-                    MxThreadPool.WorkItemBackgroundWorker x = MxThreadPool.createJobRunner(job.job);
-                    job.worker = x;
-                    x.WorkerReportsProgress = true;
-                    x.WorkerSupportsCancellation = true;
+                    MxThreadPool.WorkItemBackgroundWorker worker = MxThreadPool.createJobRunner(job.job);
+                    job.worker = worker;
+                    worker.WorkerReportsProgress = true;
+                    worker.WorkerSupportsCancellation = true;
                     job.ProgressChanged += new ProgressChangedEventHandler(_WorkerProgressChanged);
                     job.Completed += new RunWorkerCompletedEventHandler(_WorkerCompleted);
-                    x.RunWorkerAsync(e.Argument);
+                    worker.RunWorkerAsync(e.Argument);
                 }
 
                 // Start our dispatcher and lock this thread until complete.

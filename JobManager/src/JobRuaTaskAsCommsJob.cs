@@ -50,10 +50,10 @@ namespace JobManager
 
         public override void DoJob(BackgroundWorker bw, DoWorkEventArgs e)
         {
-            string c = SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity;
+            string connectionString = SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity;
 
-            m_Logger.Debug("Connection String = " + c);
-            using (MXBCommsEntities _CommsDB = new MXBCommsEntities(c))
+            m_Logger.Debug("Connection String = " + connectionString);
+            using (MXBCommsEntities _CommsDB = new MXBCommsEntities(connectionString))
             {
                 JOB tempDBJob = JobBuilder.createAndSaveJob(_CommsDB, JobBuilder.CommunicationsTypeEnum.UpdateFirmware);
                 // The id is set right after the job row is saved, so GetJobId returns a value

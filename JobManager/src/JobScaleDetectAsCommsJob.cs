@@ -36,10 +36,10 @@ namespace JobManager
         /// </summary>
         public override void DoJob(BackgroundWorker bw, DoWorkEventArgs e)
         {
-            string c = SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity;
+            string connectionString = SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity;
 
-            m_Logger.Debug("Connection String = " + c);
-            using (MXBCommsEntities _CommsDB = new MXBCommsEntities(c))
+            m_Logger.Debug("Connection String = " + connectionString);
+            using (MXBCommsEntities _CommsDB = new MXBCommsEntities(connectionString))
             {
                 JOB tempDBJob = JobBuilder.createAndSaveJob(_CommsDB, JobBuilder.CommunicationsTypeEnum.DetectScale);
                 m_JobId = tempDBJob.ID;

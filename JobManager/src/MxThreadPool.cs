@@ -522,7 +522,7 @@ namespace JobManager
                         //
                         // ***run the task
                         //
-                        int x;
+                        int activeCount;
                         // With max 5: the only thread takes an item, active becomes 1, and 1 >= 1
                         // starts a second thread to listen. Once five exist no more are started,
                         // and extra items wait in the queue.
@@ -530,8 +530,8 @@ namespace JobManager
                         {
                             //if it looks like we have saturated the pool, start another so a free one
                             //will be waiting when the queue is next fed
-                            x = Interlocked.Increment(ref m_activeThreadCount);
-                            if ((m_ThreadCount < m_maxThreadCount) && (x >= m_ThreadCount))
+                            activeCount = Interlocked.Increment(ref m_activeThreadCount);
+                            if ((m_ThreadCount < m_maxThreadCount) && (activeCount >= m_ThreadCount))
                             { 
                                 CreateAndStartThread();
                             }
