@@ -62,15 +62,15 @@ namespace Driver_Adapter
                         byte[] Buffer = ResponseField.GetBuffer(TempBuffer, 8192);
                         for (ulong remaining = Size; remaining > 0; )
                         {
-                            int BytesToRead = BR.Read(Buffer, 0, (int)Math.Min(8192UL, remaining));
-                            if (BytesToRead <= 0)
+                            int ChunkLength = BR.Read(Buffer, 0, (int)Math.Min(8192UL, remaining));
+                            if (ChunkLength <= 0)
                             {
                                 throw new EndOfStreamException();
                             }
-                            BytesRead += (ulong)BytesToRead;
+                            BytesRead += (ulong)ChunkLength;
 
-                            remaining -= (ulong)BytesToRead;
-                            Stream.Write(Buffer, 0, BytesToRead);
+                            remaining -= (ulong)ChunkLength;
+                            Stream.Write(Buffer, 0, ChunkLength);
                         }
                         Stream.Close();
                     }
@@ -142,14 +142,14 @@ namespace Driver_Adapter
 
                 while (remaining > 0)
                 {
-                    int BytesRead2 = binaryReader.Read(Buffer, Convert.ToInt32(Offset), Convert.ToInt32(remaining));
-                    if (BytesRead2 <= 0)
+                    int ChunkLength = binaryReader.Read(Buffer, Convert.ToInt32(Offset), Convert.ToInt32(remaining));
+                    if (ChunkLength <= 0)
                     {
                         throw new EndOfStreamException();
                     }
-                    BytesRead += (ulong)BytesRead2;
-                    Offset += (ulong)BytesRead2;
-                    remaining -= (ulong)BytesRead2;
+                    BytesRead += (ulong)ChunkLength;
+                    Offset += (ulong)ChunkLength;
+                    remaining -= (ulong)ChunkLength;
                 }
                 return Encoding.UTF8.GetString(Buffer, 0, Convert.ToInt32(length));
             }
