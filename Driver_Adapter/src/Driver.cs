@@ -259,13 +259,13 @@ namespace Driver_Adapter
             if (!File.Exists(STR_DRIVER_LOCATION))
                 throw new FailedToFindDriverException(string.Format(Translate.GetScreenText("Cannot find MXAPI communications driver. Reinistalling the application may resolve the problem. {0}"), "\r\n\r\n" + STR_DRIVER_LOCATION));
 
-            FileVersionInfo versionsParameter = FileVersionInfo.GetVersionInfo(STR_DRIVER_LOCATION);
+            FileVersionInfo driverVersion = FileVersionInfo.GetVersionInfo(STR_DRIVER_LOCATION);
             // Any driver with major version 1 or lower is rejected.
-            if (versionsParameter.FileMajorPart < 2)
+            if (driverVersion.FileMajorPart < 2)
                 throw new ApplicationException(string.Format(Translate.GetScreenText("Incompatible version. Must be MXAPI communications driver V2 or later. {0}"), "\r\n\r\n" + STR_DRIVER_LOCATION));
 
 
-            string runArgumentsParameter = "-p " + m_DriverConnectionPort;
+            string runArguments = "-p " + m_DriverConnectionPort;
 
             // Each port gets its own working folder, for example "...\MXAPI RunDir\40000", so
             // drivers on different ports do not share working files.
@@ -297,8 +297,8 @@ namespace Driver_Adapter
             
             // The first IPv4 address of the host's DNS entry is used, not loopback, so the driver
             // must listen on that interface.
-            IPHostEntry ipHostParameter = string.IsNullOrEmpty(DriverAddress) ? Dns.GetHostEntry(Dns.GetHostName()) : new IPHostEntry { AddressList = Dns.GetHostAddresses(DriverAddress) };
-            foreach (var address in ipHostParameter.AddressList)
+            IPHostEntry ipHost = string.IsNullOrEmpty(DriverAddress) ? Dns.GetHostEntry(Dns.GetHostName()) : new IPHostEntry { AddressList = Dns.GetHostAddresses(DriverAddress) };
+            foreach (var address in ipHost.AddressList)
             {
                 if (address.AddressFamily == AddressFamily.InterNetwork)
                 {
@@ -315,7 +315,7 @@ namespace Driver_Adapter
 
             m_DriverExe = new Process();
             m_DriverExe.StartInfo.CreateNoWindow = true;
-            m_DriverExe.StartInfo.Arguments = runArgumentsParameter;
+            m_DriverExe.StartInfo.Arguments = runArguments;
             m_DriverExe.StartInfo.FileName = STR_DRIVER_LOCATION;
             // Redirecting the output streams requires UseShellExecute to be false. Close and the
             // crash path read these streams after killing the process.
@@ -324,7 +324,7 @@ namespace Driver_Adapter
             m_DriverExe.StartInfo.RedirectStandardOutput = true;
             m_DriverExe.StartInfo.WorkingDirectory = runDirFileDirectory;
             m_Logger.InfoFormat("DriverExecutable='{0}'  WorkingDirectory='{1}' Arguments=[{2}]",
-                STR_DRIVER_LOCATION, runDirFileDirectory, runArgumentsParameter);
+                STR_DRIVER_LOCATION, runDirFileDirectory, runArguments);
 
             // The process is configured here but only started by Connect.
             return true; // it was a new driver which was started
@@ -390,12 +390,12 @@ namespace Driver_Adapter
             m_Logger.Trace("Connecting socket");
             m_DriverSocket.Connect(m_IPEndPoint);
             m_Logger.Trace("Connected to driver on port " + m_DriverConnectionPort);
-            NetworkStream netStreamParameter = new NetworkStream(m_DriverSocket);
-            netStreamParameter.WriteTimeout = INT_MXAPI_WRITE_TIMEOUT_SECONDS * INT_MILLIS_IN_SECOND;
+            NetworkStream netStream = new NetworkStream(m_DriverSocket);
+            netStream.WriteTimeout = INT_MXAPI_WRITE_TIMEOUT_SECONDS * INT_MILLIS_IN_SECOND;
             // This is 120000 ms times the configured multiplier, for example 240000 ms for a
             // multiplier of 2.
-            netStreamParameter.ReadTimeout = INT_MXAPI_READ_TIMEOUT_SECONDS * INT_MILLIS_IN_SECOND * Database.MXSettings.Comms_MXAPIReadTimeOutMultiplier; ;
-            m_BinaryReader = new BinaryReader(netStreamParameter);
+            netStream.ReadTimeout = INT_MXAPI_READ_TIMEOUT_SECONDS * INT_MILLIS_IN_SECOND * Database.MXSettings.Comms_MXAPIReadTimeOutMultiplier; ;
+            m_BinaryReader = new BinaryReader(netStream);
 
             // Licensing is sent on every new connection, before any other instruction can use the
             // socket.
@@ -581,35 +581,35 @@ namespace Driver_Adapter
         {
             m_Logger.TraceFormat("Resizing Media - {0} with usage {1}", Filename, MediaUsage);
 
-            Table mediaSendTableParameter = new Table("MEDIA", "MEDIA", Table.TableActionEnum.Resize);
-            Instruction resizeInstructionParameter = new Instruction(Table.TableActionEnum.Resize);
-            ScaleCommsParameters scaleDetailsParameter = new ScaleCommsParameters(0, 0, ScaleType, "", "0.0.0.0", 3001, 3001, 3001, false, false, Database.NetworkScale.ScaleUsageEnum.Mobile);
+            Table mediaResizeTable = new Table("MEDIA", "MEDIA", Table.TableActionEnum.Resize);
+            Instruction resizeInstruction = new Instruction(Table.TableActionEnum.Resize);
+            ScaleCommsParameters scaleDetails = new ScaleCommsParameters(0, 0, ScaleType, "", "0.0.0.0", 3001, 3001, 3001, false, false, Database.NetworkScale.ScaleUsageEnum.Mobile);
 
-            resizeInstructionParameter.Fields.Add(new Field("MSFNAME", Filename));
+            resizeInstruction.Fields.Add(new Field("MSFNAME", Filename));
             // The usage is sent as the integer value of the enum member, not its name.
-            resizeInstructionParameter.Fields.Add(new Field("MEU1", Convert.ToInt32(MediaUsage).ToString()));
+            resizeInstruction.Fields.Add(new Field("MEU1", Convert.ToInt32(MediaUsage).ToString()));
 
-            mediaSendTableParameter.Instructions.Add(resizeInstructionParameter);
+            mediaResizeTable.Instructions.Add(resizeInstruction);
 
             try
             {
-                CommunicationsStatusEnum communicationStatusParameter = CommunicationsStatusEnum.Pending;
+                CommunicationsStatusEnum communicationStatus = CommunicationsStatusEnum.Pending;
 
                 m_SendBuffer.SetLength(0);
                 // The same shared send and response buffers serve every instruction of this
                 // instance, so only one instruction may be in flight at a time.
-                mediaSendTableParameter.writeToMxApiStream(scaleDetailsParameter, resizeInstructionParameter, m_SendBuffer, m_ResponseBuffer);
+                mediaResizeTable.writeToMxApiStream(scaleDetails, resizeInstruction, m_SendBuffer, m_ResponseBuffer);
                 object callbackStateData = null;
                 // No callback is passed, so the reply records are only read into the response, not
                 // processed.
-                Response responseParameter = SendInstructionAndReadResponse(m_SendBuffer.GetBuffer(), (int)(m_SendBuffer.Length), ref communicationStatusParameter, "MEDIA", default(Int64), default(ResponseRecordReadComplete), ref callbackStateData);
+                Response response = SendInstructionAndReadResponse(m_SendBuffer.GetBuffer(), (int)(m_SendBuffer.Length), ref communicationStatus, "MEDIA", default(Int64), default(ResponseRecordReadComplete), ref callbackStateData);
                 m_Logger.Trace("Processing Results");
-                if (responseParameter != null)
+                if (response != null)
                 {
-                    if ((responseParameter.ResponseError != null))
-                        throw new ApplicationException(string.Format(Translate.GetScreenText("Error {0}: {1}"), responseParameter.ResponseError.ID, responseParameter.ResponseError.Description));
+                    if ((response.ResponseError != null))
+                        throw new ApplicationException(string.Format(Translate.GetScreenText("Error {0}: {1}"), response.ResponseError.ID, response.ResponseError.Description));
 
-                    var records = responseParameter.Records;
+                    var records = response.Records;
                     if ((records != null) && (records.Count > 0))
                     {
                         string filenameResized = null;
@@ -678,13 +678,13 @@ namespace Driver_Adapter
                 return null;
             }
 
-            BinaryReader binaryReaderParameter = null;
-            Response responseParameter = null;
+            BinaryReader binaryReader = null;
+            Response response = null;
             Exception exception = null;
             try
             {
                 m_ResponseBuffer.SetLength(0);
-                responseParameter = ReadResponse(batchId, ShortTableName, instructionResponseRecordReadCompleteCallback, callbackStateData, m_BinaryReader, ref Status);
+                response = ReadResponse(batchId, ShortTableName, instructionResponseRecordReadCompleteCallback, callbackStateData, m_BinaryReader, ref Status);
 
                 // Any bytes still waiting on the socket after the parsed response are read and
                 // thrown away. Otherwise they would be taken as the start of the next reply. The
@@ -697,12 +697,12 @@ namespace Driver_Adapter
                         m_ResponseBuffer.Capacity = m_DriverSocket.Available;
 
                     m_ResponseBuffer.SetLength(m_DriverSocket.Available);
-                    var bufferStartParameter = 0;
-                    var additionalData = m_DriverSocket.Receive(m_ResponseBuffer.GetBuffer(), bufferStartParameter, m_DriverSocket.Available, SocketFlags.None);
+                    var bufferStart = 0;
+                    var additionalData = m_DriverSocket.Receive(m_ResponseBuffer.GetBuffer(), bufferStart, m_DriverSocket.Available, SocketFlags.None);
                     m_ResponseBuffer.SetLength(additionalData);
                     m_Logger.TraceFormat(" Read {0} bytes of additional data", additionalData);
                 }
-                return responseParameter;
+                return response;
             }
             catch (System.IO.IOException ex)
             {
@@ -730,10 +730,10 @@ namespace Driver_Adapter
                 // files are zipped into the response. A failure while sending returns null above,
                 // without this step.
                 if (exception != null)
-                    ProcessDriverWorkingDirectoryContents(false, ref responseParameter, exception);
+                    ProcessDriverWorkingDirectoryContents(false, ref response, exception);
 
-                if (binaryReaderParameter != null)
-                    binaryReaderParameter.Close();
+                if (binaryReader != null)
+                    binaryReader.Close();
 
                 // Length is zeroed before Capacity is lowered, because MemoryStream throws when
                 // Capacity would fall below Length. This runs after every instruction, success or
@@ -743,14 +743,14 @@ namespace Driver_Adapter
             }
 
             Status = CommunicationsStatusEnum.DriverDied;
-            return responseParameter;
+            return response;
         }
 
         public delegate void ResponseRecordReadComplete(long batchId, string ShortTableName, ref object callbackStateData, ref CommunicationsStatusEnum status, ResponseRecord record);
 
         private Response ReadResponse(long batchId, string ShortTableName, ResponseRecordReadComplete instructionResponseRecordReadCompleteCallback, object callbackStateData, BinaryReader binaryReader, ref CommunicationsStatusEnum Status)
         {
-            Response mxApiResponseParameter = new Response();
+            Response mxApiResponse = new Response();
             ulong bytesRead = 0;
 
             try
@@ -759,11 +759,11 @@ namespace Driver_Adapter
 
                 // The wire layout is a count of status fields, then the fields, then a count of
                 // records, then each record.
-                ulong fieldCountParameter = ResponseField.readMxApiLengthIndicator(binaryReader, ref bytesRead);
+                ulong fieldCount = ResponseField.readMxApiLengthIndicator(binaryReader, ref bytesRead);
 
-                for (ulong index = 1; index <= fieldCountParameter; index++)
+                for (ulong index = 1; index <= fieldCount; index++)
                 {
-                    ResponseField responseField = mxApiResponseParameter.InstructionStatus.Fields.AddNew();
+                    ResponseField responseField = mxApiResponse.InstructionStatus.Fields.AddNew();
                     // This is read outside the inner try for the same reason: stream failures
                     // propagate, and interpretation failures are recorded on InstructionStatus so
                     // the loop can continue.
@@ -779,7 +779,7 @@ namespace Driver_Adapter
                                 // The numeric classification is replaced by its text, so later
                                 // readers of this field see text, not a number.
                                 responseField.Value = statusText.StatusText;
-                                mxApiResponseParameter.InstructionStatus.Recoverable = statusText.Recoverable;
+                                mxApiResponse.InstructionStatus.Recoverable = statusText.Recoverable;
                                 break;
 
                             case STR_ATTEMPT_ERROR_CODE:
@@ -788,7 +788,7 @@ namespace Driver_Adapter
                                 // unknown. A non-numeric value throws here and is caught per
                                 // field.
                                 ProductError error = m_ProductErrors.Get(int.Parse(responseField.Value));
-                                mxApiResponseParameter.ResponseError = error;
+                                mxApiResponse.ResponseError = error;
                                 // Codes are matched as text, so only the exact digits listed here
                                 // take these branches. Codes 0, 131, 144 and 128 count as success
                                 // and clear the error looked up just above. 111 counts as success
@@ -802,7 +802,7 @@ namespace Driver_Adapter
                                     case STR_ERROR_CODE_128:
                                         Status = CommunicationsStatusEnum.Ok;
                                         responseField.Value = Translate.GetScreenText("Ok");
-                                        mxApiResponseParameter.ResponseError = null;
+                                        mxApiResponse.ResponseError = null;
                                         break;
 
                                     case STR_ERROR_CODE_111:
@@ -810,7 +810,7 @@ namespace Driver_Adapter
                                         {
                                             Status = CommunicationsStatusEnum.Ok;
                                             responseField.Value = Translate.GetScreenText("Ok");
-                                            mxApiResponseParameter.ResponseError = null;
+                                            mxApiResponse.ResponseError = null;
                                         }
                                         break;
                                     case STR_ERROR_CODE_52:
@@ -834,15 +834,15 @@ namespace Driver_Adapter
                     {
                         m_Logger.Error(ex);
                         hasError = true;
-                        addExceptionInfoToResponse(mxApiResponseParameter.InstructionStatus, ExceptionLocationEnum.InstructionStatus, ex);
+                        addExceptionInfoToResponse(mxApiResponse.InstructionStatus, ExceptionLocationEnum.InstructionStatus, ex);
                     }
                 }
 
                 // Records
-                fieldCountParameter = ResponseField.readMxApiLengthIndicator(binaryReader, ref bytesRead);
-                for (ulong index = 1; index <= fieldCountParameter; index++)
+                fieldCount = ResponseField.readMxApiLengthIndicator(binaryReader, ref bytesRead);
+                for (ulong index = 1; index <= fieldCount; index++)
                 {
-                    ResponseRecord responseRecord = mxApiResponseParameter.Records.AddNew();
+                    ResponseRecord responseRecord = mxApiResponse.Records.AddNew();
                     hasError |= readInstructionFromMxApiStream(ref binaryReader, responseRecord, ref bytesRead, index);
 
                     // hasError is sticky. After one record fails, Status is forced back to Errors
@@ -874,27 +874,27 @@ namespace Driver_Adapter
                 if (hasError == true)
                 {
                     Status = CommunicationsStatusEnum.Errors;
-                    mxApiResponseParameter.InstructionStatus.Recoverable = false;
+                    mxApiResponse.InstructionStatus.Recoverable = false;
                     m_Logger.Error("application exception while de-serialising response");
                 }
                 else
                 {
-                    m_Logger.TraceFormat("De-serialised response from {0} bytes. Response contains {1} records.", bytesRead, mxApiResponseParameter.Records.Count);
+                    m_Logger.TraceFormat("De-serialised response from {0} bytes. Response contains {1} records.", bytesRead, mxApiResponse.Records.Count);
                 }
 
-                return mxApiResponseParameter;
+                return mxApiResponse;
             }
             catch (ArgumentException)
             {
-                m_Logger.ErrorFormat("Argument Exception after reading {0} bytes. Response contains {1} records.", bytesRead, mxApiResponseParameter.Records.Count);
+                m_Logger.ErrorFormat("Argument Exception after reading {0} bytes. Response contains {1} records.", bytesRead, mxApiResponse.Records.Count);
             }
             catch (OverflowException)
             {
-                m_Logger.ErrorFormat("Overflow Exception after reading {0} bytes. Response contains {1} records.", bytesRead, mxApiResponseParameter.Records.Count);
+                m_Logger.ErrorFormat("Overflow Exception after reading {0} bytes. Response contains {1} records.", bytesRead, mxApiResponse.Records.Count);
             }
 
             Status = CommunicationsStatusEnum.DriverDied;
-            return mxApiResponseParameter;
+            return mxApiResponse;
         }
 
 
@@ -902,9 +902,9 @@ namespace Driver_Adapter
         {
             bool hasError = false;
 
-            ulong fieldCountParameter = ResponseField.readMxApiLengthIndicator(binaryReader, ref BytesRead);
+            ulong fieldCount = ResponseField.readMxApiLengthIndicator(binaryReader, ref BytesRead);
 
-            for (ulong index = 1; index <= fieldCountParameter; index++)
+            for (ulong index = 1; index <= fieldCount; index++)
             {
                 ResponseField responsefield = responseRecord.Fields.AddNew();
                 // The field is read outside the try below, so a stream failure escapes to the
