@@ -835,13 +835,13 @@ namespace JobManager
                             errorDetail = Translate.GetScreenText("Please check the application logs to determine what went wrong");
                         }
 
-                        var r = new Response { ResponseError = new ProductError(errorCode, errorMessage, errorDetail) };
+                        var response = new Response { ResponseError = new ProductError(errorCode, errorMessage, errorDetail) };
 
                         SetInstructionStatus(instruction, Driver.CommunicationsStatusEnum.Errors);
                         instruction.ERROR_CODE = Convert.ToString(errorCode);
                         // The batch stream is opened only while a driver processes the batch.
                         Common.openStream(batch.ID);
-                        Common.writeResponse(instruction, GalleNix.Common.SerializeObject(r));
+                        Common.writeResponse(instruction, GalleNix.Common.SerializeObject(response));
                         Common.closeStream(batch.ID);
                     }
 

@@ -243,8 +243,8 @@ namespace JobManager.User_Interface
                     {
                         if (gridView_Batches.IsDataRow(e.ListSourceRowIndex))
                         {
-                            var network = (BATCH)gridView_Batches.GetRow(e.ListSourceRowIndex);
-                            e.DisplayText = network.SCALE_ADDRESS;
+                            var batch = (BATCH)gridView_Batches.GetRow(e.ListSourceRowIndex);
+                            e.DisplayText = batch.SCALE_ADDRESS;
                         }
                     }
                 }
