@@ -35,9 +35,9 @@ namespace RUA_Interface
         protected override void OnPaint(PaintEventArgs e)
         {
             // draw the button background using the background color for the button.
-            SolidBrush b = new SolidBrush(BackColor);
-            SolidBrush f = new SolidBrush(ForeColor);
-            e.Graphics.FillRectangle(b, ClientRectangle);
+            SolidBrush backBrush = new SolidBrush(BackColor);
+            SolidBrush foreBrush = new SolidBrush(ForeColor);
+            e.Graphics.FillRectangle(backBrush, ClientRectangle);
 
             // draw the border of the button.
             ControlPaint.DrawBorder3D(e.Graphics, ClientRectangle, Border3DStyle.Flat);
@@ -47,7 +47,7 @@ namespace RUA_Interface
             drawFormat.LineAlignment = StringAlignment.Center;
             drawFormat.Alignment = StringAlignment.Center;
 
-            e.Graphics.DrawString(Text, Font, f, new RectangleF(ClientRectangle.X, ClientRectangle.Y,
+            e.Graphics.DrawString(Text, Font, foreBrush, new RectangleF(ClientRectangle.X, ClientRectangle.Y,
                  ClientRectangle.Width, ClientRectangle.Height), drawFormat);
         }
     }
