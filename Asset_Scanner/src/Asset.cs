@@ -109,7 +109,7 @@ namespace Asset_Scanner
         /// </summary>
         public NetworkScale GetNetworkScale()
         {
-            var n = new NetworkScale
+            var networkScale = new NetworkScale
             {
                 NetworkID = 0,
                 NetworkType = string.Format("{0} Series",CommsScaleType),
@@ -121,7 +121,7 @@ namespace Asset_Scanner
                 IsFromScan = true
             };
 
-            return n;
+            return networkScale;
         }
 
         #region properties common to all platforms
