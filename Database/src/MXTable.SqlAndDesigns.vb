@@ -22,10 +22,9 @@ Partial Public Class MXTable
 
 		Dim QRows As IQueryable(Of DataRow)
 
-		' RowState < Deleted keeps only Detached, Unchanged and Added rows. Deleted rows and
-		' Modified rows (Modified is 16) are left out here and in the query below.
+		' Deleted rows are left out here and in the query below.
 		Dim rowslist = (From r As DataRow In Me.Rows.Cast(Of DataRow)()
-						Where r.RowState < DataRowState.Deleted AndAlso IsNull(r("_TS"), Date.MinValue) = Date.MinValue
+						Where r.RowState <> DataRowState.Deleted AndAlso IsNull(r("_TS"), Date.MinValue) = Date.MinValue
 						Select r).ToList
 
 		' There are some rows with null timestamp in field database error. Probably due to a bug that failed to 
@@ -34,16 +33,14 @@ Partial Public Class MXTable
 
 		For Each r In rowslist
 			m_Logger.Debug("Fixed null timestamp for row")
-			' Writing _TS to an Unchanged row makes it Modified, and it then fails the
-			' RowState filter below. An Added row stays Added but equals TimeStamp, and the
-			' strict > comparison drops it.
+			' The row's _TS then equals TimeStamp, and the strict > comparison below drops it.
 			r("_TS") = TimeStamp
 		Next
 
 		' This query is deferred. It runs again on every Count and every time the caller
 		' enumerates it, so the result reflects the table at that moment.
 		QRows = (From r As DataRow In Me.Rows.Cast(Of DataRow)()
-				 Where r.RowState < DataRowState.Deleted AndAlso CDate(
+				 Where r.RowState <> DataRowState.Deleted AndAlso CDate(
 				  IsNull(r("_TS"), Date.MinValue)) > TimeStamp
 				 Select r).AsQueryable
 
@@ -66,7 +63,7 @@ Partial Public Class MXTable
 
 				' get all rows so the empty trats can be detected and removed
 				QRows = (From r As DataRow In Me.Rows.Cast(Of DataRow)()
-						 Where r.RowState < DataRowState.Deleted AndAlso Not lstTrats.Contains(CLng(r.Item(idFld)))
+						 Where r.RowState <> DataRowState.Deleted AndAlso Not lstTrats.Contains(CLng(r.Item(idFld)))
 						 Select r).AsQueryable()
 			Case STR_ADVERTINPLAYLIST_SHORTNAME, STR_OFFERS_PRODUCT_ITEMS_IN_GROUP_SHORTNAME,
 				 STR_CONTINPLU_SHORTNAME, STR_ITEM_BIN_LOOKUP_SHORTNAME

@@ -26,4 +26,16 @@ Public Class MXTableEditingTests
         Assert.Equal("Plums ␣ Box", Plums(Reread.GetColumnLongName("DESC")))
     End Sub
 
+    <Fact>
+    Public Sub EditedProductIsSentAsAChange()
+        Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Nothing)
+        Dim Products As MXTable = Db.GetProductTable()
+        Products.AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", 10}, {"DESC", "Apples"}})
+        Db.Save(False)
+        Dim LastSend As Date = Now
+        Dim Apples As DataRow = Products.FindRow(New Dictionary(Of String, String) From {{"Department ID", "1"}, {"PLU Number", "10"}})
+        Apples(Products.GetColumnLongName("DESC")) = "Green apples"
+        Assert.Contains(Apples, Products.GetChanges(LastSend, 0, Nothing))
+    End Sub
+
 End Class
