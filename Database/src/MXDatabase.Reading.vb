@@ -201,7 +201,7 @@ Partial Public Class MXDatabase
                             Next
                             Dim ParentColumns =
                                 From ParentCol As MXColumn In parentTable.Columns
-                                Where ColumnNames.Contains(ParentCol.ShortName)
+                                Where ColumnNames.Contains(ParentCol.ColumnName)
                                 Order By ParentCol.CHIL Select ParentCol
                             If ParentColumns.Count > 0 Then
                                 Dim ColumnName As String = ColumnNames(0)

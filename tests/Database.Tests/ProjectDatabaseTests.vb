@@ -32,4 +32,20 @@ Public Class ProjectDatabaseTests
         Assert.Null(Reread.FindRow(New Dictionary(Of String, String) From {{"Department ID", "1"}, {"PLU Number", "11"}}))
     End Sub
 
+    <Fact>
+    Public Sub ProductsLinkToTheDepartmentTheirCapabilityNames()
+        ' A capability that names the products' parent table by its name, Departments.
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "mxproject-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(Folder, "Data", "Database"))
+        Dim Capability As String = Path.Combine(Folder, "XM SERIES.xml")
+        File.WriteAllText(Capability, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Scales", "Capabilities", "Database", "XM SERIES.xml")).
+                          Replace("parent_shortname=""DEPT""", "parent_shortname=""Departments"""))
+        Dim Db As New MXDatabase(Path.Combine(Folder, "Data", "Database", "Database.xml"), False, Capability, False)
+        Db.GetDepartmentTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"DESC", "Fruit"}})
+        Db.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", 10}, {"DESC", "Apples"}})
+        Dim Fruit As DataRow = Db.GetDepartmentTable().FindRow(New Dictionary(Of String, String) From {{"Department ID", "1"}})
+        Dim ToProducts As DataRelation = Fruit.Table.ChildRelations.Cast(Of DataRelation).Single(Function(r) r.ChildTable Is Db.GetProductTable())
+        Assert.Equal("Apples", Fruit.GetChildRows(ToProducts).Single()(Db.GetProductTable().GetColumnLongName("DESC")))
+    End Sub
+
 End Class
