@@ -507,8 +507,8 @@ Public Class Common
 
             Dim DSecurity As System.Security.AccessControl.DirectorySecurity = DInfo.GetAccessControl()
 
-            DSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing), _
-                                                                                        System.Security.AccessControl.FileSystemRights.FullControl, _
+            DSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing), _
+                                                                                        System.Security.AccessControl.FileSystemRights.Modify, _
                                                                                         System.Security.AccessControl.InheritanceFlags.ObjectInherit Or System.Security.AccessControl.InheritanceFlags.ContainerInherit, _
                                                                                         System.Security.AccessControl.PropagationFlags.NoPropagateInherit, _
                                                                                         System.Security.AccessControl.AccessControlType.Allow))

@@ -686,7 +686,7 @@ Public Class Project
             End If
 
             'Project is zipped and the MXi file could be transfered from the source directory to the destination
-            'make sure everybody have access to this file (FullControl)
+            'make sure every user of the machine has access to this file (Modify)
             If File.Exists(ZipFilename) = True Then GalleNix.Common.GrantAccess(ZipFilename)
         Finally
             Try
