@@ -510,8 +510,8 @@ Partial Public Class SQLCEDatabaseFunctions
                         ClearTableForRestore(Conn, Trans, STR_STORE, FileList)
 
                         ' This must run before the import loop, because its result decides which
-                        ' tables the loop skips.
-                        Dim ShouldImportRoles As Boolean = ImportFunctionsInRolesIntoTemp(DatabaseName.ToString, Location, Conn, Trans)
+                        ' tables the loop skips. The user and role tables are only in ZALVIRIO.
+                        Dim ShouldImportRoles As Boolean = DatabaseName = DatabaseNamesEnum.ZALVIRIO AndAlso ImportFunctionsInRolesIntoTemp(DatabaseName.ToString, Location, Conn, Trans)
 
                         For Each file As String In FileList
                             Try

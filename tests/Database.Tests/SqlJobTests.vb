@@ -175,3 +175,33 @@ Public Class SqlJobTests
     End Sub
 
 End Class
+
+Partial Public Class SqlJobTests
+
+    <Fact>
+    Public Sub JobHistoryExportAndImport()
+        Dim ProgramFiles As String = IO.Path.Combine(IO.Path.GetTempPath(), "programs-" & Guid.NewGuid().ToString("N"))
+        Dim Tools As String = IO.Path.Combine(ProgramFiles, "Microsoft SQL Server", "Client SDK", "ODBC", "170", "Tools", "Binn")
+        IO.Directory.CreateDirectory(Tools)
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bcp.exe"), IO.Path.Combine(Tools, "bcp.exe"))
+        Environment.SetEnvironmentVariable("ProgramW6432", ProgramFiles)
+        Dim Comms As Func(Of String, Object) =
+            Function(SQL)
+                Using CN As New SqlConnection(SQLCEDatabaseFunctions.ConnectionStringCommDB)
+                    CN.Open()
+                    Using CM As New SqlCommand(SQL, CN)
+                        Return CM.ExecuteScalar()
+                    End Using
+                End Using
+            End Function
+        Comms("INSERT INTO JOB (DESCRIPTION, JOB_TYPE, POSTED_DATETIME, RESULT, JOB_STATE, TOTAL_INSTRUCTION_COUNT, ACKNOWLEDGED) VALUES ('Send changes', 1, '2025-05-06', 0, 2, 0, 0)")
+
+        ' The Job Manager's export backs up the comms database; its import clears the job history and restores that backup.
+        Dim Location As String = IO.Path.Combine(IO.Path.GetTempPath(), "jobs-" & Guid.NewGuid().ToString("N"))
+        SQLCEDatabaseFunctions.BackupDatabaseBCP(Location, SQLCEDatabaseFunctions.DatabaseNamesEnum.MXBCOMMS)
+        SQLCEDatabaseFunctions.ClearJobHistory()
+        SQLCEDatabaseFunctions.RestoreDatabase(Location, SQLCEDatabaseFunctions.DatabaseNamesEnum.MXBCOMMS, Nothing)
+        Assert.Equal("Send changes", Comms("SELECT DESCRIPTION FROM JOB"))
+    End Sub
+
+End Class
