@@ -252,7 +252,7 @@ Public Class MXAlertControl
 
             If File.Exists(Filename_Results) Then
 
-                Dim serializer As IFormatter = New BinaryFormatter()
+                Dim serializer As IFormatter = New BinaryFormatter() With {.Binder = New ResultsBinder()}
 
                 Using stream As New FileStream(Filename_Results, FileMode.Open)
                     GetExceptionFromBinary = CType(serializer.Deserialize(stream), Exception)
@@ -274,6 +274,21 @@ Public Class MXAlertControl
         End Try
 
     End Function
+
+    ''' <summary>
+    ''' Lets through only what a results file holds: an exception of any type with its inner
+    ''' exceptions, its Data entries and a SQL error's connection ID. Any other type is refused.
+    ''' </summary>
+    Private NotInheritable Class ResultsBinder
+        Inherits SerializationBinder
+
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            Dim Found As Type = Type.GetType(typeName & ", " & assemblyName)
+            If Found IsNot Nothing AndAlso (GetType(Exception).IsAssignableFrom(Found) OrElse Found Is GetType(Guid) OrElse
+                (Found.Assembly Is GetType(Exception).Assembly AndAlso Found.FullName.StartsWith("System.Collections.ListDictionaryInternal"))) Then Return Found
+            Throw New SerializationException(typeName)
+        End Function
+    End Class
 
 #Region "Update user control for language"
     Private Sub GetScreenTexts()

@@ -453,6 +453,16 @@ Public Class NetworkMenuTests
     End Sub
 
     <Fact>
+    Public Sub LoadAlertDetailsRefusesAFileHoldingNoException()
+        Dim Saved As String = Path.Combine(Path.GetTempPath(), "alert-" & Guid.NewGuid().ToString("N") & ".mex")
+        Dim Other As Object = New List(Of String) From {"Scale 127.0.0.1"}
+        GalleNix.Common.SaveObjectToBinaryFile(Saved, Other)
+        Click(m_Host.Main.BarButtonItem_LoadAlertDetails, Sub(f) ChooseFile(f, Saved))
+        File.Delete(Saved)
+        Assert.Equal({"The file seems to be corrupt!"}, m_Messages)
+    End Sub
+
+    <Fact>
     Public Sub AlertsPopupAcknowledgesAllTheAlerts()
         ' Two alerts as the scheduler stores them; FormMain's load applies the user's rights, which fill the alerts popup.
         For Each Message As String In {"Backup Database failed", "Collect Totals failed"}
