@@ -239,6 +239,23 @@ namespace Driver_Adapter
 
         private bool StartDriver() // start a new driver
         {
+            // The first IPv4 address of the host's DNS entry is used, not loopback, so the driver
+            // must listen on that interface. An existing driver is reached there too.
+            IPHostEntry ipHost = string.IsNullOrEmpty(DriverAddress) ? Dns.GetHostEntry(Dns.GetHostName()) : new IPHostEntry { AddressList = Dns.GetHostAddresses(DriverAddress) };
+            foreach (var address in ipHost.AddressList)
+            {
+                if (address.AddressFamily == AddressFamily.InterNetwork)
+                {
+                    m_IPEndPoint = new IPEndPoint(address, m_DriverConnectionPort);
+                    break;
+                }
+            }
+
+            if (m_IPEndPoint == null)
+            {
+                throw new ApplicationException(Translate.GetScreenText("The system does not have a valid IPv4 address"));
+            }
+
             if (m_ConnectToExistingDriver)
             {
                 var processes = getExistingMxApiProcess();
@@ -293,23 +310,6 @@ namespace Driver_Adapter
             catch (FileNotFoundException)
             {
                 // allergents not required just copy if they are there.
-            }
-            
-            // The first IPv4 address of the host's DNS entry is used, not loopback, so the driver
-            // must listen on that interface.
-            IPHostEntry ipHost = string.IsNullOrEmpty(DriverAddress) ? Dns.GetHostEntry(Dns.GetHostName()) : new IPHostEntry { AddressList = Dns.GetHostAddresses(DriverAddress) };
-            foreach (var address in ipHost.AddressList)
-            {
-                if (address.AddressFamily == AddressFamily.InterNetwork)
-                {
-                    m_IPEndPoint = new IPEndPoint(address, m_DriverConnectionPort);
-                    break;
-                }
-            }
-
-            if (m_IPEndPoint == null)
-            {
-                throw new ApplicationException(Translate.GetScreenText("The system does not have a valid IPv4 address"));
             }
 
 

@@ -1,3 +1,4 @@
+using System.Diagnostics;
 using System.IO;
 using Driver_Adapter;
 using Driver_Adapter.Exceptions;
@@ -7,10 +8,9 @@ namespace DriverAdapter.Tests
 {
     public class DriverTests
     {
-        [Fact]
-        public void LicensingInstructionIsRefusedByTheDriverAndEndsInFailedToLicenseDriverException()
+        /// <summary>What the installation and the settings provide: the driver's run folder and the comms settings.</summary>
+        private static string DriverSetup()
         {
-            // What the installation and the settings provide: the driver's run folder and the comms settings.
             string driverDirectory = Path.Combine(Path.GetDirectoryName(typeof(Driver).Assembly.Location), "Drivers", "MXAPI");
             Directory.CreateDirectory(Driver.RunDirFileDirectory);
             foreach (string file in Directory.GetFiles(Path.Combine(driverDirectory, "RunDir")))
@@ -19,6 +19,13 @@ namespace DriverAdapter.Tests
             Database.MXSettings.Comms_MXAPIReadTimeOutMultiplier = 4;
             Driver.DriverAddress = "127.0.0.1";
             Driver.Init();
+            return driverDirectory;
+        }
+
+        [Fact]
+        public void LicensingInstructionIsRefusedByTheDriverAndEndsInFailedToLicenseDriverException()
+        {
+            DriverSetup();
             const int port = 40091;
             string driverLog = Path.Combine(Driver.RunDirFileDirectory, port.ToString(), "mx-api.log");
             File.Delete(driverLog);
@@ -35,6 +42,33 @@ namespace DriverAdapter.Tests
                 "META service_port=3002", "META transaction_port=3002", "META scale_type=XM SERIES", "META scale_phase=03060000",
                 "META logging=ERROR_ONLY", "META debug=OFF", "META appid=********", "REFUSED not licensed"
             }, File.ReadAllLines(driverLog));
+        }
+
+        [Fact]
+        public void AnAdapterAttachingToARunningDriverConnectsToIt()
+        {
+            string driverDirectory = DriverSetup();
+            const int port = 40092;
+            string runDirectory = Path.Combine(Driver.RunDirFileDirectory, port.ToString());
+            Directory.CreateDirectory(runDirectory);
+
+            // The driver is already running on the port. Mono names a process after its runtime's file, so the
+            // stand-in runs on a copy of the runtime named as the driver is.
+            string host = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName, "mx-api");
+            File.Copy(Process.GetCurrentProcess().MainModule.FileName, host);
+            Process running = Process.Start(new ProcessStartInfo(host, "\"" + Path.Combine(driverDirectory, "mx-api.exe") + "\" -p " + port) { UseShellExecute = false, WorkingDirectory = runDirectory });
+            try
+            {
+                // The adapter reaches it: the licensing instruction is sent and refused.
+                Assert.Throws<FailedToLicenseDriverException>(() => new Driver(port, true));
+            }
+            finally
+            {
+                if (!running.HasExited)
+                    running.Kill();
+                running.WaitForExit();
+                Directory.Delete(Path.GetDirectoryName(host), true);
+            }
         }
     }
 }
