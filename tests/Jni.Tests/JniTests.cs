@@ -1,4 +1,5 @@
 using System;
+using System.Linq;
 using Caffeine.Jni;
 using Xunit;
 
@@ -52,6 +53,15 @@ namespace Jni.Tests
             var scanner = new java.util.Scanner((java.lang.String)"b");
             scanner.findInLine((java.lang.String)"(a)|b");
             Assert.Null(scanner.match().group(1));
+
+            // A method that is no annotation member has no default value: Object.toString as the compiler sees it.
+            var compiler = JClass.ForName("javax/tools/ToolProvider").GetStaticMethod("getSystemJavaCompiler", "()Ljavax/tools/JavaCompiler;").CallObject(null);
+            var task = JClass.ForName("javax/tools/JavaCompiler").GetMethod("getTask", "(Ljava/io/Writer;Ljavax/tools/JavaFileManager;Ljavax/tools/DiagnosticListener;Ljava/lang/Iterable;Ljava/lang/Iterable;Ljava/lang/Iterable;)Ljavax/tools/JavaCompiler$CompilationTask;").CallObject(compiler, null, null, null, null, null, null);
+            var elements = JClass.ForName("com/sun/source/util/JavacTask").GetMethod("getElements", "()Ljavax/lang/model/util/Elements;").CallObject(task);
+            var objectType = new javax.lang.model.element.TypeElementJNIImpl(JClass.ForName("javax/lang/model/util/Elements").GetMethod("getTypeElement", "(Ljava/lang/CharSequence;)Ljavax/lang/model/element/TypeElement;").CallObject(elements, (java.lang.String)"java.lang.Object"));
+            var methods = javax.lang.model.util.ElementFilter.methodsIn(objectType.getEnclosedElements());
+            var toString = Enumerable.Range(0, methods.size()).Select(i => new javax.lang.model.element.ExecutableElementJNIImpl(methods.get(i))).Single(m => (string)m.getSimpleName().toString() == "toString");
+            Assert.Null(toString.getDefaultValue());
         }
 
         [Fact]

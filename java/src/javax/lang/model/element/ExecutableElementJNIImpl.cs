@@ -122,9 +122,11 @@ namespace javax.lang.model.element
         
         public javax.lang.model.element.AnnotationValue getDefaultValue()
         {
-            // Java returns null when the element is not an annotation member with a default; the
-            // wrapper is still constructed around that result.
-            var __ret = new javax.lang.model.element.AnnotationValueJNIImpl(getDefaultValue_mid3.CallObject(this));
+            // Java returns null when the element is not an annotation member with a default.
+            var __obj = getDefaultValue_mid3.CallObject(this);
+            if (__obj == null)
+                return null;
+            var __ret = new javax.lang.model.element.AnnotationValueJNIImpl(__obj);
             return __ret;
         }
         
