@@ -237,6 +237,34 @@ namespace JobManager.Tests
             Assert.Empty((IEnumerable<Field>)GalleNix.Common.DeserializeObject(Common.readFields(eventLogs, true)));
         }
 
+        /// <summary>Sent to a scale of a phase whose capability file holds the EAN as a number, a PLU with no EAN goes with the EAN's default.</summary>
+        [Fact]
+        public void SendChangesToAScaleOfAnotherPhaseSendsAnEmptyNumberAsItsDefault()
+        {
+            BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            // The convertor reads the capability files next to the program, here the test host: it is pointed at a folder holding the phase's file.
+            string capabilities = Path.Combine(Path.GetTempPath(), "mxcapabilities-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(capabilities);
+            var capability = System.Xml.Linq.XDocument.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Scales", "Capabilities", "Database", "XM SERIES.xml"));
+            var ean = capability.Descendants("column").Single(c => (string)c.Parent.Parent.Attribute("short_name") == "PLU" && (string)c.Attribute("short_name") == "EAN");
+            ean.SetAttributeValue("validation_type", "range");
+            ean.SetAttributeValue("range", "0-9999999999999");
+            ean.SetAttributeValue("default", "0");
+            capability.Save(Path.Combine(capabilities, "XM SERIES_9.2.xml"));
+            typeof(JobBuilder).Assembly.GetType("JobManager.Convertors.CapValidatedCopyConvertor")
+                .GetField("defaultDatabaseCapabilityFolder", System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.NonPublic).SetValue(null, capabilities);
+            MXTable products = db.GetProductTable();
+            products.AddRecord(new Dictionary<string, object> { { "DID", 1 }, { "PLU", 5 }, { "DESC", "Apples" } });
+            scales[0].NetworkVersion = "9.2";
+
+            PostedJobDetails posted = JobBuilder.BuildJob(db, new List<string> { products.TableName }, JobBuilder.CommunicationsTypeEnum.SendChanges, scales.Take(1), Worker, new DoWorkEventArgs(null));
+            using (var context = new MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity))
+            {
+                INSTRUCTION plu = context.JOBs.Include("BATCHes.INSTRUCTIONs").Single(j => j.ID == posted.ID.Value).BATCHes.Single().INSTRUCTIONs.Single(i => i.TABLE_SHORTNAME == "PLU");
+                Assert.Equal("0", ((IEnumerable<Field>)GalleNix.Common.DeserializeObject(Common.readFields(plu, true))).Single(f => f.Name == "EAN").Value);
+            }
+        }
+
         [Fact]
         public void RebootJobRunsThroughAJobGroupToTheLicenceFailure()
         {

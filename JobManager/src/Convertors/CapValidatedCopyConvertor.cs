@@ -84,12 +84,19 @@ namespace JobManager.Convertors
             }
 
             /// <summary>
-            /// A non-numeric input throws FormatException from Int64.Parse rather than returning
-            /// false.
+            /// An empty or non-numeric input is not valid.
             /// </summary>
             public override bool isValid(String input)
             {
-                long value = ParseLong(input);
+                long value;
+                try
+                {
+                    value = ParseLong(input);
+                }
+                catch (FormatException)
+                {
+                    return false;
+                }
                 if (value < minValue || value > maxValue)
                 {
                     return false;
