@@ -780,8 +780,10 @@ namespace LabelDesigner
                                         }
                                         else
                                         {
-                                            // Cancelling the file dialog clears saveExit.
+                                            // Cancelling the file dialog clears saveExit and
+                                            // keeps the form open.
                                             saveExit = false;
+                                            result = DialogResult.Cancel;
                                         }
                                     }
                                     else

@@ -38,8 +38,9 @@ namespace LabelDesigner.Tests
         /// <summary>
         /// A new design on the sample scale, as the designer's create path builds it.
         /// </summary>
-        private LabelDesign NewDesign(string scaleFile)
+        private LabelDesign NewDesign(string scaleFile, ApplicationData data = null)
         {
+            data = data ?? this.data;
             ScaleCapability scale = new ScaleCapability(scaleFile, data);
             data.ScaleCapability = scale;
             scale.ReadFile();
@@ -188,6 +189,40 @@ namespace LabelDesigner.Tests
             Assert.True(data.StationeryError);
         }
     
+
+        /// <summary>
+        /// Exit on a changed design that has no file yet: Yes to saving, then Cancel in the file dialog, keeps the designer open.
+        /// </summary>
+        [Fact]
+        public void ExitCancelledInTheSaveDialogKeepsTheDesignerOpen()
+        {
+            var answered = new List<string>();
+            var watch = new System.Windows.Forms.Timer { Interval = 200 };
+            watch.Tick += (sender, e) =>
+            {
+                foreach (System.Windows.Forms.Form f in System.Windows.Forms.Application.OpenForms.Cast<System.Windows.Forms.Form>().ToList())
+                    if (f.Modal && !answered.Contains(f.GetType().Name))
+                    {
+                        answered.Add(f.GetType().Name);
+                        f.DialogResult = f.GetType().Name == "MessageBoxForm" ? System.Windows.Forms.DialogResult.Yes : System.Windows.Forms.DialogResult.Cancel;
+                    }
+            };
+            watch.Start();
+            using (LabelDesignerForm form = new LabelDesignerForm(false, false, false, "Metric", false))
+            {
+                System.Reflection.BindingFlags flags = System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic;
+                LabelDesign design = NewDesign(Bin + "scales/Sample.xml", (ApplicationData)typeof(LabelDesignerForm).GetField("m_ApplicationData", flags).GetValue(form));
+                typeof(LabelDesignerForm).GetMethod("ShowDesign", flags).Invoke(form, new object[] { design });
+                form.LabelChanged = true;
+                form.Show();
+                ((System.Windows.Forms.ToolStripMenuItem)typeof(LabelDesignerForm).GetField("exitToolStripMenuItem", flags).GetValue(form)).PerformClick();
+                watch.Dispose();
+
+                Assert.Equal(2, answered.Count);
+                Assert.False(form.IsDisposed);
+                Assert.True(form.LabelChanged);
+            }
+        }
 
         [Fact]
         public void MovingFieldsOnTheCanvasCanBeUndone()
