@@ -62,6 +62,7 @@ namespace Jni.Tests
             var methods = javax.lang.model.util.ElementFilter.methodsIn(objectType.getEnclosedElements());
             var toString = Enumerable.Range(0, methods.size()).Select(i => new javax.lang.model.element.ExecutableElementJNIImpl(methods.get(i))).Single(m => (string)m.getSimpleName().toString() == "toString");
             Assert.Null(toString.getDefaultValue());
+            Assert.Null(java.lang.Class.forName((java.lang.String)"java.lang.Object").getMethod((java.lang.String)"toString", new java.lang.Class[0]).getDefaultValue());
         }
 
         [Fact]

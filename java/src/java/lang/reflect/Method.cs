@@ -145,7 +145,11 @@ namespace java.lang.reflect
 		}
 		public Object getDefaultValue ()
 		{
-			return new Object(getDefaultValue_mid9.CallObject(this));
+			// Java returns null when the method is not an annotation member with a default.
+			var __obj = getDefaultValue_mid9.CallObject(this);
+			if (__obj == null)
+				return null;
+			return new Object(__obj);
 		}
 		public Class[] getExceptionTypes ()
 		{
