@@ -158,6 +158,30 @@ public class KeyboardDesignTests
     }
 
     [Fact]
+    public void UndoOfRemoveColumnBringsBackEveryKey()
+    {
+        using (var host = new Form { Size = new Size(1000, 700) })
+        {
+            host.Show();
+            var designer = new FormKeyboardDesigner(Capability, TempFile("columns.kbd"), "English", "", 9, "group") { TopLevel = false, Dock = DockStyle.Fill };
+            host.Controls.Add(designer);
+            designer.Show();
+            // The tab's Remove Column button, then the designer's Undo button.
+            object tabs = typeof(FormKeyboardDesigner).GetField("tabKeyboard", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(designer);
+            ((IButtonControl)tabs.GetType().GetField("buttonRemoveColumn", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(tabs)).PerformClick();
+            Assert.Equal(20, designer.GetCurrentKeyboard().KeyCount);
+            ((ToolStripItem)typeof(FormKeyboardDesigner).GetField("toolMainUndo", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(designer)).PerformClick();
+
+            KeyboardDocument doc = designer.GetCurrentKeyboard();
+            Assert.Equal(24, doc.KeyCount);
+            Assert.All(doc, k => Assert.Same(k, doc.LookUp(k.Name)));
+            // Closed without the prompt to save the changed design.
+            designer.GetCurrentIKeyboard().Dirty = false;
+            designer.Close();
+        }
+    }
+
+    [Fact]
     public void ConvertDesignCarriesKeysAndReportsThoseWithoutPlace()
     {
         string design = SaveEditedDesign(TempFile("convert-source.kbd"));

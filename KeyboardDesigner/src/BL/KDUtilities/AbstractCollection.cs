@@ -208,7 +208,7 @@ namespace KeyboardDesigner.BL.KDUtilities
         /// update the PageListCollection's object name map.
         /// </summary>
         /// <param name="e"></param>
-        protected virtual void BeforeChildNameChange(NameChangeEventArgs e)
+        protected override void BeforeChildNameChange(NameChangeEventArgs e)
         {
             // Rewrites the stored name so lookups find the object under its new name. An object
             // not in this collection is ignored. A ChangedObject that is not a T throws

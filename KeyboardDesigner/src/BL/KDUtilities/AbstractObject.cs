@@ -122,6 +122,10 @@ namespace KeyboardDesigner.BL.KDUtilities
             }
             set
             {
+                if (m_parent != null)
+                {
+                    m_parent.BeforeChildNameChange(new NameChangeEventArgs(this, value, false));
+                }
                 m_name = value;
             }
         }
@@ -168,6 +172,12 @@ namespace KeyboardDesigner.BL.KDUtilities
                 return m_parent.OnPropertyChange(obj, name, oldValue, newValue);
             }
             return false;
+        }
+        /// <summary>
+        /// Tells a parent that holds its children by name that a child is about to be renamed.
+        /// </summary>
+        protected virtual void BeforeChildNameChange(NameChangeEventArgs e)
+        {
         }
         /// <summary>
         /// Unlike OnPropertyChange, this notifies the local handlers and then always continues up
