@@ -174,10 +174,6 @@ Public Class SqlJobTests
         Assert.True(SQLCEDatabaseFunctions.DB1Context.USERs.Any(Function(u) u.ID = "admin"))
     End Sub
 
-End Class
-
-Partial Public Class SqlJobTests
-
     <Fact>
     Public Sub JobHistoryExportAndImport()
         Dim ProgramFiles As String = IO.Path.Combine(IO.Path.GetTempPath(), "programs-" & Guid.NewGuid().ToString("N"))
