@@ -29,12 +29,11 @@ Partial Public Class MXTable
 
 		' There are some rows with null timestamp in field database error. Probably due to a bug that failed to 
 		' set timestamp when the row is changed outside of save process.
-		' Set to the given timestamp so that they can be updated for the scales.
+		' Set to the current time so that they can be updated for the scales.
 
 		For Each r In rowslist
 			m_Logger.Debug("Fixed null timestamp for row")
-			' The row's _TS then equals TimeStamp, and the strict > comparison below drops it.
-			r("_TS") = TimeStamp
+			r("_TS") = Now
 		Next
 
 		' This query is deferred. It runs again on every Count and every time the caller

@@ -38,4 +38,18 @@ Public Class MXTableEditingTests
         Assert.Contains(Apples, Products.GetChanges(LastSend, 0, Nothing))
     End Sub
 
+    <Fact>
+    Public Sub ProductWithoutATimestampIsSentAsAChange()
+        Dim Filename As String = Nothing
+        Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Filename)
+        Db.GetProductTable().AddRecord(New Dictionary(Of String, Object) From {{"DID", 1}, {"PLU", 10}, {"DESC", "Apples"}})
+        Db.Save(False)
+        IO.File.WriteAllText(Filename, Text.RegularExpressions.Regex.Replace(IO.File.ReadAllText(Filename), "<field column_name=""_TS""[^<]*</field>", ""))
+        Dim LastSend As Date = Now
+
+        Dim Products As MXTable = New MXDatabase(Filename, False, Db.ProjectFolder).GetProductTable()
+        Dim Apples As DataRow = Products.FindRow(New Dictionary(Of String, String) From {{"Department ID", "1"}, {"PLU Number", "10"}})
+        Assert.Contains(Apples, Products.GetChanges(LastSend, 0, Nothing))
+    End Sub
+
 End Class
