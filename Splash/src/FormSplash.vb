@@ -74,7 +74,7 @@ Public Class FormSplash
 
             End Using
 
-        Catch icEx As InvalidOperationException
+        Catch icEx As InvalidOperationException When strMXApp <> String.Empty
 
             ' The user probably closed MX
             Exit Sub

@@ -22,4 +22,17 @@ Public Class FormSplashTests
         Assert.True(File.Exists(Path.Combine(folder, "started")))
     End Sub
 
+    <Fact>
+    Public Sub Splash_ReportsWhenNoApplicationIsThere()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "Splash.Tests." & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+
+        ' With nothing to start, the splash waits on its error message instead of ending silently.
+        Using splash As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Splash.exe") & """") With {.WorkingDirectory = folder, .UseShellExecute = False})
+            Dim ended As Boolean = splash.WaitForExit(10000)
+            If Not ended Then splash.Kill()
+            Assert.False(ended)
+        End Using
+    End Sub
+
 End Class
