@@ -232,10 +232,10 @@ Partial Public Class SQLCEDatabaseFunctions
 
     Private Shared Sub ProcessCommandsFromFileWithConnection(ByVal Filename As String, ByVal DBName As String, ByVal Conn As SqlConnection, ByVal Trans As SqlTransaction)
         Dim script As String = File.ReadAllText(Filename)
-        Dim splitter As String() = {"GO"}
-        ' The script is split on the text GO and empty pieces are dropped. Pieces that are only
-        ' whitespace are skipped after Trim.
-        Dim split_commands As String() = script.Split(splitter, StringSplitOptions.RemoveEmptyEntries)
+        Dim splitter As String = "^\s*GO\s*$"
+        ' The script is split on the lines that hold only GO. Pieces that are only whitespace are
+        ' skipped after Trim.
+        Dim split_commands As String() = Text.RegularExpressions.Regex.Split(script, splitter, Text.RegularExpressions.RegexOptions.Multiline)
         Dim command As New SqlCommand
 
         Try

@@ -200,4 +200,14 @@ Public Class SqlJobTests
         Assert.Equal("Send changes", Comms("SELECT DESCRIPTION FROM JOB"))
     End Sub
 
+    <Fact>
+    Public Sub ScriptKeepsGOInsideItsStatements()
+        ' Only a line holding GO ends a batch of a database script.
+        Dim Script As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(Script, "INSERT INTO [STORE] ([NAME], [BAND]) VALUES (N'GOSPORT', 0)" & vbCrLf & "GO" & vbCrLf)
+        GetType(SQLCEDatabaseFunctions).GetMethod("ProcessCommandsFromFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {Script, SQLCEDatabaseFunctions.ConnectionStringDataDB, "ZALVIRIO"})
+        Assert.NotNull(SQLCEDatabaseFunctions.GetStoreByName("GOSPORT"))
+    End Sub
+
+
 End Class
