@@ -209,5 +209,9 @@ Public Class SqlJobTests
         Assert.NotNull(SQLCEDatabaseFunctions.GetStoreByName("GOSPORT"))
     End Sub
 
+    <Fact>
+    Public Sub SQLWithAParameterBeforeAnyColumnValidates()
+        SQLCEDatabaseFunctions.ValidateSQL("SELECT @Top")
+    End Sub
 
 End Class
