@@ -447,7 +447,7 @@ Partial Public Class DialogPreferences
           GalleNix.Common.ShowMessage(Translate.GetScreenText("An outlook email window should now be displayed. Please enter your own email address and click send. If you have receive an email with the subject 'Test email from MXBusiness' then the application is configured correctly."), "OK", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
         End If
 
-      ElseIf EmailSender.SentTestSMTPEmail(CStr(TextEdit_SMTPClient.EditValue), CStr(TextEdit_SMTPEmailAddress.EditValue), CheckEdit_Authenticate.Checked, CStr(TextEdit_UserName.EditValue), CStr(TextEdit_Password.EditValue), CheckEdit_SSL.Checked) Then
+      ElseIf EmailSender.SentTestSMTPEmail(CStr(TextEdit_SMTPClient.EditValue), CInt(TextEdit_SMTPPort.EditValue), CStr(TextEdit_SMTPEmailAddress.EditValue), CheckEdit_Authenticate.Checked, CStr(TextEdit_UserName.EditValue), CStr(TextEdit_Password.EditValue), CheckEdit_SSL.Checked) Then
         GalleNix.Common.ShowMessage(Translate.GetScreenText("Please check your inbox, if you have received an email with the subject 'Test email from MXBusiness' then the application is configured correctly."), "OK", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Me)
 
       End If

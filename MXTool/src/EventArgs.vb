@@ -81,7 +81,7 @@ Public Class EmailSender
         If Database.MXSettings.Email_SMTPClient = "" Then
             Throw New ApplicationException(Localisation.Translate.GetScreenText("The SMTP server has not been configured, the email cannot be sent"))
         End If
-        Dim smtpCl As New SmtpClient(Database.MXSettings.Email_SMTPClient)
+        Dim smtpCl As New SmtpClient(Database.MXSettings.Email_SMTPClient, Database.MXSettings.Email_Port)
         Dim mess As New MailMessage
 
         Using dialog As New DialogEmail
@@ -186,8 +186,8 @@ Public Class EmailSender
     End Function
 
 
-    Public Shared Function SentTestSMTPEmail(Host As String, EmailAddress As String, Authenticate As Boolean, Username As String, Password As String, SSL As Boolean)
-        Dim smtpCl As New SmtpClient(Host)
+    Public Shared Function SentTestSMTPEmail(Host As String, Port As Integer, EmailAddress As String, Authenticate As Boolean, Username As String, Password As String, SSL As Boolean)
+        Dim smtpCl As New SmtpClient(Host, Port)
         Dim mess As New MailMessage
 
         Try

@@ -155,6 +155,30 @@ Public Class UtilityMenuTests
     End Sub
 
     <Fact>
+    Public Sub PreferencesTestEmailGoesToTheEnteredPort()
+        Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Listener.Start()
+        Dim Accepted As Task = Listener.AcceptTcpClientAsync().ContinueWith(Sub(t) t.Result.Close())
+        Click(m_Main.BarButtonItem_Preferences,
+            Function(f)
+                Dim Prefs As DialogPreferences = TryCast(f, DialogPreferences)
+                If Prefs Is Nothing Then Return DialogResult.Yes
+                CType(Prefs.XtraTabPage_Email.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = Prefs.XtraTabPage_Email
+                Prefs.ComboBoxEdit_EmailType.EditValue = "SMTP"
+                Prefs.TextEdit_SMTPClient.EditValue = "127.0.0.1"
+                Prefs.TextEdit_SMTPEmailAddress.EditValue = "test@example.com"
+                Prefs.TextEdit_SMTPPort.EditValue = CType(Listener.LocalEndpoint, Net.IPEndPoint).Port.ToString()
+                Later(Sub()
+                          Prefs.SimpleButton_TestEmail.PerformClick()
+                          Prefs.DialogResult = DialogResult.Cancel
+                      End Sub)
+                Return DialogResult.None
+            End Function)
+        Listener.Stop()
+        Assert.Equal(TaskStatus.RanToCompletion, Accepted.Status)
+    End Sub
+
+    <Fact>
     Public Sub UsersRefusesAnEmptyUserID()
         Dim Visits As Integer = 0
         Dim Seen As List(Of Form) = Click(m_Main.BarButtonItem_User,
@@ -295,6 +319,27 @@ Public Class UtilityMenuTests
         MXSettings.Email_SMTPClient = Server
         Assert.IsType(Of DialogEmail)(Seen.Single())
         Assert.Contains(Zipped, Function(n) n.EndsWith("Logs/MXBusiness.log"))
+    End Sub
+
+    <Fact>
+    Public Sub EmailLogsSendsToTheSetPort()
+        log4net.Config.XmlConfigurator.Configure(New FileInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Log4NetConfig.xml")))
+        log4net.LogManager.GetLogger("UtilityMenuTests").Info("Email logs port test")
+        Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Listener.Start()
+        Dim Accepted As Task = Listener.AcceptTcpClientAsync().ContinueWith(Sub(t) t.Result.Close())
+        Dim Kept As Object() = {MXSettings.Email_SMTPClient, MXSettings.Email_Port, MXSettings.Email_Address}
+        MXSettings.Email_SMTPClient = "127.0.0.1"
+        MXSettings.Email_Port = CType(Listener.LocalEndpoint, Net.IPEndPoint).Port
+        MXSettings.Email_Address = "test@example.com"
+        Click(m_Main.BarButtonItem_EmailLogs, Function(f)
+                                                  If TypeOf f Is DialogEmail Then CType(f, DialogEmail).TextEdit_To.EditValue = "test@example.com"
+                                                  Return DialogResult.OK
+                                              End Function)
+        MXSettings.Email_SMTPClient = CStr(Kept(0)) : MXSettings.Email_Port = CInt(Kept(1)) : MXSettings.Email_Address = CStr(Kept(2))
+        MXSettings.SaveSettings()
+        Listener.Stop()
+        Assert.Equal(TaskStatus.RanToCompletion, Accepted.Status)
     End Sub
 
     <Fact>
