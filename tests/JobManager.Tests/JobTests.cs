@@ -265,6 +265,29 @@ namespace JobManager.Tests
             }
         }
 
+        /// <summary>Sent to a scale of a phase whose capability file has no department table, the departments go unchanged.</summary>
+        [Fact]
+        public void SendChangesToAScaleOfAPhaseWithoutTheTableCopiesItUnchanged()
+        {
+            BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            string capabilities = Path.Combine(Path.GetTempPath(), "mxcapabilities-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(capabilities);
+            var capability = System.Xml.Linq.XDocument.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Scales", "Capabilities", "Database", "XM SERIES.xml"));
+            capability.Root.Elements("table").Single(t => (string)t.Attribute("short_name") == "DEPT").Remove();
+            capability.Save(Path.Combine(capabilities, "XM SERIES_9.3.xml"));
+            typeof(JobBuilder).Assembly.GetType("JobManager.Convertors.CapValidatedCopyConvertor")
+                .GetField("defaultDatabaseCapabilityFolder", System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.NonPublic).SetValue(null, capabilities);
+            scales[0].NetworkVersion = "9.3";
+
+            PostedJobDetails posted = JobBuilder.BuildJob(db, new List<string> { db.GetDepartmentTable().TableName }, JobBuilder.CommunicationsTypeEnum.SendChanges, scales.Take(1), Worker, new DoWorkEventArgs(null));
+            using (var context = new MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity))
+            {
+                INSTRUCTION[] dept = context.JOBs.Include("BATCHes.INSTRUCTIONs").Single(j => j.ID == posted.ID.Value).BATCHes.Single().INSTRUCTIONs.Where(i => i.TABLE_SHORTNAME == "DEPT").OrderBy(i => i.ID).ToArray();
+                Assert.Equal(2, dept.Length);
+                Assert.Equal("Fruit", ((IEnumerable<Field>)GalleNix.Common.DeserializeObject(Common.readFields(dept[0], true))).Single(f => f.Name == "DESC").Value);
+            }
+        }
+
         [Fact]
         public void RebootJobRunsThroughAJobGroupToTheLicenceFailure()
         {

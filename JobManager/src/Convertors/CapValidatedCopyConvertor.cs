@@ -219,9 +219,9 @@ namespace JobManager.Convertors
             {
                 String capabilityPath = Path.Combine(defaultDatabaseCapabilityFolder, String.Format("{0}_{1}.xml", scaleType, scalePhase));
                 XDocument dom = XDocument.Load(capabilityPath);
-                // A table missing from the capability file gives null here, and the next line then
-                // throws NullReferenceException.
-                XElement tableNode = dom.Element("capability").Elements("table").Where(el => el.Attribute("short_name").Value.Equals(tableName)).FirstOrDefault();
+                // A table missing from the capability file gives no node and so no validators: its
+                // fields are copied unchanged.
+                IEnumerable<XElement> tableNode = dom.Element("capability").Elements("table").Where(el => el.Attribute("short_name").Value.Equals(tableName)).Take(1);
                 var columnNodes = from el in tableNode.Elements("category").Elements("column") select el;
                 foreach (XElement columnNode in columnNodes)
                 {
