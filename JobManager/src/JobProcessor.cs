@@ -636,6 +636,7 @@ namespace JobManager
                         catch (Exception ex)
                         {
                             m_Logger.Error(ex);
+                            jobStatus = SetBatchStatus(batch, true, bwArgs.Cancel);
                         }
                         finally
                         {
