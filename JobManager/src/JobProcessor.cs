@@ -1096,6 +1096,10 @@ namespace JobManager
 
                         // Now create the target filename
                         targetFilename = Path.Combine(projectTotalsDirectory, String.Format("{0:yyyy-MM-dd HH-mm-ss}.{1}.totals", DateTime.Now, networkId));
+                        for (int copy = 2; File.Exists(targetFilename); copy++)
+                        {
+                            targetFilename = Path.Combine(projectTotalsDirectory, String.Format("{0:yyyy-MM-dd HH-mm-ss} ({2}).{1}.totals", DateTime.Now, networkId, copy));
+                        }
 
                         if (!Directory.Exists(projectTotalsDirectory))
                         {
@@ -1103,8 +1107,8 @@ namespace JobManager
                         }
 
                         m_Logger.TraceFormat("Moving temporary totals file from {0} to {1}", sourceFile, targetFilename);
-                        // File.Move throws if the target name already exists, for example when two
-                        // totals files for the same network land in the same second. The exception
+                        // A target name already taken, for example by another totals file of the
+                        // same network in the same second, gets a copy number above. Any exception
                         // is rethrown, which stops ImportTotalsToDisk.
                         File.Move(sourceFile, targetFilename);
 

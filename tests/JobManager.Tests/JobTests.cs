@@ -288,6 +288,36 @@ namespace JobManager.Tests
             }
         }
 
+        /// <summary>Totals collected from the two scales of a network, one totals file each, are both moved into the project's totals folder.</summary>
+        [Fact]
+        public void ImportTotalsToDiskKeepsTheTotalsOfEachScaleOfANetwork()
+        {
+            BuildSendChangesJob(out MXDatabase db, out NetworkScale[] scales);
+            long jobId = JobBuilder.BuildJob(db, new List<string>(), JobBuilder.CommunicationsTypeEnum.CollectTotals, scales, Worker, new DoWorkEventArgs(null)).ID.Value;
+            // What each scale's driver answers: to the totals instruction, the file it wrote the totals to.
+            using (var context = new MXBCommsEntities(SQLCEDatabaseFunctions.ConnectionStringCommDB_Entity))
+            {
+                foreach (INSTRUCTION instruction in context.JOBs.Include("BATCHes.INSTRUCTIONs").Single(j => j.ID == jobId).BATCHes.SelectMany(b => b.INSTRUCTIONs))
+                {
+                    var response = new Response();
+                    if (instruction.TABLE_SHORTNAME == "ALLTOT")
+                    {
+                        response.Records.Add(new ResponseRecord());
+                        response.Records[0].PayloadFields.Add(new ResponseField("CLOB", Path.GetTempFileName()));
+                    }
+                    Common.openStream(instruction.BATCH.ID);
+                    Common.writeResponse(instruction, GalleNix.Common.SerializeObject(response));
+                    Common.closeStream(instruction.BATCH.ID);
+                }
+                context.SaveChanges();
+            }
+            string totals = Path.Combine(Path.GetTempPath(), "mxtotals-" + Guid.NewGuid().ToString("N"));
+
+            JobProcessor.ImportTotalsToDisk(jobId, totals);
+
+            Assert.Equal(2, Directory.GetFiles(totals, "*.7.totals").Length);
+        }
+
         [Fact]
         public void RebootJobRunsThroughAJobGroupToTheLicenceFailure()
         {
