@@ -63,6 +63,12 @@ namespace Jni.Tests
             var toString = Enumerable.Range(0, methods.size()).Select(i => new javax.lang.model.element.ExecutableElementJNIImpl(methods.get(i))).Single(m => (string)m.getSimpleName().toString() == "toString");
             Assert.Null(toString.getDefaultValue());
             Assert.Null(java.lang.Class.forName((java.lang.String)"java.lang.Object").getMethod((java.lang.String)"toString", new java.lang.Class[0]).getDefaultValue());
+
+            // An empty queue gives nothing to a poll whose wait runs out, to a poll and to a peek.
+            var queue = new java.util.concurrent.TransferQueueJNIImpl(new JObject(JClass.ForName("java/util/concurrent/LinkedTransferQueue").GetConstructor("()V")));
+            Assert.Null(queue.poll(1, java.util.concurrent.TimeUnit.valueOf((java.lang.String)"MILLISECONDS")));
+            Assert.Null(queue.poll());
+            Assert.Null(queue.peek());
         }
 
         [Fact]

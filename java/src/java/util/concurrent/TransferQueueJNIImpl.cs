@@ -109,9 +109,11 @@ namespace java.util.concurrent
 
 		public java.lang.Object poll(long arg0, TimeUnit arg1)
 		{
-			// If the wait runs out, the result is wrapped the same way as any other returned
-			// object, so no .NET null ever comes back.
-			return new java.lang.Object(poll_mid9.CallObject(this, new object[]{arg0, arg1}));
+			// Java returns null when the wait runs out with the queue still empty.
+			var __obj = poll_mid9.CallObject(this, new object[]{arg0, arg1});
+			if (__obj == null)
+				return null;
+			return new java.lang.Object(__obj);
 		}
 
 		private static readonly JMethod offer_mid10 = clazz.GetMethod("offer", "(Ljava/lang/Object;)Z");
@@ -173,14 +175,22 @@ namespace java.util.concurrent
 
 		public java.lang.Object poll()
 		{
-			return new java.lang.Object(poll_mid17.CallObject(this));
+			// Java returns null when the queue is empty.
+			var __obj = poll_mid17.CallObject(this);
+			if (__obj == null)
+				return null;
+			return new java.lang.Object(__obj);
 		}
 
 		private static readonly JMethod peek_mid18 = clazz.GetMethod("peek", "()Ljava/lang/Object;");
 
 		public java.lang.Object peek()
 		{
-			return new java.lang.Object(peek_mid18.CallObject(this));
+			// Java returns null when the queue is empty.
+			var __obj = peek_mid18.CallObject(this);
+			if (__obj == null)
+				return null;
+			return new java.lang.Object(__obj);
 		}
 
 		private static readonly JMethod element_mid19 = clazz.GetMethod("element", "()Ljava/lang/Object;");
