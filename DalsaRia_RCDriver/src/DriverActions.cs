@@ -32,13 +32,14 @@ namespace DalsaRia_RCDriver
                     driverProcess.Start();
                 });
                 // DynamicInvoke wraps anything the delegate throws in TargetInvocationException,
-                // which is why the catch names that type; a failed start is only written to the
-                // console.
+                // which is why the catch names that type; a failed start is written to the
+                // console and passed on to the caller.
                 methodInvoker.DynamicInvoke();
             }
             catch (TargetInvocationException exception)
             {
                 Console.WriteLine(exception);
+                throw;
             }
         }
 

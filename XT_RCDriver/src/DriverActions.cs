@@ -93,13 +93,14 @@ namespace XT_RCDriver
             try
             {
                 // DynamicInvoke wraps any exception thrown by the delegate in a
-                // TargetInvocationException, so a failed file write or process start is only
-                // logged and never reaches the caller.
+                // TargetInvocationException, so a failed file write or process start is
+                // logged and passed on to the caller in that wrapper.
                 runDriver.DynamicInvoke();
             }
             catch (System.Reflection.TargetInvocationException wrapperException)
             {
                 Console.WriteLine(wrapperException);
+                throw;
             }
         }
 /// <summary>
