@@ -488,6 +488,7 @@ namespace DormeTo.MXScheduler
                         m_Logger.Error("An error occurred generating batches");
                         m_Logger.Error(e.Error);
                         LogAlert(e.Error, m_TaskType, m_JobId);
+                        lastJobstate = JobManager.JobProcessor.JobStateEnum.ProcessedError;
                     }
                     else
                     {
@@ -959,6 +960,11 @@ namespace DormeTo.MXScheduler
                     {
                         Thread.Sleep(1);
                     }
+                }
+                else if (lastJobstate == JobManager.JobProcessor.JobStateEnum.ProcessedError)
+                {
+                    // The job builder failed: the task ends in error and not as done.
+                    throw new CommunicationsException("A communications job could not be generated");
                 }
             }
             catch (CommunicationsException)
