@@ -536,6 +536,7 @@ namespace DormeTo.MXScheduler
                     m_Logger.Error("An error occurred processing batches");
                     m_Logger.Error(e.Error);
                     LogAlert(e.Error, m_TaskType, m_JobId);
+                    lastJobstate = JobManager.JobProcessor.JobStateEnum.ProcessedError;
                     m_PostedJobDetails = null;
                     m_JobId = null;
                 }
