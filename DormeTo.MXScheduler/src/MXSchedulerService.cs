@@ -804,7 +804,9 @@ namespace DormeTo.MXScheduler
                 }
                 catch (System.TimeoutException ex)
                 {
+                    // MXBusiness holds the global mutex: busy, as below, and nothing was sent.
                     m_Logger.Debug(ex);
+                    return null;
                 }
                 catch (Exception e)
                 {
