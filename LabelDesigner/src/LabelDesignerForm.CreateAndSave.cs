@@ -776,6 +776,8 @@ namespace LabelDesigner
                                                     MessageBoxDefaultButton.Button1,
                                                     m_ApplicationData.MBOption);
                                                 applicationError = ReturnCodes.InternalError;
+                                                // A failed save keeps the form open, as a cancel does.
+                                                result = DialogResult.Cancel;
                                             }
                                         }
                                         else
@@ -791,7 +793,8 @@ namespace LabelDesigner
                                         m_ApplicationData.LabelDesign.SaveLabelDesign(bitmap);
                                     }
 
-                                    applicationError = ReturnCodes.Saved;
+                                    if (result == DialogResult.Yes)
+                                        applicationError = ReturnCodes.Saved;
                                     if (applicationError == ReturnCodes.Ok)
                                         applicationError = ReturnCodes.Canceled;
                                 }

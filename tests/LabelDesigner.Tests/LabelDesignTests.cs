@@ -224,6 +224,46 @@ namespace LabelDesigner.Tests
             }
         }
 
+        /// <summary>
+        /// Exit on a changed design that has no file yet: Yes to saving, a file name that cannot be written, keeps the designer open.
+        /// </summary>
+        [Fact]
+        public void ExitWhoseSaveFailsKeepsTheDesignerOpen()
+        {
+            var answered = new List<System.Windows.Forms.Form>();
+            var watch = new System.Windows.Forms.Timer { Interval = 200 };
+            watch.Tick += (sender, e) =>
+            {
+                foreach (System.Windows.Forms.Form f in System.Windows.Forms.Application.OpenForms.Cast<System.Windows.Forms.Form>().ToList())
+                    if (f.Modal && !answered.Contains(f))
+                    {
+                        answered.Add(f);
+                        if (f.GetType().Name == "MessageBoxForm")
+                            f.DialogResult = System.Windows.Forms.DialogResult.Yes;
+                        else
+                            f.BeginInvoke((Action)f.Controls.OfType<System.Windows.Forms.Button>().First(b => b.Text.Contains("Save")).PerformClick);
+                    }
+            };
+            watch.Start();
+            using (LabelDesignerForm form = new LabelDesignerForm(false, false, false, "Metric", false))
+            {
+                System.Reflection.BindingFlags flags = System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic;
+                LabelDesign design = NewDesign(Bin + "scales/Sample.xml", (ApplicationData)typeof(LabelDesignerForm).GetField("m_ApplicationData", flags).GetValue(form));
+                typeof(LabelDesignerForm).GetMethod("ShowDesign", flags).Invoke(form, new object[] { design });
+                form.LabelChanged = true;
+                form.NewDesignFileName = Path.Combine(dir, "Test.awx");
+                File.WriteAllText(form.NewDesignFileName, "");
+                form.Show();
+                using (new FileStream(form.NewDesignFileName, FileMode.Open, FileAccess.ReadWrite, FileShare.None))
+                    ((System.Windows.Forms.ToolStripMenuItem)typeof(LabelDesignerForm).GetField("exitToolStripMenuItem", flags).GetValue(form)).PerformClick();
+                watch.Dispose();
+
+                Assert.Equal(4, answered.Count);
+                Assert.False(form.IsDisposed);
+                Assert.Equal("InternalError", typeof(LabelDesignerForm).GetField("applicationError", flags).GetValue(form).ToString());
+            }
+        }
+
         [Fact]
         public void MovingFieldsOnTheCanvasCanBeUndone()
         {
