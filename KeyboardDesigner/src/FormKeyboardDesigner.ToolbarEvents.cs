@@ -708,9 +708,8 @@ namespace KeyboardDesigner
             var data = (HasEditData()) ? copyPasteData[GetCurrentKeyboard()] : new EditData(EditOption.TEMP);
             data.CurrentKey = key;
 
-            // Paste is offered only for COPY or TEMP data that has a source key. Data from a cut
-            // leaves both paste items disabled here.
-            if (data.Action == EditOption.COPY || data.Action == EditOption.TEMP)
+            // Paste is offered only for CUT, COPY or TEMP data that has a source key.
+            if (data.Action == EditOption.CUT || data.Action == EditOption.COPY || data.Action == EditOption.TEMP)
             {
                 if (data.SourceKey != null)
                 {

@@ -101,6 +101,8 @@ public class KeyboardDesignTests
         var click = new MouseEventArgs(MouseButtons.Left, 1, (int)(bounds.X + bounds.Width / 2), (int)(bounds.Y + bounds.Height / 2), 0);
         foreach (string handler in new[] { "OnMouseDown", "OnMouseUp" })
             typeof(Control).GetMethod(handler, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(canvas, new object[] { click });
+        // The pointer rests on the key, where the key's context menu looks for it.
+        Cursor.Position = canvas.PointToScreen(click.Location);
         return canvas;
     }
 
@@ -176,6 +178,31 @@ public class KeyboardDesignTests
             Assert.Equal(24, doc.KeyCount);
             Assert.All(doc, k => Assert.Same(k, doc.LookUp(k.Name)));
             // Closed without the prompt to save the changed design.
+            designer.GetCurrentIKeyboard().Dirty = false;
+            designer.Close();
+        }
+    }
+
+    [Fact]
+    public void KeyCutFromTheContextMenuIsPastedFromTheContextMenu()
+    {
+        using (var host = new Form { Size = new Size(1000, 700) })
+        {
+            host.Show();
+            var designer = new FormKeyboardDesigner(Capability, TempFile("cut.kbd"), "English", "", 9, "group") { TopLevel = false, Dock = DockStyle.Fill };
+            host.Controls.Add(designer);
+            designer.Show();
+            EditKeyByHand(designer, "1", 302, "PEAR");
+            // A right click on key 1 and Cut, then a right click on key 2 and Paste.
+            Func<string, ToolStripItem> item = name => (ToolStripItem)typeof(FormKeyboardDesigner).GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(designer);
+            ClickKey(designer, "1").ContextMenuStrip.Show(Cursor.Position);
+            item("contextMenuEditCut").PerformClick();
+            ClickKey(designer, "2").ContextMenuStrip.Show(Cursor.Position);
+            Assert.True(item("contextMenuEditPaste").Enabled);
+            item("contextMenuEditPaste").PerformClick();
+
+            Assert.Equal("PEAR", designer.GetCurrentKeyboard().LookUp("2").Text);
+            Assert.Equal("", designer.GetCurrentKeyboard().LookUp("1").Text);
             designer.GetCurrentIKeyboard().Dirty = false;
             designer.Close();
         }
