@@ -492,6 +492,7 @@ namespace KeyboardDesigner.BL.KDUtilities
                         // for the life of the image.
                         MemoryStream stream = new MemoryStream();
                         stream.Write(imageBytes, 0, imageBytes.Length);
+                        stream.Position = 0;
                         try
                         {
                             return new LoadResult<Image>(true, Image.FromStream(stream));
