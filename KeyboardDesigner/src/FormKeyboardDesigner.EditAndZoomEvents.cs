@@ -338,7 +338,10 @@ namespace KeyboardDesigner
                                     srcKey.ClearStyle();
                             }
 
-                        editData.SourceKey.Dispose();
+                        // A cut keeps the key itself, which stays in the design; only a separate
+                        // copy is disposed.
+                        if (!kkey.Equals(editData.SourceKey))
+                            editData.SourceKey.Dispose();
                     }
                 }
 
@@ -583,7 +586,10 @@ namespace KeyboardDesigner
                                 }
 
                             kkey.ClearStyle();
-                            editData.SourceKey.Dispose();
+                            // A cut keeps the key itself, which stays in the design; only a
+                            // separate copy is disposed.
+                            if (!kkey.Equals(editData.SourceKey))
+                                editData.SourceKey.Dispose();
                         }
                     }
 

@@ -203,6 +203,13 @@ public class KeyboardDesignTests
 
             Assert.Equal("PEAR", designer.GetCurrentKeyboard().LookUp("2").Text);
             Assert.Equal("", designer.GetCurrentKeyboard().LookUp("1").Text);
+            // The cut key stays a key of the design: it can be clicked again, also after Paste Special.
+            ClickKey(designer, "1");
+            ClickKey(designer, "2").ContextMenuStrip.Show(Cursor.Position);
+            item("contextMenuEditCut").PerformClick();
+            ClickKey(designer, "1").ContextMenuStrip.Show(Cursor.Position);
+            item("contextMenuEditPasteSpecial").PerformClick();
+            ClickKey(designer, "2");
             designer.GetCurrentIKeyboard().Dirty = false;
             designer.Close();
         }
