@@ -906,7 +906,7 @@ namespace DormeTo.MXScheduler
 
                     // Delete old files
                     DirectoryInfo di = new DirectoryInfo(folder);
-                    FileInfo[] oldfiles = di.GetFiles().OrderByDescending(p => p.CreationTime).Skip(30).ToArray();
+                    FileInfo[] oldfiles = di.GetFiles("MXBusiness *.mxb").OrderByDescending(p => p.CreationTime).Skip(30).ToArray();
 
                     foreach (FileInfo file in oldfiles)
                     {
