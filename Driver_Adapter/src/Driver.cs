@@ -684,7 +684,7 @@ namespace Driver_Adapter
             try
             {
                 m_ResponseBuffer.SetLength(0);
-                response = ReadResponse(batchId, ShortTableName, instructionResponseRecordReadCompleteCallback, callbackStateData, m_BinaryReader, ref Status);
+                response = ReadResponse(batchId, ShortTableName, instructionResponseRecordReadCompleteCallback, ref callbackStateData, m_BinaryReader, ref Status);
 
                 // Any bytes still waiting on the socket after the parsed response are read and
                 // thrown away. Otherwise they would be taken as the start of the next reply. The
@@ -748,7 +748,7 @@ namespace Driver_Adapter
 
         public delegate void ResponseRecordReadComplete(long batchId, string ShortTableName, ref object callbackStateData, ref CommunicationsStatusEnum status, ResponseRecord record);
 
-        private Response ReadResponse(long batchId, string ShortTableName, ResponseRecordReadComplete instructionResponseRecordReadCompleteCallback, object callbackStateData, BinaryReader binaryReader, ref CommunicationsStatusEnum Status)
+        private Response ReadResponse(long batchId, string ShortTableName, ResponseRecordReadComplete instructionResponseRecordReadCompleteCallback, ref object callbackStateData, BinaryReader binaryReader, ref CommunicationsStatusEnum Status)
         {
             Response mxApiResponse = new Response();
             ulong bytesRead = 0;
