@@ -1125,6 +1125,10 @@ namespace LabelDesigner.UI
                             };
                         }
                         validateNumber.DynamicInvoke(new object[] { });
+                        // The touch pads give "." as the separator, while ConvertScreenValue reads
+                        // the number in the current culture, as the grid shows it.
+                        if (selectedAttribute.AttributeType == FieldAttributeType.Number)
+                            cellValue = double.Parse(cellValue, CultureInfo.InvariantCulture).ToString(CultureInfo.CurrentCulture);
                     }
                     catch (System.Reflection.TargetInvocationException)
                     {
