@@ -51,8 +51,8 @@ Partial Public Class MXTable
 						 Where CInt(r("_NETID")) = NS.NetworkID
 						 Select r).AsQueryable
 
-			' The result is the complement: every live row whose ID has no changed row after
-			' TimeStamp. Rows of IDs that did change are excluded.
+			' The result is every live row of each trace scheme that has a changed row after
+			' TimeStamp, unchanged rows of that scheme included.
 			Case STR_TRACEATTRIBUTE_SHORTNAME
 				'Remove files remaining when IMDB design resets if no attributes associated with design
 				Dim idFld As String = GetColumnLongName("TSID")
@@ -62,7 +62,7 @@ Partial Public Class MXTable
 
 				' get all rows so the empty trats can be detected and removed
 				QRows = (From r As DataRow In Me.Rows.Cast(Of DataRow)()
-						 Where r.RowState <> DataRowState.Deleted AndAlso Not lstTrats.Contains(CLng(r.Item(idFld)))
+						 Where r.RowState <> DataRowState.Deleted AndAlso lstTrats.Contains(CLng(r.Item(idFld)))
 						 Select r).AsQueryable()
 			Case STR_ADVERTINPLAYLIST_SHORTNAME, STR_OFFERS_PRODUCT_ITEMS_IN_GROUP_SHORTNAME,
 				 STR_CONTINPLU_SHORTNAME, STR_ITEM_BIN_LOOKUP_SHORTNAME

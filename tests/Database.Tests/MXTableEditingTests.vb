@@ -52,4 +52,16 @@ Public Class MXTableEditingTests
         Assert.Contains(Apples, Products.GetChanges(LastSend, 0, Nothing))
     End Sub
 
+    <Fact>
+    Public Sub EditedTraceAttributeIsSentAsAChange()
+        Dim Db As MXDatabase = ProjectDatabaseTests.NewDatabase(Nothing)
+        Dim Attributes As MXTable = Db.GetTraceAttributeTable()
+        Attributes.AddRecord(New Dictionary(Of String, Object) From {{"TSID", 1}, {"TAID", 1}, {"DESC", "Farm"}})
+        Db.Save(False)
+        Dim LastSend As Date = Now
+        Dim Farm As DataRow = Attributes.FindRow(New Dictionary(Of String, String) From {{"Trace Scheme ID", "1"}, {"Attribute ID", "1"}})
+        Farm(Attributes.GetColumnLongName("DESC")) = "Home farm"
+        Assert.Contains(Farm, Attributes.GetChanges(LastSend, 0, Nothing))
+    End Sub
+
 End Class
