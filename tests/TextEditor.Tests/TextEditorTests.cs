@@ -42,6 +42,14 @@ namespace TextEditor.Tests
             Assert.Contains("\u001B<FH>Fresh bread rolls", result);
             // typed into an empty text, in the editor's own colour, it comes back without an inverse mark
             Assert.Equal("\u001B<FE>Fresh bread", Edit("XSSERIES1252", "", null, rtf => rtf.SelectedText = "Fresh bread"));
+            // a word made inverse from the toolbar stays inverse when more is typed on its line
+            Assert.Equal("\u001B<FH>\u001B<I>Fresh\u001B<Io> bread rolls", Edit("XSSERIES1252", "\u001B<FH>Fresh bread", null, rtf =>
+            {
+                rtf.Select(0, 5);
+                ((ToolStrip)rtf.FindForm().Controls["toolstrip_Main"]).Items["inverseButton"].PerformClick();
+                rtf.Select(11, 0);
+                rtf.SelectedText = " rolls";
+            }));
         }
 
         [Fact]

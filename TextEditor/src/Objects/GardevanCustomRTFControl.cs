@@ -191,10 +191,26 @@ namespace TextEditor.Objects
             SelectionLength = m_LineLength;
             
             // set the selection start as the line start and length as line length
-            SelectionColor = Color.Black;
             // Resets the whole line to black on white first, so a word that stops matching, such
-            // as an allergen that was edited, loses its highlight.
-            SelectionBackColor = Color.White;
+            // as an allergen that was edited, loses its highlight. Without allergen highlighting no
+            // highlight is white on black, so only the line's other colours are reset, and text
+            // the user made inverse keeps it.
+            if (Settings.EnableAllergens)
+            {
+                SelectionColor = Color.Black;
+                SelectionBackColor = Color.White;
+            }
+            else
+                for (int i = m_LineStart; i < m_LineStart + m_LineLength; i++)
+                {
+                    Select(i, 1);
+                    if ((SelectionColor != Color.Black || SelectionBackColor != Color.White)
+                        && (SelectionColor != Color.White || SelectionBackColor != Color.Black))
+                    {
+                        SelectionColor = Color.Black;
+                        SelectionBackColor = Color.White;
+                    }
+                }
 
 
             // is allergen highlighting turned on then process the allergens
